@@ -1,0 +1,2 @@
+Partial Class DSOrdini
+End Class

@@ -1,0 +1,310 @@
+Imports System
+Imports Microsoft.VisualBasic
+Imports System.Collections.Generic
+Imports System.Data.Common
+Imports DorvoRio.fendalia.common
+Imports System.Data.SqlClient
+Imports DorvoRio.SetupManager
+Imports DorvoRio.UpdateManager
+Imports System.Transactions
+
+Namespace Manager
+Partial Public Class ArticoliManager
+
+    Partial Public Class Articolo
+        Implements ICloneable
+
+        ''' <summary>
+        ''' Verifica se esiste già un record con quell'id articolo
+        ''' </summary>
+        Protected Function idExists(ByVal idArticolo As String) As Boolean
+            Try
+                ' Any exception is logged and reported as False, so an error reads the same as a
+                ' code that does not exist.
+                Using myConn As DbConnection = SQLDatabase.getNewOpenConnection
+                    Dim risultato As Integer
+                    comCercaIdArticolo.Parameters("@IdArticolo").Value = idArticolo
+                    comCercaIdArticolo.Connection = myConn
+                    risultato = comCercaIdArticolo.ExecuteScalar
+                    ' The scalar is converted to Integer. A count of 1 or more means the code is
+                    ' already taken.
+                    If risultato > 0 Then
+                        Return True
+                    Else
+                        Return False
+                    End If
+                End Using
+            Catch ex As Exception
+                MyLog.SystemError(strChiave_Log, "Errore nel controllo IdArticolo", ex)
+                Return False
+            End Try
+        End Function
+
+#Region "Cloning Function"
+        ''' <summary>
+        ''' MemberwiseClone is shallow: the clone shares mListBarcode and the prepared DbCommand
+        ''' objects with the original.
+        ''' </summary>
+        Public Shadows Function Clone() As Object Implements System.ICloneable.Clone
+            Return Me.MemberwiseClone()
+        End Function
+
+#End Region
+
+#Region "Gestione Spezzati (Articolo Figlio) con parametrizazione Mini Gestione in Padre o Figlio"
+
+        Public Sub Esplodi(ByVal typeGestioneArticoli As TipoGestione, ByVal artSpezzati As List(Of Spezzato))
+
+            Try
+                ' Controllo articolo padre
+                If Me.IdArticolo = "" Then
+                    MyLog.SystemInfo(strChiave_Log, "Articoli ESPLODI: L'articolo padre non esiste", Nothing)
+                    ' This is caught by the Catch just below and rethrown as a plain Exception
+                    ' wrapping it, so callers never see ArticoloException directly.
+                    Throw New ArticoliManager.ArticoloException("Articolo padre inesistente")
+                End If
+            Catch ex As Exception
+                MyLog.SystemError(strChiave_Log, "Errore nella creazione dell'elenco degli articoli figlio", ex)
+                Throw New Exception("Errore nella creazione dell'elenco articoli", ex)
+            End Try
+
+            Try
+
+                ' Existing sub-articles are deleted before the new list is written, so artSpezzati
+                ' replaces the stored set rather than adding to it.
+                EliminaSpezzati()
+
+                For Each spezzatoTmp As Spezzato In artSpezzati
+                    spezzatoTmp.ScriviDB()
+                Next
+
+                ' An empty list turns the article back into Intero, and any sub-articles are
+                ' removed.
+                If artSpezzati.Count > 0 Then
+                    Me.mTipo = TipoArticolo.Completo
+                Else
+                    Me.mTipo = TipoArticolo.Intero
+                End If
+                ' Set before aggiornaDB so the save is recorded as a master-data change.
+                Me.mTipoModifica = TipoModifica.Anagrafica
+
+                aggiornaDB(typeGestioneArticoli, False, True, False, -1, False)
+
+            Catch ex As ArticoloException
+                MyLog.SystemError(strChiave_Log, "Errore nella salvataggio degli articoli figlio", ex)
+                Throw New Exception("Errore nella creazione dell'elenco articoli", ex)
+
+            Catch ex As Exception
+                MyLog.SystemError(strChiave_Log, "Errore nella salvataggio degli articoli figlio", ex)
+                Throw New Exception("Errore nella creazione dell'elenco articoli", ex)
+            End Try
+        End Sub
+
+        Private Sub EliminaSpezzati()
+            Dim comCancellaSpezzati As DbCommand
+            Dim strCancellaSpezzati As String
+            Dim exTrans As Exception
+            Try
+                strCancellaSpezzati = "DELETE FROM Spezzato WHERE IDArticolo=@IDArticolo"
+                comCancellaSpezzati = MyCastDB.NuovoCommand(strCancellaSpezzati)
+                comCancellaSpezzati.Parameters.Add(MyCastDB.NuovoParametro("@IDArticolo", MyCastDB.tipiDati.Testo, 50))
+
+                ' Required joins an ambient transaction if one exists. The connection opened
+                ' inside the scope enlists in it, and Complete is reached only if the delete
+                ' succeeds.
+                Using transactionScope As New Transactions.TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+                    Using myConn As DbConnection = SQLDatabase.getNewOpenConnection
+                        comCancellaSpezzati.Parameters("@IDArticolo").Value = IdArticolo
+                        comCancellaSpezzati.Connection = myConn
+                        comCancellaSpezzati.ExecuteNonQuery()
+                    End Using
+                    transactionScope.Complete()
+                End Using
+            Catch exTrans
+
+                Throw New Exception("Errore nella cancellazione degli spezzati", exTrans)
+            End Try
+        End Sub
+
+        Private Sub ImpostaNuovaCategoria_old()
+            Dim comSelezionaCategoria As DbCommand
+            Dim strSelezionaCategoria As String
+            Dim exTrans As Exception
+            Try
+                If Me.Categoria = 0 Then
+                    strSelezionaCategoria = "SELECT Categoria " &
+                                            "FROM Articolo  " &
+                                            "WHERE Articolo=@Articolo AND Stato=@StatoArticolo  " &
+                                            "ORDER By Categoria DESC"
+                    comSelezionaCategoria = MyCastDB.NuovoCommand(strSelezionaCategoria)
+                    comSelezionaCategoria.Parameters.Add(MyCastDB.NuovoParametro("@Articolo", MyCastDB.tipiDati.Testo, 50))
+                    comSelezionaCategoria.Parameters.Add(MyCastDB.NuovoParametro("@StatoArticolo", MyCastDB.tipiDati.Testo, 10))
+                    comSelezionaCategoria.Parameters("@Articolo").Value = Me.Articolo
+                    comSelezionaCategoria.Parameters("@StatoArticolo").Value = Me.StatoArticolo2String(Me.Stato)
+
+                    Using transactionScope As New Transactions.TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+                        Using myConn As DbConnection = SQLDatabase.getNewOpenConnection
+                            comSelezionaCategoria.Connection = myConn
+                            Me.Categoria = CInt(comSelezionaCategoria.ExecuteScalar) + 1
+                        End Using
+                        transactionScope.Complete()
+                    End Using
+                End If
+            Catch exTrans
+
+                Throw New Exception("Errore nel recupero di una nuova categoria per articoli Figlio", exTrans)
+            End Try
+        End Sub
+
+        Public Function GetCategoriaSpezzato() As Long
+            Dim comSelezionaCategoria As DbCommand
+            Dim strSelezionaCategoria As String
+            Dim exTrans As Exception
+            Dim risultato As Object
+            Dim intResult As Long
+            Try
+                ' When Categoria is already set, no query runs and the function returns 0.
+                If Me.Categoria = 0 Then
+                    strSelezionaCategoria = "SELECT Spezzato.Categoria " &
+                                            "FROM Spezzato INNER JOIN Articolo  " &
+                                            "ON Spezzato.IDArticolo=Articolo.IDArticolo  " &
+                                            "WHERE Spezzato.IDArticolo=@IDArticolo " &
+                                            "ORDER By Categoria DESC"
+                    comSelezionaCategoria = MyCastDB.NuovoCommand(strSelezionaCategoria)
+                    comSelezionaCategoria.Parameters.Add(MyCastDB.NuovoParametro("@IDArticolo", MyCastDB.tipiDati.Testo, 50))
+                    comSelezionaCategoria.Parameters("@IDArticolo").Value = Me.IdArticolo
+
+                    Using transactionScope As New Transactions.TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+                        Using myConn As DbConnection = SQLDatabase.getNewOpenConnection
+                            comSelezionaCategoria.Connection = myConn
+                            ' With the descending order, the first row holds the highest category
+                            ' for this article.
+                            risultato = comSelezionaCategoria.ExecuteScalar
+                            If Not risultato Is Nothing Then
+                                ' For example, a highest existing category of 3 gives 4. With no
+                                ' sub-articles the scalar is Nothing and numbering starts at 1.
+                                intResult = CInt(risultato) + 1
+                            Else
+                                intResult = 1
+                            End If
+
+                        End Using
+                        transactionScope.Complete()
+                    End Using
+                End If
+            Catch exTrans
+
+                Throw New Exception("Errore nel recupero di una nuova categoria per articoli Figlio", exTrans)
+            End Try
+
+            Return intResult
+        End Function
+
+        Public Sub SetStatoArticolo(ByVal Stato As StatoArticolo)
+            Try
+
+                Using myConnection As DbConnection = SQLDatabase.getNewOpenConnection
+                    comSetStatoArticolo.Parameters("@Stato").Value = StatoArticolo2String(Stato)
+                    comSetStatoArticolo.Parameters("@UserMod").Value = fendalia.common.CurrentUser.GetInstance.Nome
+                    comSetStatoArticolo.Parameters("@DataMod").Value = Now()
+                    comSetStatoArticolo.Parameters("@IDArticolo").Value = Me.IdArticolo
+
+                    comSetStatoArticolo.Connection = myConnection
+
+                    ' The database is updated before the in-memory Stato, so Me.Stato changes only
+                    ' after a successful write.
+                    comSetStatoArticolo.ExecuteNonQuery()
+                    Me.Stato = Stato
+
+                    Select Case Stato
+                        ' Only NonValido and Cancellato remove barcodes. The barcodes deleted are
+                        ' those held in mListBarcode, not re-read from the database.
+                        Case StatoArticolo.NonValido, StatoArticolo.Cancellato
+                            MyLog.SystemInfo("Articolo.SetStatoArticolo", _
+                                             "All'idarticolo " + Me.IdArticolo + " è stato impostato lo stato " + StatoArticolo2String(Stato) + _
+                                             ". Verranno cancellati i Barcode", Nothing)
+                            Dim BarcodeMan As New BarcodeManager()
+                            'Gestione codici a barre 
+                            For Each barcodeTmp As BarcodeManager.Barcode In mListBarcode
+                                ' If a deletion fails, the new state is already saved and Me.Stato
+                                ' already changed. The error is still wrapped and rethrown.
+                                BarcodeMan.EliminaBarcode(barcodeTmp.Barcode, Me.IdArticolo)
+                            Next
+                    End Select
+                End Using
+            Catch ex As Exception
+                MyLog.SystemError("Articolo", "Errore in impostazione StatoArticolo: articolo " + Me.IdArticolo + _
+                                  ", stato richiesto  " & CInt(Stato), ex)
+                Throw New Exception("Errore in impostazione StatoArticolo.", ex)
+            End Try
+        End Sub
+
+        Public Sub SetAnnoStagioneArticolo(ByVal Anno As String, ByVal Stagione As String)
+            ' Verifica se l'articolo anno stagione taglia colore esiste già
+            If ControlloCambioAnnoStagione(Anno, Stagione) = True Then
+                Try
+                    Using myConnection As DbConnection = SQLDatabase.getNewOpenConnection
+                        comSetAnnoStagioneArticolo.Parameters("@Anno").Value = Anno
+                        comSetAnnoStagioneArticolo.Parameters("@Stagione").Value = Stagione
+                        comSetAnnoStagioneArticolo.Parameters("@UserMod").Value = fendalia.common.CurrentUser.GetInstance.Nome
+                        comSetAnnoStagioneArticolo.Parameters("@DataMod").Value = Now()
+                        comSetAnnoStagioneArticolo.Parameters("@IDArticolo").Value = Me.IdArticolo
+
+                        comSetAnnoStagioneArticolo.Connection = myConnection
+
+                        comSetAnnoStagioneArticolo.ExecuteNonQuery()
+                        ' Anno and Stagione change in memory only after the update has executed
+                        ' without error.
+                        Me.Anno = Anno
+                        Me.Stagione = Stagione
+                    End Using
+                Catch ex As Exception
+                    MyLog.SystemError("Articolo", "Errore in impostazione Anno/Stagione Articolo: articolo " + Me.Articolo + _
+                                      ", Anno/Stagione richiesto  " + Anno + Stagione, ex)
+                    Throw New Exception("Errore in impostazione Anno/Stagione Articolo.", ex)
+                End Try
+            Else
+                ' Raised both when a duplicate exists and when the duplicate check itself failed.
+                Throw New Exception("Errore. L'articolo esiste già nell'anno e nella stagione selezionata.")
+            End If
+        End Sub
+
+        Private Function ControlloCambioAnnoStagione(ByVal Anno As String, ByVal Stagione As String) As Boolean
+            ' Starts at 100 and is reset to 100 on error, so a failed count returns False and the
+            ' move is refused rather than allowed.
+            Dim iResult As Integer = 100
+
+            Try
+                Using myConnection As DbConnection = SQLDatabase.getNewOpenConnection
+                    comCercaPerCambioAnnoStagione.Parameters("@Articolo").Value = Me.Articolo
+                    comCercaPerCambioAnnoStagione.Parameters("@Taglia").Value = Me.Taglia
+                    comCercaPerCambioAnnoStagione.Parameters("@Colore").Value = Me.Colore
+                    comCercaPerCambioAnnoStagione.Parameters("@Anno").Value = Anno
+                    comCercaPerCambioAnnoStagione.Parameters("@Stagione").Value = Stagione
+
+                    comCercaPerCambioAnnoStagione.Connection = myConnection
+
+                    ' ExecuteScalar returns the number of articles with the same Articolo, Taglia
+                    ' and Colore already in the target year and season. Any count above zero
+                    ' blocks the move.
+                    iResult = comCercaPerCambioAnnoStagione.ExecuteScalar
+
+                End Using
+            Catch ex As Exception
+                MyLog.SystemError("Articolo", "Errore nel count dell'articolo taglia colore per stagione/anno ", ex)
+                iResult = 100
+            End Try
+
+            If iResult > 0 Then
+                Return False
+            Else
+                Return True
+            End If
+        End Function
+
+#End Region
+
+    End Class
+
+End Class
+End Namespace

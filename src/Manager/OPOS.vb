@@ -1,0 +1,413 @@
+Imports DorvoRio.fendalia.common
+Imports Microsoft.PointOfService
+Imports System.Threading
+Imports System.Drawing.Printing
+
+Namespace Manager
+    ''' <summary>
+    ''' Implements ICassa over POS for .NET. Each device operation runs inizializza (open, claim,
+    ''' enable), does its work, then Rilascia (disable, release, close). AnnullaStampa and
+    ''' StampaScontrinoSupplementare skip this cycle, so the caller must have the printer ready.
+    ''' </summary>
+    Public Class OPOS
+        Implements ICassa
+
+        Dim strStringaCassa As String = "OPOS.NET"
+        Private m_FiscalPrinter As FiscalPrinter = Nothing
+
+        Private m_CashDrawer As CashDrawer = Nothing
+
+        Dim intLarghezza As Integer
+
+        ''' <summary>
+        ''' Centres strTesto in a field of intCaratteri columns and cuts longer text. For "ABC" and
+        ''' 10 the left pad is (10-3)\2 = 3, giving "   ABC    ".
+        ''' </summary>
+        Private Function centra(ByVal strTesto As String, ByVal intCaratteri As Integer, ByVal strPrefisso As String) As String
+
+            Dim strTestoNuovo As String = ""
+            If strTesto.Length >= intCaratteri Then
+                strTestoNuovo = strTesto.Substring(0, intCaratteri)
+            Else
+                Dim var As Integer = Math.Truncate((intCaratteri - strTesto.Length) \ 2)
+                ' The trailing intCaratteri spaces make sure the string is long enough for the
+                ' Substring below.
+                strTestoNuovo = New String(" "c, var) & strTesto & New String(" "c, intCaratteri)
+                strTestoNuovo = strTestoNuovo.Substring(0, intCaratteri)
+            End If
+            Dim strOutput As String = strPrefisso & strTestoNuovo
+            Return strOutput
+        End Function
+
+        ''' <summary>
+        ''' Puts strTestoSx on the left and strTestoDx on the right, with spaces between them. For
+        ''' "PANE", "2" and 10 the gap is 5, giving "PANE     2". If the two texts fill the width,
+        ''' they are joined and cut with no gap.
+        ''' </summary>
+        Private Function centra(ByVal strTestoSx As String, strTestoDx As String, ByVal intCaratteri As Integer, ByVal strPrefisso As String) As String
+
+            Dim strTestoNuovo As String = ""
+            If strTestoSx.Length + strTestoDx.Length >= intCaratteri Then
+                strTestoNuovo = (strTestoSx & strTestoDx).Substring(0, intCaratteri)
+            Else
+                Dim var As Integer = intCaratteri - (strTestoSx.Length + strTestoDx.Length)
+                strTestoNuovo = strTestoSx & New String(" "c, var) & strTestoDx
+                strTestoNuovo = strTestoNuovo.Substring(0, intCaratteri)
+            End If
+            Dim strOutput As String = strPrefisso & strTestoNuovo
+            Return strOutput
+        End Function
+        ''' <summary>
+        ''' Right-aligns strTesto in intCaratteri columns. Longer text keeps its left part. For
+        ''' "12,50" and 8 the result is "   12,50".
+        ''' </summary>
+        Private Function destra(ByVal strTesto As String, ByVal intCaratteri As Integer, ByVal strPrefisso As String) As String
+
+            Dim strTestoNuovo As String = ""
+            If strTesto.Length >= intCaratteri Then
+                strTestoNuovo = strTesto.Substring(0, intCaratteri)
+            Else
+                Dim var As Integer = intCaratteri - strTesto.Length
+                strTestoNuovo = New String(" "c, var) & strTesto
+            End If
+            Dim strOutput As String = strPrefisso & strTestoNuovo
+            Return strOutput
+        End Function
+
+        ''' <summary>
+        ''' Both devices are looked up under the same configured name. If either lookup fails, the
+        ''' error is only logged and that field stays Nothing.
+        ''' </summary>
+        Public Sub New()
+            Dim FiscalPrinterName As String
+            Dim F As DeviceInfo
+            Dim PosEx As PosExplorer
+
+            FiscalPrinterName = CFGManager.OPOSNomeStampante
+            ' Line width in characters for the supplementary receipt.
+            intLarghezza = 30
+
+            PosEx = New PosExplorer()
+
+            m_FiscalPrinter = Nothing
+            m_CashDrawer = Nothing
+
+            Try
+                '*********************************************** Stampante 
+                F = PosEx.GetDevice("FiscalPrinter", FiscalPrinterName)
+                ' Creo l'instanza e mi tengo l'interfaccia per accedere ai cmandi di alto livelo della stampante
+
+                m_FiscalPrinter = CType(PosEx.CreateInstance(F), FiscalPrinter)
+
+                '*********************************************** Cassetto 
+                F = PosEx.GetDevice("CashDrawer", FiscalPrinterName)
+                ' Creo l'instanza e mi tengo l'interfaccia per accedere ai cmandi di alto livelo del cassetto
+
+                m_CashDrawer = CType(PosEx.CreateInstance(F), CashDrawer)
+
+            Catch exc As System.Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nella conversione del device con nome: " & FiscalPrinterName, exc)
+
+            End Try
+
+
+        End Sub
+
+        Private Sub inizializza()
+            Dim riuscito As Boolean = True
+            ' This timeout is shared by both claim loops. The drawer therefore starts from
+            ' whatever value the printer's retries reached.
+            Dim millisecondi_attesa As Integer = CFGManager.MillisecondiAttesaCustom
+            ' The result of "/" is a Double rounded into an Integer. With a 1000 ms wait the step
+            ' is 100, so each failed claim adds 100 ms to the timeout and sleeps 50 ms.
+            Dim increment As Integer = millisecondi_attesa / 10
+            Dim ciclo As Integer
+            Try
+                m_FiscalPrinter.Open()
+                ' reclamation As Claim the printer
+                riuscito = True
+                ciclo = 0
+                Do While riuscito
+                    Try
+                        m_FiscalPrinter.Claim(millisecondi_attesa)
+                        riuscito = False
+                    Catch ex As Exception
+                        riuscito = True
+                        millisecondi_attesa += increment
+                        ciclo += 1
+                        Thread.Sleep(increment / 2)
+                        MyLog.SystemWarnig(strStringaCassa, "ATTENZIONE: La stampante non è accessibile in " & millisecondi_attesa & " secondi. Riprovo", Nothing)
+                    End Try
+                    ' ciclo is counted only on failures, so there are at most 4 claim attempts.
+                    ' After the 4th failure the loop exits with the device not claimed.
+                    If ciclo > 3 Then
+                        riuscito = False
+                    End If
+
+                Loop
+                ' Abilitate the printer
+                m_FiscalPrinter.DeviceEnabled = True
+            Catch ex As PosControlException
+                MyLog.SystemError(strStringaCassa, "ERRORE device inizializzato ma non è possibile l'accesso esclusivo.", ex)
+                Try
+                    m_FiscalPrinter.Close()
+                Catch ex2 As Exception
+
+                End Try
+
+
+            End Try
+            ' This block runs even when the printer block failed, so the drawer can be initialised
+            ' without the printer.
+            Try
+                m_CashDrawer.Open()
+                ' reclamation As Claim the cash drawer
+                riuscito = True
+                ciclo = 0
+                Do While riuscito
+                    Try
+                        m_CashDrawer.Claim(millisecondi_attesa)
+                        riuscito = False
+                    Catch ex As Exception
+                        riuscito = True
+                        millisecondi_attesa += increment
+                        ciclo += 1
+                        Thread.Sleep(increment / 2)
+                        MyLog.SystemWarnig(strStringaCassa, "ATTENZIONE: Il Cassetto non è accessibile in " & millisecondi_attesa & " secondi. Riprovo", Nothing)
+                    End Try
+                    If ciclo > 3 Then
+                        riuscito = False
+                    End If
+
+                Loop
+                ' Abilitate the chashdrawer
+                m_CashDrawer.DeviceEnabled = True
+            Catch ex As PosControlException
+                MyLog.SystemError(strStringaCassa, "ERRORE cassetto inizializzato ma non è possibile l'accesso esclusivo.", ex)
+                Try
+                    m_CashDrawer.Close()
+                Catch ex2 As Exception
+
+                End Try
+            End Try
+
+        End Sub
+
+        Private Sub Rilascia()
+            'Nulla da rilasciare
+            If (m_FiscalPrinter Is Nothing) Then
+                Return
+            End If
+            ' Disable and release the printer
+            Try
+                m_FiscalPrinter.DeviceEnabled = False
+                m_FiscalPrinter.Release()
+            Catch ex As PosControlException
+            Finally
+                ' Close the printer
+                m_FiscalPrinter.Close()
+                ' Both fields are cleared after closing, so an instance gets one
+                ' inizializza/Rilascia cycle. A later inizializza finds Nothing, and the calling
+                ' method logs or rethrows.
+                m_FiscalPrinter = Nothing
+            End Try
+            ' Disable and release the casDrawer
+            If (m_CashDrawer Is Nothing) Then
+                Return
+            End If
+            Try
+                m_CashDrawer.DeviceEnabled = False
+                m_CashDrawer.Release()
+            Catch ex As PosControlException
+            Finally
+                ' Close the cash drawer
+                m_CashDrawer.Close()
+                m_CashDrawer = Nothing
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Voids the open fiscal receipt. sc is not read.
+        ''' </summary>
+        Public Sub AnnullaStampa(ByRef sc As Scontrino) Implements ICassa.AnnullaStampa
+            Try
+                m_FiscalPrinter.PrintRecVoid("ANNULLO")
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
+                Throw New Exception("ERRORE nel recupero della data della cassa fiscale", ex)
+            End Try
+        End Sub
+        ''' <summary>
+        ''' Errors are only logged, so the caller cannot tell whether the drawer opened.
+        ''' </summary>
+        Public Sub AperturaCassetto() Implements ICassa.AperturaCassetto
+            Try
+                inizializza()
+                m_CashDrawer.OpenDrawer()
+                Rilascia()
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
+            End Try
+        End Sub
+        Public Sub CalcolaImporto(ByRef appValori As ValoriRiga) Implements ICassa.CalcolaImporto
+            Try
+                appValori.RicalcolaBase()
+
+            Catch ex As Exception
+                Throw New CassaManager.CassaException("Errore nel ricalcolo dell'importo:" & vbCrLf & ex.Message, ex)
+            End Try
+        End Sub
+
+        Public Sub ChiusuraGiornata(ByVal obj As Object) Implements ICassa.ChiusuraGiornata
+
+        End Sub
+
+        ''' <summary>
+        ''' On any failure the PC clock is returned. Callers cannot tell that value from the
+        ''' printer's date.
+        ''' </summary>
+        Public Function DataCassaFiscale() As Date Implements ICassa.DataCassaFiscale
+            Dim risultato As Date
+            Try
+                inizializza()
+                risultato = m_FiscalPrinter.GetDate()
+                Rilascia()
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
+                risultato = Now()
+            End Try
+            Return risultato
+        End Function
+
+        Public Sub ErroreStampa(ex As System.Exception) Implements ICassa.ErroreStampa
+
+        End Sub
+
+        Public Sub FineStampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.FineStampa
+
+        End Sub
+
+        Public Sub ImpostaCassa(Porta As Integer, intBaudRate As Integer, Parita As System.IO.Ports.Parity, intBit As Integer, BitDiStop As System.IO.Ports.StopBits, blnStampaBarcode As Boolean) Implements ICassa.ImpostaCassa
+            'Nulla da fare
+        End Sub
+
+        Public Sub MessaggioDebug(VisualizzaMessaggio As Boolean) Implements ICassa.MessaggioDebug
+
+        End Sub
+
+        Public ReadOnly Property MonoDeduzione As Boolean Implements ICassa.MonoDeduzione
+            Get
+
+            End Get
+        End Property
+
+        Public Function ScontrinoDaStampare(ByRef sc As Scontrino) As String Implements ICassa.ScontrinoDaStampare
+
+        End Function
+
+        Public Sub Stampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.Stampa
+
+        End Sub
+        Public Sub StampaScontrinoSupplementare(sc As Scontrino)
+            ' Without a printer nothing is printed and no error is raised. Print errors are also
+            ' only logged.
+            If m_FiscalPrinter Is Nothing Then
+                Return
+            End If
+            Try
+
+                m_FiscalPrinter.BeginNonFiscal()
+
+                ' Stampo testata
+                Dim strTestate As List(Of String) = Split(CFGManager.TestataScontrinoAggiuntivo, vbCrLf).ToList
+                For Each riga As String In strTestate
+                    m_FiscalPrinter.PrintNormal(FiscalPrinterStations.Receipt, centra(riga, intLarghezza, "") & vbCrLf)
+                Next
+
+                Dim stampaquantita As String
+
+                ' stampo articoli
+                For Each r As Scontrino.Riga In sc.Righe
+
+                    ' La stampa della quantita non è richiesta nei resi
+                    If r.TipoDiVendita = Scontrino.TipoVendita.Reso Then
+                        stampaquantita = ""
+                    Else
+
+                        ' Scrive la descrizione ed accoda la quanita
+                        stampaquantita = centra(r.Descrizione, r.Quantita, intLarghezza, "")
+                    End If
+                    If stampaquantita <> "" Then
+                        m_FiscalPrinter.PrintNormal(FiscalPrinterStations.Receipt, stampaquantita)
+                    End If
+                    ' stampa il barcode se presnte
+                    If r.Barcode <> "" Then
+                        m_FiscalPrinter.PrintNormal(FiscalPrinterStations.Receipt, r.Barcode)
+                    End If
+                Next
+
+                m_FiscalPrinter.EndNonFiscal()
+            Catch ex As PosControlException
+                MyLog.SystemError(strStringaCassa, "ERRORE nella stampa dello scontrino supplementare.", ex)
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE generico nella stampa dello scontrino supplementare.", ex)
+            End Try
+
+        End Sub
+        ''' <summary>
+        ''' Every test item is sold and then refunded at the same price, so the subtotal and total
+        ''' are 0 and the payment is 0 in cash.
+        ''' </summary>
+        Public Sub TestStampa() Implements ICassa.TestStampa
+            Dim i As Integer
+            Dim FiscalDataItem As FiscalDataItem
+            Try
+                inizializza()
+                ' reclamation As Claim the printer
+                m_FiscalPrinter.Claim(1000)
+                ' Enable power reporting
+                m_FiscalPrinter.PowerNotify = PowerNotification.Enabled
+                ' Abilitate the printer
+                m_FiscalPrinter.DeviceEnabled = True
+                ' Reset the printer
+                m_FiscalPrinter.ResetPrinter()
+                ' Open a receipt
+                m_FiscalPrinter.BeginFiscalReceipt(True)
+                ' Print 4 items
+                For i = 0 To 3
+                    m_FiscalPrinter.PrintRecItem("TEST ITEM", CDec(10), 1, 20, CDec(10), "Articolo" & CStr(i))
+
+                    ' Print a message
+                    m_FiscalPrinter.PrintRecMessage("800012345678" & CStr(i))
+                    ' And a voiding
+                    m_FiscalPrinter.PrintRecItemRefund("TEST ITEM", CDec(10), 1, 20, CDec(10), "Articolo" & CStr(i))
+                Next
+                ' Print a subtotal
+                m_FiscalPrinter.PrintRecSubtotal(CDec(0))
+                ' And finally, the total of the sale
+                m_FiscalPrinter.PrintRecTotal(CDec(0), CDec(0), "Contante")
+                ' Ok, receipt copletado, enciérramelo
+                m_FiscalPrinter.EndFiscalReceipt(True)
+                ' FiscalDocument data is read only when the printer reports slip fiscal document
+                ' support.
+                If m_FiscalPrinter.CapSlpFiscalDocument = True Then
+                    FiscalDataItem = m_FiscalPrinter.GetData(FiscalData.FiscalDocument, 0)
+                    frmMsgBox.MostraMessaggio("FiscalDocument: " & FiscalDataItem.Data, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                Else
+                    MyLog.SystemError(strStringaCassa, "ERRORE nella stampa test dello scontrino", Nothing)
+                    Rilascia()
+                    AnnullaStampa(Nothing)
+                End If
+
+                ' In the Else branch Rilascia has already cleared the printer, so this call
+                ' returns at once.
+                Rilascia()
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nel tentativo di stampa dello scontrino di test", ex)
+                Throw New Exception("ERRORE nel tentativo di stampa dello scontrino di test", ex)
+            End Try
+        End Sub
+
+
+    End Class
+End Namespace

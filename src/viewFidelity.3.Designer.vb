@@ -1,0 +1,4 @@
+Partial Class viewFidelity
+    Inherits DorvoRio.viewBase
+
+End Class

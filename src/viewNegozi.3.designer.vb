@@ -1,0 +1,4 @@
+Partial Class viewNegozi
+    Inherits DorvoRio.viewBase
+
+End Class
