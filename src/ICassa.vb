@@ -1,3 +1,4 @@
+Namespace Manager
 Public Interface ICassa
 
     ''' <summary>
@@ -14,3 +15,4 @@ Public Interface ICassa
     Sub AperturaCassetto()
 
 End Interface
+End Namespace

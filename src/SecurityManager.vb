@@ -1,6 +1,7 @@
 Imports MRG
 Imports DorvoRio.fendalia.common
 Imports System.Management
+Namespace Manager
 Friend Class SecurityManager
     Private Function getMacID() As Long
         Dim mc As ManagementClass = New ManagementClass("Win32_NetworkAdapterConfiguration")
@@ -147,3 +148,4 @@ Friend Class SecurityManager
     End Function
 
 End Class
+End Namespace

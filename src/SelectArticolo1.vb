@@ -88,7 +88,7 @@ Partial Public Class SelectArticolo1
 
 
         Catch ex As Exception
-            frmMsgBox.MostraMessaggio("Errore nei dati dell'articolo" & vbCrLf & ex.Message, fendalia.general.frmMsgBox.tipoFinestra.Ok, fendalia.general.frmMsgBox.defaultposition.Si)
+            frmMsgBox.MostraMessaggio("Errore nei dati dell'articolo" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             fendalia.common.MyLog.SystemError("SelectArticolo", "Errore in SelectGrid", ex)
         End Try
 
@@ -295,7 +295,7 @@ Partial Public Class SelectArticolo1
 
 
         Catch ex As Exception
-            frmMsgBox.MostraMessaggio("Errore durtante la la creazione della griglia" & vbCrLf & ex.Message, fendalia.general.frmMsgBox.tipoFinestra.Ok, fendalia.general.frmMsgBox.defaultposition.Si)
+            frmMsgBox.MostraMessaggio("Errore durtante la la creazione della griglia" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             fendalia.common.MyLog.SystemError("SelectArticolo", "Errore in SelectGrid", ex)
         Finally
             ' Closes a reader left open when an exception stopped the loops above.
@@ -365,7 +365,7 @@ Partial Public Class SelectArticolo1
         Catch ex As Exception
             ' Answering yes closes with OK and whatever was collected before the bad cell.
             ' Answering no leaves the dialog open.
-            If frmMsgBox.MostraMessaggio("Alcuni dati non sono corretti." & vbCrLf & "Chiudere la finestra?", fendalia.general.frmMsgBox.tipoFinestra.SiNo, fendalia.general.frmMsgBox.defaultposition.No) Then
+            If frmMsgBox.MostraMessaggio("Alcuni dati non sono corretti." & vbCrLf & "Chiudere la finestra?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             End If

@@ -30,7 +30,7 @@ Public Class frmCircuitoPromo
     End Sub
 
     Private Sub btnCardBenetton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCardBenetton.Click
-        Me.mCircuito = circuitoPromo.BENETTON
+        Me.mCircuito = circuitoPromo.ELVERIX
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -539,7 +539,6 @@ Partial Public Class viewScontrini
 
     Public Property Stampa2oScontrino As Boolean = False
     Public Property NumeroScontriniDiCortesia As Integer = 1
-    Public Property Promo As Boolean
 
     Private datiModificati As Boolean = False
 

@@ -110,32 +110,13 @@ Partial Public Class viewScontrini
     Private NGMng As Manager.NegoziManager
     Private GCMng As Manager.GiacenzeManager
     Private SCMng As Manager.ScontrinoManager
-    Private myPanelName As String
     Private appNegozio As DorvoRio.Manager.NegoziManager.Negozio
-    Private IDNegozio As String, DescrizioneNegozio As String, CittaNegozio As String
-    ''' <summary>
-    ''' A Date field that has not been assigned holds the minimum date, 1 January 0001, and not
-    ''' today's date. The same applies to dataScReso and TempoFiltroLog.
-    ''' </summary>
-    Private Data As Date, Anno As String, Stagione As String
-    Private IDScontrinoTClient As Integer, IDScontrinoTServer As Integer
-    ''' <summary>
-    ''' Integer fields start at 0 until they are assigned, so 0 cannot be told apart from "not set
-    ''' yet". The same applies to NumeroScontriniDiCortesia, ArticoloNonRiconosciuto and
-    ''' mNumeroTabScontrino.
-    ''' </summary>
-    Private NumeroCassa As Integer, NumeroScontrinoCassa As Integer
-    Private Stato As Manager.ScontrinoManager.Scontrino.StatoScontrino
-    Private SyncCS As String
     Private Promo As Generic.List(Of Manager.ScontrinoManager.Scontrino.PromoScontrinoManager.PromoScontrino)
     ''' <summary>
     ''' Boolean flags on this form start as False until code sets them.
     ''' </summary>
-    Private ScontrinoFiscale As Boolean
     Private CaricoDaArchivio As Boolean
     Private CaricoNuovoScontrino As Boolean
-    Private Stampa2oScontrino As Boolean
-    Private NumeroScontriniDiCortesia As Integer
     Private lstTipoVendita As Generic.List(Of fendalia.common.DesvarManager.DesVar)
     Private lstMarchiNegozio As Generic.List(Of String)
     Private ArticoloNonRiconosciuto As Integer
@@ -149,15 +130,11 @@ Partial Public Class viewScontrini
     Private frmSelezionaResi As frmResoSC
 #End Region
 
-    ''' <summary>
-    ''' Each lookup command is declared on the same line as its own column-visibility array. The two
-    ''' start as Nothing and must be assigned before use.
-    ''' </summary>
-    Private cmdSelezionaBarcode As DbCommand, VisibleColsBarcode As Boolean()
-    Private cmdSelezioneArticolo As DbCommand, VisibleColsArticolo As Boolean()
-    Private cmdSelezioneArticoloTaglia As DbCommand, VisibleColsArticoloTaglia As Boolean()
-    Private cmdSelezioneArticoloTagliaColore As DbCommand, VisibleColsArticoloTagliaColore As Boolean()
-    Private cmdSelezioneArticoloTagliaColoreStagione As DbCommand, VisibleColsArticoloTagliaColoreStagione As Boolean()
+    Private cmdSelezionaBarcode As DbCommand
+    Private cmdSelezioneArticolo As DbCommand
+    Private cmdSelezioneArticoloTaglia As DbCommand
+    Private cmdSelezioneArticoloTagliaColore As DbCommand
+    Private cmdSelezioneArticoloTagliaColoreStagione As DbCommand
     Private cmdCercaInBarcode As DbCommand
     Private cmdCercaInArticoli As DbCommand
     Private blnAggiornaLavistaPerArticolo As Boolean

@@ -1,5 +1,5 @@
 Imports System.Data.Common
-Imports Cliente = DorvoRio.ClientiManager.Cliente
+Imports Cliente = DorvoRio.Manager.ClientiManager.Cliente
 
 
 Namespace Manager
