@@ -13,13 +13,13 @@ Namespace Manager
         Private blnStampaCodiceEan As Boolean
         Private blnMessaggioDebug As Boolean
         Private blnMonoDeduzione As Boolean = False
-        Public ReadOnly Property MonoDeduzione As Boolean
+        Public ReadOnly Property MonoDeduzione As Boolean Implements ICassa.MonoDeduzione
             Get
                 Return blnMonoDeduzione
             End Get
         End Property
 
-        Public Sub MessaggioDebug(ByVal VisualizzaMessaggio As Boolean)
+        Public Sub MessaggioDebug(ByVal VisualizzaMessaggio As Boolean) Implements ICassa.MessaggioDebug
             blnMessaggioDebug = VisualizzaMessaggio
         End Sub
         ''' <summary>
@@ -126,6 +126,19 @@ Namespace Manager
         ''' <summary>
         ''' Only writes a log entry. No second receipt is printed.
         ''' </summary>
+        Public Sub CalcolaImporto(ByRef appValori As ValoriRiga) Implements ICassa.CalcolaImporto
+            Try
+                appValori.RicalcolaBase()
+            Catch ex As Exception
+                Throw New CassaManager.CassaException("Errore nel ricalcolo dell'importo:" & vbCrLf & ex.Message, ex)
+            End Try
+        End Sub
+        ''' <summary>
+        ''' La stampante fiscale Epson non ha display: le righe vanno al display esterno, se c'è.
+        ''' </summary>
+        Public Sub StampaAVideo(ByVal strRiga1 As String, ByVal strRiga2 As String) Implements ICassa.StampaAVideo
+            If CFGManager.DisplayCassaAutonomo Then CassaManager.StampaSuDisplayEsterno(strRiga1, strRiga2)
+        End Sub
         Public Sub StampaScontrinoSupplementare(sc As Scontrino)
             DorvoRio.fendalia.common.MyLog.SystemInfo("EPSON_FP_POS", "Secondo scontrino non ancora implementato", Nothing)
         End Sub
@@ -177,7 +190,7 @@ Namespace Manager
 
             End Try
         End Sub
-        Public Sub AnnullaStampa() Implements ICassa.AnnullaStampa
+        Public Sub AnnullaStampa()
             AnnullaStampa(Nothing)
         End Sub
         Public Sub Stampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.Stampa
@@ -220,7 +233,7 @@ Namespace Manager
 
         End Sub
 
-        Public Sub TestStampa() Implements ICassa.TestStampa
+        Public Sub TestStampa()
             Throw New CassaManager.CassaException("Errore: Test non implementato", Nothing)
         End Sub
 

@@ -308,6 +308,12 @@ Namespace Manager
         Public Sub Stampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.Stampa
 
         End Sub
+        ''' <summary>
+        ''' Il registratore OPOS non ha display: le righe vanno al display esterno, se c'è.
+        ''' </summary>
+        Public Sub StampaAVideo(ByVal strRiga1 As String, ByVal strRiga2 As String) Implements ICassa.StampaAVideo
+            If CFGManager.DisplayCassaAutonomo Then CassaManager.StampaSuDisplayEsterno(strRiga1, strRiga2)
+        End Sub
         Public Sub StampaScontrinoSupplementare(sc As Scontrino)
             ' Without a printer nothing is printed and no error is raised. Print errors are also
             ' only logged.
@@ -358,7 +364,7 @@ Namespace Manager
         ''' Every test item is sold and then refunded at the same price, so the subtotal and total
         ''' are 0 and the payment is 0 in cash.
         ''' </summary>
-        Public Sub TestStampa() Implements ICassa.TestStampa
+        Public Sub TestStampa()
             Dim i As Integer
             Dim FiscalDataItem As FiscalDataItem
             Try

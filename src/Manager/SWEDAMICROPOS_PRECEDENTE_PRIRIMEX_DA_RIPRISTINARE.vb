@@ -17,7 +17,7 @@ Public Class SWEDAMICROPOS_PRECEDENTE_PRIRIMEX_DA_RIPRISTINARE
     Private NumeroScontrinoCassa As String
 
     Private blnMessaggioDebug As Boolean
-    Public Sub MessaggioDebug(ByVal VisualizzaMessaggio As Boolean)
+    Public Sub MessaggioDebug(ByVal VisualizzaMessaggio As Boolean) Implements Manager.ICassa.MessaggioDebug
         blnMessaggioDebug = VisualizzaMessaggio
     End Sub
 
