@@ -37,7 +37,7 @@ Public Class viewArchivioPackingList
     End Sub
     Private Sub caricaTaglieColori()
         Dim manager As New fendalia.common.DesvarManager
-        Dim dt As DataTable
+        Dim dt As List(Of fendalia.common.DesvarManager.DesVar)
         dt = manager.leggi("TAGLIA", "")
         Me.gridArchivio.DropDowns("Taglie").SetDataBinding(dt, "Taglia")
 

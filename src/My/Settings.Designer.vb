@@ -55,6 +55,18 @@ Namespace My
                 Return CType(Me("cnnDbNegozi"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQL2017;Initial Catalog=DORVORIO_DAFROM_SERVER;Persist Secu"& _ 
+            "rity Info=True;User ID=sa;Password=<password>;Enlist=True;Pooling=True;MultipleActive"& _ 
+            "ResultSets=True")>  _
+        Public ReadOnly Property DorvoRioConnectionString() As String
+            Get
+                Return CType(Me("DorvoRioConnectionString"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
