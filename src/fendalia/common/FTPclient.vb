@@ -102,12 +102,12 @@ Namespace fendalia.common
         ''' The entries of a remote folder, read from the server's detailed listing (Unix or DOS style).
         ''' </summary>
         Public Function ListDirectoryDetail(ByVal directory As String) As FTPdirectory
-            Dim percorso As String = Percorso(directory)
-            If Not percorso.EndsWith("/") Then percorso &= "/"
-            Dim ftp As FtpWebRequest = Richiesta(percorso, WebRequestMethods.Ftp.ListDirectoryDetails)
+            Dim cartella As String = Percorso(directory)
+            If Not cartella.EndsWith("/") Then cartella &= "/"
+            Dim ftp As FtpWebRequest = Richiesta(cartella, WebRequestMethods.Ftp.ListDirectoryDetails)
             Using resp As FtpWebResponse = CType(ftp.GetResponse(), FtpWebResponse)
                 Using sr As New StreamReader(resp.GetResponseStream())
-                    Return New FTPdirectory(sr.ReadToEnd(), percorso)
+                    Return New FTPdirectory(sr.ReadToEnd(), cartella)
                 End Using
             End Using
         End Function
