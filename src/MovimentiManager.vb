@@ -102,7 +102,7 @@ Public Class MovimentiManager
 
                     ' The column name comes from the enums above, never from data.
                     Dim colonna As String = mov.ColonnaGiacenza(chiamante)
-                    Dim cmdGiac As DbCommand = ComandoGiacenza("UPDATE Giacenza SET " & colonna & " = " & colonna & " + @Quantita, GiacenzaTotale = GiacenzaTotale + @Quantita, UserMod = @Utente, DataMod = @Data WHERE IDArticolo = @IDArticolo AND IDNegozio = @IDNegozio", cnn, mov)
+                    Dim cmdGiac As DbCommand = ComandoGiacenza("UPDATE Giacenza SET " & colonna & " = " & colonna & " + @Quantita, GiacenzaTotale = GiacenzaTotale + @Quantita2, UserMod = @Utente, DataMod = @Data WHERE IDArticolo = @IDArticolo AND IDNegozio = @IDNegozio", cnn, mov)
                     If cmdGiac.ExecuteNonQuery() = 0 Then
                         Dim colonneGiacenza As String() = {"Ordinato", "PackingList", "CaricoBolleServer", "ScaricoBolleServer", "CaricoScontriniServer", "ScaricoScontriniServer",
                             "CaricoBolleClient", "ScaricoBolleClient", "CaricoScontriniClient", "ScaricoScontriniClient", "CaricoRettifica", "ScaricoRettifica"}
@@ -125,10 +125,8 @@ Public Class MovimentiManager
         Dim cmd As DbCommand = MyCastDB.NuovoCommand(strSql, cnn)
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@Quantita", MyCastDB.tipiDati.Intero))
         cmd.Parameters("@Quantita").Value = mov.Quantita
-        If strSql.Contains("@Quantita2") Then
-            cmd.Parameters.Add(MyCastDB.NuovoParametro("@Quantita2", MyCastDB.tipiDati.Intero))
-            cmd.Parameters("@Quantita2").Value = mov.Quantita
-        End If
+        cmd.Parameters.Add(MyCastDB.NuovoParametro("@Quantita2", MyCastDB.tipiDati.Intero))
+        cmd.Parameters("@Quantita2").Value = mov.Quantita
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@Utente", MyCastDB.tipiDati.Testo, 50))
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@Data", MyCastDB.tipiDati.Data))
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDArticolo", MyCastDB.tipiDati.Testo, 50))
