@@ -15,7 +15,6 @@ Imports DorvoRio.Manager
 Imports System.ServiceProcess
 Imports System.Management
 Imports System.ServiceModel
-Imports Interop
 Imports DorvoRio.Functions
 
 Partial Public Class frmDorvoRio

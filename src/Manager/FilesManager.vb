@@ -1147,7 +1147,7 @@ Namespace Manager
                     Dim numRead As Integer
                     Dim buffer() As Byte
                     Dim zipOutStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(File.Create(ZipFileName))
-                    Dim myCrc As New ICSharpCode.SharpZipLib.Checksums.Crc32()
+                    Dim myCrc As New ICSharpCode.SharpZipLib.Checksum.Crc32()
                     ' SharpZipLib takes 0 (store only) to 9 (smallest).
                     zipOutStream.SetLevel(LivelloCompressione)
 
@@ -1165,7 +1165,7 @@ Namespace Manager
                         Do While fin.Position < fin.Length
                             numRead = fin.Read(buffer, 0, buffer.Length)
                             zipOutStream.Write(buffer, 0, numRead)
-                            myCrc.Update(buffer, 0, numRead)
+                            myCrc.Update(New ArraySegment(Of Byte)(buffer, 0, numRead))
                         Loop
 
                         entry.Crc = myCrc.Value

@@ -12,7 +12,6 @@ Imports DorvoRio.fendalia.common
 Imports DorvoRio.fendalia.common.SQLDatabase
 Imports gm.Miscellaneous
 Imports System.Data.Common
-Imports Interop.RCHComX
 Imports System.Transactions
 
 Namespace Manager
