@@ -77,12 +77,10 @@ Namespace AegisImplicitMail
             End Try
         End Function
 
-        ''' <summary>Sends the message in the background; SendCompleted tells how it ended.</summary>
+        ''' <summary>Sends the message in the background, with User and Password unless UseDefault (then without login); SendCompleted tells how it ended.</summary>
         Public Sub SendMailAsync(ByVal message As MimeMailMessage)
             Dim client As New SmtpClient(host, port) With {.EnableSsl = SslType <> SslMode.None}
-            If AuthenticationMode = AuthenticationType.UseDefault Then
-                client.UseDefaultCredentials = True
-            ElseIf Not String.IsNullOrEmpty(User) Then
+            If AuthenticationMode <> AuthenticationType.UseDefault AndAlso Not String.IsNullOrEmpty(User) Then
                 client.Credentials = New NetworkCredential(User, Password)
             End If
             AddHandler client.SendCompleted, Sub(s As Object, e As AsyncCompletedEventArgs)

@@ -19,7 +19,7 @@ Namespace CrystalDecisions.Windows.Forms
         Private ReadOnly btnEsporta As New ToolStripButton("Esporta")
         Private ReadOnly btnAggiorna As New ToolStripButton("Aggiorna")
         Private ReadOnly lblTitolo As New ToolStripLabel
-        Private ReadOnly divisore As New SplitContainer With {.Dock = DockStyle.Fill, .Orientation = Orientation.Horizontal}
+        Private ReadOnly divisore As New SplitContainer With {.Dock = DockStyle.Fill, .Orientation = Orientation.Horizontal, .FixedPanel = FixedPanel.Panel1}
         Private ReadOnly grdValori As DataGridView = NuovaGriglia()
         Private ReadOnly schede As New TabControl With {.Dock = DockStyle.Fill}
         Private ReadOnly stato As New StatusStrip
@@ -50,6 +50,8 @@ Namespace CrystalDecisions.Windows.Forms
             AddHandler btnStampa.Click, AddressOf Stampa
             AddHandler btnEsporta.Click, AddressOf Esporta
             AddHandler btnAggiorna.Click, Sub() RefreshReport()
+            AddHandler divisore.SizeChanged, Sub() Dividi()
+            grdValori.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             Mostra()
         End Sub
 
@@ -144,8 +146,16 @@ Namespace CrystalDecisions.Windows.Forms
             End If
             grdValori.Font = carattere
             grdValori.DataSource = valori
+            Dividi()
             lblTitolo.Text = If(mReport Is Nothing, "", mReport.Titolo)
             lblStato.Text = If(mReport Is Nothing, "", righe & " righe")
+        End Sub
+
+        ''' <summary>The list of values takes the height of its rows, up to a third of the viewer.</summary>
+        Private Sub Dividi()
+            Dim altezza As Integer = grdValori.ColumnHeadersHeight + grdValori.Rows.Count * grdValori.RowTemplate.Height + 4
+            altezza = Math.Min(altezza, divisore.Height \ 3)
+            If altezza > divisore.Panel1MinSize Then divisore.SplitterDistance = altezza
         End Sub
 
         Private Sub Stampa(ByVal sender As Object, ByVal e As EventArgs)

@@ -1,6 +1,6 @@
 ' Small replacement for the PowerPacks PrintForm component (Microsoft.VisualBasic.PowerPacks.Printing, not to
-' be had here): it prints an image of a form, drawn with Control.DrawToBitmap, through a PrintDocument, to the
-' printer, a print preview or a file as PrintAction says.
+' be had here): it prints an image of a form's window, its controls drawn one by one with Control.DrawToBitmap
+' on the form's colour, through a PrintDocument, to the printer, a print preview or a file as PrintAction says.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Printing
@@ -25,10 +25,27 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             container.Add(Me)
         End Sub
 
-        ''' <summary>Prints the whole window of form, scaled down to the page's margins when larger.</summary>
+        ''' <summary>Draws each visible child of c, then its children, at its place from (x, y); the last of Controls is the lowest.</summary>
+        Private Shared Sub Disegna(ByVal c As Control, ByVal g As Graphics, ByVal x As Integer, ByVal y As Integer)
+            For i As Integer = c.Controls.Count - 1 To 0 Step -1
+                Dim figlio As Control = c.Controls(i)
+                If figlio.Visible AndAlso figlio.Width > 0 AndAlso figlio.Height > 0 Then
+                    Using b As New Bitmap(figlio.Width, figlio.Height)
+                        figlio.DrawToBitmap(b, New Rectangle(0, 0, figlio.Width, figlio.Height))
+                        g.DrawImage(b, x + figlio.Left, y + figlio.Top)
+                    End Using
+                    Disegna(figlio, g, x + figlio.Left, y + figlio.Top)
+                End If
+            Next
+        End Sub
+
+        ''' <summary>Prints the window of form, scaled down to the page's margins when larger.</summary>
         Public Sub Print(ByVal form As Form, ByVal printOption As PrintOption)
-            Using immagine As New Bitmap(form.Width, form.Height), doc As New PrintDocument
-                form.DrawToBitmap(immagine, New Rectangle(0, 0, form.Width, form.Height))
+            Using immagine As New Bitmap(form.ClientSize.Width, form.ClientSize.Height), doc As New PrintDocument
+                Using g As Graphics = Graphics.FromImage(immagine)
+                    g.Clear(form.BackColor)
+                    Disegna(form, g, 0, 0)
+                End Using
                 doc.DocumentName = DocumentName
                 If PrinterSettings IsNot Nothing Then doc.PrinterSettings = PrinterSettings
                 AddHandler doc.PrintPage, Sub(s As Object, e As PrintPageEventArgs)
