@@ -4,7 +4,7 @@ Imports DorvoRio.Manager.ScontrinoManager
 Public Class frmConfermaSC
 
 
-  Private mTipoPagamento As Scontrino.TipologiaPagamento = Scontrino.TipologiaPagamento.CONT
+  Private mTipoPagamento As Scontrino.TipoPagamento = Scontrino.TipoPagamento.CONT
 
   Private mTotaleScontrino As Decimal = 0
   Private mTotaleVersato As Decimal = 0
@@ -19,7 +19,7 @@ Public Class frmConfermaSC
     End Get
   End Property
 
-  Public ReadOnly Property TipoPagamento() As Scontrino.TipologiaPagamento
+  Public ReadOnly Property TipoPagamento() As Scontrino.TipoPagamento
     Get
       Return mTipoPagamento
     End Get
@@ -36,9 +36,9 @@ Public Class frmConfermaSC
       Return mTotaleScontrino
     End Get
   End Property
-  Private Function ImpostaCampiSC(ByVal TipoPagamento As Scontrino.TipologiaPagamento) As Boolean
+  Private Function ImpostaCampiSC(ByVal TipoPagamento As Scontrino.TipoPagamento) As Boolean
 
-    If CFGManager.ChiediImporto And TipoPagamento = Scontrino.TipologiaPagamento.CONT Then
+    If CFGManager.ChiediImporto And TipoPagamento = Scontrino.TipoPagamento.CONT Then
       If CDec(edVersato.Value) = 0 Then
         If (Not frmMsgBox.MostraMessaggio("Importo Versato nullo. Proseguire?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No)) Then Return False
       ElseIf CDec(edVersato.Value) < mTotaleScontrino Then
@@ -48,7 +48,7 @@ Public Class frmConfermaSC
     ' A fiscal receipt (register number above zero) paid in cash with less than the total is
     ' always refused, even after the cashier confirmed the prompts above. A zero amount therefore
     ' passes only on non-fiscal receipts.
-    If mNrScontrinoFiscale > 0 And TipoPagamento = Scontrino.TipologiaPagamento.CONT And CDec(edVersato.Value) < mTotaleScontrino Then
+    If mNrScontrinoFiscale > 0 And TipoPagamento = Scontrino.TipoPagamento.CONT And CDec(edVersato.Value) < mTotaleScontrino Then
       frmMsgBox.MostraMessaggio("Impossibile emettere uno scontrino fiscale con Importo Versato inferiore a Importo Scontrino.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
       Return False
     End If
@@ -81,15 +81,15 @@ Public Class frmConfermaSC
 
     Select Case e.KeyCode
       Case Keys.Enter
-        PagamentoEffettuato(Scontrino.TipologiaPagamento.CONT)
+        PagamentoEffettuato(Scontrino.TipoPagamento.CONT)
       Case Keys.Escape
         Annulla()
       Case Keys.F1
-        PagamentoEffettuato(Scontrino.TipologiaPagamento.CONT)
+        PagamentoEffettuato(Scontrino.TipoPagamento.CONT)
       Case Keys.F2
-        PagamentoEffettuato(Scontrino.TipologiaPagamento.POS)
+        PagamentoEffettuato(Scontrino.TipoPagamento.POS)
       Case Keys.F3
-        PagamentoEffettuato(Scontrino.TipologiaPagamento.CARTA)
+        PagamentoEffettuato(Scontrino.TipoPagamento.CARTA)
     End Select
 
   End Sub
@@ -112,10 +112,10 @@ Public Class frmConfermaSC
   End Sub
 
   Private Sub btnPagamentoConPos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPagamentoConPos.Click
-    PagamentoEffettuato(Scontrino.TipologiaPagamento.POS)
+    PagamentoEffettuato(Scontrino.TipoPagamento.POS)
   End Sub
   Private Sub btnPagamentoConCarta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPagamentoConCarta.Click
-    PagamentoEffettuato(Scontrino.TipologiaPagamento.CARTA)
+    PagamentoEffettuato(Scontrino.TipoPagamento.CARTA)
   End Sub
 
   Private Sub btnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
@@ -124,7 +124,7 @@ Public Class frmConfermaSC
   End Sub
 
   Private Sub btnPagamentoInContanti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPagamentoInContanti.Click
-    PagamentoEffettuato(Scontrino.TipologiaPagamento.CONT)
+    PagamentoEffettuato(Scontrino.TipoPagamento.CONT)
   End Sub
 
   Private Sub frmConfermaSC_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -161,10 +161,10 @@ Public Class frmConfermaSC
     CaricaDeduzioneSuRiga()
   End Sub
 
-  Private Sub PagamentoEffettuato(ByVal TipoPagamento As Scontrino.TipologiaPagamento)
+  Private Sub PagamentoEffettuato(ByVal TipoPagamento As Scontrino.TipoPagamento)
     ' Non-cash payments count as exact payment. Setting the amount to the total makes the cash
     ' checks pass and the change come out as 0.
-    If (TipoPagamento <> Scontrino.TipologiaPagamento.CONT) Then edVersato.Text = mTotaleScontrino.ToString
+    If (TipoPagamento <> Scontrino.TipoPagamento.CONT) Then edVersato.Text = mTotaleScontrino.ToString
     If ImpostaCampiSC(TipoPagamento) Then Esci()
   End Sub
 
@@ -174,7 +174,7 @@ Public Class frmConfermaSC
       ' The deduction is set on the receipt, not on a line. It is accepted only if some sale (VEN)
       ' line is worth at least the deduction. The first match stops the scan.
       For index As Integer = miosc.Righe.Count - 1 To 0 Step -1
-        If (miosc.Righe(index).Importo >= CDec(edDeduzione.Value) And miosc.Righe(index).TipoAzione = Scontrino.RigaScontrino.AzioneVendita.VEN) Then
+        If (miosc.Righe(index).Importo >= CDec(edDeduzione.Value) And miosc.Righe(index).TipoAzione = Scontrino.Riga.AzioneVendita.VEN) Then
           miosc.Deduzione = CDec(edDeduzione.Value)
           ' From here on the checks, the non-cash amount and the change use the discounted total,
           ' e.g. 50.00 - 5.00 = 45.00.

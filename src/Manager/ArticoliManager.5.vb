@@ -576,6 +576,8 @@ Namespace Manager
 
 #End Region
 
+            ''' dialogResult arriva a -1 e il gestore lo imposta (0 o più) per rispondere.
+            Public Delegate Sub ArticoloModificatoEventHandler(ByRef dialogResult As Integer, ByVal ArtNuovo As Articolo, ByVal ArtVecchio As Articolo, ByRef ShiftPremuto As Boolean)
             Public Event ArticoloModificato As ArticoloModificatoEventHandler
 
             Dim appGestioneConStagione As Boolean

@@ -379,6 +379,8 @@ Partial Public Class ArticoliManager
         Return Articolo.CodiceTipoOrigineArticolo.R
     End Function
 
+    Public Delegate Sub ImportazioneInCorsoEventHandler(ByVal Avanzamento As Integer, ByVal Totale As Integer)
+    Public Delegate Sub ImportazioneCompletataEventHandler()
     Public Event ImportazioneInCorso As ImportazioneInCorsoEventHandler
     Public Event ImportazioneCompletata As ImportazioneCompletataEventHandler
 

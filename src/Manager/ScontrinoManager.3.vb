@@ -5,6 +5,8 @@ Partial Public Class ScontrinoManager
 
     Public myLstOfThread As List(Of Threading.Thread)
 
+    Public Delegate Sub ImportazioneInCorsoEventHandler(ByVal Avanzamento As Integer, ByVal Totale As Integer)
+    Public Delegate Sub ImportazioneCompletataEventHandler()
     Public Event ImportazioneInCorso As ImportazioneInCorsoEventHandler
     Public Event ImportazioneCompletata As ImportazioneCompletataEventHandler
 
@@ -343,5 +345,216 @@ Partial Public Class ScontrinoManager
     End Function
 
 #End Region
+    Public Sub New(Optional ByRef lstOfThread As List(Of Threading.Thread) = Nothing)
+        myLstOfThread = lstOfThread
+        init()
+    End Sub
+
+    ''' <summary>
+    ''' IDScontrinoTServer degli scontrini (non eliminati) del negozio con questo IDScontrinoTClient.
+    ''' Con Origine "SERVER" solo quelli emessi dal server (righe SER...), altrimenti solo quelli del client.
+    ''' </summary>
+    Public Function LoadIDTServerNegozio(ByVal IDNegozio As String, ByVal IDScontrinoTClient As Integer, ByVal Origine As String) As List(Of Integer)
+        Dim lst As New List(Of Integer)
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+            cmdLoadIDT.Connection = cn
+            cmdLoadIDT.Parameters("@IDScontrinoTClient").Value = IDScontrinoTClient
+            cmdLoadIDT.Parameters("@IDNegozio").Value = IDNegozio
+            Using dr As DbDataReader = cmdLoadIDT.ExecuteReader()
+                While dr.Read()
+                    Dim id As Integer = CInt(dr("IDScontrinoTServer"))
+                    Dim delServer As Boolean = dr("SyncCS").ToString.StartsWith("SER")
+                    If delServer = (Origine.ToUpper = "SERVER") AndAlso Not lst.Contains(id) Then lst.Add(id)
+                End While
+            End Using
+        End Using
+        Return lst
+    End Function
+
+    ''' <summary>
+    ''' Cancella uno scontrino. Con SoloStato testata e righe restano e passano allo stato EL (nel
+    ''' client con SyncCS CAN, da comunicare al server); altrimenti righe, dati di reso, promozioni e
+    ''' testata sono eliminati. Con AccreditaPromozioni prima si stornano i movimenti fidelity dello scontrino.
+    ''' </summary>
+    Public Sub CancellaScontrino(ByVal IDScontrinoTServer As Integer, ByVal SoloStato As Boolean, ByVal AccreditaPromozioni As Boolean)
+        If AccreditaPromozioni Then PromozioniManager.AnnullaPromozioniScontrino(New Scontrino(IDScontrinoTServer, myLstOfThread, True, True))
+        Using ts As New System.Transactions.TransactionScope(System.Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                If SoloStato Then
+                    For Each cmd As DbCommand In New DbCommand() {cmdAggiornaStatoT, cmdAggiornaStatoD}
+                        cmd.Connection = cn
+                        cmd.Parameters("@Stato").Value = Scontrino.StatoScontrino.EL.ToString
+                        cmd.Parameters("@UserMod").Value = CurrentUser.GetInstance.Nome
+                        cmd.Parameters("@DataMod").Value = Now
+                        cmd.Parameters("@IDScontrinoTServer").Value = IDScontrinoTServer
+                        cmd.ExecuteNonQuery()
+                    Next
+                Else
+                    Dim cmdReso As DbCommand = MyCastDB.NuovoCommand("DELETE FROM ScontrinoD_DatiReso WHERE IDScontrinoDServer IN " & _
+                        "(SELECT IDScontrinoDServer FROM ScontrinoD WHERE IDScontrinoTServer = @IDScontrinoTServer)", cn)
+                    Dim cmdPromo As DbCommand = MyCastDB.NuovoCommand("DELETE FROM ScontrinoT_Promo WHERE IDScontrinoTServer = @IDScontrinoTServer", cn)
+                    For Each cmd As DbCommand In New DbCommand() {cmdReso, cmdPromo}
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDScontrinoTServer", MyCastDB.tipiDati.Intero, 50))
+                    Next
+                    For Each cmd As DbCommand In New DbCommand() {cmdReso, cmdDeleteD, cmdPromo, cmdDeleteT}
+                        cmd.Connection = cn
+                        cmd.Parameters("@IDScontrinoTServer").Value = IDScontrinoTServer
+                        cmd.ExecuteNonQuery()
+                    Next
+                End If
+            End Using
+            If SoloStato AndAlso CFGManager.Modalita.ToUpper = "CLIENT" Then CambiaStatoSync(IDScontrinoTServer, "CAN")
+            ts.Complete()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Imposta lo stato di sincronizzazione di testata, righe e promozioni di uno scontrino.
+    ''' </summary>
+    Public Sub CambiaStatoSync(ByVal IDScontrinoTServer As Integer, ByVal SyncCS As String)
+        Using ts As New System.Transactions.TransactionScope(System.Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                For Each cmd As DbCommand In New DbCommand() {cmdUpdateSyncCSTestata, cmdUpdateSyncCSRighe, cmdUpdateSyncCSPromo}
+                    cmd.Connection = cn
+                    cmd.Parameters("@SyncCS").Value = SyncCS
+                    cmd.Parameters("@IDScontrinoTServer").Value = IDScontrinoTServer
+                    If cmd IsNot cmdUpdateSyncCSPromo Then
+                        cmd.Parameters("@UserMod").Value = CurrentUser.GetInstance.Nome
+                        cmd.Parameters("@DataMod").Value = Now
+                    End If
+                    cmd.ExecuteNonQuery()
+                Next
+            End Using
+            ts.Complete()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Nel client rimanda al servizio web fino a tre scontrini del negozio non ancora accettati (NEW o
+    ''' CAN) e inseriti da almeno cinque minuti, così da non sovrapporsi all'invio fatto dal salvataggio.
+    ''' </summary>
+    Public Sub InviaScontrinoPiuVecchio()
+        Dim lstID As New List(Of Integer)
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+            cmdElencoScontriniDaInviareViaWeb.Connection = cn
+            cmdElencoScontriniDaInviareViaWeb.Parameters("@DataMassima").Value = Now.AddMinutes(-5)
+            cmdElencoScontriniDaInviareViaWeb.Parameters("@IDNegozio").Value = CFGManager.IDNegozio
+            cmdElencoScontriniDaInviareViaWeb.Parameters("@SyncAttivo").Value = "NEW"
+            cmdElencoScontriniDaInviareViaWeb.Parameters("@SyncEliminato").Value = "CAN"
+            Using dr As DbDataReader = cmdElencoScontriniDaInviareViaWeb.ExecuteReader()
+                While dr.Read()
+                    lstID.Add(CInt(dr(0)))
+                End While
+            End Using
+        End Using
+        For Each id As Integer In lstID
+            Try
+                Dim sc As New Scontrino(id, myLstOfThread, False, False)
+                sc.SalvaScontrinoNelWeb()
+            Catch ex As Exception
+                MyLog.SystemError("Scontrino", "Errore nell'invio al web dello scontrino " & id, ex)
+            End Try
+        Next
+    End Sub
+
+#Region "IMPORTAZIONE NEL CLIENT"
+    ''' <summary>
+    ''' Il client riceve dal server lo stato (RIC o ELI) degli scontrini che gli ha spedito
+    ''' (IDScontrinoTServer, IDScontrinoTClient, SyncCS) e lo riporta sui propri scontrini.
+    ''' </summary>
+    ''' <returns>IDScontrinoTServer locali aggiornati</returns>
+    Private Function ImportaScontriniNelClient(ByVal DT As DataTable) As List(Of Long)
+        Dim lstID As New List(Of Long)
+        Dim countOK As Integer = 0
+        RaiseEvent ImportazioneInCorso(1, DT.Rows.Count + 1)
+        For Each dr As DataRow In DT.Rows
+            Dim idLocale As Integer = 0
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                cmdEsisteScontrinoClient.Connection = cn
+                cmdEsisteScontrinoClient.Parameters("@IDNegozio").Value = CFGManager.IDNegozio
+                cmdEsisteScontrinoClient.Parameters("@IDScontrinoTClient").Value = CInt(dr("IDScontrinoTClient"))
+                Dim o As Object = cmdEsisteScontrinoClient.ExecuteScalar()
+                If o IsNot Nothing AndAlso o IsNot DBNull.Value Then idLocale = CInt(o)
+            End Using
+            If idLocale <> 0 AndAlso Not lstID.Contains(idLocale) Then
+                CambiaStatoSync(idLocale, dr("SyncCS").ToString)
+                lstID.Add(idLocale)
+            End If
+            countOK += 1
+            RaiseEvent ImportazioneInCorso(countOK + 1, DT.Rows.Count + 1)
+        Next
+        RaiseEvent ImportazioneCompletata()
+        Return lstID
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' Salva nel server uno scontrino ricevuto dal client; Salva sostituisce le copie già ricevute
+    ''' dello stesso scontrino. I movimenti fidelity arrivano dal client a parte, quindi qui non si accreditano.
+    ''' </summary>
+    Private Sub ImportaScontrinoNelServer(ByVal sc As Scontrino)
+        sc.Salva("SERVER", Now, False, False)
+    End Sub
+
+    ''' <summary>
+    ''' Promozioni degli scontrini. Nel server le righe spedite dal client (SPE/CAN) sono scritte sotto
+    ''' lo scontrino già importato con lo stesso IDScontrinoTClient (RIC/ELI), se non le ha già; nel
+    ''' client lo stato RIC/ELI ricevuto dal server passa alle promozioni dello scontrino locale.
+    ''' </summary>
+    Public Sub ImportaPromoScontrini(ByVal DT As DataTable)
+        Dim countOK As Integer = 0
+        RaiseEvent ImportazioneInCorso(1, DT.Rows.Count + 1)
+        Using ts As New System.Transactions.TransactionScope(System.Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                For Each dr As DataRow In DT.Rows
+                    If CFGManager.Modalita.ToUpper = "CLIENT" Then
+                        cmdEsistePromoScontrinoClient.Connection = cn
+                        cmdEsistePromoScontrinoClient.Parameters("@IDNegozio").Value = CFGManager.IDNegozio
+                        cmdEsistePromoScontrinoClient.Parameters("@IDScontrinoTClient").Value = CInt(dr("IDScontrinoTClient"))
+                        Dim o As Object = cmdEsistePromoScontrinoClient.ExecuteScalar()
+                        If o IsNot Nothing AndAlso o IsNot DBNull.Value Then
+                            cmdUpdateSyncCSPromo.Connection = cn
+                            cmdUpdateSyncCSPromo.Parameters("@SyncCS").Value = dr("SyncCS").ToString
+                            cmdUpdateSyncCSPromo.Parameters("@IDScontrinoTServer").Value = CInt(o)
+                            cmdUpdateSyncCSPromo.ExecuteNonQuery()
+                        End If
+                    Else
+                        cmdEsisteScontrino.Connection = cn
+                        cmdEsisteScontrino.Parameters("@IDNegozio").Value = dr("IDNegozio").ToString
+                        cmdEsisteScontrino.Parameters("@IDScontrinoTClient").Value = CInt(dr("IDScontrinoTClient"))
+                        Dim o As Object = cmdEsisteScontrino.ExecuteScalar()
+                        If o IsNot Nothing AndAlso o IsNot DBNull.Value Then
+                            Dim cmdEsiste As DbCommand = MyCastDB.NuovoCommand("SELECT COUNT(*) FROM ScontrinoT_Promo WHERE IDScontrinoTServer = @ID AND Tipo = @Tipo AND Circuito = @Circuito AND Codice = @Codice", cn)
+                            cmdEsiste.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
+                            cmdEsiste.Parameters.Add(MyCastDB.NuovoParametro("@Tipo", MyCastDB.tipiDati.Testo, 20))
+                            cmdEsiste.Parameters.Add(MyCastDB.NuovoParametro("@Circuito", MyCastDB.tipiDati.Testo, 20))
+                            cmdEsiste.Parameters.Add(MyCastDB.NuovoParametro("@Codice", MyCastDB.tipiDati.Testo, 50))
+                            cmdEsiste.Parameters("@ID").Value = CInt(o)
+                            cmdEsiste.Parameters("@Tipo").Value = dr("Tipo").ToString
+                            cmdEsiste.Parameters("@Circuito").Value = dr("Circuito").ToString
+                            cmdEsiste.Parameters("@Codice").Value = dr("Codice").ToString
+                            If CInt(cmdEsiste.ExecuteScalar()) = 0 Then
+                                cmdInserisciPromo.Connection = cn
+                                cmdInserisciPromo.Parameters("@IDScontrinoTServer").Value = CInt(o)
+                                cmdInserisciPromo.Parameters("@Tipo").Value = dr("Tipo").ToString
+                                cmdInserisciPromo.Parameters("@Circuito").Value = dr("Circuito").ToString
+                                cmdInserisciPromo.Parameters("@Codice").Value = dr("Codice").ToString
+                                cmdInserisciPromo.Parameters("@IDPromo").Value = If(CLng(dr("IDPromo")) = 0, DBNull.Value, dr("IDPromo"))
+                                cmdInserisciPromo.Parameters("@Sconto").Value = dr("Sconto")
+                                cmdInserisciPromo.Parameters("@Note").Value = dr("Note").ToString
+                                cmdInserisciPromo.Parameters("@SyncCS").Value = If(dr("SyncCS").ToString = "CAN", "ELI", "RIC")
+                                cmdInserisciPromo.ExecuteNonQuery()
+                            End If
+                        End If
+                    End If
+                    countOK += 1
+                    RaiseEvent ImportazioneInCorso(countOK + 1, DT.Rows.Count + 1)
+                Next
+            End Using
+            ts.Complete()
+        End Using
+        RaiseEvent ImportazioneCompletata()
+    End Sub
+
 End Class
 End Namespace

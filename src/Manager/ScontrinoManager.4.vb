@@ -85,7 +85,7 @@ Partial Public Class ScontrinoManager
         '' Dettaglio delle Righe
         ''' Equivalente a List(Of RigaScontrino) costituisce le righe dettaglio dell'Scontrino.
         ''' Per aggiungere una riga ad uno scnontrino bisogna usare esclusivamente il metodo AggiungiRiga()
-        Public Righe As List(Of RigaScontrino)
+        Public Righe As List(Of Riga)
 
         '' Dettaglio delle Promozioni
         Public Promo As List(Of PromoScontrinoManager.PromoScontrino)
@@ -103,6 +103,8 @@ Partial Public Class ScontrinoManager
 
         'Implementiamo degli eventi per aggiornare una progress bar durante il salvataggio
         'cosi riusciamo a far vedere il salvataggio che avviene in tempo reale
+        Public Delegate Sub SalvataggioInCorsoEventHandler(ByVal Avanzamento As Integer, ByVal Totale As Integer)
+        Public Delegate Sub SalvataggioCompletatoEventHandler()
         Public Event SalvataggioInCorso As SalvataggioInCorsoEventHandler
         Public Event SalvataggioCompletato As SalvataggioCompletatoEventHandler
 
@@ -217,7 +219,7 @@ Partial Public Class ScontrinoManager
 
                     Count += 1  ' Count = 5
                     If chkDrawDebug Then MyLog.SystemInfo("ScontriniDEBUG", "Inizio Righe " & Count)
-                    For Each RigaScontrino As RigaScontrino In Righe
+                    For Each RigaScontrino As Riga In Righe
                         'Inserisco la rige di dettaglio dello scontrino
 
                         If ForzaNuovoScontrino Then
@@ -276,18 +278,18 @@ Partial Public Class ScontrinoManager
 
         ' Aggiunge una riga al dettaglio dello Scontrino.
         ' Ogni volta che si riceve una riga si gestisce il riavvio in automatico del contatore (di 1 per ogni Scontrino)
-        Public Sub AggiungiRiga(ByVal IdArticolo As String, ByVal Prezzo As Decimal, ByVal Quantita As Decimal, Optional ByVal Sconto As Decimal = 0, Optional ByVal Deduzione As Decimal = 0, Optional ByVal Importo As Decimal = 0, Optional ByVal TipoAzione As TipoVendita = TipoVendita.VEN, Optional ByVal Note As String = "", Optional ByVal Stato As StatoScontrino = StatoScontrino.AT, Optional ByVal IDScontrinoDServer As Integer = 0, Optional ByVal Sync As String = "", Optional ByVal Categoria As Int64 = 0, Optional ByVal Peso As Decimal = 1, Optional ByVal FasciaPrezzo As Integer = 0, Optional ByVal PrezzoArt As Decimal = 0, Optional ByVal CostoArt As Decimal = 0, Optional ByVal PrezzoFascia As Decimal = 0, Optional ByVal AnnoArt As String = "", Optional ByVal StagioneArt As String = "", Optional ByVal codiceIva As String = "", Optional ByVal IDOperatore As Integer = 0, Optional ByVal IDNegozio As String = Nothing, Optional ByVal DataScontrino As DateTime = Nothing, Optional ByVal IDNegozioScReso As Object = Nothing, Optional ByVal NumCassaScReso As Object = Nothing, Optional ByVal DataScReso As Object = Nothing, Optional ByVal NumScReso As Object = Nothing, Optional ByVal NumChiusuraScReso As Object = Nothing, Optional ByVal NumMatricolaRT As Object = Nothing)
+        Public Sub AggiungiRiga(ByVal IdArticolo As String, ByVal Prezzo As Decimal, ByVal Quantita As Decimal, Optional ByVal Sconto As Decimal = 0, Optional ByVal Deduzione As Decimal = 0, Optional ByVal Importo As Decimal = 0, Optional ByVal TipoAzione As ScontrinoManager.TipoVendita = ScontrinoManager.TipoVendita.VEN, Optional ByVal Note As String = "", Optional ByVal Stato As StatoScontrino = StatoScontrino.AT, Optional ByVal IDScontrinoDServer As Integer = 0, Optional ByVal Sync As String = "", Optional ByVal Categoria As Int64 = 0, Optional ByVal Peso As Decimal = 1, Optional ByVal FasciaPrezzo As Integer = 0, Optional ByVal PrezzoArt As Decimal = 0, Optional ByVal CostoArt As Decimal = 0, Optional ByVal PrezzoFascia As Decimal = 0, Optional ByVal AnnoArt As String = "", Optional ByVal StagioneArt As String = "", Optional ByVal codiceIva As String = "", Optional ByVal IDOperatore As Integer = 0, Optional ByVal IDNegozio As String = Nothing, Optional ByVal DataScontrino As DateTime = Nothing, Optional ByVal IDNegozioScReso As Object = Nothing, Optional ByVal NumCassaScReso As Object = Nothing, Optional ByVal DataScReso As Object = Nothing, Optional ByVal NumScReso As Object = Nothing, Optional ByVal NumChiusuraScReso As Object = Nothing, Optional ByVal NumMatricolaRT As Object = Nothing)
 
             Try
 
                 ' Each line gets a 1-based progressive number equal to its position, so the third
                 ' line added gets 3. Numbering relies on every line being added through this
                 ' method.
-                Righe.Add(New RigaScontrino(IdArticolo, Prezzo, Quantita, Sconto, Deduzione, Importo, TipoAzione, Note, Stato, IDScontrinoDServer, Sync, Righe.Count + 1, Categoria, Peso, FasciaPrezzo, PrezzoArt, CostoArt, PrezzoFascia, AnnoArt, StagioneArt, codiceIva, IDOperatore, IDNegozio, DataScontrino, IDNegozioScReso, NumCassaScReso, DataScReso, NumScReso, NumChiusuraScReso, NumMatricolaRT))
+                Righe.Add(New Riga(IdArticolo, Prezzo, Quantita, Sconto, Deduzione, Importo, TipoAzione, Note, Stato, IDScontrinoDServer, Sync, Righe.Count + 1, Categoria, Peso, FasciaPrezzo, PrezzoArt, CostoArt, PrezzoFascia, AnnoArt, StagioneArt, codiceIva, IDOperatore, IDNegozio, DataScontrino, IDNegozioScReso, NumCassaScReso, DataScReso, NumScReso, NumChiusuraScReso, NumMatricolaRT))
                 ' Only sale (VEN) lines add to ImportoTotaleVenduto. UltimaRigaVenduto keeps the
                 ' 1-based position of the last sale line, for example 4 when the fourth line added
                 ' is a VEN.
-                If TipoAzione = TipoVendita.VEN Then
+                If TipoAzione = ScontrinoManager.TipoVendita.VEN Then
                     ImportoTotaleVenduto += Importo
                     UltimaRigaVenduto = Righe.Count
                 End If
@@ -472,6 +474,603 @@ Partial Public Class ScontrinoManager
 
 
         End Sub
+
+
+        ''' Stato dello scontrino e delle sue righe: AT attivo, AN annullato, EL eliminato; la chiusura
+        ''' di giornata (Tirella) porta AT a CH, AN a CH_AN ed EL a CH_EL. Nel DB si scrive il nome.
+        Public Enum StatoScontrino
+            AT = 0
+            AN = 1
+            EL = 2
+            CH = 3
+            CH_AN = 4
+            CH_EL = 5
+        End Enum
+
+        ''' Tipi di pagamento. frmPagamentoScontrino usa le sigle, i driver delle casse i nomi estesi:
+        ''' ogni nome esteso ha lo stesso valore della sua sigla (Altro e ALTRO sono lo stesso nome).
+        Public Enum TipoPagamento
+            CONT = 0
+            POS = 1
+            CARTA = 2
+            ASSEG = 3
+            ALTRO = 4
+            Contante = CONT
+            Bancomat = POS
+            CartaCredito = CARTA
+            Assegni = ASSEG
+        End Enum
+
+        ''' Tipo della riga come lo stampano le casse fiscali; deriva dalla TipoAzione della riga.
+        Public Enum TipoVendita
+            Vendita
+            Reso
+            Omaggio
+            CapoVendita
+            ReturnMerce
+            ScontoMerce
+        End Enum
+
+        ''' Un pagamento dello scontrino: il tipo e l'importo versato con quel tipo.
+        Public Class Pagamento
+            Public TipoPagamento As TipoPagamento
+            Public ImportoVersato As Decimal
+            Public Sub New(ByVal Tipo As TipoPagamento, ByVal Importo As Decimal)
+                TipoPagamento = Tipo : ImportoVersato = Importo
+            End Sub
+        End Class
+
+        ''' I pagamenti con importo versato diverso da zero, nell'ordine contanti, bancomat, carta,
+        ''' assegni, altro. Vuota se non è stato registrato alcun versamento.
+        Public ReadOnly Property Pagamenti() As List(Of Pagamento)
+            Get
+                Dim lst As New List(Of Pagamento)
+                If VersatoCONT <> 0 Then lst.Add(New Pagamento(TipoPagamento.CONT, VersatoCONT))
+                If VersatoPOS <> 0 Then lst.Add(New Pagamento(TipoPagamento.POS, VersatoPOS))
+                If VersatoCARTA <> 0 Then lst.Add(New Pagamento(TipoPagamento.CARTA, VersatoCARTA))
+                If VersatoASSEGNI <> 0 Then lst.Add(New Pagamento(TipoPagamento.ASSEG, VersatoASSEGNI))
+                If VersatoALTRO <> 0 Then lst.Add(New Pagamento(TipoPagamento.ALTRO, VersatoALTRO))
+                Return lst
+            End Get
+        End Property
+
+        ''' Importo da pagare: il totale meno la deduzione sullo scontrino.
+        Public ReadOnly Property TotaleFinale() As Decimal
+            Get
+                Return Totale - Deduzione
+            End Get
+        End Property
+
+        ''' Somma di prezzo per quantità delle righe, prima di sconti e deduzioni; i resi sottraggono,
+        ''' gli omaggi non contano.
+        Public ReadOnly Property TotaleSenzaSconto() As Decimal
+            Get
+                Dim tot As Decimal = 0
+                For Each r As Riga In Righe
+                    Select Case r.TipoAzione
+                        Case ScontrinoManager.TipoVendita.RES : tot -= Math.Abs(r.Prezzo * r.Quantita)
+                        Case ScontrinoManager.TipoVendita.OMG
+                        Case Else : tot += r.Prezzo * r.Quantita
+                    End Select
+                Next
+                Return tot
+            End Get
+        End Property
+
+        ''' Numero fiscale dato dalla cassa (NumeroScFiscale).
+        Public Property Numero() As Integer
+            Get
+                Return NumeroScFiscale
+            End Get
+            Set(ByVal value As Integer)
+                NumeroScFiscale = value
+            End Set
+        End Property
+
+        ''' Numero di chiusura della cassa fiscale (NumeroChiusura).
+        Public Property Chiusura() As Integer
+            Get
+                Return NumeroChiusura
+            End Get
+            Set(ByVal value As Integer)
+                NumeroChiusura = value
+            End Set
+        End Property
+
+        ''' Numero dello scontrino fiscale, salvato nella colonna NumeroScontrinoCassa.
+        Public ReadOnly Property NumeroScontrinoCassa() As Integer
+            Get
+                Return NumeroScFiscale
+            End Get
+        End Property
+
+        ''' Vero se lo scontrino ha righe e sono tutte di reso.
+        Public ReadOnly Property SoloRigheDiReso() As Boolean
+            Get
+                If Righe.Count = 0 Then Return False
+                For Each r As Riga In Righe
+                    If r.TipoAzione <> ScontrinoManager.TipoVendita.RES Then Return False
+                Next
+                Return True
+            End Get
+        End Property
+
+        ''' Importo di una riga: quantità per prezzo, meno lo sconto in percentuale, meno la deduzione.
+        ''' Un omaggio (OMG) vale 0, un reso (RES) è negativo. Con Arrotonda si arrotonda a due decimali.
+        Public Shared Function CalcolaImporto(ByVal Quantita As Decimal, ByVal Prezzo As Decimal, ByVal Sconto As Decimal, ByVal Deduzione As Decimal, ByVal TipoAzione As String, ByVal Arrotonda As Boolean) As Decimal
+            Dim imp As Decimal = Quantita * Prezzo * (100 - Sconto) / 100 - Deduzione
+            Select Case TipoAzione
+                Case "OMG" : imp = 0
+                Case "RES" : imp = -Math.Abs(imp)
+            End Select
+            If Arrotonda Then imp = Math.Round(imp, 2, MidpointRounding.AwayFromZero)
+            Return imp
+        End Function
+
+        ''' Differenza fra l'importo arrotondato e quello esatto di una vendita.
+        Public Shared Function CalcolaApprossimazione(ByVal Quantita As Decimal, ByVal Prezzo As Decimal, ByVal Sconto As Decimal, ByVal Deduzione As Decimal) As Decimal
+            Return CalcolaImporto(Quantita, Prezzo, Sconto, Deduzione, "VEN", True) - CalcolaImporto(Quantita, Prezzo, Sconto, Deduzione, "VEN", False)
+        End Function
+
+        ''' Configurazione dei reparti letta da Generale.xml (nodo configuration).
+        Public Class Reparti
+            Public ReadOnly Configurazione As Xml.XmlNode
+            Public Sub New(ByVal Nodo As Xml.XmlNode)
+                Configurazione = Nodo
+            End Sub
+        End Class
+
+        Private Sub init(ByRef lstOfThread As List(Of Thread))
+            SCMng = New ScontrinoManager(lstOfThread)
+            Righe = New List(Of Riga)
+            Promo = New List(Of PromoScontrinoManager.PromoScontrino)
+
+            cmdInsertT = MyCastDB.NuovoCommand("INSERT INTO ScontrinoT ([IDScontrinoTServer],[IDScontrinoTClient],[IDNegozio],[IDOperatore]," & _
+                "[NumeroScontrinoCassa],[NumeroCassa],[Data],[Sconto],[Deduzione],[Totale],[TotaleVersato],[Resto],[TipoPagamento]," & _
+                "[VersatoCONT],[VersatoPOS],[VersatoCARTA],[VersatoASSEGNI],[VersatoALTRO],[Stato],[CodiceCard],[FasciaPrezzo],[Anno]," & _
+                "[Stagione],[SyncCS],[IDCliente],[Note],[Chiusura],[CodLotteria],[UserIns],[DataIns],[UserMod],[DataMod]) VALUES " & _
+                "(@IDScontrinoTServer,@IDScontrinoTClient,@IDNegozio,@IDOperatore,@NumeroScontrinoCassa,@Cassa,@Data,@Sconto,@Deduzione," & _
+                "@Totale,@TotaleVersato,@Resto,@TipoPagamento,@VersatoCONT,@VersatoPOS,@VersatoCARTA,@VersatoASSEGNI,@VersatoALTRO,@Stato," & _
+                "@CodiceCard,@FasciaPrezzo,@Anno,@Stagione,@SyncCS,@IDCliente,@Note,@Chiusura,@CodLotteria,@UserIns,@DataIns,@UserMod,@DataMod)")
+            For Each p As String In New String() {"@IDScontrinoTServer", "@IDScontrinoTClient", "@IDOperatore", "@NumeroScontrinoCassa", "@Cassa", "@FasciaPrezzo", "@IDCliente", "@Chiusura"}
+                cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro(p, tipiDati.Intero, 50))
+            Next
+            For Each p As String In New String() {"@Sconto", "@Deduzione", "@Totale", "@TotaleVersato", "@Resto", "@VersatoCONT", "@VersatoPOS", "@VersatoCARTA", "@VersatoASSEGNI", "@VersatoALTRO"}
+                cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro(p, tipiDati.Decimale, 50))
+            Next
+            For Each p As String In New String() {"@Data", "@DataIns", "@DataMod"}
+                cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro(p, tipiDati.Data, 50))
+            Next
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", tipiDati.Testo, 10))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@TipoPagamento", tipiDati.Testo, 20))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@Stato", tipiDati.Testo, 5))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@CodiceCard", tipiDati.Testo, 50))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@Anno", tipiDati.Testo, 5))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@Stagione", tipiDati.Testo, 5))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@SyncCS", tipiDati.Testo, 10))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@Note", tipiDati.Testo, 250))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@CodLotteria", tipiDati.Testo, 50))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@UserIns", tipiDati.Testo, 50))
+            cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@UserMod", tipiDati.Testo, 50))
+
+            cmdLoadIDTNegozio = MyCastDB.NuovoCommand("SELECT MAX(IDScontrinoTClient) FROM ScontrinoT WHERE IDNegozio = @IDNegozio")
+            cmdLoadIDTNegozio.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", tipiDati.Testo, 10))
+        End Sub
+
+        ''' Carica lo scontrino salvato con questo IDScontrinoTServer. SoloTestata non legge righe e
+        ''' promozioni, SenzaPromo non legge le promozioni. Se lo scontrino non esiste solleva un'eccezione.
+        Public Sub New(ByVal IDScontrinoTServer As Integer, ByRef lstOfThread As List(Of Thread), ByVal SoloTestata As Boolean, ByVal SenzaPromo As Boolean)
+            init(lstOfThread)
+            OrigineScontrino = MovimentiManager.TipoChiamante.Server
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT * FROM ScontrinoT WHERE IDScontrinoTServer = @ID", cn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", tipiDati.Intero, 50))
+                cmd.Parameters("@ID").Value = IDScontrinoTServer
+                Using dr As DbDataReader = cmd.ExecuteReader()
+                    If Not dr.Read() Then Throw New Exception("Scontrino " & IDScontrinoTServer & " non trovato.")
+                    Me.IDScontrinoTServer = CInt(dr("IDScontrinoTServer"))
+                    IDScontrinoTClient = Val0(dr("IDScontrinoTClient")) : IDNegozio = dr("IDNegozio").ToString
+                    IDOperatore = Val0(dr("IDOperatore")) : NumeroScFiscale = Val0(dr("NumeroScontrinoCassa"))
+                    NumeroCassa = Val0(dr("NumeroCassa")) : Data = CDate(dr("Data"))
+                    Sconto = Val0(dr("Sconto")) : Deduzione = Val0(dr("Deduzione")) : Totale = Val0(dr("Totale"))
+                    TotaleVersato = Val0(dr("TotaleVersato")) : Resto = Val0(dr("Resto"))
+                    OrigineNumFiscale = dr("TipoPagamento").ToString
+                    VersatoCONT = Val0(dr("VersatoCONT")) : VersatoPOS = Val0(dr("VersatoPOS")) : VersatoCARTA = Val0(dr("VersatoCARTA"))
+                    VersatoASSEGNI = Val0(dr("VersatoASSEGNI")) : VersatoALTRO = Val0(dr("VersatoALTRO"))
+                    Stato = CType([Enum].Parse(GetType(StatoScontrino), dr("Stato").ToString), StatoScontrino)
+                    CodiceCard = dr("CodiceCard").ToString : FasciaPrezzo = Val0(dr("FasciaPrezzo"))
+                    Anno = dr("Anno").ToString : Stagione = dr("Stagione").ToString : SyncCS = dr("SyncCS").ToString
+                    IDCliente = Val0(dr("IDCliente")) : Note = dr("Note").ToString
+                    NumeroChiusura = Val0(dr("Chiusura")) : CodiceLotteria = dr("CodLotteria").ToString
+                    UserIns = dr("UserIns").ToString : DataIns = CDate(dr("DataIns")) : UserMod = dr("UserMod").ToString
+                    If Not dr("DataMod") Is DBNull.Value Then DataMod = CDate(dr("DataMod"))
+                End Using
+                If SoloTestata Then Exit Sub
+
+                cmd = MyCastDB.NuovoCommand("SELECT D.*, R.IDNegozio AS IDNegozioScOrigine, R.NumeroCassaScOrigine, R.DataScOrigine, " & _
+                    "R.NumeroScOrigine, R.NumChiusuraScOrigine, R.MatricolaRTScOrigine FROM ScontrinoD AS D LEFT OUTER JOIN ScontrinoD_DatiReso AS R " & _
+                    "ON D.IDScontrinoDServer = R.IDScontrinoDServer WHERE D.IDScontrinoTServer = @ID ORDER BY D.IDScontrinoDServer", cn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", tipiDati.Intero, 50))
+                cmd.Parameters("@ID").Value = IDScontrinoTServer
+                Using dr As DbDataReader = cmd.ExecuteReader()
+                    While dr.Read()
+                        Dim r As New Riga(dr("IDArticolo").ToString, Val0(dr("Prezzo")), Val0(dr("Quantita")), Val0(dr("Sconto")), Val0(dr("Deduzione")), _
+                            Val0(dr("Importo")), ScontrinoManager.String2TipoVendita(dr("TipoAzione")), dr("Note").ToString, _
+                            CType([Enum].Parse(GetType(StatoScontrino), dr("Stato").ToString), StatoScontrino), Val0(dr("IDScontrinoDClient")), _
+                            dr("SyncCS").ToString, Righe.Count + 1, Val0(dr("Categoria")), Val0(dr("Peso")), Val0(dr("FasciaPrezzo")), _
+                            Val0(dr("PrezzoAn")), Val0(dr("CostoAn")), Val0(dr("PrezzoFascia")), dr("AnnoAn").ToString, dr("StagioneAn").ToString, _
+                            dr("Iva").ToString, Val0(dr("IDOperatore")), IDNegozio, Data, dr("IDNegozioScOrigine"), dr("NumeroCassaScOrigine"), _
+                            dr("DataScOrigine"), dr("NumeroScOrigine"), dr("NumChiusuraScOrigine"), dr("MatricolaRTScOrigine"))
+                        r.IDScontrinoDServer = CInt(dr("IDScontrinoDServer"))
+                        r.CodiceLotteria = CodiceLotteria
+                        Righe.Add(r)
+                    End While
+                End Using
+                If SenzaPromo Then Exit Sub
+
+                cmd = MyCastDB.NuovoCommand("SELECT Tipo, Circuito, Codice, IDPromo, Sconto, Note, SyncCS FROM ScontrinoT_Promo WHERE IDScontrinoTServer = @ID", cn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", tipiDati.Intero, 50))
+                cmd.Parameters("@ID").Value = IDScontrinoTServer
+                Using dr As DbDataReader = cmd.ExecuteReader()
+                    While dr.Read()
+                        Dim p As New PromoScontrinoManager.PromoScontrino(IDScontrinoTServer, dr("Tipo").ToString, dr("Circuito").ToString, dr("Codice").ToString, _
+                            If(dr("IDPromo") Is DBNull.Value, New Long?, CLng(dr("IDPromo"))), If(dr("Sconto") Is DBNull.Value, New Decimal?, CDec(dr("Sconto"))), dr("Note").ToString)
+                        p.SyncCS = dr("SyncCS").ToString
+                        Promo.Add(p)
+                    End While
+                End Using
+            End Using
+        End Sub
+
+        ''' Copia dello scontrino per la cassa fiscale: stessi dati di testata, righe e promozioni.
+        ''' Con RigheCopia la copia ha solo quelle righe (es. le righe di reso di uno stesso scontrino).
+        Public Sub New(ByVal sc As Scontrino, Optional ByVal RigheCopia As List(Of Riga) = Nothing)
+            Me.New(sc.IDNegozio, sc.TotaleVersato, sc.SCMng.myLstOfThread, sc.Totale, sc.Sconto, sc.Deduzione, sc.Resto, sc.VersatoCONT, sc.VersatoPOS, _
+                   sc.VersatoCARTA, sc.VersatoASSEGNI, sc.VersatoALTRO, sc.NumeroScFiscale, sc.NumeroCassa, sc.OrigineNumFiscale, sc.Data, sc.IDOperatore, _
+                   sc.IDScontrinoTClient, sc.IDScontrinoTServer, sc.Stato, sc.CodiceCard, sc.FasciaPrezzo, sc.Anno, sc.Stagione, sc.SyncCS, sc.IDCliente, _
+                   sc.Note, sc.TotaleReso, sc.NumeroChiusura, sc.CodiceLotteria)
+            For Each r As Riga In If(RigheCopia, sc.Righe)
+                If r.CodiceLotteria Is Nothing Then r.CodiceLotteria = sc.CodiceLotteria
+                Righe.Add(r)
+            Next
+            Promo.AddRange(sc.Promo)
+            DeduzioneTotaleSuRighe = sc.DeduzioneTotaleSuRighe
+        End Sub
+
+        Private Shared Function Val0(ByVal v As Object) As Decimal
+            If v Is Nothing OrElse v Is DBNull.Value Then Return 0
+            Return CDec(v)
+        End Function
+
+        ''' Invia lo scontrino al servizio web SalvaDocumenti. Se il servizio lo accetta lo stato di
+        ''' sincronizzazione diventa RIC (ELI se era stato cancellato). Gli errori sono solo registrati:
+        ''' lo scontrino resta da inviare e parte con la sincronizzazione o con InviaScontrinoPiuVecchio.
+        Public Sub SalvaScontrinoNelWeb()
+            Try
+                If CFGManager.Modalita.ToUpper <> "CLIENT" OrElse Not CFGManager.UsaServerWebSalvaDocumenti OrElse CFGManager.ServerWebSalvaDocumenti = "" Then Exit Sub
+                Dim serviceClient As New DorvoRio.SalvaDocumenti.Service1Client
+                If Not CFGManager.UsernameWebSalvaDocumenti = "" Then
+                    serviceClient.ClientCredentials.Windows.ClientCredential.UserName = CFGManager.UsernameWebSalvaDocumenti
+                    serviceClient.ClientCredentials.Windows.ClientCredential.Password = CFGManager.PasswordWebSalvaDocumenti
+                    serviceClient.ClientCredentials.Windows.ClientCredential.Domain = CFGManager.DominioWebSalvaDocumenti
+                End If
+                serviceClient.Endpoint.Address = New System.ServiceModel.EndpointAddress(CFGManager.ServerWebSalvaDocumenti)
+                Dim w As New DorvoRio.SalvaDocumenti.wcfScontrino
+                w.IDScontrinoTServer = IDScontrinoTServer : w.IDScontrinoTClient = IDScontrinoTClient : w.IDNegozio = IDNegozio
+                w.IDOperatore = IDOperatore : w.NumeroScFiscale = NumeroScFiscale : w.NumeroCassa = NumeroCassa : w.Data = Data
+                w.Sconto = Sconto : w.Deduzione = Deduzione : w.Totale = Totale : w.TotaleVersato = TotaleVersato : w.Resto = Resto
+                w.OrigineNumFiscale = OrigineNumFiscale : w.VersatoCONT = VersatoCONT : w.VersatoPOS = VersatoPOS
+                w.VersatoCARTA = VersatoCARTA : w.VersatoASSEGNI = VersatoASSEGNI : w.VersatoALTRO = VersatoALTRO
+                w.Stato = Stato.ToString : w.CodiceCard = CodiceCard : w.FasciaPrezzo = FasciaPrezzo : w.Anno = Anno : w.Stagione = Stagione
+                w.IDCliente = IDCliente : w.SyncCS = SyncCS : w.Note = Note : w.NumeroChiusura = NumeroChiusura : w.CodiceLotteria = CodiceLotteria
+                Dim wr As New List(Of DorvoRio.SalvaDocumenti.wcfRigaScontrino)
+                For Each r As Riga In Righe
+                    Dim x As New DorvoRio.SalvaDocumenti.wcfRigaScontrino
+                    x.IDScontrinoDServer = r.IDScontrinoDServer : x.IDScontrinoDClient = r.IDScontrinoDClient : x.mIDArticolo = r.IDArticolo
+                    x.Prezzo = r.Prezzo : x.Quantita = r.Quantita : x.Sconto = r.Sconto : x.Deduzione = r.Deduzione : x.Importo = r.Importo
+                    x.TipoAzione = r.TipoAzione.ToString : x.Note = r.Note : x.Stato = r.Stato.ToString : x.SyncCS = r.SyncCS
+                    x.mCategoria = r.Categoria : x.mPeso = r.Peso : x.mFasciaPrezzo = r.FasciaPrezzo : x.mPrezzoArticolo = r.PrezzoArticolo
+                    x.mCostoArticolo = r.CostoArticolo : x.mPrezzoFascia = r.PrezzoFascia : x.mAnnoArticolo = r.AnnoArticolo
+                    x.mStagioneArticolo = r.StagioneArticolo : x.AliquotaIva = r.AliquotaIva : x.mIDOperatore = r.IDOperatore
+                    wr.Add(x)
+                Next
+                w.Righe = wr.ToArray
+                Dim wp As New List(Of DorvoRio.SalvaDocumenti.wcfPromoScontrino)
+                For Each p As PromoScontrinoManager.PromoScontrino In Promo
+                    Dim x As New DorvoRio.SalvaDocumenti.wcfPromoScontrino
+                    x.IDScontrino = IDScontrinoTServer : x.Tipo = p.Tipo : x.Circuito = p.Circuito : x.Codice = p.Codice
+                    x.IDPromo = p.IDPromo : x.Sconto = p.Sconto : x.Note = p.Note
+                    wp.Add(x)
+                Next
+                w.Promo = wp.ToArray
+                Try
+                    If serviceClient.SalvaScontrino(w) = DorvoRio.SalvaDocumenti.WCFrisultato.OK Then
+                        SCMng.CambiaStatoSync(IDScontrinoTServer, If(SyncCS = "CAN" OrElse SyncCS = "NEWELI", "ELI", "RIC"))
+                    Else
+                        MyLog.SystemError("Scontrino", "Scontrino " & IDNegozio & "_" & IDScontrinoTClient & " non accettato dal servizio web.")
+                    End If
+                Finally
+                    Try
+                        serviceClient.Close()
+                    Catch ex As Exception
+                    End Try
+                End Try
+            Catch ex As Exception
+                MyLog.SystemError("Scontrino", "Errore nel salvataggio dello scontrino NEL WEB, IDTserver: " & IDScontrinoTServer, ex)
+            End Try
+        End Sub
+
+        ''' Riga di dettaglio dello scontrino (tabella ScontrinoD). Le righe di reso di un altro
+        ''' scontrino portano i dati dello scontrino d'origine (tabella ScontrinoD_DatiReso).
+        Public Class Riga
+            ''' Azione della riga, con gli stessi valori di ScontrinoManager.TipoVendita.
+            Public Enum AzioneVendita
+                VEN = ScontrinoManager.TipoVendita.VEN
+                RES = ScontrinoManager.TipoVendita.RES
+                OMG = ScontrinoManager.TipoVendita.OMG
+                SCA = ScontrinoManager.TipoVendita.SCA
+            End Enum
+
+            Public IDScontrinoDServer As Integer
+            Public IDScontrinoDClient As Integer
+            Public IDArticolo As String
+            Public Prezzo As Decimal
+            Public Quantita As Decimal
+            Public Sconto As Decimal
+            Public Deduzione As Decimal
+            Public Importo As Decimal
+            Public TipoAzione As ScontrinoManager.TipoVendita
+            Public Note As String
+            Public Stato As StatoScontrino
+            Public SyncCS As String
+            Public NRiga As Integer
+            Public Categoria As Long
+            Public Peso As Decimal
+            Public FasciaPrezzo As Integer
+            Public PrezzoArticolo As Decimal
+            Public CostoArticolo As Decimal
+            Public PrezzoFascia As Decimal
+            Public AnnoArticolo As String
+            Public StagioneArticolo As String
+            Public AliquotaIva As String
+            Public IDOperatore As Integer
+            Public IDNegozio As String
+            Public DataScontrino As DateTime
+            Public CodiceLotteria As String
+            ''' Dati dello scontrino d'origine di un reso; IDNegozioSCReso è Nothing se la riga non li ha.
+            Public IDNegozioSCReso As String
+            Public NumCassaSCReso As Integer
+            Public DataSCReso As Date
+            Public NumSCReso As Integer
+            Public NumChiusuraSCReso As Integer
+            Public MatricolaRTSCReso As String
+
+            Private mDatiArticolo As String() = Nothing
+
+            Public Sub New(ByVal IdArticolo As String, ByVal Prezzo As Decimal, ByVal Quantita As Decimal, ByVal Sconto As Decimal, ByVal Deduzione As Decimal, ByVal Importo As Decimal, ByVal TipoAzione As ScontrinoManager.TipoVendita, ByVal Note As String, ByVal Stato As StatoScontrino, ByVal IDScontrinoDClient As Integer, ByVal Sync As String, ByVal NRiga As Integer, ByVal Categoria As Long, ByVal Peso As Decimal, ByVal FasciaPrezzo As Integer, ByVal PrezzoArt As Decimal, ByVal CostoArt As Decimal, ByVal PrezzoFascia As Decimal, ByVal AnnoArt As String, ByVal StagioneArt As String, ByVal codiceIva As String, ByVal IDOperatore As Integer, ByVal IDNegozio As String, ByVal DataScontrino As DateTime, ByVal IDNegozioScReso As Object, ByVal NumCassaScReso As Object, ByVal DataScReso As Object, ByVal NumScReso As Object, ByVal NumChiusuraScReso As Object, ByVal NumMatricolaRT As Object)
+                Me.IDArticolo = IdArticolo : Me.Prezzo = Prezzo : Me.Quantita = Quantita : Me.Sconto = Sconto : Me.Deduzione = Deduzione
+                Me.Importo = Importo : Me.TipoAzione = TipoAzione : Me.Note = If(Note, "") : Me.Stato = Stato
+                Me.IDScontrinoDClient = IDScontrinoDClient : Me.SyncCS = If(Sync, "") : Me.NRiga = NRiga : Me.Categoria = Categoria
+                Me.Peso = Peso : Me.FasciaPrezzo = FasciaPrezzo : Me.PrezzoArticolo = PrezzoArt : Me.CostoArticolo = CostoArt
+                Me.PrezzoFascia = PrezzoFascia : Me.AnnoArticolo = AnnoArt : Me.StagioneArticolo = StagioneArt : Me.AliquotaIva = codiceIva
+                Me.IDOperatore = IDOperatore : Me.IDNegozio = IDNegozio : Me.DataScontrino = DataScontrino
+                If Not (IDNegozioScReso Is Nothing OrElse IDNegozioScReso Is DBNull.Value OrElse IDNegozioScReso.ToString = "") Then
+                    Me.IDNegozioSCReso = IDNegozioScReso.ToString
+                    If IsNumeric(NumCassaScReso) Then Me.NumCassaSCReso = CInt(NumCassaScReso)
+                    If IsDate(DataScReso) Then Me.DataSCReso = CDate(DataScReso)
+                    If IsNumeric(NumScReso) Then Me.NumSCReso = CInt(NumScReso)
+                    If IsNumeric(NumChiusuraScReso) Then Me.NumChiusuraSCReso = CInt(NumChiusuraScReso)
+                    If Not (NumMatricolaRT Is Nothing OrElse NumMatricolaRT Is DBNull.Value) Then Me.MatricolaRTSCReso = NumMatricolaRT.ToString
+                End If
+            End Sub
+
+            ''' Tipo della riga per le casse fiscali.
+            Public ReadOnly Property TipoDiVendita() As TipoVendita
+                Get
+                    Select Case TipoAzione
+                        Case ScontrinoManager.TipoVendita.RES : Return TipoVendita.Reso
+                        Case ScontrinoManager.TipoVendita.OMG : Return TipoVendita.Omaggio
+                        Case ScontrinoManager.TipoVendita.SCA : Return TipoVendita.ScontoMerce
+                        Case Else : Return TipoVendita.Vendita
+                    End Select
+                End Get
+            End Property
+
+            Public ReadOnly Property Articolo() As String
+                Get
+                    Return DatiArticolo(0)
+                End Get
+            End Property
+            Public ReadOnly Property Taglia() As String
+                Get
+                    Return DatiArticolo(1)
+                End Get
+            End Property
+            Public ReadOnly Property Colore() As String
+                Get
+                    Return DatiArticolo(2)
+                End Get
+            End Property
+            ''' Descrizione dell'articolo, o quella dello spezzato per le righe con categoria.
+            Public ReadOnly Property Descrizione() As String
+                Get
+                    Return DatiArticolo(3)
+                End Get
+            End Property
+            Public ReadOnly Property Barcode() As String
+                Get
+                    Return DatiArticolo(4)
+                End Get
+            End Property
+
+            ''' Articolo, taglia, colore, descrizione e primo barcode, letti una volta dall'anagrafica.
+            Private Function DatiArticolo(ByVal i As Integer) As String
+                If mDatiArticolo Is Nothing Then
+                    mDatiArticolo = New String() {"", "", "", "", ""}
+                    Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                        Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT A.Articolo, A.Taglia, A.Colore, " & _
+                            "CASE WHEN @Categoria <> 0 AND S.Descrizione IS NOT NULL THEN S.Descrizione ELSE A.Descrizione END AS Descrizione, " & _
+                            "(SELECT TOP 1 B.Barcode FROM Barcode AS B WHERE B.IDArticolo = A.IDArticolo) AS Barcode FROM Articolo AS A " & _
+                            "LEFT OUTER JOIN Spezzato AS S ON S.IDArticolo = A.IDArticolo AND S.Categoria = @Categoria WHERE A.IDArticolo = @IDArticolo", cn)
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@Categoria", tipiDati.Intero, 50))
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDArticolo", tipiDati.Testo, 50))
+                        cmd.Parameters("@Categoria").Value = Categoria
+                        cmd.Parameters("@IDArticolo").Value = IDArticolo
+                        Using dr As DbDataReader = cmd.ExecuteReader()
+                            If dr.Read() Then
+                                For n As Integer = 0 To 4
+                                    mDatiArticolo(n) = dr(n).ToString
+                                Next
+                            End If
+                        End Using
+                    End Using
+                End If
+                Return mDatiArticolo(i)
+            End Function
+
+            ''' Scrive la riga in ScontrinoD sotto la testata di sc (e i dati d'origine in
+            ''' ScontrinoD_DatiReso); va chiamata dentro la transazione di Scontrino.Salva.
+            Public Sub Salva(ByVal sc As Scontrino, ByVal Modalita As String, ByVal dtaAzione As DateTime, ByVal CurrSync As String)
+                IDScontrinoDServer = CInt(ContatoreManager.getInstance.getLngContatore(SQLDatabase.getDefaultOpenConnection(), "ScontrinoD"))
+                If IDScontrinoDClient = 0 Then IDScontrinoDClient = IDScontrinoDServer
+                ' Stessa regola della testata: vedi Scontrino.SalvaTestata.
+                If Modalita.ToUpper() = "SERVER" Then
+                    Select Case CurrSync
+                        Case "NEW", "SPE" : SyncCS = "RIC"
+                        Case "NEWELI", "CAN" : SyncCS = "ELI"
+                        Case Else : SyncCS = "SERVER"
+                    End Select
+                ElseIf CurrSync = "" Then
+                    SyncCS = "NEW"
+                Else
+                    SyncCS = CurrSync
+                End If
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                    Dim cmd As DbCommand = MyCastDB.NuovoCommand("INSERT INTO ScontrinoD ([IDScontrinoDServer],[IDScontrinoDClient],[IDScontrinoTServer]," & _
+                        "[IDArticolo],[Prezzo],[Quantita],[Sconto],[Deduzione],[Importo],[TipoAzione],[Note],[Stato],[SyncCS],[Categoria],[Peso]," & _
+                        "[FasciaPrezzo],[PrezzoAn],[CostoAn],[PrezzoFascia],[AnnoAn],[StagioneAn],[Iva],[IDOperatore],[ImportoVenduto],[ImportoReso]," & _
+                        "[ImportoOmaggi],[UserIns],[DataIns],[UserMod],[DataMod]) VALUES (@IDScontrinoDServer,@IDScontrinoDClient,@IDScontrinoTServer," & _
+                        "@IDArticolo,@Prezzo,@Quantita,@Sconto,@Deduzione,@Importo,@TipoAzione,@Note,@Stato,@SyncCS,@Categoria,@Peso,@FasciaPrezzo," & _
+                        "@PrezzoAn,@CostoAn,@PrezzoFascia,@AnnoAn,@StagioneAn,@Iva,@IDOperatore,@ImportoVenduto,@ImportoReso,@ImportoOmaggi," & _
+                        "@UserIns,@DataIns,@UserMod,@DataMod)", cn)
+                    Dim valori As New Dictionary(Of String, Object)
+                    valori("@IDScontrinoDServer") = IDScontrinoDServer : valori("@IDScontrinoDClient") = IDScontrinoDClient
+                    valori("@IDScontrinoTServer") = sc.IDScontrinoTServer : valori("@Categoria") = Categoria
+                    valori("@FasciaPrezzo") = FasciaPrezzo : valori("@IDOperatore") = IDOperatore
+                    valori("@Prezzo") = Prezzo : valori("@Quantita") = Quantita : valori("@Sconto") = Sconto : valori("@Deduzione") = Deduzione
+                    valori("@Importo") = Importo : valori("@Peso") = Peso : valori("@PrezzoAn") = PrezzoArticolo : valori("@CostoAn") = CostoArticolo
+                    valori("@PrezzoFascia") = PrezzoFascia
+                    valori("@ImportoVenduto") = If(TipoAzione = ScontrinoManager.TipoVendita.VEN, Importo, 0D)
+                    valori("@ImportoReso") = If(TipoAzione = ScontrinoManager.TipoVendita.RES, Math.Abs(Importo), 0D)
+                    valori("@ImportoOmaggi") = If(TipoAzione = ScontrinoManager.TipoVendita.OMG, Prezzo * Quantita, 0D)
+                    valori("@IDArticolo") = IDArticolo : valori("@TipoAzione") = TipoAzione.ToString : valori("@Note") = Note
+                    valori("@Stato") = Stato.ToString : valori("@SyncCS") = SyncCS : valori("@AnnoAn") = AnnoArticolo
+                    valori("@StagioneAn") = StagioneArticolo : valori("@Iva") = AliquotaIva
+                    valori("@UserIns") = CurrentUser.GetInstance.Nome : valori("@UserMod") = CurrentUser.GetInstance.Nome
+                    valori("@DataIns") = dtaAzione : valori("@DataMod") = dtaAzione
+                    AggiungiParametri(cmd, valori)
+                    cmd.ExecuteNonQuery()
+
+                    If IDNegozioSCReso IsNot Nothing Then
+                        cmd = MyCastDB.NuovoCommand("INSERT INTO ScontrinoD_DatiReso ([IDScontrinoDServer],[IDNegozio],[NumeroCassaScOrigine]," & _
+                            "[DataScOrigine],[NumeroScOrigine],[NumChiusuraScOrigine],[MatricolaRTScOrigine]) VALUES (@IDScontrinoDServer,@IDNegozio," & _
+                            "@NumeroCassaScOrigine,@DataScOrigine,@NumeroScOrigine,@NumChiusuraScOrigine,@MatricolaRTScOrigine)", cn)
+                        valori.Clear()
+                        valori("@IDScontrinoDServer") = IDScontrinoDServer : valori("@NumeroCassaScOrigine") = NumCassaSCReso
+                        valori("@NumeroScOrigine") = NumSCReso : valori("@NumChiusuraScOrigine") = NumChiusuraSCReso
+                        valori("@DataScOrigine") = If(DataSCReso = Date.MinValue, CObj(DBNull.Value), DataSCReso)
+                        valori("@IDNegozio") = IDNegozioSCReso : valori("@MatricolaRTScOrigine") = If(MatricolaRTSCReso, CObj(DBNull.Value))
+                        AggiungiParametri(cmd, valori)
+                        cmd.ExecuteNonQuery()
+                    End If
+                End Using
+            End Sub
+        End Class
+
+        ''' Aggiunge a cmd un parametro per ogni valore, col tipo che il valore ha.
+        Friend Shared Sub AggiungiParametri(ByVal cmd As DbCommand, ByVal valori As Dictionary(Of String, Object))
+            For Each kv As KeyValuePair(Of String, Object) In valori
+                Dim tipo As tipiDati = tipiDati.Testo
+                If TypeOf kv.Value Is Integer OrElse TypeOf kv.Value Is Long Then
+                    tipo = tipiDati.Intero
+                ElseIf TypeOf kv.Value Is Decimal Then
+                    tipo = tipiDati.Decimale
+                ElseIf TypeOf kv.Value Is Date Then
+                    tipo = tipiDati.Data
+                End If
+                Dim p As DbParameter = MyCastDB.NuovoParametro(kv.Key, tipo, If(tipo = tipiDati.Testo, 255, 50))
+                p.Value = If(kv.Value, CObj(DBNull.Value))
+                cmd.Parameters.Add(p)
+            Next
+        End Sub
+
+        ''' Promozioni applicate allo scontrino (tabella ScontrinoT_Promo).
+        Public Class PromoScontrinoManager
+
+            Public Class PromoScontrino
+                Public IDScontrino As Integer
+                ''' Nome di PromozioniManager.tipoPromo (FC carta fedeltà, BS buono sconto).
+                Public Tipo As String
+                ''' Nome di PromozioniManager.circuitoPromo.
+                Public Circuito As String
+                Public Codice As String
+                Public IDPromo As Long?
+                ''' Negativo: sconto in percentuale (-0.15 = 15%); positivo: sconto a valore.
+                Public Sconto As Decimal?
+                Public Note As String
+                Public SyncCS As String = ""
+                ''' Compilati da InserisciPromoInScontrino per le carte fedeltà con promozione.
+                Public DesPromo As String = ""
+                Public punti_correnti As Decimal
+                Public punti_acquisiti As Decimal
+                Public punti_stornati As Decimal
+
+                Public Sub New(ByVal IDScontrino As Integer, ByVal Tipo As String, ByVal Circuito As String, ByVal Codice As String, ByVal IDPromo As Long?, ByVal Sconto As Decimal?, ByVal Note As String)
+                    Me.IDScontrino = IDScontrino : Me.Tipo = Tipo : Me.Circuito = Circuito : Me.Codice = Codice
+                    Me.IDPromo = IDPromo : Me.Sconto = Sconto : Me.Note = If(Note, "")
+                End Sub
+            End Class
+
+            ''' Scrive le promozioni sotto la testata appena inserita di sc. Con blnAccreditaPromozioni,
+            ''' per ogni carta fedeltà registra l'acquisto e, se la carta ha una promozione a punti, carica
+            ''' i punti acquisiti; punti correnti, acquisiti e stornati restano sulla promozione per la vista.
+            Public Sub InserisciPromoInScontrino(ByVal sc As Scontrino, ByVal lstPromo As List(Of PromoScontrino), ByVal blnAccreditaPromozioni As Boolean)
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                    For Each p As PromoScontrino In lstPromo
+                        p.IDScontrino = sc.IDScontrinoTServer
+                        p.SyncCS = sc.SyncCS
+                        Dim cmd As DbCommand = MyCastDB.NuovoCommand("INSERT INTO ScontrinoT_Promo ([IDScontrinoTServer],[Tipo],[Circuito],[Codice],[IDPromo],[Sconto],[Note],[SyncCS])" & _
+                            " VALUES (@IDScontrinoTServer,@Tipo,@Circuito,@Codice,@IDPromo,@Sconto,@Note,@SyncCS)", cn)
+                        Dim valori As New Dictionary(Of String, Object)
+                        valori("@IDScontrinoTServer") = sc.IDScontrinoTServer : valori("@Tipo") = p.Tipo : valori("@Circuito") = p.Circuito
+                        valori("@Codice") = p.Codice : valori("@Note") = p.Note : valori("@SyncCS") = p.SyncCS
+                        valori("@IDPromo") = If(p.IDPromo.HasValue, CObj(p.IDPromo.Value), Nothing)
+                        valori("@Sconto") = If(p.Sconto.HasValue, CObj(p.Sconto.Value), Nothing)
+                        AggiungiParametri(cmd, valori)
+                        If p.IDPromo Is Nothing Then cmd.Parameters("@IDPromo").DbType = DbType.Int32
+                        If p.Sconto Is Nothing Then cmd.Parameters("@Sconto").DbType = DbType.Decimal
+                        cmd.ExecuteNonQuery()
+
+                        If blnAccreditaPromozioni AndAlso p.Tipo = PromozioniManager.tipoPromo.FC.ToString Then
+                            PromozioniManager.creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.REGISTRAZIONE_ACQUISTO, p.Codice, p.Circuito, sc.IDNegozio, p.Note, p.IDPromo, 0, sc.IDScontrinoTClient, sc.SyncCS)
+                            Dim promozione As PromozioniManager.Promozione = If(p.IDPromo.HasValue, PromozioniManager.getPromozione(p.IDPromo.Value), Nothing)
+                            If promozione IsNot Nothing Then
+                                p.DesPromo = promozione.Descrizione
+                                p.punti_correnti = PromozioniManager.getPuntiPromoFidelity(p.IDPromo.Value, p.Codice, p.Circuito)
+                                p.punti_acquisiti = PromozioniManager.calcolaPuntiAcquisitiPromo(promozione, sc.TotaleFinale)
+                                If p.Sconto.HasValue AndAlso p.Sconto.Value <> 0 Then
+                                    Dim scontoValore As Decimal = If(p.Sconto.Value < 0, sc.Totale * -p.Sconto.Value, p.Sconto.Value)
+                                    p.punti_stornati = PromozioniManager.calcolaPuntiStornatiPromo(promozione, scontoValore, sc.TotaleFinale)
+                                End If
+                                If p.punti_acquisiti > 0 Then
+                                    PromozioniManager.creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.CARICO_PER_OMAGGIO, p.Codice, p.Circuito, sc.IDNegozio, p.Note, p.IDPromo, p.punti_acquisiti, sc.IDScontrinoTClient, sc.SyncCS)
+                                End If
+                            End If
+                        End If
+                    Next
+                End Using
+            End Sub
+        End Class
 
     End Class
 

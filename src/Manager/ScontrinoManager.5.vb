@@ -58,6 +58,44 @@ Partial Public Class ScontrinoManager
         Private cmdInserisciTirella As DbCommand
         Private cmdAggiornaTestataSC As DbCommand
         Private cmdAggiornaRigheSc As DbCommand
+        Public ReadOnly Property IDNegozio() As String
+            Get
+                Return mIDNegozio
+            End Get
+        End Property
+        ''' Totali della giornata per tipo di pagamento, calcolati dagli scontrini non annullati.
+        Public ReadOnly Property TotaleCONT() As Decimal
+            Get
+                Return mTotaleCONT
+            End Get
+        End Property
+        Public ReadOnly Property TotalePOS() As Decimal
+            Get
+                Return mTotalePOS
+            End Get
+        End Property
+        Public ReadOnly Property TotaleCARTA() As Decimal
+            Get
+                Return mTotaleCARTA
+            End Get
+        End Property
+        Public ReadOnly Property TotaleASSEGNI() As Decimal
+            Get
+                Return mTotaleASSEGNI
+            End Get
+        End Property
+        Public ReadOnly Property TotaleALTRO() As Decimal
+            Get
+                Return mTotaleALTRO
+            End Get
+        End Property
+        ''' Capi venduti nella giornata.
+        Public ReadOnly Property Capi() As Integer
+            Get
+                Return CInt(mNrCapi)
+            End Get
+        End Property
+
         ''' <summary>
         ''' Builds every command once. The till filter is fixed into the SQL text here, so mNrCassa
         ''' must already hold its final value. Changing it afterwards neither adds nor removes the

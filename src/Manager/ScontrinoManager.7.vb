@@ -57,6 +57,16 @@ Partial Public Class ScontrinoManager
         SCA = 3
     End Enum
 
+    Public Shared Function TipoVendita2String(ByVal tipo As TipoVendita) As String
+        Return tipo.ToString
+    End Function
+
+    ''' <summary>TipoVendita dal suo nome (VEN, RES, OMG, SCA); un valore vuoto o nullo è una vendita.</summary>
+    Public Shared Function String2TipoVendita(ByVal valore As Object) As TipoVendita
+        If valore Is Nothing OrElse valore Is DBNull.Value OrElse valore.ToString.Trim = "" Then Return TipoVendita.VEN
+        Return CType([Enum].Parse(GetType(TipoVendita), valore.ToString.Trim, True), TipoVendita)
+    End Function
+
 #Region "Eventi"
 #End Region
 End Class

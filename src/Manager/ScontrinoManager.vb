@@ -233,5 +233,53 @@ Partial Public Class ScontrinoManager
 #End Region
 
 
+    ''' <summary>
+    ''' Prefisso che nel numero fiscale indica da dove viene il numero: "sf." dalla cassa fiscale,
+    ''' "pc." assegnato dal programma, "csv." importato da file.
+    ''' </summary>
+    Public Shared Function OrigineNumeroFiscale2String(ByVal origine As OrigineNumeroFiscale) As String
+        Select Case origine
+            Case OrigineNumeroFiscale.PC : Return "pc."
+            Case OrigineNumeroFiscale.CSV : Return "csv."
+            Case Else : Return "sf."
+        End Select
+    End Function
+
+    ''' <summary>Numero fiscale come si mostra: prefisso d'origine seguito dal numero, es. "sf.125".</summary>
+    Public Shared Function getNumeroFiscaleFormattato(ByVal numero As Integer, ByVal origine As OrigineNumeroFiscale) As String
+        Return OrigineNumeroFiscale2String(origine) & numero.ToString
+    End Function
+
+    ''' <summary>Prefisso d'origine di un numero fiscale formattato (la parte prima delle cifre finali).</summary>
+    Public Shared Function getOrigineNumeroFiscale(ByVal numeroFiscale As String) As String
+        If numeroFiscale Is Nothing Then Return ""
+        Dim i As Integer = numeroFiscale.Length
+        While i > 0 AndAlso Char.IsDigit(numeroFiscale(i - 1))
+            i -= 1
+        End While
+        Return numeroFiscale.Substring(0, i)
+    End Function
+
+    ''' <summary>Numero di un numero fiscale formattato (le cifre finali); 0 se non ce ne sono.</summary>
+    Public Shared Function getSoloNumeroDaNumeroFiscale(ByVal numeroFiscale As String) As Integer
+        If numeroFiscale Is Nothing Then Return 0
+        Dim cifre As String = numeroFiscale.Substring(getOrigineNumeroFiscale(numeroFiscale).Length)
+        If cifre = "" Then Return 0
+        Return CInt(cifre)
+    End Function
+
+    ''' <summary>
+    ''' Dopo la stampa in cassa: se la cassa ha dato un numero lo scontrino lo tiene con origine
+    ''' CASSA, altrimenti prende il numero successivo all'ultimo della cassa nel giorno, con origine PC.
+    ''' </summary>
+    Public Shared Sub settaNumeroFiscale(ByVal sc As Scontrino)
+        If sc.NumeroScFiscale > 0 Then
+            sc.OrigineNumFiscale = OrigineNumeroFiscale2String(OrigineNumeroFiscale.CASSA)
+        Else
+            sc.NumeroScFiscale = UltimoScontrinoFiscale(sc.IDNegozio, sc.NumeroCassa, sc.Data) + 1
+            sc.OrigineNumFiscale = OrigineNumeroFiscale2String(OrigineNumeroFiscale.PC)
+        End If
+    End Sub
+
 End Class
 End Namespace

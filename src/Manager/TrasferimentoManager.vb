@@ -438,7 +438,508 @@ Namespace Manager
                 Me.SalvaTrasferimentoNelWeb()
             End Sub
 
+            Public Delegate Sub SalvataggioInCorsoEventHandler(ByVal Avanzamento As Integer, ByVal Totale As Integer)
+            Public Delegate Sub SalvataggioCompletatoEventHandler()
+            Public Event SalvataggioInCorso As SalvataggioInCorsoEventHandler
+            Public Event SalvataggioCompletato As SalvataggioCompletatoEventHandler
+
+            ' Dati della bolla (tabella TrasferimentoT); i nomi sono quelli di SalvaDocumenti.wcfTrasferimento.
+            Public IDTrasferimentoTServer As Integer
+            Public IDTrasferimentoTClient As Integer
+            Public IDNegozioMittente As String
+            Public NumeroTrasferimentoNegozio As Integer
+            Public Anno As String
+            Public DataTrasferimentoNegozio As Date
+            Public DescrizioneMittente As String
+            Public IndirizzoMittente As String
+            Public CittaMittente As String
+            Public CAPMittente As String
+            Public ProvinciaMittente As String
+            Public PaeseMittente As String
+            Public RagioneSocialeDestinatario As String
+            Public PIVADestinatario As String
+            Public CFDestinatario As String
+            Public IndirizzoDestinatario As String
+            Public CittaDestinatario As String
+            Public CAPDestinatario As String
+            Public ProvinciaDestinatario As String
+            Public PaeseDestinatario As String
+            Public TelefonoDestinatario As String
+            Public FaxDestinatario As String
+            Public IDNegozioDestinazione As String
+            Public DescrizioneDestinazione As String
+            Public IndirizzoDestinazione As String
+            Public CittaDestinazione As String
+            Public CAPDestinazione As String
+            Public ProvinciaDestinazione As String
+            Public PaeseDestinazione As String
+            Public MezzoTrasporto As String
+            Public AspettoColli As String
+            Public Colli As Integer
+            Public Causale As String
+            Public Note As String
+            Public Porto As String
+            Public Vettore As String
+            Public Peso As Decimal
+            Public AnnoStagione As String
+            Public Stagione As String
+            Public SyncCS As String
+            Public NumeroBolla As Integer?
+            Public DataBolla As Date?
+            Public StatoBolla As String
+            Public DataMailDestinatario As Date?
+            ''' Somma delle quantità delle righe.
+            Public NumeroCapi As Decimal
+            Public Righe As List(Of RigaTrasferimento)
+
+            Private mIDClienteDestinazione As Long
+            Private UserIns As String
+            Private DataIns As Date
+            Private UserMod As String
+            Private DataMod As Date
+            Private OrigineTrasferimento As MovimentiManager.TipoChiamante
+            Private mTipoTrasferimento As impostazioniTrasferimento
+            Private NegMng As NegoziManager
+            Private TrasfMng As TrasferimentoManager
+            Private cmdInsertT As DbCommand
+
+            ''' Cliente destinatario, se la bolla ne ha uno (ID maggiore di zero).
+            Public ReadOnly Property IDClienteDestinazione() As Long?
+                Get
+                    If mIDClienteDestinazione > 0 Then Return mIDClienteDestinazione
+                    Return Nothing
+                End Get
+            End Property
+
+            Private Shared ReadOnly ColonneT As String() = {"IDTrasferimentoTServer", "IDTrasferimentoTClient", "IDNegozio", "NumeroTrasferimentoNegozio", _
+                "DataTrasferimentoNegozio", "DescrizioneMittente", "IndirizzoMittente", "CittaMittente", "CAPMittente", "ProvinciaMittente", "PaeseMittente", _
+                "RagSocialeDestinatario", "PIvaDestinatario", "CFDestinatario", "IndirizzoDestinatario", "CittaDestinatario", "CAPDestinatario", _
+                "ProvinciaDestinatario", "PaeseDestinatario", "TelefonoDestinatario", "FaxDestinatario", "IDNegozioDestinazione", "DescrizioneDestinazione", _
+                "IndirizzoDestinazione", "CittaDestinazione", "CAPDestinazione", "ProvinciaDestinazione", "PaeseDestinazione", "Mezzo", "Causale", "Porto", _
+                "Aspetto", "Colli", "Peso", "Anno", "Note", "NumeroBolla", "DataBolla", "StatoBolla", "AnnoStagione", "Stagione", "SyncCS", _
+                "IDClienteDestinazione", "Vettore", "DataMailDestinatario", "UserIns", "DataIns", "UserMod", "DataMod"}
+
+            Private Sub Init(ByRef lstOfThread As List(Of Thread))
+                NegMng = New NegoziManager
+                TrasfMng = New TrasferimentoManager(lstOfThread)
+                Righe = New List(Of RigaTrasferimento)
+                cmdInsertT = MyCastDB.NuovoCommand("INSERT INTO TrasferimentoT ([" & String.Join("],[", ColonneT) & "]) VALUES (@" & String.Join(",@", ColonneT) & ")")
+                For Each c As String In ColonneT
+                    Dim tipo As MyCastDB.tipiDati = MyCastDB.tipiDati.Testo
+                    Select Case c
+                        Case "IDTrasferimentoTServer", "IDTrasferimentoTClient", "NumeroTrasferimentoNegozio", "Colli", "NumeroBolla", "IDClienteDestinazione"
+                            tipo = MyCastDB.tipiDati.Intero
+                        Case "Peso"
+                            tipo = MyCastDB.tipiDati.Decimale
+                        Case "DataTrasferimentoNegozio", "DataBolla", "DataMailDestinatario", "DataIns", "DataMod"
+                            tipo = MyCastDB.tipiDati.Data
+                    End Select
+                    cmdInsertT.Parameters.Add(MyCastDB.NuovoParametro("@" & c, tipo, If(tipo = MyCastDB.tipiDati.Testo, 255, 50)))
+                Next
+            End Sub
+
+            ''' Manda la bolla per mail ai destinatari previsti dalle preferenze (negozio di destinazione,
+            ''' cliente destinatario, in copia il negozio mittente) e ne segna la data di invio.
+            Private Sub InviaMail(ByVal tr As Trasferimento)
+                Dim destinatari As New List(Of String)
+                Dim mittente As NegoziManager.Negozio = NegMng.leggiNegozio(tr.IDNegozioMittente)
+                If CFGManager.InviaMailBollaNegozioDestinatario AndAlso Not String.IsNullOrEmpty(tr.IDNegozioDestinazione) Then
+                    Dim dest As NegoziManager.Negozio = NegMng.leggiNegozio(tr.IDNegozioDestinazione)
+                    If dest IsNot Nothing AndAlso Not String.IsNullOrEmpty(dest.Mail) Then destinatari.Add(dest.Mail)
+                End If
+                If CFGManager.InviaMailBollaClienteDestinatario AndAlso tr.IDClienteDestinazione.HasValue Then
+                    Dim cli As ClientiManager.Cliente = New ClientiManager().leggiCliente(tr.IDClienteDestinazione.Value)
+                    If cli IsNot Nothing AndAlso Not String.IsNullOrEmpty(cli.EMail) Then destinatari.Add(cli.EMail)
+                End If
+                If destinatari.Count = 0 Then Exit Sub
+                Dim mailMittente As String = If(mittente IsNot Nothing AndAlso Not String.IsNullOrEmpty(mittente.Mail), mittente.Mail, CFGManager.RecapitoMail)
+                Dim oggetto As String = CFGManager.OggettoMailBolla & " " & tr.NumeroTrasferimentoNegozio & " del " & tr.DataTrasferimentoNegozio.ToShortDateString
+                If Functions.SendMail(mailMittente, destinatari, oggetto, CFGManager.CorpoMailBolla, False, CFGManager.InviaMailBollaNegozioMittente) Then
+                    tr.DataMailDestinatario = Now
+                    Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                        Dim cmd As DbCommand = MyCastDB.NuovoCommand("UPDATE TrasferimentoT SET DataMailDestinatario = @Data WHERE IDTrasferimentoTServer = @ID", cn)
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@Data", MyCastDB.tipiDati.Data, 50))
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
+                        cmd.Parameters("@Data").Value = tr.DataMailDestinatario.Value
+                        cmd.Parameters("@ID").Value = tr.IDTrasferimentoTServer
+                        cmd.ExecuteNonQuery()
+                    End Using
+                End If
+            End Sub
+
+            ''' Invia la bolla al servizio web SalvaDocumenti; se il servizio la accetta lo stato di
+            ''' sincronizzazione diventa RIC (ELI se era cancellata). Gli errori sono solo registrati.
+            Public Sub SalvaTrasferimentoNelWeb()
+                Try
+                    If CFGManager.Modalita.ToUpper <> "CLIENT" OrElse Not CFGManager.UsaServerWebSalvaDocumenti OrElse CFGManager.ServerWebSalvaDocumenti = "" Then Exit Sub
+                    Dim serviceClient As New DorvoRio.SalvaDocumenti.Service1Client
+                    If Not CFGManager.UsernameWebSalvaDocumenti = "" Then
+                        serviceClient.ClientCredentials.Windows.ClientCredential.UserName = CFGManager.UsernameWebSalvaDocumenti
+                        serviceClient.ClientCredentials.Windows.ClientCredential.Password = CFGManager.PasswordWebSalvaDocumenti
+                        serviceClient.ClientCredentials.Windows.ClientCredential.Domain = CFGManager.DominioWebSalvaDocumenti
+                    End If
+                    serviceClient.Endpoint.Address = New System.ServiceModel.EndpointAddress(CFGManager.ServerWebSalvaDocumenti)
+                    Dim w As New DorvoRio.SalvaDocumenti.wcfTrasferimento
+                    w.IDTrasferimentoTServer = IDTrasferimentoTServer : w.mIDTrasferimentoTClient = IDTrasferimentoTClient
+                    w.IDTrasferimentoNegozio = IDNegozioMittente & "_" & NumeroTrasferimentoNegozio & "_" & Anno
+                    w.IDNegozioMittente = IDNegozioMittente : w.NumeroTrasferimentoNegozio = NumeroTrasferimentoNegozio : w.Anno = Anno
+                    w.DataTrasferimentoNegozio = DataTrasferimentoNegozio : w.DescrizioneMittente = DescrizioneMittente
+                    w.IndirizzoMittente = IndirizzoMittente : w.CittaMittente = CittaMittente : w.CAPMittente = CAPMittente
+                    w.ProvinciaMittente = ProvinciaMittente : w.PaeseMittente = PaeseMittente : w.RagioneSocialeDestinatario = RagioneSocialeDestinatario
+                    w.PIVADestinatario = PIVADestinatario : w.CFDestinatario = CFDestinatario : w.IndirizzoDestinatario = IndirizzoDestinatario
+                    w.CittaDestinatario = CittaDestinatario : w.CAPDestinatario = CAPDestinatario : w.ProvinciaDestinatario = ProvinciaDestinatario
+                    w.PaeseDestinatario = PaeseDestinatario : w.TelefonoDestinatario = TelefonoDestinatario : w.FaxDestinatario = FaxDestinatario
+                    w.IDNegozioDestinazione = IDNegozioDestinazione : w.DescrizioneDestinazione = DescrizioneDestinazione
+                    w.IndirizzoDestinazione = IndirizzoDestinazione : w.CittaDestinazione = CittaDestinazione : w.CAPDestinazione = CAPDestinazione
+                    w.ProvinciaDestinazione = ProvinciaDestinazione : w.PaeseDestinazione = PaeseDestinazione : w.MezzoTrasporto = MezzoTrasporto
+                    w.AspettoColli = AspettoColli : w.Colli = Colli : w.Causale = Causale : w.Note = Note : w.Porto = Porto : w.Vettore = Vettore
+                    w.Peso = Peso : w.AnnoStagione = AnnoStagione : w.Stagione = Stagione : w.SyncCS = SyncCS : w.mStatoBolla = StatoBolla
+                    w.mEsisteNumBolla = NumeroBolla.HasValue AndAlso NumeroBolla.Value > 0 : If w.mEsisteNumBolla Then w.mNumBolla = NumeroBolla.Value
+                    w.mEsisteDataBolla = DataBolla.HasValue AndAlso DataBolla.Value > Date.MinValue : If w.mEsisteDataBolla Then w.mDataBolla = DataBolla.Value
+                    w.mEsisteDataMailDestinatario = DataMailDestinatario.HasValue AndAlso DataMailDestinatario.Value > Date.MinValue
+                    If w.mEsisteDataMailDestinatario Then w.mDataMailDestinatario = DataMailDestinatario.Value
+                    w.mEsisteIDClienteDestinazione = IDClienteDestinazione.HasValue : w.mIDClienteDestinazione = mIDClienteDestinazione
+                    Dim wr As New List(Of DorvoRio.SalvaDocumenti.wcfRigaTrasferimento)
+                    For Each r As RigaTrasferimento In Righe
+                        Dim x As New DorvoRio.SalvaDocumenti.wcfRigaTrasferimento
+                        x.IDTrasferimentoDServer = r.IDTrasferimentoDServer : x.IDTrasferimentoDClient = r.IDTrasferimentoDClient : x.NRiga = r.NRiga
+                        x.mIDArticolo = r.IDArticolo : x.Prezzo = r.Prezzo : x.Quantita = r.Quantita : x.Sconto = r.Sconto : x.Deduzione = r.Deduzione
+                        x.Importo = r.Importo : x.Note = r.Note : x.SyncCS = r.SyncCS : x.mCategoria = r.Categoria : x.mPeso = r.Peso
+                        x.mPrezzoArticolo = r.PrezzoArticolo : x.mCostoArticolo = r.CostoArticolo : x.mPrezzoFascia = r.PrezzoFascia
+                        x.mFasciaPrezzo = r.FasciaPrezzo : x.mAnnoArticolo = r.AnnoArticolo : x.mStagioneArticolo = r.StagioneArticolo
+                        wr.Add(x)
+                    Next
+                    w.Righe = wr.ToArray
+                    Try
+                        If serviceClient.SalvaTrasferimento(w) = DorvoRio.SalvaDocumenti.WCFrisultato.OK Then
+                            TrasfMng.CambiaStatoSync(IDTrasferimentoTServer, If(SyncCS = "CAN" OrElse SyncCS = "NEWELI", "ELI", "RIC"))
+                        Else
+                            MyLog.SystemError("Trasferimento", "Trasferimento " & w.IDTrasferimentoNegozio & " non accettato dal servizio web.")
+                        End If
+                    Finally
+                        Try
+                            serviceClient.Close()
+                        Catch ex As Exception
+                        End Try
+                    End Try
+                Catch ex As Exception
+                    MyLog.SystemError("Trasferimento", "Errore nel salvataggio del trasferimento NEL WEB, IDTserver: " & IDTrasferimentoTServer, ex)
+                End Try
+            End Sub
+
         End Class
+
+        ''' Riga di una bolla (tabella TrasferimentoD).
+        Public Class RigaTrasferimento
+            Public IDTrasferimentoDServer As Integer
+            Public IDTrasferimentoDClient As Integer
+            Public IDArticolo As String
+            Public Prezzo As Decimal
+            Public Quantita As Decimal
+            Public Sconto As Decimal
+            Public Deduzione As Decimal
+            Public Importo As Decimal
+            Public Note As String
+            Public NRiga As Integer
+            Public SyncCS As String
+            ''' Riga da non movimentare (resta sulla bolla ma non passa ai documenti derivati).
+            Public Esclusione As Boolean
+            Public Categoria As Long
+            Public Peso As Decimal
+            Public PrezzoArticolo As Decimal
+            Public CostoArticolo As Decimal
+            Public PrezzoFascia As Decimal
+            Public FasciaPrezzo As Integer
+            Public AnnoArticolo As String
+            Public StagioneArticolo As String
+            Public IDNegozio As String
+
+            Public Sub New(ByVal IdArticolo As String, ByVal Prezzo As Decimal, ByVal Quantita As Decimal, ByVal Sconto As Decimal, ByVal Deduzione As Decimal, ByVal Importo As Decimal, ByVal Note As String, ByVal NRiga As Integer, ByVal Sync As String, ByVal Esclusione As Boolean, ByVal Categoria As Long, ByVal Peso As Decimal, ByVal PrezzoArticolo As Decimal, ByVal CostoArticolo As Decimal, ByVal PrezzoFascia As Decimal, ByVal FasciaPrezzo As Integer, ByVal AnnoArticolo As String, ByVal StagioneArticolo As String, ByVal IDNegozio As String, ByVal IDTrasferimentoDClient As Object)
+                Me.IDArticolo = IdArticolo : Me.Prezzo = Prezzo : Me.Quantita = Quantita : Me.Sconto = Sconto : Me.Deduzione = Deduzione
+                Me.Importo = Importo : Me.Note = If(Note, "") : Me.NRiga = NRiga : Me.SyncCS = If(Sync, "") : Me.Esclusione = Esclusione
+                Me.Categoria = Categoria : Me.Peso = Peso : Me.PrezzoArticolo = PrezzoArticolo : Me.CostoArticolo = CostoArticolo
+                Me.PrezzoFascia = PrezzoFascia : Me.FasciaPrezzo = FasciaPrezzo : Me.AnnoArticolo = AnnoArticolo
+                Me.StagioneArticolo = StagioneArticolo : Me.IDNegozio = IDNegozio
+                If IsNumeric(IDTrasferimentoDClient) Then Me.IDTrasferimentoDClient = CInt(IDTrasferimentoDClient)
+            End Sub
+
+            ''' Scrive la riga in TrasferimentoD sotto la testata di tr, dentro la transazione di Trasferimento.Salva.
+            Public Sub Salva(ByVal tr As Trasferimento, ByVal Modalita As String, ByVal dtaAzione As Date, ByVal CurrSync As String)
+                IDTrasferimentoDServer = CInt(ContatoreManager.getInstance().getLngContatore(SQLDatabase.getDefaultOpenConnection, "TrasferimentoD"))
+                If IDTrasferimentoDClient = 0 Then IDTrasferimentoDClient = IDTrasferimentoDServer
+                ' Stessa regola della testata.
+                If Modalita.ToUpper = "SERVER" Then
+                    Select Case CurrSync
+                        Case "NEW", "SPE" : SyncCS = "RIC"
+                        Case "NEWELI", "CAN" : SyncCS = "ELI"
+                        Case Else : SyncCS = "SERVER"
+                    End Select
+                ElseIf CurrSync = "" Then
+                    SyncCS = "NEW"
+                Else
+                    SyncCS = CurrSync
+                End If
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                    Dim cmd As DbCommand = MyCastDB.NuovoCommand("INSERT INTO TrasferimentoD ([IDTrasferimentoDServer],[IDTrasferimentoDClient],[IDTrasferimentoTServer]," & _
+                        "[Riga],[IDArticolo],[Prezzo],[Quantita],[Sconto],[Deduzione],[Importo],[Note],[SyncCS],[Categoria],[Peso],[PrezzoAn],[CostoAn]," & _
+                        "[PrezzoFascia],[FasciaPrezzo],[AnnoAn],[StagioneAn]) VALUES (@IDTrasferimentoDServer,@IDTrasferimentoDClient,@IDTrasferimentoTServer," & _
+                        "@Riga,@IDArticolo,@Prezzo,@Quantita,@Sconto,@Deduzione,@Importo,@Note,@SyncCS,@Categoria,@Peso,@PrezzoAn,@CostoAn,@PrezzoFascia," & _
+                        "@FasciaPrezzo,@AnnoAn,@StagioneAn)", cn)
+                    Dim valori As New Dictionary(Of String, Object)
+                    valori("@IDTrasferimentoDServer") = IDTrasferimentoDServer : valori("@IDTrasferimentoDClient") = IDTrasferimentoDClient
+                    valori("@IDTrasferimentoTServer") = tr.IDTrasferimentoTServer : valori("@Riga") = NRiga : valori("@IDArticolo") = IDArticolo
+                    valori("@Prezzo") = Prezzo : valori("@Quantita") = Quantita : valori("@Sconto") = Sconto : valori("@Deduzione") = Deduzione
+                    valori("@Importo") = Importo : valori("@Note") = Note : valori("@SyncCS") = SyncCS : valori("@Categoria") = Categoria
+                    valori("@Peso") = Peso : valori("@PrezzoAn") = PrezzoArticolo : valori("@CostoAn") = CostoArticolo
+                    valori("@PrezzoFascia") = PrezzoFascia : valori("@FasciaPrezzo") = FasciaPrezzo : valori("@AnnoAn") = AnnoArticolo
+                    valori("@StagioneAn") = StagioneArticolo
+                    ScontrinoManager.Scontrino.AggiungiParametri(cmd, valori)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Sub
+
+        End Class
+
+        Public myLstOfThread As List(Of Thread)
+
+        Public Sub New(Optional ByRef lstOfThread As List(Of Thread) = Nothing)
+            myLstOfThread = lstOfThread
+        End Sub
+
+        ''' Impostazioni di una causale di trasferimento (DesVar CAUSALE, campo Lingue "TI;S;F;P;C;D").
+        Public Class impostazioniTrasferimento
+            Public tipoImporto As String
+            Public stampaCampoImporto As Boolean
+            Public fattura As Boolean
+            Public caricaPL As Boolean
+            Public creaFilePL As Boolean
+            Public datiDDTInRiga As Boolean
+        End Class
+
+        ''' Impostazioni della causale; Nothing se la causale non è codificata.
+        Public Shared Function getImpostazioniTrasferimento(ByVal Causale As String) As impostazioniTrasferimento
+            For Each d As DesvarManager.DesVar In New DesvarManager().leggi("CAUSALE", "")
+                If d.Codice = Causale Then
+                    Dim parti() As String = If(d.Lingue, "").Split(";"c)
+                    Dim imp As New impostazioniTrasferimento
+                    imp.tipoImporto = If(parti(0).Trim = "", "C ", parti(0))
+                    imp.stampaCampoImporto = parti.Length > 1 AndAlso parti(1).Trim = "S"
+                    imp.fattura = parti.Length > 2 AndAlso parti(2).Trim = "F"
+                    imp.caricaPL = parti.Length > 3 AndAlso parti(3).Trim = "P"
+                    imp.creaFilePL = parti.Length > 4 AndAlso parti(4).Trim = "C"
+                    imp.datiDDTInRiga = parti.Length > 5 AndAlso parti(5).Trim = "D"
+                    Return imp
+                End If
+            Next
+            Return Nothing
+        End Function
+
+        ''' Crea il file della packing list della bolla nella cartella FilesDestPath.
+        Public Shared Sub CreaPL(ByVal tr As Trasferimento)
+            Dim idBolle As New List(Of Long)
+            idBolle.Add(tr.IDTrasferimentoTServer)
+            Call New PLManager().creaFilePL(idBolle, CFGManager.FilesDestPath, False, 0, 0, Hex(tr.IDTrasferimentoTServer).ToLower, PLManager.tipoOriginePL.Trasferimento)
+        End Sub
+
+        ''' Ultimo numero di bolla del negozio nell'anno solare dato; 0 se non ce ne sono.
+        Public Function getUltimoNumeroTrasferimentoNegozio(ByVal IDNegozio As String, ByVal Anno As Integer) As Integer
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT MAX(CONVERT(int, NumeroTrasferimentoNegozio)) FROM TrasferimentoT " & _
+                    "WHERE IDNegozio = @IDNegozio AND DataTrasferimentoNegozio >= @Dal AND DataTrasferimentoNegozio < @Al", cn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@Dal", MyCastDB.tipiDati.Data, 50))
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@Al", MyCastDB.tipiDati.Data, 50))
+                cmd.Parameters("@IDNegozio").Value = IDNegozio
+                cmd.Parameters("@Dal").Value = New Date(Anno, 1, 1)
+                cmd.Parameters("@Al").Value = New Date(Anno + 1, 1, 1)
+                Dim o As Object = cmd.ExecuteScalar()
+                If o Is Nothing OrElse o Is DBNull.Value Then Return 0
+                Return CInt(o)
+            End Using
+        End Function
+
+        ''' IDTrasferimentoTServer delle copie della bolla con questo IDTrasferimentoTClient nel negozio;
+        ''' con Origine "SERVER" solo quelle emesse dal server (SER...), altrimenti solo quelle del client.
+        Public Function LoadIDTServerNegozio(ByVal IDNegozio As String, ByVal IDTrasferimentoTClient As Integer, ByVal Origine As String) As List(Of Integer)
+            Dim lst As New List(Of Integer)
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT T.IDTrasferimentoTServer, ISNULL(D.SyncCS, T.SyncCS) AS SyncCS FROM TrasferimentoT AS T " & _
+                    "LEFT OUTER JOIN TrasferimentoD AS D ON T.IDTrasferimentoTServer = D.IDTrasferimentoTServer " & _
+                    "WHERE T.IDTrasferimentoTClient = @IDTrasferimentoTClient AND T.IDNegozio = @IDNegozio", cn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDTrasferimentoTClient", MyCastDB.tipiDati.Intero, 50))
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
+                cmd.Parameters("@IDTrasferimentoTClient").Value = IDTrasferimentoTClient
+                cmd.Parameters("@IDNegozio").Value = IDNegozio
+                Using dr As DbDataReader = cmd.ExecuteReader()
+                    While dr.Read()
+                        Dim id As Integer = CInt(dr(0))
+                        If dr(1).ToString.StartsWith("SER") = (Origine.ToUpper = "SERVER") AndAlso Not lst.Contains(id) Then lst.Add(id)
+                    End While
+                End Using
+            End Using
+            Return lst
+        End Function
+
+        ''' Cancella una bolla. Con SoloStato testata e righe restano e si segnano cancellate (SyncCS CAN
+        ''' nel client, ELI nel server); altrimenti righe e testata sono eliminate.
+        Public Sub CancellaTrasferimento(ByVal IDTrasferimentoTServer As Integer, ByVal SoloStato As Boolean)
+            If SoloStato Then
+                CambiaStatoSync(IDTrasferimentoTServer, If(CFGManager.Modalita.ToUpper = "CLIENT", "CAN", "ELI"))
+                Exit Sub
+            End If
+            Using ts As New TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                    For Each tabella As String In New String() {"TrasferimentoD", "TrasferimentoT"}
+                        Dim cmd As DbCommand = MyCastDB.NuovoCommand("DELETE FROM " & tabella & " WHERE IDTrasferimentoTServer = @ID", cn)
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
+                        cmd.Parameters("@ID").Value = IDTrasferimentoTServer
+                        cmd.ExecuteNonQuery()
+                    Next
+                End Using
+                ts.Complete()
+            End Using
+        End Sub
+
+        ''' Imposta lo stato di sincronizzazione di testata e righe di una bolla.
+        Public Sub CambiaStatoSync(ByVal IDTrasferimentoTServer As Integer, ByVal SyncCS As String)
+            Using ts As New TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                    For Each tabella As String In New String() {"TrasferimentoT", "TrasferimentoD"}
+                        Dim cmd As DbCommand = MyCastDB.NuovoCommand("UPDATE " & tabella & " SET SyncCS = @SyncCS WHERE IDTrasferimentoTServer = @ID", cn)
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@SyncCS", MyCastDB.tipiDati.Testo, 10))
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
+                        cmd.Parameters("@SyncCS").Value = SyncCS
+                        cmd.Parameters("@ID").Value = IDTrasferimentoTServer
+                        cmd.ExecuteNonQuery()
+                    Next
+                End Using
+                ts.Complete()
+            End Using
+        End Sub
+
+        ''' Carica la bolla salvata con le sue righe; Nothing (con l'errore registrato) se non si può
+        ''' leggere. Con MostraErrori l'errore va anche nel log utente.
+        Public Function CaricaTrasferimento(ByVal IDTrasferimentoTServer As Integer, ByVal lstOfThread As List(Of Thread), ByVal MostraErrori As Boolean) As Trasferimento
+            Try
+                Dim tr As Trasferimento = Nothing
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                    Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT * FROM TrasferimentoT WHERE IDTrasferimentoTServer = @ID", cn)
+                    cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
+                    cmd.Parameters("@ID").Value = IDTrasferimentoTServer
+                    Using dr As DbDataReader = cmd.ExecuteReader()
+                        If Not dr.Read() Then Throw New Exception("Trasferimento " & IDTrasferimentoTServer & " non trovato.")
+                        tr = New Trasferimento(lstOfThread, dr("IDNegozio").ToString, CInt(dr("NumeroTrasferimentoNegozio")), dr("Anno").ToString, _
+                            CDate(dr("DataTrasferimentoNegozio")), S(dr("DescrizioneMittente")), S(dr("IndirizzoMittente")), S(dr("CittaMittente")), _
+                            S(dr("CAPMittente")), S(dr("ProvinciaMittente")), S(dr("PaeseMittente")), S(dr("RagSocialeDestinatario")), _
+                            S(dr("PIvaDestinatario")), S(dr("CFDestinatario")), S(dr("IndirizzoDestinatario")), S(dr("CittaDestinatario")), _
+                            S(dr("CAPDestinatario")), S(dr("ProvinciaDestinatario")), S(dr("PaeseDestinatario")), S(dr("TelefonoDestinatario")), _
+                            S(dr("FaxDestinatario")), S(dr("IDNegozioDestinazione")), S(dr("DescrizioneDestinazione")), S(dr("IndirizzoDestinazione")), _
+                            S(dr("CittaDestinazione")), S(dr("CAPDestinazione")), S(dr("ProvinciaDestinazione")), S(dr("PaeseDestinazione")), _
+                            S(dr("Mezzo")), S(dr("Causale")), S(dr("Aspetto")), CInt(N(dr("Colli"))), S(dr("Note")), S(dr("Porto")), N(dr("Peso")), _
+                            CInt(N(dr("NumeroBolla"))), If(dr("DataBolla") Is DBNull.Value, Date.MinValue, CDate(dr("DataBolla"))), S(dr("StatoBolla")), _
+                            CInt(dr("IDTrasferimentoTServer")), CInt(N(dr("IDTrasferimentoTClient"))), S(dr("AnnoStagione")), S(dr("Stagione")), _
+                            S(dr("SyncCS")), CLng(N(dr("IDClienteDestinazione"))), S(dr("Vettore")), _
+                            If(dr("DataMailDestinatario") Is DBNull.Value, Date.MinValue, CDate(dr("DataMailDestinatario"))))
+                        If dr("NumeroBolla") Is DBNull.Value Then tr.NumeroBolla = Nothing
+                        If dr("DataBolla") Is DBNull.Value Then tr.DataBolla = Nothing
+                        If dr("DataMailDestinatario") Is DBNull.Value Then tr.DataMailDestinatario = Nothing
+                    End Using
+                    cmd = MyCastDB.NuovoCommand("SELECT * FROM TrasferimentoD WHERE IDTrasferimentoTServer = @ID ORDER BY Riga", cn)
+                    cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
+                    cmd.Parameters("@ID").Value = IDTrasferimentoTServer
+                    Using dr As DbDataReader = cmd.ExecuteReader()
+                        While dr.Read()
+                            Dim r As New RigaTrasferimento(dr("IDArticolo").ToString, N(dr("Prezzo")), N(dr("Quantita")), N(dr("Sconto")), N(dr("Deduzione")), _
+                                N(dr("Importo")), S(dr("Note")), tr.Righe.Count + 1, S(dr("SyncCS")), False, CLng(N(dr("Categoria"))), N(dr("Peso")), _
+                                N(dr("PrezzoAn")), N(dr("CostoAn")), N(dr("PrezzoFascia")), CInt(N(dr("FasciaPrezzo"))), S(dr("AnnoAn")), S(dr("StagioneAn")), _
+                                tr.IDNegozioMittente, dr("IDTrasferimentoDClient"))
+                            r.IDTrasferimentoDServer = CInt(dr("IDTrasferimentoDServer"))
+                            tr.Righe.Add(r)
+                            tr.NumeroCapi += r.Quantita
+                        End While
+                    End Using
+                End Using
+                Return tr
+            Catch ex As Exception
+                MyLog.SystemError("TrasferimentoManager", "Errore nel caricamento del trasferimento " & IDTrasferimentoTServer, ex)
+                If MostraErrori Then MyLog.UserError("TrasferimentoManager", "Trasferimento " & IDTrasferimentoTServer & " non caricato: " & ex.Message)
+                Return Nothing
+            End Try
+        End Function
+
+        Private Shared Function S(ByVal v As Object) As String
+            If v Is Nothing OrElse v Is DBNull.Value Then Return ""
+            Return v.ToString
+        End Function
+
+        Private Shared Function N(ByVal v As Object) As Decimal
+            If v Is Nothing OrElse v Is DBNull.Value OrElse v.ToString = "" Then Return 0
+            Return CDec(v)
+        End Function
+
+        ''' <summary>
+        ''' Nel client riporta sulle proprie bolle lo stato (RIC/ELI) ricevuto dal server; nel server
+        ''' salva le bolle ricevute dal client (una riga per riga di bolla), sostituendo le copie già ricevute.
+        ''' </summary>
+        Public Sub ImportaTrasferimenti(ByVal DT As DataTable)
+            If CFGManager.Modalita.ToUpper = "CLIENT" Then
+                For Each dr As DataRow In DT.Rows
+                    For Each id As Integer In LoadIDTServerNegozio(CFGManager.IDNegozio, CInt(dr("IDTrasferimentoTClient")), "CLIENT")
+                        CambiaStatoSync(id, dr("SyncCS").ToString)
+                    Next
+                Next
+                Exit Sub
+            End If
+            Dim tr As Trasferimento = Nothing
+            Dim oldID As Integer = 0
+            For Each dr As DataRow In DT.Select("True", "IDTrasferimentoTServer, Riga")
+                If oldID <> CInt(dr("IDTrasferimentoTServer")) Then
+                    If tr IsNot Nothing Then tr.Salva("SERVER", Now)
+                    oldID = CInt(dr("IDTrasferimentoTServer"))
+                    tr = New Trasferimento(myLstOfThread, dr("IDNegozio").ToString, CInt(dr("NumeroTrasferimentoNegozio")), S(dr("Anno")), _
+                        CDate(dr("DataTrasferimentoNegozio")), S(dr("DescrizioneMittente")), S(dr("IndirizzoMittente")), S(dr("CittaMittente")), _
+                        S(dr("CAPMittente")), S(dr("ProvinciaMittente")), S(dr("PaeseMittente")), S(dr("RagSocialeDestinatario")), _
+                        S(dr("PIvaDestinatario")), S(dr("CFDestinatario")), S(dr("IndirizzoDestinatario")), S(dr("CittaDestinatario")), _
+                        S(dr("CAPDestinatario")), S(dr("ProvinciaDestinatario")), S(dr("PaeseDestinatario")), S(dr("TelefonoDestinatario")), _
+                        S(dr("FaxDestinatario")), S(dr("IDNegozioDestinazione")), S(dr("DescrizioneDestinazione")), S(dr("IndirizzoDestinazione")), _
+                        S(dr("CittaDestinazione")), S(dr("CAPDestinazione")), S(dr("ProvinciaDestinazione")), S(dr("PaeseDestinazione")), _
+                        S(dr("Mezzo")), S(dr("Causale")), S(dr("Aspetto")), CInt(N(dr("Colli"))), S(dr("Note")), S(dr("Porto")), N(dr("Peso")), _
+                        CInt(N(dr("NumeroBolla"))), If(dr("DataBolla") Is DBNull.Value, Date.MinValue, CDate(dr("DataBolla"))), S(dr("StatoBolla")), _
+                        0, CInt(dr("IDTrasferimentoTClient")), S(dr("AnnoStagione")), S(dr("Stagione")), S(dr("SyncCSTestata")), _
+                        CLng(N(dr("IDClienteDestinazione"))), S(dr("Vettore")), _
+                        If(dr("DataMailDestinatario") Is DBNull.Value, Date.MinValue, CDate(dr("DataMailDestinatario"))))
+                End If
+                Dim r As New RigaTrasferimento(dr("IDArticolo").ToString, N(dr("Prezzo")), N(dr("Quantita")), N(dr("Sconto")), N(dr("Deduzione")), _
+                    N(dr("Importo")), S(dr("NoteRiga")), tr.Righe.Count + 1, S(dr("SyncCS")), False, CLng(N(dr("Categoria"))), N(dr("PesoArticolo")), _
+                    N(dr("PrezzoArticolo")), N(dr("CostoArticolo")), N(dr("PrezzoFascia")), CInt(N(dr("FasciaPrezzo"))), S(dr("AnnoArticolo")), _
+                    S(dr("StagioneArticolo")), tr.IDNegozioMittente, dr("IDTrasferimentoDClient"))
+                tr.Righe.Add(r)
+            Next
+            If tr IsNot Nothing Then tr.Salva("SERVER", Now)
+        End Sub
+
+        ''' Nel client rimanda al servizio web fino a tre bolle non ancora accettate (NEW o CAN) e
+        ''' inserite da almeno cinque minuti.
+        Public Sub InviaTrasferimentoPiuVecchio()
+            Dim lstID As New List(Of Integer)
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT TOP 3 IDTrasferimentoTServer FROM TrasferimentoT WHERE DataIns <= @DataMassima " & _
+                    "AND IDNegozio = @IDNegozio AND (SyncCS = 'NEW' OR SyncCS = 'CAN')", cn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@DataMassima", MyCastDB.tipiDati.Data, 50))
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
+                cmd.Parameters("@DataMassima").Value = Now.AddMinutes(-5)
+                cmd.Parameters("@IDNegozio").Value = CFGManager.IDNegozio
+                Using dr As DbDataReader = cmd.ExecuteReader()
+                    While dr.Read()
+                        lstID.Add(CInt(dr(0)))
+                    End While
+                End Using
+            End Using
+            For Each id As Integer In lstID
+                Dim tr As Trasferimento = CaricaTrasferimento(id, myLstOfThread, False)
+                If tr IsNot Nothing Then tr.SalvaTrasferimentoNelWeb()
+            Next
+        End Sub
 
     End Class
 
