@@ -227,7 +227,7 @@ Partial Public Class frmDorvoRio
                     dlg.Filter = "Files Ordini|Ordini*.*"
                 Case Manager.FilesManager.TipoFile.PackingList
                     dlg.Filter = "Files PackingList|PL*.*"
-                Case Manager.FilesManager.TipoFile.Negozi
+                Case Manager.FilesManager.TipoFile.Negozio
                     ' Negozi and Tabella have no file dialog. This exception is wrapped by the
                     ' Catch below as its inner exception.
                     Throw New Exception("Non esiste scegli file per Negozi.")

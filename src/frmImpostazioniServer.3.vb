@@ -412,7 +412,7 @@ Partial Public Class frmImpostazioniServer
             CFGManager.ScontoBuoniElverix = Me.txtScontoBSDradetix.Text
             CFGManager.MaxAcquistoBuoniElverix = Me.txtAcquistoMaxBSDradetix.Text
             CFGManager.AbilitaSyncFCDradetix = Me.chkAbilitaSyncFCDradetix.Checked
-            CFGManager.PrefissoFidelityCardElverix = Me.txtPrefissoFCDradetix.Text
+            CFGManager.PrefissoFidelityCardBenetton = Me.txtPrefissoFCDradetix.Text
             CFGManager.LunghezzaMinimaFidelityCardElverix = Me.txtLenMinFCDradetix.Text
             CFGManager.SyncFCDradetixFTPPath = Me.txtSyncFCDradetixFTPPath.Text
             CFGManager.SyncFCDradetixFTPFolder = Me.txtSyncFCDradetixFTPFolder.Text

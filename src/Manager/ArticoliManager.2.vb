@@ -118,7 +118,7 @@ Partial Public Class ArticoliManager
                 If artSpezzati.Count > 0 Then
                     ' Each part gets 1/n rounded to 4 decimals, e.g. 3 parts give 0.3333. With an
                     ' empty list the loop below never runs.
-                    QtaSpezzato = Decimal.Round(1 / (artSpezzati.Count), 4)
+                    QtaSpezzato = Decimal.Round(1D / (artSpezzati.Count), 4)
                 End If
 
                 'Codice aggiunto il 27-04-2012 per corretto aggiornamento degli spezzati

@@ -391,6 +391,50 @@ Namespace Manager
                 End Try
             End Function
 
+            ''' Stato dell'articolo, scritto nel DB col nome.
+            Public Enum StatoArticolo
+                Visibile
+                Invisibile
+                Eliminato
+                Cancellato
+                NonValido
+            End Enum
+
+            ''' Aperto: prezzi e costi aggiornabili dalle importazioni; Chiuso: bloccati.
+            Public Enum StatoPrezzoArticolo
+                Aperto
+                Chiuso
+            End Enum
+
+            Public Enum StatoLockArticolo
+                Editabile
+                Bloccato
+            End Enum
+
+            ''' Intero: articolo venduto intero; Completo: articolo padre dei suoi spezzati; Spezzato: parte di un completo.
+            Public Enum TipoArticolo
+                Intero
+                Completo
+                Spezzato
+            End Enum
+
+            ''' Da dove arriva la modifica dell'articolo.
+            Public Enum TipoModifica
+                Anagrafica
+                Ordine
+                PackingList
+                Altro
+            End Enum
+
+            ''' Codice di origine (TipoCodice): A e B da ordine/packing list del fornitore B, N da altro
+            ''' fornitore, R senza fornitore.
+            Public Enum CodiceTipoOrigineArticolo
+                A
+                B
+                N
+                R
+            End Enum
+
 #Region "Metodi Contruttori"
 
 #Region " Costruttori "

@@ -239,6 +239,148 @@ Partial Public Class ArticoliManager
             End Try
         End Sub
 
+        ''' Codice articolo (Articolo), col nome usato dalle maschere.
+        Public ReadOnly Property lx() As String
+            Get
+                Return Articolo
+            End Get
+        End Property
+        Public ReadOnly Property cl() As String
+            Get
+                Return Articolo
+            End Get
+        End Property
+        Public ReadOnly Property codArticolo() As String
+            Get
+                Return Articolo
+            End Get
+        End Property
+
+        ''' Vero se il barcode è uno di quelli dell'articolo.
+        Public Function mioBarcode(ByVal strBarcode As String) As Boolean
+            If mListBarcode Is Nothing OrElse strBarcode Is Nothing Then Return False
+            For Each b As BarcodeManager.Barcode In mListBarcode
+                If b.Barcode = strBarcode Then Return True
+            Next
+            Return False
+        End Function
+
+        ''' Blocca o sblocca la modifica di tutte le taglie e colori dell'articolo.
+        Public Sub SetLockArticolo(ByVal Stato As StatoLockArticolo)
+            Try
+                Using myConnection As DbConnection = SQLDatabase.getNewOpenConnection
+                    comSetLockArticolo.Parameters("@LockArticolo").Value = StatoLockArticolo2String(Stato)
+                    comSetLockArticolo.Parameters("@UserMod").Value = fendalia.common.CurrentUser.GetInstance.Nome
+                    comSetLockArticolo.Parameters("@DataMod").Value = Now()
+                    comSetLockArticolo.Parameters("@Articolo").Value = Me.Articolo
+                    comSetLockArticolo.Connection = myConnection
+                    comSetLockArticolo.ExecuteNonQuery()
+                    mLockArticolo = Stato
+                End Using
+            Catch ex As Exception
+                MyLog.SystemError("Articolo", "Errore in impostazione LockArticolo: articolo " + Me.Articolo, ex)
+                Throw New Exception("Errore in impostazione LockArticolo.", ex)
+            End Try
+        End Sub
+
+        ''' Apre o chiude i prezzi dell'articolo; una taglia o un colore vuoti valgono per tutti.
+        Public Sub SetStatoPrezzoArticolo(ByVal Stato As StatoPrezzoArticolo, ByVal Taglia As String, ByVal Colore As String)
+            Try
+                Using myConnection As DbConnection = SQLDatabase.getNewOpenConnection
+                    Dim cmd As DbCommand = comSetStatoPrezzoArticolo
+                    If Taglia <> "" OrElse Colore <> "" Then
+                        cmd = MyCastDB.NuovoCommand("UPDATE Articolo SET StatoPrezzo=@StatoPrezzo, UserMod=@UserMod, DataMod=@DataMod " & _
+                            "WHERE Articolo=@Articolo AND (@Taglia = '' OR Taglia = @Taglia) AND (@Colore = '' OR Colore = @Colore)")
+                        For Each p As String In New String() {"@StatoPrezzo", "@UserMod"}
+                            cmd.Parameters.Add(MyCastDB.NuovoParametro(p, tipiDati.Testo, 50))
+                        Next
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@DataMod", tipiDati.Data, 50))
+                        For Each p As String In New String() {"@Articolo", "@Taglia", "@Colore"}
+                            cmd.Parameters.Add(MyCastDB.NuovoParametro(p, tipiDati.Testo, 50))
+                        Next
+                        cmd.Parameters("@Taglia").Value = If(Taglia, "")
+                        cmd.Parameters("@Colore").Value = If(Colore, "")
+                    End If
+                    cmd.Parameters("@StatoPrezzo").Value = StatoPrezzoArticolo2String(Stato)
+                    cmd.Parameters("@UserMod").Value = fendalia.common.CurrentUser.GetInstance.Nome
+                    cmd.Parameters("@DataMod").Value = Now()
+                    cmd.Parameters("@Articolo").Value = Me.Articolo
+                    cmd.Connection = myConnection
+                    cmd.ExecuteNonQuery()
+                    mStatoPrezzo = Stato
+                End Using
+            Catch ex As Exception
+                MyLog.SystemError("Articolo", "Errore in impostazione StatoPrezzo: articolo " + Me.Articolo, ex)
+                Throw New Exception("Errore in impostazione StatoPrezzo.", ex)
+            End Try
+        End Sub
+
+        ''' Nel client apre o chiude il prezzo (StatoPrezzoClient) delle taglie e dei colori indicati
+        ''' (vuoti = tutti) e vi scrive costo e nuovo prezzo nella colonna CampoPrezzo (Prezzo o Prezzo1..5).
+        Public Sub SetStatoPrezzoArticoloClient(ByVal Stato As StatoPrezzoArticolo, ByVal PrezzoOriginale As Decimal, ByVal Costo As Decimal, ByVal Taglia As String, ByVal NuovoPrezzo As Decimal, ByVal CampoPrezzo As String, ByVal Colore As String)
+            If Array.IndexOf(New String() {"Prezzo", "Prezzo1", "Prezzo2", "Prezzo3", "Prezzo4", "Prezzo5"}, CampoPrezzo) < 0 Then
+                Throw New ArgumentException("Colonna prezzo non valida: " & CampoPrezzo)
+            End If
+            Try
+                Using myConnection As DbConnection = SQLDatabase.getNewOpenConnection
+                    Dim cmd As DbCommand = MyCastDB.NuovoCommand("UPDATE Articolo SET StatoPrezzoClient=@StatoPrezzo, Costo=@Costo, " & _
+                        CampoPrezzo & "=@Prezzo, UserMod=@UserMod, DataMod=@DataMod " & _
+                        "WHERE Articolo=@Articolo AND (@Taglia = '' OR Taglia = @Taglia) AND (@Colore = '' OR Colore = @Colore)", myConnection)
+                    For Each p As String In New String() {"@StatoPrezzo", "@UserMod", "@Articolo", "@Taglia", "@Colore"}
+                        cmd.Parameters.Add(MyCastDB.NuovoParametro(p, tipiDati.Testo, 50))
+                    Next
+                    cmd.Parameters.Add(MyCastDB.NuovoParametro("@Costo", tipiDati.Decimale, 50))
+                    cmd.Parameters.Add(MyCastDB.NuovoParametro("@Prezzo", tipiDati.Decimale, 50))
+                    cmd.Parameters.Add(MyCastDB.NuovoParametro("@DataMod", tipiDati.Data, 50))
+                    cmd.Parameters("@StatoPrezzo").Value = StatoPrezzoArticolo2String(Stato)
+                    cmd.Parameters("@UserMod").Value = fendalia.common.CurrentUser.GetInstance.Nome
+                    cmd.Parameters("@Articolo").Value = Me.Articolo
+                    cmd.Parameters("@Taglia").Value = If(Taglia, "")
+                    cmd.Parameters("@Colore").Value = If(Colore, "")
+                    cmd.Parameters("@Costo").Value = Costo
+                    cmd.Parameters("@Prezzo").Value = NuovoPrezzo
+                    cmd.Parameters("@DataMod").Value = Now()
+                    cmd.ExecuteNonQuery()
+                    mStatoPrezzoClient = Stato
+                    MyLog.SystemInfo("Articolo", "Articolo " & Me.Articolo & ": " & CampoPrezzo & " da " & PrezzoOriginale & " a " & NuovoPrezzo & ", prezzo " & StatoPrezzoArticolo2String(Stato))
+                End Using
+            Catch ex As Exception
+                MyLog.SystemError("Articolo", "Errore in impostazione StatoPrezzoClient: articolo " + Me.Articolo, ex)
+                Throw New Exception("Errore in impostazione StatoPrezzoClient.", ex)
+            End Try
+        End Sub
+
+        ''' Imposta il continuativo dell'articolo; anno, stagione, taglia o colore vuoti valgono per tutti.
+        Public Sub SetContinuativo(ByVal Continuativo As String, ByVal Taglia As String, ByVal Colore As String)
+            SetContinuativo(Continuativo, "", "", Taglia, Colore)
+        End Sub
+        Public Sub SetContinuativo(ByVal Continuativo As String, ByVal Anno As String, ByVal Stagione As String, ByVal Taglia As String, ByVal Colore As String)
+            Try
+                Using myConnection As DbConnection = SQLDatabase.getNewOpenConnection
+                    comSetContinuativo = MyCastDB.NuovoCommand("UPDATE Articolo SET Continuativo=@Continuativo, UserMod=@UserMod, DataMod=@DataMod " & _
+                        "WHERE Articolo=@Articolo AND (@Anno = '' OR Anno = @Anno) AND (@Stagione = '' OR Stagione = @Stagione) " & _
+                        "AND (@Taglia = '' OR Taglia = @Taglia) AND (@Colore = '' OR Colore = @Colore)", myConnection)
+                    For Each p As String In New String() {"@Continuativo", "@UserMod", "@Articolo", "@Anno", "@Stagione", "@Taglia", "@Colore"}
+                        comSetContinuativo.Parameters.Add(MyCastDB.NuovoParametro(p, tipiDati.Testo, 50))
+                    Next
+                    comSetContinuativo.Parameters.Add(MyCastDB.NuovoParametro("@DataMod", tipiDati.Data, 50))
+                    comSetContinuativo.Parameters("@Continuativo").Value = If(Continuativo, "")
+                    comSetContinuativo.Parameters("@UserMod").Value = fendalia.common.CurrentUser.GetInstance.Nome
+                    comSetContinuativo.Parameters("@Articolo").Value = Me.Articolo
+                    comSetContinuativo.Parameters("@Anno").Value = If(Anno, "")
+                    comSetContinuativo.Parameters("@Stagione").Value = If(Stagione, "")
+                    comSetContinuativo.Parameters("@Taglia").Value = If(Taglia, "")
+                    comSetContinuativo.Parameters("@Colore").Value = If(Colore, "")
+                    comSetContinuativo.Parameters("@DataMod").Value = Now()
+                    comSetContinuativo.ExecuteNonQuery()
+                    mContinuativo = Continuativo
+                End Using
+            Catch ex As Exception
+                MyLog.SystemError("Articolo", "Errore in impostazione Continuativo: articolo " + Me.Articolo, ex)
+                Throw New Exception("Errore in impostazione Continuativo.", ex)
+            End Try
+        End Sub
+
         Public Sub SetAnnoStagioneArticolo(ByVal Anno As String, ByVal Stagione As String)
             ' Verifica se l'articolo anno stagione taglia colore esiste già
             If ControlloCambioAnnoStagione(Anno, Stagione) = True Then

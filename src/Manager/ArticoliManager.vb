@@ -379,6 +379,11 @@ Partial Public Class ArticoliManager
         Return Articolo.CodiceTipoOrigineArticolo.R
     End Function
 
+    ''' Semplice: articoli senza gestione per negozio; Negozi: con gestione per negozio.
+    Public Enum TipoGestione
+        Semplice = 0
+        Negozi = 1
+    End Enum
     Public Delegate Sub ImportazioneInCorsoEventHandler(ByVal Avanzamento As Integer, ByVal Totale As Integer)
     Public Delegate Sub ImportazioneCompletataEventHandler()
     Public Event ImportazioneInCorso As ImportazioneInCorsoEventHandler

@@ -1,5 +1,5 @@
 Imports DorvoRio.fendalia.common
-Imports DorvoRio.Manager.Scontrino
+Imports DorvoRio.Manager.ScontrinoManager.Scontrino
 Namespace Manager
 Partial Public Class CFGManager
 
@@ -661,6 +661,13 @@ Partial Public Class CFGManager
         End Set
     End Property
 #End Region
+
+    ''' Lunghezza del barcode chiesta dalle maschere degli articoli: la minima (chiave "LunghezzaBarcode").
+    Public Shared ReadOnly Property LunghezzaBarcode() As Integer
+        Get
+            Return mLunghezzaMinBarcode
+        End Get
+    End Property
 
 #Region "LunghezzaMaxBarcode"
     Private Shared mLunghezzaMaxBarcode As Integer

@@ -146,7 +146,7 @@ Namespace Manager
                     dblCosto = sqlRead("Costo")
                     dblPrezzo = sqlRead("Prezzo")
                     intStato = ArticoliManager.Articolo.StatoArticolo.Visibile
-                    intTipo = ArticoliManager.Articolo.TipoArticolo.Normale
+                    intTipo = ArticoliManager.Articolo.TipoArticolo.Intero
                     strAnno = cStrNoNull(sqlRead("Anno"))
                     strStagione = ""
                     strStagione = cStrNoNull(sqlRead("Stagione"))

@@ -99,6 +99,18 @@ Namespace Manager
                 End Get
             End Property
 
+            Public ReadOnly Property Note As String
+                Get
+                    Return mNote
+                End Get
+            End Property
+
+            Public Sub New(ByVal Codice As String, ByVal Circuito As String, ByVal ScontoPercentuale As Decimal, ByVal ScontoAValore As Decimal, ByVal EmessoIl As Nullable(Of Date), ByVal EmessoDa As String, ByVal UtilizzatoIl As Nullable(Of Date), ByVal UtilizzatoA As String, ByVal CodiceFidelity As String, ByVal IDPromo As Nullable(Of Long), ByVal Note As String, ByVal Annullato As Boolean)
+                mCodice = Codice : mCircuito = Circuito : mScontoPercentuale = ScontoPercentuale : mScontoAValore = ScontoAValore
+                mEmessoIl = EmessoIl : mEmessoDa = EmessoDa : mUtilizzatoIl = UtilizzatoIl : mUtilizzatoA = UtilizzatoA
+                mFidelity = CodiceFidelity : mIDPromo = IDPromo : mNote = Note : mAnnullato = Annullato
+            End Sub
+
         End Class
     End Class
 

@@ -67,6 +67,47 @@ Partial Public Class ScontrinoManager
         Return CType([Enum].Parse(GetType(TipoVendita), valore.ToString.Trim, True), TipoVendita)
     End Function
 
+    ''' <summary>
+    ''' Articolo scelto per un reso da uno scontrino precedente: i dati della riga venduta e quelli
+    ''' fiscali dello scontrino d'origine (data, numero, chiusura, cassa, negozio, matricola RT).
+    ''' Deduzione è la differenza fra prezzo d'anagrafica e prezzo effettivamente incassato.
+    ''' </summary>
+    Public Class ArticoloReso
+        Public ReadOnly IDArticolo As String
+        Public ReadOnly Barcode As String
+        Public ReadOnly Articolo As String
+        Public ReadOnly Taglia As String
+        Public ReadOnly Colore As String
+        Public ReadOnly Descrizione As String
+        Public ReadOnly Marchio As String
+        Public ReadOnly Prezzo As Decimal
+        Public ReadOnly Sconto As Decimal
+        Public ReadOnly DeduzioneRiga As Decimal
+        Public ReadOnly Quantita As Long
+        Public ReadOnly Importo As Decimal
+        Public ReadOnly Categoria As Long
+        Public ReadOnly Peso As Decimal
+        Public ReadOnly AnnoAn As String
+        Public ReadOnly StagioneAn As String
+        Public ReadOnly DataScReso As String
+        Public ReadOnly NumScReso As String
+        Public ReadOnly ChiusuraScReso As String
+        Public ReadOnly CassaScReso As String
+        Public ReadOnly NegozioScReso As String
+        Public ReadOnly MatricolaScReso As String
+        Public ReadOnly Deduzione As Decimal
+        Public ReadOnly PrezzoAnagrafica As Decimal
+
+        Public Sub New(ByVal IDArticolo As String, ByVal Barcode As String, ByVal Articolo As String, ByVal Taglia As String, ByVal Colore As String, ByVal Descrizione As String, ByVal Marchio As String, ByVal Prezzo As Decimal, ByVal Sconto As Decimal, ByVal DeduzioneRiga As Decimal, ByVal Quantita As Long, ByVal Importo As Decimal, ByVal Categoria As Long, ByVal Peso As Decimal, ByVal AnnoAn As String, ByVal StagioneAn As String, ByVal DataScReso As String, ByVal NumScReso As String, ByVal ChiusuraScReso As String, ByVal CassaScReso As String, ByVal NegozioScReso As String, ByVal MatricolaScReso As String, ByVal Deduzione As Decimal, ByVal PrezzoAnagrafica As Decimal)
+            Me.IDArticolo = IDArticolo : Me.Barcode = Barcode : Me.Articolo = Articolo : Me.Taglia = Taglia : Me.Colore = Colore
+            Me.Descrizione = Descrizione : Me.Marchio = Marchio : Me.Prezzo = Prezzo : Me.Sconto = Sconto : Me.DeduzioneRiga = DeduzioneRiga
+            Me.Quantita = Quantita : Me.Importo = Importo : Me.Categoria = Categoria : Me.Peso = Peso : Me.AnnoAn = AnnoAn
+            Me.StagioneAn = StagioneAn : Me.DataScReso = DataScReso : Me.NumScReso = NumScReso : Me.ChiusuraScReso = ChiusuraScReso
+            Me.CassaScReso = CassaScReso : Me.NegozioScReso = NegozioScReso : Me.MatricolaScReso = MatricolaScReso
+            Me.Deduzione = Deduzione : Me.PrezzoAnagrafica = PrezzoAnagrafica
+        End Sub
+    End Class
+
 #Region "Eventi"
 #End Region
 End Class

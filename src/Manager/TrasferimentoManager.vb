@@ -701,6 +701,8 @@ Namespace Manager
         End Class
 
         Public myLstOfThread As List(Of Thread)
+        Public Event ImportazioneInCorso(ByVal Avanzamento As Integer, ByVal Totale As Integer)
+        Public Event ImportazioneCompletata()
 
         Public Sub New(Optional ByRef lstOfThread As List(Of Thread) = Nothing)
             myLstOfThread = lstOfThread
@@ -882,12 +884,17 @@ Namespace Manager
         ''' salva le bolle ricevute dal client (una riga per riga di bolla), sostituendo le copie già ricevute.
         ''' </summary>
         Public Sub ImportaTrasferimenti(ByVal DT As DataTable)
+            Dim conta As Integer = 0
+            RaiseEvent ImportazioneInCorso(0, DT.Rows.Count)
             If CFGManager.Modalita.ToUpper = "CLIENT" Then
                 For Each dr As DataRow In DT.Rows
                     For Each id As Integer In LoadIDTServerNegozio(CFGManager.IDNegozio, CInt(dr("IDTrasferimentoTClient")), "CLIENT")
                         CambiaStatoSync(id, dr("SyncCS").ToString)
                     Next
+                    conta += 1
+                    RaiseEvent ImportazioneInCorso(conta, DT.Rows.Count)
                 Next
+                RaiseEvent ImportazioneCompletata()
                 Exit Sub
             End If
             Dim tr As Trasferimento = Nothing
@@ -914,8 +921,11 @@ Namespace Manager
                     N(dr("PrezzoArticolo")), N(dr("CostoArticolo")), N(dr("PrezzoFascia")), CInt(N(dr("FasciaPrezzo"))), S(dr("AnnoArticolo")), _
                     S(dr("StagioneArticolo")), tr.IDNegozioMittente, dr("IDTrasferimentoDClient"))
                 tr.Righe.Add(r)
+                conta += 1
+                RaiseEvent ImportazioneInCorso(conta, DT.Rows.Count)
             Next
             If tr IsNot Nothing Then tr.Salva("SERVER", Now)
+            RaiseEvent ImportazioneCompletata()
         End Sub
 
         ''' Nel client rimanda al servizio web fino a tre bolle non ancora accettate (NEW o CAN) e
