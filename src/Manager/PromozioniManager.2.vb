@@ -151,6 +151,25 @@ Partial Public Class PromozioniManager
                         End If
                     End If
                 End If
+            ' Movimenti manuali: carico e scarico dei punti indicati; l'azzeramento toglie i punti
+            ' indicati o, se sono 0, il saldo della card nella promozione.
+            Case tipoMovimentoPromo.CARICO_PUNTI_MANUALE, tipoMovimentoPromo.SCARICO_PUNTI_MANUALE, tipoMovimentoPromo.AZZERAMENTO_PUNTI_PROMO
+                refIDPromo = -1
+                If IDPromo Is Nothing OrElse Not Long.TryParse(IDPromo.ToString, refIDPromo.Value) Then promoInvalida = True
+                If Not promoInvalida Then
+                    refIDPromo = CType(IDPromo, Long)
+                    refPromo = getPromozione(refIDPromo)
+                    If refPromo Is Nothing Then
+                        promoInvalida = True
+                    Else
+                        Select Case Tipo
+                            Case tipoMovimentoPromo.CARICO_PUNTI_MANUALE : _Punti = Math.Abs(Punti)
+                            Case tipoMovimentoPromo.SCARICO_PUNTI_MANUALE : _Punti = -Math.Abs(Punti)
+                            Case Else : _Punti = If(Punti <> 0, -Math.Abs(Punti), -getPuntiPromoFidelity(refIDPromo.Value, codice, circuito))
+                        End Select
+                        _Valore = _Punti * refPromo.EuroPerPunto
+                    End If
+                End If
             Case tipoMovimentoPromo.CARICO_PUNTI_PERDUTI_x_VOLONTARIO
                 refIDPromo = -1
                 If IDPromo Is Nothing OrElse Not Long.TryParse(IDPromo.ToString, refIDPromo.Value) Then promoInvalida = True

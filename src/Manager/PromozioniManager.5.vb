@@ -433,6 +433,307 @@ Partial Public Class PromozioniManager
 #End Region
 
 
+#Region "Fidelity e promozioni delle card"
+
+    Private Shared Function NuovoComando(ByVal cn As DbConnection, ByVal sql As String, ByVal valori As Dictionary(Of String, Object)) As DbCommand
+        Dim cmd As DbCommand = MyCastDB.NuovoCommand(sql, cn)
+        ScontrinoManager.Scontrino.AggiungiParametri(cmd, valori)
+        Return cmd
+    End Function
+
+    Private Shared Function Valori(ByVal ParamArray coppie() As Object) As Dictionary(Of String, Object)
+        Dim d As New Dictionary(Of String, Object)
+        For i As Integer = 0 To coppie.Length - 2 Step 2
+            d(CStr(coppie(i))) = coppie(i + 1)
+        Next
+        Return d
+    End Function
+
+    Private Shared Function Scalare(ByVal sql As String, ByVal valori As Dictionary(Of String, Object)) As Object
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+            Return NuovoComando(cn, sql, valori).ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Esegui(ByVal sql As String, ByVal valori As Dictionary(Of String, Object)) As Integer
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+            Return NuovoComando(cn, sql, valori).ExecuteNonQuery()
+        End Using
+    End Function
+
+    ''' <summary>Stato di sincronizzazione per un record scritto da questa postazione.</summary>
+    Private Shared Function SyncLocale() As String
+        Return If(CFGManager.Modalita.ToUpper <> "SERVER", "NEW", "SERVER")
+    End Function
+
+    Public Shared Function esisteFidelity(ByVal codice As String, ByVal circuito As String) As Boolean
+        Return CInt(Scalare("SELECT COUNT(*) FROM Fidelity WHERE CodiceCard = @CodiceCard AND CodiceCircuito = @CodiceCircuito", _
+                            Valori("@CodiceCard", codice, "@CodiceCircuito", circuito))) > 0
+    End Function
+
+    ''' <summary>La card con i dati del cliente collegato e le sue promozioni; Nothing se non esiste.</summary>
+    Public Shared Function getFidelity(ByVal codice As String, ByVal circuito As String) As Fidelity
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+            Dim cmd As DbCommand = NuovoComando(cn, "SELECT Fidelity.CodiceCard, Fidelity.CodiceCircuito, ISNULL(Fidelity.Stato,1) AS Stato, ISNULL(Cliente.IDCliente, Fidelity.IDCliente) AS IDCliente, " & _
+                "ISNULL(Cliente.RagioneSociale, Fidelity.RagioneSociale) AS RagioneSociale, ISNULL(Fidelity.Indirizzo, Cliente.Indirizzo) AS Indirizzo, " & _
+                "ISNULL(Fidelity.Citta, Cliente.Citta) AS Citta, ISNULL(Fidelity.Provincia, Cliente.Provincia) AS Provincia, ISNULL(Fidelity.CAP, Cliente.CAP) AS CAP, " & _
+                "ISNULL(Fidelity.Paese, Cliente.Paese) AS Paese, ISNULL(Fidelity.Telefono, Cliente.Telefono) AS Telefono, Fidelity.Cellulare, " & _
+                "ISNULL(Fidelity.EMail, Cliente.EMail) AS EMail, Fidelity.DataNascita, Fidelity.Sesso, Fidelity.FineValidita, Fidelity.Note, Fidelity.SyncCS " & _
+                "FROM Fidelity LEFT OUTER JOIN Cliente ON Fidelity.IDCliente = Cliente.IDCliente " & _
+                "WHERE Fidelity.CodiceCard = @CodiceCard AND Fidelity.CodiceCircuito = @CodiceCircuito", _
+                Valori("@CodiceCard", codice, "@CodiceCircuito", circuito))
+            Using dr As DbDataReader = cmd.ExecuteReader
+                If Not dr.Read Then Return Nothing
+                Return New Fidelity(CStr(dr.Item("CodiceCard")), CStr(dr.Item("CodiceCircuito")), CInt(dr.Item("Stato")), Functions.DBNull2NullLong(dr.Item("IDCliente")), _
+                                    Functions.DBNull2STR(dr.Item("RagioneSociale")), Functions.DBNull2STR(dr.Item("Indirizzo")), _
+                                    Functions.DBNull2STR(dr.Item("Citta")), Functions.DBNull2STR(dr.Item("Provincia")), Functions.DBNull2STR(dr.Item("CAP")), _
+                                    Functions.DBNull2STR(dr.Item("Paese")), Functions.DBNull2STR(dr.Item("Telefono")), Functions.DBNull2STR(dr.Item("Cellulare")), _
+                                    Functions.DBNull2STR(dr.Item("EMail")), Functions.DBNull2NullDate(dr.Item("DataNascita")), Functions.DBNull2STR(dr.Item("Sesso")), _
+                                    Functions.DBNull2STR(dr.Item("Note")), Functions.DBNull2NullDate(dr.Item("FineValidita")), Functions.DBNull2STR(dr.Item("SyncCS")), True)
+            End Using
+        End Using
+    End Function
+
+    Private Shared Function ValoriFidelity(ByVal codice As String, ByVal circuito As String, ByVal stato As statoFidelity, ByVal IDCliente As Long?, ByVal RagioneSociale As String, ByVal Indirizzo As String, ByVal Citta As String, ByVal Provincia As String, ByVal CAP As String, ByVal Paese As String, ByVal Telefono As String, ByVal Cellulare As String, ByVal EMail As String, ByVal Nascita As Date?, ByVal Sesso As String, ByVal Note As String, ByVal FineValidita As Date?, ByVal SyncCS As String) As Dictionary(Of String, Object)
+        ' Date.MinValue (data non indicata nella maschera) si salva come NULL.
+        Dim nascitaDB As Object = If(Nascita.HasValue AndAlso Nascita.Value > Date.MinValue, CObj(Nascita.Value), Nothing)
+        Dim fineDB As Object = If(FineValidita.HasValue AndAlso FineValidita.Value > Date.MinValue, CObj(FineValidita.Value), Nothing)
+        Dim v As Dictionary(Of String, Object) = Valori("@Stato", CInt(stato), "@IDCliente", If(IDCliente.HasValue, CObj(IDCliente.Value), Nothing), _
+            "@RagioneSociale", RagioneSociale, "@Indirizzo", Indirizzo, "@Citta", Citta, "@Provincia", Provincia, "@CAP", CAP, "@Paese", Paese, _
+            "@Telefono", Telefono, "@Cellulare", Cellulare, "@EMail", EMail, "@DataNascita", nascitaDB, "@Sesso", Sesso, "@Note", Note, _
+            "@FineValidita", fineDB, "@SyncCS", SyncCS, "@Utente", CurrentUser.GetInstance.Nome, "@Ora", Now, "@CodiceCard", codice, "@CodiceCircuito", circuito)
+        Return v
+    End Function
+
+    Public Shared Sub aggiornaFidelity(ByVal codice As String, ByVal circuito As String, ByVal stato As statoFidelity, ByVal IDCliente As Long?, ByVal RagioneSociale As String, ByVal Indirizzo As String, ByVal Citta As String, ByVal Provincia As String, ByVal CAP As String, ByVal Paese As String, ByVal Telefono As String, ByVal Cellulare As String, ByVal EMail As String, ByVal Nascita As Date?, ByVal Sesso As String, ByVal Note As String, ByVal FineValidita As Date?, ByVal SyncCS As String)
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+            Dim cmd As DbCommand = NuovoComando(cn, "UPDATE Fidelity SET Stato=@Stato, IDCliente=@IDCliente, RagioneSociale=@RagioneSociale, Indirizzo=@Indirizzo, " & _
+                "Citta=@Citta, Provincia=@Provincia, CAP=@CAP, Paese=@Paese, Telefono=@Telefono, Cellulare=@Cellulare, EMail=@EMail, DataNascita=@DataNascita, " & _
+                "Sesso=@Sesso, Note=@Note, FineValidita=@FineValidita, SyncCS=@SyncCS, UserMod=@Utente, DataMod=@Ora " & _
+                "WHERE CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito", _
+                ValoriFidelity(codice, circuito, stato, IDCliente, RagioneSociale, Indirizzo, Citta, Provincia, CAP, Paese, Telefono, Cellulare, EMail, Nascita, Sesso, Note, FineValidita, SyncCS))
+            TipiNulli(cmd)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Con controllaEsistenza una card già presente solleva FidelityEsistente_Exception.</summary>
+    Public Shared Sub creaFidelity(ByVal codice As String, ByVal circuito As String, ByVal stato As statoFidelity, ByVal IDCliente As Long?, ByVal RagioneSociale As String, ByVal Indirizzo As String, ByVal Citta As String, ByVal Provincia As String, ByVal CAP As String, ByVal Paese As String, ByVal Telefono As String, ByVal Cellulare As String, ByVal EMail As String, ByVal Nascita As Date?, ByVal Sesso As String, ByVal Note As String, ByVal FineValidita As Date?, ByVal SyncCS As String, Optional ByVal controllaEsistenza As Boolean = True)
+        If controllaEsistenza AndAlso esisteFidelity(codice, circuito) Then Throw New FidelityEsistente_Exception()
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+            Dim cmd As DbCommand = NuovoComando(cn, "INSERT INTO Fidelity (CodiceCard, CodiceCircuito, Stato, IDCliente, RagioneSociale, Indirizzo, Citta, Provincia, CAP, " & _
+                "Paese, Telefono, Cellulare, EMail, DataNascita, Sesso, Note, FineValidita, SyncCS, UserIns, DataIns, UserMod, DataMod) VALUES (@CodiceCard, @CodiceCircuito, " & _
+                "@Stato, @IDCliente, @RagioneSociale, @Indirizzo, @Citta, @Provincia, @CAP, @Paese, @Telefono, @Cellulare, @EMail, @DataNascita, @Sesso, @Note, " & _
+                "@FineValidita, @SyncCS, @Utente, @Ora, @Utente, @Ora)", _
+                ValoriFidelity(codice, circuito, stato, IDCliente, RagioneSociale, Indirizzo, Citta, Provincia, CAP, Paese, Telefono, Cellulare, EMail, Nascita, Sesso, Note, FineValidita, SyncCS))
+            TipiNulli(cmd)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Sub TipiNulli(ByVal cmd As DbCommand)
+        For Each nome As String In New String() {"@IDCliente", "@DataNascita", "@FineValidita"}
+            If cmd.Parameters.Contains(nome) AndAlso cmd.Parameters(nome).Value Is DBNull.Value Then
+                cmd.Parameters(nome).DbType = If(nome = "@IDCliente", DbType.Int64, DbType.DateTime)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Disabilita la card e ne disattiva le promozioni attive, con la causale nei movimenti.</summary>
+    Public Shared Sub disabilitaFidelity(ByVal codice As String, ByVal circuito As String, ByVal causale As String)
+        Using ts As New TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+            Esegui("UPDATE Fidelity SET Stato=@Stato, SyncCS=@SyncCS, UserMod=@Utente, DataMod=@Ora WHERE CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito", _
+                   Valori("@Stato", CInt(statoFidelity.DISABILITATA), "@SyncCS", SyncLocale(), "@Utente", CurrentUser.GetInstance.Nome, "@Ora", Now, _
+                          "@CodiceCard", codice, "@CodiceCircuito", circuito))
+            For Each p As PromoFidelity In elencaPromoFidelity(codice, circuito)
+                If p.Attiva Then disattivaPromoFidelity(p.IDPromo, codice, circuito, causale)
+            Next
+            ts.Complete()
+        End Using
+    End Sub
+
+    Public Shared Sub CambiaStatoFidelitySync(ByVal codice As String, ByVal circuito As String, ByVal SyncCS As String)
+        Esegui("UPDATE Fidelity SET SyncCS=@SyncCS WHERE CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito", _
+               Valori("@SyncCS", SyncCS, "@CodiceCard", codice, "@CodiceCircuito", circuito))
+    End Sub
+
+    Public Shared Sub CambiaStatoMovimentiFidelitySync(ByVal IDServer As Long, ByVal SyncCS As String)
+        Esegui("UPDATE MovimentiFidelity SET SyncCS=@SyncCS WHERE IDServer=@IDServer", Valori("@SyncCS", SyncCS, "@IDServer", IDServer))
+    End Sub
+
+    Public Shared Function esistePromozioneFidelity(ByVal codice As String, ByVal circuito As String, ByVal IDPromo As Long) As Boolean
+        Return CInt(Scalare("SELECT COUNT(*) FROM PromozioneFidelity WHERE CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito AND IDPromo=@IDPromo", _
+                            Valori("@CodiceCard", codice, "@CodiceCircuito", circuito, "@IDPromo", IDPromo))) > 0
+    End Function
+
+    ''' <summary>Punti della card nella promozione (0 se la card non vi partecipa).</summary>
+    Public Shared Function getPuntiPromoFidelity(ByVal IDPromo As Long, ByVal codice As String, ByVal circuito As String) As Decimal
+        Dim o As Object = Scalare("SELECT Punti FROM PromozioneFidelity WHERE CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito AND IDPromo=@IDPromo", _
+                                  Valori("@CodiceCard", codice, "@CodiceCircuito", circuito, "@IDPromo", IDPromo))
+        Return If(o Is Nothing OrElse o Is DBNull.Value, 0D, CDec(o))
+    End Function
+
+    ''' <summary>Valore accumulato dalla card nella promozione (0 se la card non vi partecipa).</summary>
+    Public Shared Function getValorePromoFidelity(ByVal IDPromo As Long, ByVal codice As String, ByVal circuito As String) As Decimal
+        Dim o As Object = Scalare("SELECT Valore FROM PromozioneFidelity WHERE CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito AND IDPromo=@IDPromo", _
+                                  Valori("@CodiceCard", codice, "@CodiceCircuito", circuito, "@IDPromo", IDPromo))
+        Return If(o Is Nothing OrElse o Is DBNull.Value, 0D, CDec(o))
+    End Function
+
+    Public Shared Sub creaPromoFidelity(ByVal IDPromo As Long, ByVal codice As String, ByVal circuito As String, ByVal Punti As Object, ByVal Valore As Object, ByVal Stato As Object, ByVal DataUltimoMovimento As Date, ByVal SyncCS As String)
+        If esistePromozioneFidelity(codice, circuito, IDPromo) Then Throw New PromozioneFidelityEsistente_Exception()
+        Esegui("INSERT INTO PromozioneFidelity (IDPromo, CodiceCard, CodiceCircuito, Punti, Valore, Stato, DataUltimoMovimento, SyncCS, UserIns, DataIns, UserMod, DataMod) " & _
+               "VALUES (@IDPromo, @CodiceCard, @CodiceCircuito, @Punti, @Valore, @Stato, @DataUltimoMovimento, @SyncCS, @Utente, @Ora, @Utente, @Ora)", _
+               Valori("@IDPromo", IDPromo, "@CodiceCard", codice, "@CodiceCircuito", circuito, "@Punti", CDec(Punti), "@Valore", CDec(Valore), _
+                      "@Stato", CInt(Stato), "@DataUltimoMovimento", DataUltimoMovimento, "@SyncCS", SyncCS, "@Utente", CurrentUser.GetInstance.Nome, "@Ora", Now))
+    End Sub
+
+    Public Shared Sub aggiornaPromoFidelity(ByVal IDPromo As Long, ByVal codice As String, ByVal circuito As String, ByVal Punti As Object, ByVal Valore As Object, ByVal Stato As Object, ByVal DataUltimoMovimento As Date, ByVal SyncCS As String)
+        Dim v As Dictionary(Of String, Object) = Valori("@Punti", CDec(Punti), "@Valore", CDec(Valore), "@Stato", CInt(Stato), "@DataUltimoMovimento", DataUltimoMovimento, _
+            "@SyncCS", SyncCS, "@Utente", CurrentUser.GetInstance.Nome, "@Ora", Now, "@IDPromo", IDPromo, "@CodiceCard", codice, "@CodiceCircuito", circuito)
+        ' Una promozione che il client non ha ancora viene inserita.
+        If Esegui("UPDATE PromozioneFidelity SET Punti=@Punti, Valore=@Valore, Stato=@Stato, DataUltimoMovimento=@DataUltimoMovimento, SyncCS=@SyncCS, " & _
+                  "UserMod=@Utente, DataMod=@Ora WHERE IDPromo=@IDPromo AND CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito", v) = 0 Then
+            creaPromoFidelity(IDPromo, codice, circuito, Punti, Valore, Stato, DataUltimoMovimento, SyncCS)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Aggiunge i punti (col loro valore) al saldo della card nella promozione; se la card non vi
+    ''' partecipa ancora la promozione le viene attivata con quei punti.
+    ''' </summary>
+    Public Shared Sub aggiornaPuntiPromoFidelity(ByVal promo As Promozione, ByVal codice As String, ByVal circuito As String, ByVal Punti As Decimal, ByVal Data As Date)
+        Dim v As Dictionary(Of String, Object) = Valori("@Punti", Punti, "@Valore", Punti * promo.EuroPerPunto, "@Data", Data, "@Utente", CurrentUser.GetInstance.Nome, _
+            "@Ora", Now, "@IDPromo", promo.ID, "@CodiceCard", codice, "@CodiceCircuito", circuito)
+        If Esegui("UPDATE PromozioneFidelity SET Punti=Punti+@Punti, Valore=Valore+@Valore, DataUltimoMovimento=@Data, UserMod=@Utente, DataMod=@Ora " & _
+                  "WHERE IDPromo=@IDPromo AND CodiceCard=@CodiceCard AND CodiceCircuito=@CodiceCircuito", v) = 0 Then
+            creaPromoFidelity(promo.ID, codice, circuito, Punti, Punti * promo.EuroPerPunto, statoPromo.ATTIVA, Data, SyncLocale())
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Nel server, dopo l'importazione dai negozi: ogni card che ha movimenti in una promozione
+    ''' senza averla ancora riceve la promozione attiva col saldo dei movimenti; per tutte si
+    ''' aggiorna la data dell'ultimo movimento.
+    ''' </summary>
+    Public Shared Sub aggiornaTabellaPromoFidelity()
+        Using ts As New TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+            Dim v As Dictionary(Of String, Object) = Valori("@Stato", CInt(statoPromo.ATTIVA), "@SyncCS", SyncLocale(), "@Utente", CurrentUser.GetInstance.Nome, "@Ora", Now)
+            Esegui("INSERT INTO PromozioneFidelity (IDPromo, CodiceCard, CodiceCircuito, Punti, Valore, Stato, DataUltimoMovimento, SyncCS, UserIns, DataIns, UserMod, DataMod) " & _
+                   "SELECT M.IDPromo, M.CodiceCard, M.CodiceCircuito, SUM(M.Punti), SUM(M.Valore), @Stato, MAX(M.Data), @SyncCS, @Utente, @Ora, @Utente, @Ora " & _
+                   "FROM MovimentiFidelity AS M WHERE M.IDPromo IS NOT NULL AND NOT EXISTS (SELECT 1 FROM PromozioneFidelity AS P WHERE P.IDPromo = M.IDPromo " & _
+                   "AND P.CodiceCard = M.CodiceCard AND P.CodiceCircuito = M.CodiceCircuito) GROUP BY M.IDPromo, M.CodiceCard, M.CodiceCircuito", v)
+            Esegui("UPDATE PromozioneFidelity SET DataUltimoMovimento = (SELECT MAX(M.Data) FROM MovimentiFidelity AS M WHERE M.IDPromo = PromozioneFidelity.IDPromo " & _
+                   "AND M.CodiceCard = PromozioneFidelity.CodiceCard AND M.CodiceCircuito = PromozioneFidelity.CodiceCircuito) WHERE EXISTS (SELECT 1 FROM MovimentiFidelity AS M " & _
+                   "WHERE M.IDPromo = PromozioneFidelity.IDPromo AND M.CodiceCard = PromozioneFidelity.CodiceCard AND M.CodiceCircuito = PromozioneFidelity.CodiceCircuito)", Valori())
+            ts.Complete()
+        End Using
+    End Sub
+
+    ''' <summary>Nel client: i movimenti già spediti (SPE) fino alla data dei saldi ricevuti dal server sono ricevuti (RIC).</summary>
+    Public Shared Sub aggiornaSyncMovimentiFidelityClient(ByVal DataUltimoMovimento As Date)
+        Esegui("UPDATE MovimentiFidelity SET SyncCS='RIC' WHERE SyncCS='SPE' AND Data <= @Data", Valori("@Data", DataUltimoMovimento))
+    End Sub
+
+    ''' <summary>Promozioni a cui partecipa la card, con punti e valore accumulati.</summary>
+    Public Shared Function elencaPromoFidelity(ByVal codice As String, ByVal circuito As String) As List(Of PromoFidelity)
+        Dim lst As New List(Of PromoFidelity)
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+            Dim cmd As DbCommand = NuovoComando(cn, "SELECT P.IDPromo, P.Descrizione, P.InizioValidita, P.FineValidita, ISNULL(P.PuntiCumulabili,0) AS PuntiCumulabili, " & _
+                "P.PuntiRichiesti, P.PuntiPerEuro, ISNULL(P.PuntiCompleanno,0) AS PuntiCompleanno, P.EuroPerPunto, ISNULL(P.ValoreScontoMax,0) AS ValoreScontoMax, " & _
+                "ISNULL(F.Punti,0) AS Punti, ISNULL(F.Valore,0) AS Valore, ISNULL(F.Stato,0) AS Stato, F.DataUltimoMovimento FROM PromozioneFidelity AS F " & _
+                "INNER JOIN Promozione AS P ON P.IDPromo = F.IDPromo WHERE F.CodiceCard=@CodiceCard AND F.CodiceCircuito=@CodiceCircuito ORDER BY P.IDPromo", _
+                Valori("@CodiceCard", codice, "@CodiceCircuito", circuito))
+            Using dr As DbDataReader = cmd.ExecuteReader
+                While dr.Read
+                    lst.Add(New PromoFidelity(codice, circuito, CLng(dr("IDPromo")), Functions.DBNull2STR(dr("Descrizione")), Functions.DBNull2NullDate(dr("InizioValidita")), _
+                        Functions.DBNull2NullDate(dr("FineValidita")), CInt(dr("PuntiCumulabili")) <> 0, CDec(dr("PuntiRichiesti")), CDec(dr("PuntiPerEuro")), _
+                        CDec(dr("PuntiCompleanno")), CDec(dr("EuroPerPunto")), CDec(dr("ValoreScontoMax")), CDec(dr("Punti")), CDec(dr("Valore")), CInt(dr("Stato")), _
+                        Functions.DBNull2NullDate(dr("DataUltimoMovimento"))))
+                End While
+            End Using
+        End Using
+        Return lst
+    End Function
+
+    Public Shared Function getPromoFidelity(ByVal codice As String, ByVal circuito As String, ByVal IDPromo As Long) As PromoFidelity
+        Return elencaPromoFidelity(codice, circuito).FirstOrDefault(Function(p) p.IDPromo = IDPromo)
+    End Function
+
+    ''' <summary>
+    ''' Movimenti della card (IDPromo -1 = di tutte le promozioni), dal più recente. Con soloDaInviare
+    ''' solo quelli non ancora ricevuti dal server (NEW o SPE).
+    ''' </summary>
+    Public Shared Function elencaMovimentiPromoFidelity(ByVal codice As String, ByVal circuito As String, ByVal IDPromo As Long, ByVal soloDaInviare As Boolean) As List(Of MovimentoFidelity)
+        Return LeggiMovimenti("M.CodiceCard = @CodiceCard AND M.CodiceCircuito = @CodiceCircuito AND (@IDPromo = -1 OR M.IDPromo = @IDPromo)", _
+                              Valori("@CodiceCard", codice, "@CodiceCircuito", circuito, "@IDPromo", IDPromo), soloDaInviare)
+    End Function
+
+    ''' <summary>Movimenti fidelity registrati per lo scontrino (stesso negozio e IDScontrinoTClient).</summary>
+    Public Shared Function elencaMovimentiPromoFidelity(ByVal sc As ScontrinoManager.Scontrino, ByVal soloDaInviare As Boolean) As List(Of MovimentoFidelity)
+        Return LeggiMovimenti("M.IDNegozio = @IDNegozio AND M.IDScontrinoTClient = @IDScontrinoTClient", _
+                              Valori("@IDNegozio", sc.IDNegozio, "@IDScontrinoTClient", sc.IDScontrinoTClient), soloDaInviare)
+    End Function
+
+    Private Shared Function LeggiMovimenti(ByVal filtro As String, ByVal v As Dictionary(Of String, Object), ByVal soloDaInviare As Boolean) As List(Of MovimentoFidelity)
+        Dim lst As New List(Of MovimentoFidelity)
+        If soloDaInviare Then filtro &= " AND (M.SyncCS = 'NEW' OR M.SyncCS = 'SPE')"
+        Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+            Dim cmd As DbCommand = NuovoComando(cn, "SELECT M.*, N.Descrizione AS DescNegozio, T.NumeroScontrinoCassa, T.Data AS DataScontrino, T.Totale AS ImportoScontrino, " & _
+                "B.ScontoAValore, B.ScontoPercentuale FROM MovimentiFidelity AS M LEFT OUTER JOIN Negozio AS N ON N.IDNegozio = M.IDNegozio " & _
+                "LEFT OUTER JOIN ScontrinoT AS T ON T.IDNegozio = M.IDNegozio AND T.IDScontrinoTClient = M.IDScontrinoTClient " & _
+                "LEFT OUTER JOIN BuonoSconto AS B ON B.CodiceBuono = M.IDBuono AND B.CodiceCircuito = M.CodiceCircuito " & _
+                "WHERE " & filtro & " ORDER BY M.Data DESC", v)
+            Using dr As DbDataReader = cmd.ExecuteReader
+                While dr.Read
+                    Dim tipo As tipoMovimentoPromo = tipoMovimentoPromo.ALTRO
+                    If [Enum].IsDefined(GetType(tipoMovimentoPromo), Functions.DBNull2STR(dr("TipoMov"))) Then tipo = CType([Enum].Parse(GetType(tipoMovimentoPromo), CStr(dr("TipoMov"))), tipoMovimentoPromo)
+                    Dim valoreBuono As Object = Nothing
+                    Dim tipoBuono As String = Nothing
+                    If dr("ScontoAValore") IsNot DBNull.Value AndAlso CDec(dr("ScontoAValore")) <> 0 Then
+                        valoreBuono = CDec(dr("ScontoAValore")) : tipoBuono = "VALORE"
+                    ElseIf dr("ScontoPercentuale") IsNot DBNull.Value AndAlso CDec(dr("ScontoPercentuale")) <> 0 Then
+                        valoreBuono = CDec(dr("ScontoPercentuale")) : tipoBuono = "PERCENTUALE"
+                    End If
+                    lst.Add(New MovimentoFidelity(CStr(dr("CodiceCard")), CStr(dr("CodiceCircuito")), If(dr("IDPromo") Is DBNull.Value, -1L, CLng(dr("IDPromo"))), tipo, _
+                        CDate(dr("Data")), CDec(dr("Punti")), CDec(dr("Valore")), CLng(dr("IDServer")), CLng(dr("IDClient")), Functions.DBNull2STR(dr("IDNegozio")), _
+                        Functions.DBNull2STR(dr("DescNegozio")), Functions.DBNull2STR(dr("IDBuono")), valoreBuono, tipoBuono, Functions.DBNull2NullLong(dr("IDScontrinoTClient")), _
+                        Functions.DBNull2STR(dr("NumeroScontrinoCassa")), Functions.DBNull2NullDate(dr("DataScontrino")), Functions.DBNull2NullDec(dr("ImportoScontrino")), _
+                        Functions.DBNull2STR(dr("Note")), Functions.DBNull2STR(dr("SyncCS"))))
+                End While
+            End Using
+        End Using
+        Return lst
+    End Function
+
+    ''' <summary>
+    ''' Registra un movimento di punti/sconto della card nella promozione (vedi creaMovimentoFidelity).
+    ''' </summary>
+    Public Shared Sub accreditaPunti(ByVal codice As String, ByVal circuito As String, ByVal IDPromo As Long, ByVal tipo As tipoMovimentoPromo, ByVal punti As Decimal, ByVal note As String, ByVal IDNegozio As String, ByVal IDScontrinoTClient As Long?, ByVal SyncCS As Object, ByVal IDBuono As String, ByVal sconto As Decimal)
+        creaMovimentoFidelity(tipo, codice, circuito, IDNegozio, note, If(IDPromo > 0, CObj(IDPromo), Nothing), punti, _
+                              If(IDScontrinoTClient.HasValue, CObj(IDScontrinoTClient.Value), Nothing), SyncCS, IDBuono, -1L, -1L, Nothing, sconto)
+    End Sub
+
+    ''' <summary>
+    ''' Nel client avvia in un thread l'invio al servizio web dei movimenti fidelity non ancora
+    ''' ricevuti dal server (NEW o SPE).
+    ''' </summary>
+    Public Shared Sub RichiediSalvaMovimentiPromoFidelityNonInviateNelWeb(ByRef lstOfThread As List(Of Threading.Thread))
+        If CFGManager.Modalita.ToUpper <> "CLIENT" Then Exit Sub
+        Dim movimenti As List(Of MovimentoFidelity) = LeggiMovimenti("M.IDNegozio = @IDNegozio", Valori("@IDNegozio", CFGManager.IDNegozio), True)
+        If movimenti.Count = 0 Then Exit Sub
+        Dim t As New Threading.Thread(Sub()
+                                          For Each m As MovimentoFidelity In movimenti
+                                              m.SalvaMovimentiFidelityNelWeb()
+                                          Next
+                                      End Sub)
+        t.IsBackground = True
+        If lstOfThread IsNot Nothing Then lstOfThread.Add(t)
+        t.Start()
+    End Sub
+
+#End Region
+
 #Region "Internal Class"
 
     Partial Public Class Fidelity

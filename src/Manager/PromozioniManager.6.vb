@@ -362,6 +362,13 @@ Namespace Manager
             End Sub
         End Class
 
+        Public Class BuonoScontoEsistente_Exception
+            Inherits Exception
+            Public Sub New()
+                MyBase.New("Un buono sconto con questo codice è già emesso per il circuito richiesto.")
+            End Sub
+        End Class
+
         Public Class PromozioneEsistente_Exception
             Inherits Exception
             Public Sub New()
