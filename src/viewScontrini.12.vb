@@ -320,7 +320,7 @@ Partial Public Class viewScontrini
     ''' resettaValori chooses between resetting the values and only setting escludiPromo.
     ''' escludiRigaPromo is applied only when it has a value.
     ''' </summary>
-    Private Sub stornoPromoArticolo(ByVal row As Janus.Windows.GridEX.GridEXRow, ByVal resettaValori As Boolean, ByVal escludiRigaPromo As Nullable(Of Boolean))
+    Private Sub stornoPromoArticolo(ByVal row As Janus.Windows.GridEX.GridEXRow, ByVal resettaValori As Boolean, Optional ByVal escludiRigaPromo As Nullable(Of Boolean) = Nothing)
         If Not row Is Nothing Then
             Dim idPromo As Long
             '--

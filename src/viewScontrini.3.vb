@@ -267,7 +267,7 @@ Partial Public Class viewScontrini
                 ' unloaded.
                 If Multiscontrini = False Then
                     CaricoNuovoScontrino = False
-                    NuovoScontrino()
+                    Me.NuovoScontrino(False)
 
                     AttivaRiga(True)
                 Else

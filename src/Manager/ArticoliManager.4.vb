@@ -321,7 +321,7 @@ Partial Public Class ArticoliManager
         ''' Unlike the parameterless Prezzo, this has no "SERVER" check: any non-empty shop ID goes
         ''' to the price list when list pricing is on.
         ''' </summary>
-        Public ReadOnly Property Prezzo(ByVal IDNegozio As String, Optional ByVal Data As Object = Nothing) As Decimal
+        Default Public ReadOnly Property Prezzo(ByVal IDNegozio As String, Optional ByVal Data As Object = Nothing) As Decimal
             Get
                 If String.IsNullOrEmpty(IDNegozio) OrElse Not CFGManager.GetPrezzoDaListino Then
                     Return mPrezzo

@@ -439,6 +439,14 @@ Namespace Manager
 
 #Region " Costruttori "
             ''' <summary>
+            ''' Come il costruttore completo senza codice IVA, fornitore e origine: l'IVA è quella
+            ''' configurata e l'origine si ricava dal tipo di modifica.
+            ''' </summary>
+            Public Sub New(ByVal tmpBarcode As BarcodeManager.Barcode, ByVal Articolo As String, ByVal Taglia As String, ByVal Colore As String, ByVal Descrizione As String, ByVal Gruppo As String, ByVal Famiglia As String, ByVal Sesso As String, ByVal Linea As String, ByVal Tipologia As String, ByVal Continuativo As String, ByVal Fascia As String, ByVal Reparto As String, ByVal Tema As String, ByVal Occasione As String, ByVal Costo As Decimal?, ByVal Prezzo As Decimal?, ByVal Stato As StatoArticolo, ByVal Tipo As TipoArticolo, ByVal Anno As String, ByVal Azione As String, ByVal Collezione As String, ByVal Marchio As String, ByVal NumStagione As String, ByVal Prezzo1 As Decimal?, ByVal prezzo2 As Decimal?, ByVal prezzo3 As Decimal?, ByVal prezzo4 As Decimal?, ByVal prezzo5 As Decimal?, ByVal stagione As String, ByVal uscita As String, ByVal DataUltimoPrezzo As Date, ByVal appTipoModifica As TipoModifica, Optional ByVal blnControllaEsiste As Boolean = True, Optional ByVal blnStampaInStagione As Integer = 0)
+                Me.New(tmpBarcode, Articolo, Taglia, Colore, Descrizione, Gruppo, Famiglia, Sesso, Linea, Tipologia, Continuativo, Fascia, Reparto, Tema, Occasione, Costo, Prezzo, Stato, Tipo, Anno, Azione, Collezione, Marchio, NumStagione, Prezzo1, prezzo2, prezzo3, prezzo4, prezzo5, stagione, uscita, DataUltimoPrezzo, Nothing, Nothing, Nothing, appTipoModifica, blnControllaEsiste, blnStampaInStagione)
+            End Sub
+
+            ''' <summary>
             ''' Builds an article from explicit values. Identity and audit fields are left empty and
             ''' both price states start Aperto. An existence check runs at the end unless
             ''' blnControllaEsiste is False.

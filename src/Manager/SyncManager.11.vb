@@ -438,6 +438,42 @@ Partial Public Class SyncManager
 
     End Sub
     ''' <summary>
+    ''' Per ogni giorno del periodo aggiunge al negozio un nodo date (day="aaaa-mm-gg") con i suoi
+    ''' movements: vendite, carichi da fornitori esterni e trasferimenti fra negozi di quel giorno.
+    ''' </summary>
+    Private Sub EsportaMicroStrategyInserimentoMovimenti(ByVal appNeg As Negozio, ByVal appDaData As Date, ByVal appFinoA As Date, _
+                                                         ByRef xmlNegozio As XmlNode, ByRef fileXML As XmlDocument)
+        Dim lo As New exportXMLDataContext
+        Try
+            lo.CommandTimeout = CFGManager.RptTimeoutComandoSql
+            Dim vendite As IQueryable(Of getSalesSyncDradetixResult) = lo.getSalesSyncDradetix(appNeg.ma, appDaData, appFinoA)
+            Dim movExt As IQueryable(Of getMovExtSyncDradetixResult) = lo.getMovExtSyncDradetix(appNeg.ma, appDaData, appFinoA)
+            Dim movInt As IQueryable(Of getMovIntSyncDradetixResult) = lo.getMovIntSyncDradetix(appNeg.ma, appDaData, appFinoA)
+            Dim giorno As Date = appDaData.Date
+            While giorno <= appFinoA.Date
+                Dim strData As String = giorno.Year & "-" & giorno.Month.ToString.PadLeft(2, "0"c) & "-" & giorno.Day.ToString.PadLeft(2, "0"c)
+                Dim xmlDate As XmlNode = xmlNegozio.SelectSingleNode("./date[@day='" & strData & "']")
+                If xmlDate Is Nothing Then
+                    xmlDate = fileXML.CreateElement("", "date", "")
+                    Dim xmlAttrib As XmlAttribute = fileXML.CreateAttribute("", "day", "")
+                    xmlAttrib.Value = strData
+                    xmlDate.Attributes.Append(xmlAttrib)
+                    xmlNegozio.AppendChild(xmlDate)
+                End If
+                Dim xmlMovimenti As XmlNode = fileXML.CreateElement("", "movements", "")
+                MicroStrategyVenditeInData(vendite, strData, xmlMovimenti, fileXML)
+                MicroStrategyExternalSupplierInData(movExt, strData, xmlMovimenti, fileXML)
+                MicroStrategyInternalSupplierInData(movInt, strData, xmlMovimenti, fileXML)
+                If xmlMovimenti.HasChildNodes Then xmlDate.AppendChild(xmlMovimenti)
+                giorno = giorno.AddDays(1)
+            End While
+        Catch ex As Exception
+            fendalia.common.MyLog.SystemError("EsportaMicroStrategyInserimentoMovimenti", ex.Message, ex)
+            Throw ex
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Adds one onHand row per stock record of the shop, under a stock node dated today.
     ''' </summary>
     Private Sub EsportaMicroStrategyInserimentoStock(ByVal appNeg As Negozio, ByVal appDaData As Date, ByVal appFinoA As Date, ByVal intSoloQuantitàDiverseDaZero As Integer, _

@@ -768,7 +768,7 @@ Partial Public Class ArticoliManager
         ''' When ImportPLComeOutlet is on, the original price is read once and cached; blnRicarica
         ''' forces a new read. When the setting is off, this is the current Prezzo.
         ''' </summary>
-        ReadOnly Property PrezzoOriginaleOutlet(ByVal blnRicarica As Boolean) As Decimal
+        ReadOnly Property PrezzoOriginaleOutlet(Optional ByVal blnRicarica As Boolean = False) As Decimal
             Get
                 If CFGManager.ImportPLComeOutlet Then
                     If Not mPrezzoOriginale.HasValue Or blnRicarica = True Then
@@ -802,7 +802,7 @@ Partial Public Class ArticoliManager
         ''' <summary>
         ''' Returns 0 when ImportPLComeOutlet is off.
         ''' </summary>
-        ReadOnly Property ScontoOutlet(ByVal blnRicarica As Boolean) As Integer
+        ReadOnly Property ScontoOutlet(Optional ByVal blnRicarica As Boolean = False) As Integer
             Get
                 If CFGManager.ImportPLComeOutlet Then
                     If mPrezzoOriginale.HasValue Or blnRicarica = True Then
