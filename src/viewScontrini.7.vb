@@ -82,7 +82,7 @@ Partial Public Class viewScontrini
                 Else
                     decAppPrezzoFascia = matrice.PrezzoPerFascia(intAppFasciaPrezzo, appNegozio.Listino, Nothing)
                 End If
-                decAppPrezzo = matrice(appNegozio.Listino, Nothing)
+                decAppPrezzo = matrice.Prezzo(appNegozio.Listino, Nothing)
                 decAppCosto = matrice.Costo
                 strDescrizione = matrice.Descrizione
             End If

@@ -20,6 +20,103 @@ Partial Public Class ArticoliManager
 #End Region
 
     ''' <summary>
+    ''' Barcode degli articoli (tabella Barcode): un articolo può averne più d'uno, il primo è quello
+    ''' dell'articolo.
+    ''' </summary>
+    Public Class BarcodeManager
+
+        Public Class Barcode
+            Public IDArticolo As String
+            Public Barcode As String
+
+            Public Sub New()
+                Me.New(Nothing, "")
+            End Sub
+            Public Sub New(ByVal strBarcode As String)
+                Me.New(Nothing, strBarcode)
+            End Sub
+            Public Sub New(ByVal strIDArticolo As String, ByVal strBarcode As String)
+                IDArticolo = strIDArticolo
+                Barcode = If(strBarcode, "")
+            End Sub
+
+            Public Overrides Function ToString() As String
+                Return Barcode
+            End Function
+
+            ''' <summary>Associa il barcode all'articolo, se non gli è già associato.</summary>
+            Public Sub InsertBarcode()
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+                    Dim cmd As DbCommand = NuovoCommand("IF NOT EXISTS (SELECT 1 FROM Barcode WHERE IDArticolo = @IDArticolo AND Barcode = @Barcode) " & _
+                        "INSERT INTO Barcode (IDArticolo, Barcode, UserIns, DataIns, UserMod, DataMod) VALUES (@IDArticolo, @Barcode, @Utente, @Ora, @Utente, @Ora)", cn)
+                    cmd.Parameters.Add(NuovoParametro("@IDArticolo", tipiDati.Testo, 50))
+                    cmd.Parameters.Add(NuovoParametro("@Barcode", tipiDati.Testo, 50))
+                    cmd.Parameters.Add(NuovoParametro("@Utente", tipiDati.Testo, 50))
+                    cmd.Parameters.Add(NuovoParametro("@Ora", tipiDati.Data, 50))
+                    cmd.Parameters("@IDArticolo").Value = IDArticolo
+                    cmd.Parameters("@Barcode").Value = Barcode
+                    cmd.Parameters("@Utente").Value = CurrentUser.GetInstance.Nome
+                    cmd.Parameters("@Ora").Value = Now
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Sub
+
+            ''' <summary>Barcode dell'articolo, nell'ordine di inserimento.</summary>
+            Public Shared Function RilevaBarcodesArticolo(ByVal art As Articolo) As List(Of Barcode)
+                Dim lst As New List(Of Barcode)
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+                    Dim cmd As DbCommand = NuovoCommand("SELECT Barcode FROM Barcode WHERE IDArticolo = @IDArticolo ORDER BY DataIns", cn)
+                    cmd.Parameters.Add(NuovoParametro("@IDArticolo", tipiDati.Testo, 50))
+                    cmd.Parameters("@IDArticolo").Value = art.IdArticolo
+                    Using dr As DbDataReader = cmd.ExecuteReader
+                        While dr.Read
+                            lst.Add(New Barcode(art.IdArticolo, dr(0).ToString))
+                        End While
+                    End Using
+                End Using
+                Return lst
+            End Function
+
+            ''' <summary>Quanti articoli, escluso IDArticoloEscluso, hanno già questo barcode.</summary>
+            Public Shared Function countArticoliperBarcode(ByVal strBarcode As String, ByVal IDArticoloEscluso As String) As Integer
+                Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+                    Dim cmd As DbCommand = NuovoCommand("SELECT COUNT(DISTINCT IDArticolo) FROM Barcode WHERE Barcode = @Barcode AND IDArticolo <> @IDArticolo", cn)
+                    cmd.Parameters.Add(NuovoParametro("@Barcode", tipiDati.Testo, 50))
+                    cmd.Parameters.Add(NuovoParametro("@IDArticolo", tipiDati.Testo, 50))
+                    cmd.Parameters("@Barcode").Value = strBarcode
+                    cmd.Parameters("@IDArticolo").Value = If(IDArticoloEscluso, "")
+                    Return CInt(cmd.ExecuteScalar)
+                End Using
+            End Function
+        End Class
+
+        ''' <summary>Toglie il barcode dall'articolo; restituisce quante associazioni sono state tolte.</summary>
+        Public Function EliminaBarcode(ByVal strBarcode As String, ByVal IDArticolo As String) As Integer
+            Using cn As DbConnection = SQLDatabase.getNewOpenConnection
+                Dim cmd As DbCommand = NuovoCommand("DELETE FROM Barcode WHERE Barcode = @Barcode AND IDArticolo = @IDArticolo", cn)
+                cmd.Parameters.Add(NuovoParametro("@Barcode", tipiDati.Testo, 50))
+                cmd.Parameters.Add(NuovoParametro("@IDArticolo", tipiDati.Testo, 50))
+                cmd.Parameters("@Barcode").Value = strBarcode
+                cmd.Parameters("@IDArticolo").Value = IDArticolo
+                Return cmd.ExecuteNonQuery()
+            End Using
+        End Function
+
+        ''' <summary>
+        ''' Associa il barcode all'articolo con codice, taglia e colore dati. Falso se l'articolo non
+        ''' esiste, il barcode è vuoto o già associato a un altro articolo.
+        ''' </summary>
+        Public Function NuovoBarcode(ByVal Articolo As String, ByVal Taglia As String, ByVal Colore As String, ByVal strBarcode As String) As Boolean
+            If String.IsNullOrEmpty(strBarcode) Then Return False
+            Dim id As String = ArticoliManager.getIDArticolo(Articolo, Taglia, Colore)
+            If String.IsNullOrEmpty(id) OrElse Barcode.countArticoliperBarcode(strBarcode, id) > 0 Then Return False
+            Dim b As New Barcode(id, strBarcode)
+            b.InsertBarcode()
+            Return True
+        End Function
+    End Class
+
+    ''' <summary>
     ''' One shelf-label entry: article id, price, quantity of labels and an optional description.
     ''' </summary>
     Public Class EtichettaArticolo
@@ -321,7 +418,7 @@ Partial Public Class ArticoliManager
         ''' Unlike the parameterless Prezzo, this has no "SERVER" check: any non-empty shop ID goes
         ''' to the price list when list pricing is on.
         ''' </summary>
-        Default Public ReadOnly Property Prezzo(ByVal IDNegozio As String, Optional ByVal Data As Object = Nothing) As Decimal
+        Public ReadOnly Property Prezzo(ByVal IDNegozio As String, Optional ByVal Data As Object = Nothing) As Decimal
             Get
                 If String.IsNullOrEmpty(IDNegozio) OrElse Not CFGManager.GetPrezzoDaListino Then
                     Return mPrezzo

@@ -473,8 +473,8 @@ Partial Public Class ArticoliManager
                                                   drart.Uscita, _
                                                   drart.DataUltimoPrezzo, _
                                                   drart.AliquotaIva, _
-                                                  , _
-                                                  , _
+                                                  Nothing, _
+                                                  Nothing, _
                                                   Articolo.TipoModifica.Altro, _
                                                   drart.StatoPrezzoClient, _
                                                   drart.StampaInStagione, _

@@ -161,7 +161,7 @@ Namespace Manager
                     artNew = New ArticoliManager.Articolo(bCode, strArticolo, strTaglia, strColore, strDescrizione, strGruppo, strFamiglia, strSesso, strLinea, strTipo,
                                                     strContinuativo, strFascia, strPromo, "", "",
                                                     dblCosto, dblPrezzo, intStato, intTipo, strAnno, "", strStagione, strMarchio, strCollezione,
-                                                    dblPrezzoPromo, dblScontoPromo, dblSconto1, dblSconto2, dblSconto3, strIVA, "", Now(), CFGManager.IVA, Nothing, intOrigine, ArticoliManager.Articolo.TipoModifica.Altro, True, 0)
+                                                    dblPrezzoPromo, dblScontoPromo, dblSconto1, dblSconto2, dblSconto3, strIVA, "", Now(), CFGManager.IVA, Nothing, intOrigine, ArticoliManager.Articolo.TipoModifica.Altro, blnControllaEsiste:=True, blnStampaInStagione:=0)
 
                     ' Only articles whose IdArticolo is empty after construction are passed to
                     ' Nuovo. The others are still counted below.
