@@ -9,18 +9,6 @@ Imports System.Data.Common
 
 
 Namespace Manager
-    ''' Stato di sincronizzazione fra client e server di un record (colonna SyncCS); vedi GetValoreTipoSync.
-    Public Enum TipoSync
-        _NEW
-        _SPE
-        _RIC
-        _CAN
-        _ELI
-        _NEWELI
-        _SERELI
-        _SERVER
-    End Enum
-
     Partial Public Class SyncManager
 
 #Region "Variabili e costruzioni"
