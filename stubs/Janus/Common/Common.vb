@@ -82,8 +82,48 @@ Namespace Janus.Windows.Common
         End Sub
     End Class
 
+    ''' <summary>List base of the Janus collections: AddRange, and tells its owner what comes and goes.</summary>
+    <EditorBrowsable(EditorBrowsableState.Never)>
+    Public Class JanusCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
+
+        Friend Added As Action(Of T)
+        Friend Removed As Action(Of T)
+
+        Public Sub AddRange(items As T())
+            If items Is Nothing Then Exit Sub
+            For Each i As T In items
+                Add(i)
+            Next
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            MyBase.InsertItem(index, item)
+            If Added IsNot Nothing Then Added(item)
+        End Sub
+
+        Protected Overrides Sub SetItem(index As Integer, item As T)
+            Dim old As T = Me(index)
+            MyBase.SetItem(index, item)
+            If Removed IsNot Nothing Then Removed(old)
+            If Added IsNot Nothing Then Added(item)
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            Dim old As T = Me(index)
+            MyBase.RemoveItem(index)
+            If Removed IsNot Nothing Then Removed(old)
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            Dim old As New List(Of T)(Me)
+            MyBase.ClearItems()
+            If Removed IsNot Nothing Then old.ForEach(Removed)
+        End Sub
+    End Class
+
     Public Class JanusColorSchemeCollection
-        Inherits System.Collections.ObjectModel.Collection(Of JanusColorScheme)
+        Inherits JanusCollection(Of JanusColorScheme)
 
         Default Public Overloads ReadOnly Property Item(name As String) As JanusColorScheme
             Get
@@ -227,7 +267,7 @@ Namespace Janus.Windows.Common.Layouts
     End Class
 
     Public Class JanusLayoutReferenceCollection
-        Inherits List(Of JanusLayoutReference)
+        Inherits Janus.Windows.Common.JanusCollection(Of JanusLayoutReference)
     End Class
 
 End Namespace
