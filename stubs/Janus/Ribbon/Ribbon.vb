@@ -381,9 +381,8 @@ Namespace Janus.Windows.Ribbon
         Private ReadOnly mTabs As New RibbonTabCollection
         Private ReadOnly mHeader As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top}
         Private ReadOnly mBody As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Fill, .AutoSize = False, .ImageScalingSize = New Size(24, 24)}
-        Private ReadOnly mMenu As New ToolStripDropDownButton("Menu") With {.ShowDropDownArrow = False}
+        Private ReadOnly mMenu As New ToolStripDropDownButton("Menu") With {.ShowDropDownArrow = False, .AutoToolTip = False}
         Private mSelected As RibbonTab
-        Private mShownTab As RibbonTab
         Private mScheme As Office2007ColorScheme
         Private mInitializing As Boolean
 
@@ -397,7 +396,10 @@ Namespace Janus.Windows.Ribbon
             Controls.Add(mBody)
             Controls.Add(mHeader)
             mHeader.Items.Add(mMenu)
-            AddHandler mMenu.DropDownOpening, AddressOf BuildMenu
+            For Each list As CommandCollection In {ControlBoxMenu.LeftCommands, ControlBoxMenu.BottomCommands}
+                list.Added = Sub(c) BuildMenu()
+                list.Removed = list.Added
+            Next
             mTabs.Added = Sub(t)
                               t.Ribbon = Me
                               If mSelected Is Nothing AndAlso t.Visible Then mSelected = t
@@ -492,7 +494,7 @@ Namespace Janus.Windows.Ribbon
             If mSelected IsNot Nothing AndAlso Not mSelected.Visible Then mSelected = mTabs.FirstOrDefault(Function(t) t.Visible)
             For Each t As RibbonTab In mTabs
                 Dim tab As RibbonTab = t
-                Dim b As New ToolStripButton(t.Text) With {.Visible = t.Visible, .Enabled = t.Enabled, .Checked = t Is mSelected, .Image = GetImage(t.ImageKey)}
+                Dim b As New ToolStripButton(t.Text) With {.AutoToolTip = False, .Visible = t.Visible, .Enabled = t.Enabled, .Checked = t Is mSelected, .Image = GetImage(t.ImageKey)}
                 AddHandler b.Click, Sub() TabClick(tab)
                 mHeader.Items.Add(b)
             Next
@@ -509,7 +511,6 @@ Namespace Janus.Windows.Ribbon
                     i.Dispose()
                 End If
             Next
-            mShownTab = mSelected
             If mSelected Is Nothing Then Exit Sub
             For Each g As RibbonGroup In mSelected.Groups
                 If mBody.Items.Count > 0 Then mBody.Items.Add(New ToolStripSeparator)
@@ -522,7 +523,7 @@ Namespace Janus.Windows.Ribbon
             Next
         End Sub
 
-        Private Sub BuildMenu(sender As Object, e As EventArgs)
+        Private Sub BuildMenu()
             Dim old As ToolStripItem() = mMenu.DropDownItems.Cast(Of ToolStripItem)().ToArray()
             mMenu.DropDownItems.Clear()
             For Each i As ToolStripItem In old

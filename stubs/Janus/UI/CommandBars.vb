@@ -446,6 +446,15 @@ Namespace Janus.Windows.UI.CommandBars
             RefreshItems()
         End Sub
 
+        ''' <summary>Visible as set on the bar itself (Visible also reads False while the form is not shown yet).</summary>
+        Friend Property OwnVisible As Boolean = True
+
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            OwnVisible = value
+            MyBase.SetVisibleCore(value)
+            If Parent IsNot Nothing Then Parent.PerformLayout()
+        End Sub
+
         Private Sub RebuildItems()
             Dim old As New List(Of ToolStripItem)(Items.Cast(Of ToolStripItem)())
             Items.Clear()
@@ -540,7 +549,8 @@ Namespace Janus.Windows.UI.CommandBars
             If mSizing OrElse Dock = DockStyle.None OrElse Dock = DockStyle.Fill Then Exit Sub
             Dim total As Integer = 0
             For Each c As Control In Controls
-                If c.Visible Then total += If(Vertical, c.Width, c.Height)
+                Dim bar As UICommandBar = TryCast(c, UICommandBar)
+                If bar IsNot Nothing AndAlso bar.OwnVisible Then total += If(Vertical, c.Width, c.Height)
             Next
             mSizing = True
             If Vertical Then Width = total Else Height = total

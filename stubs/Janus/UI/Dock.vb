@@ -483,7 +483,6 @@ Namespace Janus.Windows.UI.Dock
                     child = child.Group
                 End While
                 If child Is Nothing AndAlso value IsNot Nothing Then Exit Property
-                If child IsNot Nothing AndAlso child.Closed Then child.Closed = False
                 Dim changed As Boolean = mSelected IsNot child
                 mSelected = child
                 ChildStateChanged(Nothing)
@@ -523,7 +522,7 @@ Namespace Janus.Windows.UI.Dock
             For Each p As UIPanelBase In mPanels
                 If p.Closed Then Continue For
                 Dim selected As Boolean = p Is mSelected
-                Dim item As New ToolStripButton(p.Text) With {.Checked = selected, .Tag = p}
+                Dim item As New ToolStripButton(p.Text) With {.Checked = selected, .Tag = p, .AutoToolTip = False}
                 Dim normal As UIFormatStyle = p.TabStateStyles.FormatStyle
                 Dim style As UIFormatStyle = If(selected, p.TabStateStyles.SelectedFormatStyle, normal)
                 item.Font = normal.GetFont(Font)
