@@ -123,10 +123,15 @@ Namespace Janus.Windows.TimeLine
             Dim scaleHeight As Integer = Font.Height + 4
             Dim format As String = If(MiddleTier.CustomFormat <> "", MiddleTier.CustomFormat, "MMM yy")
             Dim month As New Date(mMin.Year, mMin.Month, 1)
+            Dim free As Integer = 0
             While month <= mMax
                 Dim left As Integer = x(month)
                 g.DrawLine(SystemPens.ControlDark, left, 0, left, Height)
-                TextRenderer.DrawText(g, month.ToString(format), Font, New Point(left + 2, 2), SystemColors.ControlText)
+                Dim label As String = month.ToString(format)
+                If left + 2 >= free Then
+                    TextRenderer.DrawText(g, label, Font, New Point(left + 2, 2), SystemColors.ControlText)
+                    free = left + 6 + TextRenderer.MeasureText(label, Font).Width
+                End If
                 month = month.AddMonths(1)
             End While
             g.DrawLine(SystemPens.ControlDark, 0, scaleHeight, Width, scaleHeight)
