@@ -16,6 +16,8 @@ Public Class DSArticoli
     
     Private tableArticolo As ArticoloDataTable
     
+    Private tableSpezzato As SpezzatoDataTable
+    
     Private _schemaSerializationMode As Global.System.Data.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -69,6 +71,15 @@ Public Class DSArticoli
     Public ReadOnly Property Articolo() As ArticoloDataTable
         Get
             Return Me.tableArticolo
+        End Get
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.ComponentModel.Browsable(false),  _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
+    Public ReadOnly Property Spezzato() As SpezzatoDataTable
+        Get
+            Return Me.tableSpezzato
         End Get
     End Property
     
@@ -164,9 +175,13 @@ Public Class DSArticoli
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Friend Overloads Sub InitVars(ByVal initTable As Boolean)
         Me.tableArticolo = CType(MyBase.Tables("Articolo"),ArticoloDataTable)
+        Me.tableSpezzato = CType(MyBase.Tables("Spezzato"),SpezzatoDataTable)
         If (initTable = true) Then
             If (Not (Me.tableArticolo) Is Nothing) Then
                 Me.tableArticolo.InitVars
+            End If
+            If (Not (Me.tableSpezzato) Is Nothing) Then
+                Me.tableSpezzato.InitVars
             End If
         End If
     End Sub
@@ -180,6 +195,8 @@ Public Class DSArticoli
         Me.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
         Me.tableArticolo = New ArticoloDataTable()
         MyBase.Tables.Add(Me.tableArticolo)
+        Me.tableSpezzato = New SpezzatoDataTable()
+        MyBase.Tables.Add(Me.tableSpezzato)
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -1251,4 +1268,499 @@ Public Class DSArticoli
             End Get
         End Property
     End Class
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Partial Public Class SpezzatoDataTable
+        Inherits Global.System.Data.TypedTableBase(Of SpezzatoRow)
+        
+        Private columnIDSpezzato As Global.System.Data.DataColumn
+        
+        Private columnIDArticolo As Global.System.Data.DataColumn
+        
+        Private columnDescrizione As Global.System.Data.DataColumn
+        
+        Private columnCosto As Global.System.Data.DataColumn
+        
+        Private columnPrezzo As Global.System.Data.DataColumn
+        
+        Private columnPrezzo1 As Global.System.Data.DataColumn
+        
+        Private columnPrezzo2 As Global.System.Data.DataColumn
+        
+        Private columnPrezzo3 As Global.System.Data.DataColumn
+        
+        Private columnPrezzo4 As Global.System.Data.DataColumn
+        
+        Private columnPrezzo5 As Global.System.Data.DataColumn
+        
+        Private columnQuantita As Global.System.Data.DataColumn
+        
+        Private columnCategoria As Global.System.Data.DataColumn
+        
+        Private columnUserIns As Global.System.Data.DataColumn
+        
+        Private columnDataIns As Global.System.Data.DataColumn
+        
+        Private columnUserMod As Global.System.Data.DataColumn
+        
+        Private columnDataMod As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "Spezzato"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property IDSpezzatoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnIDSpezzato
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property IDArticoloColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnIDArticolo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DescrizioneColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDescrizione
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CostoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCosto
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PrezzoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPrezzo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Prezzo1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPrezzo1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Prezzo2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPrezzo2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Prezzo3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPrezzo3
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Prezzo4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPrezzo4
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Prezzo5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPrezzo5
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property QuantitaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnQuantita
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CategoriaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCategoria
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property UserInsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUserIns
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataInsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataIns
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property UserModColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUserMod
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataModColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataMod
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As SpezzatoRow
+            Get
+                Return CType(Me.Rows(index),SpezzatoRow)
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddSpezzatoRow(ByVal row As SpezzatoRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function FindByIDSpezzato(ByVal IDSpezzato As Integer) As SpezzatoRow
+            Return CType(Me.Rows.Find(New Object() {IDSpezzato}),SpezzatoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As SpezzatoDataTable = CType(MyBase.Clone,SpezzatoDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New SpezzatoDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnIDSpezzato = MyBase.Columns("IDSpezzato")
+            Me.columnIDArticolo = MyBase.Columns("IDArticolo")
+            Me.columnDescrizione = MyBase.Columns("Descrizione")
+            Me.columnCosto = MyBase.Columns("Costo")
+            Me.columnPrezzo = MyBase.Columns("Prezzo")
+            Me.columnPrezzo1 = MyBase.Columns("Prezzo1")
+            Me.columnPrezzo2 = MyBase.Columns("Prezzo2")
+            Me.columnPrezzo3 = MyBase.Columns("Prezzo3")
+            Me.columnPrezzo4 = MyBase.Columns("Prezzo4")
+            Me.columnPrezzo5 = MyBase.Columns("Prezzo5")
+            Me.columnQuantita = MyBase.Columns("Quantita")
+            Me.columnCategoria = MyBase.Columns("Categoria")
+            Me.columnUserIns = MyBase.Columns("UserIns")
+            Me.columnDataIns = MyBase.Columns("DataIns")
+            Me.columnUserMod = MyBase.Columns("UserMod")
+            Me.columnDataMod = MyBase.Columns("DataMod")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnIDSpezzato = New Global.System.Data.DataColumn("IDSpezzato", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnIDSpezzato)
+            Me.columnIDArticolo = New Global.System.Data.DataColumn("IDArticolo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnIDArticolo)
+            Me.columnDescrizione = New Global.System.Data.DataColumn("Descrizione", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDescrizione)
+            Me.columnCosto = New Global.System.Data.DataColumn("Costo", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCosto)
+            Me.columnPrezzo = New Global.System.Data.DataColumn("Prezzo", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPrezzo)
+            Me.columnPrezzo1 = New Global.System.Data.DataColumn("Prezzo1", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPrezzo1)
+            Me.columnPrezzo2 = New Global.System.Data.DataColumn("Prezzo2", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPrezzo2)
+            Me.columnPrezzo3 = New Global.System.Data.DataColumn("Prezzo3", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPrezzo3)
+            Me.columnPrezzo4 = New Global.System.Data.DataColumn("Prezzo4", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPrezzo4)
+            Me.columnPrezzo5 = New Global.System.Data.DataColumn("Prezzo5", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPrezzo5)
+            Me.columnQuantita = New Global.System.Data.DataColumn("Quantita", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnQuantita)
+            Me.columnCategoria = New Global.System.Data.DataColumn("Categoria", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCategoria)
+            Me.columnUserIns = New Global.System.Data.DataColumn("UserIns", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUserIns)
+            Me.columnDataIns = New Global.System.Data.DataColumn("DataIns", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataIns)
+            Me.columnUserMod = New Global.System.Data.DataColumn("UserMod", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUserMod)
+            Me.columnDataMod = New Global.System.Data.DataColumn("DataMod", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataMod)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnIDSpezzato}, true))
+            Me.columnIDSpezzato.AllowDBNull = false
+            Me.columnIDSpezzato.Unique = true
+            Me.columnIDArticolo.AllowDBNull = false
+            Me.columnIDArticolo.MaxLength = 50
+            Me.columnDescrizione.AllowDBNull = false
+            Me.columnDescrizione.MaxLength = 100
+            Me.columnCosto.AllowDBNull = false
+            Me.columnPrezzo.AllowDBNull = false
+            Me.columnPrezzo1.AllowDBNull = false
+            Me.columnPrezzo2.AllowDBNull = false
+            Me.columnPrezzo3.AllowDBNull = false
+            Me.columnPrezzo4.AllowDBNull = false
+            Me.columnPrezzo5.AllowDBNull = false
+            Me.columnQuantita.AllowDBNull = false
+            Me.columnCategoria.AllowDBNull = false
+            Me.columnUserIns.AllowDBNull = false
+            Me.columnUserIns.MaxLength = 50
+            Me.columnDataIns.AllowDBNull = false
+            Me.columnUserMod.MaxLength = 50
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewSpezzatoRow() As SpezzatoRow
+            Return CType(Me.NewRow,SpezzatoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New SpezzatoRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(SpezzatoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveSpezzatoRow(ByVal row As SpezzatoRow)
+            Me.Rows.Remove(row)
+        End Sub
+    End Class
+    
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Partial Public Class SpezzatoRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tableSpezzato As SpezzatoDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableSpezzato = CType(Me.Table,SpezzatoDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property IDSpezzato() As Integer
+            Get
+                Return CType(Me(Me.tableSpezzato.IDSpezzatoColumn),Integer)
+            End Get
+            Set
+                Me(Me.tableSpezzato.IDSpezzatoColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property IDArticolo() As String
+            Get
+                Return CType(Me(Me.tableSpezzato.IDArticoloColumn),String)
+            End Get
+            Set
+                Me(Me.tableSpezzato.IDArticoloColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Descrizione() As String
+            Get
+                Return CType(Me(Me.tableSpezzato.DescrizioneColumn),String)
+            End Get
+            Set
+                Me(Me.tableSpezzato.DescrizioneColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Costo() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.CostoColumn),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.CostoColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Prezzo() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.PrezzoColumn),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.PrezzoColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Prezzo1() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.Prezzo1Column),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.Prezzo1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Prezzo2() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.Prezzo2Column),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.Prezzo2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Prezzo3() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.Prezzo3Column),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.Prezzo3Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Prezzo4() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.Prezzo4Column),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.Prezzo4Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Prezzo5() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.Prezzo5Column),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.Prezzo5Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Quantita() As Decimal
+            Get
+                Return CType(Me(Me.tableSpezzato.QuantitaColumn),Decimal)
+            End Get
+            Set
+                Me(Me.tableSpezzato.QuantitaColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Categoria() As Integer
+            Get
+                Return CType(Me(Me.tableSpezzato.CategoriaColumn),Integer)
+            End Get
+            Set
+                Me(Me.tableSpezzato.CategoriaColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property UserIns() As String
+            Get
+                Return CType(Me(Me.tableSpezzato.UserInsColumn),String)
+            End Get
+            Set
+                Me(Me.tableSpezzato.UserInsColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property DataIns() As Date
+            Get
+                Return CType(Me(Me.tableSpezzato.DataInsColumn),Date)
+            End Get
+            Set
+                Me(Me.tableSpezzato.DataInsColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property UserMod() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableSpezzato.UserModColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Il valore della colonna 'UserMod' nella tabella 'Spezzato' è DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableSpezzato.UserModColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property DataMod() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tableSpezzato.DataModColumn),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("Il valore della colonna 'DataMod' nella tabella 'Spezzato' è DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableSpezzato.DataModColumn) = value
+            End Set
+        End Property
+    End Class
+    
 End Class
