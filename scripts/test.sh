@@ -1,7 +1,49 @@
 #!/bin/bash
-# Builds the program, its stand-ins and the tests, then runs the tests under Mono.
+# Builds the program, its stand-ins and the tests, starts the SQL Server replacement on a fresh database,
+# then runs the tests under Mono against it.
 set -e
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build tests -nologo -v q
-mono tests/bin/Debug/net48/runner/xunit.console.exe tests/bin/Debug/net48/DorvoRio.Tests.dll -noappdomain
+dotnet build stubs/SqlServer -nologo -v q
+
+# the SQL Server replacement on a free local port, with a new database made from the program's schema script
+for PORT in $(seq 14330 14430); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null || break; done
+DB=$(mktemp -d)/DorvoRio.sqlite
+INIT=""
+[ -f src/DorvoRio.sql ] && INIT="--init src/DorvoRio.sql"
+dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $PORT "$DB" $INIT &
+SERVER=$!
+trap 'kill $SERVER 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
+for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
+
+# the program's connection string (My.Settings cnnDbNegozi) points at it; with -noappdomain the runner's
+# config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a
+# SqlConnection enlists in once the scope ends, so connections here don't enlist.
+RUNNER=tests/bin/Debug/net48/runner
+CNN="Data Source=127.0.0.1,$PORT;Initial Catalog=DORVORIO;User ID=sa;Password=sa;Enlist=False;Pooling=True;MultipleActiveResultSets=True"
+cat > $RUNNER/xunit.console.exe.config <<CONFIG
+<?xml version="1.0" encoding="utf-8"?>
+<configuration>
+  <configSections>
+    <sectionGroup name="applicationSettings" type="System.Configuration.ApplicationSettingsGroup, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089">
+      <section name="DorvoRio.My.MySettings" type="System.Configuration.ClientSettingsSection, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089" requirePermission="false" />
+    </sectionGroup>
+  </configSections>
+  <startup useLegacyV2RuntimeActivationPolicy="true">
+    <supportedRuntime version="v4.0" sku=".NETFramework,Version=v4.7.2" />
+  </startup>
+  <connectionStrings>
+    <add name="DorvoRio.My.MySettings.cnnDbNegozi" connectionString="$CNN" providerName="System.Data.SqlClient" />
+  </connectionStrings>
+  <applicationSettings>
+    <DorvoRio.My.MySettings>
+      <setting name="cnnDbNegozi" serializeAs="String"><value>$CNN</value></setting>
+    </DorvoRio.My.MySettings>
+  </applicationSettings>
+  <runtime>
+    <AppContextSwitchOverrides value="Switch.System.Diagnostics.IgnorePortablePDBsInStackTraces=false" />
+  </runtime>
+</configuration>
+CONFIG
+mono $RUNNER/xunit.console.exe tests/bin/Debug/net48/DorvoRio.Tests.dll -noappdomain
