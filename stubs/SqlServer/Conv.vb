@@ -41,7 +41,7 @@ Public Class SqlType
                 If t.Name = "sysname" Then t.Len = 128
             Case Else : Return Nothing
         End Select
-        If (t.Kind = "nvarchar" OrElse t.Kind = "varbinary") AndAlso a0 <> "" Then t.Len = If(a0 = "max", -1, CInt(a0))
+        If (t.Kind = "nvarchar" OrElse t.Kind = "varbinary") AndAlso a0 <> "" Then t.Len = If(a0 = "max" OrElse a0 = "-1", -1, CInt(a0))
         If decl = "NUMERIC" Then t.Prec = 38 : t.Scale = 8
         If decl = "TEXT" OrElse decl = "BLOB" Then t.Len = -1
         Return t
@@ -65,7 +65,7 @@ Public Class SqlType
 
     ''' <summary>The column declaration SQLite keeps, read back by Parse.</summary>
     Public Function Decl() As String
-        Dim l = If(Len < 0 OrElse Len > 4000, "max", CStr(Math.Max(Len, 1)))
+        Dim l = If(Len < 0 OrElse Len > 4000, "-1", CStr(Math.Max(Len, 1)))
         Select Case Kind
             Case "decimal" : Return If(Name = "numeric", "numeric", "decimal") & "(" & Prec & "," & Scale & ")"
             Case "nvarchar" : Return If(Name = "varchar" OrElse Name = "char" OrElse Name = "nchar", Name, "nvarchar") & "(" & l & ") COLLATE TSQL"

@@ -224,7 +224,7 @@ Public Class Session
             Try
                 For Each st In b.Statements : Exec(st) : Next
             Catch ex As Exception
-                Console.Error.WriteLine("init: " & Describe(ex).Message)
+                Console.Error.WriteLine("init: " & Describe(ex).Message & " in: " & SourceOf(b).Substring(0, Math.Min(120, SourceOf(b).Length)).Replace(vbLf, " "))
             End Try
         Next
     End Sub
@@ -239,6 +239,7 @@ Public Class Session
             For Each b In Parse(text).Batches
                 For Each st In b.Statements : Exec(st) : Next
             Next
+        Catch r As ReturnSignal
         Finally
             _vars = saved
         End Try
@@ -348,10 +349,10 @@ Public Class Session
     End Sub
 
     Public Function TypeFor(dt As DataTypeReference) As SqlType
-        Return SqlType.Parse(Text(dt))
+        Return SqlType.Parse(SourceOf(dt))
     End Function
 
-    Private Shared Function Text(f As TSqlFragment) As String
+    Private Shared Function SourceOf(f As TSqlFragment) As String
         Return String.Concat(Enumerable.Range(f.FirstTokenIndex, f.LastTokenIndex - f.FirstTokenIndex + 1).Select(Function(i) f.ScriptTokenStream(i).Text))
     End Function
 
@@ -406,6 +407,7 @@ Public Class Session
                     For Each x In s.TryStatements.Statements : Exec(x) : Next
                 Catch ex As Exception When Not TypeOf ex Is ReturnSignal AndAlso Not TypeOf ex Is BreakSignal AndAlso Not TypeOf ex Is ContinueSignal
                     Dim e = Describe(ex)
+                    If Environment.GetEnvironmentVariable("SQLSERVER_TRACE") = "1" Then Console.Error.WriteLine("caught: " & ex.ToString())
                     _errorMessage = e.Message : _errorNumber = e.Number
                     For Each x In s.CatchStatements.Statements : Exec(x) : Next
                     _errorMessage = Nothing
@@ -478,7 +480,7 @@ Public Class Session
                 If (TypeOf st Is CreateProcedureStatement OrElse TypeOf st Is CreateFunctionStatement) AndAlso Modules.ContainsKey(name) Then
                     Throw New SqlError(2714, "There is already an object named '" & name & "' in the database.")
                 End If
-                Dim body = Text(st)
+                Dim body = SourceOf(st)
                 Using c = Cmd("INSERT OR REPLACE INTO __modules (name, body) VALUES (@n, @b)", {})
                     c.Parameters.AddWithValue("@n", name) : c.Parameters.AddWithValue("@b", body) : c.ExecuteNonQuery()
                 End Using
