@@ -214,7 +214,7 @@ Public Class Session
         Catch ex As Exception
             SendError(ex)
         End Try
-        If Not Out.HasDone Then Out.Done(If(_inProc, &HFF, &HFD), 0, 0, 0)
+        If Not Out.EndsWithDone Then Out.Done(If(_inProc, &HFF, &HFD), 0, 0, 0)
     End Sub
 
     ''' <summary>Runs a script (--init): every GO batch, reporting errors and going on.</summary>
@@ -502,8 +502,9 @@ Public Class Session
                 Dim s = DirectCast(st, BackupDatabaseStatement)
                 Dim file = Conv.ToText(Eval(s.Devices(0).PhysicalDevice))
                 If IO.File.Exists(file) Then IO.File.Delete(file)
-                Using c = Cmd("VACUUM INTO @f", {})
-                    c.Parameters.AddWithValue("@f", file) : c.ExecuteNonQuery()
+                Using dst As New SqliteConnection("Data Source=" & file & ";Pooling=False")
+                    dst.Open()
+                    Db.BackupDatabase(dst)
                 End Using
                 If _silent = 0 Then Out.ErrorToken(3014, 0, "BACKUP DATABASE successfully processed.", &HAB)
             Case TypeOf st Is RestoreStatement
@@ -512,6 +513,7 @@ Public Class Session
                 If Not IO.File.Exists(file) Then Throw New SqlError(3201, "Cannot open backup device '" & file & "'. Operating system error 2(The system cannot find the file specified.).")
                 Using src As New SqliteConnection("Data Source=" & file & ";Mode=ReadOnly;Pooling=False")
                     src.Open()
+                    Conv.Register(src, Me)
                     Using c = src.CreateCommand()
                         c.CommandText = "PRAGMA integrity_check"
                         If CStr(c.ExecuteScalar()) <> "ok" Then Throw New SqlError(3013, "RESTORE DATABASE is terminating abnormally.")

@@ -406,9 +406,10 @@ Public Class Tokens
         Bytes(oldValue)
     End Sub
 
-    Public ReadOnly Property HasDone As Boolean
+    ''' <summary>Whether the stream ends with a DONE token (a response must).</summary>
+    Public ReadOnly Property EndsWithDone As Boolean
         Get
-            Return _lastDone >= 0
+            Return _lastDone >= 0 AndAlso _lastDone + 13 = _ms.Length
         End Get
     End Property
 

@@ -464,6 +464,7 @@ Public Class Translator
             Case BinaryExpressionType.Divide
                 Dim t = Unify({a, c})
                 If t IsNot Nothing AndAlso t.IsInteger Then Return New Ex(a.Sql & " / " & c.Sql, t)
+                If t IsNot Nothing AndAlso t.Kind = "decimal" Then t = SqlType.Parse("decimal(38," & Math.Max(6, t.Scale) & ")")
                 Return New Ex("CAST(" & a.Sql & " AS REAL) / " & c.Sql, If(t, FloatT))
             Case BinaryExpressionType.Modulo
                 Return New Ex(a.Sql & " % " & c.Sql, Unify({a, c}))
