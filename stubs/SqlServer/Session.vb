@@ -268,6 +268,7 @@ Public Class Session
 
     ''' <summary>RPC: sp_executesql or a procedure of the database.</summary>
     Public Sub RunRpc(name As String, params As List(Of Variable))
+        name = name.Split("."c).Last().Trim("["c, "]"c)
         _inProc = True
         Dim status = 0
         Try
