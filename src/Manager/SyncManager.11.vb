@@ -169,7 +169,7 @@ Partial Public Class SyncManager
         Catch ex As Exception
             ' The error is only shown to the user and not rethrown, so the caller continues as if
             ' the refresh had succeeded.
-            MostraMessaggio(ex.Message, tipoFinestra.Ok, defaultposition.Si, Nothing, Nothing)
+            frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
 
@@ -215,7 +215,7 @@ Partial Public Class SyncManager
             cmDeleteCausaliBolle.ExecuteNonQuery()
             cmCaricaCausaliBolleInTabella.ExecuteNonQuery()
         Catch ex As Exception
-            MostraMessaggio(ex.Message, tipoFinestra.Ok, defaultposition.Si, Nothing, Nothing)
+            frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
 
     End Sub
