@@ -1,4 +1,4 @@
-Public Class frmStatisticaPiuVenduto
+Public Class frmStampaStatisticaPiuVenduto
 
     Private risNegozi As New List(Of String)
     Dim sOrdinamento As String = ""
@@ -10,6 +10,10 @@ Public Class frmStatisticaPiuVenduto
     Dim bUsaFiltriGenerali As Boolean
     Dim bdtaDA As Boolean
     Dim bdtaA As Boolean
+    Dim mAnno As String = ""
+    Dim mStagione As String = ""
+    Dim bStampaStagionale As Boolean
+    Dim iNumeroRighe As Integer
 
     ''' <summary>
     ''' ritorna la lista dei negozi selezionati
@@ -100,6 +104,36 @@ Public Class frmStatisticaPiuVenduto
         End Get
     End Property
 
+    ''' <summary>
+    ''' Year and season of the seasonal print: "15A" gives Anno "15" and Stagione "A".
+    ''' </summary>
+    Public ReadOnly Property Anno() As String
+        Get
+            Return mAnno
+        End Get
+    End Property
+    Public ReadOnly Property Stagione() As String
+        Get
+            Return mStagione
+        End Get
+    End Property
+    ''' <summary>
+    ''' True for the print of one shop's season: dataDA and dataA then hold the season's dates.
+    ''' </summary>
+    Public ReadOnly Property StampaStagionale() As Boolean
+        Get
+            Return bStampaStagionale
+        End Get
+    End Property
+    ''' <summary>
+    ''' Rows printed for each shop, 0 for all.
+    ''' </summary>
+    Public ReadOnly Property NumeroMassimoRigaPerNegozio() As Integer
+        Get
+            Return iNumeroRighe
+        End Get
+    End Property
+
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     ' Event:   OK button Click
     ' This event occurs when the user clicks on the OK button.
@@ -114,6 +148,7 @@ Public Class frmStatisticaPiuVenduto
         nm = Nothing
 
         If risNegozi.Count > 0 Then
+            If optStampaStagione.Checked AndAlso Not ImpostaDateStagione() Then Return
             If Not cmbOrdinamento.SelectedValue Is Nothing Then
                 ' The dialog is hidden and pending messages processed before the values are read
                 ' and the file is written.
@@ -122,14 +157,14 @@ Public Class frmStatisticaPiuVenduto
                 sOrdinamento = cmbOrdinamento.SelectedValue.ToString
                 iVenduto = CInt(txtVenduto.Text)
                 If dtaDaData.Checked = True Then
-                    ' Dates are kept as short date strings in the current culture. An unchecked
+                    ' Dates are kept as yyyyMMdd, the form the report reads back. An unchecked
                     ' date gives "", and its checked state is kept separately in bdtaDA/bdtaA.
-                    dtaDA = dtaDaData.Value.ToShortDateString
+                    dtaDA = DataToString(dtaDaData.Value)
                 Else
                     dtaDA = ""
                 End If
                 If dtaAData.Checked = True Then
-                    dtaA = dtaAData.Value.ToShortDateString
+                    dtaA = DataToString(dtaAData.Value)
                 Else
                     dtaA = ""
                 End If
@@ -138,6 +173,12 @@ Public Class frmStatisticaPiuVenduto
                 bDecrescente = optDescrescente.Checked
                 bTgColore = chkTgColore.Checked
                 bUsaFiltriGenerali = chkIncludiFiltri.Checked
+                bStampaStagionale = optStampaStagione.Checked
+                iNumeroRighe = CInt(txtNumeroRighe.Text)
+                If bStampaStagionale Then
+                    dtaDA = DataToString(dtaDaData.Value)
+                    dtaA = DataToString(dtaAData.Value)
+                End If
 
                 ' Settings are written only on OK, so Cancel leaves Stampe.xml unchanged.
                 SalvaImpostazioniInXml()
@@ -163,6 +204,39 @@ Public Class frmStatisticaPiuVenduto
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
+    ''' <summary>
+    ''' The seasonal print takes one shop and the dates of the chosen season in that shop. The
+    ''' season value packs the year in its first two characters and the season in the third.
+    ''' </summary>
+    Private Function ImpostaDateStagione() As Boolean
+        If cmbStagione.SelectedItem Is Nothing OrElse cmbStagione.SelectedItem.Value.ToString.Length < 3 Then
+            frmMsgBox.MostraMessaggio("Attenzione: selezionare una Stagione.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Return False
+        End If
+        If risNegozi.Count <> 1 Then
+            frmMsgBox.MostraMessaggio("La stampa stagionale prevede la stampa di un singolo negozio!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Return False
+        End If
+        Dim valore As String = cmbStagione.SelectedItem.Value.ToString
+        Dim negozioScelto As Manager.NegoziManager.Negozio = New Manager.NegoziManager().leggiNegozio(risNegozi(0))
+        negozioScelto.CaricaStagioni()
+        For Each st As Manager.Stagione In negozioScelto.Stagioni
+            If st.AnnoStagione = valore Then
+                dtaDaData.Value = st.DataInizio
+                dtaAData.Value = If(st.DataFine, Now)
+                mAnno = valore.Substring(0, 2)
+                mStagione = valore.Substring(2, 1)
+                Return True
+            End If
+        Next
+        frmMsgBox.MostraMessaggio("Stagione non definita per il negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        Return False
+    End Function
+
+    Private Sub optStampaStagione_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optStampaStagione.CheckedChanged
+        cmbStagione.Enabled = optStampaStagione.Checked
+    End Sub
+
     Private Sub CaricaNegozi()
         Dim nm As New Manager.NegoziManager
 
@@ -216,6 +290,10 @@ Public Class frmStatisticaPiuVenduto
             Me.CenterToParent()
             CaricaNegozi()
             caricaCampiOrdinamento()
+            cmbStagione.DataMember = "table"
+            cmbStagione.DataSource = viewReports.caricaAnnoStagioneDaMovimenti(Nothing)
+            cmbStagione.DisplayMember = "AnnoStagione"
+            cmbStagione.ValueMember = "AnnoStagione"
 
             CaricaImpostazioniDaXml()
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmStatisticaPiuVenduto
+Partial Class frmStampaStatisticaPiuVenduto
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -26,7 +26,7 @@ Partial Class frmStatisticaPiuVenduto
         Dim grdNegozi_DesignTimeLayout As Janus.Windows.GridEX.GridEXLayout = New Janus.Windows.GridEX.GridEXLayout
         Dim IDOperatore As System.Windows.Forms.Label
         Dim Label1 As System.Windows.Forms.Label
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmStatisticaPiuVenduto))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmStampaStatisticaPiuVenduto))
         Me.UiPanelManager1 = New Janus.Windows.UI.Dock.UIPanelManager(Me.components)
         Me.uiPanel0 = New Janus.Windows.UI.Dock.UIPanel
         Me.uiPanel0Container = New Janus.Windows.UI.Dock.UIPanelInnerContainer
@@ -45,6 +45,11 @@ Partial Class frmStatisticaPiuVenduto
         Me.Label2 = New System.Windows.Forms.Label
         Me.txtVenduto = New Janus.Windows.GridEX.EditControls.NumericEditBox
         Me.Label3 = New System.Windows.Forms.Label
+        Me.optStampaCompleta = New Janus.Windows.EditControls.UIRadioButton
+        Me.optStampaStagione = New Janus.Windows.EditControls.UIRadioButton
+        Me.cmbStagione = New Janus.Windows.EditControls.UIComboBox
+        Me.lblNumeroRighe = New System.Windows.Forms.Label
+        Me.txtNumeroRighe = New Janus.Windows.GridEX.EditControls.NumericEditBox
         IDOperatore = New System.Windows.Forms.Label
         Label1 = New System.Windows.Forms.Label
         CType(Me.UiPanelManager1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -106,6 +111,11 @@ Partial Class frmStatisticaPiuVenduto
         Me.uiPanel0Container.Controls.Add(Me.btnOK)
         Me.uiPanel0Container.Controls.Add(Me.btnAnnulla)
         Me.uiPanel0Container.Controls.Add(Me.gFiltro)
+        Me.uiPanel0Container.Controls.Add(Me.optStampaCompleta)
+        Me.uiPanel0Container.Controls.Add(Me.optStampaStagione)
+        Me.uiPanel0Container.Controls.Add(Me.cmbStagione)
+        Me.uiPanel0Container.Controls.Add(Me.lblNumeroRighe)
+        Me.uiPanel0Container.Controls.Add(Me.txtNumeroRighe)
         Me.uiPanel0Container.Dock = System.Windows.Forms.DockStyle.Fill
         Me.uiPanel0Container.Location = New System.Drawing.Point(1, 1)
         Me.uiPanel0Container.Name = "uiPanel0Container"
@@ -291,7 +301,53 @@ Partial Class frmStatisticaPiuVenduto
         Me.Label3.TabIndex = 28
         Me.Label3.Text = "Quantità minima venduta > :"
         '
-        'frmStatisticaPiuVenduto
+        'optStampaCompleta
+        '
+        Me.optStampaCompleta.Checked = True
+        Me.optStampaCompleta.Location = New System.Drawing.Point(8, 405)
+        Me.optStampaCompleta.Name = "optStampaCompleta"
+        Me.optStampaCompleta.Size = New System.Drawing.Size(75, 20)
+        Me.optStampaCompleta.TabIndex = 33
+        Me.optStampaCompleta.TabStop = True
+        Me.optStampaCompleta.Text = "Per data"
+        '
+        'optStampaStagione
+        '
+        Me.optStampaStagione.Location = New System.Drawing.Point(85, 405)
+        Me.optStampaStagione.Name = "optStampaStagione"
+        Me.optStampaStagione.Size = New System.Drawing.Size(90, 20)
+        Me.optStampaStagione.TabIndex = 34
+        Me.optStampaStagione.Text = "Per stagione"
+        '
+        'cmbStagione
+        '
+        Me.cmbStagione.ComboStyle = Janus.Windows.EditControls.ComboStyle.DropDownList
+        Me.cmbStagione.Enabled = False
+        Me.cmbStagione.Location = New System.Drawing.Point(178, 405)
+        Me.cmbStagione.Name = "cmbStagione"
+        Me.cmbStagione.Size = New System.Drawing.Size(70, 20)
+        Me.cmbStagione.TabIndex = 35
+        '
+        'lblNumeroRighe
+        '
+        Me.lblNumeroRighe.AutoSize = True
+        Me.lblNumeroRighe.Location = New System.Drawing.Point(256, 409)
+        Me.lblNumeroRighe.Name = "lblNumeroRighe"
+        Me.lblNumeroRighe.Size = New System.Drawing.Size(80, 13)
+        Me.lblNumeroRighe.TabIndex = 36
+        Me.lblNumeroRighe.Text = "Righe per negozio"
+        '
+        'txtNumeroRighe
+        '
+        Me.txtNumeroRighe.DecimalDigits = 0
+        Me.txtNumeroRighe.Location = New System.Drawing.Point(350, 405)
+        Me.txtNumeroRighe.Name = "txtNumeroRighe"
+        Me.txtNumeroRighe.Size = New System.Drawing.Size(40, 20)
+        Me.txtNumeroRighe.TabIndex = 37
+        Me.txtNumeroRighe.Text = "0"
+        Me.txtNumeroRighe.Value = New Decimal(New Integer() {0, 0, 0, 0})
+        '
+        'frmStampaStatisticaPiuVenduto
         '
         Me.AcceptButton = Me.btnOK
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -303,7 +359,7 @@ Partial Class frmStatisticaPiuVenduto
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmStatisticaPiuVenduto"
+        Me.Name = "frmStampaStatisticaPiuVenduto"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Stampa Statistiche sul Più Venduto"
@@ -336,4 +392,9 @@ Partial Class frmStatisticaPiuVenduto
     Friend WithEvents chkIncludiFiltri As Janus.Windows.EditControls.UICheckBox
     Friend WithEvents btnFiltri As Janus.Windows.EditControls.UIButton
     Friend WithEvents dtaDaData As Janus.Windows.CalendarCombo.CalendarCombo
+    Friend WithEvents optStampaCompleta As Janus.Windows.EditControls.UIRadioButton
+    Friend WithEvents optStampaStagione As Janus.Windows.EditControls.UIRadioButton
+    Friend WithEvents cmbStagione As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents lblNumeroRighe As System.Windows.Forms.Label
+    Friend WithEvents txtNumeroRighe As Janus.Windows.GridEX.EditControls.NumericEditBox
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmCircuitoPromo
+Partial Class frmSelezionaCircuitoPromo
     Inherits System.Windows.Forms.Form
 
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
@@ -103,7 +103,7 @@ Partial Class frmCircuitoPromo
         Me.uiPanel0Container.Size = New System.Drawing.Size(345, 275)
         Me.uiPanel0Container.TabIndex = 0
         '
-        'frmCircuitoPromo
+        'frmSelezionaCircuitoPromo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -113,7 +113,7 @@ Partial Class frmCircuitoPromo
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmCircuitoPromo"
+        Me.Name = "frmSelezionaCircuitoPromo"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Seleziona Tipo Card"

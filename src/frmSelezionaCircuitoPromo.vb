@@ -1,6 +1,6 @@
 Imports DorvoRio.Manager.PromozioniManager
 
-Public Class frmCircuitoPromo
+Public Class frmSelezionaCircuitoPromo
 
 
     ''' <summary>
