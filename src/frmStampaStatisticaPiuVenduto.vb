@@ -178,6 +178,9 @@ Public Class frmStampaStatisticaPiuVenduto
                 If bStampaStagionale Then
                     dtaDA = DataToString(dtaDaData.Value)
                     dtaA = DataToString(dtaAData.Value)
+                Else
+                    mAnno = ""
+                    mStagione = ""
                 End If
 
                 ' Settings are written only on OK, so Cancel leaves Stampe.xml unchanged.
