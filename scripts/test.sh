@@ -22,6 +22,7 @@ for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break
 # SqlConnection enlists in once the scope ends, so connections here don't enlist.
 RUNNER=tests/bin/Debug/net48/runner
 CNN="Data Source=127.0.0.1,$PORT;Initial Catalog=DORVORIO;User ID=sa;Password=sa;Enlist=False;Pooling=True;MultipleActiveResultSets=True"
+export DORVORIO_TEST_CNN="$CNN"
 cat > $RUNNER/xunit.console.exe.config <<CONFIG
 <?xml version="1.0" encoding="utf-8"?>
 <configuration>

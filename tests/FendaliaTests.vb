@@ -3,12 +3,12 @@ Imports System.Transactions
 Imports DorvoRio.fendalia.common
 Imports Xunit
 
-' Counters, the Desvar code table and the users, on the test database (DORVORIO_DB: connection
+' Counters, the Desvar code table and the users, on the test database (DORVORIO_TEST_CNN: connection
 ' string of the SQL Server replacement started by the test run).
 Public Class FendaliaTests
 
     Shared Sub New()
-        If String.IsNullOrEmpty(SQLDatabase.ConnectionString) Then SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_DB")
+        If String.IsNullOrEmpty(SQLDatabase.ConnectionString) Then SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
     End Sub
 
     Private Shared Function Nuova(ByVal prefisso As String) As String

@@ -6,7 +6,7 @@ Imports DorvoRio.Manager
 Imports Xunit
 
 ' Receipts and transfers: saved through Scontrino.Salva / Trasferimento.Salva and read back through
-' their loaders, against the SQL Server replacement named by DORVORIO_TEST_DB (server mode).
+' their loaders, against the SQL Server replacement named by DORVORIO_TEST_CNN (server mode).
 Public Class ArchivioFixture
     Public Const Negozio As String = "TST"
 
@@ -15,7 +15,7 @@ Public Class ArchivioFixture
         Directory.CreateDirectory(cartella)
         Dim generale As String = Path.Combine(cartella, "Generale.xml")
         If Not File.Exists(generale) Then File.WriteAllText(generale, "<configuration><appSettings /></configuration>")
-        SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_DB")
+        SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
         CFGManager.Modalita = "SERVER"
         Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
             Dim cmd As DbCommand = MyCastDB.NuovoCommand("IF NOT EXISTS (SELECT 1 FROM Negozio WHERE IDNegozio = @ID) " &
