@@ -1,0 +1,81 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCancellaOperatore
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblOperatore = New System.Windows.Forms.Label()
+        Me.btnOK = New Janus.Windows.EditControls.UIButton()
+        Me.btnAnnulla = New Janus.Windows.EditControls.UIButton()
+        Me.SuspendLayout()
+        '
+        'lblOperatore
+        '
+        Me.lblOperatore.BackColor = System.Drawing.Color.Transparent
+        Me.lblOperatore.Location = New System.Drawing.Point(12, 12)
+        Me.lblOperatore.Name = "lblOperatore"
+        Me.lblOperatore.Size = New System.Drawing.Size(356, 40)
+        Me.lblOperatore.TabIndex = 0
+        '
+        'btnOK
+        '
+        Me.btnOK.Image = My.Resources.Resources.bottone_ok_24
+        Me.btnOK.Location = New System.Drawing.Point(170, 72)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(112, 25)
+        Me.btnOK.TabIndex = 1
+        Me.btnOK.Text = "Cancella - F10"
+        Me.btnOK.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
+        '
+        'btnAnnulla
+        '
+        Me.btnAnnulla.Image = My.Resources.Resources.button_cancel_24
+        Me.btnAnnulla.Location = New System.Drawing.Point(288, 72)
+        Me.btnAnnulla.Name = "btnAnnulla"
+        Me.btnAnnulla.Size = New System.Drawing.Size(80, 25)
+        Me.btnAnnulla.TabIndex = 2
+        Me.btnAnnulla.Text = "Annulla"
+        Me.btnAnnulla.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
+        '
+        'frmCancellaOperatore
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(380, 110)
+        Me.Controls.Add(Me.btnAnnulla)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.lblOperatore)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmCancellaOperatore"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "CANCELLA OPERATORE"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lblOperatore As System.Windows.Forms.Label
+    Friend WithEvents btnOK As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnAnnulla As Janus.Windows.EditControls.UIButton
+End Class

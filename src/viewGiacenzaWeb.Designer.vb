@@ -1,0 +1,166 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class viewGiacenzaWeb
+    Inherits DorvoRio.viewBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblCodice = New System.Windows.Forms.Label()
+        Me.edCodice = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.chkPerID = New Janus.Windows.EditControls.UICheckBox()
+        Me.grdGiacenze = New Janus.Windows.GridEX.GridEX()
+        Me.lblTotale = New System.Windows.Forms.Label()
+        Me.btnCerca = New Janus.Windows.EditControls.UIButton()
+        Me.btnEsci = New Janus.Windows.EditControls.UIButton()
+        Me.cmdCerca = New Janus.Windows.UI.CommandBars.UICommand("Cerca")
+        Me.cmdEsci = New Janus.Windows.UI.CommandBars.UICommand("Esci")
+        CType(Me.grdGiacenze, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.uiPanelProva.SuspendLayout()
+        Me.uiPanelProvaContainer.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'cmdViewManager
+        '
+        Me.cmdViewManager.Commands.AddRange(New Janus.Windows.UI.CommandBars.UICommand() {Me.cmdCerca, Me.cmdEsci})
+        '
+        'uiPanelProva
+        '
+        Me.uiPanelProva.Size = New System.Drawing.Size(778, 448)
+        Me.uiPanelProva.Text = "Giacenza Web"
+        '
+        'uiPanelProvaContainer
+        '
+        Me.uiPanelProvaContainer.Controls.Add(Me.lblCodice)
+        Me.uiPanelProvaContainer.Controls.Add(Me.edCodice)
+        Me.uiPanelProvaContainer.Controls.Add(Me.chkPerID)
+        Me.uiPanelProvaContainer.Controls.Add(Me.grdGiacenze)
+        Me.uiPanelProvaContainer.Controls.Add(Me.lblTotale)
+        Me.uiPanelProvaContainer.Controls.Add(Me.btnCerca)
+        Me.uiPanelProvaContainer.Controls.Add(Me.btnEsci)
+        Me.uiPanelProvaContainer.Size = New System.Drawing.Size(776, 424)
+        '
+        'lblCodice
+        '
+        Me.lblCodice.AutoSize = True
+        Me.lblCodice.BackColor = System.Drawing.Color.Transparent
+        Me.lblCodice.Location = New System.Drawing.Point(12, 15)
+        Me.lblCodice.Name = "lblCodice"
+        Me.lblCodice.Size = New System.Drawing.Size(60, 13)
+        Me.lblCodice.TabIndex = 0
+        Me.lblCodice.Text = "Articolo:"
+        '
+        'edCodice
+        '
+        Me.edCodice.MaxLength = 50
+        Me.edCodice.Location = New System.Drawing.Point(80, 12)
+        Me.edCodice.Name = "edCodice"
+        Me.edCodice.Size = New System.Drawing.Size(200, 20)
+        Me.edCodice.TabIndex = 1
+        '
+        'chkPerID
+        '
+        Me.chkPerID.Location = New System.Drawing.Point(295, 12)
+        Me.chkPerID.Name = "chkPerID"
+        Me.chkPerID.Size = New System.Drawing.Size(200, 20)
+        Me.chkPerID.TabIndex = 2
+        Me.chkPerID.Text = "Cerca per ID articolo (variante)"
+        Me.chkPerID.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
+        '
+        'grdGiacenze
+        '
+        Me.grdGiacenze.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.grdGiacenze.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.False
+        Me.grdGiacenze.AllowDelete = Janus.Windows.GridEX.InheritableBoolean.False
+        Me.grdGiacenze.ColumnAutoResize = True
+        Me.grdGiacenze.GroupByBoxVisible = False
+        Me.grdGiacenze.Location = New System.Drawing.Point(12, 40)
+        Me.grdGiacenze.Name = "grdGiacenze"
+        Me.grdGiacenze.Size = New System.Drawing.Size(752, 335)
+        Me.grdGiacenze.TabIndex = 3
+        '
+        'lblTotale
+        '
+        Me.lblTotale.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
+        Me.lblTotale.AutoSize = True
+        Me.lblTotale.BackColor = System.Drawing.Color.Transparent
+        Me.lblTotale.Location = New System.Drawing.Point(12, 393)
+        Me.lblTotale.Name = "lblTotale"
+        Me.lblTotale.Size = New System.Drawing.Size(400, 13)
+        Me.lblTotale.TabIndex = 4
+        '
+        'btnCerca
+        '
+        Me.btnCerca.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.btnCerca.Image = My.Resources.Resources.bottone_ok_24
+        Me.btnCerca.Location = New System.Drawing.Point(538, 387)
+        Me.btnCerca.Name = "btnCerca"
+        Me.btnCerca.Size = New System.Drawing.Size(110, 25)
+        Me.btnCerca.TabIndex = 5
+        Me.btnCerca.Text = "Cerca - F5"
+        Me.btnCerca.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
+        '
+        'btnEsci
+        '
+        Me.btnEsci.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.btnEsci.Image = My.Resources.Resources.button_cancel_24
+        Me.btnEsci.Location = New System.Drawing.Point(654, 387)
+        Me.btnEsci.Name = "btnEsci"
+        Me.btnEsci.Size = New System.Drawing.Size(110, 25)
+        Me.btnEsci.TabIndex = 6
+        Me.btnEsci.Text = "Esci - F4"
+        Me.btnEsci.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
+        '
+        'cmdCerca
+        '
+        Me.cmdCerca.Key = "Cerca"
+        Me.cmdCerca.Name = "cmdCerca"
+        Me.cmdCerca.Shortcut = System.Windows.Forms.Shortcut.F5
+        Me.cmdCerca.Text = "Cerca - F5"
+        '
+        'cmdEsci
+        '
+        Me.cmdEsci.Key = "Esci"
+        Me.cmdEsci.Name = "cmdEsci"
+        Me.cmdEsci.Shortcut = System.Windows.Forms.Shortcut.F4
+        Me.cmdEsci.Text = "Esci - F4"
+        '
+        'viewGiacenzaWeb
+        '
+        Me.Name = "viewGiacenzaWeb"
+        Me.Size = New System.Drawing.Size(784, 480)
+        Me.Controls.SetChildIndex(Me.uiPanelProva, 0)
+        CType(Me.grdGiacenze, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.uiPanelProvaContainer.ResumeLayout(False)
+        Me.uiPanelProvaContainer.PerformLayout()
+        Me.uiPanelProva.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lblCodice As System.Windows.Forms.Label
+    Friend WithEvents edCodice As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents chkPerID As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents grdGiacenze As Janus.Windows.GridEX.GridEX
+    Friend WithEvents lblTotale As System.Windows.Forms.Label
+    Friend WithEvents btnCerca As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnEsci As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdCerca As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents cmdEsci As Janus.Windows.UI.CommandBars.UICommand
+End Class
