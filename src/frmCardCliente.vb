@@ -44,9 +44,9 @@ Public Class frmCardCliente
             ' With no clicked row, OK accepts only when exactly one row is listed. Zero or several
             ' rows show a message and keep the dialog open.
             If grdClienti.GetRows().Count = 1 Then
-                mCliente = grdClienti.GetRows().Item(0).Cells("RagioneSociale").Value
-                mIDCliente = grdClienti.GetRows().Item(0).Cells("IDCliente").Value
-                mCodiceCarta = grdClienti.GetRows().Item(0).Cells("Codice").Value
+                mCliente = grdClienti.GetRows()(0).Cells("RagioneSociale").Value
+                mIDCliente = grdClienti.GetRows()(0).Cells("IDCliente").Value
+                mCodiceCarta = grdClienti.GetRows()(0).Cells("Codice").Value
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             Else
@@ -106,8 +106,8 @@ Public Class frmCardCliente
         If grdClienti.GetRows().Count = 1 Then
             ' A single row may be only a prefix match. The name is filled in only when its code
             ' equals the typed text exactly.
-            If edCodiceCarta.Text = CStr(grdClienti.GetRows().Item(0).Cells("Codice").Value) Then
-                edNomeCliente.Text = grdClienti.GetRows().Item(0).Cells("RagioneSociale").Value.ToString
+            If edCodiceCarta.Text = CStr(grdClienti.GetRows()(0).Cells("Codice").Value) Then
+                edNomeCliente.Text = grdClienti.GetRows()(0).Cells("RagioneSociale").Value.ToString
             End If
         End If
     End Sub
