@@ -110,12 +110,10 @@ Namespace Janus.Windows.GridEX
         Public Property AllowChildTableGroups As Boolean
         Public Property AutoEdit As Boolean
         Public Property AutomaticSort As Boolean = True
-        Public Property BorderStyle As BorderStyle
         Public Property BuiltInTextsData As String
         Public Property CellSelectionMode As CellSelectionMode
         Public Property CellToolTip As CellToolTip
         Public Property ColumnAutoSizeMode As ColumnAutoSizeMode
-        Public Property ColumnHeaders As InheritableBoolean
         Public Property DefaultAlphaMode As AlphaMode
         Public Property DefaultFilterRowComparison As FilterConditionOperator = FilterConditionOperator.Contains
         Public Property DesignTimeLayout As GridEXLayout
@@ -194,6 +192,24 @@ Namespace Janus.Windows.GridEX
             End Get
             Set(value As InheritableBoolean)
                 mAllowDelete = value
+            End Set
+        End Property
+
+        Public Property BorderStyle As BorderStyle
+            Get
+                Return If(mMain.BorderStyle = System.Windows.Forms.BorderStyle.None, BorderStyle.None, If(mMain.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D, BorderStyle.Sunken, BorderStyle.Flat))
+            End Get
+            Set(value As BorderStyle)
+                mMain.BorderStyle = If(value = BorderStyle.None, System.Windows.Forms.BorderStyle.None, If(value = BorderStyle.Sunken, System.Windows.Forms.BorderStyle.Fixed3D, System.Windows.Forms.BorderStyle.FixedSingle))
+            End Set
+        End Property
+
+        Public Property ColumnHeaders As InheritableBoolean
+            Get
+                Return If(mMain.ColumnHeadersVisible, InheritableBoolean.True, InheritableBoolean.False)
+            End Get
+            Set(value As InheritableBoolean)
+                mMain.ColumnHeadersVisible = (value <> InheritableBoolean.False)
             End Set
         End Property
 
@@ -598,14 +614,20 @@ Namespace Janus.Windows.GridEX
                 mFilterRow.DisplayIndex = -2
             End If
             mRows = rows
-            If mCurrent IsNot Nothing AndAlso mCurrent IsNot mFilterRow AndAlso Not rows.Contains(mCurrent) Then
-                Dim idx As Integer = Math.Min(Math.Max(mCurrent.DisplayIndex, 0), rows.Count - 1)
-                mCurrent = If(idx >= 0, rows(idx), Nothing)
+            ValidateCurrent()
+            RequestSync()
+        End Sub
+
+        ''' <summary>A current row that is no longer shown (deleted, filtered out) gives way to the row now at its place.</summary>
+        Private Sub ValidateCurrent()
+            If mCurrent IsNot Nothing AndAlso mCurrent IsNot mFilterRow AndAlso Not mRows.Contains(mCurrent) Then
+                Dim idx As Integer = Math.Min(Math.Max(mCurrent.DisplayIndex, 0), mRows.Count - 1)
+                mCurrent = If(idx >= 0, mRows(idx), Nothing)
                 mSelected.Clear()
                 If mCurrent IsNot Nothing Then mSelected.Add(mCurrent)
             End If
-            mSelected.RemoveAll(Function(r) Not rows.Contains(r))
-            RequestSync()
+            mSelected.RemoveAll(Function(r) Not mRows.Contains(r))
+            If mDetailParent IsNot Nothing AndAlso mDetailParent IsNot mCurrent Then LoadDetail()
         End Sub
 
         Private Sub AddGroupRows(rows As List(Of GridEXRow), records As List(Of GridEXRow), groups As List(Of GridEXGroup), level As Integer, path As String, parentHeader As GridEXRow, visible As Boolean)
@@ -1382,6 +1404,7 @@ Namespace Janus.Windows.GridEX
             If e.Value IsNot value Then row.SetCellValue(col, e.Value, True)
             RaiseEvent CellUpdated(Me, New ColumnActionEventArgs(col))
             RaiseEvent CellEdited(Me, New ColumnActionEventArgs(col))
+            If UpdateMode = UpdateMode.CellUpdate AndAlso row.RowType = RowType.Record Then CommitRecord(row)
         End Sub
 
         Friend Sub RaiseRowDoubleClick(row As GridEXRow)
@@ -1413,6 +1436,11 @@ Namespace Janus.Windows.GridEX
             If r Is Nothing Then Return False
             If r.RowType = RowType.GroupHeader Then
                 r.Expanded = Not r.Expanded
+                Return True
+            End If
+            If r.RowType = RowType.FilterRow Then
+                ' Enter in the filter row applies the typed value and stays there.
+                If pane.IsCurrentCellInEditMode Then pane.EndEdit()
                 Return True
             End If
             If r.RowType <> RowType.NewRecord Then Return False
@@ -1513,6 +1541,7 @@ Namespace Janus.Windows.GridEX
             If mFilterMode = FilterMode.Automatic Then shown.Add(FilterRow)
             shown.AddRange(mRows)
             If mTotalRowShown = InheritableBoolean.True Then shown.Add(GetTotalRow())
+            ValidateCurrent()
             mMain.SyncRows(shown, mCurrent, If(mDetailActive, Nothing, mCurrentColumn), mSelected)
             If mFirstRow >= 0 AndAlso mFirstRow + PaneOffset() < mMain.RowCount Then
                 mMain.FirstDisplayedScrollingRowIndex = mFirstRow + PaneOffset()
@@ -1627,7 +1656,7 @@ Namespace Janus.Windows.GridEX
                     Return
                 Case RowType.GroupHeader
                     style.BackColor = Color.Gainsboro
-                    style.Font = New Font(If(style.Font, Font), FontStyle.Bold)
+                    style.Font = GridEXFormatStyle.CachedFont(If(style.Font, Font).FontFamily, If(style.Font, Font).Size, FontStyle.Bold)
                     GroupRowFormatStyle.ApplyTo(style)
                     Return
                 Case RowType.TotalRow

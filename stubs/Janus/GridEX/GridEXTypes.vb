@@ -48,11 +48,24 @@ Namespace Janus.Windows.GridEX
                     Dim fs As FontStyle = baseFont.Style
                     If FontBold = TriState.True Then fs = fs Or FontStyle.Bold
                     If FontBold = TriState.False Then fs = fs And Not FontStyle.Bold
-                    style.Font = New Font(baseFont.FontFamily, size, fs)
+                    style.Font = CachedFont(baseFont.FontFamily, size, fs)
                 End If
             End If
             If TextAlignment <> 0 Then style.Alignment = ToContentAlignment(TextAlignment)
         End Sub
+
+        Private Shared ReadOnly Fonts As New Dictionary(Of String, Font)
+
+        ''' <summary>One font per family, size and style, shared by all cells that use it.</summary>
+        Friend Shared Function CachedFont(family As FontFamily, size As Single, style As FontStyle) As Font
+            Dim key As String = family.Name & "|" & size.ToString(Globalization.CultureInfo.InvariantCulture) & "|" & CInt(style).ToString()
+            Dim f As Font = Nothing
+            If Not Fonts.TryGetValue(key, f) Then
+                f = New Font(family, size, style)
+                Fonts(key) = f
+            End If
+            Return f
+        End Function
 
         Friend Shared Function ToContentAlignment(a As TextAlignment) As DataGridViewContentAlignment
             Select Case a

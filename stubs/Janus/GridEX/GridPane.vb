@@ -334,8 +334,36 @@ Namespace Janus.Windows.GridEX
             mGrid.RaisePaneClick(e)
         End Sub
 
+        ' Creating the handle or a new binding context makes the first cell current in the inner grid: that is no
+        ' move of the user, the grid's current row is put back.
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            Syncing = True
+            Try
+                MyBase.OnHandleCreated(e)
+            Finally
+                Syncing = False
+            End Try
+            mGrid.RequestSync()
+        End Sub
+
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            Syncing = True
+            Try
+                MyBase.OnBindingContextChanged(e)
+            Finally
+                Syncing = False
+            End Try
+            mGrid.RequestSync()
+        End Sub
+
         Protected Overrides Sub OnEnter(e As EventArgs)
-            MyBase.OnEnter(e)
+            ' The inner grid makes its first cell current when it gets focus without one: that is no move of the user.
+            Syncing = True
+            Try
+                MyBase.OnEnter(e)
+            Finally
+                Syncing = False
+            End Try
             mGrid.PaneActivated(Me)
         End Sub
 
