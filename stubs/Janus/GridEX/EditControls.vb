@@ -691,6 +691,11 @@ Namespace Janus.Windows.GridEX.EditControls
             OnLostFocus(e)
         End Sub
 
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then mPopup.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             mInitializing = True
         End Sub
@@ -811,6 +816,11 @@ Namespace Janus.Windows.GridEX.EditControls
                 shown.Add(If(e Is Nothing, v, e.Shown))
             Next
             mText.Text = String.Join(", ", shown)
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then mPopup.Dispose()
+            MyBase.Dispose(disposing)
         End Sub
 
         Private Sub ShowDropDown()

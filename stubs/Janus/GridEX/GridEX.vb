@@ -79,6 +79,7 @@ Namespace Janus.Windows.GridEX
         Private mFormatting As Boolean
         Private mUseCheck As Boolean
         Private mSelectionPosted As Boolean
+        Private mListPosted As Boolean
         Private mFirstRow As Integer = -1
 
         Private mAllowAddNew As InheritableBoolean
@@ -451,9 +452,27 @@ Namespace Janus.Windows.GridEX
                 Case ListChangedType.Reset
                     If StructureDiffers() Then MergeStructure(mRoot, ListBindingHelper.GetListItemProperties(mList), New PropertyDescriptor() {}, 0)
                     DataViewChanged()
+                    PostListSettled()
                 Case Else
                     DataViewChanged()
+                    PostListSettled()
             End Select
+        End Sub
+
+        ''' <summary>Once the data has stopped changing (after a fill, an add or a delete), the current row is the
+        ''' one now shown at its place (the first row for data that arrived) and SelectionChanged tells of a move.</summary>
+        Private Sub PostListSettled()
+            If mListPosted OrElse Not IsHandleCreated OrElse IsDisposed Then Return
+            mListPosted = True
+            BeginInvoke(New MethodInvoker(Sub()
+                                              mListPosted = False
+                                              EnsureRows()
+                                              If GetRow() IsNot mLastRaisedCurrent Then
+                                                  LoadDetail()
+                                                  SyncBindingPosition()
+                                                  RaiseMoveEvents()
+                                              End If
+                                          End Sub))
         End Sub
 
         Private Function StructureDiffers() As Boolean
@@ -620,7 +639,11 @@ Namespace Janus.Windows.GridEX
 
         ''' <summary>A current row that is no longer shown (deleted, filtered out) gives way to the row now at its place.</summary>
         Private Sub ValidateCurrent()
-            If mCurrent IsNot Nothing AndAlso mCurrent IsNot mFilterRow AndAlso Not mRows.Contains(mCurrent) Then
+            If mCurrent Is Nothing AndAlso mRows.Count > 0 Then
+                mCurrent = mRows(0)
+                mSelected.Clear()
+                mSelected.Add(mCurrent)
+            ElseIf mCurrent IsNot Nothing AndAlso mCurrent IsNot mFilterRow AndAlso Not mRows.Contains(mCurrent) Then
                 Dim idx As Integer = Math.Min(Math.Max(mCurrent.DisplayIndex, 0), mRows.Count - 1)
                 mCurrent = If(idx >= 0, mRows(idx), Nothing)
                 mSelected.Clear()
@@ -1536,18 +1559,21 @@ Namespace Janus.Windows.GridEX
                 End If
             End If
             Dim size As Single = If(mRoot.RowFormatStyle.FontSize > 0, mRoot.RowFormatStyle.FontSize, RowFormatStyle.FontSize)
-            If size > 0 Then mMain.RowTemplate.Height = CInt(size * 2.2F)
+            If mRoot.RowHeaderWidth > 0 Then mMain.RowHeadersWidth = mRoot.RowHeaderWidth
             Dim shown As New List(Of GridEXRow)
             If mFilterMode = FilterMode.Automatic Then shown.Add(FilterRow)
             shown.AddRange(mRows)
             If mTotalRowShown = InheritableBoolean.True Then shown.Add(GetTotalRow())
             ValidateCurrent()
-            mMain.SyncRows(shown, mCurrent, If(mDetailActive, Nothing, mCurrentColumn), mSelected)
+            mMain.SyncRows(shown, mCurrent, If(mDetailActive, Nothing, mCurrentColumn), mSelected, If(size > 0, CInt(size * 2.2F), 0))
             If mFirstRow >= 0 AndAlso mFirstRow + PaneOffset() < mMain.RowCount Then
                 mMain.FirstDisplayedScrollingRowIndex = mFirstRow + PaneOffset()
                 mFirstRow = -1
             End If
-            If mDetail IsNot Nothing Then mDetail.SyncRows(mDetailRows, mDetailCurrent, If(mDetailActive, mCurrentColumn, Nothing), Nothing)
+            If mDetail IsNot Nothing Then
+                Dim childSize As Single = If(mDetail.Table Is Nothing, 0, mDetail.Table.RowFormatStyle.FontSize)
+                mDetail.SyncRows(mDetailRows, mDetailCurrent, If(mDetailActive, mCurrentColumn, Nothing), Nothing, If(childSize > 0, CInt(childSize * 2.2F), 0))
+            End If
             Dim p As GridPane = ActivePane()
             If mEditMode = EditMode.On AndAlso Not p.IsCurrentCellInEditMode AndAlso p.CurrentCell IsNot Nothing AndAlso p.ContainsFocus Then p.BeginEdit(False)
         End Sub
@@ -1784,6 +1810,12 @@ Namespace Janus.Windows.GridEX
                 Return ContainsFocus
             End Get
         End Property
+
+        Protected Overrides Sub OnBackColorChanged(e As EventArgs)
+            MyBase.OnBackColorChanged(e)
+            mMain.BackgroundColor = BackColor
+            If mDetail IsNot Nothing Then mDetail.BackgroundColor = BackColor
+        End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e)

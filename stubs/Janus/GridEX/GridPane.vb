@@ -117,11 +117,16 @@ Namespace Janus.Windows.GridEX
         End Function
 
         ''' <summary>Shows the given rows, keeping the current row where the grid says it is.</summary>
-        Friend Sub SyncRows(rows As List(Of GridEXRow), current As GridEXRow, currentColumn As GridEXColumn, selected As ICollection(Of GridEXRow))
+        Friend Sub SyncRows(rows As List(Of GridEXRow), current As GridEXRow, currentColumn As GridEXColumn, selected As ICollection(Of GridEXRow), rowHeight As Integer)
             Syncing = True
             Try
                 If IsCurrentCellInEditMode AndAlso (current Is Nothing OrElse RowAt(CurrentCellAddress.Y) IsNot current) Then EndEdit()
                 Shown = rows
+                If rowHeight > 0 AndAlso RowTemplate.Height <> rowHeight Then
+                    ' Rows take the template's height when made: they are made again for a new height.
+                    RowTemplate.Height = rowHeight
+                    Me.Rows.Clear()
+                End If
                 If RowCount <> rows.Count Then
                     If rows.Count = 0 Then Me.Rows.Clear() Else RowCount = rows.Count
                 End If
@@ -203,6 +208,14 @@ Namespace Janus.Windows.GridEX
             Dim row As GridEXRow = RowAt(e.RowIndex)
             If row IsNot Nothing Then mGrid.RaiseFormattingRow(row)
             MyBase.OnRowPrePaint(e)
+        End Sub
+
+        Protected Overrides Sub OnRowPostPaint(e As DataGridViewRowPostPaintEventArgs)
+            MyBase.OnRowPostPaint(e)
+            Dim row As GridEXRow = RowAt(e.RowIndex)
+            If row Is Nothing OrElse String.IsNullOrEmpty(row.RowHeaderText) OrElse Not RowHeadersVisible Then Return
+            Dim r As New Rectangle(e.RowBounds.Left + 14, e.RowBounds.Top, RowHeadersWidth - 16, e.RowBounds.Height)
+            TextRenderer.DrawText(e.Graphics, row.RowHeaderText, Font, r, ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
         End Sub
 
         Protected Overrides Sub OnCellValuePushed(e As DataGridViewCellValueEventArgs)
