@@ -6,6 +6,7 @@ cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build tests -nologo -v q
 dotnet build stubs/SqlServer -nologo -v q
+dotnet build stubs/WebServices -nologo -v q
 
 # the SQL Server replacement on a free local port, with a new database made from the program's schema script
 for PORT in $(seq 14330 14430); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null || break; done
@@ -14,8 +15,21 @@ INIT=""
 [ -f src/DorvoRio.sql ] && INIT="--init src/DorvoRio.sql"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $PORT "$DB" $INIT &
 SERVER=$!
-trap 'kill $SERVER 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
+trap 'kill $SERVER $SEDE $WEB 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
 for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
+
+# the head office's database on a second replacement, and the web services' replacement (stubs/WebServices)
+# that keeps there the documents the shop sends through SalvaDocumenti.Service1Client
+for SPORT in $(seq $((PORT + 1)) 14530); do (echo > /dev/tcp/127.0.0.1/$SPORT) 2>/dev/null || break; done
+dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $SPORT "$(dirname "$DB")/Sede.sqlite" $INIT &
+SEDE=$!
+for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$SPORT) 2>/dev/null && break; sleep 0.5; done
+for WPORT in $(seq 18080 18180); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null || break; done
+export DORVORIO_TEST_WEB_CNN="Data Source=127.0.0.1,$SPORT;Initial Catalog=DORVORIO;User ID=sa;Password=sa;Enlist=False;Pooling=True"
+export DORVORIO_TEST_WEB_URL="http://localhost:$WPORT/Service1.svc"
+mono stubs/WebServices/bin/Debug/net48/WebServices.exe --port $WPORT --db "$DORVORIO_TEST_WEB_CNN" &
+WEB=$!
+for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null && break; sleep 0.5; done
 
 # the program's connection string (My.Settings cnnDbNegozi) points at it; with -noappdomain the runner's
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a
@@ -34,6 +48,11 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
   <startup useLegacyV2RuntimeActivationPolicy="true">
     <supportedRuntime version="v4.0" sku=".NETFramework,Version=v4.7.2" />
   </startup>
+  <system.serviceModel>
+    <client>
+      <endpoint address="$DORVORIO_TEST_WEB_URL" binding="basicHttpBinding" contract="SalvaDocumenti.IService1" name="BasicHttpBinding_IService1" />
+    </client>
+  </system.serviceModel>
   <connectionStrings>
     <add name="DorvoRio.My.MySettings.cnnDbNegozi" connectionString="$CNN" providerName="System.Data.SqlClient" />
   </connectionStrings>

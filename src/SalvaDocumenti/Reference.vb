@@ -1027,4 +1027,25 @@ Namespace SalvaDocumenti
         End Sub
     End Class
     
+    ''' <summary>
+    ''' Answer of every document-service operation. Values travel by name, so a name the other
+    ''' side does not know fails the call instead of mapping to another value.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "3.0.0.0"),  _
+     System.Runtime.Serialization.DataContractAttribute(Name:="WCFrisultato", [Namespace]:="http://schemas.datacontract.org/2004/07/NegoziWCF")>  _
+    Public Enum WCFrisultato As Integer
+        
+        <System.Runtime.Serialization.EnumMemberAttribute()>  _
+        OK = 0
+        
+        <System.Runtime.Serialization.EnumMemberAttribute()>  _
+        ERRORE = 1
+        
+        <System.Runtime.Serialization.EnumMemberAttribute()>  _
+        ERRORESERVER = 2
+        
+        <System.Runtime.Serialization.EnumMemberAttribute()>  _
+        STRUTTURADATINONCORRETTA = 3
+    End Enum
+    
 End Namespace

@@ -932,5 +932,389 @@ Namespace SalvaDocumenti
             RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
         End Sub
     End Class
+    
+    ''' <summary>
+    ''' Data contract for one line of a stock transfer (wcfTrasferimento.Righe), under the same
+    ''' contract namespace as the other document types. Members carry no Order, so they travel in
+    ''' ordinal order of their names; an absent member reads as 0 or Nothing.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "3.0.0.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.Runtime.Serialization.DataContractAttribute(Name:="wcfRigaTrasferimento", [Namespace]:="http://schemas.datacontract.org/2004/07/NegoziWCF")>  _
+    Public Class wcfRigaTrasferimento
+        Inherits Object
+        Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
+        
+        <System.NonSerializedAttribute()>  _
+        Private extensionDataField As System.Runtime.Serialization.ExtensionDataObject
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private DeduzioneField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private IDTrasferimentoDClientField As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private IDTrasferimentoDServerField As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ImportoField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NRigaField As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private NoteField As String
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private PrezzoField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private QuantitaField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private ScontoField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private SyncCSField As String
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mAnnoArticoloField As String
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mCategoriaField As Long
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mCostoArticoloField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mFasciaPrezzoField As Integer
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mIDArticoloField As String
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mPesoField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mPrezzoArticoloField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mPrezzoFasciaField As Decimal
+        
+        <System.Runtime.Serialization.OptionalFieldAttribute()>  _
+        Private mStagioneArticoloField As String
+        
+        Public Property ExtensionData() As System.Runtime.Serialization.ExtensionDataObject Implements System.Runtime.Serialization.IExtensibleDataObject.ExtensionData
+            Get
+                Return Me.extensionDataField
+            End Get
+            Set
+                Me.extensionDataField = value
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Deduzione() As Decimal
+            Get
+                Return Me.DeduzioneField
+            End Get
+            Set
+                If (Me.DeduzioneField.Equals(value) <> true) Then
+                    Me.DeduzioneField = value
+                    Me.RaisePropertyChanged("Deduzione")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property IDTrasferimentoDClient() As Integer
+            Get
+                Return Me.IDTrasferimentoDClientField
+            End Get
+            Set
+                If (Me.IDTrasferimentoDClientField.Equals(value) <> true) Then
+                    Me.IDTrasferimentoDClientField = value
+                    Me.RaisePropertyChanged("IDTrasferimentoDClient")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property IDTrasferimentoDServer() As Integer
+            Get
+                Return Me.IDTrasferimentoDServerField
+            End Get
+            Set
+                If (Me.IDTrasferimentoDServerField.Equals(value) <> true) Then
+                    Me.IDTrasferimentoDServerField = value
+                    Me.RaisePropertyChanged("IDTrasferimentoDServer")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Importo() As Decimal
+            Get
+                Return Me.ImportoField
+            End Get
+            Set
+                If (Me.ImportoField.Equals(value) <> true) Then
+                    Me.ImportoField = value
+                    Me.RaisePropertyChanged("Importo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property NRiga() As Integer
+            Get
+                Return Me.NRigaField
+            End Get
+            Set
+                If (Me.NRigaField.Equals(value) <> true) Then
+                    Me.NRigaField = value
+                    Me.RaisePropertyChanged("NRiga")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Note() As String
+            Get
+                Return Me.NoteField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.NoteField, value) <> true) Then
+                    Me.NoteField = value
+                    Me.RaisePropertyChanged("Note")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Prezzo() As Decimal
+            Get
+                Return Me.PrezzoField
+            End Get
+            Set
+                If (Me.PrezzoField.Equals(value) <> true) Then
+                    Me.PrezzoField = value
+                    Me.RaisePropertyChanged("Prezzo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Quantita() As Decimal
+            Get
+                Return Me.QuantitaField
+            End Get
+            Set
+                If (Me.QuantitaField.Equals(value) <> true) Then
+                    Me.QuantitaField = value
+                    Me.RaisePropertyChanged("Quantita")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property Sconto() As Decimal
+            Get
+                Return Me.ScontoField
+            End Get
+            Set
+                If (Me.ScontoField.Equals(value) <> true) Then
+                    Me.ScontoField = value
+                    Me.RaisePropertyChanged("Sconto")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property SyncCS() As String
+            Get
+                Return Me.SyncCSField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.SyncCSField, value) <> true) Then
+                    Me.SyncCSField = value
+                    Me.RaisePropertyChanged("SyncCS")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mAnnoArticolo() As String
+            Get
+                Return Me.mAnnoArticoloField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.mAnnoArticoloField, value) <> true) Then
+                    Me.mAnnoArticoloField = value
+                    Me.RaisePropertyChanged("mAnnoArticolo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mCategoria() As Long
+            Get
+                Return Me.mCategoriaField
+            End Get
+            Set
+                If (Me.mCategoriaField.Equals(value) <> true) Then
+                    Me.mCategoriaField = value
+                    Me.RaisePropertyChanged("mCategoria")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mCostoArticolo() As Decimal
+            Get
+                Return Me.mCostoArticoloField
+            End Get
+            Set
+                If (Me.mCostoArticoloField.Equals(value) <> true) Then
+                    Me.mCostoArticoloField = value
+                    Me.RaisePropertyChanged("mCostoArticolo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mFasciaPrezzo() As Integer
+            Get
+                Return Me.mFasciaPrezzoField
+            End Get
+            Set
+                If (Me.mFasciaPrezzoField.Equals(value) <> true) Then
+                    Me.mFasciaPrezzoField = value
+                    Me.RaisePropertyChanged("mFasciaPrezzo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mIDArticolo() As String
+            Get
+                Return Me.mIDArticoloField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.mIDArticoloField, value) <> true) Then
+                    Me.mIDArticoloField = value
+                    Me.RaisePropertyChanged("mIDArticolo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mPeso() As Decimal
+            Get
+                Return Me.mPesoField
+            End Get
+            Set
+                If (Me.mPesoField.Equals(value) <> true) Then
+                    Me.mPesoField = value
+                    Me.RaisePropertyChanged("mPeso")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mPrezzoArticolo() As Decimal
+            Get
+                Return Me.mPrezzoArticoloField
+            End Get
+            Set
+                If (Me.mPrezzoArticoloField.Equals(value) <> true) Then
+                    Me.mPrezzoArticoloField = value
+                    Me.RaisePropertyChanged("mPrezzoArticolo")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mPrezzoFascia() As Decimal
+            Get
+                Return Me.mPrezzoFasciaField
+            End Get
+            Set
+                If (Me.mPrezzoFasciaField.Equals(value) <> true) Then
+                    Me.mPrezzoFasciaField = value
+                    Me.RaisePropertyChanged("mPrezzoFascia")
+                End If
+            End Set
+        End Property
+        
+        <System.Runtime.Serialization.DataMemberAttribute()>  _
+        Public Property mStagioneArticolo() As String
+            Get
+                Return Me.mStagioneArticoloField
+            End Get
+            Set
+                If (Object.ReferenceEquals(Me.mStagioneArticoloField, value) <> true) Then
+                    Me.mStagioneArticoloField = value
+                    Me.RaisePropertyChanged("mStagioneArticolo")
+                End If
+            End Set
+        End Property
+        
+        Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+        
+        Protected Sub RaisePropertyChanged(ByVal propertyName As String)
+            RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+        End Sub
+    End Class
+    
+    ''' <summary>
+    ''' The document service's contract (NegoziWCF Service1): each operation stores one document sent
+    ''' by a shop and answers with a WCFrisultato. ConfigurationName is the contract name that the
+    ''' endpoint in the configuration file refers to.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0"),  _
+     System.ServiceModel.ServiceContractAttribute(ConfigurationName:="SalvaDocumenti.IService1")>  _
+    Public Interface IService1
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/SalvaScontrino", ReplyAction:="http://tempuri.org/IService1/SalvaScontrinoResponse")>  _
+        Function SalvaScontrino(ByVal sc As DorvoRio.SalvaDocumenti.wcfScontrino) As DorvoRio.SalvaDocumenti.WCFrisultato
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/SalvaMovimentiFidelity", ReplyAction:="http://tempuri.org/IService1/SalvaMovimentiFidelityResponse")>  _
+        Function SalvaMovimentiFidelity(ByVal fid As DorvoRio.SalvaDocumenti.wcfFidelity, ByVal mov As DorvoRio.SalvaDocumenti.wcfMovimentiFidelity) As DorvoRio.SalvaDocumenti.WCFrisultato
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/SalvaTrasferimento", ReplyAction:="http://tempuri.org/IService1/SalvaTrasferimentoResponse")>  _
+        Function SalvaTrasferimento(ByVal tr As DorvoRio.SalvaDocumenti.wcfTrasferimento) As DorvoRio.SalvaDocumenti.WCFrisultato
+    End Interface
+    
+    ''' <summary>
+    ''' Typed client of the document service. Binding and address come from the one endpoint
+    ''' configured for SalvaDocumenti.IService1; callers may then point Endpoint.Address elsewhere and
+    ''' set ClientCredentials before the first call opens the channel. Once the channel has faulted
+    ''' the instance makes no further calls, so a failed call needs a new client.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute()>  _
+    Public Class Service1Client
+        Inherits System.ServiceModel.ClientBase(Of DorvoRio.SalvaDocumenti.IService1)
+        Implements DorvoRio.SalvaDocumenti.IService1
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        Public Function SalvaScontrino(ByVal sc As DorvoRio.SalvaDocumenti.wcfScontrino) As DorvoRio.SalvaDocumenti.WCFrisultato Implements DorvoRio.SalvaDocumenti.IService1.SalvaScontrino
+            Return MyBase.Channel.SalvaScontrino(sc)
+        End Function
+        
+        Public Function SalvaMovimentiFidelity(ByVal fid As DorvoRio.SalvaDocumenti.wcfFidelity, ByVal mov As DorvoRio.SalvaDocumenti.wcfMovimentiFidelity) As DorvoRio.SalvaDocumenti.WCFrisultato Implements DorvoRio.SalvaDocumenti.IService1.SalvaMovimentiFidelity
+            Return MyBase.Channel.SalvaMovimentiFidelity(fid, mov)
+        End Function
+        
+        Public Function SalvaTrasferimento(ByVal tr As DorvoRio.SalvaDocumenti.wcfTrasferimento) As DorvoRio.SalvaDocumenti.WCFrisultato Implements DorvoRio.SalvaDocumenti.IService1.SalvaTrasferimento
+            Return MyBase.Channel.SalvaTrasferimento(tr)
+        End Function
+    End Class
 
 End Namespace

@@ -1,0 +1,76 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Threading
+Imports DorvoRio.fendalia.common
+Imports DorvoRio.Manager
+Imports Xunit
+
+' A shop (client mode, database DORVORIO_TEST_CNN) sends its fidelity movements to the head office's
+' web service through SalvaDocumenti.Service1Client; the replacement in stubs/WebServices, started by the
+' test run at DORVORIO_TEST_WEB_URL, keeps them in the head-office database DORVORIO_TEST_WEB_CNN.
+Public Class WebServicesTests
+
+    Private Shared Function Sede(ByVal sql As String, ByVal ParamArray valori() As Object) As Object
+        Using cn As New SqlConnection(Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN"))
+            cn.Open()
+            Dim cmd As New SqlCommand(sql, cn)
+            For i As Integer = 0 To valori.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valori(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Negozio(ByVal sql As String, ByVal card As String) As Object
+        Using cn As New SqlConnection(SQLDatabase.ConnectionString)
+            cn.Open()
+            Dim cmd As New SqlCommand(sql, cn)
+            cmd.Parameters.AddWithValue("@p0", card)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Sub InviaMovimenti()
+        Dim lst As New List(Of Thread)
+        PromozioniManager.RichiediSalvaMovimentiPromoFidelityNonInviateNelWeb(lst)
+        For Each t As Thread In lst
+            t.Join()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Movimento_fidelity_reaches_the_head_office_once_it_knows_the_shop()
+        Dim cartella As String = Path.Combine(System.Windows.Forms.Application.StartupPath, "ConfigurationFiles")
+        Directory.CreateDirectory(cartella)
+        If Not File.Exists(Path.Combine(cartella, "Generale.xml")) Then File.WriteAllText(Path.Combine(cartella, "Generale.xml"), "<configuration><appSettings /></configuration>")
+        SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
+        Dim modalita As String = CFGManager.Modalita
+        Dim idNegozio As String = "W" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        Dim card As String = idNegozio & "C"
+        CFGManager.Modalita = "CLIENT"
+        CFGManager.IDNegozio = idNegozio
+        CFGManager.UsaServerWebSalvaDocumenti = True
+        CFGManager.ServerWebSalvaDocumenti = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_URL")
+        CFGManager.UsernameWebSalvaDocumenti = ""
+        Try
+            PromozioniManager.creaFidelity(card, "CIR", PromozioniManager.statoFidelity.ABILITATA, Nothing, "Rossi Anna", "Via Po 2", "Torino", "TO", "10100", "IT",
+                                           "", "", "", #3/4/1980#, "F", "", Nothing, "NEW")
+            PromozioniManager.creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.CARICO_PER_CLIENTE, card, "CIR", idNegozio, "prova")
+
+            ' a shop the head office doesn't know is refused: the movement waits as SPE
+            InviaMovimenti()
+            Assert.Equal("SPE", Negozio("SELECT SyncCS FROM MovimentiFidelity WHERE CodiceCard = @p0", card))
+            Assert.Equal(0, CInt(Sede("SELECT COUNT(*) FROM MovimentiFidelity WHERE CodiceCard = @p0", card)))
+
+            Sede("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, @p0)", idNegozio)
+            InviaMovimenti()
+            Assert.Equal("RIC", Negozio("SELECT SyncCS FROM MovimentiFidelity WHERE CodiceCard = @p0", card))
+            Assert.Equal("RIC", Negozio("SELECT SyncCS FROM Fidelity WHERE CodiceCard = @p0", card))
+            Assert.Equal("CARICO_PER_CLIENTE", Sede("SELECT TipoMov FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDNegozio = @p1 AND SyncCS = 'RIC'", card, idNegozio))
+            Assert.Equal("Rossi Anna", Sede("SELECT RagioneSociale FROM Fidelity WHERE CodiceCard = @p0", card))
+        Finally
+            CFGManager.Modalita = modalita
+        End Try
+    End Sub
+
+End Class
