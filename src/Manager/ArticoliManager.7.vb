@@ -507,6 +507,252 @@ Partial Public Class ArticoliManager
         End Function
 
 #End Region
+
+#Region "Scrittura"
+
+        ''' <summary>
+        ''' Scrive in archivio l'articolo nuovo: chiave da getIdArticolo, riga con comInsertArticolo, poi
+        ''' i suoi barcode. Se codice-taglia-colore-stagione c'è già (comCountArticolo) non lo duplica:
+        ''' come in Nuovo aggiorna quello presente con aggiornaDB, con gli stessi parametri, e ne
+        ''' restituisce l'esito. Con AggiornaEsistenti, o con typeGestioneArticoli diverso da Semplice
+        ''' (dalle maschere: True, "a tutte le fasce età"), prezzo, costo e IVA del nuovo passano con
+        ''' aggiornaPrezzi agli articoli già presenti dello stesso codice: della stessa taglia, o di tutte
+        ''' se non Semplice.
+        ''' </summary>
+        Public Function scriviDB(ByVal typeGestioneArticoli As TipoGestione, Optional ByVal blnForzaAggiornamento As Boolean = True,
+                                 Optional ByVal AggiornaEsistenti As Boolean = True, Optional ByVal chiediConfermaUtente As Boolean = False,
+                                 Optional ByVal blnAggiornaAltreStagioni As Boolean = False) As Boolean
+            Dim strLog As String
+            Try
+                If CountArticolo() > 0 Then
+                    Return aggiornaDB(typeGestioneArticoli, blnForzaAggiornamento, AggiornaEsistenti, chiediConfermaUtente, -1, blnAggiornaAltreStagioni)
+                End If
+
+                mIdArticolo = getIdArticolo(Barcode)
+                mUserIns = CurrentUser.GetInstance.Nome
+                mUserMod = mUserIns
+                mDataIns = Now
+                mDataMod = mDataIns
+                ' Prezzi e costi mancanti si scrivono 0, come li leggono Costo e le fasce di prezzo:
+                ' CaricaRecord non accetta NULL in queste colonne.
+                With comInsertArticolo
+                    .Parameters("@IDArticolo").Value = mIdArticolo
+                    .Parameters("@Articolo").Value = lx
+                    .Parameters("@Taglia").Value = Taglia
+                    .Parameters("@Colore").Value = Colore
+                    .Parameters("@Descrizione").Value = Descrizione
+                    .Parameters("@Gruppo").Value = Gruppo
+                    .Parameters("@Famiglia").Value = Famiglia
+                    .Parameters("@Sesso").Value = Sesso
+                    .Parameters("@Linea").Value = Linea
+                    .Parameters("@Tipologia").Value = Tipologia
+                    .Parameters("@Continuativo").Value = Continuativo
+                    .Parameters("@Fascia").Value = Fascia
+                    .Parameters("@Reparto").Value = Reparto
+                    .Parameters("@Tema").Value = Tema
+                    .Parameters("@Occasione").Value = Occasione
+                    .Parameters("@Costo").Value = Costo
+                    .Parameters("@Prezzo").Value = mPrezzo.GetValueOrDefault
+                    .Parameters("@Stato").Value = StatoArticolo2String(Stato)
+                    .Parameters("@Tipo").Value = TipoArticolo2String(Tipo)
+                    .Parameters("@DataIns").Value = mDataIns
+                    .Parameters("@UserIns").Value = mUserIns
+                    .Parameters("@DataMod").Value = mDataMod
+                    .Parameters("@UserMod").Value = mUserMod
+                    .Parameters("@Anno").Value = Anno
+                    .Parameters("@Azione").Value = Azione
+                    .Parameters("@Collezione").Value = Collezione
+                    .Parameters("@DataUltimoPrezzo").Value = DataUltimoPrezzo
+                    .Parameters("@Marchio").Value = Marchio
+                    .Parameters("@NumStagione").Value = NumStagione
+                    .Parameters("@Prezzo1").Value = Prezzo1.GetValueOrDefault
+                    .Parameters("@Prezzo2").Value = Prezzo2.GetValueOrDefault
+                    .Parameters("@Prezzo3").Value = Prezzo3.GetValueOrDefault
+                    .Parameters("@Prezzo4").Value = Prezzo4.GetValueOrDefault
+                    .Parameters("@Prezzo5").Value = Prezzo5.GetValueOrDefault
+                    .Parameters("@Stagione").Value = Stagione
+                    .Parameters("@Uscita").Value = Uscita
+                    .Parameters("@StatoPrezzo").Value = StatoPrezzoArticolo2String(StatoPrezzo)
+                    .Parameters("@LockArticolo").Value = StatoLockArticolo2String(LockArticolo)
+                    .Parameters("@Categoria").Value = Categoria
+                    .Parameters("@StatoPrezzoClient").Value = StatoPrezzoArticolo2String(StatoPrezzoClient)
+                    .Parameters("@StampaInStagione").Value = StampaInStagione
+                    .Parameters("@CMP").Value = CMP
+                    .Parameters("@Iva").Value = AliquotaIva
+                    .Parameters("@TipoCodice").Value = TipoCodice.ToString
+                    .Parameters("@Fornitore").Value = Fornitore
+                    .Parameters("@Modello").Value = Modello
+                    .Parameters("@Composizione").Value = Composizione
+                    .Parameters("@Note1").Value = Note1
+                    .Parameters("@Note2").Value = Note2
+                    .Parameters("@Um").Value = Um
+                    For Each par As DbParameter In .Parameters
+                        If par.Value Is Nothing Then par.Value = DBNull.Value
+                    Next
+                    Using dbConn = SQLDatabase.getNewOpenConnection
+                        .Connection = dbConn
+                        .ExecuteNonQuery()
+                    End Using
+                End With
+                mCaricatoDaDB = True
+
+                For Each barcodeTmp As BarcodeManager.Barcode In mListBarcode
+                    If barcodeTmp.Barcode <> "" Then
+                        barcodeTmp.IDArticolo = mIdArticolo
+                        barcodeTmp.InsertBarcode()
+                    End If
+                Next
+
+                strLog = "Nuovo articolo " & lx & " " & Taglia & " " & Colore & " " & Anno & Stagione & " " & Barcode
+                If AggiornaEsistenti OrElse typeGestioneArticoli <> TipoGestione.Semplice Then
+                    tmpArticolo = Me
+                    strLog &= vbCrLf & aggiornaPrezzi(blnForzaAggiornamento, typeGestioneArticoli <> TipoGestione.Semplice, blnAggiornaAltreStagioni)
+                End If
+                MyLog.UserInfo(strChiave_Log, "Articolo " & mIdArticolo & " (" & TipoModifica2String(mTipoModifica) & "): " & strLog)
+                Return True
+            Catch ex As ArticoloException
+                Throw
+            Catch ex As Exception
+                MyLog.SystemError(strChiave_Log, "Errore nella scrittura dell'articolo " & lx & " " & Taglia & " " & Colore, ex)
+                Throw New Exception("Errore nella scrittura dell'articolo", ex)
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' Aggiorna l'articolo in archivio (IdArticolo, o codice-taglia-colore-stagione se manca) con i
+        ''' dati di questo oggetto, che alla fine ne riporta i valori salvati. Le modifiche che non
+        ''' vengono dall'anagrafica (TipoModifica: ordini, packing list, importazioni) passano solo con
+        ''' AggiornaEsistenti e su articoli non bloccati. Decide ConfermaModifiche (0 = accetta; con
+        ''' chiediConfermaUtente chiede all'utente con ArticoloModificato), o la scelta che l'utente ha
+        ''' chiesto di ricordare (Maiusc) in confermaPrecedente. L'anagrafica va con
+        ''' comUpdateSingoloArticolo; stato, blocchi e CMP restano ai loro metodi, un fornitore nuovo va
+        ''' con comSetTipoCodiceDaFornitoreArticolo, i barcode nuovi si aggiungono; prezzo, costo e IVA
+        ''' passano da aggiornaPrezzi (blnForzaAggiornamento e blnAggiornaAltreStagioni come lì; tutte
+        ''' le taglie se typeGestioneArticoli non è Semplice). Ogni differenza va nel log utente.
+        ''' Vero se l'articolo è stato aggiornato.
+        ''' </summary>
+        Public Function aggiornaDB(ByVal typeGestioneArticoli As TipoGestione, Optional ByVal blnForzaAggiornamento As Boolean = True,
+                                   Optional ByVal AggiornaEsistenti As Boolean = True, Optional ByVal chiediConfermaUtente As Boolean = False,
+                                   Optional ByRef confermaPrecedente As Integer = -1, Optional ByVal blnAggiornaAltreStagioni As Boolean = False) As Boolean
+            Dim strLog As String = ""
+            Dim blnAggiornato As Boolean = False
+            Dim blnRicorda As Boolean = False
+            Dim esito As Integer
+            Try
+                If Not isLoad Then Esiste(StatoArticolo.Visibile)
+                ' I dati nuovi restano in tmpArticolo; questo oggetto diventa l'articolo in archivio,
+                ' così ConfermaModifiche e aggiornaPrezzi lo confrontano col nuovo e l'evento arriva a
+                ' chi lo ascolta.
+                tmpArticolo = CType(Clone(), Articolo)
+                If Not isLoad OrElse Not rilevaDB(StatoArticolo.Visibile) Then
+                    Throw New ArticoloException("Articolo " & lx & " " & Taglia & " " & Colore & " inesistente")
+                End If
+                ' Come un articolo letto dall'archivio: la modifica che l'ha scritto non è nota.
+                mTipoModifica = Nothing
+
+                If tmpArticolo.mTipoModifica <> TipoModifica.Anagrafica AndAlso (Not AggiornaEsistenti OrElse LockArticolo = StatoLockArticolo.Bloccato) Then
+                    esito = 1
+                    strLog = "Articolo non aggiornato" & If(AggiornaEsistenti, " (bloccato)", "")
+                ElseIf confermaPrecedente >= 0 Then
+                    esito = confermaPrecedente
+                Else
+                    esito = ConfermaModifiche(tmpArticolo, chiediConfermaUtente, blnRicorda)
+                    If blnRicorda Then confermaPrecedente = esito
+                End If
+
+                If esito = 0 Then
+                    ' Nothing come valore nuovo lascia quello in archivio.
+                    Dim strDescrizione As String = If(CFGManager.BloccaDescrizione AndAlso tmpArticolo.mTipoModifica <> TipoModifica.Anagrafica, Nothing, tmpArticolo.Descrizione)
+                    ImpostaCampo("Collezione", Collezione, tmpArticolo.Collezione, strLog, blnAggiornato)
+                    ImpostaCampo("Azione", Azione, tmpArticolo.Azione, strLog, blnAggiornato)
+                    ImpostaCampo("Uscita", Uscita, tmpArticolo.Uscita, strLog, blnAggiornato)
+                    ImpostaCampo("Continuativo", Continuativo, tmpArticolo.Continuativo, strLog, blnAggiornato)
+                    ImpostaCampo("Anno", Anno, tmpArticolo.Anno, strLog, blnAggiornato)
+                    ImpostaCampo("Stagione", Stagione, tmpArticolo.Stagione, strLog, blnAggiornato)
+                    ImpostaCampo("NumStagione", NumStagione, tmpArticolo.NumStagione, strLog, blnAggiornato)
+                    ImpostaCampo("Stato", StatoArticolo2String(Stato), Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("TipoCodice", TipoCodice.ToString, Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("Fornitore", Fornitore, Nothing, strLog, blnAggiornato)
+                    ' Campi che le maschere non passano: vuoti valgono come non indicati.
+                    ImpostaCampo("Modello", Modello, If(tmpArticolo.Modello <> "", tmpArticolo.Modello, Nothing), strLog, blnAggiornato)
+                    ImpostaCampo("Composizione", Composizione, If(tmpArticolo.Composizione <> "", tmpArticolo.Composizione, Nothing), strLog, blnAggiornato)
+                    ImpostaCampo("Note1", Note1, If(tmpArticolo.Note1 <> "", tmpArticolo.Note1, Nothing), strLog, blnAggiornato)
+                    ImpostaCampo("Note2", Note2, If(tmpArticolo.Note2 <> "", tmpArticolo.Note2, Nothing), strLog, blnAggiornato)
+                    ImpostaCampo("Um", Um, If(tmpArticolo.Um <> "", tmpArticolo.Um, Nothing), strLog, blnAggiornato)
+                    ImpostaCampo("Fascia", Fascia, tmpArticolo.Fascia, strLog, blnAggiornato)
+                    ImpostaCampo("StatoPrezzo", StatoPrezzoArticolo2String(StatoPrezzo), Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("StatoPrezzoClient", StatoPrezzoArticolo2String(StatoPrezzoClient), Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("LockArticolo", StatoLockArticolo2String(LockArticolo), Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("Gruppo", Gruppo, tmpArticolo.Gruppo, strLog, blnAggiornato)
+                    ImpostaCampo("Marchio", Marchio, tmpArticolo.Marchio, strLog, blnAggiornato)
+                    ImpostaCampo("Linea", Linea, tmpArticolo.Linea, strLog, blnAggiornato)
+                    ImpostaCampo("Descrizione", Descrizione, strDescrizione, strLog, blnAggiornato)
+                    ImpostaCampo("Famiglia", Famiglia, tmpArticolo.Famiglia, strLog, blnAggiornato)
+                    ImpostaCampo("Sesso", Sesso, tmpArticolo.Sesso, strLog, blnAggiornato)
+                    ImpostaCampo("Tipologia", Tipologia, tmpArticolo.Tipologia, strLog, blnAggiornato)
+                    ImpostaCampo("Reparto", Reparto, tmpArticolo.Reparto, strLog, blnAggiornato)
+                    ImpostaCampo("Occasione", Occasione, tmpArticolo.Occasione, strLog, blnAggiornato)
+                    ImpostaCampo("Tema", Tema, tmpArticolo.Tema, strLog, blnAggiornato)
+                    ImpostaCampo("StampaInStagione", StampaInStagione, tmpArticolo.StampaInStagione, strLog, blnAggiornato)
+                    ImpostaCampo("Tipo", TipoArticolo2String(Tipo), TipoArticolo2String(tmpArticolo.Tipo), strLog, blnAggiornato)
+                    ImpostaCampo("Costo", mCosto, Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("Prezzo", mPrezzo, Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("CMP", mCMP, Nothing, strLog, blnAggiornato)
+                    ImpostaCampo("Iva", mCodiceIva, Nothing, strLog, blnAggiornato)
+
+                    Using dbConn = SQLDatabase.getNewOpenConnection
+                        If blnAggiornato Then
+                            comUpdateSingoloArticolo.Parameters("@UserMod").Value = CurrentUser.GetInstance.Nome
+                            comUpdateSingoloArticolo.Parameters("@DataMod").Value = Now
+                            comUpdateSingoloArticolo.Parameters("@IDArticolo").Value = IdArticolo
+                            comUpdateSingoloArticolo.Connection = dbConn
+                            comUpdateSingoloArticolo.ExecuteNonQuery()
+                        End If
+                        If tmpArticolo.Fornitore IsNot Nothing AndAlso tmpArticolo.Fornitore <> Fornitore Then
+                            EditValore(Fornitore, tmpArticolo.Fornitore, strLog, blnAggiornato, "Fornitore")
+                            comSetTipoCodiceDaFornitoreArticolo.Parameters("@Fornitore").Value = tmpArticolo.Fornitore
+                            comSetTipoCodiceDaFornitoreArticolo.Parameters("@UserMod").Value = CurrentUser.GetInstance.Nome
+                            comSetTipoCodiceDaFornitoreArticolo.Parameters("@DataMod").Value = Now
+                            comSetTipoCodiceDaFornitoreArticolo.Parameters("@Articolo").Value = lx
+                            comSetTipoCodiceDaFornitoreArticolo.Connection = dbConn
+                            comSetTipoCodiceDaFornitoreArticolo.ExecuteNonQuery()
+                        End If
+                    End Using
+
+                    ' Un barcode già di un altro articolo non si aggiunge.
+                    For Each barcodeTmp As BarcodeManager.Barcode In tmpArticolo.ListBarcode
+                        If barcodeTmp.Barcode <> "" AndAlso Not mioBarcode(barcodeTmp.Barcode) AndAlso BarcodeManager.Barcode.countArticoliperBarcode(barcodeTmp.Barcode, IdArticolo) = 0 Then
+                            barcodeTmp.IDArticolo = IdArticolo
+                            barcodeTmp.InsertBarcode()
+                            strLog &= vbCrLf & "Barcode: " & barcodeTmp.Barcode
+                        End If
+                    Next
+
+                    ' aggiornaPrezzi cerca con anno e stagione appena scritti; poi si rilegge il risultato.
+                    rilevaDB(StatoArticolo.Visibile)
+                    strLog &= vbCrLf & aggiornaPrezzi(blnForzaAggiornamento, typeGestioneArticoli <> TipoGestione.Semplice, blnAggiornaAltreStagioni)
+                    rilevaDB(StatoArticolo.Visibile)
+                End If
+                MyLog.UserInfo(strChiave_Log, "Articolo " & IdArticolo & " (" & TipoModifica2String(tmpArticolo.mTipoModifica) & "): " & strLog)
+                Return esito = 0
+            Catch ex As ArticoloException
+                Throw
+            Catch ex As Exception
+                MyLog.SystemError(strChiave_Log, "Errore nell'aggiornamento dell'articolo " & IdArticolo, ex)
+                Throw New Exception("Errore nell'aggiornamento dell'articolo", ex)
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' Valore di un campo di comUpdateSingoloArticolo: il nuovo se c'è (una differenza va nel log,
+        ''' come in EditValore), altrimenti quello in archivio.
+        ''' </summary>
+        Private Sub ImpostaCampo(ByVal strCampo As String, ByVal Originale As Object, ByVal Valore As Object, ByRef strLog As String, ByRef blnAggiornato As Boolean)
+            Dim valoreDB As Object = If(EditValore(Originale, Valore, strLog, blnAggiornato, strCampo), Originale)
+            comUpdateSingoloArticolo.Parameters("@" & strCampo).Value = If(valoreDB, DBNull.Value)
+        End Sub
+
+#End Region
     End Class
 End Class
 End Namespace
