@@ -245,4 +245,25 @@ Partial Public Class frmArticolo
             fendalia.common.MyLog.SystemError("PrezzoOutlet", "Errore nella creazione del prezzo outlet", ex)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The OUTLET tab: the list of the article's price changes (ModificaPrezzi, newest first) and, in the
+    ''' two boxes, the latest original and applied price, or the article's price while it has none.
+    ''' </summary>
+    Private Sub ControllaImpostazioniOutlet()
+        Dim mp As New ModificaPrezziManager
+        Dim blnTrovato As Boolean
+        Dim decPrezzo As Decimal = mp.GetUltimoPrezzo(mArticolo.IdArticolo, blnTrovato)
+        txtOutletPrzOriginale.Value = If(blnTrovato, decPrezzo, mArticolo.Prezzo)
+        txtOutletPrzApplicato.Value = If(blnTrovato, mp.GetUltimoPrezzoAggiornato(mArticolo.IdArticolo), mArticolo.Prezzo)
+
+        Dim sqlCmd As System.Data.Common.DbCommand = MyCastDB.NuovoCommand("SELECT [Tipologia],[PrezzoOriginale],[Sconto],[PrezzoAggiornato],[DataIns],[UserIns] FROM [dbo].[ModificaPrezzi] WHERE IDArticolo = @IDArticolo ORDER BY DataIns DESC", SQLDatabase.getDefaultOpenConnection)
+        sqlCmd.Parameters.Add(MyCastDB.NuovoParametro("@IDArticolo", MyCastDB.tipiDati.Testo, 50))
+        sqlCmd.Parameters("@IDArticolo").Value = mArticolo.IdArticolo
+        Dim prezzi As New DataTable
+        Using dr As System.Data.Common.DbDataReader = sqlCmd.ExecuteReader
+            prezzi.Load(dr)
+        End Using
+        grdElencoPrezzi.DataSource = prezzi
+    End Sub
 End Class

@@ -1529,4 +1529,76 @@ Partial Class frmFiltroGenerale
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents lblReparto As System.Windows.Forms.Label
+    Friend WithEvents lblSesso As System.Windows.Forms.Label
+    Friend WithEvents UiPanelManager1 As Janus.Windows.UI.Dock.UIPanelManager
+    Friend WithEvents uiBottonPanel As Janus.Windows.UI.Dock.UIPanel
+    Friend WithEvents uiBottonPanelContainer As Janus.Windows.UI.Dock.UIPanelInnerContainer
+    Friend WithEvents cmdRegistraFiltro As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnEvidenzia As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnAnnulla As Janus.Windows.EditControls.UIButton
+    Friend WithEvents btnConferma As Janus.Windows.EditControls.UIButton
+    Friend WithEvents uiTopPanel As Janus.Windows.UI.Dock.UIPanel
+    Friend WithEvents uiTopPanelContainer As Janus.Windows.UI.Dock.UIPanelInnerContainer
+    Friend WithEvents UiTab1 As Janus.Windows.UI.Tab.UITab
+    Friend WithEvents tabFiltro As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents lblModello As System.Windows.Forms.Label
+    Friend WithEvents grdModello As Janus.Windows.GridEX.GridEX
+    Friend WithEvents txtFiltroBarcode As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents grdFornitore As Janus.Windows.GridEX.GridEX
+    Friend WithEvents lblFornitore As System.Windows.Forms.Label
+    Friend WithEvents gbStagione As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents chkSTAC As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkSTAE As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkSTAP As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkSTAI As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkSTAA As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents grdOrdine As Janus.Windows.GridEX.GridEX
+    Friend WithEvents lblOrdine As System.Windows.Forms.Label
+    Friend WithEvents gbContinuativi As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents chkSoloCCStagionali As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkSoloContinuativi As Janus.Windows.EditControls.UIRadioButton
+    Friend WithEvents chkEscludiNellaStampa As Janus.Windows.EditControls.UIRadioButton
+    Friend WithEvents chkIncludiNellaStampa As Janus.Windows.EditControls.UIRadioButton
+    Friend WithEvents grdTipologia As Janus.Windows.GridEX.GridEX
+    Friend WithEvents lblTipologia As System.Windows.Forms.Label
+    Friend WithEvents grdColore As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdTaglia As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdStagione As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdArticolo As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdReparto As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdSesso As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEta As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdGruppo As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdFamiglia As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdMarchio As Janus.Windows.GridEX.GridEX
+    Friend WithEvents tabEsclusione As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents UiGroupBox1 As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents lblEscludiTipologia As System.Windows.Forms.Label
+    Friend WithEvents lblEscludiModello As System.Windows.Forms.Label
+    Friend WithEvents grdEscludiModello As Janus.Windows.GridEX.GridEX
+    Friend WithEvents txtEslusioneBarcode As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents grdEscludiArticolo As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiMarchio As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiEta As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiGruppo As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiTipologia As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiReparto As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiColore As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiTaglia As Janus.Windows.GridEX.GridEX
+    Friend WithEvents chkAttivaEsclusioni As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents grdEscludiFamiglia As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdEscludiSesso As Janus.Windows.GridEX.GridEX
+    Friend WithEvents tabGestioneFiltri As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdEliminaFiltro As Janus.Windows.EditControls.UIButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdImpostaEsclusione As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdImpostaFiltro As Janus.Windows.EditControls.UIButton
+    Friend WithEvents grdFiltro As Janus.Windows.GridEX.GridEX
+    Friend WithEvents btnArticoli As Janus.Windows.EditControls.UIButton
+    Friend WithEvents fdElencoCodici As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cmdFamiglia As Janus.Windows.EditControls.UIButton
+
 End Class
