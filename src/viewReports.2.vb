@@ -1,6 +1,6 @@
 Option Explicit On
 Imports DorvoRio.fendalia.common
-Imports DorvoRio.Generale
+Imports DorvoRio.Manager.CFGManager
 Imports DorvoRio.Manager
 
 Partial Public Class viewReports

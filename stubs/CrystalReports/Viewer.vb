@@ -105,6 +105,30 @@ Namespace CrystalDecisions.Windows.Forms
             Mostra()
         End Sub
 
+        ' A page here is a screenful of rows of the table shown.
+        Public Sub ShowFirstPage()
+            Scorri(Function(g) 0)
+        End Sub
+
+        Public Sub ShowPreviousPage()
+            Scorri(Function(g) g.FirstDisplayedScrollingRowIndex - g.DisplayedRowCount(False))
+        End Sub
+
+        Public Sub ShowNextPage()
+            Scorri(Function(g) g.FirstDisplayedScrollingRowIndex + g.DisplayedRowCount(False))
+        End Sub
+
+        Public Sub ShowLastPage()
+            Scorri(Function(g) g.RowCount - g.DisplayedRowCount(False))
+        End Sub
+
+        Private Sub Scorri(ByVal riga As Func(Of DataGridView, Integer))
+            If schede.SelectedTab Is Nothing OrElse schede.SelectedTab.Controls.Count = 0 Then Return
+            Dim grd As DataGridView = CType(schede.SelectedTab.Controls(0), DataGridView)
+            If grd.RowCount = 0 Then Return
+            grd.FirstDisplayedScrollingRowIndex = Math.Max(0, Math.Min(grd.RowCount - 1, riga(grd)))
+        End Sub
+
         Private Shared Function NuovaGriglia() As DataGridView
             Return New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
                                           .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells, .RowHeadersVisible = False}
