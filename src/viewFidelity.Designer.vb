@@ -101,10 +101,4 @@ Partial Public Class viewFidelity
     Friend WithEvents cmdEsportaFidelity1 As Janus.Windows.UI.CommandBars.UICommand
     Friend WithEvents GridEXExporter1 As Janus.Windows.GridEX.Export.GridEXExporter
 
-    Private CardSelezionata As Fidelity
-
-    Private PromoCardSelezionata As PromoFidelity
-
-    Private Init As Boolean
-
 End Class

@@ -3,7 +3,7 @@ Imports Janus.Windows.GridEX
 Imports DorvoRio.Manager
 Imports System.Data.Common
 
-Public Class viewPromo
+Partial Public Class viewFidelity
 
     Inherits viewBase
 
@@ -553,6 +553,8 @@ Public Class viewPromo
             Case "cmdDisattivaPromoFide"
                 disattivaPromoFidelity()
                 Exit Sub
+            Case "cmdEsportaFidelity"
+                esportaFidelity()
             Case Else
         End Select
     End Sub
@@ -878,5 +880,27 @@ Public Class viewPromo
     ''' promo panels for every interim row.
     ''' </summary>
     Private Init As Boolean = False
+
+    ''' <summary>
+    ''' The card list as shown in the grid, exported to an Excel file the user names.
+    ''' </summary>
+    Private Sub esportaFidelity()
+        Using dlg As New SaveFileDialog With {.Filter = "Excel|*.xls", .FileName = "Fidelity.xls"}
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Try
+                Using fileStream As New IO.FileStream(dlg.FileName, IO.FileMode.Create)
+                    GridEXExporter1.SheetName = "Fidelity"
+                    GridEXExporter1.GridEX = gridFidelity
+                    GridEXExporter1.ExportMode = Janus.Windows.GridEX.ExportMode.AllRows
+                    GridEXExporter1.IncludeHeaders = True
+                    GridEXExporter1.Export(fileStream)
+                End Using
+                frmMsgBox.MostraMessaggio("Esportazione avvenuta.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Catch ex As Exception
+                fendalia.common.MyLog.SystemError("viewFidelity", "Errore nell'esportazione delle card", ex)
+                frmMsgBox.MostraMessaggio("Errore in fase di esportazione dei dati in excel.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            End Try
+        End Using
+    End Sub
 
 End Class
