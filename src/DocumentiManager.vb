@@ -475,4 +475,21 @@ Public Class DocumentiManager
         Private mModello As String
         Private mComposizione As String
     End Class
+
+    ''' <summary>EAN-13 codes for the barcode format 3.</summary>
+    Public Class EAN
+        ''' <summary>
+        ''' The counter's digits as the 12 data digits (zeros on the left, the last 12 when longer)
+        ''' followed by the check digit: weights 1 and 3 from the left, (10 - sum mod 10) mod 10.
+        ''' </summary>
+        Public Shared Function GetEAN13(ByVal Codice As String) As String
+            Dim cifre As String = New String((From c In Codice Where Char.IsDigit(c)).ToArray).PadLeft(12, "0"c)
+            cifre = cifre.Substring(cifre.Length - 12)
+            Dim somma As Integer = 0
+            For i As Integer = 0 To 11
+                somma += CInt(Char.GetNumericValue(cifre(i))) * If(i Mod 2 = 0, 1, 3)
+            Next
+            Return cifre & ((10 - somma Mod 10) Mod 10).ToString
+        End Function
+    End Class
 End Class

@@ -805,4 +805,11 @@ Partial Public Class frmImpostazioniServer
 
     End Sub
 
+    ''' <summary>An appender-ref element for log4net's root, made by cfgDOC so it can be appended there.</summary>
+    Private Function creaNodoAppender(ByVal cfgDOC As XmlDocument, ByVal NomeAppender As String) As XmlNode
+        Dim nodo As XmlElement = cfgDOC.CreateElement("appender-ref")
+        nodo.SetAttribute("ref", NomeAppender)
+        Return nodo
+    End Function
+
 End Class

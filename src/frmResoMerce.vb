@@ -351,4 +351,13 @@ Public Class frmResoMerce
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' The rounding gap of a row: the unit price as rounded by the settings times the quantity,
+    ''' less the exact amount rounded to the cent (ValoriRiga.Approssimazione).
+    ''' </summary>
+    Private Function CalcolaApprossimazione(ByVal Quantita As Decimal, ByVal Prezzo As Decimal) As Decimal
+        Return New Manager.ValoriRiga(Prezzo, Quantita, 0, 0, TipoVendita.VEN).Approssimazione
+    End Function
+
 End Class

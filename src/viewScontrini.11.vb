@@ -623,7 +623,7 @@ Partial Public Class viewScontrini
 
         ' No promo for the OMG sale type, a zero quantity, or a unit price that differs from the
         ' list price. A list price of 0 lets any unit price through.
-        If TipoAzione = TipoVendita.OMG.ToString OrElse decAppQuantita = 0 _
+        If TipoAzione = ScontrinoManager.TipoVendita.OMG.ToString OrElse decAppQuantita = 0 _
         OrElse (prezzoVenditaArticolo <> prezzoUnitario And Not prezzoVenditaArticolo = 0) Then Return Nothing
 
 
