@@ -17,7 +17,7 @@ Partial Public Class frmImpostazioniServer
     ''' sequence. Each file is saved as soon as it changes and nothing is rolled back, so
     ''' everything written before the failure stays written.
     ''' </summary>
-    Private Sub UiConferma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UiConferma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UiConferma.Click
 
         Try
 

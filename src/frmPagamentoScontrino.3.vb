@@ -157,8 +157,26 @@ Partial Public Class frmPagamentoScontrino
         setObjFocused()
     End Sub
 
-    Private Sub edDeduzione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles edDeduzione.LostFocus
+    Private Sub edDeduzione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles edDeduzione.LostFocus, edImportoDedotto.LostFocus, edVersato.LostFocus
         resetObjFocused()
+    End Sub
+
+    ''' <summary>
+    ''' A click on an editable amount makes it the keypad's target.
+    ''' </summary>
+    Private Sub ImpostaOggettoEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles edDeduzione.Click, edImportoDedotto.Click, edVersato.Click, txtNumeroScontriniDicortesia.Click
+        resetObjFocused()
+        objApp = DirectCast(sender, Janus.Windows.GridEX.EditControls.NumericEditBox)
+        setObjFocused()
+    End Sub
+
+    ''' <summary>
+    ''' A click on a read-only amount, or on the lottery code that the keypad cannot fill, leaves
+    ''' the keypad with no target, so its keys do nothing.
+    ''' </summary>
+    Private Sub edReadOnly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles edTotale.Click, edTotaleScontato.Click, edResto.Click, edTotaleVersato.Click, edVersatoCONT.Click, edVersatoPOS.Click, edVersatoCARTA.Click, edVersatoASSEG.Click, edVersatoALTRO.Click, edCodiceLotteria.Click
+        objApp = Nothing
+        setObjFocused()
     End Sub
 #End Region
 
@@ -476,5 +494,100 @@ Partial Public Class frmPagamentoScontrino
     Private Sub chkScontrinoDiCortesia_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkScontrinoDiCortesia.CheckedChanged
         AttivaCheckSecondoScontrino()
     End Sub
+
+    Private Sub txtNumeroScontriniDicortesia_ValueChanged(sender As System.Object, e As System.EventArgs) Handles txtNumeroScontriniDicortesia.ValueChanged
+        mNumeroScontriniDiCortesia = CInt(txtNumeroScontriniDicortesia.Value)
+    End Sub
+
+    Private Sub cmdIncrementaScontrinidiCortesia_Click(sender As System.Object, e As System.EventArgs) Handles cmdIncrementaScontrinidiCortesia.Click
+        txtNumeroScontriniDicortesia.Value = CInt(txtNumeroScontriniDicortesia.Value) + 1
+    End Sub
+
+    ''' <summary>
+    ''' Typing the amount applied sets the deduction as the total minus that amount, e.g. 50
+    ''' applied as 45 deducts 5; edDeduzione_ValueChanged then updates the other amounts. Values
+    ''' written by the code, while the box has no focus, are left alone.
+    ''' </summary>
+    Private Sub edImportoDedotto_TextChanged(sender As System.Object, e As System.EventArgs) Handles edImportoDedotto.TextChanged
+        Dim importoApplicato As Decimal
+        If edImportoDedotto.ContainsFocus AndAlso Decimal.TryParse(CStr(edImportoDedotto.Value), importoApplicato) Then
+            edDeduzione.Value = CDec(edTotale.Value) - importoApplicato
+        End If
+    End Sub
+
+#Region " Codice lotteria "
+
+    ' While the lottery code is being typed or scanned, Enter returns to the amount instead of
+    ' paying (frmPagamentoScontrino_KeyDown).
+    Private Sub edCodiceLotteria_Enter(sender As System.Object, e As System.EventArgs) Handles edCodiceLotteria.Enter
+        boolInserimentoCodiceLotteria = True
+    End Sub
+
+    Private Sub edCodiceLotteria_Leave(sender As System.Object, e As System.EventArgs) Handles edCodiceLotteria.Leave
+        boolInserimentoCodiceLotteria = False
+    End Sub
+
+    Private Sub cmdTastiera_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTastiera.Click
+        edCodiceLotteria.Focus()
+        Try
+            ' If the on-screen keyboard cannot be launched, the dialog stays open with no message.
+            Shell(CFGManager.ProgrammaTastieraAVideo, AppWinStyle.NormalFocus, False, -1)
+        Catch ex As Exception
+
+        End Try
+    End Sub
+#End Region
+
+#Region " Tastierino "
+
+    Private Sub cmb0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb0.Click, cmb1.Click, cmb2.Click, cmb3.Click, UiButton4.Click, UiButton5.Click, UiButton6.Click, UiButton7.Click, UiButton8.Click, UiButton9.Click, UiButtonVirgola.Click
+        ' Each key sends its own caption: a digit, or the decimal comma.
+        InviaCarattere(DirectCast(sender, Janus.Windows.EditControls.UIButton).Text)
+    End Sub
+
+    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
+        Try
+            ' Clearing with no target box raises an exception that is swallowed, so Del then does
+            ' nothing.
+            objApp.Text = ""
+            objApp.SelectAll()
+            Me.setObjFocused()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Types the key into the target box at the caret, replacing the selection; a whole selected
+    ''' text is replaced by the key.
+    ''' </summary>
+    Private Sub InviaCarattere(ByVal strCarattere As String)
+        Dim iCurPos As Integer
+        Dim sTempI As String
+        Dim sTempF As String
+        Try
+            If Not objApp Is Nothing Then
+                If objApp.SelectionLength = objApp.Text.Length Then
+                    objApp.Text = strCarattere
+                    iCurPos = 0
+                Else
+                    iCurPos = objApp.SelectionStart
+                    sTempI = objApp.Text.Substring(0, objApp.SelectionStart)
+                    sTempF = objApp.Text.Substring(objApp.SelectionStart + objApp.SelectionLength)
+                    ' A comma typed just before an existing comma moves the caret past it instead
+                    ' of adding a second one.
+                    If strCarattere = "," And sTempF.StartsWith(",") Then
+                        objApp.SelectionStart += 1
+                    Else
+                        objApp.Text = sTempI & strCarattere & sTempF
+                    End If
+                End If
+                objApp.SelectionStart = iCurPos + strCarattere.Length
+                setObjFocused()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+#End Region
 
 End Class

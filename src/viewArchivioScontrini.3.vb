@@ -289,6 +289,16 @@ Partial Public Class viewArchivioScontrini
         System.Windows.Forms.Application.DoEvents()
         VisualizzaArchivio()
     End Sub
+
+    Private Sub checkNegozio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles checkNegozio.CheckedChanged
+        Me.cmbIDNegozio.Enabled = Me.checkNegozio.Checked
+        If Me.checkNegozio.Checked Then
+            Me.cmbIDNegozio.Select()
+        Else
+            ' Clearing the selection makes VisualizzaArchivio fall back to all shops.
+            Me.cmbIDNegozio.SelectedIndex = -1
+        End If
+    End Sub
 #End Region
 
     Private Sub calcolaTotali()
@@ -371,6 +381,14 @@ Partial Public Class viewArchivioScontrini
 
     Private Sub gridArchivio_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridArchivio.RowDoubleClick
         SelezioneScontrino()
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        SelezioneScontrino()
+    End Sub
+
+    Private Sub btnEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsci.Click
+        frmDorvoRio.objCurrentView.UnloadObjectView()
     End Sub
     Private Sub gridArchivio_SelectionChanged(sender As Object, e As EventArgs) Handles gridArchivio.SelectionChanged
         abilitaTastiRiga()

@@ -8,7 +8,7 @@ Partial Public Class viewArticoli
 #Region "Variabili"
 #End Region
 
-    Private Sub chkFiltraStagione_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkFiltraStagione_CheckedChanged(sender As Object, e As EventArgs) Handles chkFiltraStagione.CheckedChanged, chkStagioneTgCl.CheckedChanged
         ' Year and season stay editable while either box is checked.
         edAnnoStagione.Enabled = chkFiltraStagione.Checked Or chkStagioneTgCl.Checked
         cmbStagioneCorrente.Enabled = edAnnoStagione.Enabled
@@ -74,13 +74,13 @@ Partial Public Class viewArticoli
         End If
     End Sub
 
-    Private Sub edAnnoStagione_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub edAnnoStagione_ValueChanged(sender As Object, e As EventArgs) Handles edAnnoStagione.ValueChanged
         If init Then
             filtraStagione()
         End If
     End Sub
 
-    Private Sub cmbStagioneCorrente_SelectedValueChanged(sender As Object, e As EventArgs)
+    Private Sub cmbStagioneCorrente_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbStagioneCorrente.SelectedValueChanged
         If init Then
             filtraStagione()
         End If
@@ -88,6 +88,61 @@ Partial Public Class viewArticoli
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
 
+    End Sub
+
+    ''' <summary>
+    ''' Opens the sketch shown, with the program the system associates with its file type.
+    ''' </summary>
+    Private Sub PictureBox1_DoubleClick(sender As Object, e As EventArgs) Handles PictureBox1.DoubleClick
+        If PictureBox1.ImageLocation IsNot Nothing Then Process.Start(PictureBox1.ImageLocation)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the sketch of the selected article, the file PathFileFigurini + article code +
+    ''' EstensioneFileFigurini as in the reports, or nothing when it does not exist.
+    ''' </summary>
+    Private Sub grdArticoli_SelectionChanged(sender As Object, e As EventArgs) Handles grdArticoli.SelectionChanged
+        Dim fileFigurino As String = ""
+        If grdArticoli.GetRow IsNot Nothing AndAlso grdArticoli.GetRow.RowType = Janus.Windows.GridEX.RowType.Record Then
+            fileFigurino = CFGManager.PathFileFigurini & CStr(grdArticoli.GetValue("Articolo")) & CFGManager.EstensioneFileFigurini
+        End If
+        PictureBox1.ImageLocation = If(IO.File.Exists(fileFigurino), fileFigurino, Nothing)
+    End Sub
+
+    Private Sub grdArticoli_FilterApplied(sender As Object, e As EventArgs) Handles grdArticoli.FilterApplied
+        lblNrArticoli.Text = "(" & grdArticoli.GetDataRows.Length & " articoli)"
+    End Sub
+
+    Private Sub grdArticoli_RowDoubleClick(sender As Object, e As Janus.Windows.GridEX.RowActionEventArgs) Handles grdArticoli.RowDoubleClick
+        cmdViewMain_CommandClick(sender, New Janus.Windows.UI.CommandBars.CommandEventArgs(Modifica))
+    End Sub
+
+    Private Sub UiButton1_Click(sender As Object, e As EventArgs) Handles UiButton1.Click
+        cmdViewMain_CommandClick(sender, New Janus.Windows.UI.CommandBars.CommandEventArgs(cmdEsporta))
+    End Sub
+
+    Private Sub btnEsci_Click(sender As Object, e As EventArgs) Handles btnEsci.Click
+        frmDorvoRio.objCurrentView.UnloadObjectView()
+    End Sub
+
+    ''' <summary>
+    ''' The list shows the articles in the state chosen; like the season filter, it is reloaded
+    ''' only once the view is set up.
+    ''' </summary>
+    Private Sub optArt_CheckedChanged(sender As Object, e As EventArgs) Handles optArtAttivi.CheckedChanged, optArtDisabilitati.CheckedChanged, optArtEliminati.CheckedChanged
+        If Not CType(sender, Janus.Windows.EditControls.UIRadioButton).Checked Then Exit Sub
+        If optArtAttivi.Checked Then
+            mStatoArticolo = Manager.ArticoliManager.Articolo.StatoArticolo.Visibile
+        ElseIf optArtDisabilitati.Checked Then
+            mStatoArticolo = Manager.ArticoliManager.Articolo.StatoArticolo.Invisibile
+        Else
+            mStatoArticolo = Manager.ArticoliManager.Articolo.StatoArticolo.Eliminato
+        End If
+        If init Then VisualizzaDati(Nothing, Nothing)
+    End Sub
+
+    Private Sub chkConAnomalie_CheckedChanged(sender As Object, e As EventArgs) Handles chkConAnomalie.CheckedChanged
+        If init Then VisualizzaDati(Nothing, Nothing)
     End Sub
 
     Private Sub cmdViewMain_CommandClick(sender As Object, e As Janus.Windows.UI.CommandBars.CommandEventArgs) Handles cmdViewMain.CommandClick

@@ -192,4 +192,29 @@ Partial Public Class viewCreaPL
         RicalcolaTotaliDocumento()
     End Sub
 
+    ''' <summary>
+    ''' A changed row is validated as a new one is in gridRighe_AddingRecord, and the totals
+    ''' follow.
+    ''' </summary>
+    Private Sub gridRighe_UpdatingRecord(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles gridRighe.UpdatingRecord
+        If Not validaRiga(Not chkForzaArticoliEsistenti.Checked) Then
+            e.Cancel = True
+        End If
+        RicalcolaTotaliDocumento()
+    End Sub
+
+    Private Sub gridRighe_CellUpdated(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles gridRighe.CellUpdated
+        RicalcolaTotaliDocumento()
+    End Sub
+
+    Private Sub gridDocumenti_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridDocumenti.SelectionChanged
+        If DOCTBindingSource.Current IsNot Nothing Then
+            IDTSel = CType(DOCTBindingSource.Current, DocumentiT).ID
+        End If
+    End Sub
+
+    Private Sub gridDocumenti_FilterApplied(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridDocumenti.FilterApplied
+        gridDocumenti.MoveLast()
+    End Sub
+
 End Class

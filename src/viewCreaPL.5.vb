@@ -472,6 +472,51 @@ Partial Public Class viewCreaPL
         End If
     End Sub
 
+    Private Sub cmbStagioneArticolo_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbStagioneArticolo.SelectedValueChanged
+        ' New rows default to the article season chosen.
+        If gridRighe.DataSource IsNot Nothing AndAlso Me.cmbStagioneArticolo.SelectedValue IsNot Nothing Then
+            gridRighe.RootTable.Columns("Stagione").DefaultValue = CType(cmbStagioneArticolo.SelectedValue, String)
+        End If
+    End Sub
+
+    Private Sub edAnnoArticolo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edAnnoArticolo.TextChanged
+        ' New rows default to characters three and four of the article year, so 2024 gives "24".
+        If gridRighe.DataSource IsNot Nothing Then
+            gridRighe.RootTable.Columns("Anno").DefaultValue = CType(edAnnoArticolo.Value, String).Substring(2, 2)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' New rows start with the quantity chosen, which is also the quantity that gridRighe_AddingRecord
+    ''' takes for an untouched row.
+    ''' </summary>
+    Private Sub edQtaDefault_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edQtaDefault.ValueChanged
+        Manager.CFGManager.QtaDefaultInCreaPLeOrdini = CInt(edQtaDefault.Value)
+        If gridRighe.DataSource IsNot Nothing Then
+            gridRighe.RootTable.Columns("Quantita").DefaultValue = CInt(edQtaDefault.Value)
+        End If
+    End Sub
+
+    Private Sub DataDocumentoCalendarCombo_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataDocumentoCalendarCombo.LostFocus
+        Try
+            If DOCTBindingSource.Current IsNot Nothing Then
+                CType(DOCTBindingSource.Current, DocumentiT).DataDocumento = Me.DataDocumentoCalendarCombo.Value
+            Else
+                frmMsgBox.MostraMessaggio("Per inserire un nuovo documento premere il pulsante 'Nuovo - F1'", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            End If
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        salva()
+    End Sub
+
+    Private Sub btnAdattaLarghezza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdattaLarghezza.Click
+        gridRighe.AutoSizeColumns()
+    End Sub
+
 
     Private Sub NumeroDocumentoEditBox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumeroDocumentoEditBox.GotFocus
         NumeroDocumentoEditBox.SelectAll()

@@ -132,6 +132,27 @@ Partial Public Class viewFatture
         End Try
     End Sub
 
+    ' Totals follow each committed quantity and each new row.
+    Private Sub gridArticoli_CellUpdated(sender As Object, e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles gridArticoli.CellUpdated
+        If e.Column.Key = "Quantita" Then CalcolaTotale()
+    End Sub
+
+    Private Sub gridArticoli_RecordAdded(sender As Object, e As EventArgs) Handles gridArticoli.RecordAdded
+        CalcolaTotale()
+        frmDorvoRio.AbilitazioneMenu(False)
+    End Sub
+
+    Private Sub btnEsci_Click(sender As Object, e As EventArgs) Handles btnEsci.Click
+        Uscita()
+    End Sub
+
+    ''' <summary>
+    ''' A number typed by hand replaces the one taken from the invoice counter.
+    ''' </summary>
+    Private Sub edNumFatt_ValueChanged(sender As Object, e As EventArgs) Handles edNumFatt.ValueChanged
+        NumeroFatturaNegozio = CInt(edNumFatt.Value)
+    End Sub
+
 #Region " Dati Cliente "
 
     ''' <summary>

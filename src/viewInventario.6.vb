@@ -306,6 +306,71 @@ Partial Public Class viewInventario
     Private Sub btnEsci_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEsci.Click
         Uscita()
     End Sub
+
+    ''' <summary>
+    ''' Applies the changes made in the grid, the same submit that ControllaModifichePendenti
+    ''' offers when leaving.
+    ''' </summary>
+    Private Sub btnSalva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSalva.Click
+        If Not DB Is Nothing Then DB.SubmitChanges()
+    End Sub
+
+    Private Sub btnEsporta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsporta.Click
+        Esporta()
+    End Sub
+
+    Private Sub btnCollapse_Click(sender As System.Object, e As System.EventArgs) Handles btnCollapse.Click
+        Cursor.Current = Cursors.WaitCursor
+        Me.grdMovInv.CollapseRecords()
+        Me.grdMovInv.CollapseGroups()
+        Cursor.Current = Cursors.Default
+    End Sub
+
+    Private Sub btnExpand_Click(sender As System.Object, e As System.EventArgs) Handles btnExpand.Click
+        Cursor.Current = Cursors.WaitCursor
+        Me.grdMovInv.ExpandGroups()
+        Me.grdMovInv.ExpandRecords()
+        Cursor.Current = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Accepts the counted quantity of the ticked rows: completaInventario books only rows with
+    ''' chkQtaOK set.
+    ''' </summary>
+    Private Sub UiButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UiButton2.Click
+        For Each r As GridEXRow In grdMovInv.GetCheckedRows()
+            r.BeginEdit()
+            r.Cells("chkQtaOK").Value = 1
+            r.EndEdit()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' "Ordina i dati come nelle stampe" reloads the rows in the chosen order, as the reload
+    ''' button does.
+    ''' </summary>
+    Private Sub chkRaggruppo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRaggruppo.Click
+        visualizzaDati(1, IDNegozio, NumeroInventario, False, CodiceArticolo)
+    End Sub
+
+    ' Imported quantities are either added to the counted ones or subtracted from them, so
+    ' ticking one box clears the other.
+    Private Sub chkSommaQtaImportate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSommaQtaImportate.CheckedChanged
+        If chkSommaQtaImportate.Checked Then chkStornaQtaImportate.Checked = False
+    End Sub
+
+    Private Sub chkStornaQtaImportate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkStornaQtaImportate.CheckedChanged
+        If chkStornaQtaImportate.Checked Then chkSommaQtaImportate.Checked = False
+    End Sub
+
+    Private Sub cmdGestioneDati_CommandClick(ByVal sender As System.Object, ByVal e As Janus.Windows.UI.CommandBars.CommandEventArgs) Handles cmdGestioneDati.CommandClick
+        Select Case e.Command.Key
+            Case "cmdElStagione"
+                EliminaStagione()
+            Case "cmdMantieniSoloStagione"
+                MantieniStagione()
+        End Select
+    End Sub
     ''' <summary>
     ''' Pending changes are offered for saving before the view is unloaded.
     ''' </summary>

@@ -104,4 +104,22 @@ Partial Public Class viewPreferenzeSC
     Dim FasciaPrezzo As Integer
     Dim CifreDecimali As Integer
     Dim CifreDecimaliTotale As Integer
+
+    ' Each group of options keeps its choice as the position of the checked button: "Pieno" is
+    ' price band 0 and Prezzo 1-5 are bands 1-5; '9', '9,9' and '9,99' are 0, 1 and 2 decimals.
+    Private Sub rbPrezzo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbPrezzoPieno.CheckedChanged, rbPrezzo1.CheckedChanged, rbPrezzo2.CheckedChanged, rbPrezzo3.CheckedChanged, rbPrezzo4.CheckedChanged, rbPrezzo5.CheckedChanged
+        If CType(sender, Janus.Windows.EditControls.UIRadioButton).Checked Then FasciaPrezzo = Array.IndexOf(New Object() {rbPrezzoPieno, rbPrezzo1, rbPrezzo2, rbPrezzo3, rbPrezzo4, rbPrezzo5}, sender)
+    End Sub
+
+    Private Sub rbDecimali_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbDecimali0.CheckedChanged, rbDecimali1.CheckedChanged, rbDecimali2.CheckedChanged
+        If CType(sender, Janus.Windows.EditControls.UIRadioButton).Checked Then CifreDecimali = Array.IndexOf(New Object() {rbDecimali0, rbDecimali1, rbDecimali2}, sender)
+    End Sub
+
+    Private Sub rbDecimaliTotale_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbDecimaliTotale0.CheckedChanged, rbDecimaliTotale1.CheckedChanged, rbDecimaliTotale2.CheckedChanged
+        If CType(sender, Janus.Windows.EditControls.UIRadioButton).Checked Then CifreDecimaliTotale = Array.IndexOf(New Object() {rbDecimaliTotale0, rbDecimaliTotale1, rbDecimaliTotale2}, sender)
+    End Sub
+
+    Private Sub btnAnnulla_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
+        frmDorvoRio.objCurrentView.UnloadObjectView()
+    End Sub
 End Class

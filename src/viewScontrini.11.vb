@@ -148,6 +148,30 @@ Partial Public Class viewScontrini
         Uscita(False)
     End Sub
 
+    Private Sub btnSalva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalva.Click
+        SalvaScontrino()
+    End Sub
+
+    Private Sub gridArticoli_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridArticoli.RowDoubleClick
+        CambiaDatiArticolo()
+    End Sub
+
+    ''' <summary>
+    ''' Delete on a saved row removes the selected rows through CancellaRigaScontrino, which asks
+    ''' first and updates stock and totals, instead of the grid's own delete.
+    ''' </summary>
+    Private Sub gridArticoli_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridArticoli.KeyDown
+        If e.KeyCode = Keys.Delete AndAlso gridArticoli.GetRow IsNot Nothing AndAlso gridArticoli.GetRow.RowType = RowType.Record Then
+            e.Handled = True
+            CancellaRigaScontrino(True)
+        End If
+    End Sub
+
+    Private Sub gridArticoli_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArticoli.RecordAdded
+        CalcolaTotale()
+        scontrinoModificato(True)
+    End Sub
+
     Private Function titoloScontrino() As String
         ' Free text from the new-receipt dialog always wins. Otherwise the title is built from
         ' operator, current time, shop (only on a SERVER installation) and receipt date, so it

@@ -635,6 +635,25 @@ Partial Public Class viewScontrini
 
     End Sub
 
+    ' mioSC is WithEvents, but SalvaScontrino joins these two with AddHandler only for the time
+    ' of the save, so they carry no Handles clause.
+    Private Sub mioSC_SalvataggioCompletato()
+        ' The bar is reset to 0 so the next save starts from empty.
+        frmDorvoRio.PBAvanzamento.Value = 0
+    End Sub
+
+    Private Sub mioSC_SalvataggioInCorso(ByVal Avanzamento As Integer, ByVal Totale As Integer)
+        Dim perc As Integer
+        ' Progress is shown as a percentage of Totale on the main form's bar, e.g. 3 of 8 gives
+        ' 38; a Totale of 0 leaves it at 0.
+        If Avanzamento < 0 Then Avanzamento = 0
+        If Totale > 0 Then perc = CInt(((Avanzamento * 100) / Totale))
+        frmDorvoRio.PBAvanzamento.Maximum = 100
+        frmDorvoRio.PBAvanzamento.Value = Math.Min(CInt(perc), frmDorvoRio.PBAvanzamento.Maximum)
+        ' This lets the bar repaint while the save is still running.
+        My.Application.DoEvents()
+    End Sub
+
 #End Region
 
 

@@ -414,7 +414,7 @@ Partial Public Class viewTrasferimenti
 
 #Region "METODI DA partial 1"
 
-    Private Sub viewTR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub viewTR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         frmDorvoRio.VisualStyleManager1.AddControl(Me, True)
 
         ' Every "C" is removed from the season code for the panel title.

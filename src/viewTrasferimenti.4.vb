@@ -99,6 +99,63 @@ Partial Public Class viewTrasferimenti
         End Select
     End Sub
 
+    Private Sub btnEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsci.Click
+        Uscita()
+    End Sub
+
+    Private Sub btnConferma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConferma.Click
+        Salva(Now, False)
+    End Sub
+
+    ''' <summary>
+    ''' The same save as Conferma, which then mails the note to the recipients set in the
+    ''' preferences.
+    ''' </summary>
+    Private Sub btnConfermaConMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfermaConMail.Click
+        Salva(Now, True)
+    End Sub
+
+    ''' <summary>
+    ''' The number is recomputed only when the year changes, because numbers run per calendar
+    ''' year; a note opened from the archive keeps its number, as in VisualizzaDatiMittente.
+    ''' </summary>
+    Private Sub ccDataTrasf_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ccDataTrasf.ValueChanged
+        If negozioMittente IsNot Nothing AndAlso Not TrasfDaArchivio AndAlso Year(DataTrasferimentoNegozio) <> Year(ccDataTrasf.Value) Then
+            aggiornaNumeroTrasferimento(negozioMittente, ccDataTrasf.Value)
+        End If
+        DataTrasferimentoNegozio = ccDataTrasf.Value
+        frmDorvoRio.DatiModificati = True
+    End Sub
+
+    Private Sub cmbNegozioDestinazione_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNegozioDestinazione.ValueChanged
+        ' VisualizzaDatiDestinazione reads negozioDestinazione, so it is set first.
+        negozioDestinazione = DirectCast(cmbNegozioDestinazione.SelectedItem, Manager.NegoziManager.Negozio)
+        VisualizzaDatiDestinazione(negozioDestinazione)
+    End Sub
+
+    ''' <summary>
+    ''' The settings of the note (amount type, DDT data in the rows, ...) follow its reason, as
+    ''' when the reason is chosen in CreaNuovoTR. Clearing the combo keeps the last reason.
+    ''' </summary>
+    Private Sub cmbCausale_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCausale.SelectedValueChanged
+        If cmbCausale.SelectedValue IsNot Nothing Then
+            mCausale = cmbCausale.SelectedValue.ToString
+            CaricaImpostazioniTR(mCausale)
+        End If
+        frmDorvoRio.DatiModificati = True
+    End Sub
+
+    ''' <summary>
+    ''' Any change to the note's header marks it modified, so Uscita asks before leaving without
+    ''' saving, as when the recipient is chosen.
+    ''' </summary>
+    Private Sub DatiTestata_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAspetto.TextChanged, cmbMezzo.TextChanged, cmbPorto.TextChanged, cmbVettore.SelectedValueChanged,
+        edCAPDestinatario.TextChanged, edCittaDestinatario.TextChanged, edIndirizzoDestinatario.TextChanged, edPIVADestinatario.TextChanged, edPaeseDestinatario.TextChanged, edProvinciaDestinatario.TextChanged,
+        edCAPDestinazione.TextChanged, edCittaDestinazione.TextChanged, edIndirizzoDestinazione.TextChanged, edPaeseDestinazione.TextChanged,
+        edNrColli.ValueChanged, edNumTrasf.ValueChanged, edPeso.ValueChanged
+        frmDorvoRio.DatiModificati = True
+    End Sub
+
     Private Sub inserisciDatiCliente()
         Dim idcliente As Integer = 0
         ' An empty or non-numeric id leaves idcliente at 0, and 0 is passed on as the recipient

@@ -305,6 +305,72 @@ Partial Class viewTrasferimenti
         End Try
     End Function
 
+#Region " Eventi griglia "
+
+    ''' <summary>
+    ''' A barcode typed or scanned in a row is looked up and its article shown in the row with
+    ''' quantity 1, as when it is chosen by category; an unknown or abandoned code cancels the
+    ''' edit.
+    ''' </summary>
+    Private Sub gridArticoli_UpdatingCell(ByVal sender As Object, ByVal e As UpdatingCellEventArgs) Handles gridArticoli.UpdatingCell
+        Try
+            If e.Column.Key = "Barcode" Then
+                ' Nothing means the article is not in the catalogue, "NESSUNA SELEZIONE" that the
+                ' search was left without a choice.
+                Dim art As String = frmDorvoRio.RicercaArticolo(gridArticoli.GetValue("Barcode").ToString, gridArticoli, False, negozioMittente.ma, "", Nothing)
+                If art Is Nothing Then
+                    frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
+                    gridArticoli.CancelCurrentEdit()
+                    e.Cancel = True
+                ElseIf art = "NESSUNA SELEZIONE" OrElse Not VisualizzaArticoloScelto(New Manager.ArticoliManager.Articolo(art), Nothing, 1D, Nothing, Nothing, 0, 1D) Then
+                    gridArticoli.CancelCurrentEdit()
+                    e.Cancel = True
+                End If
+            End If
+        Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewTR", "Errore in gridArticoli.UpdatingCell", ex)
+            e.Cancel = True
+        Finally
+            ' After a cancel the cell text is selected so the user can retype straight away.
+            If e.Cancel Then gridArticoli.SelectCurrentCellText()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A quantity changed in the grid updates the row's stock and the totals, as after
+    ''' ModificaDatiArticolo.
+    ''' </summary>
+    Private Sub gridArticoli_CellUpdated(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles gridArticoli.CellUpdated
+        If e.Column.Key = "Quantita" Then
+            aggiornaGiacenzaArticolo(gridArticoli.GetValue("IdArticolo"), gridArticoli.GetValue("Articolo"), gridArticoli.GetValue("Taglia"), gridArticoli.GetValue("Colore"), gridArticoli.GetValue("Stagione"))
+            CalcolaTotale()
+            frmDorvoRio.AbilitazioneMenu(False)
+        End If
+    End Sub
+
+    Private Sub gridArticoli_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArticoli.RecordAdded
+        CalcolaTotale()
+        frmDorvoRio.AbilitazioneMenu(False)
+    End Sub
+
+    Private Sub gridArticoli_RowDoubleClick(ByVal sender As Object, ByVal e As RowActionEventArgs) Handles gridArticoli.RowDoubleClick
+        ModificaDatiArticolo()
+    End Sub
+
+    ''' <summary>
+    ''' Delete on a saved row removes it through CancellaRiga, which asks first and updates stock
+    ''' and totals, instead of the grid's own delete.
+    ''' </summary>
+    Private Sub gridArticoli_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridArticoli.KeyDown
+        If e.KeyCode = Keys.Delete AndAlso gridArticoli.GetRow IsNot Nothing AndAlso gridArticoli.GetRow.RowType = RowType.Record Then
+            e.Handled = True
+            CancellaRiga()
+            AttivaRiga(True)
+        End If
+    End Sub
+
+#End Region
+
     Private Sub mioTR_SalvataggioCompletato() Handles mioTR.SalvataggioCompletato
         ' The bar is reset to 0 so the next save starts from empty.
         frmDorvoRio.PBAvanzamento.Value = 0
