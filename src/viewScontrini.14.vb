@@ -46,19 +46,6 @@ Partial Public Class viewScontrini
         If RigaSel >= 0 Then ApplicaSconto(RigaSel)
     End Sub
 
-    Private Sub mioSC_SalvataggioInCorso(ByVal Avanzamento As Integer, ByVal Totale As Integer)
-        Dim perc As Integer
-        If Avanzamento < 0 Then Avanzamento = 0
-        If Totale > 0 Then perc = CInt((Avanzamento * 100) / Totale)
-        frmDorvoRio.PBAvanzamento.Maximum = 100
-        frmDorvoRio.PBAvanzamento.Value = Math.Min(perc, frmDorvoRio.PBAvanzamento.Maximum)
-        My.Application.DoEvents()
-    End Sub
-
-    Private Sub mioSC_SalvataggioCompletato()
-        frmDorvoRio.PBAvanzamento.Value = 0
-    End Sub
-
     ''' <summary>With open tables kept (ScontriniSalvaTavoli), this receipt's heading goes to its tab's TestataNN.csv.</summary>
     Private Sub SalvaTestataScontrinoSuFile()
         If Not CFGManager.ScontriniSalvaTavoli Then Exit Sub
