@@ -2,7 +2,7 @@ Option Explicit On
 Imports NegoziDataLayer
 Imports DorvoRio.EasyNetQ.Management.Client.Model
 Imports Janus.Windows.EditControls
-Imports NegoziDataLayer.DocumentiManager
+Imports DorvoRio.DocumentiManager
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class viewCreaOrdine

@@ -1,5 +1,5 @@
 Imports System.Data.Common
-Imports DocumentiManager
+Imports DorvoRio.DocumentiManager
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class viewCreaPL

@@ -106,7 +106,7 @@ Partial Public Class viewFatture
     Dim lstCL As List(Of DorvoRio.Manager.ClientiManager.Cliente)
 
 
-    Dim cmdLeggiCliente As Common.DbCommand
+    Dim cmdLeggiCliente As System.Data.Common.DbCommand
     'variabili gestione di fatturazione da storico
     Dim daArchivio As Boolean
     Dim daScontrini As Boolean

@@ -15,6 +15,8 @@ Partial Public Class viewInventario
   ''' </summary>
   Public Event CaricamentoInCorso As CaricamentoInCorsoEventHandler
   Public Event CaricamentoCompletato As CaricamentoCompletatoEventHandler
+  Public Delegate Sub CaricamentoInCorsoEventHandler(ByVal Avanzamento As Integer, ByVal Totale As Integer)
+  Public Delegate Sub CaricamentoCompletatoEventHandler()
 
   ''' <summary>
   ''' A public field rather than a property, so any caller can read or replace the splash form

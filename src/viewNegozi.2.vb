@@ -98,7 +98,7 @@ Partial Public Class viewNegozi
                     ns.modifica(New NegoziManager.Negozio(edCodice.Text, cmbIDCliente.Value, edDescrizione.Text, _
                                                           edIndirizzo.Text, edCitta.Text, edCAP.Text, edProvincia.Text, _
                                                           edPaese.Text.ToUpper, edTelefono.Text, edFax.Text, edMail.Text, _
-                                                          edReferente.Text, Math.Abs(chkSyncCS.Checked), Nothing, Nothing, Math.Abs(chkExportWeb.Checked), Math.Abs(chkDisabilitato.Checked), Nothing, Nothing, idNeg, data, Nothing, codIva))
+                                                          edReferente.Text, Math.Abs(CInt(chkSyncCS.Checked)), Nothing, Nothing, Math.Abs(CInt(chkExportWeb.Checked)), Math.Abs(CInt(chkDisabilitato.Checked)), Nothing, Nothing, idNeg, data, Nothing, codIva))
                     AssociaMarchiANegozio(edCodice.Text)
                     frmMsgBox.MostraMessaggio("Modifiche negozio registrate", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
                 End If
@@ -114,7 +114,7 @@ Partial Public Class viewNegozi
 
                     Dim nuovoNegozio As New NegoziManager.Negozio(edCodice.Text, cmbIDCliente.Value, edDescrizione.Text, _
                                                           edIndirizzo.Text, edCitta.Text, edCAP.Text, edProvincia.Text, _
-                                                          edPaese.Text.ToUpper, edTelefono.Text, edFax.Text, edMail.Text, edReferente.Text, Math.Abs(chkSyncCS.Checked), Nothing, Nothing, Math.Abs(chkExportWeb.Checked), 0, Nothing, Nothing, idNeg, data, Nothing, codIva)
+                                                          edPaese.Text.ToUpper, edTelefono.Text, edFax.Text, edMail.Text, edReferente.Text, Math.Abs(CInt(chkSyncCS.Checked)), Nothing, Nothing, Math.Abs(CInt(chkExportWeb.Checked)), 0, Nothing, Nothing, idNeg, data, Nothing, codIva)
 
                     ns.nuovo(nuovoNegozio)
                     AssociaMarchiANegozio(edCodice.Text)

@@ -137,11 +137,14 @@ Namespace Janus.Windows.GridEX
             End Set
         End Property
 
-        Public ReadOnly Property IsChecked As Boolean
+        Public Property IsChecked As Boolean
             Get
                 Grid.UseCheckColumn()
                 Return mChecked
             End Get
+            Set(value As Boolean)
+                CheckState = If(value, RowCheckState.Checked, RowCheckState.Unchecked)
+            End Set
         End Property
 
         Friend Sub SetCheckedSilently(value As Boolean)
