@@ -51,10 +51,10 @@ Partial Public Class viewReports
     Public Sub avvia(ByVal tipo As String, ByVal Negozi As List(Of String), ByVal Anno As String, ByVal Stagione As String,
                      ByVal DTda As String, ByVal DTa As String, ByVal strFiltri As String, ByVal bTgColore As Boolean,
                      ByVal blnUsaFiltriGenerali As Boolean, ByVal strDettaglioFinoA As String, ByVal bnlStampaStagionale As Boolean,
-                     ByVal DTdaPeriodo As String, ByVal DTaPeriodo As String, ByVal intNumeroMassimoRigaPerNegozio As Integer,
-                     ByVal blnTipoPercentuale As Boolean, ByVal RaggruppaPer As String, ByVal Ordinamento As String,
-                     ByVal blnNascondiImportoInVendutoNelPeriodo As Boolean, ByVal blnNascondiValoreInVendutoNelPeriodo As Boolean,
-                     ByVal blnStampaSoloArticoliVendutiNelPeriodo As Boolean, ByVal blnVisualizzaDisponibilitaInVendutoNelPeriodo As Boolean)
+                     ByVal DTdaPeriodo As String, ByVal DTaPeriodo As String, Optional ByVal intNumeroMassimoRigaPerNegozio As Integer = 0,
+                     Optional ByVal blnTipoPercentuale As Boolean = False, Optional ByVal RaggruppaPer As String = "", Optional ByVal Ordinamento As String = "",
+                     Optional ByVal blnNascondiImportoInVendutoNelPeriodo As Boolean = False, Optional ByVal blnNascondiValoreInVendutoNelPeriodo As Boolean = False,
+                     Optional ByVal blnStampaSoloArticoliVendutiNelPeriodo As Boolean = False, Optional ByVal blnVisualizzaDisponibilitaInVendutoNelPeriodo As Boolean = False)
         Me.tipo = tipo
         Me.NegoziClienti = If(Negozi, New List(Of String))
         Me.Anno = If(Anno, "")
