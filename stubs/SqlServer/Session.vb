@@ -50,6 +50,9 @@ Public Class Session
         _path = path
         Db = New SqliteConnection("Data Source=" & path & ";Pooling=False")
         Db.Open()
+        ' a "name" that is no column is an error, as in T-SQL, not a string (SQLITE_DBCONFIG_DQS_DML, _DDL)
+        SQLitePCL.raw.sqlite3_db_config(Db.Handle, 1013, 0, Nothing)
+        SQLitePCL.raw.sqlite3_db_config(Db.Handle, 1014, 0, Nothing)
         Conv.Register(Db, Me)
         Run("CREATE TABLE IF NOT EXISTS __modules (name TEXT PRIMARY KEY COLLATE NOCASE, body TEXT)")
         If Modules.IsEmpty Then
@@ -252,7 +255,7 @@ Public Class Session
         If TypeOf ex Is SqliteException AndAlso m.Contains("'") Then m = m.Substring(m.IndexOf("'") + 1, Math.Max(0, m.LastIndexOf("'") - m.IndexOf("'") - 1))
         Dim tail = If(m.Contains(": "), m.Substring(m.LastIndexOf(": ") + 2).Trim().TrimEnd("."c), "")
         If m.Contains("no such table") Then Return New SqlError(208, "Invalid object name '" & tail & "'.")
-        If m.Contains("no such column") Then Return New SqlError(207, "Invalid column name '" & tail & "'.")
+        If m.Contains("no such column") Then Return New SqlError(207, "Invalid column name '" & tail.Split(" - ")(0).Trim(""""c) & "'.")
         If m.Contains("UNIQUE constraint failed") Then Return New SqlError(2627, "Violation of PRIMARY KEY constraint. Cannot insert duplicate key (" & tail & ").", 14)
         If m.Contains("NOT NULL constraint failed") Then Return New SqlError(515, "Cannot insert the value NULL into column '" & tail & "'; column does not allow nulls.")
         If m.Contains("already exists") Then Return New SqlError(2714, "There is already an object named '" & m.Split(""""c)(1) & "' in the database.")
@@ -272,15 +275,20 @@ Public Class Session
         _inProc = True
         Dim status = 0
         Try
-            If name.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) Then
-                RunText(CStr(params(0).Value), params.Skip(2).ToList())
-            Else
-                CallProcedure(name, params.Select(Function(p) New KeyValuePair(Of String, Variable)(p.Name, p)).ToList())
-                Dim ord = 0
-                For Each p In params.Where(Function(x) x.IsOutput)
-                    Out.ReturnValue(ord, p.Name, p.Type, p.Value) : ord += 1
-                Next
-            End If
+            Select Case name.ToLowerInvariant()
+                Case "sp_executesql"
+                    RunText(CStr(params(0).Value), params.Skip(2).ToList())
+                Case "sp_prepare", "sp_prepexec"
+                    ' a handle for the statement and its parameter list, returned in the first (output) parameter
+                    _lastHandle += 1
+                    _prepared(_lastHandle) = {Conv.ToText(params(2).Value), Conv.ToText(If(params(1).Value, ""))}
+                    params(0).Value = CLng(_lastHandle) : params(0).Type = SqlType.Parse("int")
+                    If name.Equals("sp_prepexec", StringComparison.OrdinalIgnoreCase) Then RunPrepared(_lastHandle, params.Skip(3).ToList())
+                Case "sp_execute" : RunPrepared(CInt(CLng(params(0).Value)), params.Skip(1).ToList())
+                Case "sp_unprepare" : _prepared.Remove(CInt(CLng(params(0).Value)))
+                Case Else
+                    CallProcedure(name, params.Select(Function(p) New KeyValuePair(Of String, Variable)(p.Name, p)).ToList())
+            End Select
         Catch ex As Exception
             Dim e = Describe(ex)
             Out.ErrorToken(e.Number, e.Severity, e.Message)
@@ -288,8 +296,26 @@ Public Class Session
         Finally
             _inProc = False
         End Try
+        Dim ord = 0
+        For Each p In params.Where(Function(x) x.IsOutput)
+            Out.ReturnValue(ord, p.Name, p.Type, p.Value) : ord += 1
+        Next
         Out.ReturnStatus(0)
         Out.Done(&HFE, status, &HE0, 0)
+    End Sub
+
+    ''' <summary>Statements prepared on this connection (sp_prepare, sp_prepexec): handle → {SQL text, parameter list}.</summary>
+    Private ReadOnly _prepared As New Dictionary(Of Integer, String())
+    Private _lastHandle As Integer
+
+    Private Sub RunPrepared(handle As Integer, values As List(Of Variable))
+        Dim p As String() = Nothing
+        If Not _prepared.TryGetValue(handle, p) Then Throw New SqlError(8179, "Could not find prepared statement with handle " & handle & ".")
+        Dim decls = ParseDeclarations(p(1))
+        For i = 0 To values.Count - 1
+            If values(i).Name = "" AndAlso i < decls.Count Then values(i).Name = decls(i).Name
+        Next
+        RunText(p(0), values)
     End Sub
 
     Private Sub Done(count As Long, curCmd As Integer)

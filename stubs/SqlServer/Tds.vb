@@ -1,6 +1,6 @@
 ' Replacement for SQL Server (not to be had here), serving the program's T-SQL on SQLite: the TDS side.
 ' One client connection as Mono's SqlClient speaks it: PRELOGIN without encryption, LOGIN7 (TDS 7.4),
-' SQL batches, RPC (sp_executesql and procedures by name), transaction manager requests, attention, MARS (SMP).
+' SQL batches, RPC (sp_executesql, prepared statements, procedures by name), transaction manager requests, attention, MARS (SMP).
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Numerics
@@ -195,14 +195,14 @@ Public Class TdsConnection
         t.Done(&HFD, 0, 0, 0)
     End Sub
 
-    ''' <summary>RPC: sp_executesql (by id 10 or by name) or a procedure of the database by name.</summary>
+    ''' <summary>RPC: sp_executesql and the prepared-statement procedures (by id or name) or a procedure of the database by name.</summary>
     Private Sub Rpc(t As Tokens, data As Byte())
         Dim r As New Reader(data, SkipHeaders(data))
         Dim nameLen = r.U16()
         Dim name As String
         If nameLen = &HFFFF Then
             Dim id = r.U16()
-            name = If(id = 10, "sp_executesql", If(id = 12, "sp_execute", "sp_#" & id))
+            name = If(id >= 10 AndAlso id <= 15, {"sp_executesql", "sp_prepare", "sp_execute", "sp_prepexec", "sp_prepexecrpc", "sp_unprepare"}(id - 10), "sp_#" & id)
         Else
             name = r.Str(nameLen)
         End If
