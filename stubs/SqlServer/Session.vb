@@ -12,6 +12,12 @@ Public Class Session
     Public Db As SqliteConnection
     Public Out As New Tokens()
     Public DatabaseName As String = "master"
+    ''' <summary>The database this server serves: its file's name.</summary>
+    Public ReadOnly Property ServedName As String
+        Get
+            Return Path.GetFileNameWithoutExtension(_path)
+        End Get
+    End Property
     Private ReadOnly _path As String
     Private _vars As New Dictionary(Of String, Variable)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _cursors As New Dictionary(Of String, Cursor)(StringComparer.OrdinalIgnoreCase)
@@ -528,12 +534,13 @@ Public Class Session
             Case TypeOf st Is BackupDatabaseStatement
                 Dim s = DirectCast(st, BackupDatabaseStatement)
                 Dim file = Conv.ToText(Eval(s.Devices(0).PhysicalDevice))
+                If Not IO.Directory.Exists(IO.Path.GetDirectoryName(IO.Path.GetFullPath(file))) Then Throw New SqlError(3201, "Cannot open backup device '" & file & "'. Operating system error 3(The system cannot find the path specified.).")
                 If IO.File.Exists(file) Then IO.File.Delete(file)
                 Using dst As New SqliteConnection("Data Source=" & file & ";Pooling=False")
                     dst.Open()
                     Db.BackupDatabase(dst)
                 End Using
-                If _silent = 0 Then Out.ErrorToken(3014, 0, "BACKUP DATABASE successfully processed.", &HAB)
+                Progress(st, "BACKUP DATABASE successfully processed.")
             Case TypeOf st Is RestoreStatement
                 Dim s = DirectCast(st, RestoreStatement)
                 Dim file = Conv.ToText(Eval(s.Devices(0).PhysicalDevice))
@@ -547,13 +554,24 @@ Public Class Session
                     End Using
                     If s.Kind = RestoreStatementKind.Database Then src.BackupDatabase(Db)
                 End Using
-                If s.Kind = RestoreStatementKind.Database AndAlso _silent = 0 Then Out.ErrorToken(3014, 0, "RESTORE DATABASE successfully processed.", &HAB)
+                Progress(st, If(s.Kind = RestoreStatementKind.Database, "RESTORE DATABASE successfully processed.", "The backup set on file 1 is valid."))
             Case TypeOf st Is SetOnOffStatement, TypeOf st Is SetTransactionIsolationLevelStatement, TypeOf st Is UseStatement,
                  TypeOf st Is SetCommandStatement, TypeOf st Is SetIdentityInsertStatement
                 ' session options SQLite has no counterpart for
             Case Else
                 Throw New SqlError(40000, "This server does not take the statement " & st.GetType().Name & ".")
         End Select
+    End Sub
+
+    ''' <summary>The messages of a finished BACKUP/RESTORE: with STATS [= n], "n percent processed." for each step of n.</summary>
+    Private Sub Progress(st As TSqlStatement, done As String)
+        If _silent > 0 Then Return
+        Dim m = System.Text.RegularExpressions.Regex.Match(SourceOf(st), "\bSTATS\b(\s*=\s*(\d+))?", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim n = If(m.Groups(2).Success, Math.Max(1, CInt(m.Groups(2).Value)), 10)
+        If m.Success Then
+            For p = n To 100 Step n : Out.ErrorToken(3211, 0, p & " percent processed.", &HAB) : Next
+        End If
+        Out.ErrorToken(3014, 0, done, &HAB)
     End Sub
 
     Private Function FindCursor(c As CursorId) As Cursor

@@ -147,6 +147,11 @@ Public Class Translator
         If b = "sysobjects" OrElse (sch = "sys" AndAlso (b = "objects" OrElse b = "tables" OrElse b = "views")) Then
             Return "(SELECT rowid AS id, rowid AS object_id, name, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS xtype, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type FROM " & master & " WHERE type IN ('table','view'))"
         End If
+        If sch = "sys" AndAlso b = "databases" Then
+            ' the system databases, then the one this server serves (its file's name) and the one the session asked for
+            Dim names = {"master", "tempdb", "model", "msdb", S.ServedName, S.DatabaseName}.Distinct(StringComparer.OrdinalIgnoreCase)
+            Return "(" & String.Join(" UNION ALL ", names.Select(Function(x, i) "SELECT " & Lit(x) & " AS name, " & (i + 1) & " AS database_id")) & ")"
+        End If
         If sch = "information_schema" AndAlso b = "tables" Then
             Return "(SELECT " & Lit(S.DatabaseName) & " AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND name <> '__modules')"
         End If
@@ -546,6 +551,8 @@ Public Class Translator
                 Dim n = Expr(ps(0)).Sql
                 Return New Ex("(SELECT rowid FROM temp.sqlite_master WHERE type IN ('table','view') AND ('tempdb..' || name = " & n & " COLLATE NOCASE OR 'tempdb.dbo.' || name = " & n & " COLLATE NOCASE) UNION ALL SELECT rowid FROM main.sqlite_master WHERE type IN ('table','view') AND (name = " & n & " COLLATE NOCASE OR 'dbo.' || name = " & n & " COLLATE NOCASE) OR name = '__modules' AND EXISTS (SELECT 1 FROM main.__modules WHERE name = " & n & " COLLATE NOCASE OR 'dbo.' || name = " & n & " COLLATE NOCASE))", IntT)
             Case "db_name" : Return New Ex(Lit(S.DatabaseName), TextT)
+            Case "serverproperty"
+                Return New Ex("CASE upper(" & args() & ") WHEN 'EDITION' THEN 'Express Edition (replacement on SQLite)' END", TextT)
             Case "error_message" : Params.Add("@__errmsg") : Return New Ex("@__errmsg", TextT)
             Case "error_number" : Params.Add("@__errnum") : Return New Ex("@__errnum", IntT)
             Case "user_name", "suser_sname", "suser_name", "current_user", "host_name", "app_name" : Return New Ex("'dbo'", TextT)
