@@ -32,7 +32,7 @@ Public Class Translator
     End Sub
 
     Public Shared Function Q(name As String) As String
-        Return """" & name.Replace("""", """""") & """"
+        Return """" & name.TrimEnd(" "c).Replace("""", """""") & """"
     End Function
 
     Private Shared Function Lit(s As String) As String
@@ -325,7 +325,7 @@ Public Class Translator
                 If ids.Count > 1 Then sql = Q(ids(ids.Count - 2).Value) & "." & sql
                 Return New Ex(sql, TypeOfColumn(c))
             Case TypeOf e Is VariableReference
-                Dim n = DirectCast(e, VariableReference).Name
+                Dim n = DirectCast(e, VariableReference).Name.ToLowerInvariant()
                 If _subst IsNot Nothing AndAlso _subst.ContainsKey(n) Then Return _subst(n)
                 Params.Add(n)
                 Return New Ex(n, S.VariableType(n))
