@@ -805,6 +805,612 @@ Partial Public Class frmImpostazioniServer
 
     End Sub
 
+    ''' <summary>
+    ''' Fills every control from the stores UiConferma_Click writes to, in the same order: the
+    ''' main config file's connection string, the system and user log4net files (connection
+    ''' string, and each appender checkbox ticked when root holds its appender-ref), then the
+    ''' CFGManager properties. A failure is logged and shown; the controls filled so far keep
+    ''' their values.
+    ''' </summary>
+    Private Sub caricaImpostazioni()
+
+        Try
+
+            Cursor.Current = Cursors.WaitCursor
+
+            'PART 1, I PARAMETRI DI AVVIO
+            Dim cfgDOC As New XmlDocument
+            cfgDOC.Load(".\DorvoRio.exe.config")
+
+            Dim cfgCnnNode As XmlNode = cfgDOC.SelectSingleNode("configuration/connectionStrings/add[@name='DorvoRio.My.MySettings.cnnDbNegozi']")
+            If cfgCnnNode Is Nothing Then
+                Throw New Exception("Stringa di connessione mancante")
+            End If
+            Me.txtCnnPrincipale.Text = cfgCnnNode.Attributes("connectionString").Value
+
+            cfgDOC.Load(".\ConfigurationFiles\SystemLog4Net.config")
+            cfgCnnNode = cfgDOC.SelectSingleNode("configuration/log4net/appender[@name='MSSQLAppender']/connectionString")
+            If cfgCnnNode Is Nothing Then
+                Throw New Exception("Stringa di connessione mancante")
+            End If
+            Me.txtCnnSysLog.Text = cfgCnnNode.Attributes("value").Value
+            Me.chkSysSQL.Checked = cfgDOC.SelectSingleNode("configuration/log4net/root/appender-ref[@ref='MSSQLAppender']") IsNot Nothing
+            Me.chkSysMDB.Checked = cfgDOC.SelectSingleNode("configuration/log4net/root/appender-ref[@ref='AccessAppender']") IsNot Nothing
+            Me.chkSYSFile.Checked = cfgDOC.SelectSingleNode("configuration/log4net/root/appender-ref[@ref='RollingFile']") IsNot Nothing
+
+            cfgDOC.Load(".\ConfigurationFiles\UserLog4Net.config")
+            cfgCnnNode = cfgDOC.SelectSingleNode("configuration/log4net/appender[@name='MSSQLAppender']/connectionString")
+            If cfgCnnNode Is Nothing Then
+                Throw New Exception("Stringa di connessione mancante")
+            End If
+            Me.txtCnnUserLog.Text = cfgCnnNode.Attributes("value").Value
+            Me.chkUserSQL.Checked = cfgDOC.SelectSingleNode("configuration/log4net/root/appender-ref[@ref='MSSQLAppender']") IsNot Nothing
+            Me.chkUserMDB.Checked = cfgDOC.SelectSingleNode("configuration/log4net/root/appender-ref[@ref='AccessAppender']") IsNot Nothing
+            Me.chkUserFile.Checked = cfgDOC.SelectSingleNode("configuration/log4net/root/appender-ref[@ref='RollingFile']") IsNot Nothing
+
+
+            'PART 2,I PARAMETRI DI CONFIGURAZIONE
+            Me.cmbModalita.SelectedValue = CFGManager.Modalita
+            txtTipoDB.Text = CFGManager.TipoDB
+            Me.txtCodiceCliente.Text = CFGManager.CodiceClienteWeb
+            Me.txtIDNegozio.Text = CFGManager.IDNegozio
+            Me.chkDefaultUser.Checked = CFGManager.DefaultUser
+
+            Me.txtFilesSRCPath.Text = CFGManager.FilesSrcPath
+            Me.txtFilesDESTPath.Text = CFGManager.FilesDestPath
+            Me.txtFTPPath.Text = CFGManager.FTPPath
+            Me.txtFTPPassword.Text = CFGManager.FTPPassword
+
+            Me.txtLunghezzaMinBarcode.Text = CFGManager.LunghezzaMinBarcode
+            Me.txtLunghezzaMaxBarcode.Text = CFGManager.LunghezzaMaxBarcode
+            Me.txtLunghezzaMinArticolo.Text = CFGManager.LunghezzaMinCodiceArticolo
+            Me.txtLunghezzaMaxArticolo.Text = CFGManager.LunghezzaMaxCodiceArticolo
+            Me.chkBarcodeEAN.Checked = CFGManager.BarcodeEAN
+
+            Me.chkViewSystemLog.Checked = CFGManager.ViewSystemLog
+            Me.txtCassaPredefinita.Text = CFGManager.CassaPredefinita
+            Me.txtStagioneCorrente.Text = CFGManager.StagioneCorrente
+            Me.txtOperatorePredefinito.Text = CFGManager.OperatorePredefinito
+
+            Me.txtSconto1.Text = CFGManager.Sconto1
+            Me.txtSconto2.Text = CFGManager.Sconto2
+            Me.txtSconto3.Text = CFGManager.Sconto3
+
+            Me.txtGiorniRicercaResi.Text = CFGManager.GiorniRicercaResi
+            Me.txtFasciaPrezzo.Text = CFGManager.FasciaPrezzo
+
+            Me.txtDecimaliInPrezzo.Text = CFGManager.DecimaliInPrezzo
+            Me.txtDecimaliInTotale.Text = CFGManager.DecimaliInPrezzoTotale
+            Me.txtSogliaAvvisoGiacenza.Text = CFGManager.SogliaAvvisoGiacenza
+            Me.txtSoglia2AvvisoGiacenza.Text = CFGManager.Soglia2AvvisoGiacenza
+            Me.txtIVA.Text = CFGManager.IVA
+
+            Me.chkTroncaDecimaliPrezzo.Checked = CFGManager.TroncaDecimali
+            Me.chkTroncaDecimaliTotale.Checked = CFGManager.TroncaDecimaliPrezzoTotale
+            Me.chkEmettiScontrinoFiscale.Checked = CFGManager.EmettiScontrinoFiscale
+            Me.chkChiediImporto.Checked = CFGManager.ChiediImporto
+            Me.chkSuddividiImporto.Checked = CFGManager.SuddividiImportoPagamento
+            Me.chkPagamentoPOS.Checked = CFGManager.TipoPagamentoPOS
+            Me.chkPagamentoCARTA.Checked = CFGManager.TipoPagamentoCARTA
+            Me.chkPagamentoASSEGNO.Checked = CFGManager.TipoPagamentoASSEGNO
+            Me.chkPagamentoALTRO.Checked = CFGManager.TipoPagamentoALTRO
+            Me.chkMessaggiDebugCassa.Checked = CFGManager.MessaggiDebugCassa
+
+            Me.chkChiediDatiPagamento.Checked = CFGManager.ChiediDatiPagamento
+            Me.chkChiediOperatore.Checked = CFGManager.ChiediOperatore
+            Me.chkGestioneOperatoreInRiga.Checked = CFGManager.GestioneOperatorePerRigaVendita
+
+            Me.chkLeggiDatiDaCassa.Checked = CFGManager.LeggiDatiDaCassa
+            Me.txtCassaOlivettiLineeOutput.Text = CFGManager.CassaOlivettiLineeOutput
+            Me.chkMostraCodiceCard.Checked = CFGManager.AbilitaCardNegozio
+
+            Me.chkBuoniSconto.Checked = CFGManager.AbilitaBuoniNegozio
+            Me.txtLenMinBS.Text = CFGManager.LunghezzaMinimaBuoniNegozio
+            Me.txtScontoBS.Text = CFGManager.ScontoBuoniNegozio
+            Me.txtAcquistoMaxBS.Text = CFGManager.MaxAcquistoBuoniNegozio
+            Me.chkMultiScontrini.Checked = CFGManager.Multiscontrini
+
+            Me.chkBeepSuRichiestaPrezzo.Checked = CFGManager.BeepSuRichiestaPrezzo
+            Me.chkBeepSuRichiestaTagliaColore.Checked = CFGManager.BeepSuRichiestaTagliaColore
+            Me.chkStagioneNonCorrente.Checked = CFGManager.AvvisaStagioneNonCorrente
+
+            Me.chkChiediStagionePL.Checked = CFGManager.ChiediStagionePL
+            Me.chkModificaArticoloDaOrdine.Checked = CFGManager.ModificaArticoliDaOrdine
+
+            Me.chkDeduzioniConSconti.Checked = CFGManager.DeduzioniConSconti
+
+            Me.checkPLDaCaricare.Checked = CFGManager.ControllaPLDaCaricare
+
+            Me.chkChiediStagioneTR.Checked = CFGManager.ChiediStagioneTR
+
+            Me.chkRaggruppaBolle.Checked = CFGManager.RaggruppaBolle
+            Me.optCosto.Checked = CFGManager.ScaricaBollaAlCosto
+            Me.optPrezzo.Checked = Not CFGManager.ScaricaBollaAlCosto
+
+            Me.chkAbilitaBolleToPL.Checked = CFGManager.AbilitaBolleToPL
+            Me.chkCreaPLdaBolla.Checked = CFGManager.CreaPLdaBolla
+            Me.chkChiediPathBolleToPL.Checked = CFGManager.ChiediPathBolleToPL
+            Me.chkStampaBollaSalvata.Checked = CFGManager.ChiediStampaAlSalvaBolla
+            If CFGManager.DettaglioStampaBolle = "Articolo" Then
+                Me.optStampaArticolo.Checked = True
+            Else
+                Me.optStampaTagliaColore.Checked = True
+            End If
+            Me.cmbOrdinamento.SelectedValue = CFGManager.OrdinamentoStampaBolle
+            Me.optCostoCostoScontato.Checked = CFGManager.StoricoBolleCostoeCostoScontato
+            Me.optCostoPrezzo.Checked = Not CFGManager.StoricoBolleCostoeCostoScontato
+            Me.txtSogliaReportStatVenduto.Text = CFGManager.SogliaReportStatVenduto
+            Me.txtIDProcesso.Text = CFGManager.IDProcesso
+
+            Me.chkAbilitaImportExport.Checked = CFGManager.AbilitaImportExport
+
+            Me.chkAbilitaSyncDradetix.Checked = CFGManager.AbilitaSyncDradetix
+            Me.chkAutoFTP.Checked = CFGManager.AutoFTP
+
+            Me.chkVisualizzaTempi.Checked = CFGManager.TempiDiEsecuzione
+
+            Me.txtSogliaPrezzoDiverso.Text = CFGManager.SogliaPrezzoBloccoClient
+            Me.chkBloccoPrezzoClient.Checked = CFGManager.ChiediPrezzoBloccoClient
+
+            Me.cmbCassa.SelectedValue = CFGManager.TipoCassa
+
+            Me.txtTimeoutConnessioneCassa.Text = CFGManager.TimeoutConnessioneCassa
+            Me.txtCOMPorta.Text = CFGManager.COMPorta
+
+            Me.cmbBaudRate.SelectedValue = CFGManager.COMVelocita
+            Me.cmbParita.SelectedValue = CFGManager.COMParita
+            Me.cmbBitStop.SelectedValue = CFGManager.COMStop
+            Me.cmbDataBits.SelectedValue = CFGManager.COMDataBits
+            Me.cmbHandShake.SelectedValue = CFGManager.HandShakeCOM
+
+            Me.cmbCarattereSeparatore.SelectedValue = CFGManager.CarattereSeparatore
+
+            Me.txtMillisecondiBuffer.Text = CFGManager.MillisecondiAttesaCustom
+            Me.txtByteBuffer.Text = CFGManager.ByteBufferCustom
+
+            Me.chkChiudiScontrino.Checked = CFGManager.ChiudiScontrino
+            Me.chkControllaTotaleCassa.Checked = CFGManager.ControllaTotaleCassa
+
+            Me.chkRptGiacenzaClient.Checked = CFGManager.RptGiacenzaClient
+            Me.chkRptGiacenzaNegativa.Checked = CFGManager.RptGiacenzaNegativa
+            Me.chkRptOrdinatoGiacenzaClient.Checked = CFGManager.RptOrdinatoGiacenzaClient
+            Me.chkRptCostoVenduto.Checked = CFGManager.RptCostoVenduto
+
+            Me.txtTimeoutCmdReport.Text = CFGManager.RptTimeoutComandoSql
+
+            Me.txtSogliaReportRiordino.Text = CFGManager.SogliaReportRiordino
+
+            Me.chkNuovoArticoloDaScontrino.Checked = CFGManager.NuovoArticoloDaScontrino
+            Me.chkStampaBarcode.Checked = CFGManager.StampaBarcodeInScontrino
+            Me.chkApriCassetto.Checked = CFGManager.ApriCassettoFineScontrino
+            Me.chkEscludiPromo.Checked = CFGManager.EscludiPromoDaVendita
+
+            Me.chkStampaScontrinoSupplementare.Checked = CFGManager.StampaScontrinoSupplementare
+            Me.chkStampaScontrinoSupplementareAggiuntivo.Checked = CFGManager.StampaScontrinoAggiuntivo
+            Me.chkAttivaAutomaticamente2Scontrino.Checked = CFGManager.AttivaAutomaticamente2Scontrino
+            Me.chkStampaBarcodeGrafici.Checked = CFGManager.StampaBarcodeGrafico
+            Me.txtEseguibileCassa.Text = CFGManager.EseguibileCassa
+
+            Me.txtTestataScontrinoAggiuntivo.Text = CFGManager.TestataScontrinoAggiuntivo
+            Me.txtNomeStampanteScontrinoAggiuntivo.Text = CFGManager.NomeStampanteScontrinoAggiuntivo
+            Me.txtLunghezzaMassimaTestoStampanteAggiuntiva.Text = CFGManager.LunghezzaMassimaTestoStampanteAggiuntiva
+            Me.txtIntervalloAttesaStampanteAggiuntiva.Text = CFGManager.IntervalloAttesaStampanteAggiuntiva
+            Me.txtNumeroScontriniStampanteAggiuntiva.Text = CFGManager.NumeroScontriniStampanteAggiuntiva
+
+            Me.txtOPOSNomeStampante.Text = CFGManager.OPOSNomeStampante
+
+            Me.txtGiorniSyncCS.Text = CFGManager.GiorniDiSincronizzazione
+            Me.chkBeep.Checked = CFGManager.BeepSuInserimentoArticoliInScontrino
+            Me.chkModuloInventario.Checked = CFGManager.ModuloInventario
+            Me.chkBloccaDescrizione.Checked = CFGManager.BloccaDescrizione
+
+            Me.txtCartellaInput.Text = CFGManager.CartellaInputCassaFiscale
+            Me.txtCartellaOutput.Text = CFGManager.CartellaOutputCassaFiscale
+
+            Me.chkEscludiUltimaPLInventario.Checked = CFGManager.EscludiUltimaPLInventario
+            Me.chkSommaQtaInventariate.Checked = CFGManager.SommaQtaInventariate
+            Me.chkRaggruppaInventario.Checked = CFGManager.RaggruppaInventario
+            Me.chkModalitaLibri.Checked = CFGManager.ModalitaLibri
+            Me.chkBackupAutomaticoStoricizzazione.Checked = CFGManager.BackupAutomaticoStoricizzazione
+            Me.txtPathBackupStoricizzazione.Text = CFGManager.PathBackupStoricizzazione
+
+            Me.chkRipulisciArticoliNonUsati.Checked = CFGManager.RipulisciDaArticoliNonUsati
+
+            Me.chkAbilitaGruppiTaglie.Checked = CFGManager.AbilitaGruppiTaglie
+            Me.chkScontaPL.Checked = CFGManager.ScontaPL
+            Me.chkCreaPLeOrdini.Checked = CFGManager.CreaPLeOrdini
+            Me.chkForzaEsistenzaArtInCreaPL.Checked = CFGManager.ForzaEsistenzaArticoliInCreaPLeOrdini
+            Me.chkForzaStagioneArtInCreaPL.Checked = CFGManager.ForzaStagioneArticoliInCreaPLeOrdini
+            Me.edQtaDefaultInCreaPL.Value = CFGManager.QtaDefaultInCreaPLeOrdini
+            Me.chkIDArticoloDaBarcode.Checked = CFGManager.IDArticoloDaBarcode
+
+            Me.chkCMPperTagliaColore.Checked = CFGManager.calcolaCMPperTagliaColore
+
+            Me.chkAbilitaStampeBarcode.Checked = CFGManager.AbilitaStampeBarcode
+            Me.txtFileStampaBarcode.Text = CFGManager.FileEtichettaBarcode
+
+            Me.cmbTipoGestioneArticolo.SelectedValue = CInt(CFGManager.TipoGestioneArticolo)
+            Me.chkRichiediBarcode.Checked = CFGManager.RichiediBarcode
+            Me.cmbTipoBarcode.SelectedValue = CFGManager.TipoBarcode
+
+            Me.chkStgCommercialeDaStgArticolo.Checked = CFGManager.StagioneCommercialeDaStgArticolo
+            Me.chkDisabilitaReparto.Checked = CFGManager.DisabilitaReparto
+            Me.chkDisabilitaGruppo.Checked = CFGManager.DisabilitaGruppo
+            Me.chkDisabilitaFamiglia.Checked = CFGManager.DisabilitaFamiglia
+            Me.chkDisabilitaTipologia.Checked = CFGManager.DisabilitaTipologia
+            Me.chkDisabilitaSesso.Checked = CFGManager.DisabilitaSesso
+            Me.chkDisabilitaStagione.Checked = CFGManager.DisabilitaStagione
+            Me.chkDisabilitaTagliaColore.Checked = CFGManager.DisabilitaTagliaColore
+            Me.chkDisabilitaViaggio.Checked = CFGManager.DisabilitaNrViaggioPL
+            Me.chkDisabilitaUscita.Checked = CFGManager.DisabilitaUscitaOrdine
+            Me.chkDisabilitaModello.Checked = CFGManager.DisabilitaModello
+            Me.txtTagliaDefault.Text = CFGManager.TagliaDefault
+            Me.txtColoreDefault.Text = CFGManager.ColoreDefault
+            Me.chkCampiGerarchici.Checked = CFGManager.MarchioGruppoFamigliaGerarchici
+
+            Me.chkChiediStagioneArticolo.Checked = CFGManager.ChiediStagioneArticoli
+            Me.chkChiediDettaglioStagioneArticolo.Checked = CFGManager.ChiediDettaglioStagioneArticoli
+
+            Me.chkStatisticheScontrino.Checked = CFGManager.AbilitaStatisticheScontrino
+            Me.chkStampaDirettamenteEtichette.Checked = CFGManager.StampaDirettamenteEtichette
+            Me.txtStampanteEtichette.Text = CFGManager.StampanteEtichette
+
+            Me.chkMostraPunti.Checked = CFGManager.VisualizzaPunti
+            Me.txtEuro_Punto.Text = CFGManager.EuroPerPunto
+
+            Me.txtSyncDradetixFTPPath.Text = CFGManager.SyncDradetixFTPPath
+            Me.txtSyncDradetixFTPFolder.Text = CFGManager.SyncDradetixFTPFolder
+            Me.txtSyncDradetixFTPUser.Text = CFGManager.SyncDradetixFTPUser
+            Me.txtSyncDradetixFTPPsw.Text = CFGManager.SyncDradetixFTPPsw
+            Me.txtSyncDradetixFTPPrefisso.Text = CFGManager.SyncDradetixFTPPrefisso
+            Me.chkAbilitaSyncBSDradetix.Checked = CFGManager.AbilitaSyncBSDradetix
+            Me.chkSyncDradetixByTool.Checked = CFGManager.SyncDradetixByTool
+            Me.txtSyncDradetixByToolPath.Text = CFGManager.SyncDradetixByToolPath
+            Me.txtLenMinBSDradetix.Text = CFGManager.LunghezzaMinimaBuoniElverix
+            Me.txtScontoBSDradetix.Text = CFGManager.ScontoBuoniElverix
+            Me.txtAcquistoMaxBSDradetix.Text = CFGManager.MaxAcquistoBuoniElverix
+            Me.chkAbilitaSyncFCDradetix.Checked = CFGManager.AbilitaSyncFCDradetix
+            Me.txtPrefissoFCDradetix.Text = CFGManager.PrefissoFidelityCardBenetton
+            Me.txtLenMinFCDradetix.Text = CFGManager.LunghezzaMinimaFidelityCardElverix
+            Me.txtSyncFCDradetixFTPPath.Text = CFGManager.SyncFCDradetixFTPPath
+            Me.txtSyncFCDradetixFTPFolder.Text = CFGManager.SyncFCDradetixFTPFolder
+            Me.txtSyncFCDradetixFTPUser.Text = CFGManager.SyncFCDradetixFTPUser
+            Me.txtSyncFCDradetixFTPPsw.Text = CFGManager.SyncFCDradetixFTPPsw
+            Me.txtSyncFCDradetixFTPPrefisso.Text = CFGManager.SyncFCDradetixFTPPrefisso
+            Me.txtSyncFCDradetixFTPFolder_PRIRIMEX.Text = CFGManager.SyncFCDradetixFTP_PRIRIMEXFolder
+
+            Me.chkChiediNDocOrigineFatt.Checked = CFGManager.ChiediNDocOrigineFattura
+            Me.chkStampaFatturaSalvata.Checked = CFGManager.ChiediStampaAlSalvaFattura
+            Me.chkNote1InFattura.Checked = CFGManager.StampaNote1InFattura
+
+            Me.chkAbilitaFatture.Checked = CFGManager.AbilitaFatture
+
+            Me.txtIVAOmaggi.Text = CFGManager.CodiceIVAOmaggi
+
+            Me.chkSyncSitoWeb.Checked = CFGManager.SyncSitoWeb
+            Me.txtCnnWeb.Text = CFGManager.cnnWeb
+
+            Me.txtEstensioneFigurini.Text = CFGManager.EstensioneFileFigurini
+            Me.txtPathFigurini.Text = CFGManager.PathFileFigurini
+            Me.chkStampaFigurini.Checked = CFGManager.mostraStampeFigurini
+
+            Me.txtMaxQtaRiga.Text = CFGManager.MaxQtaRiga
+            Me.txtMaxPrezzoRiga.Text = CFGManager.MaxPrezzoRiga
+
+            Me.chkEsportaRecorsetStampaInTxt.Checked = CFGManager.EsportaRecorsetStampaInTxt
+            Me.txtEsportaRecorsetStampaInTxtNomeFile.Text = CFGManager.EsportaRecorsetStampaInTxtNomeFile
+            Me.chkImportAnagrafica.Checked = CFGManager.ImportAnagrafica
+            Me.txtCnnImportAnagrafica.Text = CFGManager.CnnImportAnagrafica
+            Me.txtQryImportArticoli.Text = CFGManager.QryImportArticoli
+            Me.txtQryImportTaglie.Text = CFGManager.QryImportTaglie
+            Me.txtQryImportColori.Text = CFGManager.QryImportColori
+            Me.txtQryImportMarchi.Text = CFGManager.QryImportMarchi
+            Me.txtQryImportReparti.Text = CFGManager.QryImportReparti
+            Me.txtQryImportSesso.Text = CFGManager.QryImportSesso
+            Me.txtQryImportGruppo.Text = CFGManager.QryImportGruppo
+            Me.txtQryImportFamiglia.Text = CFGManager.QryImportFamiglia
+            Me.txtQryImportFascia.Text = CFGManager.QryImportFascia
+            Me.txtQryImportTipologia.Text = CFGManager.QryImportTipologia
+            Me.txtQryImportUscita.Text = CFGManager.QryImportUscita
+            Me.txtQryImportStagione.Text = CFGManager.QryImportStagione
+            Me.txtCnnImportDaXLS.Text = CFGManager.CnnImportDaXLS
+
+            Me.edArticoliGenerici.Text = String.Join(",", CFGManager.ChiediNoteArticoli)
+
+            Me.txtPrivacy.Text = CFGManager.DicituraPrivacy
+
+            Me.chkStampaStringaFinaleScontrinoFiscale.Checked = CFGManager.StampaStringaFinaleScontrinoFiscale
+            Me.txtStringaFinaleScontrinoFiscale.Text = CFGManager.StringaFinaleScontrinoFiscale
+
+            Me.chkStampaStringaInizialeScontrinoNonFiscale.Checked = CFGManager.StampaStringaInizialeScontrinoNonFiscale
+            Me.txtStringaInizialeScontrinoNonFiscale.Text = CFGManager.StringaInizialeScontrinoNonFiscale
+
+            txtLarghezzaStringaFinaleScontrinoFiscale.Text = CFGManager.LunghezzaStringaFinaleScontrinoFiscale
+            Me.txtLunghezzaStringaInizialeScontrinoNonFiscale.Text = CFGManager.LunghezzaStringaInizialeScontrinoNonFiscale
+
+            Me.chkInterfacciaTouch.Checked = CFGManager.InterfacciaTouch
+
+            Me.chkNumeroContatoreBollaProgressivoInclusiEliminati.Checked = CFGManager.NumeroContatoreBollaProgressivoInclusiEliminati
+            Me.chkAbilitaScontoSoloDaServer.Checked = CFGManager.AbilitaScontoSoloDaServer
+            Me.chkElaborazioneCassaSemplice.Checked = CFGManager.ElaborazioneCassaSemplice
+
+            Me.chkAbilitaSitoWeb.Checked = CFGManager.AbilitaSitoWeb
+            Me.txtUserNameSitoWeb.Text = CFGManager.UserNameSitoWeb
+            Me.txtPasswordSitoWeb.Text = CFGManager.PasswordSitoWeb
+            Me.txtIndirizzoSitoWeb.Text = CFGManager.IndirizzoSitoWeb
+
+            '02/06/2012 DOPPIA CASSA
+            Select Case CFGManager.Tipologia2Cassa
+                Case 3
+                    Me.optCassaESCPOS.Checked = True
+                Case 2
+                    Me.opt2CassaAxon.Checked = True
+                Case 1
+                    Me.opt2CassaEpsonPosNet.Checked = True
+            End Select
+
+            txt2CassaSeriale.Text = CFGManager.Cassa2Seriale
+            txt2CassaBaudRate.Text = CFGManager.Cassa2BaudRate
+            txt2CassaBitStop.Text = CFGManager.Cassa2BitStop
+            txt2CassaDataBit.Text = CFGManager.Cassa2DataBit
+            txt2CassaParita.Text = CFGManager.Cassa2Parita
+
+            chkDisplayCassaAutonomo.Checked = CFGManager.DisplayCassaAutonomo
+            txtSerialePerDisplayCassaAutonomo.Text = CFGManager.SerialePerDisplayCassaAutonomo
+
+            txtMessaggioVisdeoDefaultRiga1.Text = CFGManager.MessaggioVideoDefaultRiga1
+            txtMessaggioVisdeoDefaultRiga2.Text = CFGManager.MessaggioVideoDefaultRiga2
+
+            Me.chkSegnalaArticoliNonInStagione.Checked = CFGManager.SegnalaArticoliNonInStagione
+
+            Me.chkAbilitaPreElaborazioneOrdini.Checked = CFGManager.AbilitaPreElaborazioneOrdini
+            Me.chkAbilitaPreElaborazionePL.Checked = CFGManager.AbilitaPreElaborazionePL
+            Me.txtPreElaborazionePL.Text = CFGManager.PreElaborazionePL
+
+            Me.chkVisualizzaNegoziDisabilitatiNelleStampe.Checked = CFGManager.VisualizzaNegoziDisabilitatiNelleStampe
+
+            Me.txtFileEtichettaBarcodeGrafico.Text = CFGManager.FileEtichettaBarcodeGrafico
+
+            'GESTIONE COMMAND PRE IMPORT (POSTDISABILITATO)
+
+            Me.chkEseguiCommandPreImport.Checked = CFGManager.EseguiCommandPreImport
+            Me.txtCommandPreImport.Text = CFGManager.CommandPreImport
+
+            'GESTIONE SQL PER STAGIONI E MARCHI
+            Me.txtSqlPerStagioniImportArticolo.Text = CFGManager.SqlPerStagioniImportArticolo
+            Me.txtSqlPerMarchiImportArticolo.Text = CFGManager.SqlPerMarchiImportArticolo
+
+            Me.chkChiediNomeFileImport.Checked = CFGManager.ChiediNomeFileImport
+            Me.txtStringaDASostituireImportNomeFile.Text = CFGManager.StringaDaSostituireImportNomeFile
+            Me.chkFiltraDatiImportPerMArchioStagione.Checked = CFGManager.FiltraDatiImportPerMarchioStagione
+
+            Me.chkImportaTabelleDopoAnagrafica.Checked = CFGManager.ImportaTabelleDopoAnagrafica
+            Me.chkEseguiComandoBatchDopoImportazione.Checked = CFGManager.EseguiComandoBatchDopoImportazione
+
+            Me.txtEseguiComandoBatchDopoImportazione.Text = CFGManager.ComandoBatchDopoImportazione
+
+            Me.chkImportaAnagraficaPrimaDiFileBarcode.Checked = CFGManager.ImportaAnagraficaPrimaDiFileBarcode
+
+            Me.txtLunghezzaMaxTg.Text = CFGManager.LunghezzaMaxTG
+            Me.txtLunghezzaMaxCOL.Text = CFGManager.LunghezzaMaxCOL
+
+            Me.chkUsaGruppoComeReparto.Checked = CFGManager.UsaGruppoComeReparto
+
+            Me.txtPathLogo.Text = CFGManager.FileLogo
+
+            Me.txtServerWebGiacenze.Text = CFGManager.ServerWebGiacenze
+            Me.chkUsaServerWebGiacenze.Checked = CFGManager.UsaServerWebGiacenze
+            Me.txtServerWebDimensioneMassimoperRisposta.Text = CFGManager.ServerWebDimensioneMassimoperRisposta
+            Me.txtServerWebTimeoutAperturaSecondi.Text = CFGManager.ServerWebTimeoutAperturaSecondi
+
+            Me.txtServerWebSalvaDocumenti.Text = CFGManager.ServerWebSalvaDocumenti
+            Me.chkUsaServerWebSalvaDocumenti.Checked = CFGManager.UsaServerWebSalvaDocumenti
+            Me.txtUsernameWebSalvaDocumenti.Text = CFGManager.UsernameWebSalvaDocumenti
+            Me.txtPasswordWebSalvaDocumenti.Text = CFGManager.PasswordWebSalvaDocumenti
+            Me.txtDominioWebSalvaDocumenti.Text = CFGManager.DominioWebSalvaDocumenti
+
+            Me.txtLunghezzaTestoEtichettaCodiceArticolo.Text = CFGManager.LunghezzaTestoEtichettaCodiceArticolo
+            Me.chkCentraTestoEtichetta.Checked = CFGManager.CentraTestoEtichetta
+
+            Me.chkStampaDataDiSostituzione.Checked = CFGManager.StampaDataDiRestituzione
+            Me.txtTestoDataDiSostituzione.Text = CFGManager.TestoDataDiRestituzione
+
+            Me.txtNumeroMassimoRigheFineScontrino.Text = CFGManager.NumeroMassimoRigheFineScontrino
+
+            Me.chkTentaDiInviareScontriniNonSpediti.Checked = CFGManager.TentaDiInviareScontriniNonSpediti
+            Me.cmbMinutiAttesaInvioScontriniNoninInviati.SelectedValue = CFGManager.MinutiAttesaInvioScontriniNoninInviati
+            Me.chkNascondiCostoSeClient.Checked = CFGManager.NascondiCostoSeClient
+
+            Me.txtCarattereResetVideo1.Text = CFGManager.CarattereResetVideo1
+            Me.txtCarattereResetVideo2.Text = CFGManager.CarattereResetVideo2
+            Me.txtCarattereResetVideo3.Text = CFGManager.CarattereResetVideo3
+
+            Me.chkChiediStagioneInImportFileDiPackingListPerAnagrafica.Checked = CFGManager.ChiediStagioneInImportFileDiPackingListPerAnagrafica
+            Me.chkScegliElementiInScontrinoDiCortesia.Checked = CFGManager.ScegliElementiInScontrinoDiCortesia
+            Me.chkScegliSempreTuttiElementiInScontrinoDiCortesia.Checked = CFGManager.ScegliSempreTuttiElementiInScontrinoDiCortesia
+            Me.chkAbilitaPromoArticolo.Checked = CFGManager.AbilitaPromoArticolo
+            Me.chkDisabilitaFiltroFornitore.Checked = CFGManager.DisabilitaFornitore
+
+            Me.chkCassaCollegataInLan.Checked = CFGManager.CassaCollegataInLan
+            Me.txtCassaIP.Text = CFGManager.CassaIP
+            Me.txtCassaIPPorta.Text = CFGManager.CassaIPPorta
+
+            Me.chkVisualizzaOperazioniCassa.Checked = CFGManager.VisualizzaOperazioniCassa
+
+            Me.chkControllaServizioDatabase.Checked = CFGManager.ControllaServizioDatabase
+
+            Me.txtControllaServizioDatabaseNomeServizio.Text = CFGManager.ControllaServizioDatabaseNomeServizio
+            Me.txtControllaServizioDatabaseSecondiDiAttesa.Text = CFGManager.ControllaServizioDatabaseSecondiDiAttesa
+
+            chkCassaInvioSenzaControllo.Checked = CFGManager.CassaInvioSenzaControllo
+            chkDisplayCassaIntegrato.Checked = CFGManager.DisplayCassaIntegrato
+
+            chkControlloAnnoDataFiscale2Caratteri.Checked = CFGManager.ControlloAnnoDataFiscale2Caratteri
+
+            chkStampaEtichetteSeparatore.Checked = CFGManager.StampaEtichettaSeparatore
+            Me.txtFileSeparatoreEtichettaBarcode.Text = CFGManager.FileSeparatoreEtichettaBarcode
+            txtFileSeparatoreEtichettaBarcodeGrafico.Text = CFGManager.FileSeparatoreEtichettaBarcodeGrafico
+
+            chkStampaEtichetteAggiungiPercentuale.Checked = CFGManager.StampaEtichetteAggiungiPercentuale
+            Me.txtStampaEtichettePercentuale.Text = CFGManager.StampaEtichettePercentuale
+
+            chkEsportaFileInventario.Checked = CFGManager.EsportaFileInventario
+            chkEsportaFileInventarioChiedi.Checked = CFGManager.EsportaFileInventarioChiedi
+            txtEsportaFileInventarioPath.Text = CFGManager.EsportaFileInventarioPath
+
+            chkImportFileInventarioAutomatico.Checked = CFGManager.ImportFileInventarioAutomatico
+            chkImportFileInventarioAutomaticoUsaNelleBolle.Checked = CFGManager.ImportFileInventarioAutomaticoUsaNelleBolle
+            txtImportFileInventarioAutomaticoPath.Text = CFGManager.ImportFileInventarioAutomaticoPath
+
+            chkOrdineCreaProgressivoAutomatico.Checked = CFGManager.OrdineCreaProgressivoAutomatico
+
+            chkCassaEpsonChiudiScontrinoConcomando.Checked = CFGManager.CassaEpsonChiudiScontrinoConcomando
+
+            chkCassaEpsonApricon88.Checked = CFGManager.CassaEpsonApricon88
+            chkCassaEpsonApricon85.Checked = CFGManager.CassaEpsonApricon85
+            chkCassaEpsonNonControllareRisposta.Checked = CFGManager.CassaEpsonNonControllareRisposta
+
+            chkCassaFasyScontiSenzaSeparatoreDecimale.Checked = CFGManager.CassaFasyScontiSenzaSeparatoreDecimale
+
+            chkImportFileTXTPLValorizzaBarcodeVuoti.Checked = CFGManager.ImportFileTXTPLValorizzaBarcodeVuoti
+            chkImportPLComeOutlet.Checked = CFGManager.ImportPLComeOutlet
+
+            Me.cmbColoreFinestre.SelectedValue = CFGManager.ColoreFinestre
+
+            Me.txtOutletValoreScontoDefaultCreazioneDoc.Value = CFGManager.OutletValoreScontoDefaultCreazioneDoc
+
+            chkAbilitaFileEtichettaOutlet.Checked = CFGManager.AbilitaFileEtichettaOutlet
+            txtFileEtichettaOutlet.Text = CFGManager.FileEtichettaOutlet
+            chkAbilitaFileSeparatoreSecondaEtichetta.Checked = CFGManager.AbilitaFileSeparatoreSecondaEtichetta
+            txtFileSeparatoreSecondaEtichetta.Text = CFGManager.FileSeparatoreSecondaEtichetta
+
+            Me.chkDesVarSegnalazioneDoppia.Checked = CFGManager.DesVarSegnalazioneDoppia
+
+            Me.txtIndirizzoMail.Text = CFGManager.RecapitoMail
+
+            Me.txtSmtpAddress.Text = CFGManager.SmtpAddress
+            Me.txtSmtpPort.Text = CFGManager.SmtpPort
+            Me.chkSSLEnable.Checked = CFGManager.SmtpSSLEnable
+            Me.txtSmtpUser.Text = CFGManager.SmtpUser
+            Me.txtSmtpPassword.Text = CFGManager.SmtpPassword
+
+            Me.chkInviaMailAlClienteDestinatario.Checked = CFGManager.InviaMailBollaClienteDestinatario
+            Me.chkInviaMailAlNegozioDestinatario.Checked = CFGManager.InviaMailBollaNegozioDestinatario
+            Me.chkInviaMailAlNegozioMittente.Checked = CFGManager.InviaMailBollaNegozioMittente
+
+            Me.txtOggettoMailBolla.Text = CFGManager.OggettoMailBolla
+            Me.txtCorpoMailBolla.Text = CFGManager.CorpoMailBolla
+
+            Me.chkInviaMailAlImportPL.Checked = CFGManager.InviaMailPL
+            Me.txtOggettoMailPL.Text = CFGManager.OggettoMailPL
+            Me.txtCorpoMailPL.Text = CFGManager.CorpoMailPL
+
+            Me.chkPLCaricaSoloListinoConPrezzoECostoNoZero.Checked = CFGManager.PLCaricaSoloListinoConPrezzoECostoNoZero
+
+            Me.cmbSMTPSSL.SelectedValue = CFGManager.SMTPTipoCrittografia
+
+            Me.chkEdiposChiediENQSoloInizio.Checked = CFGManager.EdiposChiediENQSoloInizio
+            Me.chkEdiposDisattivaENQ.Checked = CFGManager.EdiposDisattivaENQ
+            Me.chkStampaEtichetteDuplicaRigaPerQuantita.Checked = CFGManager.StampaEtichetteDuplicaRigaPerQuantita
+
+            Me.txtScontriniImportoMassimo.Text = CFGManager.ScontriniImportoMassimo
+            Me.chkScontriniControllaMarchio.Checked = CFGManager.ScontriniControllaMarchio
+            Me.chkBarcodeAssociatoAPiuArticoli.Checked = CFGManager.BarcodeAssociatoAPiuArticoli
+            Me.chkStornaRigheDaScontrinoDiCortesia.Checked = CFGManager.StornaRigheDaScontrinoDiCortesia
+            Me.chkStampaBarcodeOrdinamentoPerRiga.Checked = CFGManager.StampaBarcodeOrdinamentoPerRiga
+
+            Me.chkCassaModalitaRT.Checked = CFGManager.CassaModalitaRT
+
+            Me.txtProgrammaTastieraAVideo.Text = CFGManager.ProgrammaTastieraAVideo
+
+            Me.chkBolleStampaPreConto.Checked = CFGManager.BolleStampaPreConto
+            Me.txtBolleStampaCodicePreConto.Text = CFGManager.BolleStampaCodicePreConto
+
+            Me.txtMatricolaCassa.Text = CFGManager.CassaMatricolaFiscale
+            Me.txtCassaNomeFileScontrino.Text = CFGManager.CassaNomeFileScontrino
+
+            Me.chkRCHIntestaFileScontrino.Checked = CFGManager.RCHIntestaFileScontrino
+            Me.chkRCHLanConAck.Checked = CFGManager.RCHLanconAck
+            Me.chkRCHUsaMultidriver.Checked = CFGManager.RCHUsaMultidriver
+
+            Me.txtCoefficenteTimeoutReso.Text = CFGManager.CoefficenteTimeoutReso
+
+            Me.chkEDIPOSNonChiedereTotaliInChiusura.Checked = CFGManager.EDIPOSNonChiedereTotaliInChiusura
+
+            Me.chkKitAbilita.Checked = CFGManager.KitAbilita
+
+            Me.chkColoraGiacenza.Checked = CFGManager.ColoraGiacenza
+
+            Me.chkAbilitaCambioFasciaPrezzo.Checked = CFGManager.AbilitaCambioFasciaPrezzo
+
+            Me.chkUsaBarcodeScontrino.Checked = CFGManager.UsaBarcodeScontrino
+            Me.txtPrefissoBarcodeScontrino.Text = CFGManager.PrefissoBarcodeScontrino
+
+            Me.cmbCambioPrezzoSync.Text = CFGManager.CambioPrezzoSyncCampo
+            Me.chkCambioPrezzoSync.Checked = CFGManager.CambioPrezzoSyncAbilitato
+
+            Me.chkControllaPrezzoResoRtConIDArticolo.Checked = CFGManager.ControllaPrezzoResoRtConIDArticolo
+
+            Me.chkCassaOlivettiSubtotale1028.Checked = CFGManager.CassaOlivettiSubtotale1028
+
+            Me.chkOlivettiPagamentoGestionale.Checked = CFGManager.OlivettiPagamentoGestionale
+
+            Me.chkRCHConfermaRispostaAck.Checked = CFGManager.RCHConfermaRispostaAck
+            Me.chkRCHForzaChiusuraTotaleContante.Checked = CFGManager.RCHForzaChiusuraTotaleContante
+
+            Me.txtCoefficenteTimeoutOperazioniLunghe.Text = CFGManager.CoefficenteTimeoutOperazioniLunghe
+
+            Me.chkPostElaboraClient.Checked = CFGManager.PostElaboraClient
+            Me.txtPostElaboraClientFile.Text = CFGManager.PostElaboraClientFile
+
+            chkEsportaSempreTuttaAnagraficaArticolo.Checked = CFGManager.EsportaSempreTuttaAnagraficaArticolo
+
+            Me.chkTouchAbilitato.Checked = CFGManager.TouchAbilitato
+
+            Me.chkImportRettificheAbilita.Checked = CFGManager.ImportRettificheAbilita
+            Me.txtImportRettificheQryRighe.Text = CFGManager.ImportRettificheQryRighe
+            Me.txtImportRettificheQryTestata.Text = CFGManager.ImportRettificheQryTestata
+
+            Me.chkGetPrezzoDaListino.Checked = CFGManager.GetPrezzoDaListino
+            Me.chkGetPrezzoAnagraficaDaListino.Checked = CFGManager.GetPrezzoAnagraficaDaListino
+
+            Me.chkStampaEtichettePrezziModificati.Checked = CFGManager.StampaEtichettePrezziModificati
+
+            Me.chkDividiDescrEtichettaMax4.Checked = CFGManager.DividiDescrEtichettaMax4
+            Me.txtDividiDescrEtichettaCaratteriMax.Text = CFGManager.DividiDescrEtichettaCaratteriMax
+
+            Me.chkBilanciaAttiva.Checked = CFGManager.BilanciaAttiva
+
+            Me.chkTermicaStampaCommessa.Checked = CFGManager.TERMICAStampaCommessa
+            Me.txtTermicaNomeStampante.Text = CFGManager.TERMICANomeStampante
+
+            Me.chkScontriniSalvaTavoli.Checked = CFGManager.ScontriniSalvaTavoli
+            Me.txtScontriniPathTavoli.Text = CFGManager.ScontriniPathTavoli
+            Me.chkScontriniApriTouchAllAvvio.Checked = CFGManager.ScontriniApriTouchAllAvvio
+            Me.chkScontriniInizializzaTavoliSeVuoti.Checked = CFGManager.ScontriniInizializzaTavoliSeVuoti
+
+            Me.chkPermettiDisabilitazioneStampaFiscale.Checked = CFGManager.PermettiDisabilitazioneStampaFiscale
+
+            Me.chkMostraStampaAnalisi.Checked = CFGManager.MostraStampaAnalisi
+
+            Me.txtScontoMassimo.Text = CFGManager.ScontoMassimoInterfaccia
+
+            chkEdiposViaTCP.Checked = CFGManager.EdiposViaTCP
+
+            txtCASSARepartoIva22.Text = CFGManager.CASSAReparoIva22
+            txtCASSANumeroPagamentoElettronico.Text = CFGManager.CASSANumeroPagamentoElettronico
+            txtCASSANumeroPagamentoContante.Text = CFGManager.CASSANumeroPagamentoContante
+
+            Cursor.Current = Cursors.Default
+
+        Catch ex As Exception
+            MyLog.SystemError("ImpostazioniServer", "Errore nel caricamento delle impostazioni", ex)
+            Cursor.Current = Cursors.Default
+            frmMsgBox.MostraMessaggio("Errore nella lettura dei parametri: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        End Try
+
+    End Sub
+
     ''' <summary>An appender-ref element for log4net's root, made by cfgDOC so it can be appended there.</summary>
     Private Function creaNodoAppender(ByVal cfgDOC As XmlDocument, ByVal NomeAppender As String) As XmlNode
         Dim nodo As XmlElement = cfgDOC.CreateElement("appender-ref")
