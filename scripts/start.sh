@@ -37,7 +37,7 @@ done
 cp -rn src/bin/Debug/net48/ConfigurationFiles/. "$DIR/ConfigurationFiles/"
 CNN="Data Source=127.0.0.1,$SQL;Initial Catalog=DORVORIO;Persist Security Info=True;User ID=sa;Password=sa;Enlist=False;Pooling=True;MultipleActiveResultSets=True"
 if [ -n "$FIRST" ]; then
-  cp src/bin/Debug/net48/DorvoRio.exe.config "$DIR/"
+  cp src/bin/Debug/net48/DorvoRio.exe.config "$DIR/DorvoRio.exe.config.new"
   # Every host setting points at this machine (Enlist=False: Mono's System.Transactions fails a TransactionScope
   # that a SqlConnection enlists in). My.Settings reads cnnDbNegozi from applicationSettings under Mono, the
   # server settings window edits connectionStrings: both are written. AutoUpdate reads RemotePath from appSettings.
@@ -59,7 +59,7 @@ def save(doc, path):
     strip(doc)
     with open(path, "wb") as f: f.write(doc.toprettyxml(indent="  ", encoding="utf-8"))
 
-path = dir + "/DorvoRio.exe.config"
+path = dir + "/DorvoRio.exe.config.new"
 doc = minidom.parse(path); conf = doc.documentElement
 group = child(child(conf, "configSections", True), "sectionGroup", name="applicationSettings")
 group.setAttribute("type", "System.Configuration.ApplicationSettingsGroup, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")
@@ -92,6 +92,7 @@ for key, value in (("Modalita", mode), ("FTPPath", "ftp://127.0.0.1:%s/" % ftp),
     child(app, "add", key=key).setAttribute("value", value)
 save(doc, path)
 PYTHON
+  mv "$DIR/DorvoRio.exe.config.new" "$DIR/DorvoRio.exe.config"   # the installation is complete
 fi
 
 PIDS=""
