@@ -392,4 +392,396 @@ Partial Class viewTrasferimenti
         My.Application.DoEvents()
     End Sub
 
+
+    Public Sub New()
+        ' Chiamata richiesta dalla finestra di progettazione.
+        InitializeComponent()
+
+        ' The managers are created here, so they exist before VistaCaricata and the handlers use them.
+        TRMng = New Manager.TrasferimentoManager(frmDorvoRio.lstofThread)
+        CLMng = New Manager.ClientiManager
+        NGMng = New Manager.NegoziManager
+        DVMng = New fendalia.common.DesvarManager
+        GCMng = New Manager.GiacenzeManager
+
+        ' The unloading season starts as the configured one; CreaNuovoTR and SelezionaStagione may change it.
+        stagioneCorrente = CFGManager.StagioneCorrente
+    End Sub
+
+    ''' <summary>
+    ''' Shows a note loaded from the archive: its header, sender, destination and recipient, its reason with the
+    ''' settings that go with it, and its lines. The note keeps its number and IDs, so saving it replaces the
+    ''' stored copy; it goes back into sync as a modified note (NEW in a shop, SERVER at head office).
+    ''' </summary>
+    Private Sub CaricaTrasferimento(ByVal tr As Manager.TrasferimentoManager.Trasferimento)
+        IDTrasferimentoTServer = tr.IDTrasferimentoTServer
+        IDTrasferimentoTClient = tr.IDTrasferimentoTClient
+        SyncCS = If(CFGManager.Modalita.ToUpper = "SERVER", "SERVER", "NEW")
+        NumeroTrasferimentoNegozio = tr.NumeroTrasferimentoNegozio
+        DataTrasferimentoNegozio = tr.DataTrasferimentoNegozio
+        NumBolla = tr.NumeroBolla
+        DataBolla = tr.DataBolla
+        StatoBolla = tr.StatoBolla
+        AnnoStagione = tr.AnnoStagione
+        Stagione = tr.Stagione
+
+        negozioMittente = NGMng.leggiNegozio(tr.IDNegozioMittente)
+        CaricaMarchiNegozio(tr.IDNegozioMittente)
+        ccDataTrasf.Value = DataTrasferimentoNegozio
+        VisualizzaDatiMittente(negozioMittente)
+        CaricaNegozi()
+        caricaTaglieColori()
+
+        ' The destination shop fills the recipient from its customer; the note's own data is shown after it.
+        If Not String.IsNullOrEmpty(tr.IDNegozioDestinazione) Then cmbNegozioDestinazione.Value = tr.IDNegozioDestinazione
+        If tr.IDClienteDestinazione.HasValue Then destinatario = CLMng.leggiCliente(tr.IDClienteDestinazione.Value.ToString)
+        edIDClienteDestinatario.Text = If(tr.IDClienteDestinazione.HasValue, tr.IDClienteDestinazione.Value.ToString, "")
+        edRagSocDestinatario.Text = tr.RagioneSocialeDestinatario
+        edPIVADestinatario.Text = tr.PIVADestinatario
+        edCFDestinatario.Text = tr.CFDestinatario
+        edIndirizzoDestinatario.Text = tr.IndirizzoDestinatario
+        edCAPDestinatario.Text = tr.CAPDestinatario
+        edCittaDestinatario.Text = tr.CittaDestinatario
+        edProvinciaDestinatario.Text = tr.ProvinciaDestinatario
+        edPaeseDestinatario.Text = tr.PaeseDestinatario
+        edIndirizzoDestinazione.Text = tr.IndirizzoDestinazione
+        edCAPDestinazione.Text = tr.CAPDestinazione
+        edCittaDestinazione.Text = tr.CittaDestinazione
+        edProvinciaDestinazione.Text = tr.ProvinciaDestinazione
+        edPaeseDestinazione.Text = tr.PaeseDestinazione
+        btnConfermaConMail.Enabled = (CFGManager.InviaMailBollaClienteDestinatario AndAlso destinatario IsNot Nothing AndAlso Not String.IsNullOrEmpty(destinatario.EMail)) OrElse (CFGManager.InviaMailBollaNegozioDestinatario AndAlso negozioDestinazione IsNot Nothing AndAlso Not String.IsNullOrEmpty(negozioDestinazione.Mail))
+
+        mCausale = tr.Causale
+        Try
+            cmbCausale.SelectedValue = mCausale
+        Catch
+            cmbCausale.Text = mCausale
+        End Try
+        CaricaImpostazioniTR(mCausale)
+        cmbMezzo.Text = tr.MezzoTrasporto
+        cmbAspetto.Text = tr.AspettoColli
+        cmbPorto.Text = tr.Porto
+        cmbVettore.SelectedValue = tr.Vettore
+        edNrColli.Value = tr.Colli
+        edPeso.Value = tr.Peso
+        edNote.Text = tr.Note
+
+        CaricaRighe(IDTrasferimentoTServer)
+        SelezionaStagione(False)
+
+        ' Filling the form is no change by the user.
+        frmDorvoRio.DatiModificati = False
+    End Sub
+
+    ''' <summary>
+    ''' The settings of the reason (DesVar CAUSALE): amounts at cost ("C ") or at price ("P ", "P0" for price 0),
+    ''' the amount printed on the note, the recipient asked for each note. A reason that is not coded takes the
+    ''' general setting ScaricaBollaAlCosto. The grid columns follow the settings.
+    ''' </summary>
+    Private Sub CaricaImpostazioniTR(ByVal Causale As String)
+        mImpostazioni = Manager.TrasferimentoManager.getImpostazioniTrasferimento(Causale)
+        If mImpostazioni IsNot Nothing Then
+            mScaricaBollaAlCosto = mImpostazioni.tipoImporto.Trim = "C"
+            mStampaImporto = mImpostazioni.stampaCampoImporto
+            mDDTInRiga = mImpostazioni.datiDDTInRiga
+        Else
+            mScaricaBollaAlCosto = CFGManager.ScaricaBollaAlCosto
+            mStampaImporto = False
+            mDDTInRiga = False
+        End If
+        impostaPagina()
+    End Sub
+
+    ''' <summary>
+    ''' Costs and amounts are hidden in a shop, and at head office to operators, when NascondiCostoSeClient is
+    ''' set (the same rule as the archive of notes).
+    ''' </summary>
+    Private Function NascondiCosto() As Boolean
+        Return CFGManager.NascondiCostoSeClient AndAlso (CFGManager.Modalita.ToUpper = "CLIENT" OrElse
+            (CFGManager.Modalita.ToUpper = "SERVER" AndAlso fendalia.common.CurrentUser.GetInstance.Tipo = fendalia.common.CurrentUser.TipoUtente.operatore))
+    End Function
+
+    Private Sub ImpostaColonnaQuantita()
+        If CFGManager.QuantitaDecimale Then
+            gridArticoli.RootTable.Columns("Quantita").FormatString = "n3"
+            gridArticoli.RootTable.Columns("Quantita").TotalFormatString = "n3"
+        Else
+            gridArticoli.RootTable.Columns("Quantita").FormatString = "n0"
+            gridArticoli.RootTable.Columns("Quantita").TotalFormatString = "n0"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Pieces and amount of the note from its lines. The amount is shown only when the Importo column is.
+    ''' </summary>
+    Private Sub CalcolaTotale()
+        Dim totale, capi As Decimal
+        Dim valore As Func(Of Object, Decimal) = Function(v) If(v Is Nothing OrElse v Is DBNull.Value, 0D, CDec(v))
+        For Each r As GridEXRow In gridArticoli.GetDataRows
+            If r.RowType <> RowType.Record Then Continue For
+            capi += valore(r.Cells("Quantita").Value)
+            totale += valore(r.Cells("Importo").Value)
+        Next
+        edNrCapi.Value = capi
+        edTotale.Value = totale
+        edTotale.Visible = gridArticoli.RootTable.Columns("Importo").Visible
+        lblTotale.Visible = edTotale.Visible
+    End Sub
+
+    ''' <summary>
+    ''' The Giacenza column holds the sending shop's stock left after each line (aggiornaGiacenza), so it is shown
+    ''' once the sending shop is known, named after it.
+    ''' </summary>
+    Private Sub VisualizzaStatoGiacenza()
+        Dim col As GridEXColumn = gridArticoli.RootTable.Columns("Giacenza")
+        col.Visible = negozioMittente IsNot Nothing
+        If negozioMittente IsNot Nothing Then col.Caption = "Giac. " & negozioMittente.ma
+    End Sub
+
+    ''' <summary>
+    ''' Orange rows: article of a season other than the unloading one; blue text: brand not of the sending shop
+    ''' (the legends under the grid); with ColoraGiacenza, the stock thresholds as on the receipt.
+    ''' </summary>
+    Private Sub ColoraGriglia()
+        Dim grig As GridEXFormatCondition
+        grig = New GridEXFormatCondition(gridArticoli.RootTable.Columns("InStagione"), ConditionOperator.Equal, "False")
+        grig.FormatStyle.BackColor = Color.Orange
+        grig.AllowMerge = True
+        gridArticoli.RootTable.FormatConditions.Add(grig)
+
+        If CFGManager.ColoraGiacenza Then
+            ' The higher threshold goes first, so the lower one's colour wins where both apply.
+            Dim soglie As New List(Of KeyValuePair(Of Integer, Color))
+            soglie.Add(New KeyValuePair(Of Integer, Color)(CFGManager.SogliaAvvisoGiacenza, Color.GreenYellow))
+            soglie.Add(New KeyValuePair(Of Integer, Color)(CFGManager.Soglia2AvvisoGiacenza, Color.Red))
+            soglie.Sort(Function(a, b) b.Key.CompareTo(a.Key))
+            For Each s As KeyValuePair(Of Integer, Color) In soglie
+                grig = New GridEXFormatCondition(gridArticoli.RootTable.Columns("Giacenza"), ConditionOperator.LessThanOrEqualTo, s.Key)
+                grig.FormatStyle.BackColor = s.Value
+                gridArticoli.RootTable.FormatConditions.Add(grig)
+            Next
+        End If
+
+        grig = New GridEXFormatCondition(gridArticoli.RootTable.Columns("InMarchi"), ConditionOperator.Equal, "False")
+        grig.FormatStyle.ForeColor = Color.Blue
+        grig.AllowMerge = True
+        gridArticoli.RootTable.FormatConditions.Add(grig)
+    End Sub
+
+    ''' <summary>
+    ''' With Chiedi the unloading season is asked (F9); then every line is checked against it (InStagione).
+    ''' A changed season marks the note modified.
+    ''' </summary>
+    Private Sub SelezionaStagione(ByVal Chiedi As Boolean)
+        If Chiedi Then
+            Dim f As New frmSelezioneStagioneAnagrafica(stagioneCorrente, "Seleziona la Stagione per cui stai Scaricando la merce tramite la Bolla", "Seleziona la Stagione di Scarico per le Bolle", Nothing)
+            Try
+                If f.ShowDialog() <> DialogResult.OK Then Exit Sub
+                If stagioneCorrente <> f.Stagione Then frmDorvoRio.DatiModificati = True
+                stagioneCorrente = f.Stagione
+                AnnoStagione = stagioneCorrente.Substring(4, 2)
+                Stagione = stagioneCorrente.Substring(0, 1)
+                uiPanelProva.Text = "Emissione Bolle - Scarico Articoli della Stagione " & stagioneCorrente & " - " & DataTrasferimentoNegozio.ToLongDateString
+            Finally
+                f.Dispose()
+            End Try
+        End If
+        For Each r As GridEXRow In gridArticoli.GetDataRows
+            r.BeginEdit()
+            r.Cells("InStagione").Value = frmDorvoRio.valutaInStagione(r.Cells("Stagione").Text, stagioneCorrente)
+            r.EndEdit()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Returned goods (frmResoMerce) go on the note as lines with negative quantity, valued as the other lines.
+    ''' </summary>
+    Private Sub stornaResi()
+        Dim f As New frmResoMerce(mScaricaBollaAlCosto, negozioMittente.Listino, DataTrasferimentoNegozio)
+        Try
+            If f.ShowDialog(frmDorvoRio) <> DialogResult.OK OrElse f.ArticoliResi.Count = 0 Then Exit Sub
+            Dim resi As New List(Of SelectTaglieColori.ArticoloSelezionato)
+            For Each a As SelectTaglieColori.ArticoloSelezionato In f.ArticoliResi
+                resi.Add(New SelectTaglieColori.ArticoloSelezionato(a.IdArticolo, -Math.Abs(a.Quantita)))
+            Next
+            Dim mancanti As List(Of String) = AggiungiRigheArticoli(resi)
+            aggiornaGiacenza()
+            CalcolaTotale()
+            frmDorvoRio.AbilitazioneMenu(False)
+            If mancanti.Count > 0 Then
+                fendalia.common.MyLog.UserError("viewTR", "Resi: articoli non inseriti: " & String.Join(";", mancanti.ToArray), Nothing)
+                frmMsgBox.MostraMessaggio("ATTENZIONE: " & mancanti.Count & " ARTICOLI RESI NON INSERITI !!!" & vbCrLf & "(vedere la tab Messaggi per i dettagli)", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            End If
+        Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewTR", "Errore in stornaResi", ex)
+            frmMsgBox.MostraMessaggio("Errore nell'inserimento dei resi: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Puts the article in the current line of the note. The line is valued at the sending shop's price (band
+    ''' price, band discount, its price list at the note's date), or at the article's cost when the note goes at
+    ''' cost; a reason "P0" values it at 0. A given price and discount replace those; the gap between the list
+    ''' (or cost) value and the final price becomes the line's deduction, plus any given Deduzione per piece. A
+    ''' negative quantity is a return. False, with the error logged, when the article cannot be shown.
+    ''' </summary>
+    Private Function VisualizzaArticoloScelto(ByVal Articolo As ArticoliManager.Articolo, ByVal prezzoUnitario As Decimal?, ByVal Quantita As Decimal,
+                                              ByVal Sconto As Decimal?, ByVal Deduzione As Decimal?, ByVal categoria As Long, ByVal peso As Decimal) As Boolean
+        Try
+            If Articolo Is Nothing OrElse String.IsNullOrEmpty(Articolo.IdArticolo) Then Return False
+            Dim listino As String = negozioMittente.Listino
+            Dim fascia As Integer
+            Dim prezzoFascia, prezzoAnagrafica, costo, scontoFascia As Decimal
+            Dim descrizione As String
+
+            ' categoria is 1-based and selects one piece of a complete article; 0 means the whole article.
+            Dim matrice As ArticoliManager.Spezzato = Nothing
+            If Articolo.Tipo = ArticoliManager.Articolo.TipoArticolo.Completo AndAlso categoria <> 0 Then matrice = Articolo.leggiSpezzati(categoria - 1)
+            If matrice Is Nothing Then
+                fascia = If(Articolo.PrezzoPerFascia(CFGManager.FasciaPrezzo, listino, DataTrasferimentoNegozio) <> Articolo.Prezzo(listino, DataTrasferimentoNegozio), CFGManager.FasciaPrezzo, 0)
+                prezzoFascia = Articolo.PrezzoPerFascia(fascia, listino, DataTrasferimentoNegozio)
+                prezzoAnagrafica = Articolo.Prezzo(listino, DataTrasferimentoNegozio)
+                scontoFascia = Articolo.ScontoPerFascia(fascia)
+                costo = Articolo.Costo
+                descrizione = Articolo.Descrizione
+            Else
+                fascia = If(matrice.PrezzoPerFascia(CFGManager.FasciaPrezzo, "", Nothing) <> matrice.Prezzo, CFGManager.FasciaPrezzo, 0)
+                prezzoFascia = matrice.PrezzoPerFascia(fascia, listino, Nothing)
+                prezzoAnagrafica = matrice.Prezzo(listino, Nothing)
+                scontoFascia = matrice.ScontoPerFascia(fascia)
+                costo = matrice.Costo
+                descrizione = matrice.Descrizione
+            End If
+
+            Dim prezzoBase As Decimal = If(mScaricaBollaAlCosto, costo, prezzoAnagrafica)
+            Dim prezzoFinale As Decimal
+            If prezzoUnitario.HasValue Then
+                prezzoFinale = prezzoUnitario.Value
+            ElseIf mScaricaBollaAlCosto Then
+                prezzoFinale = costo
+            ElseIf mImpostazioni IsNot Nothing AndAlso mImpostazioni.tipoImporto = "P0" Then
+                prezzoFinale = 0
+            Else
+                prezzoFinale = prezzoFascia
+            End If
+            Dim scontoFinale As Decimal = If(Sconto.HasValue, Sconto.Value, If(mScaricaBollaAlCosto, 0D, scontoFascia))
+            If prezzoBase = 0 Then prezzoBase = prezzoFinale
+
+            ' Returns carry a negative quantity and deduction, as on the receipt.
+            Dim segno As Decimal = If(Quantita < 0, -1D, 1D)
+            Dim tipo As ScontrinoManager.TipoVendita = If(Quantita < 0, ScontrinoManager.TipoVendita.RES, ScontrinoManager.TipoVendita.SCA)
+            Dim deduzioneUnitaria As Decimal = (If(Deduzione, 0D) + prezzoBase - prezzoFinale) * segno
+            If scontoFinale <> 0 AndAlso deduzioneUnitaria <> 0 Then
+                deduzioneUnitaria -= Math.Round(prezzoBase * scontoFinale / 100 * segno, 2, MidpointRounding.AwayFromZero)
+            End If
+            Dim valRiga As New ValoriRiga(prezzoBase, Quantita, scontoFinale, deduzioneUnitaria, tipo)
+
+            ' A barcode already typed at the minimum length is kept.
+            Dim barcode As Object = gridArticoli.GetValue("Barcode")
+            If barcode Is Nothing OrElse barcode Is DBNull.Value OrElse barcode.ToString.Length < CFGManager.LunghezzaMinBarcode Then
+                gridArticoli.SetValue("Barcode", If(String.IsNullOrEmpty(Articolo.Barcode), Articolo.IdArticolo, Articolo.Barcode))
+            End If
+            gridArticoli.SetValue("IDArticolo", Articolo.IdArticolo)
+            gridArticoli.SetValue("Articolo", Articolo.lx)
+            gridArticoli.SetValue("Taglia", Articolo.Taglia)
+            gridArticoli.SetValue("Colore", Articolo.Colore)
+            gridArticoli.SetValue("Descrizione", descrizione)
+            gridArticoli.SetValue("CostoArticolo", costo)
+            gridArticoli.SetValue("PrezzoArticolo", prezzoAnagrafica)
+            gridArticoli.SetValue("Prezzo", Math.Abs(valRiga.PrezzoScontato))
+            gridArticoli.SetValue("Quantita", valRiga.Quantita)
+            gridArticoli.SetValue("Sconto", valRiga.Sconto)
+            gridArticoli.SetValue("Deduzione", valRiga.DeduzioneImporto)
+            gridArticoli.SetValue("Importo", valRiga.ImportoFinale)
+            gridArticoli.SetValue("Categoria", categoria)
+            gridArticoli.SetValue("Peso", peso)
+            gridArticoli.SetValue("FasciaPrezzo", fascia)
+            gridArticoli.SetValue("PrezzoFascia", prezzoFascia)
+            gridArticoli.SetValue("Stagione", If(Articolo.Stagione = "C", "CCC", Articolo.Stagione & Articolo.Anno))
+            gridArticoli.SetValue("InStagione", frmDorvoRio.valutaInStagione(Articolo.Stagione & Articolo.Anno, stagioneCorrente))
+            gridArticoli.SetValue("InMarchi", lstMarchiNegozio Is Nothing OrElse lstMarchiNegozio.Contains(Articolo.Marchio))
+
+            frmDorvoRio.DatiModificati = True
+            Return True
+        Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewTR", "Errore in VisualizzaArticoloScelto " & If(Articolo Is Nothing, "", Articolo.IdArticolo), ex)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Saves the note (F10): header from the form, one line per grid row, at dtaAzione. With InviaMail the note
+    ''' is then mailed to the recipients set in the preferences. A new note and a note from the archive are saved
+    ''' the same way: the stored copy with the same client ID is replaced. After the save the note may be printed
+    ''' (ChiediStampaAlSalvaBolla) and the view is left; on an error the form stays as it is.
+    ''' </summary>
+    Private Sub Salva(ByVal dtaAzione As Date, ByVal InviaMail As Boolean)
+        Dim errore As String = Nothing
+        Dim conMail As Boolean = btnConfermaConMail.Enabled
+        Try
+            gridArticoli.UpdateData()
+            If negozioMittente Is Nothing Then
+                frmMsgBox.MostraMessaggio("NEGOZIO MITTENTE NON DEFINITO. Impossibile salvare i dati.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                Exit Sub
+            End If
+            If gridArticoli.GetDataRows.Length = 0 Then
+                frmMsgBox.MostraMessaggio("NESSUNA RIGA INSERITA. Impossibile salvare i dati.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                Exit Sub
+            End If
+            btnConferma.Enabled = False
+            btnConfermaConMail.Enabled = False
+            Me.Cursor = Cursors.WaitCursor
+            TempoFiltroLog = Now
+
+            Dim idCliente As Long = 0
+            Long.TryParse(edIDClienteDestinatario.Text, idCliente)
+            mioTR = New Manager.TrasferimentoManager.Trasferimento(frmDorvoRio.lstofThread, negozioMittente.ma, CInt(edNumTrasf.Value), Year(DataTrasferimentoNegozio).ToString,
+                DataTrasferimentoNegozio, edNegozioMittente.Text, edIndirizzoMittente.Text, edCittaMittente.Text, edCapMittente.Text, edProvinciaMittente.Text, edPaeseMittente.Text,
+                edRagSocDestinatario.Text, edPIVADestinatario.Text, edCFDestinatario.Text, edIndirizzoDestinatario.Text, edCittaDestinatario.Text, edCAPDestinatario.Text,
+                edProvinciaDestinatario.Text, edPaeseDestinatario.Text, If(destinatario Is Nothing, "", destinatario.Telefono), If(destinatario Is Nothing, "", destinatario.Fax),
+                If(negozioDestinazione Is Nothing, "", negozioDestinazione.ma), If(negozioDestinazione Is Nothing, "", negozioDestinazione.Descrizione),
+                edIndirizzoDestinazione.Text, edCittaDestinazione.Text, edCAPDestinazione.Text, edProvinciaDestinazione.Text, edPaeseDestinazione.Text,
+                cmbMezzo.Text, mCausale, cmbAspetto.Text, CInt(edNrColli.Value), edNote.Text, cmbPorto.Text, CDec(edPeso.Value),
+                If(NumBolla, 0), If(DataBolla, Date.MinValue), StatoBolla, IDTrasferimentoTServer, IDTrasferimentoTClient, AnnoStagione, Stagione, SyncCS, idCliente,
+                If(cmbVettore.SelectedValue Is Nothing, "", cmbVettore.SelectedValue.ToString))
+
+            Dim valore As Func(Of Object, Decimal) = Function(v) If(v Is Nothing OrElse v Is DBNull.Value, 0D, CDec(v))
+            For Each r As GridEXRow In gridArticoli.GetDataRows
+                Dim stg As String = r.Cells("Stagione").Text
+                mioTR.InserisciRiga(r.Cells("IDArticolo").Text, valore(r.Cells("Prezzo").Value), valore(r.Cells("Quantita").Value), valore(r.Cells("Sconto").Value),
+                    valore(r.Cells("Deduzione").Value), valore(r.Cells("Importo").Value), r.Cells("Note").Text, 0, SyncCS, False, CLng(valore(r.Cells("Categoria").Value)),
+                    valore(r.Cells("Peso").Value), valore(r.Cells("PrezzoArticolo").Value), valore(r.Cells("CostoArticolo").Value), valore(r.Cells("PrezzoFascia").Value),
+                    CInt(valore(r.Cells("FasciaPrezzo").Value)), If(stg.Length > 1, stg.Substring(1), ""), If(stg.Length > 0, stg.Substring(0, 1), ""))
+            Next
+
+            mioTR.Salva(CFGManager.Modalita, dtaAzione, False, InviaMail)
+
+            frmDorvoRio.DatiModificati = False
+            If CFGManager.ChiediStampaAlSalvaBolla AndAlso frmMsgBox.MostraMessaggio("Stampare la bolla n. " & mioTR.NumeroTrasferimentoNegozio & "?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then
+                dlgReport.caricaReportBolla(mioTR.IDTrasferimentoTServer, CFGManager.DettaglioStampaBolle, CFGManager.OrdinamentoStampaBolle, mStampaImporto)
+                dlgReport.ShowDialog()
+            End If
+        Catch ex As Exception
+            errore = ex.Message & If(ex.InnerException Is Nothing, "", " (" & ex.InnerException.Message & ")")
+            fendalia.common.MyLog.SystemError("viewTR", "Errore in salvataggio trasferimento", ex)
+            fendalia.common.MyLog.UserError("viewTR", "Errore in salvataggio trasferimento: " & errore, Nothing)
+        Finally
+            Me.Cursor = Cursors.Default
+            btnConferma.Enabled = True
+            frmDorvoRio.PBAvanzamento.Value = 0
+        End Try
+
+        If errore IsNot Nothing Then
+            btnConfermaConMail.Enabled = conMail
+            If Not frmDorvoRio.VisualizzaLogUtente(TempoFiltroLog, "ERRORI IN SALVATAGGIO TRASFERIMENTO", "TR") Then
+                frmMsgBox.MostraMessaggio("Errore in salvataggio trasferimento: " & errore, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            End If
+            AttivaRiga(True)
+        Else
+            Uscita()
+        End If
+    End Sub
+
 End Class
