@@ -6,7 +6,7 @@ Imports DorvoRio.fendalia.common
 Partial Public Class viewCreaOrdine
     Inherits viewBase
 
-    Private Sub gridRighe_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub gridRighe_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridRighe.SelectionChanged
         Try
             Dim negozio As String = DBNull2STR(cmbIDNegozio.Value)
             Dim dataDocumento As DateTime = Now.Date
@@ -61,7 +61,7 @@ Partial Public Class viewCreaOrdine
             MyLog.SystemError("viewCreaOrdine", "Errore nel cambio di selezione delle righe", ex)
         End Try
     End Sub
-    Private Sub gridRighe_UpdatingRecord(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub gridRighe_UpdatingRecord(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles gridRighe.UpdatingRecord
         Try
             'qui lancio la valdazione
             If Not validaRiga(False) Then e.Cancel = True
@@ -348,21 +348,21 @@ Partial Public Class viewCreaOrdine
 
     End Sub
 
-    Private Sub btnEsportaTxt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEsportaTxt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsportaTxt.Click
         creaOrdine()
     End Sub
 
 
-    Private Sub chkCompletate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkCompletate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCompletate.CheckedChanged
         caricaDocumenti(chkCompletate.Checked, False)
     End Sub
 
 
-    Private Sub btnImporta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnImporta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportaOrdine.Click
         creaOrdine(True)
     End Sub
 
-    Private Sub cmbStagione_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbStagione_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbStagione.SelectedValueChanged
         ' A DBNull season is skipped; otherwise the first letter becomes the default for new rows
         ' and the article season.
         If Not gridRighe.DataSource Is Nothing AndAlso Not cmbStagione.SelectedValue Is DBNull.Value Then
@@ -371,7 +371,7 @@ Partial Public Class viewCreaOrdine
         End If
     End Sub
 
-    Private Sub edAnnoStagione_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub edAnnoStagione_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edAnnoStagione.ValueChanged
         If Not gridRighe.DataSource Is Nothing Then
             ' The default year for new rows is the last two digits, e.g. 2024 gives "24", and the
             ' value needs four digits.
@@ -380,7 +380,7 @@ Partial Public Class viewCreaOrdine
         End If
     End Sub
 
-    Private Sub NumeroDocumentoEditBox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumeroDocumentoEditBox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumeroDocumentoEditBox.GotFocus
         ' All text is selected on focus, so typing replaces the whole number.
         Me.NumeroDocumentoEditBox.SelectAll()
     End Sub

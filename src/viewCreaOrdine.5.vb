@@ -11,7 +11,7 @@ Partial Public Class viewCreaOrdine
 
 #Region "TeseDocumenti"
 
-    Private Sub NumeroDocumentoEditBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NumeroDocumentoEditBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles NumeroDocumentoEditBox.LostFocus
         ' Nothing is written when the configuration disables trip numbers or the document number
         ' is blank.
         If Not (Manager.CFGManager.DisabilitaNrViaggioPL OrElse NumeroDocumentoEditBox.Text.Trim = "") Then
@@ -38,12 +38,12 @@ Partial Public Class viewCreaOrdine
         End If
     End Sub
 
-    Private Sub NumeroViaggioEditBox_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NumeroViaggioEditBox_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles NumeroViaggioEditBox.GotFocus
         ' Selecting all lets typing replace the trip number instead of adding to it.
         NumeroViaggioEditBox.SelectAll()
     End Sub
 
-    Private Sub NumeroViaggioEditBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NumeroViaggioEditBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles NumeroViaggioEditBox.LostFocus
         Try
             If Not DOCTBindingSource.Current Is Nothing Then
                 ' This zero-pads to lenViaggio, so "7" with a width of 3 becomes "007". Longer
