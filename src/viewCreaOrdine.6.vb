@@ -478,7 +478,7 @@ Partial Public Class viewCreaOrdine
             If articolo = "" OrElse articolo.IndexOfAny(charNonOK) >= 0 Then
                 Return rigaNonValida("Articolo", "Codice ARTICOLO mancante o con caratteri non ammessi (" & New String(charNonOK) & ").")
             End If
-            gridRighe.SetValue("Articolo", articolo)
+            If DBNull2STR(gridRighe.GetValue("Articolo")) <> articolo Then gridRighe.SetValue("Articolo", articolo)
 
             Dim taglia As String = DBNull2STR(gridRighe.GetValue("Taglia")).Trim
             Dim colore As String = DBNull2STR(gridRighe.GetValue("Colore")).Trim
@@ -492,8 +492,8 @@ Partial Public Class viewCreaOrdine
             End If
             If taglia = "" Then Return rigaNonValida("Taglia", "TAGLIA non inserita.")
             If colore = "" Then Return rigaNonValida("Colore", "COLORE non inserito.")
-            gridRighe.SetValue("Taglia", taglia)
-            gridRighe.SetValue("Colore", colore)
+            If DBNull2STR(gridRighe.GetValue("Taglia")) <> taglia Then gridRighe.SetValue("Taglia", taglia)
+            If DBNull2STR(gridRighe.GetValue("Colore")) <> colore Then gridRighe.SetValue("Colore", colore)
 
             Dim trovato As DocumentiManager.Articolo = Nothing
             If lstArticoli IsNot Nothing Then
