@@ -331,4 +331,512 @@ SaltaCaricamento:
 
     End Sub
 
+#Region "Fattura: creazione, caricamento, totali e salvataggio"
+
+    ' Origin document of the invoice (delivery note or receipt); every row is saved with it.
+    Dim origTipo As String
+    Dim origIDTServer As Integer
+    Dim origIDTClient As Integer
+    Dim origNegozio As String
+
+    Private ReadOnly TipoBolla As String = Manager.Fattura.FatturaManager.TipoDocumento.BOLLA.ToString
+
+    Public Sub New()
+        InitializeComponent()
+        NGMng = New NegoziManager
+        CLMng = New ClientiManager
+        stagioneCorrente = CFGManager.StagioneCorrente
+        INT_DECIMALI_CALCOLO_IMPONIBILE = CFGManager.DecimaliInPrezzoTotale
+    End Sub
+
+    ''' <summary>
+    ''' An invoice issued by the given shop, for the given recipient when it is already known
+    ''' (Nothing otherwise): neither is asked for when the view starts.
+    ''' </summary>
+    Public Sub New(ByVal IDNegozioMittente As String, ByVal ClienteDest As ClientiManager.Cliente)
+        Me.New()
+        negozioMittente = NGMng.leggiNegozio(IDNegozioMittente)
+        clienteDestinatario = ClienteDest
+    End Sub
+
+    Private Sub viewFatture_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        frmDorvoRio.VisualStyleManager1.AddControl(Me, True)
+        uiPanelProva.Text = "Emissione Fatture - Stagione " & stagioneCorrente
+        AddHandler frmDorvoRio.objCurrentView.LoadedObjectView, AddressOf VistaCaricata
+        ' Errors logged from here on are shown by VistaCaricata.
+        TempoFiltroLog = Now()
+    End Sub
+
+    Private Sub CancellaCampiMittente()
+        edNegozioMittente.Clear()
+        edClienteMittente.Clear()
+        edIndirizzoMittente.Clear()
+        edCapMittente.Clear()
+        edCittaMittente.Clear()
+        edProvinciaMittente.Clear()
+        edPaeseMittente.Clear()
+    End Sub
+
+    Private Sub CancellaCampiDestinatario()
+        edIDClienteDestinatario.Clear()
+        edRagSocDestinatario.Clear()
+        edPIVADestinatario.Clear()
+        edCFDestinatario.Clear()
+        edIndirizzoDestinatario.Clear()
+        edCAPDestinatario.Clear()
+        edCittaDestinatario.Clear()
+        edProvinciaDestinatario.Clear()
+        edPaeseDestinatario.Clear()
+        edTelDestinatario.Clear()
+        edFaxDestinatario.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' ClearBeforeFill is set in the designer; the list holds the exempt codes too, which the
+    ''' recipient may need.
+    ''' </summary>
+    Private Sub caricaIva()
+        Me.TblIvaTableAdapter.FillEsenti(Me.IvaDataSet.tblIva)
+    End Sub
+
+    ''' <summary>
+    ''' Rate of a VAT code from tblIva; an empty or unknown code takes the default rate
+    ''' (CFGManager.IVA).
+    ''' </summary>
+    Private Function PercentualeIva(ByVal codice As String) As Decimal
+        Dim riga As IvaDataSet.tblIvaRow = Nothing
+        If Not String.IsNullOrEmpty(codice) Then riga = Me.IvaDataSet.tblIva.FindBycod_iva(codice)
+        If riga Is Nothing AndAlso Not String.IsNullOrEmpty(CFGManager.IVA) Then riga = Me.IvaDataSet.tblIva.FindBycod_iva(CFGManager.IVA)
+        If riga IsNot Nothing AndAlso Not riga.IsNull("prc_iva") Then Return riga.prc_iva
+        Return CDec(Val(CFGManager.IVA))
+    End Function
+
+    ''' <summary>
+    ''' Factor that takes the VAT of the code out of a VAT-inclusive amount: 100 / (100 + rate).
+    ''' </summary>
+    Private Function k_StornaIVA(ByVal codice As String) As Decimal
+        Return 100D / (100D + PercentualeIva(codice))
+    End Function
+
+    Private Shared Function Testo(ByVal valore As Object) As String
+        If valore Is Nothing OrElse IsDBNull(valore) Then Return ""
+        Return CStr(valore)
+    End Function
+
+    Private Shared Function Numero(ByVal valore As Object) As Decimal
+        If valore Is Nothing OrElse IsDBNull(valore) OrElse CStr(valore) = "" Then Return 0D
+        Return CDec(valore)
+    End Function
+
+    ''' <summary>
+    ''' Taxable part of the amounts of the article rows (all rows but SCONTO): a discount row
+    ''' spreads over the rates of the rows it discounts in that proportion.
+    ''' </summary>
+    Private Function RapportoImponibile() As Decimal
+        Dim importo, imponibile As Decimal
+        For Each rw As Janus.Windows.GridEX.GridEXRow In gridArticoli.GetDataRows()
+            Dim id As String = Testo(rw.Cells("IdArticolo").Value)
+            If id <> "" AndAlso id <> "SCONTO" Then
+                importo += Numero(rw.Cells("Importo").Value)
+                imponibile += Numero(rw.Cells("Imponibile").Value)
+            End If
+        Next
+        If importo = 0 Then Return k_StornaIVA(CFGManager.IVA)
+        Return imponibile / importo
+    End Function
+
+    ''' <summary>
+    ''' Taxable part of the discount on the current row (a SCONTO row).
+    ''' </summary>
+    Private Function CalcolaImponibileSconto() As Decimal
+        Return Numero(gridArticoli.GetValue("Importo")) * RapportoImponibile()
+    End Function
+
+    ''' <summary>
+    ''' Rows without a taxable amount (new, or whose quantity changed) get it from Importo; the
+    ''' discount rows follow the others. The totals are taxable amount, VAT by each row's code,
+    ''' their sum, and the pieces (discount rows aside).
+    ''' </summary>
+    Private Sub CalcolaTotale()
+        Dim totImponibile, totIva, totQta As Decimal
+        Dim righe() As Janus.Windows.GridEX.GridEXRow = gridArticoli.GetDataRows()
+
+        For Each rw As Janus.Windows.GridEX.GridEXRow In righe
+            Dim id As String = Testo(rw.Cells("IdArticolo").Value)
+            If id <> "" AndAlso id <> "SCONTO" AndAlso Testo(rw.Cells("Imponibile").Value) = "" Then
+                rw.Cells("Imponibile").Value = Math.Round(Numero(rw.Cells("Importo").Value) * k_StornaIVA(Testo(rw.Cells("IvaArticolo").Value)), INT_DECIMALI_CALCOLO_IMPONIBILE, MidpointRounding.AwayFromZero)
+            End If
+        Next
+
+        Dim rapporto As Decimal = RapportoImponibile()
+        For Each rw As Janus.Windows.GridEX.GridEXRow In righe
+            Dim id As String = Testo(rw.Cells("IdArticolo").Value)
+            If id = "" Then Continue For
+            If id = "SCONTO" Then
+                rw.Cells("Imponibile").Value = Math.Round(Numero(rw.Cells("Importo").Value) * rapporto, INT_DECIMALI_CALCOLO_IMPONIBILE, MidpointRounding.AwayFromZero)
+            Else
+                totQta += Numero(rw.Cells("Quantita").Value)
+            End If
+            Dim imponibile As Decimal = Numero(rw.Cells("Imponibile").Value)
+            totImponibile += imponibile
+            totIva += Math.Round(imponibile * PercentualeIva(Testo(rw.Cells("IVA").Value)) / 100D, INT_DECIMALI_CALCOLO_IMPONIBILE, MidpointRounding.AwayFromZero)
+        Next
+
+        edTotaleImponibile.Value = totImponibile
+        edTotaleIVA.Value = totIva
+        edTotale.Value = totImponibile + totIva
+        edNrCapi.Value = totQta
+    End Sub
+
+    ''' <summary>
+    ''' Puts the recipient's VAT code (an exemption) on every row, or with Nothing gives each row
+    ''' back its article's code; gift rows keep their own code.
+    ''' </summary>
+    Private Sub applicaIva(ByVal codice As String)
+        Dim ivaOmaggi As String = If(CFGManager.CodiceIVAOmaggi, "")
+        For Each rw As Janus.Windows.GridEX.GridEXRow In gridArticoli.GetDataRows()
+            If Testo(rw.Cells("IdArticolo").Value) <> "" AndAlso (ivaOmaggi = "" OrElse Testo(rw.Cells("IVA").Value) <> ivaOmaggi) Then
+                rw.Cells("IVA").Value = If(String.IsNullOrEmpty(codice), Testo(rw.Cells("IvaArticolo").Value), codice)
+            End If
+        Next
+        CalcolaTotale()
+    End Sub
+
+    ''' <summary>
+    ''' A cancelled or locked invoice is shown read-only.
+    ''' </summary>
+    Private Sub disabilitaEditorGriglia()
+        gridArticoli.EditMode = Janus.Windows.GridEX.EditMode.EditOff
+        gridArticoli.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.False
+        gridArticoli.AllowAddNew = Janus.Windows.GridEX.InheritableBoolean.False
+        gridArticoli.AllowDelete = Janus.Windows.GridEX.InheritableBoolean.False
+        btnConferma.Enabled = False
+    End Sub
+
+    Private Sub caricaTaglieColori()
+        Dim myMng As New DesvarManager
+        CType(gridArticoli.DropDowns("Taglie"), Janus.Windows.GridEX.GridEX).SetDataBinding(myMng.leggi("TAGLIA", ""), "Taglia")
+        CType(gridArticoli.DropDowns("Colori"), Janus.Windows.GridEX.GridEX).SetDataBinding(myMng.leggi("COLORE", ""), "Colore")
+        myMng = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Stock of each article row in the issuing shop.
+    ''' </summary>
+    Private Sub VisualizzaStatoGiacenza()
+        Dim GCMng As New GiacenzeManager
+        For Each rw As Janus.Windows.GridEX.GridEXRow In gridArticoli.GetDataRows()
+            Dim id As String = Testo(rw.Cells("IdArticolo").Value)
+            If id <> "" AndAlso id <> "SCONTO" Then rw.Cells("Giacenza").Value = GCMng.RilevaGiacenzaArticolo(id, negozioMittente.ma)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Stock at or below the thresholds: GreenYellow for SogliaAvvisoGiacenza, Red for
+    ''' Soglia2AvvisoGiacenza; the higher threshold goes first so the lower one shows where both
+    ''' apply.
+    ''' </summary>
+    Private Sub ColoraGriglia()
+        If Not CFGManager.ColoraGiacenza Then Exit Sub
+        Dim soglie As New List(Of KeyValuePair(Of Decimal, Color))
+        soglie.Add(New KeyValuePair(Of Decimal, Color)(CFGManager.SogliaAvvisoGiacenza, Color.GreenYellow))
+        soglie.Add(New KeyValuePair(Of Decimal, Color)(CFGManager.Soglia2AvvisoGiacenza, Color.Red))
+        If CFGManager.Soglia2AvvisoGiacenza > CFGManager.SogliaAvvisoGiacenza Then soglie.Reverse()
+        For Each soglia As KeyValuePair(Of Decimal, Color) In soglie
+            Dim grig As New Janus.Windows.GridEX.GridEXFormatCondition(gridArticoli.RootTable.Columns("Giacenza"), Janus.Windows.GridEX.ConditionOperator.LessThanOrEqualTo, soglia.Key)
+            grig.FormatStyle.BackColor = soglia.Value
+            gridArticoli.RootTable.FormatConditions.Add(grig)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' With nuovaRiga the new-row line takes the cursor in edit; otherwise the last row is
+    ''' selected. Returns the row, or -1 when there is none.
+    ''' </summary>
+    Private Function AttivaRiga(Optional ByVal nuovaRiga As Boolean = False) As Integer
+        Try
+            If nuovaRiga Then
+                gridArticoli.Row = gridArticoli.GetDataRows().Length()
+                gridArticoli.EditMode = Janus.Windows.GridEX.EditMode.EditOn
+                gridArticoli.Select()
+                Return gridArticoli.Row
+            ElseIf gridArticoli.GetDataRows.Length > 0 Then
+                gridArticoli.Row = gridArticoli.GetDataRows.Length() - 1
+                gridArticoli.EditMode = Janus.Windows.GridEX.EditMode.EditOff
+                gridArticoli.Select()
+                Return gridArticoli.Row
+            End If
+            Return -1
+        Catch ex As Exception
+            Return -1
+        End Try
+    End Function
+
+    Private Sub Uscita()
+        If frmDorvoRio.DatiModificati Then
+            If Not frmMsgBox.MostraMessaggio("SEI SICURO DI VOLER USCIRE SENZA SALVARE I DATI?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then Exit Sub
+        End If
+
+        frmDorvoRio.AbilitazioneMenu(True)
+        ' An invoice opened from the archive goes back to the archive.
+        If daArchivio Then
+            frmDorvoRio.objCurrentView.LoadObjectView("DorvoRio.viewArchivioFatture")
+        Else
+            frmDorvoRio.objCurrentView.UnloadObjectView()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Returns False when the shop/date dialog is cancelled or the shop is unknown. A shop given
+    ''' to the constructor is not asked for.
+    ''' </summary>
+    Private Function CreaNuovaFattura(ByVal ChiediDati As Boolean) As Boolean
+        Try
+            daArchivio = False
+            miaFattura = Nothing
+            IDFatturaTServer = 0
+            IDFatturaTClient = 0
+            Dim dataFattura As Date = Now.Date
+
+            If ChiediDati AndAlso negozioMittente Is Nothing Then
+                Dim fNegozioData As New frmRichiediNegozioData("NUOVA FATTURA", "Dati Fattura", False)
+                fNegozioData.ShowDialog(frmDorvoRio)
+                If fNegozioData.DialogResult <> DialogResult.OK Then Return False
+                negozioMittente = NGMng.leggiNegozio(fNegozioData.IDNegozio)
+                dataFattura = fNegozioData.Data
+            End If
+            If negozioMittente Is Nothing Then Return False
+
+            CaricaRighe(0)
+            VisualizzaDocumentoOrigine(Nothing, 0, 0, Nothing, "", Nothing)
+            edNote.Clear()
+
+            ' The counter is read for the year of DataFatturaNegozio: today's, then a date of
+            ' another year takes that year's number (ccDataFatt_ValueChanged).
+            DataFatturaNegozio = Now.Date
+            VisualizzaDatiMittente(negozioMittente)
+            ccDataFatt.Value = dataFattura
+
+            CancellaCampiDestinatario()
+            If clienteDestinatario IsNot Nothing Then VisualizzaDatiDestinatario(clienteDestinatario)
+            Return True
+        Catch ex As Exception
+            MyLog.SystemError("viewFatture", "Errore in CreaNuovaFattura", ex)
+            Return False
+        End Try
+    End Function
+
+    Private Sub VisualizzaDocumentoOrigine(ByVal Tipo As String, ByVal IDTServer As Integer, ByVal IDTClient As Integer, ByVal IDNegozio As String, ByVal NumeroDoc As String, ByVal DataDoc As Object)
+        origTipo = Tipo
+        origIDTServer = IDTServer
+        origIDTClient = IDTClient
+        origNegozio = IDNegozio
+        daBolle = (Tipo = TipoBolla)
+        daScontrini = (Tipo = Manager.Fattura.FatturaManager.TipoDocumento.SCONTRINO.ToString)
+        edTipoDocumentoOrigine.Text = If(Tipo, "")
+        edIDDocumentoT.Text = If(IDTServer = 0, "", IDTServer.ToString)
+        edIDNegozioDocumento.Text = If(IDNegozio, "")
+        edNumeroDocumentoOrigine.Text = NumeroDoc
+        edDataDocumento.Text = If(DataDoc Is Nothing, "", CDate(DataDoc).ToShortDateString)
+    End Sub
+
+    ''' <summary>
+    ''' An invoice from the archive: its own number and date, the recipient as it was invoiced,
+    ''' its rows; read-only when cancelled or locked.
+    ''' </summary>
+    Private Sub CaricaFattura(ByVal fatt As Manager.Fattura.FatturaManager.Fattura)
+        IDFatturaTServer = fatt.IDFatturaTServer
+        IDFatturaTClient = fatt.IDFatturaTClient
+        SyncCS = fatt.SyncCS
+        DataFatturaNegozio = fatt.Data
+        negozioMittente = NGMng.leggiNegozio(fatt.IDNegozio)
+        VisualizzaDatiMittente(negozioMittente)
+
+        ' The stored number is the prefix followed by the digits.
+        Dim prefisso As String = fatt.Numero.TrimEnd("0123456789".ToCharArray)
+        edPrefissoFattNegozio.Text = prefisso
+        If cntFatt IsNot Nothing Then
+            edNumFatt.FormatString = "".PadLeft(cntFatt.PadLen, cntFatt.PadChar)
+            edNumFatt.MaxLength = cntFatt.PadLen
+        End If
+        edNumFatt.Value = CInt(Val(fatt.Numero.Substring(prefisso.Length)))
+        NumeroFatturaNegozio = CInt(edNumFatt.Value)
+        ccDataFatt.Value = fatt.Data
+
+        CancellaCampiDestinatario()
+        edIDClienteDestinatario.Text = fatt.IDClienteFatt.ToString
+        edRagSocDestinatario.Text = fatt.RagioneSociale
+        edPIVADestinatario.Text = fatt.PIVA
+        edCFDestinatario.Text = fatt.CF
+        edIndirizzoDestinatario.Text = fatt.Indirizzo
+        edCAPDestinatario.Text = fatt.CAP
+        edCittaDestinatario.Text = fatt.Citta
+        edProvinciaDestinatario.Text = fatt.Provincia
+        edPaeseDestinatario.Text = fatt.Paese
+        edTelDestinatario.Text = fatt.Telefono
+        edFaxDestinatario.Text = fatt.Fax
+        codIvaCliente = If(fatt.IVA = "", Nothing, fatt.IVA)
+        cmbIva.Value = codIvaCliente
+        edNote.Text = fatt.Note
+
+        If fatt.Righe.Count > 0 Then
+            VisualizzaDocumentoOrigine(fatt.DocOrigineTipo, fatt.Righe(0).DocOrigineIDTServer, fatt.DocOrigineIDDocClient, fatt.Righe(0).IDNegozioOrigine, "", Nothing)
+        Else
+            VisualizzaDocumentoOrigine(fatt.DocOrigineTipo, 0, fatt.DocOrigineIDDocClient, Nothing, "", Nothing)
+        End If
+
+        Dim modificabile As Boolean = fatt.NonModificabile = 0 AndAlso fatt.Annullata = CInt(Manager.Fattura.FatturaManager.Annullata.NonAnnullata)
+        CaricaRighe(fatt.IDFatturaTServer, modificabile)
+    End Sub
+
+    ''' <summary>
+    ''' The invoice of a delivery note: its shop, its recipient (the customer of the note when it
+    ''' has one) and its rows.
+    ''' </summary>
+    Public Sub CaricaFatturaDaTrasferimento(ByVal Trasf As Manager.TrasferimentoManager.Trasferimento)
+        Try
+            appBolla = Trasf
+            If negozioMittente Is Nothing OrElse negozioMittente.ma <> Trasf.IDNegozioMittente Then
+                negozioMittente = NGMng.leggiNegozio(Trasf.IDNegozioMittente)
+                VisualizzaDatiMittente(negozioMittente)
+            End If
+
+            VisualizzaDocumentoOrigine(TipoBolla, Trasf.IDTrasferimentoTServer, Trasf.IDTrasferimentoTClient, Trasf.IDNegozioMittente,
+                                       Trasf.NumeroTrasferimentoNegozio.ToString, Trasf.DataTrasferimentoNegozio)
+
+            Dim cliente As ClientiManager.Cliente = Nothing
+            If Trasf.IDClienteDestinazione.HasValue Then cliente = CLMng.leggiCliente(Trasf.IDClienteDestinazione.Value.ToString)
+            If cliente IsNot Nothing Then
+                VisualizzaDatiDestinatario(cliente)
+            Else
+                CancellaCampiDestinatario()
+                edRagSocDestinatario.Text = Trasf.RagioneSocialeDestinatario
+                edPIVADestinatario.Text = Trasf.PIVADestinatario
+                edCFDestinatario.Text = Trasf.CFDestinatario
+                edIndirizzoDestinatario.Text = Trasf.IndirizzoDestinatario
+                edCAPDestinatario.Text = Trasf.CAPDestinatario
+                edCittaDestinatario.Text = Trasf.CittaDestinatario
+                edProvinciaDestinatario.Text = Trasf.ProvinciaDestinatario
+                edPaeseDestinatario.Text = Trasf.PaeseDestinatario
+                edTelDestinatario.Text = Trasf.TelefonoDestinatario
+                edFaxDestinatario.Text = Trasf.FaxDestinatario
+            End If
+            edNote.Text = Trasf.Note
+
+            Dim dt As DataTable = CType(gridArticoli.DataSource, DataTable)
+            For Each riga As Manager.TrasferimentoManager.RigaTrasferimento In Trasf.Righe
+                Dim art As New Manager.ArticoliManager.Articolo(riga.IDArticolo)
+                Dim valori As Dictionary(Of String, Object) = ValoriRiga(art, art.Descrizione, If(riga.PrezzoArticolo = 0, riga.Prezzo, riga.PrezzoArticolo), riga.Prezzo,
+                                                                        riga.Sconto, riga.Deduzione, riga.Quantita, riga.Importo, riga.NRiga)
+                valori("IDArticolo") = riga.IDArticolo
+                valori("Note") = riga.Note
+                valori("Barcode") = If(art.Barcode = "", riga.IDArticolo, art.Barcode)
+                AggiungiRiga(dt, valori)
+            Next
+
+            CalcolaTotale()
+            VisualizzaStatoGiacenza()
+            AttivaRiga(True)
+            frmDorvoRio.AbilitazioneMenu(False)
+        Catch ex As Exception
+            MyLog.SystemError("viewFatture", "Errore in CaricaFatturaDaTrasferimento", ex)
+            frmMsgBox.MostraMessaggio("Errore nel caricamento della bolla in fattura:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        End Try
+    End Sub
+
+    Private Shared Sub AggiungiRiga(ByVal dt As DataTable, ByVal valori As Dictionary(Of String, Object))
+        Dim dr As DataRow = dt.NewRow
+        For Each kv As KeyValuePair(Of String, Object) In valori
+            If dt.Columns.Contains(kv.Key) Then dr(kv.Key) = If(kv.Value, DBNull.Value)
+        Next
+        dt.Rows.Add(dr)
+    End Sub
+
+    ''' <summary>
+    ''' The grid values of an article row; the row's VAT is the recipient's exemption when there
+    ''' is one, else the article's.
+    ''' </summary>
+    Private Function ValoriRiga(ByVal art As Manager.ArticoliManager.Articolo, ByVal Descrizione As String, ByVal PrezzoArticolo As Decimal, ByVal Prezzo As Decimal,
+                                ByVal Sconto As Decimal, ByVal Deduzione As Decimal, ByVal Quantita As Decimal, ByVal Importo As Decimal, ByVal Sequenza As Integer) As Dictionary(Of String, Object)
+        Dim valori As New Dictionary(Of String, Object)
+        valori("IDArticolo") = art.IdArticolo
+        valori("Articolo") = If(art.Articolo, "")
+        valori("Taglia") = If(art.Taglia, "")
+        valori("Colore") = If(art.Colore, "")
+        valori("IvaArticolo") = art.AliquotaIva
+        valori("Descrizione") = Descrizione
+        valori("Sequenza") = Sequenza
+        valori("PrezzoArticolo") = PrezzoArticolo
+        valori("Prezzo") = Prezzo
+        valori("Sconto") = Sconto
+        valori("Deduzione") = Deduzione
+        valori("IVA") = If(String.IsNullOrEmpty(codIvaCliente), art.AliquotaIva, codIvaCliente)
+        valori("Quantita") = Quantita
+        valori("Importo") = Importo
+        valori("Imponibile") = Nothing
+        Return valori
+    End Function
+
+    ''' <summary>
+    ''' Fills the row being entered with the article at the shop's price for the invoice date.
+    ''' </summary>
+    Private Function VisualizzaArticoloScelto(ByVal Articolo As Manager.ArticoliManager.Articolo, ByVal Quantita As Integer, ByVal Sequenza As Integer) As Boolean
+        Try
+            Dim prezzo As Decimal = Articolo.Prezzo(negozioMittente.Listino, DataFatturaNegozio)
+            ScriviRigaCorrente(ValoriRiga(Articolo, Articolo.Descrizione, prezzo, prezzo, 0D, 0D, Quantita,
+                                          Scontrino.CalcolaImporto(Quantita, prezzo, 0D, 0D, "VEN", True), Sequenza))
+            Return True
+        Catch ex As Exception
+            MyLog.SystemError("viewFatture", "Errore in VisualizzaArticoloScelto", ex)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The chosen pieces of a complete article: the first fills the row being entered, the others
+    ''' follow as rows of their own, each with its own description and price.
+    ''' </summary>
+    Private Function VisualizzaArticoloScelto(ByVal Lista As List(Of Manager.ArticoliManager.Spezzato), ByVal Quantita As Integer, ByVal Sequenza As Integer) As Boolean
+        Try
+            Dim artCompleto As New Manager.ArticoliManager.Articolo(Lista(0).IdArticolo)
+            For i As Integer = 0 To Lista.Count - 1
+                Dim prezzo As Decimal = Lista(i).Prezzo(negozioMittente.Listino, DataFatturaNegozio)
+                Dim valori As Dictionary(Of String, Object) = ValoriRiga(artCompleto, Lista(i).Descrizione, prezzo, prezzo, 0D, 0D, Quantita,
+                                                                        Scontrino.CalcolaImporto(Quantita, prezzo, 0D, 0D, "VEN", True), Sequenza + i)
+                If i = 0 Then
+                    ScriviRigaCorrente(valori)
+                Else
+                    valori("Barcode") = If(artCompleto.Barcode = "", artCompleto.IdArticolo, artCompleto.Barcode)
+                    AggiungiRiga(CType(gridArticoli.DataSource, DataTable), valori)
+                End If
+            Next
+            Return True
+        Catch ex As Exception
+            MyLog.SystemError("viewFatture", "Errore in VisualizzaArticoloScelto (spezzati)", ex)
+            Return False
+        End Try
+    End Function
+
+    Private Sub ScriviRigaCorrente(ByVal valori As Dictionary(Of String, Object))
+        For Each kv As KeyValuePair(Of String, Object) In valori
+            gridArticoli.SetValue(kv.Key, kv.Value)
+        Next
+        gridArticoli.SetValue("Giacenza", New GiacenzeManager().RilevaGiacenzaArticolo(Testo(valori("IDArticolo")), negozioMittente.ma))
+    End Sub
+
+    ''' <summary>
+    ''' Returns the chosen pieces, an empty list when every piece was chosen (the whole article is
+    ''' wanted), or Nothing when the dialog is cancelled.
+    ''' </summary>
+    Private Function SelezioneSpezzato(ByRef artCompleto As Manager.ArticoliManager.Articolo) As List(Of Manager.ArticoliManager.Spezzato)
+        Dim lstSpezzato As List(Of Manager.ArticoliManager.Spezzato) = artCompleto.leggiSpezzati
+        Dim selezione As New frmSelezionaFigli(lstSpezzato, True, False)
+        selezione.ShowDialog(frmDorvoRio)
+        If selezione.DialogResult <> DialogResult.OK Then Return Nothing
+        If selezione.ListaSelezionati.Count <> lstSpezzato.Count Then Return selezione.ListaSelezionati
+        Return New List(Of Manager.ArticoliManager.Spezzato)
+    End Function
+
+#End Region
+
 End Class

@@ -134,7 +134,11 @@ Partial Public Class viewFatture
 
     ' Totals follow each committed quantity and each new row.
     Private Sub gridArticoli_CellUpdated(sender As Object, e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles gridArticoli.CellUpdated
-        If e.Column.Key = "Quantita" Then CalcolaTotale()
+        If e.Column.Key = "Quantita" Then
+            ' Importo followed the quantity, so the row's taxable amount is worked out again.
+            gridArticoli.CurrentRow.Cells("Imponibile").Value = Nothing
+            CalcolaTotale()
+        End If
     End Sub
 
     Private Sub gridArticoli_RecordAdded(sender As Object, e As EventArgs) Handles gridArticoli.RecordAdded
@@ -144,6 +148,150 @@ Partial Public Class viewFatture
 
     Private Sub btnEsci_Click(sender As Object, e As EventArgs) Handles btnEsci.Click
         Uscita()
+    End Sub
+
+    Private Sub btnConferma_Click(sender As Object, e As EventArgs) Handles btnConferma.Click
+        If SalvaFattura() Then Uscita()
+    End Sub
+
+    Private Sub cmdViewManager_CommandClick(ByVal sender As Object, ByVal e As Janus.Windows.UI.CommandBars.CommandEventArgs) Handles cmdViewManager.CommandClick
+        Select Case e.Command.Key
+            Case "Esci"
+                Uscita()
+            Case "Conferma"
+                If btnConferma.Enabled AndAlso SalvaFattura() Then Uscita()
+            Case "CancellaRiga"
+                If gridArticoli.AllowDelete = Janus.Windows.GridEX.InheritableBoolean.True AndAlso gridArticoli.GetRow IsNot Nothing AndAlso
+                   gridArticoli.GetRow.RowType = Janus.Windows.GridEX.RowType.Record AndAlso
+                   frmMsgBox.MostraMessaggio("Cancello la riga selezionata?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then
+                    gridArticoli.CurrentRow.Delete()
+                    CalcolaTotale()
+                    frmDorvoRio.AbilitazioneMenu(False)
+                End If
+                AttivaRiga(True)
+            Case "DatiClienteDaAna"
+                selezionaCliente()
+            Case "DatiClienteMan"
+                inserisciDatiCliente()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Saves the invoice (FatturaT and its rows FatturaD) in one transaction: a new one is
+    ''' inserted, one from the archive is rewritten with its rows. The number must be free for
+    ''' the shop and year. Returns True once saved.
+    ''' </summary>
+    Private Function SalvaFattura() As Boolean
+        If edRagSocDestinatario.Text.Trim = "" OrElse (edPIVADestinatario.Text.Trim = "" AndAlso edCFDestinatario.Text.Trim = "") Then
+            frmMsgBox.MostraMessaggio("E' necessario inserire la Ragione Sociale e la Partita Iva o il Codice Fiscale dell'intestatario.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Return False
+        End If
+        Dim righe As New List(Of GridEXRow)
+        For Each rw As GridEXRow In gridArticoli.GetDataRows()
+            If Testo(rw.Cells("IdArticolo").Value) <> "" Then righe.Add(rw)
+        Next
+        If righe.Count = 0 Then
+            frmMsgBox.MostraMessaggio("La fattura non ha righe.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Return False
+        End If
+
+        CalcolaTotale()
+        Dim anno As Integer = Year(DataFatturaNegozio)
+        Dim numFattura As String = edPrefissoFattNegozio.Text & NumeroFatturaNegozio.ToString.PadLeft(If(cntFatt Is Nothing, 0, cntFatt.PadLen), If(cntFatt Is Nothing, "0"c, cntFatt.PadChar))
+        Dim cliente As Manager.ClientiManager.Cliente = CLMng.leggiCliente(edIDClienteDestinatario.Text)
+        SyncCS = If(Manager.CFGManager.Modalita.ToUpper = "SERVER", "SERVER", "NEW")
+
+        Try
+            Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, fendalia.common.SQLDatabase.objTO)
+                Using conn As Common.DbConnection = fendalia.common.SQLDatabase.getNewOpenConnection
+                    Dim cerca As Common.DbCommand = MyCastDB.NuovoCommand("SELECT COUNT(*) FROM FatturaT WHERE IDNegozio = @IDNegozio AND Anno = @Anno AND Numero = @Numero AND IDFatturaTServer <> @ID", conn)
+                    Manager.AggiungiParametro(cerca, "@IDNegozio", MyCastDB.tipiDati.Testo, 10, negozioMittente.ma)
+                    Manager.AggiungiParametro(cerca, "@Anno", MyCastDB.tipiDati.Intero, 50, anno)
+                    Manager.AggiungiParametro(cerca, "@Numero", MyCastDB.tipiDati.Testo, 20, numFattura)
+                    Manager.AggiungiParametro(cerca, "@ID", MyCastDB.tipiDati.Intero, 50, IDFatturaTServer)
+                    If CInt(cerca.ExecuteScalar()) > 0 Then
+                        frmMsgBox.MostraMessaggio("Il numero " & numFattura & " è già di un'altra fattura del " & anno & ".", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                        Return False
+                    End If
+
+                    Dim testata As Common.DbCommand
+                    If IDFatturaTServer = 0 Then
+                        testata = MyCastDB.NuovoCommand("INSERT INTO FatturaT (IDFatturaTClient, IDCliente, IDNegozio, Anno, Numero, Data, IDClienteFatt, RagioneSociale, Indirizzo, Citta, CAP, Provincia, Paese, Telefono, Fax, PIVA, CF, " &
+                            "NonModificabile, Annullata, TotImporto, TotImponibile, TotImposta, TotQta, TipoPagamento, IVA, DocOrigineTipo, DocOrigineIDDocClient, DocOrigineIDDocServer, Note, SyncCS, UserIns, DataIns) VALUES " &
+                            "(@IDFatturaTClient, @IDCliente, @IDNegozio, @Anno, @Numero, @Data, @IDClienteFatt, @RagioneSociale, @Indirizzo, @Citta, @CAP, @Provincia, @Paese, @Telefono, @Fax, @PIVA, @CF, " &
+                            "0, 0, @TotImporto, @TotImponibile, @TotImposta, @TotQta, @TipoPagamento, @IVA, @DocOrigineTipo, @DocOrigineIDDocClient, @DocOrigineIDDocServer, @Note, @SyncCS, @Utente, @Ora); SELECT CAST(SCOPE_IDENTITY() AS int)", conn)
+                    Else
+                        testata = MyCastDB.NuovoCommand("UPDATE FatturaT SET IDFatturaTClient = @IDFatturaTClient, IDCliente = @IDCliente, IDNegozio = @IDNegozio, Anno = @Anno, Numero = @Numero, Data = @Data, IDClienteFatt = @IDClienteFatt, " &
+                            "RagioneSociale = @RagioneSociale, Indirizzo = @Indirizzo, Citta = @Citta, CAP = @CAP, Provincia = @Provincia, Paese = @Paese, Telefono = @Telefono, Fax = @Fax, PIVA = @PIVA, CF = @CF, " &
+                            "TotImporto = @TotImporto, TotImponibile = @TotImponibile, TotImposta = @TotImposta, TotQta = @TotQta, TipoPagamento = @TipoPagamento, IVA = @IVA, DocOrigineTipo = @DocOrigineTipo, " &
+                            "DocOrigineIDDocClient = @DocOrigineIDDocClient, DocOrigineIDDocServer = @DocOrigineIDDocServer, Note = @Note, SyncCS = @SyncCS, UserMod = @Utente, DataMod = @Ora WHERE IDFatturaTServer = @ID; " &
+                            "DELETE FROM FatturaD WHERE IDFatturaTServer = @ID", conn)
+                        Manager.AggiungiParametro(testata, "@ID", MyCastDB.tipiDati.Intero, 50, IDFatturaTServer)
+                    End If
+                    Dim valoriT As New Dictionary(Of String, Object) From {
+                        {"@IDFatturaTClient", IDFatturaTClient}, {"@IDCliente", negozioMittente.Cliente}, {"@IDNegozio", negozioMittente.ma}, {"@Anno", anno},
+                        {"@Numero", numFattura}, {"@Data", DataFatturaNegozio}, {"@IDClienteFatt", If(cliente Is Nothing, CObj(DBNull.Value), cliente.IDCliente)},
+                        {"@RagioneSociale", edRagSocDestinatario.Text}, {"@Indirizzo", edIndirizzoDestinatario.Text}, {"@Citta", edCittaDestinatario.Text},
+                        {"@CAP", edCAPDestinatario.Text}, {"@Provincia", edProvinciaDestinatario.Text}, {"@Paese", edPaeseDestinatario.Text},
+                        {"@Telefono", edTelDestinatario.Text}, {"@Fax", edFaxDestinatario.Text}, {"@PIVA", edPIVADestinatario.Text}, {"@CF", edCFDestinatario.Text},
+                        {"@TotImporto", Numero(edTotale.Value)}, {"@TotImponibile", Numero(edTotaleImponibile.Value)}, {"@TotImposta", Numero(edTotaleIVA.Value)},
+                        {"@TotQta", Numero(edNrCapi.Value)}, {"@TipoPagamento", If(cliente Is Nothing OrElse cliente.Pagamento = "", CObj(DBNull.Value), cliente.Pagamento)},
+                        {"@IVA", If(String.IsNullOrEmpty(codIvaCliente), CObj(DBNull.Value), codIvaCliente)},
+                        {"@DocOrigineTipo", If(origTipo, CObj(DBNull.Value))}, {"@DocOrigineIDDocClient", origIDTClient}, {"@DocOrigineIDDocServer", origIDTServer},
+                        {"@Note", edNote.Text}, {"@SyncCS", SyncCS}, {"@Utente", fendalia.common.CurrentUser.GetInstance.Nome}, {"@Ora", Now}}
+                    AggiungiParametri(testata, valoriT)
+                    Dim idNuovo As Integer = IDFatturaTServer
+                    If IDFatturaTServer = 0 Then idNuovo = CInt(testata.ExecuteScalar()) Else testata.ExecuteNonQuery()
+
+                    For Each rw As GridEXRow In righe
+                        Dim riga As Common.DbCommand = MyCastDB.NuovoCommand("INSERT INTO FatturaD (IDFatturaTServer, IDArticolo, Descrizione, Sequenza, PrezzoAnagrafica, Prezzo, Sconto, Deduzione, IVA, Qta, Importo, Imponibile, ValoreIva, " &
+                            "IDNegozioOrigine, DocOrigineIDTServer, DocOrigineIDTClient, DocOrigineTipo, Note, SyncCS, UserIns, DataIns) VALUES (@IDFatturaTServer, @IDArticolo, @Descrizione, @Sequenza, @PrezzoAnagrafica, @Prezzo, " &
+                            "@Sconto, @Deduzione, @IVA, @Qta, @Importo, @Imponibile, @ValoreIva, @IDNegozioOrigine, @DocOrigineIDTServer, @DocOrigineIDTClient, @DocOrigineTipo, @Note, @SyncCS, @Utente, @Ora)", conn)
+                        Dim imponibile As Decimal = Numero(rw.Cells("Imponibile").Value)
+                        AggiungiParametri(riga, New Dictionary(Of String, Object) From {
+                            {"@IDFatturaTServer", idNuovo}, {"@IDArticolo", Testo(rw.Cells("IdArticolo").Value)}, {"@Descrizione", Testo(rw.Cells("Descrizione").Value)},
+                            {"@Sequenza", CInt(Numero(rw.Cells("Sequenza").Value))}, {"@PrezzoAnagrafica", Numero(rw.Cells("PrezzoArticolo").Value)},
+                            {"@Prezzo", Numero(rw.Cells("Prezzo").Value)}, {"@Sconto", Numero(rw.Cells("Sconto").Value)}, {"@Deduzione", Numero(rw.Cells("Deduzione").Value)},
+                            {"@IVA", Testo(rw.Cells("IVA").Value)}, {"@Qta", Numero(rw.Cells("Quantita").Value)}, {"@Importo", Numero(rw.Cells("Importo").Value)},
+                            {"@Imponibile", imponibile},
+                            {"@ValoreIva", Math.Round(imponibile * PercentualeIva(Testo(rw.Cells("IVA").Value)) / 100D, INT_DECIMALI_CALCOLO_IMPONIBILE, MidpointRounding.AwayFromZero)},
+                            {"@IDNegozioOrigine", If(origNegozio, CObj(DBNull.Value))}, {"@DocOrigineIDTServer", origIDTServer}, {"@DocOrigineIDTClient", origIDTClient},
+                            {"@DocOrigineTipo", If(origTipo, CObj(DBNull.Value))}, {"@Note", Testo(rw.Cells("Note").Value)}, {"@SyncCS", SyncCS},
+                            {"@Utente", fendalia.common.CurrentUser.GetInstance.Nome}, {"@Ora", Now}})
+                        riga.ExecuteNonQuery()
+                    Next
+                    IDFatturaTServer = idNuovo
+                End Using
+                scope.Complete()
+            End Using
+        Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewFatture", "Errore nel salvataggio della fattura " & numFattura, ex)
+            frmMsgBox.MostraMessaggio("Errore nel salvataggio della fattura:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Return False
+        End Try
+
+        frmDorvoRio.AbilitazioneMenu(True)
+        ' The printout needs the kind of origin document (rptFattura's two layouts).
+        If Manager.CFGManager.ChiediStampaAlSalvaFattura AndAlso Not String.IsNullOrEmpty(origTipo) AndAlso
+           frmMsgBox.MostraMessaggio("Stampo la fattura " & numFattura & "?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then
+            dlgReport.caricaReportFattura(IDFatturaTServer, CType([Enum].Parse(GetType(Manager.Fattura.FatturaManager.TipoDocumento), origTipo), Manager.Fattura.FatturaManager.TipoDocumento))
+            dlgReport.ShowDialog()
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Each value's type gives its parameter's: text, whole number, amount or date; Nothing and
+    ''' DBNull go as NULL text.
+    ''' </summary>
+    Private Shared Sub AggiungiParametri(ByVal cmd As Common.DbCommand, ByVal valori As Dictionary(Of String, Object))
+        For Each kv As KeyValuePair(Of String, Object) In valori
+            Dim tipo As MyCastDB.tipiDati = MyCastDB.tipiDati.Testo
+            If TypeOf kv.Value Is Integer Then tipo = MyCastDB.tipiDati.Intero
+            If TypeOf kv.Value Is Decimal Then tipo = MyCastDB.tipiDati.Decimale
+            If TypeOf kv.Value Is Date Then tipo = MyCastDB.tipiDati.Data
+            Manager.AggiungiParametro(cmd, kv.Key, tipo, 250, If(kv.Value, DBNull.Value))
+        Next
     End Sub
 
     ''' <summary>
