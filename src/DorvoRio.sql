@@ -302,25 +302,28 @@ CREATE TABLE Contatore (
 )
 GO
 
+-- Invoice numbering, one row per shop and year (ContatoreFattureDataSet's key).
 CREATE TABLE ContatoreFatture (
-    Anno int NULL,
+    Anno int NOT NULL,
     IDCliente int NULL,
-    IDNegozio nvarchar(10) NULL,
+    IDNegozio nvarchar(10) NOT NULL,
     Prefisso nvarchar(10) NULL,
     Progressivo int NULL,
     Lunghezza int NULL,
     UserIns nvarchar(50) NULL,
     DataIns datetime NULL,
     UserMod nvarchar(50) NULL,
-    DataMod datetime NULL
+    DataMod datetime NULL,
+    PRIMARY KEY (IDNegozio, Anno)
 )
 GO
 
 -- ===================================================================== customers, shops, users
 
--- Customers and suppliers (Tipo 'F'); a new customer is stored without an ID.
+-- Customers and suppliers (Tipo 'F'); ClientiManager gives a new customer MAX + 1, the sync keeps
+-- the ID received from head office.
 CREATE TABLE Cliente (
-    IDCliente int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    IDCliente int NOT NULL PRIMARY KEY,
     RagioneSociale nvarchar(150) NULL,
     PIva nvarchar(20) NULL,
     Indirizzo nvarchar(100) NULL,
@@ -375,6 +378,7 @@ CREATE TABLE Negozio (
     DataStartUP datetime NULL,
     SyncDradetix datetime NULL,
     SyncFCDradetix datetime NULL,
+    SyncCS int NULL,
     SostituitoDa nvarchar(10) NULL,
     SostituitoIl datetime NULL,
     UserIns nvarchar(50) NULL,
@@ -390,17 +394,19 @@ CREATE TABLE MarchioNegozio (
 )
 GO
 
--- A new operator is passed with ID 0 and gets its ID from the database.
+-- Operators are numbered per shop (NegoziManager: MAX + 1 of the shop, or the ID received from
+-- head office); the reports join them on IDNegozio and IDOperatore.
 CREATE TABLE Operatore (
-    IDOperatore int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    IDNegozio nvarchar(10) NULL,
+    IDOperatore int NOT NULL,
+    IDNegozio nvarchar(10) NOT NULL,
     Commesso nvarchar(50) NULL,
     Codice nvarchar(50) NULL,
     Password nvarchar(50) NULL,
     UserIns nvarchar(50) NULL,
     DataIns datetime NULL,
     UserMod nvarchar(50) NULL,
-    DataMod datetime NULL
+    DataMod datetime NULL,
+    PRIMARY KEY (IDNegozio, IDOperatore)
 )
 GO
 
@@ -671,8 +677,9 @@ CREATE TABLE ScontrinoT (
 )
 GO
 
+-- IDScontrinoDServer comes from the counter ScontrinoD (ContatoreManager).
 CREATE TABLE ScontrinoD (
-    IDScontrinoDServer int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    IDScontrinoDServer int NOT NULL PRIMARY KEY,
     IDScontrinoDClient int NULL,
     IDScontrinoTServer int NULL,
     IDArticolo nvarchar(50) NULL,
@@ -698,7 +705,10 @@ CREATE TABLE ScontrinoD (
     AnnoAn nvarchar(5) NULL,
     StagioneAn nvarchar(5) NULL,
     IVA nvarchar(50) NULL,
-    IDOperatore int NULL
+    IDOperatore int NULL,
+    ImportoVenduto decimal(18,4) NULL,
+    ImportoReso decimal(18,4) NULL,
+    ImportoOmaggi decimal(18,4) NULL
 )
 GO
 
@@ -719,8 +729,10 @@ CREATE TABLE ScontrinoD_DatiReso (
     IDScontrinoDServer int NULL,
     IDNegozio nvarchar(10) NULL,
     NumeroCassaScOrigine int NULL,
+    DataScOrigine datetime NULL,
     NumeroScOrigine int NULL,
-    NumChiusuraScOrigine int NULL
+    NumChiusuraScOrigine int NULL,
+    MatricolaRTScOrigine nvarchar(50) NULL
 )
 GO
 
@@ -854,8 +866,9 @@ CREATE TABLE TrasferimentoT (
 )
 GO
 
+-- IDTrasferimentoDServer comes from the counter TrasferimentoD (ContatoreManager).
 CREATE TABLE TrasferimentoD (
-    IDTrasferimentoDServer int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    IDTrasferimentoDServer int NOT NULL PRIMARY KEY,
     IDTrasferimentoDClient int NULL,
     IDTrasferimentoTServer int NULL,
     Riga int NULL,
@@ -912,6 +925,7 @@ CREATE TABLE FatturaT (
     TipoPagamento nvarchar(50) NULL,
     IVA nvarchar(50) NULL,
     DocOrigineTipo nvarchar(20) NULL,
+    DocOrigineIDDocServer int NULL,
     DocOrigineIDDocClient int NULL,
     Note nvarchar(250) NULL,
     SyncCS nvarchar(10) NULL,
@@ -1033,7 +1047,7 @@ CREATE TABLE OrdineT (
     Stagione nvarchar(5) NULL,
     Azione nvarchar(20) NULL,
     Marchio nvarchar(5) NULL,
-    Collezione nvarchar(5) NULL,
+    Collezione nvarchar(50) NULL,
     ScontoOrdine decimal(18,4) NULL,
     TipoCampionario nvarchar(5) NULL,
     UserIns nvarchar(50) NULL,
@@ -1099,7 +1113,7 @@ CREATE TABLE PLD (
     NumeroOrdine nvarchar(50) NULL,
     Anno nvarchar(5) NULL,
     Stagione nvarchar(5) NULL,
-    Collezione nvarchar(5) NULL,
+    Collezione nvarchar(50) NULL,
     Marchio nvarchar(5) NULL,
     Gruppo nvarchar(10) NULL,
     Reparto nvarchar(5) NULL,
@@ -1195,11 +1209,13 @@ CREATE TABLE ListinoT (
 )
 GO
 
+-- New rows of the price-list editor get their ID from the database (ListinoArticoloManager); the
+-- shops' import (ListinoPrezziManager.salvaListinoPrezziD) writes the head office's IDs.
 CREATE TABLE ListinoD (
-    IDListD int NOT NULL PRIMARY KEY,
+    IDListD int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     IDListT int NULL,
     IDArticolo nvarchar(50) NULL,
-    Prezzo decimal(18,4) NULL,
+    Prezzo decimal(18,4) NOT NULL,
     Sconto decimal(18,4) NULL,
     Deduzione decimal(18,4) NULL,
     DaQta decimal(18,4) NULL,
