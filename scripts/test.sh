@@ -34,7 +34,7 @@ for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null && break
 # the program's connection string (My.Settings cnnDbNegozi) points at it; with -noappdomain the runner's
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a
 # SqlConnection enlists in once the scope ends, so connections here don't enlist.
-RUNNER=tests/bin/Debug/net48/runner
+RUNNER=tests/bin/Debug/net48
 CNN="Data Source=127.0.0.1,$PORT;Initial Catalog=DORVORIO;User ID=sa;Password=sa;Enlist=False;Pooling=True;MultipleActiveResultSets=True"
 export DORVORIO_TEST_CNN="$CNN"
 cat > $RUNNER/xunit.console.exe.config <<CONFIG
@@ -66,4 +66,7 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
   </runtime>
 </configuration>
 CONFIG
-mono $RUNNER/xunit.console.exe tests/bin/Debug/net48/DorvoRio.Tests.dll -noappdomain
+# screens need a display: Xvfb where there is none
+XVFB=""
+[ -z "$DISPLAY" ] && XVFB="xvfb-run -a -s -screen\ 0\ 1280x1024x24"
+cd $RUNNER && $XVFB mono xunit.console.exe DorvoRio.Tests.dll -noappdomain
