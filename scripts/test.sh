@@ -67,6 +67,6 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
 </configuration>
 CONFIG
 # screens need a display: Xvfb where there is none
-XVFB=""
-[ -z "$DISPLAY" ] && XVFB="xvfb-run -a -s -screen\ 0\ 1280x1024x24"
-cd $RUNNER && $XVFB mono xunit.console.exe DorvoRio.Tests.dll -noappdomain
+XVFB=()
+[ -z "$DISPLAY" ] && XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24")
+cd $RUNNER && "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain
