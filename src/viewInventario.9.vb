@@ -72,10 +72,10 @@ Partial Public Class viewInventario
             Cursor.Current = Cursors.WaitCursor
             DB = New InventariDataContext()
             For Each nomeFile As String In files
-                Dim letti = From a In New Griglia2File(nomeFile).AvviaProceduraImport(True, nonTrovati)
-                            Group a By a.IdArticolo Into Quantita = Sum(a.Quantita) Select IdArticolo, Quantita
+                Dim letti = (From a In New Griglia2File(nomeFile).AvviaProceduraImport(True, nonTrovati)
+                             Group a By a.IdArticolo Into Quantita = Sum(a.Quantita) Select IdArticolo, Quantita).ToList
                 Dim n As Integer = 0
-                For Each art In letti.ToList
+                For Each art In letti
                     n += 1
                     RaiseEvent CaricamentoInCorso(n, letti.Count)
                     Dim idArticolo As String = art.IdArticolo
