@@ -66,6 +66,11 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
   </runtime>
 </configuration>
 CONFIG
+# the program's log4net configurations write to the same database
+for f in $RUNNER/ConfigurationFiles/*Log4Net.config; do
+  sed -i "s|<connectionString value=\"[^\"]*\"|<connectionString value=\"$CNN\"|" "$f"
+done
+
 # screens need a display: Xvfb where there is none
 XVFB=()
 [ -z "$DISPLAY" ] && XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24")
