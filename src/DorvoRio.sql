@@ -1707,6 +1707,13 @@ INSERT INTO tblAppoggioFiltri (Chiave, DataInf, DataSup, Descrizione)
 VALUES (0, CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 112), 112), CONVERT(datetime, CONVERT(nvarchar(10), GETDATE(), 112), 112), N'Periodo stampe')
 GO
 
+-- The first-run setup asks for the current season among the STAGIONECOMM codes before any screen that
+-- defines them can be opened: the two commercial seasons the code maps season letters to
+-- (viewCreaOrdine.5: A/I -> AI, P/E -> PE).
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'PE', N'Primavera/Estate')
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'AI', N'Autunno/Inverno')
+GO
+
 -- Users are created from the users view, which needs a logged-in administrator first.
 INSERT INTO Utente (Nome, Descrizione, Password, Tipo, IDNegozio)
 VALUES (N'admin', N'Amministratore', N'admin', N'amministratore', NULL)
