@@ -30,9 +30,10 @@ Public Class viewArchivioMoMa
             Cursor.Current = Cursors.WaitCursor
             Dim ta As New DSMoMaTableAdapters.MOMATTableAdapter
             Dim negozio As String = CStr(cmbNegozio.SelectedValue)
+            ' cleared first: binding makes the first document current, which shows its lines
+            grdRighe.DataSource = Nothing
             grdMoMa.DataSource = If(negozio = TUTTI, ta.GetData(), ta.GetByNegozio(negozio))
             grdMoMa.RetrieveStructure()
-            grdRighe.DataSource = Nothing
         Catch ex As Exception
             MyLog.SystemError("viewArchivioMoMa", "Errore nella lettura delle rettifiche", ex)
             frmMsgBox.MostraMessaggio("Errore nella lettura delle rettifiche: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)

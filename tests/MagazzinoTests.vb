@@ -1,0 +1,104 @@
+Imports System.Windows.Forms
+Imports DorvoRio.Manager
+Imports DorvoRio.fendalia.common
+Imports Xunit
+
+' Warehouse, stock and inventory (JOBS.md §4 J): the screens of the Magazzino tab as the user drives them.
+Public Class MagazzinoTests
+
+    Private Shared mProgressivo As Long = (Date.Now.Ticks \ 10000000) Mod 100000000
+
+    ''' <summary>A new shop, the program set on it as a shop's installation (CLIENT) is.</summary>
+    Friend Shared Function NuovoNegozio(Optional ByVal modalita As String = "CLIENT") As String
+        TestDb.Connetti(modalita)
+        Dim neg As New NegoziManager.Negozio("T" & Guid.NewGuid.ToString("N").Substring(0, 8), 0, "Negozio di prova", "Via Roma 1", "Milano", "20100", "MI", "IT", "", "", "", "")
+        Call New NegoziManager().nuovo(neg)
+        CFGManager.IDNegozio = neg.ma
+        CurrentUser.GetInstance.Login("admin", "admin")
+        ' other tests insert movements by MAX + 1: the program's counter starts past them
+        TestDb.Sql("UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
+        Return neg.ma
+    End Function
+
+    ''' <summary>An item in the given sizes (colour BL), each variant with a numeric code as the tills read them; returns the codes.</summary>
+    Friend Shared Function NuovoArticolo(ByVal articolo As String, ByVal ParamArray taglie() As String) As List(Of String)
+        Dim codici As New List(Of String)
+        For Each t As String In taglie
+            mProgressivo += 1
+            Dim id As String = "9" & mProgressivo.ToString("000000000")
+            TestDb.Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Tipo, Continuativo) VALUES (@p0, @p1, @p2, 'BL', 'Articolo di prova', '24', 'A', 10, 25, '', 'N')", id, articolo, t)
+            codici.Add(id)
+        Next
+        Return codici
+    End Function
+
+    Friend Shared Function Contatore(ByVal chiave As String) As Long
+        Using cn As Common.DbConnection = SQLDatabase.getNewOpenConnection
+            Return ContatoreManager.getInstance.getLngContatore(cn, chiave)
+        End Using
+    End Function
+
+    Friend Shared Function Giacenza(ByVal id As String, ByVal negozio As String) As Decimal
+        Return CDec(If(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", id, negozio), 0D))
+    End Function
+
+    <Fact>
+    Public Sub J99_J100_J98_adjustment_saved_moves_stock_and_is_archived()
+        Dim neg As String = NuovoNegozio()
+        Dim art As String = "R" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim ids As List(Of String) = NuovoArticolo(art, "M", "L")
+
+        ' J99: three of size M loaded through the size/colour grid, then saved
+        Dim moma As viewMoMa = Apri(Of viewMoMa)()
+        Ctl(moma, "edArticolo").Text = art
+        Risponde(Sub() Ctl(moma, "btnAggiungi").PerformClick(),
+                 Sub(f)
+                     Dim g As DataGridView = Ctl(f, "grdTagliaColore")
+                     g.Rows(0).Cells("MSel").Value = 3
+                     Clic("btnOK")(f)
+                 End Sub)
+        Dim msg As List(Of String) = Risponde(Sub() Ctl(moma, "btnSalva").PerformClick(), Clic("btnSi"), Clic("btnOK"))
+        Assert.Contains("Rettifica salvata.", msg)
+        Assert.Equal(3D, Giacenza(ids(0), neg))
+        Assert.Equal(3D, CDec(TestDb.Sql("SELECT SUM(Quantita) FROM Movimento WHERE IDArticolo = @p0 AND IDNegozio = @p1 AND TipoDocumento = 'Rettifica'", ids(0), neg)))
+        ' nothing to save once saved
+        Assert.Equal("Nessuna riga da salvare.", Risponde(Sub() Ctl(moma, "btnSalva").PerformClick())(0))
+        moma.FindForm.Close()
+
+        ' J100: the shop's adjustment and its line in the archive
+        Dim archivio As viewArchivioMoMa = Apri(Of viewArchivioMoMa)()
+        Dim testate As DataTable = Ctl(archivio, "grdMoMa").DataSource
+        Assert.Equal(1, testate.Rows.Count)
+        Assert.Equal(neg, testate.Rows(0)("IDNegozio"))
+        Dim righe As DataTable = Ctl(archivio, "grdRighe").DataSource
+        Assert.Equal(ids(0), righe.Rows(0)("IDArticolo"))
+        archivio.FindForm.Close()
+
+        ' J98: the stock situation shows the variant loaded, the other only with the zero rows
+        Dim mag As viewMagazzino = Apri(Of viewMagazzino)()
+        Ctl(mag, "edArticolo").Text = art
+        Ctl(mag, "btnCerca").PerformClick()
+        Dim giacenze As DataTable = Ctl(mag, "grdGiacenze").DataSource
+        Assert.Equal(1, giacenze.Rows.Count)
+        Assert.Equal(3D, CDec(giacenze.Rows(0)("Giacenza")))
+        mag.FindForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J111_recalculate_stock_of_the_shop()
+        Dim neg As String = NuovoNegozio()
+        Dim ids As List(Of String) = NuovoArticolo("G" & Guid.NewGuid.ToString("N").Substring(0, 8), "M")
+        Call New GiacenzeManager().importa(ids(0), neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) VALUES (@p0, @p1, @p2, 4, 1, GETDATE(), 'Carico', 'Rettifica')", Contatore("Movimento"), neg, ids(0))
+
+        Dim f As frmRicalcoloGiacenze = Apri(Of frmRicalcoloGiacenze)()
+        ' answering No to the duration question leaves the stock as it is
+        Risponde(Sub() Ctl(f, "UiButton2").PerformClick(), Clic("btnNo"))
+        Assert.Equal(0D, Giacenza(ids(0), neg))
+        Dim msg As List(Of String) = Risponde(Sub() Ctl(f, "UiButton2").PerformClick(), Clic("btnSi"), Clic("btnOK"))
+        Assert.Contains("Ricalcolo giacenze completato", msg)
+        Assert.Equal(4D, Giacenza(ids(0), neg))
+        f.Close()
+    End Sub
+
+End Class
