@@ -101,4 +101,37 @@ Public Class MagazzinoTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub J112_J113_minimum_stock_exported_and_ordered()
+        Dim neg As String = NuovoNegozio()
+        Dim ids As List(Of String) = NuovoArticolo("S" & Guid.NewGuid.ToString("N").Substring(0, 8), "M", "L")
+        Dim gm As New GiacenzeManager
+        gm.importa(ids(0), neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+        gm.importa(ids(1), neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+        TestDb.Sql("UPDATE Giacenza SET GiacenzaTotale = 9 WHERE IDArticolo = @p0", ids(1))
+        CFGManager.SogliaReportRiordino = 5
+
+        Dim v As viewScortaMinima = Ribbon("btnScortaMinima")
+        Dim cmb As Object = Ctl(v, "cmbScelta")
+        cmb.SelectedValue = neg
+        Dim scorte As List(Of ScortaManager.Scorta) = Ctl(v, "grdDati").DataSource
+        Assert.Equal(ids(0), scorte.Single.Articolo)
+        Assert.Equal(5, scorte.Single.Ordinare)
+
+        ' J112: the list exported
+        Dim xls As String = IO.Path.GetTempFileName & ".xls"
+        Assert.Equal("Esportazione avvenuta.", Risponde(Sub() Ctl(v, "btnSalva").PerformClick(), FileScelto(xls)).Single)
+        Assert.Contains(ids(0), IO.File.ReadAllText(xls))
+        ' J113: the order of what is missing, as an XML supply list
+        Dim xml As String = IO.Path.GetTempFileName & ".xml"
+        Assert.Equal("Esportazione avvenuta.", Risponde(Sub() Ctl(v, "btnCreaOrdine").PerformClick(), FileScelto(xml)).Single)
+        Dim doc As New Xml.XmlDocument
+        doc.Load(xml)
+        Dim supply As Xml.XmlNodeList = doc.SelectNodes("/supplyList/supply")
+        Assert.Equal(1, supply.Count)
+        Assert.Equal(ids(0), supply(0).Attributes("artId").Value)
+        Assert.Equal("5,00", supply(0).Attributes("qty").Value)
+        v.FindForm.Close()
+    End Sub
+
 End Class

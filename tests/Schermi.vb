@@ -18,6 +18,29 @@ Public Module Schermi
         Return v
     End Function
 
+    ''' <summary>
+    ''' Clicks the ribbon command of that key (frmDorvoRio.Ribbon1_CommandClick) on its tab and shows the view it
+    ''' loads in a window of its own (the main window stays hidden), so that the view's Load runs.
+    ''' </summary>
+    Public Function Ribbon(ByVal key As String) As DorvoRio.viewBase
+        ' the tab holding the command is chosen first, which opens the view panel (Ribbon1_SelectedTabChanged)
+        Principale.scaricaTabViste(Nothing, True)
+        Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
+        Dim v As DorvoRio.viewBase = Principale.objCurrentView.myView
+        Dim f As New Form With {.Width = 1000, .Height = 700}
+        f.Controls.Add(v)
+        f.Show()
+        Application.DoEvents()
+        Return v
+    End Function
+
+    ''' <summary>The program's main window, the default instance (My.Forms) its own code reaches.</summary>
+    Public Function Principale() As frmDorvoRio
+        Dim myProject As Type = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject")
+        Dim forms As Object = myProject.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        Return CType(forms.GetType.GetProperty("frmDorvoRio").GetValue(forms), frmDorvoRio)
+    End Function
+
     ''' <summary>The control of that name inside the screen (late bound, as the stand-ins' types are the program's).</summary>
     Public Function Ctl(ByVal schermo As Control, ByVal nome As String) As Object
         Dim trovati() As Control = schermo.Controls.Find(nome, True)
@@ -53,6 +76,15 @@ Public Module Schermi
     ''' <summary>An answer that clicks the button of that name.</summary>
     Public Function Clic(ByVal nome As String) As Action(Of Form)
         Return Sub(f) CType(Ctl(f, nome), Button).PerformClick()
+    End Function
+
+    ''' <summary>An answer to a file dialog (Mono's own window): the file name typed, then Save or Open.</summary>
+    Public Function FileScelto(ByVal percorso As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim controlli As List(Of Control) = f.Controls.Cast(Of Control).ToList
+                   controlli.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType Is GetType(ComboBox)).Text = percorso
+                   controlli.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+               End Sub
     End Function
 
     ''' <summary>
