@@ -134,4 +134,34 @@ Public Class MagazzinoTests
         v.FindForm.Close()
     End Sub
 
+    <Fact>
+    Public Sub J114_web_stock_of_the_other_shops()
+        NuovoNegozio()
+        Dim art As String = "W" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim altri() As String = {"A" & art, "B" & art}
+        ' the head office's database, which the stock web service reads
+        Using cn As New SqlClient.SqlConnection(Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN"))
+            cn.Open()
+            Dim cmd As New SqlClient.SqlCommand("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore) VALUES (@a, @art, 'M', 'BL'); " &
+                "INSERT INTO Giacenza (IDArticolo, IDNegozio, Ordinato, PackingList, GiacenzaTotale) VALUES (@a, @n1, 0, 0, 2); " &
+                "INSERT INTO Giacenza (IDArticolo, IDNegozio, Ordinato, PackingList, GiacenzaTotale) VALUES (@a, @n2, 0, 0, -1)", cn)
+            cmd.Parameters.AddWithValue("@a", art & "M")
+            cmd.Parameters.AddWithValue("@art", art)
+            cmd.Parameters.AddWithValue("@n1", altri(0))
+            cmd.Parameters.AddWithValue("@n2", altri(1))
+            cmd.ExecuteNonQuery()
+        End Using
+        CFGManager.ServerWebGiacenze = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_URL").Replace("Service1.svc", "wcfGiacenze/Service1.svc")
+        CFGManager.GiacenzeWEBAncheNegativi = False
+
+        Dim v As viewGiacenzaWeb = Ribbon("giacenzaWEB")
+        Ctl(v, "edCodice").Text = art
+        Ctl(v, "btnCerca").PerformClick()
+        ' the shop with negative stock is left out
+        Dim dt As DataTable = Ctl(v, "grdGiacenze").DataSource
+        Assert.Equal(altri(0), dt.Rows.Cast(Of DataRow).Single()("IDNegozio"))
+        Assert.Equal(2D, CDec(dt.Rows(0)("Giacenza")))
+        v.FindForm.Close()
+    End Sub
+
 End Class
