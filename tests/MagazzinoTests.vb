@@ -16,7 +16,8 @@ Public Class MagazzinoTests
         CFGManager.IDNegozio = neg.ma
         CurrentUser.GetInstance.Login("admin", "admin")
         ' other tests insert movements by MAX + 1: the program's counter starts past them
-        TestDb.Sql("UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
+        TestDb.Sql("IF NOT EXISTS (SELECT * FROM Contatore WHERE IDContatore = 'Movimento') INSERT INTO Contatore (IDContatore, Valore) SELECT 'Movimento', ISNULL(MAX(IDMovimento), 0) FROM Movimento " &
+                   "ELSE UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
         Return neg.ma
     End Function
 
@@ -162,6 +163,36 @@ Public Class MagazzinoTests
         Assert.Equal(altri(0), dt.Rows.Cast(Of DataRow).Single()("IDNegozio"))
         Assert.Equal(2D, CDec(dt.Rows(0)("Giacenza")))
         v.FindForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J162_archiving_moves_old_season_stock_to_the_newest_item()
+        Dim neg As String = NuovoNegozio()
+        Dim art As String = "H" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim vecchio As String = NuovoArticolo(art, "M")(0)
+        Dim nuovo As String = NuovoArticolo(art, "M")(0)
+        TestDb.Sql("UPDATE Articolo SET Anno = '04', Stato = 'Visibile' WHERE IDArticolo = @p0", vecchio)
+        TestDb.Sql("UPDATE Articolo SET Anno = '05', Stato = 'Visibile' WHERE IDArticolo = @p0", nuovo)
+        For Each id As String In {vecchio, nuovo}
+            Call New GiacenzeManager().importa(id, neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+        Next
+        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) VALUES (@p0, @p1, @p2, 2, 1, GETDATE(), 'Carico', 'Rettifica')", Contatore("Movimento"), neg, vecchio)
+        Call New GiacenzeManager().RicalcoloTotaleGiacenze(neg)
+        Principale.stagioneCorrente = "A"
+
+        ' the autumn season of 05 chosen in the list of seasons, archived, the window closed
+        Dim msg As List(Of String) = Risponde(Sub() Ribbon("StoricizzazioneDati"),
+                 Sub(f)
+                     Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "grdArticoli")
+                     g.MoveTo(g.GetRows.First(Function(r) r.Cells("Stagione").Value.ToString = "05I"))
+                     Ctl(f, "btnStoricizza").PerformClick()
+                     f.Close()
+                 End Sub, Clic("btnSi"), Clic("btnOK"))
+        Assert.Contains("Storicizzazione completata con successo!", msg)
+        Assert.Equal("Invisibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", vecchio))
+        Assert.Equal("Visibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", nuovo))
+        Assert.Equal(0D, Giacenza(vecchio, neg))
+        Assert.Equal(2D, Giacenza(nuovo, neg))
     End Sub
 
 End Class

@@ -27,6 +27,7 @@ Public Module Schermi
         Principale.scaricaTabViste(Nothing, True)
         Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
         Dim v As DorvoRio.viewBase = Principale.objCurrentView.myView
+        If v Is Nothing Then Return Nothing
         Dim f As New Form With {.Width = 1000, .Height = 700}
         f.Controls.Add(v)
         f.Show()
