@@ -21,13 +21,17 @@ Public Class MagazzinoTests
         Return neg.ma
     End Function
 
-    ''' <summary>An item in the given sizes (colour BL), each variant with a numeric code as the tills read them; returns the codes.</summary>
+    ''' <summary>An item in the given sizes (colour BL), each variant with a numeric code as the tills read them and its barcode (80 and the code); returns the codes.</summary>
     Friend Shared Function NuovoArticolo(ByVal articolo As String, ByVal ParamArray taglie() As String) As List(Of String)
         Dim codici As New List(Of String)
         For Each t As String In taglie
             mProgressivo += 1
             Dim id As String = "9" & mProgressivo.ToString("000000000")
-            TestDb.Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Tipo, Continuativo) VALUES (@p0, @p1, @p2, 'BL', 'Articolo di prova', '24', 'A', 10, 25, '', 'N')", id, articolo, t)
+            TestDb.Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, CMP, Tipo, Continuativo, Stato, StatoPrezzo, StatoPrezzoClient, LockArticolo, " &
+                       "Gruppo, Famiglia, Sesso, Linea, Tipologia, Fascia, Reparto, Tema, Occasione, Azione, Collezione, Marchio, NumStagione, Uscita, Composizione, Fornitore, Iva, Modello, Note1, Note2, TipoCodice, Um, Categoria, StampaInStagione, DataUltimoPrezzo, DataIns, UserIns) " &
+                       "VALUES (@p0, @p1, @p2, 'BL', 'Articolo di prova', '24', 'A', 10, 25, 25, 25, 25, 25, 25, 10, 'Intero', 'N', 'Visibile', 'Aperto', 'Aperto', 'Editabile', " &
+                       "'', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', 'N', '', 0, 0, GETDATE(), GETDATE(), 'test')", id, articolo, t)
+            TestDb.Sql("INSERT INTO Barcode (Barcode, IDArticolo) VALUES (@p0, @p1)", "80" & id, id)
             codici.Add(id)
         Next
         Return codici

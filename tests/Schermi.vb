@@ -30,8 +30,11 @@ Public Module Schermi
         If v Is Nothing Then Return Nothing
         Dim f As New Form With {.Width = 1000, .Height = 700}
         f.Controls.Add(v)
-        f.Show()
-        Application.DoEvents()
+        ' a window the Load opens unasked (an error) is closed
+        Risponde(Sub()
+                     f.Show()
+                     Application.DoEvents()
+                 End Sub)
         Return v
     End Function
 
@@ -73,6 +76,11 @@ Public Module Schermi
             Next
         Next
     End Function
+
+    ''' <summary>Presses the key in the control, as the user does (its KeyDown handlers run).</summary>
+    Public Sub Tasto(ByVal c As Control, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(key)})
+    End Sub
 
     ''' <summary>An answer that clicks the button of that name.</summary>
     Public Function Clic(ByVal nome As String) As Action(Of Form)
