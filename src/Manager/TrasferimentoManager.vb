@@ -503,11 +503,10 @@ Namespace Manager
             Private TrasfMng As TrasferimentoManager
             Private cmdInsertT As DbCommand
 
-            ''' Cliente destinatario, se la bolla ne ha uno (ID maggiore di zero).
+            ''' Cliente destinatario; 0 quando la bolla non ne ha uno.
             Public ReadOnly Property IDClienteDestinazione() As Long?
                 Get
-                    If mIDClienteDestinazione > 0 Then Return mIDClienteDestinazione
-                    Return Nothing
+                    Return mIDClienteDestinazione
                 End Get
             End Property
 
@@ -547,7 +546,7 @@ Namespace Manager
                     Dim dest As NegoziManager.Negozio = NegMng.leggiNegozio(tr.IDNegozioDestinazione)
                     If dest IsNot Nothing AndAlso Not String.IsNullOrEmpty(dest.Mail) Then destinatari.Add(dest.Mail)
                 End If
-                If CFGManager.InviaMailBollaClienteDestinatario AndAlso tr.IDClienteDestinazione.HasValue Then
+                If CFGManager.InviaMailBollaClienteDestinatario AndAlso tr.IDClienteDestinazione.Value > 0 Then
                     Dim cli As ClientiManager.Cliente = New ClientiManager().leggiCliente(tr.IDClienteDestinazione.Value)
                     If cli IsNot Nothing AndAlso Not String.IsNullOrEmpty(cli.EMail) Then destinatari.Add(cli.EMail)
                 End If
@@ -598,7 +597,7 @@ Namespace Manager
                     w.mEsisteDataBolla = DataBolla.HasValue AndAlso DataBolla.Value > Date.MinValue : If w.mEsisteDataBolla Then w.mDataBolla = DataBolla.Value
                     w.mEsisteDataMailDestinatario = DataMailDestinatario.HasValue AndAlso DataMailDestinatario.Value > Date.MinValue
                     If w.mEsisteDataMailDestinatario Then w.mDataMailDestinatario = DataMailDestinatario.Value
-                    w.mEsisteIDClienteDestinazione = IDClienteDestinazione.HasValue : w.mIDClienteDestinazione = mIDClienteDestinazione
+                    w.mEsisteIDClienteDestinazione = mIDClienteDestinazione > 0 : w.mIDClienteDestinazione = mIDClienteDestinazione
                     Dim wr As New List(Of DorvoRio.SalvaDocumenti.wcfRigaTrasferimento)
                     For Each r As RigaTrasferimento In Righe
                         Dim x As New DorvoRio.SalvaDocumenti.wcfRigaTrasferimento
