@@ -148,6 +148,12 @@ Partial Public Class viewArchivioScontrini
                 Esporta()
             Case "ViewResi"
                 VisualizzaResiAssociati()
+            Case "AnnullaScontrino"
+                AnnullaScontrinoSelezionato()
+            Case "ChiudiGiornata"
+                ChiusuraGiornata()
+            Case "StampaScontrino"
+                StampaScontrinoCortesia()
             Case "Esci"
                 frmDorvoRio.SelezioneDataIniArchivioSC = Now.Date
                 frmDorvoRio.SelezioneDataFineArchivioSC = Now.Date
@@ -183,6 +189,73 @@ Partial Public Class viewArchivioScontrini
             Cursor.Current = Cursors.Default
         End Try
         VisualizzaArchivio(True)
+    End Sub
+
+    ''' <summary>
+    ''' The receipt of the current row (a line's own receipt for a line row); Nothing without one.
+    ''' </summary>
+    Private Function ScontrinoSelezionato() As ScontrinoManager.Scontrino
+        If gridArchivio.GetRow Is Nothing OrElse gridArchivio.GetRow.RowType <> RowType.Record Then Return Nothing
+        Dim r As GridEXRow = If(gridArchivio.GetRow.Table Is gridArchivio.RootTable, gridArchivio.GetRow, gridArchivio.GetRow.Parent)
+        Return New ScontrinoManager.Scontrino(CInt(r.Cells("IDScontrinoTServer").Value), SCMng.myLstOfThread, False, False)
+    End Function
+
+    ''' <summary>
+    ''' Annuls the selected receipt: it and its lines are saved again in state AN, which the day
+    ''' totals leave out. Closed or already annulled receipts are refused.
+    ''' </summary>
+    Private Sub AnnullaScontrinoSelezionato()
+        Try
+            Dim sc As ScontrinoManager.Scontrino = ScontrinoSelezionato()
+            If sc Is Nothing Then Exit Sub
+            If sc.Stato <> ScontrinoManager.Scontrino.StatoScontrino.AT Then
+                frmMsgBox.MostraMessaggio("Scontrino " & sc.Stato.ToString & ": impossibile annullarlo!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                Exit Sub
+            End If
+            If Not frmMsgBox.MostraMessaggio("Sei proprio sicuro di voler annullare lo scontrino selezionato?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then Exit Sub
+            Cursor.Current = Cursors.WaitCursor
+            sc.Stato = ScontrinoManager.Scontrino.StatoScontrino.AN
+            For Each r As ScontrinoManager.Scontrino.Riga In sc.Righe
+                r.Stato = ScontrinoManager.Scontrino.StatoScontrino.AN
+            Next
+            sc.Salva(CFGManager.Modalita, Now, False, True)
+        Catch ex As Exception
+            MyLog.SystemError("viewArchivioSC", "Errore in annullamento scontrino", ex)
+            frmMsgBox.MostraMessaggio("Errore in annullamento scontrino:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        Finally
+            Cursor.Current = Cursors.Default
+        End Try
+        VisualizzaArchivio(True)
+    End Sub
+
+    ''' <summary>
+    ''' Closes the first day shown (its Tirella) for the shop of the archive: this shop on a client,
+    ''' the chosen shop on the server.
+    ''' </summary>
+    Private Sub ChiusuraGiornata()
+        Dim negozio As String = If(CFGManager.IDNegozio.ToUpper <> "SERVER", CFGManager.IDNegozio, If(cmbIDNegozio.Value Is Nothing, "", cmbIDNegozio.Value.ToString))
+        If negozio = "" Then
+            frmMsgBox.MostraMessaggio("Selezionare il negozio della giornata da chiudere.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Exit Sub
+        End If
+        Dim frmTirella As New frmChiusuraSC(negozio, cmbDataIni.Value.Date, 0D, 0D, 0D, 0D, 0D, "", 0D, 0D)
+        If frmTirella.ShowDialog(frmDorvoRio) = Windows.Forms.DialogResult.OK Then VisualizzaArchivio(True)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the courtesy copy of the selected receipt on the fiscal register.
+    ''' </summary>
+    Private Sub StampaScontrinoCortesia()
+        Try
+            Dim sc As ScontrinoManager.Scontrino = ScontrinoSelezionato()
+            If sc Is Nothing Then Exit Sub
+            Dim CS As New CassaManager(CFGManager.TipoCassa, CFGManager.COMPorta, CFGManager.COMVelocita, CFGManager.GetCOMParita, CFGManager.COMDataBits, CFGManager.GetCOMStop, CFGManager.StampaBarcodeInScontrino)
+            CS.MessaggiDebug = CFGManager.MessaggiDebugCassa
+            CS.StampaScontrinoSupplementare(sc, CFGManager.ScegliElementiInScontrinoDiCortesia, sc.NumeroCassa, sc.NumeroChiusura, sc.Data)
+        Catch ex As Exception
+            MyLog.SystemError("viewArchivioSC", "Errore nella stampa dello scontrino di cortesia", ex)
+            frmMsgBox.MostraMessaggio("Errore nella stampa dello scontrino di cortesia:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        End Try
     End Sub
 
 End Class

@@ -448,6 +448,147 @@ Partial Public Class viewScontrini
 
     End Sub
 
+    Private Sub cmdViewManager_CommandClick(ByVal sender As Object, ByVal e As Janus.Windows.UI.CommandBars.CommandEventArgs) Handles cmdViewManager.CommandClick
+        Select Case e.Command.Key
+            Case "Salva"
+                SalvaScontrino()
+            Case "Esci"
+                Uscita(False)
+            Case "ScontoRiga"
+                ApplicaScontoSuRiga()
+            Case "ScontoRighe" 'sconto progressivo su tutte le righe
+                ApplicaSconto(-1)
+                AttivaRiga(True)
+            Case "TipoAzione"
+                CambiaTipoVendita()
+            Case "Omaggio"
+                CambiaOmaggioVendita()
+            Case "CancellaRiga"
+                CancellaRigaScontrino(True)
+            Case "Importo"
+                CambiaDatiArticolo()
+            Case "SCFiscale"
+                EmissioneSCFiscale()
+            Case "Totali"
+                VisualizzaTotali()
+            Case "RipetiArticolo"
+                ' The last article read is added again on a new line.
+                If IDUltimoArticolo IsNot Nothing Then
+                    gridArticoli.MoveToNewRecord()
+                    InserisciNuovoArticolo(New ArticoliManager.Articolo(IDUltimoArticolo), Nothing)
+                End If
+            Case "Giacenza"
+                Dim frmG As New frmGiacenza(IDNegozio, If(gridArticoli.GetRow IsNot Nothing AndAlso gridArticoli.GetRow.RowType = RowType.Record, CStr(gridArticoli.GetValue("IDArticolo")), Nothing))
+                frmG.ShowDialog(frmDorvoRio)
+                AttivaRiga(True)
+            Case "ImportaFile"
+                If dlgApriFileBarcode.ShowDialog() = DialogResult.OK AndAlso IO.File.Exists(dlgApriFileBarcode.FileName) Then
+                    CaricaArticoliDaFile(dlgApriFileBarcode.FileName)
+                End If
+            Case "EsportaElenco"
+                If dlgSalvaFileBarcode.ShowDialog() = DialogResult.OK Then
+                    Try
+                        Dim fileADDest As New Griglia2File(dlgSalvaFileBarcode.FileName)
+                        fileADDest.AvviaProceduraExport(gridArticoli, Nothing)
+                    Catch ex As Exception
+                        frmMsgBox.MostraMessaggio("Impossibile esportare l'elenco dei Barcode.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                        MyLog.SystemError("viewSC", "Impossibile esportare l'elenco dei Barcode.", ex)
+                    End Try
+                End If
+            Case "cmdCercaPerCategoria"
+                If gridArticoli.GetRow Is Nothing OrElse gridArticoli.GetRow.RowType <> RowType.NewRecord Then gridArticoli.MoveToNewRecord()
+                Dim reso As ScontrinoManager.ArticoloReso = Nothing
+                Dim varidArticolo As String = frmDorvoRio.ricercaArticoloPerCategoria(True, IDNegozio, "", reso)
+                If varidArticolo Is Nothing Then
+                    frmMsgBox.MostraMessaggio("NESSUN ARTICOLO PRESENTE!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                ElseIf varidArticolo <> "NESSUNA SELEZIONE" Then
+                    InserisciNuovoArticolo(New ArticoliManager.Articolo(varidArticolo), reso)
+                End If
+            Case "cmdCambiaOperatore"
+                Dim frmOp As New frmRichiediOperatore(IDNegozio, -1, False)
+                If frmOp.ShowDialog(Me) = DialogResult.OK AndAlso frmOp.IDOperatore > 0 Then
+                    cmbIDOperatore.Value = frmOp.IDOperatore
+                    ImpostaOperatorePerTutteLeRighe(frmOp.IDOperatore)
+                End If
+                frmOp.Dispose()
+            Case "cmdApplicaPromo"
+                applicaPromoArticoli()
+                CalcolaTotale()
+            Case "cmdStornaPromo"
+                stornaPromoArticoli(True, Nothing)
+                CalcolaTotale()
+            Case "DatiReso"
+                DatiResoRiga()
+            Case "cmdApriTouch"
+                If boolTouchVisibile Then ChiudiTouch() Else ApriTouch()
+            Case "StampaComanda"
+                StampaRigheComanda()
+            Case "cmdAperturaCassetto", "cmdChiusuraFiscale"
+                Try
+                    Dim CS As New CassaManager(CFGManager.TipoCassa, CFGManager.COMPorta, CFGManager.COMVelocita, CFGManager.GetCOMParita, CFGManager.COMDataBits, CFGManager.GetCOMStop, CFGManager.StampaBarcodeInScontrino)
+                    CS.MessaggiDebug = CFGManager.MessaggiDebugCassa
+                    If e.Command.Key = "cmdAperturaCassetto" Then
+                        CS.AperturaCassetto()
+                    ElseIf frmMsgBox.MostraMessaggio("Eseguire la chiusura fiscale della cassa?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
+                        CS.ChiusuraGiornata()
+                    End If
+                Catch ex As Exception
+                    MyLog.SystemError("viewSC", "Errore nell'operazione di cassa " & e.Command.Key, ex)
+                    frmMsgBox.MostraMessaggio("Errore nell'operazione di cassa: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                End Try
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Righe da un file di barcode (una riga per capo), come il carico da file delle bolle.
+    ''' </summary>
+    Private Sub CaricaArticoliDaFile(ByVal strFileTXT As String)
+        Try
+            Dim lstNonTrovati As New List(Of String)
+            Dim LstArticoli As List(Of SelectTaglieColori.ArticoloSelezionato) = New Griglia2File(strFileTXT).AvviaProceduraImport(False, lstNonTrovati)
+            If LstArticoli.Count > 0 Then
+                Dim lstAggiunti As List(Of String) = AggiungiRigheArticoli(LstArticoli)
+                lstNonTrovati.AddRange(From a In LstArticoli Where Not lstAggiunti.Contains(a.IdArticolo) Select a.IdArticolo Distinct)
+            End If
+            If lstNonTrovati.Count > 0 Then
+                MyLog.UserError("viewSC", "Carico scontrino da file " & strFileTXT & ": articoli non trovati:" & String.Join(";", lstNonTrovati.ToArray), Nothing)
+                frmMsgBox.MostraMessaggio("ATTENZIONE: " & lstNonTrovati.Count & " ARTICOLI NON TROVATI !!!" & vbCrLf & "(vedere la tab Messaggi per i dettagli)", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, "ARTICOLI NON TROVATI NEL CARICO DA FILE", Nothing)
+            End If
+            scontrinoModificato(True)
+        Catch ex As Exception
+            frmMsgBox.MostraMessaggio("Errore nel caricamento dei dati da file: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            MyLog.SystemError("viewSC", "Nel carico di file di Barcode nello scontrino.", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Dati dello scontrino fiscale d'origine per la riga di reso corrente (Sh+F5).
+    ''' </summary>
+    Private Sub DatiResoRiga()
+        If gridArticoli.GetRow Is Nothing OrElse gridArticoli.GetRow.RowType <> RowType.Record OrElse CStr(gridArticoli.GetValue("TipoAzione")) <> ScontrinoManager.TipoVendita.RES.ToString Then
+            frmMsgBox.MostraMessaggio("Selezionare una riga di reso.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Exit Sub
+        End If
+        Dim frmGestioneResi As New dlgDatiScontrinoReso(IDNegozio, NumeroCassa, numScReso, chiusuraScReso, dataScReso, matricolaScReso, gridArticoli.GetValue("importo"), gridArticoli.GetValue("IDArticolo").ToString, True)
+        If frmGestioneResi.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            numScReso = frmGestioneResi.numeroScontrino
+            chiusuraScReso = frmGestioneResi.numeroChiusuraScontrino
+            dataScReso = frmGestioneResi.dataScontrino
+            matricolaScReso = frmGestioneResi.matricolaRT
+            negozioScReso = frmGestioneResi.idNegozio
+            cassaScReso = frmGestioneResi.numeroCassa
+            gridArticoli.SetValue("dataScReso", dataScReso.ToShortDateString)
+            gridArticoli.SetValue("numScReso", numScReso)
+            gridArticoli.SetValue("numChiusScReso", chiusuraScReso)
+            gridArticoli.SetValue("cassaScReso", cassaScReso)
+            gridArticoli.SetValue("idNegozioScReso", negozioScReso)
+            gridArticoli.SetValue("MatricolaRTReso", matricolaScReso)
+            gridArticoli.UpdateData()
+            scontrinoModificato(True)
+        End If
+        AttivaRiga(True)
+    End Sub
+
     ''' <summary>
     ''' Adds one panel with a full-size button for each touch category this shop may use, in
     ''' Sequenza order.

@@ -244,7 +244,7 @@ Partial Public Class viewScontrini
             ' Units that get the promo price, scaled to the quantity and rounded by CInt to a
             ' whole unit. Example: qtaVenPromo 3, qtaScoPromo 1, quantity 6 gives 2. With no promo
             ' on the row (qtaVenPromo 0) no unit is discounted.
-            Dim qtaEffSco As Decimal = CInt(IIf(qtaVenPromo <= 0, 0, qtaScoPromo * qta / qtaVenPromo))
+            Dim qtaEffSco As Decimal = CInt(If(qtaVenPromo <= 0, 0, qtaScoPromo * qta / qtaVenPromo))
             ' Average unit price over the whole line. Example: promo price 5, list price 20, 1 of
             ' 3 units discounted: (5*1 + 2*20) / 3 = 15.00.
             Dim prezzoScontato As Decimal = Math.Round((CDec(gridArticoli.GetValue("prezzoPromo")) * qtaEffSco + (qta - qtaEffSco) * decAppPrezzo) / qta, 2, MidpointRounding.AwayFromZero)

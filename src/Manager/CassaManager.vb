@@ -149,6 +149,17 @@ Namespace Manager
             Driver.AnnullaStampa(sc)
         End Sub
 
+        Public Sub AperturaCassetto()
+            Driver.AperturaCassetto()
+        End Sub
+
+        ''' <summary>
+        ''' Chiusura fiscale (Z) della giornata sulla cassa.
+        ''' </summary>
+        Public Sub ChiusuraGiornata()
+            Driver.ChiusuraGiornata(Nothing)
+        End Sub
+
         ''' <summary>
         ''' Scrive due righe sul display del cliente: quello della cassa, o quello esterno se la
         ''' cassa non ha driver.

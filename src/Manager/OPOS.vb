@@ -283,9 +283,51 @@ Namespace Manager
 
         End Sub
 
+        ''' <summary>
+        ''' Closes the receipt that Stampa left open: subtotal discount and deduction, one total per
+        ''' payment (all cash without payments), then the fiscal number of the closed receipt.
+        ''' </summary>
         Public Sub FineStampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.FineStampa
-
+            Try
+                inizializza()
+                ChiudiScontrino(sc)
+                If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
+                Rilascia()
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nella chiusura dello scontrino", ex)
+                Throw New CassaManager.CassaException("ERRORE nella chiusura dello scontrino", ex)
+            End Try
         End Sub
+
+        Private Sub ChiudiScontrino(ByRef sc As Scontrino)
+            If sc.Sconto <> 0 Then
+                m_FiscalPrinter.PrintRecSubtotalAdjustment(If(sc.Sconto > 0, FiscalAdjustment.PercentageDiscount, FiscalAdjustment.PercentageSurcharge), "Sconto " & Format(sc.Sconto, "0.00"), Math.Abs(sc.Sconto))
+            End If
+            If sc.Deduzione <> 0 Then
+                m_FiscalPrinter.PrintRecSubtotalAdjustment(If(sc.Deduzione > 0, FiscalAdjustment.AmountDiscount, FiscalAdjustment.AmountSurcharge), If(sc.Deduzione > 0, "Deduzione", "Maggiorazione"), Math.Abs(sc.Deduzione))
+            End If
+            If sc.Pagamenti.Count = 0 Then
+                m_FiscalPrinter.PrintRecTotal(sc.TotaleFinale, sc.TotaleFinale, "CONTANTE")
+            Else
+                For Each pagamento As Scontrino.Pagamento In sc.Pagamenti
+                    If pagamento.ImportoVersato = 0 Then Continue For
+                    Select Case pagamento.TipoPagamento
+                        Case Scontrino.TipoPagamento.Assegni
+                            m_FiscalPrinter.PrintRecTotal(sc.TotaleFinale, pagamento.ImportoVersato, "ASSEGNI")
+                        Case Scontrino.TipoPagamento.Bancomat, Scontrino.TipoPagamento.CartaCredito
+                            m_FiscalPrinter.PrintRecTotal(sc.TotaleFinale, pagamento.ImportoVersato, "CARTA")
+                        Case Scontrino.TipoPagamento.Altro
+                            m_FiscalPrinter.PrintRecTotal(sc.TotaleFinale, pagamento.ImportoVersato, "ALTRO")
+                        Case Else
+                            m_FiscalPrinter.PrintRecTotal(sc.TotaleFinale, pagamento.ImportoVersato, "CONTANTE")
+                    End Select
+                Next
+            End If
+            m_FiscalPrinter.EndFiscalReceipt(False)
+            Dim numero As Integer
+            If Integer.TryParse(m_FiscalPrinter.GetData(FiscalData.FiscalDocument, 0).Data, numero) Then sc.Numero = numero
+        End Sub
+
 
         Public Sub ImpostaCassa(Porta As Integer, intBaudRate As Integer, Parita As System.IO.Ports.Parity, intBit As Integer, BitDiStop As System.IO.Ports.StopBits, blnStampaBarcode As Boolean) Implements ICassa.ImpostaCassa
             'Nulla da fare
@@ -305,8 +347,42 @@ Namespace Manager
 
         End Function
 
+        ''' <summary>
+        ''' Opens a fiscal receipt and prints its lines and subtotal: a sale or gift per line with its
+        ''' discount and deduction, a refund per returned line. With ChiudiScontrino the receipt is
+        ''' also closed (FineStampa); otherwise FineStampa closes it after the payment.
+        ''' </summary>
         Public Sub Stampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.Stampa
-
+            Try
+                inizializza()
+                m_FiscalPrinter.ResetPrinter()
+                m_FiscalPrinter.BeginFiscalReceipt(True)
+                For Each r As Scontrino.Riga In sc.Righe
+                    Select Case r.TipoDiVendita
+                        Case Scontrino.TipoVendita.Reso
+                            Dim importo As Decimal = Scontrino.CalcolaImporto(1, r.Importo, r.Sconto, r.Deduzione * -1, "VEN", True)
+                            m_FiscalPrinter.PrintRecItemRefund(r.Descrizione, importo, CInt(r.Quantita), 0, importo / r.Quantita, "")
+                        Case Else
+                            m_FiscalPrinter.PrintRecItem(r.Descrizione, r.Importo, CInt(r.Quantita), 0, r.Importo / r.Quantita, "")
+                            If r.TipoDiVendita = Scontrino.TipoVendita.Vendita AndAlso r.Sconto <> 0 Then
+                                m_FiscalPrinter.PrintRecItemAdjustment(If(r.Sconto > 0, FiscalAdjustment.PercentageDiscount, FiscalAdjustment.PercentageSurcharge), "Sconto " & Format(r.Sconto, "0.00"), Math.Abs(r.Sconto), 0)
+                            End If
+                            If r.TipoDiVendita = Scontrino.TipoVendita.Vendita AndAlso r.Deduzione <> 0 Then
+                                m_FiscalPrinter.PrintRecItemAdjustment(If(r.Deduzione > 0, FiscalAdjustment.AmountDiscount, FiscalAdjustment.AmountSurcharge), "Deduzione", Math.Abs(r.Deduzione), 0)
+                            End If
+                    End Select
+                    If r.Barcode <> "" AndAlso CFGManager.StampaBarcodeInScontrino Then m_FiscalPrinter.PrintRecMessage(r.Barcode)
+                Next
+                m_FiscalPrinter.PrintRecSubtotal(sc.TotaleSenzaSconto)
+                If CFGManager.ChiudiScontrino Then
+                    ChiudiScontrino(sc)
+                    If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
+                End If
+                Rilascia()
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nella stampa dello scontrino", ex)
+                Throw New CassaManager.CassaException("ERRORE nella stampa dello scontrino", ex)
+            End Try
         End Sub
         ''' <summary>
         ''' Il registratore OPOS non ha display: le righe vanno al display esterno, se c'è.
@@ -321,7 +397,7 @@ Namespace Manager
                 Return
             End If
             Try
-
+                inizializza()
                 m_FiscalPrinter.BeginNonFiscal()
 
                 ' Stampo testata
@@ -353,6 +429,7 @@ Namespace Manager
                 Next
 
                 m_FiscalPrinter.EndNonFiscal()
+                Rilascia()
             Catch ex As PosControlException
                 MyLog.SystemError(strStringaCassa, "ERRORE nella stampa dello scontrino supplementare.", ex)
             Catch ex As Exception

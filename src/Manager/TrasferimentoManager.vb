@@ -276,7 +276,7 @@ Namespace Manager
 
 
                         ' Only a positive client ID is written; 0 is stored as NULL.
-                        cmdInsertT.Parameters("@IDClienteDestinazione").Value = IIf(IDClienteDestinazione.HasValue AndAlso IDClienteDestinazione.Value > 0, IDClienteDestinazione.Value, DBNull.Value)
+                        cmdInsertT.Parameters("@IDClienteDestinazione").Value = If(IDClienteDestinazione.HasValue AndAlso IDClienteDestinazione.Value > 0, CObj(IDClienteDestinazione.Value), DBNull.Value)
                         cmdInsertT.Parameters("@Vettore").Value = Me.Vettore
                         If DataMailDestinatario.HasValue AndAlso (DataMailDestinatario.Value >= CType(SqlDateTime.MinValue, Date) And DataMailDestinatario.Value <= CType(SqlDateTime.MaxValue, Date)) Then
                             cmdInsertT.Parameters("@DataMailDestinatario").Value = DataMailDestinatario.Value
@@ -503,10 +503,11 @@ Namespace Manager
             Private TrasfMng As TrasferimentoManager
             Private cmdInsertT As DbCommand
 
-            ''' Cliente destinatario; 0 quando la bolla non ne ha uno.
+            ''' Cliente destinatario, se la bolla ne ha uno (ID maggiore di zero).
             Public ReadOnly Property IDClienteDestinazione() As Long?
                 Get
-                    Return mIDClienteDestinazione
+                    If mIDClienteDestinazione > 0 Then Return mIDClienteDestinazione
+                    Return Nothing
                 End Get
             End Property
 
@@ -546,7 +547,7 @@ Namespace Manager
                     Dim dest As NegoziManager.Negozio = NegMng.leggiNegozio(tr.IDNegozioDestinazione)
                     If dest IsNot Nothing AndAlso Not String.IsNullOrEmpty(dest.Mail) Then destinatari.Add(dest.Mail)
                 End If
-                If CFGManager.InviaMailBollaClienteDestinatario AndAlso tr.IDClienteDestinazione.Value > 0 Then
+                If CFGManager.InviaMailBollaClienteDestinatario AndAlso tr.IDClienteDestinazione.HasValue Then
                     Dim cli As ClientiManager.Cliente = New ClientiManager().leggiCliente(tr.IDClienteDestinazione.Value)
                     If cli IsNot Nothing AndAlso Not String.IsNullOrEmpty(cli.EMail) Then destinatari.Add(cli.EMail)
                 End If
@@ -597,7 +598,7 @@ Namespace Manager
                     w.mEsisteDataBolla = DataBolla.HasValue AndAlso DataBolla.Value > Date.MinValue : If w.mEsisteDataBolla Then w.mDataBolla = DataBolla.Value
                     w.mEsisteDataMailDestinatario = DataMailDestinatario.HasValue AndAlso DataMailDestinatario.Value > Date.MinValue
                     If w.mEsisteDataMailDestinatario Then w.mDataMailDestinatario = DataMailDestinatario.Value
-                    w.mEsisteIDClienteDestinazione = mIDClienteDestinazione > 0 : w.mIDClienteDestinazione = mIDClienteDestinazione
+                    w.mEsisteIDClienteDestinazione = IDClienteDestinazione.HasValue : w.mIDClienteDestinazione = mIDClienteDestinazione
                     Dim wr As New List(Of DorvoRio.SalvaDocumenti.wcfRigaTrasferimento)
                     For Each r As RigaTrasferimento In Righe
                         Dim x As New DorvoRio.SalvaDocumenti.wcfRigaTrasferimento

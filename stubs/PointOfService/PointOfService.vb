@@ -166,8 +166,40 @@ Namespace Microsoft.PointOfService
             NonFiscale
         End Enum
 
-        Private mStato As Stato = Stato.Monitor
-        Private pagato As Decimal
+        ' The receipt under way belongs to the device (its logical name), not to the instance, as on a
+        ' real printer: a receipt begun through one instance can be closed through another.
+        Private Shared ReadOnly stati As New Dictionary(Of String, Stato)
+        Private Shared ReadOnly pagati As New Dictionary(Of String, Decimal)
+
+        Private Property mStato As Stato
+            Get
+                SyncLock stati
+                    Dim s As Stato = Stato.Monitor
+                    stati.TryGetValue(Nome, s)
+                    Return s
+                End SyncLock
+            End Get
+            Set(ByVal value As Stato)
+                SyncLock stati
+                    stati(Nome) = value
+                End SyncLock
+            End Set
+        End Property
+
+        Private Property pagato As Decimal
+            Get
+                SyncLock pagati
+                    Dim p As Decimal
+                    pagati.TryGetValue(Nome, p)
+                    Return p
+                End SyncLock
+            End Get
+            Set(ByVal value As Decimal)
+                SyncLock pagati
+                    pagati(Nome) = value
+                End SyncLock
+            End Set
+        End Property
 
         Public Property PowerNotify As PowerNotification
 
