@@ -476,6 +476,7 @@ Partial Public Class viewScontrini
                 If IDUltimoArticolo IsNot Nothing Then
                     gridArticoli.MoveToNewRecord()
                     InserisciNuovoArticolo(New ArticoliManager.Articolo(IDUltimoArticolo), Nothing)
+                    AttivaRiga(True)
                 End If
             Case "Giacenza"
                 Dim frmG As New frmGiacenza(IDNegozio, If(gridArticoli.GetRow IsNot Nothing AndAlso gridArticoli.GetRow.RowType = RowType.Record, CStr(gridArticoli.GetValue("IDArticolo")), Nothing))
@@ -503,6 +504,7 @@ Partial Public Class viewScontrini
                     frmMsgBox.MostraMessaggio("NESSUN ARTICOLO PRESENTE!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 ElseIf varidArticolo <> "NESSUNA SELEZIONE" Then
                     InserisciNuovoArticolo(New ArticoliManager.Articolo(varidArticolo), reso)
+                    AttivaRiga(True)
                 End If
             Case "cmdCambiaOperatore"
                 Dim frmOp As New frmRichiediOperatore(IDNegozio, -1, False)

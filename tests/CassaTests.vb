@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
@@ -14,6 +15,8 @@ Public Class CassaTests
         Private ReadOnly timer As New Timer With {.Interval = 100}
         Public ReadOnly Bottoni As New Dictionary(Of String, String)
         Public ReadOnly Messaggi As New List(Of String)
+        Public ReadOnly Testi As New Dictionary(Of String, String)
+        Private ReadOnly visti As New HashSet(Of Form)
 
         Public Sub New()
             AddHandler timer.Tick, AddressOf Rispondi
@@ -23,13 +26,20 @@ Public Class CassaTests
         Private Sub Rispondi(sender As Object, e As EventArgs)
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                 If Not f.Modal OrElse Not f.Visible Then Continue For
+                ' answered the tick after it is seen, once its Shown has run
+                If visti.Add(f) Then Continue For
                 Dim nome As String = f.GetType.Name
                 If nome = "frmMsgBox" Then Messaggi.Add(f.Controls.Find("lblMsg", True)(0).Text)
+                Testi(nome) = String.Join("|", Tutti(f).Select(Function(c) c.Text))
                 Dim bottone As String = Nothing
                 If Not Bottoni.TryGetValue(nome, bottone) Then bottone = If(f.Controls.Find("btnSi", True).Any(Function(c) c.Visible), "btnSi", "btnOK")
                 CType(f.Controls.Find(bottone, True)(0), Button).PerformClick()
             Next
         End Sub
+
+        Private Shared Function Tutti(c As Control) As IEnumerable(Of Control)
+            Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Tutti(x)))
+        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             timer.Dispose()
@@ -56,6 +66,8 @@ Public Class CassaTests
 
     ''' <summary>Runs a command of a view's toolbar as a click does.</summary>
     Private Shared Sub Comando(vista As Control, chiave As String)
+        ' a click comes from the message loop: what is waiting there goes first
+        Application.DoEvents()
         Dim cm = CType(Membro(vista, "cmdViewManager"), Janus.Windows.UI.CommandBars.UICommandManager)
         Chiama(vista, "cmdViewManager_CommandClick", cm, New Janus.Windows.UI.CommandBars.CommandEventArgs(cm.Commands.Cast(Of Janus.Windows.UI.CommandBars.UICommand).First(Function(c) c.Key = chiave)))
     End Sub
@@ -79,8 +91,10 @@ Public Class CassaTests
         Dim finestra As New Form With {.Width = 1200, .Height = 800}
         vista.Dock = DockStyle.Fill
         finestra.Controls.Add(vista)
+        If Principale.objCurrentView Is Nothing Then Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand))
         finestra.Show()
-        Chiama(vista, "VistaCaricata", vista.Name)
+        Application.DoEvents()
+        If vista.GetType.GetMethod("VistaCaricata", BindingFlags.Instance Or BindingFlags.NonPublic) IsNot Nothing Then Chiama(vista, "VistaCaricata", vista.Name)
         Return vista
     End Function
 
@@ -103,6 +117,7 @@ Public Class CassaTests
                    "Marchio, NumStagione, Stagione, Uscita, StatoPrezzo, LockArticolo, Categoria, StatoPrezzoClient, StampaInStagione, CMP, Iva, Um) VALUES (@p0, @p0, 'Giacca prova', '48', 'NE', 'G', 'F', 'U', 'L', '', 'n', " &
                    "'A', 'R', 'T', 'O', 20, 50, 50, 50, 50, 50, 50, 'Visibile', 'Intero', GETDATE(), 'test', GETDATE(), 'test', '24', '', 'C', GETDATE(), 'M', '1', 'P', 'U', 'Aperto', 'Editabile', 0, 'Aperto', 1, 20, '22', 'PZ')", negozio & "A")
         CFGManager.IDNegozio = negozio
+        CFGManager.CassaPredefinita = 1
         CFGManager.StagioneCorrente = "P 2024"
         CFGManager.Multiscontrini = False
         CFGManager.ScontriniApriTouchAllAvvio = False
@@ -115,6 +130,69 @@ Public Class CassaTests
         Return negozio
     End Function
 
+    Private Shared Function Valore(vista As Control, campo As String) As Decimal
+        Return CDec(CType(Membro(vista, campo), Janus.Windows.GridEX.EditControls.NumericEditBox).Value)
+    End Function
+
+    Private Shared Function Giornale() As List(Of String)
+        Return If(File.Exists("PointOfService.journal.txt"), File.ReadAllLines("PointOfService.journal.txt").ToList, New List(Of String))
+    End Function
+
+    ''' <summary>A receipt of 50.00 in cash saved as the till saves it (Scontrino.Salva).</summary>
+    Private Shared Function Salvato(negozio As String) As ScontrinoManager.Scontrino
+        Dim sc As New ScontrinoManager.Scontrino(negozio, 50D, New List(Of Threading.Thread), 50D, 0D, 0D, 0D, 50D, Cassa:=1, Data:=Now, Anno:="24", stagione:="P")
+        sc.AggiungiRiga(negozio & "A", 50D, 1D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.VEN)
+        sc.Salva("CLIENT", Now)
+        Return sc
+    End Function
+
+    <Fact>
+    Public Sub J44_new_receipt_opens_for_the_till_shop_and_day()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.CassaPredefinita = 3
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Assert.StartsWith(negozio & " - Cassa di prova", CType(Membro(v, "lblNegozio"), Label).Text)
+            Assert.Equal("3", CType(Membro(v, "lblNCassa"), Label).Text)
+            Assert.Equal(Now.Date, CDate(Membro(v, "Data")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J45_last_article_repeated_adds_a_line()
+        Dim negozio As String = NuovoNegozio()
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            Comando(v, "RipetiArticolo")
+            Assert.Equal(100D, Valore(v, "edTotale"))
+            Assert.Equal(2D, Valore(v, "edNrCapi"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J46_discount_applied_to_every_line()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.Sconto1 = 10
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            r.Bottoni("frmSelezionaSconto") = "btnSconto1"
+            Righe(v, negozio & "A;1")
+            Comando(v, "ScontoRighe")
+            Assert.Equal(45D, Valore(v, "edTotale"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J48_J50_line_turned_into_a_return_then_deleted()
+        Dim negozio As String = NuovoNegozio()
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            Comando(v, "TipoAzione")
+            Assert.Equal(-50D, Valore(v, "edTotale"))
+            CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).MoveFirst()
+            Comando(v, "CancellaRiga")
+            Assert.Equal(0D, Valore(v, "edTotale"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J53_receipt_confirmed_is_printed_on_the_register_and_saved()
         Dim negozio As String = NuovoNegozio()
@@ -124,9 +202,81 @@ Public Class CassaTests
             Assert.Empty(r.Messaggi)
         End Using
         ' the register's own number, the last receipt its journal closed
-        Dim chiuso As String = File.ReadLines("PointOfService.journal.txt").Last(Function(l) l.Contains("RECEIPT CLOSED #"))
+        Dim chiuso As String = Giornale.Last(Function(l) l.Contains("RECEIPT CLOSED #"))
         Assert.Equal("sf." & chiuso.Substring(chiuso.IndexOf("#") + 1), CStr(TestDb.Sql("SELECT TipoPagamento + CAST(NumeroScontrinoCassa AS nvarchar(10)) FROM ScontrinoT WHERE IDNegozio = @p0 AND Totale = 50", negozio)))
-        Assert.Contains("ITEM 'Giacca prova' price=50", File.ReadAllText("PointOfService.journal.txt"))
+        Assert.Contains(Giornale, Function(l) l.Contains("ITEM 'Giacca prova' price=50"))
+    End Sub
+
+    <Fact>
+    Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_and_counts_in_the_takings()
+        Dim negozio As String = NuovoNegozio()
+        Dim righeGiornale As Integer = Giornale.Count
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            r.Bottoni("frmTotaliSC") = "btnAnnulla"
+            Righe(v, negozio & "A;1")
+            Comando(v, "SCFiscale")
+            Comando(v, "Salva")
+            Assert.Equal(righeGiornale, Giornale.Count)
+            Assert.Equal(0, CInt(TestDb.Sql("SELECT NumeroScontrinoCassa FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+            Comando(v, "Totali")
+            Assert.Contains("|50.0000|", r.Testi("frmTotaliSC"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J56_lines_read_from_a_file_and_unknown_codes_reported()
+        Dim negozio As String = NuovoNegozio()
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;2", negozio & "X;1")
+            Assert.Equal(100D, Valore(v, "edTotale"))
+            Assert.Contains(r.Messaggi, Function(m) m.StartsWith("ATTENZIONE: 1 ARTICOLI NON TROVATI"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J57_cash_drawer_opened_from_the_till()
+        NuovoNegozio()
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Comando(v, "cmdAperturaCassetto")
+        End Using
+        Assert.EndsWith("[CashDrawer/- NESSUNA -] DRAWER OPENED", Giornale.Last)
+    End Sub
+
+    <Fact>
+    Public Sub J62_J64_J67_archive_lists_reprints_annuls_and_deletes_receipts()
+        Dim negozio As String = NuovoNegozio()
+        Salvato(negozio)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewArchivioScontrini)
+            Dim griglia = CType(Membro(v, "gridArchivio"), Janus.Windows.GridEX.GridEX)
+            Assert.Single(griglia.GetDataRows.Where(Function(x) x.Table Is griglia.RootTable))
+            griglia.MoveFirst()
+            Comando(v, "StampaScontrino")
+            Assert.Contains(Giornale.Skip(Giornale.Count - 4), Function(l) l.Contains("TEXT 'Giacca prova"))
+            Comando(v, "AnnullaScontrino")
+            Assert.Equal("AN", CStr(TestDb.Sql("SELECT Stato FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+            griglia.MoveFirst()
+            Comando(v, "AnnullaScontrino")
+            Assert.Contains(r.Messaggi, Function(m) m.StartsWith("Scontrino AN: impossibile annullarlo"))
+            Comando(v, "CancellaScontrino")
+            Assert.Equal("EL", CStr(TestDb.Sql("SELECT Stato FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J65_J69_day_closed_from_the_archive_and_listed_among_the_closures()
+        Dim negozio As String = NuovoNegozio()
+        Salvato(negozio)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewArchivioScontrini)
+            r.Bottoni("frmChiusuraSC") = "btnOK"
+            Comando(v, "ChiudiGiornata")
+        End Using
+        Assert.Equal(50D, CDec(TestDb.Sql("SELECT TotaleCONT FROM Tirella WHERE IDNegozio = @p0", negozio)))
+        Assert.StartsWith("CH", CStr(TestDb.Sql("SELECT Stato FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+        Using v As Control = Apri(New DorvoRio.viewArchivioTirelle)
+            Comando(v, "Visualizza")
+            Dim griglia = CType(Membro(v, "gridArchivio"), Janus.Windows.GridEX.GridEX)
+            Assert.Contains(griglia.GetDataRows, Function(x) CStr(x.Cells("IDNegozio").Value) = negozio)
+        End Using
     End Sub
 
 End Class
