@@ -119,6 +119,36 @@ Public Class MovimentiManager
     End Sub
 
     ''' <summary>
+    ''' Takes back the movements of a document that is deleted: each is removed and its quantity is
+    ''' taken off the stock row it was added to.
+    ''' </summary>
+    Public Sub elimina(ByVal TipoDocumento As Movimento.TipoDocumentoEnum, ByVal CodiceDocumento As String, ByVal chiamante As TipoChiamante)
+        Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
+            Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
+                Dim movimenti As New List(Of Movimento)
+                Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT IDNegozio, IDArticolo, Quantita FROM Movimento WHERE TipoDocumento = @TipoDocumento AND CodiceDocumento = @CodiceDocumento", cnn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@TipoDocumento", MyCastDB.tipiDati.Testo, 50))
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@CodiceDocumento", MyCastDB.tipiDati.Testo, 50))
+                cmd.Parameters("@TipoDocumento").Value = TipoDocumento.ToString
+                cmd.Parameters("@CodiceDocumento").Value = CodiceDocumento
+                Using rdr As DbDataReader = cmd.ExecuteReader
+                    While rdr.Read
+                        movimenti.Add(New Movimento(CStr(rdr("IDNegozio")), CStr(rdr("IDArticolo")), CInt(rdr("Quantita")), Now, TipoDocumento, CodiceDocumento, 0D, 0D, 0D, "", "", 0, 1D, 0))
+                    End While
+                End Using
+                For Each mov As Movimento In movimenti
+                    Dim colonna As String = mov.ColonnaGiacenza(chiamante)
+                    Dim cmdGiac As DbCommand = ComandoGiacenza("UPDATE Giacenza SET " & colonna & " = " & colonna & " - @Quantita, GiacenzaTotale = GiacenzaTotale - @Quantita2, UserMod = @Utente, DataMod = @Data WHERE IDArticolo = @IDArticolo AND IDNegozio = @IDNegozio", cnn, mov)
+                    cmdGiac.ExecuteNonQuery()
+                Next
+                cmd.CommandText = "DELETE FROM Movimento WHERE TipoDocumento = @TipoDocumento AND CodiceDocumento = @CodiceDocumento"
+                cmd.ExecuteNonQuery()
+            End Using
+            scope.Complete()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Parameters in the order both statements use them (OleDb binds by position).
     ''' </summary>
     Private Function ComandoGiacenza(ByVal strSql As String, ByVal cnn As DbConnection, ByVal mov As Movimento) As DbCommand

@@ -205,6 +205,8 @@ Public Class CassaTests
         Dim chiuso As String = Giornale.Last(Function(l) l.Contains("RECEIPT CLOSED #"))
         Assert.Equal("sf." & chiuso.Substring(chiuso.IndexOf("#") + 1), CStr(TestDb.Sql("SELECT TipoPagamento + CAST(NumeroScontrinoCassa AS nvarchar(10)) FROM ScontrinoT WHERE IDNegozio = @p0 AND Totale = 50", negozio)))
         Assert.Contains(Giornale, Function(l) l.Contains("ITEM 'Giacca prova' price=50"))
+        ' the piece sold leaves the shop's stock
+        Assert.Equal(-1D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
     <Fact>
@@ -254,6 +256,7 @@ Public Class CassaTests
             Assert.Contains(Giornale.Skip(Giornale.Count - 4), Function(l) l.Contains("TEXT 'Giacca prova"))
             Comando(v, "AnnullaScontrino")
             Assert.Equal("AN", CStr(TestDb.Sql("SELECT Stato FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+            Assert.Equal(0D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
             griglia.MoveFirst()
             Comando(v, "AnnullaScontrino")
             Assert.Contains(r.Messaggi, Function(m) m.StartsWith("Scontrino AN: impossibile annullarlo"))
@@ -277,6 +280,63 @@ Public Class CassaTests
             Dim griglia = CType(Membro(v, "gridArchivio"), Janus.Windows.GridEX.GridEX)
             Assert.Contains(griglia.GetDataRows, Function(x) CStr(x.Cells("IDNegozio").Value) = negozio)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub J59_statistics_panel_shows_the_day_takings()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaStatisticheScontrino = True
+        CFGManager.StatisticaScontrini1 = DorvoRio.ctrStatisticaScontrino.TipologiaTotale.TotaleIncasso
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Salvato(negozio)
+            Chiama(v, "btnAggiornaStatistiche_Click", Nothing, EventArgs.Empty)
+            Assert.StartsWith("50", CType(Membro(Membro(v, "Statistica1"), "lblValore"), Label).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J60_receipt_preferences_applied_to_the_settings()
+        NuovoNegozio()
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewPreferenzeSC)
+            CType(Membro(v, "edSconto1"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 15D
+            Comando(v, "Applica")
+        End Using
+        Assert.Equal(15D, CDec(CFGManager.Sconto1))
+        Assert.Contains("key=""Sconto1"" value=""15""", File.ReadAllText(Path.Combine("ConfigurationFiles", "Generale.xml")))
+    End Sub
+
+    <Fact>
+    Public Sub J63_archived_receipt_reopened_unless_it_is_fiscal()
+        Dim negozio As String = NuovoNegozio()
+        Dim sc As ScontrinoManager.Scontrino = Salvato(negozio)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewArchivioScontrini)
+            Dim griglia = CType(Membro(v, "gridArchivio"), Janus.Windows.GridEX.GridEX)
+            griglia.MoveFirst()
+            Comando(v, "ModificaScontrino")
+            Assert.Equal(sc.IDScontrinoTServer, Principale.SCSel.IDScontrinoTServer)
+            Assert.IsType(Of DorvoRio.viewScontrini)(Principale.objCurrentView.myView)
+            Principale.SCSel = Nothing
+            TestDb.Sql("UPDATE ScontrinoT SET NumeroScontrinoCassa = 7 WHERE IDNegozio = @p0", negozio)
+            Comando(v, "Visualizza")
+            griglia.MoveFirst()
+            Comando(v, "ModificaScontrino")
+            Assert.Contains("Scontrino Fiscalizzato: Impossibile modificarlo!", r.Messaggi)
+            Assert.Null(Principale.SCSel)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Register_driver_follows_TipoCassa()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiudiScontrino = True
+        Dim sc As New ScontrinoManager.Scontrino(Salvato(negozio).IDScontrinoTServer, New List(Of Threading.Thread), False, False)
+        Dim epson As New CassaManager(CassaManager.TipoCassa.EPSON_FP, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
+        epson.Stampa(sc, False)
+        Dim ultime As List(Of String) = Giornale.Skip(Giornale.Count - 5).ToList
+        Assert.Contains(ultime, Function(l) l.Contains("[FiscalPrinter/EpsonFP1] ITEM 'Giacca prova'"))
+        Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime.Last)
+        Dim senzaDriver As New CassaManager(CassaManager.TipoCassa.RCH2000, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
+        Assert.Throws(Of CassaManager.CassaException)(Sub() senzaDriver.Stampa(sc, False))
     End Sub
 
 End Class

@@ -403,6 +403,9 @@ Partial Public Class ScontrinoManager
                     Next
                 End If
             End Using
+            ' The stock the receipt took out (or put back) returns as it was.
+            Dim movMng As New MovimentiManager
+            movMng.elimina(MovimentiManager.Movimento.TipoDocumentoEnum.Scontrino, IDScontrinoTServer.ToString, If(CFGManager.Modalita.ToUpper = "SERVER", MovimentiManager.TipoChiamante.Server, MovimentiManager.TipoChiamante.Client))
             If SoloStato AndAlso CFGManager.Modalita.ToUpper = "CLIENT" Then CambiaStatoSync(IDScontrinoTServer, "CAN")
             ts.Complete()
         End Using

@@ -984,6 +984,17 @@ Partial Public Class ScontrinoManager
                         cmd.ExecuteNonQuery()
                     End If
                 End Using
+                ' The line moves the shop's stock (Movimento, Giacenza): a sale or a gift takes the
+                ' pieces out, a return puts them back; annulled or deleted lines move nothing.
+                If Stato = StatoScontrino.AT OrElse Stato = StatoScontrino.CH Then
+                    Dim pezzi As Integer = CInt(If(TipoAzione = ScontrinoManager.TipoVendita.RES, Quantita, -Quantita))
+                    Dim iva As Decimal
+                    Decimal.TryParse(AliquotaIva, iva)
+                    Dim movimento As New MovimentiManager.Movimento(sc.IDNegozio, IDArticolo, pezzi, sc.Data, MovimentiManager.Movimento.TipoDocumentoEnum.Scontrino,
+                        sc.IDScontrinoTServer.ToString, If(Quantita = 0, 0D, Importo / Quantita), CostoArticolo, iva, StagioneArticolo, AnnoArticolo, FasciaPrezzo, Peso, CInt(Categoria), "", IDScontrinoDServer.ToString)
+                    Dim movMng As New MovimentiManager
+                    movMng.nuovo(movimento, sc.OrigineScontrino)
+                End If
             End Sub
         End Class
 
