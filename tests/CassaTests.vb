@@ -335,6 +335,21 @@ Public Class CassaTests
         Dim ultime As List(Of String) = Giornale.Skip(Giornale.Count - 5).ToList
         Assert.Contains(ultime, Function(l) l.Contains("[FiscalPrinter/EpsonFP1] ITEM 'Giacca prova'"))
         Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime.Last)
+        ' the FASY/ASEM register takes its commands as files (stubs/CassaFasy answers them)
+        Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
+        Directory.CreateDirectory(cartella)
+        CFGManager.CartellaInputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        CFGManager.CartellaOutputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        Dim registratore As New CassaFasy.Registratore(cartella, cartella)
+        registratore.Avvia()
+        Dim fasy As New CassaManager(CassaManager.TipoCassa.FASY_VOLA, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
+        fasy.Stampa(sc, False)
+        registratore.Ferma()
+        Dim comandi As String = File.ReadAllText(registratore.Giornale)
+        Assert.Contains("[Scontrino.txt] 1 ", comandi)
+        Assert.Contains("Giacca prova", comandi)
+        Assert.Contains("[Scontrino.txt] 6 50.00", comandi)
+        Directory.Delete(cartella, True)
         Dim senzaDriver As New CassaManager(CassaManager.TipoCassa.RCH2000, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
         Assert.Throws(Of CassaManager.CassaException)(Sub() senzaDriver.Stampa(sc, False))
     End Sub
