@@ -35,7 +35,7 @@ Public Class ManagersTests
         Using conn As DbConnection = Connetti()
             Dim mgr As New NegoziManager
             Dim conMovimenti As NegoziManager.Negozio = NuovoNegozio(mgr, 0)
-            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", conMovimenti.ma)
+            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica'", conMovimenti.ma, MagazzinoTests.Contatore("Movimento"))
             Assert.Throws(Of NegozioConMovimenti_Exception)(Sub() mgr.cancella(conMovimenti))
             Assert.NotNull(mgr.leggiNegozio(conMovimenti.ma))
 
@@ -69,8 +69,8 @@ Public Class ManagersTests
             Dim gm As New GiacenzeManager
             Esegui(conn, "INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Stagione) VALUES ('ARTG', 'ARTG', 'M', 'BL', 'A')")
             gm.importa("ARTG", neg.ma, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
-            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ARTG', 3, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", neg.ma)
-            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ARTG', -1, 1, GETDATE(), 'Scarico', 'Scontrino' FROM Movimento", neg.ma)
+            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ARTG', 3, 1, GETDATE(), 'Carico', 'Rettifica'", neg.ma, MagazzinoTests.Contatore("Movimento"))
+            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ARTG', -1, 1, GETDATE(), 'Scarico', 'Scontrino'", neg.ma, MagazzinoTests.Contatore("Movimento"))
 
             Assert.False(gm.VerificaGiacenzaCorretta(neg.ma))
             gm.RicalcoloTotaleGiacenze(neg.ma)
