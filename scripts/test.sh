@@ -15,7 +15,7 @@ INIT=""
 [ -f src/DorvoRio.sql ] && INIT="--init src/DorvoRio.sql"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $PORT "$DB" $INIT &
 SERVER=$!
-trap 'kill $SERVER $SEDE $WEB 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
+trap 'kill $SERVER $SEDE $WEB $FTP 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
 for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
 
 # the head office's database on a second replacement, and the web services' replacement (stubs/WebServices)
@@ -30,6 +30,29 @@ export DORVORIO_TEST_WEB_URL="http://localhost:$WPORT/Service1.svc"
 mono stubs/WebServices/bin/Debug/net48/WebServices.exe --port $WPORT --db "$DORVORIO_TEST_WEB_CNN" &
 WEB=$!
 for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null && break; sleep 0.5; done
+
+# the FTP server the head office and the shops exchange their packages on (FilesManager): a shop logs in with
+# its code and the settings' FTPPassword, its folder holds IN (from the head office) and OUT (to it)
+for FPORT in $(seq 2130 2230); do (echo > /dev/tcp/127.0.0.1/$FPORT) 2>/dev/null || break; done
+export DORVORIO_TEST_FTP="ftp://127.0.0.1:$FPORT/" DORVORIO_TEST_FTP_DIR="$(dirname "$DB")/ftp"
+mkdir -p "$DORVORIO_TEST_FTP_DIR"
+/usr/bin/python3 - "$DORVORIO_TEST_FTP_DIR" $FPORT dorvorio > "$(dirname "$DB")/ftp.log" 2>&1 <<'PYTHON' &
+import os, sys
+from pyftpdlib.authorizers import DummyAuthorizer, AuthenticationFailed
+from pyftpdlib.handlers import FTPHandler
+from pyftpdlib.servers import FTPServer
+root, port, password = sys.argv[1], int(sys.argv[2]), sys.argv[3]
+class Negozi(DummyAuthorizer):
+    def validate_authentication(self, username, pw, handler):
+        if pw != password: raise AuthenticationFailed("Authentication failed.")
+        if not self.has_user(username):
+            for d in ("IN", "OUT"): os.makedirs(os.path.join(root, username, d), exist_ok=True)
+            self.add_user(username, password, os.path.join(root, username), perm="elradfmwMT")
+FTPHandler.authorizer = Negozi()
+FTPServer(("127.0.0.1", port), FTPHandler).serve_forever()
+PYTHON
+FTP=$!
+for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$FPORT) 2>/dev/null && break; sleep 0.5; done
 
 # the program's connection string (My.Settings cnnDbNegozi) points at it; with -noappdomain the runner's
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a

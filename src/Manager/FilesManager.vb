@@ -1370,8 +1370,8 @@ Namespace Manager
                             MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PromoArticoliD.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.BarCodeEliminati
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarcodeEliminati.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarcodeEliminati.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarCodeEliminati.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarCodeEliminati.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.KitArticolo
                         If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\KitArticolo.xml") Then

@@ -209,6 +209,7 @@ Public Module Conv
                 If TypeOf v Is String Then
                     Dim l As Long
                     If Long.TryParse(CStr(v).Trim(), NumberStyles.Integer, Inv, l) Then Return l
+                    If CStr(v).Trim() = "" Then Return 0L ' SQL Server reads an empty string as 0
                     If src IsNot Nothing AndAlso src.Kind = "datetime" OrElse IsDateText(CStr(v)) Then Return CLng((ParseDate(CStr(v)) - New DateTime(1900, 1, 1)).TotalDays)
                     Throw New SqlError(245, "Conversion failed when converting the nvarchar value '" & CStr(v) & "' to data type " & t.Name & ".")
                 End If
