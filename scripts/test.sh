@@ -35,7 +35,7 @@ for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null && break
 # its code and the settings' FTPPassword, its folder holds IN (from the head office) and OUT (to it)
 for FPORT in $(seq 2130 2230); do (echo > /dev/tcp/127.0.0.1/$FPORT) 2>/dev/null || break; done
 export DORVORIO_TEST_FTP="ftp://127.0.0.1:$FPORT/" DORVORIO_TEST_FTP_DIR="$(dirname "$DB")/ftp"
-mkdir -p "$DORVORIO_TEST_FTP_DIR"
+mkdir -p "$DORVORIO_TEST_FTP_DIR" "$(dirname "$DB")/updates"
 /usr/bin/python3 - "$DORVORIO_TEST_FTP_DIR" $FPORT dorvorio > "$(dirname "$DB")/ftp.log" 2>&1 <<'PYTHON' &
 import os, sys
 from pyftpdlib.authorizers import DummyAuthorizer, AuthenticationFailed
@@ -76,6 +76,9 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
       <endpoint address="$DORVORIO_TEST_WEB_URL" binding="basicHttpBinding" contract="SalvaDocumenti.IService1" name="BasicHttpBinding_IService1" />
     </client>
   </system.serviceModel>
+  <appSettings>
+    <add key="RemotePath" value="$(dirname "$DB")/updates/" />
+  </appSettings>
   <connectionStrings>
     <add name="DorvoRio.My.MySettings.cnnDbNegozi" connectionString="$CNN" providerName="System.Data.SqlClient" />
   </connectionStrings>

@@ -56,7 +56,7 @@ Public Class ManagersTests
 
             Dim conScontrino As New ClientiManager.Cliente("Acquirente", "", "", "", "", "", "", "", "", "", "", "", ClientiManager.TipoCliente.Cliente, "", "", "", "", "", Nothing, Nothing, "", "", "")
             clMgr.nuovo(conScontrino)
-            Esegui(conn, "INSERT INTO ScontrinoT (IDScontrinoTServer, IDNegozio, IDCliente, Data) SELECT ISNULL(MAX(IDScontrinoTServer), 0) + 1, 'N1', @p0, GETDATE() FROM ScontrinoT", conScontrino.IDCliente)
+            Esegui(conn, "INSERT INTO ScontrinoT (IDScontrinoTServer, IDNegozio, IDCliente, Data) VALUES (@p1, 'N1', @p0, GETDATE())", conScontrino.IDCliente, ContatoreManager.getInstance.getLngContatore(conn, "ScontrinoT"))
             Assert.Throws(Of ClienteConDocumenti_Exception)(Sub() clMgr.cancella(conScontrino))
             Assert.NotNull(clMgr.leggiCliente(conScontrino.IDCliente.ToString))
         End Using

@@ -1,12 +1,15 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Threading
+Imports System.Windows.Forms
+Imports Janus.Windows.GridEX
 Imports DorvoRio.fendalia.common
 Imports DorvoRio.Manager
 Imports Xunit
 
 ' Head office (SERVER, database DORVORIO_TEST_WEB_CNN) and a shop (CLIENT, database DORVORIO_TEST_CNN)
-' exchange their packages over the FTP server of the test run (DORVORIO_TEST_FTP), through the calls
-' viewExport, viewClientImportExport and viewImport make.
+' exchange their packages over the FTP server of the test run (DORVORIO_TEST_FTP): the shop through its
+' screens, the head office through the calls viewExport and viewImport make.
 Public Class SyncTests
 
     Private ReadOnly lst As New List(Of Thread)
@@ -25,6 +28,27 @@ Public Class SyncTests
         Return Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP_DIR"), negozio, sotto))
     End Function
 
+    ''' <summary>Raises the Click of the named button of a screen, as a user's click does.</summary>
+    Friend Shared Sub Clicca(ByVal schermo As Control, ByVal nome As String)
+        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(schermo.Controls.Find(nome, True)(0), {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs azione answering every message box it shows (Si/OK, or No) and returns their texts.</summary>
+    Friend Shared Function Messaggi(ByVal azione As Action, Optional ByVal risposta As Boolean = True) As List(Of String)
+        Dim testi As New List(Of String)
+        Using t As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As frmMsgBox In Application.OpenForms.OfType(Of frmMsgBox)().ToList
+                                       testi.Add(f.Controls.Find("lblMsg", True)(0).Text)
+                                       Clicca(f, If(Not risposta, "btnNo", If(f.Controls.Find("btnOK", True)(0).Visible, "btnOK", "btnSi")))
+                                   Next
+                               End Sub
+            t.Start()
+            azione()
+        End Using
+        Return testi
+    End Function
+
     Public Sub New()
         CFGManager.caricaImpostazioni()
         CFGManager.FTPPath = Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP")
@@ -32,83 +56,105 @@ Public Class SyncTests
         CFGManager.UsaServerWebSalvaDocumenti = False
     End Sub
 
+    ''' <summary>The shop's Sincronizza Dati: its screen's button, answering the messages it shows.</summary>
+    Private Shared Function Sincronizza() As List(Of String)
+        Using v As New viewClientImportExport
+            Return Messaggi(Sub() Clicca(v, "btnEsporta"))
+        End Using
+    End Function
+
     <Fact>
     Public Sub J155_J156_J154_head_office_and_shop_exchange_tables_and_receipts()
         Dim id As String = "S" & Guid.NewGuid.ToString("N").Substring(0, 7)
-        Dim art As String = id
-        ' head office: the shop, one article in stock there, its operator
+        ' head office: the shop, its season and operator, one article in stock there
         Sede()
         Dim nm As New NegoziManager
         nm.nuovo(New NegoziManager.Negozio(id, 0, "Negozio " & id, "Via Po 1", "Torino", "10100", "TO", "IT", "", "", "", ""))
-        Dim articolo As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(art), art, "M", "BL", "Maglia", "G1", "F1", "D", "", "", "", "", "R1", "", "",
+        Dim neg As NegoziManager.Negozio = nm.leggiNegozio(id)
+        Dim stagione As New Stagione(Stagione.TipoStagione.AI, Today.AddDays(-10), Nothing, Today.ToString("yy"))
+        stagione.Salva(neg)
+        nm.nuovoOperatore(New NegoziManager.Operatore(0, id, "Anna", "01", "", False))
+        Dim articolo As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(id), id, "M", "BL", "Maglia", "G1", "F1", "D", "", "", "", "", "R1", "", "",
                                                      5D, 25D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "MA", "",
                                                      Nothing, Nothing, Nothing, Nothing, Nothing, "P", "", Now, ArticoliManager.Articolo.TipoModifica.Anagrafica)
         Assert.True(articolo.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
-        art = articolo.IdArticolo
-        Dim gm As New GiacenzeManager
-        gm.importa(art, id, 0, 0, 0, 0, 0, 0, 0, 0, 0, Now, DBNull.Value, Now)
-        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, @p1, 4, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", id, art)
-        nm.nuovoOperatore(New NegoziManager.Operatore(0, id, "Anna", "01", "", False))
+        Dim art As String = articolo.IdArticolo
+        Dim mm As New MovimentiManager
+        mm.nuovo(New MovimentiManager.Movimento(id, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
 
         ' J155 Invia Dati: the package lands in the shop's IN folder
         Dim sm As New SyncManager(lst)
-        Dim neg As NegoziManager.Negozio = nm.leggiNegozio(id)
         Dim fm As New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath)
         Assert.True(fm.putFTPFiles(sm.esportaDati(neg, False, False, False, Date.MinValue), neg, FilesManager.TipoChiamante.Server))
         Assert.Single(Cartella(id, "IN"))
 
-        ' J156 Sincronizza Dati: the shop receives the tables, then sends its receipt
+        ' J156 Sincronizza Dati: the shop, which has sold and sent goods, receives the tables and sends its documents
         Negozio(id)
         nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
-        Dim negC As NegoziManager.Negozio = nm.leggiNegozio(id)
-        fm = New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath)
-        Assert.NotEmpty(fm.getFTPFiles(negC, FilesManager.TipoChiamante.Client))
-        Assert.Equal(My.Application.Info.Version.ToString, fm.caricaDataTable(FilesManager.TipoDataTable.Options, negC).Rows(0)(0).ToString)
-        sm.importaDTNegozi(fm.caricaDataTable(FilesManager.TipoDataTable.Negozi, negC))
-        sm.importaDTOperatori(fm.caricaDataTable(FilesManager.TipoDataTable.OperatoriNegozio, negC))
-        sm.importaDTArticoli(fm.caricaDataTable(FilesManager.TipoDataTable.Articoli, negC), fm.caricaDataTable(FilesManager.TipoDataTable.BarCode, negC),
-                             fm.caricaDataTable(FilesManager.TipoDataTable.Spezzato, negC), fm.caricaDataTable(FilesManager.TipoDataTable.BarCodeEliminati, negC), negC)
-        sm.importaDTGiacenza(fm.caricaDataTable(FilesManager.TipoDataTable.Giacenze, negC))
-        fm.cancellaFilesImportazione(negC)
-        Assert.Equal("Maglia", TestDb.Sql("SELECT Descrizione FROM Articolo WHERE IDArticolo = @p0", art))
-        Assert.Equal(art, TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", art))
-        Assert.Equal("Anna", TestDb.Sql("SELECT Commesso FROM Operatore WHERE IDNegozio = @p0", id))
-        Assert.Equal(4D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", art, id)))
-
+        CFGManager.StagioneCorrente = "PE2000"
         Dim sc As New ScontrinoManager.Scontrino(id, 25D, lst, 25D, 0D, 0D, 0D, 25D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
         sc.AggiungiRiga(art, 25D, 1D, 0D, 0D, 25D, ScontrinoManager.TipoVendita.VEN)
         sc.Salva("CLIENT", Now)
         Dim tr As New TrasferimentoManager.Trasferimento(lst, id, 1, "24", Today, Causale:="TR", IDTrClient:=0)
         tr.InserisciRiga(art, 25D, 2D, 0D, 0D, 50D)
         tr.Salva("CLIENT", Now)
-        negC = nm.leggiNegozio(id)
-        Assert.True(fm.putFTPFiles(sm.esportaDati(negC, False, False, False, Date.MinValue), negC, FilesManager.TipoChiamante.Client))
-        Assert.True(fm.delFTPFiles(New List(Of String) From {"DataSync.zip"}, negC, FilesManager.TipoChiamante.Client))
-        Assert.Empty(Cartella(id, "IN"))
+        Assert.Equal({"Sincronizzazione completata con successo!"}, Sincronizza())
+        Assert.Equal("Maglia", TestDb.Sql("SELECT Descrizione FROM Articolo WHERE IDArticolo = @p0", art))
+        Assert.Equal(art, TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", id))
+        Assert.Equal("Anna", TestDb.Sql("SELECT Commesso FROM Operatore WHERE IDNegozio = @p0", id))
+        Assert.Equal(4D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", art, id)))
+        Assert.Equal("AI20" & Today.ToString("yy"), CFGManager.StagioneCorrente)
         Assert.Equal("SPE", TestDb.Sql("SELECT SyncCS FROM ScontrinoT WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer))
+        Assert.Empty(Cartella(id, "IN"))
 
-        ' J154 Ricevi Dati: the head office imports the receipt and sends its state back
+        ' J154 Ricevi Dati: the head office imports the documents of the shop checked in the list and sends their state back
         Sede()
-        neg = nm.leggiNegozio(id)
-        fm = New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath)
-        Assert.NotEmpty(fm.getFTPFiles(neg, FilesManager.TipoChiamante.Server))
-        sm.importaDTScontrini(fm.caricaDataTable(FilesManager.TipoDataTable.Scontrini, neg))
-        sm.importaDTTrasferimenti(fm.caricaDataTable(FilesManager.TipoDataTable.Trasferimenti, neg))
-        fm.cancellaFilesImportazione(neg)
-        Assert.True(fm.delFTPFiles(New List(Of String) From {"DataSync.zip"}, neg, FilesManager.TipoChiamante.Server))
+        Using v As New viewImport
+            Dim grd As GridEX = CType(v.Controls.Find("grdNegozi", True)(0), GridEX)
+            grd.DataSource = nm.ListaNegozi(True, False)
+            grd.GetRows().First(Function(r) r.Cells(1).Value.ToString = id).CheckState = RowCheckState.Checked
+            Assert.Equal({"Importazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnImportaDati")))
+        End Using
         Assert.Equal(25D, CDec(TestDb.Sql("SELECT SUM(d.Importo) FROM ScontrinoT t JOIN ScontrinoD d ON d.IDScontrinoTServer = t.IDScontrinoTServer WHERE t.IDNegozio = @p0 AND t.IDScontrinoTClient = @p1", id, sc.IDScontrinoTClient)))
         Assert.Equal(2D, CDec(TestDb.Sql("SELECT SUM(d.Quantita) FROM TrasferimentoT t JOIN TrasferimentoD d ON d.IDTrasferimentoTServer = t.IDTrasferimentoTServer WHERE t.IDNegozio = @p0", id)))
-        Assert.True(fm.possoEseguireEsportazioneRidotta(neg))
-        Assert.True(fm.putFTPFiles(sm.esportaDati(neg, False, True, True, Date.MinValue), neg, FilesManager.TipoChiamante.Server))
+        Assert.Empty(Cartella(id, "OUT"))
+        Assert.Single(Cartella(id, "IN"))
 
-        ' the shop learns that its receipt arrived
+        ' the shop's next sync learns that its documents arrived
         Negozio(id)
-        negC = nm.leggiNegozio(id)
-        fm.getFTPFiles(negC, FilesManager.TipoChiamante.Client)
-        sm.importaDTScontrini(fm.caricaDataTable(FilesManager.TipoDataTable.Scontrini, negC))
-        sm.importaDTTrasferimenti(fm.caricaDataTable(FilesManager.TipoDataTable.Trasferimenti, negC))
+        Assert.Equal({"Sincronizzazione completata con successo!"}, Sincronizza())
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM ScontrinoT WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer))
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", tr.IDTrasferimentoTServer))
+    End Sub
+
+    <Fact>
+    Public Sub J157_forced_resend_puts_confirmed_receipts_of_the_period_back_on_the_way()
+        Dim id As String = "R" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        Negozio(id)
+        Dim nm As New NegoziManager
+        nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+        Dim sc As New ScontrinoManager.Scontrino(id, 10D, lst, 10D, 0D, 0D, 0D, 10D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
+        sc.AggiungiRiga("ART1", 10D, 1D, 0D, 0D, 10D, ScontrinoManager.TipoVendita.VEN)
+        sc.Salva("CLIENT", Now)
+        TestDb.Sql("UPDATE ScontrinoD SET SyncCS = 'RIC' WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer)
+        Dim reinvia = Function(risposta As Boolean)
+                          Using f As New frmReinvioScontrini
+                              CType(f.Controls.Find("dtaDallaData", True)(0), Janus.Windows.CalendarCombo.CalendarCombo).Value = Today
+                              CType(f.Controls.Find("dtaAllaData", True)(0), Janus.Windows.CalendarCombo.CalendarCombo).Value = Today
+                              Return Messaggi(Sub() Clicca(f, "btnOK"), risposta)
+                          End Using
+                      End Function
+
+        ' not confirmed: the package goes, the receipt keeps its state
+        Assert.Equal(2, reinvia(False).Count)
+        Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM ScontrinoD WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer))
+        Assert.Equal("Operazione completata con successo!", reinvia(True).Last)
+        Assert.Equal("SPE", TestDb.Sql("SELECT SyncCS FROM ScontrinoD WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer))
+        Using zip As New ICSharpCode.SharpZipLib.Zip.ZipFile(Cartella(id, "OUT").Single)
+            Using sr As New StreamReader(zip.GetInputStream(zip.GetEntry("Scontrini.xml")))
+                Assert.Contains("<IDScontrinoTClient>" & sc.IDScontrinoTClient & "</IDScontrinoTClient>", sr.ReadToEnd)
+            End Using
+        End Using
     End Sub
 
 End Class

@@ -62,7 +62,7 @@ Public Class WebServicesTests
             Assert.Equal("SPE", Negozio("SELECT SyncCS FROM MovimentiFidelity WHERE CodiceCard = @p0", card))
             Assert.Equal(0, CInt(Sede("SELECT COUNT(*) FROM MovimentiFidelity WHERE CodiceCard = @p0", card)))
 
-            Sede("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, @p0)", idNegozio)
+            Sede("INSERT INTO Negozio (IDNegozio, IDCliente, Descrizione, Indirizzo, Citta, CAP, Provincia, Paese) VALUES (@p0, 0, @p0, '', '', '', '', '')", idNegozio)
             InviaMovimenti()
             Assert.Equal("RIC", Negozio("SELECT SyncCS FROM MovimentiFidelity WHERE CodiceCard = @p0", card))
             Assert.Equal("RIC", Negozio("SELECT SyncCS FROM Fidelity WHERE CodiceCard = @p0", card))

@@ -253,6 +253,20 @@ Namespace Manager.Fattura
             Try
                 Using scope As New TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
                     Using conn As DbConnection = SQLDatabase.getNewOpenConnection
+                        If CFGManager.Modalita.ToUpper = "CLIENT" Then
+                            ' Il server rimanda al negozio lo stato (RIC/ELI) delle fatture ricevute:
+                            ' IDFatturaTClient e' l'ID della fattura nel negozio.
+                            For Each dr As DataRow In DT.Rows
+                                Dim cmd As DbCommand = MyCastDB.NuovoCommand("UPDATE FatturaT SET SyncCS = @SyncCS WHERE IDFatturaTServer = @ID AND IDNegozio = @IDNegozio; " &
+                                                                            "UPDATE FatturaD SET SyncCS = @SyncCS WHERE IDFatturaTServer = @ID", conn)
+                                AggiungiParametro(cmd, "@SyncCS", MyCastDB.tipiDati.Testo, 10, dr("SyncCS"))
+                                AggiungiParametro(cmd, "@ID", MyCastDB.tipiDati.Intero, 50, dr("IDFatturaTClient"))
+                                AggiungiParametro(cmd, "@IDNegozio", MyCastDB.tipiDati.Testo, 10, dr("IDNegozio"))
+                                cmd.ExecuteNonQuery()
+                            Next
+                            scope.Complete()
+                            Return
+                        End If
                         Dim idTNuovo As Integer = 0
                         Dim idTNegozio As Integer = -1
                         For Each dr As DataRow In DT.Select("", "IDFatturaTServer, Sequenza")
