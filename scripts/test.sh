@@ -15,7 +15,7 @@ INIT=""
 [ -f src/DorvoRio.sql ] && INIT="--init src/DorvoRio.sql"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $PORT "$DB" $INIT &
 SERVER=$!
-trap 'kill $SERVER $SEDE $WEB $FTP 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
+trap 'kill $SERVER $SEDE $WEB $FTP $SMTP 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
 for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
 
 # the head office's database on a second replacement, and the web services' replacement (stubs/WebServices)
@@ -53,6 +53,13 @@ FTPServer(("127.0.0.1", port), FTPHandler).serve_forever()
 PYTHON
 FTP=$!
 for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$FPORT) 2>/dev/null && break; sleep 0.5; done
+
+# the SMTP server the program's mails go to (Functions.SendMail): what it receives is written to DORVORIO_TEST_SMTP_LOG
+for MPORT in $(seq 2530 2630); do (echo > /dev/tcp/127.0.0.1/$MPORT) 2>/dev/null || break; done
+export DORVORIO_TEST_SMTP_PORT=$MPORT DORVORIO_TEST_SMTP_LOG="$(dirname "$DB")/smtp.log"
+/usr/bin/python3 -u -m aiosmtpd -n -l 127.0.0.1:$MPORT > "$DORVORIO_TEST_SMTP_LOG" 2>&1 &
+SMTP=$!
+for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$MPORT) 2>/dev/null && break; sleep 0.5; done
 
 # the program's connection string (My.Settings cnnDbNegozi) points at it; with -noappdomain the runner's
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a

@@ -14,12 +14,12 @@ Public Class SyncTests
 
     Private ReadOnly lst As New List(Of Thread)
 
-    Private Shared Sub Sede()
+    Friend Shared Sub Sede()
         SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN")
         CFGManager.Modalita = "SERVER"
     End Sub
 
-    Private Shared Sub Negozio(ByVal idNegozio As String)
+    Friend Shared Sub Negozio(ByVal idNegozio As String)
         TestDb.Connetti("CLIENT")
         CFGManager.IDNegozio = idNegozio
     End Sub

@@ -1,5 +1,5 @@
 ' Small replacement for AegisImplicitMail (not to be had here) over System.Net.Mail: MimeMailer sends a
-' message to the SMTP server it is given, with STARTTLS when SslType asks for encryption (implicit SSL on
+' message to the SMTP server it is given, with STARTTLS when SslType is Ssl or Tls (implicit SSL on
 ' connect is not offered by System.Net.Mail), and TestConnection really connects to that server.
 Imports System.ComponentModel
 Imports System.IO
@@ -79,7 +79,7 @@ Namespace AegisImplicitMail
 
         ''' <summary>Sends the message in the background, with User and Password unless UseDefault (then without login); SendCompleted tells how it ended.</summary>
         Public Sub SendMailAsync(ByVal message As MimeMailMessage)
-            Dim client As New SmtpClient(host, port) With {.EnableSsl = SslType <> SslMode.None}
+            Dim client As New SmtpClient(host, port) With {.EnableSsl = SslType = SslMode.Ssl OrElse SslType = SslMode.Tls}
             If AuthenticationMode <> AuthenticationType.UseDefault AndAlso Not String.IsNullOrEmpty(User) Then
                 client.Credentials = New NetworkCredential(User, Password)
             End If
