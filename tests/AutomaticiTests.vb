@@ -36,11 +36,14 @@ Public Class AutomaticiTests
         nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", id & "@negozi.example", ""))
         nm.nuovo(New NegoziManager.Negozio(id & "D", 0, "Destinazione", "", "", "", "", "", "", "", "dest@negozi.example", ""))
         CFGManager.UsaServerWebSalvaDocumenti = web
+        Dim art As String = SyncTests.NuovoArticolo(id)
         Dim sc As New ScontrinoManager.Scontrino(id, 10D, lst, 10D, 0D, 0D, 0D, 10D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
-        sc.AggiungiRiga("ART1", 10D, 1D, 0D, 0D, 10D, ScontrinoManager.TipoVendita.VEN)
+        sc.AggiungiRiga(art, 10D, 1D, 0D, 0D, 10D, ScontrinoManager.TipoVendita.VEN)
         sc.Salva("CLIENT", dtaAzione)
-        Dim tr As New TrasferimentoManager.Trasferimento(lst, id, 1, "24", Today, IDNegozioDestinazione:=id & "D", Causale:="TR", IDTrClient:=0)
-        tr.InserisciRiga("ART1", 10D, 2D, 0D, 0D, 20D)
+        ' the transfer's reason asks for a packing-list file (5th setting "C")
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione, Lingue) VALUES ('CAUSALE', @p0, 'Trasferimento', 'C ;S;;;C')", id)
+        Dim tr As New TrasferimentoManager.Trasferimento(lst, id, 1, "24", Today, IDNegozioDestinazione:=id & "D", Causale:=id, IDTrClient:=0)
+        tr.InserisciRiga(art, 10D, 2D, 0D, 0D, 20D)
         tr.Salva("CLIENT", dtaAzione, False, web)
         For Each t As Thread In lst
             t.Join()
@@ -63,7 +66,7 @@ Public Class AutomaticiTests
     End Function
 
     <Fact>
-    Public Sub J165_J166_saved_receipt_and_transfer_reach_the_head_office_and_the_transfer_is_mailed()
+    Public Sub J165_J166_saved_receipt_and_transfer_reach_the_head_office_and_the_transfer_is_mailed_and_packed()
         Dim id As String = "M" & Guid.NewGuid.ToString("N").Substring(0, 7)
         CFGManager.SmtpAddress = "127.0.0.1"
         CFGManager.SmtpPort = CInt(Environment.GetEnvironmentVariable("DORVORIO_TEST_SMTP_PORT"))
@@ -72,6 +75,9 @@ Public Class AutomaticiTests
         CFGManager.SmtpPassword = ""
         CFGManager.InviaMailBollaNegozioDestinatario = True
         CFGManager.OggettoMailBolla = "Bolla " & id
+        CFGManager.CreaPLdaBolla = True
+        CFGManager.FilesDestPath = Path.Combine(Path.GetTempPath, id) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(CFGManager.FilesDestPath)
         Dim doc = NegozioConDocumenti(id, Now, True)
         Assert.Equal("1/1", Arrivati(id))
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM ScontrinoT WHERE IDScontrinoTServer = @p0", doc.Item1.IDScontrinoTServer))
@@ -79,6 +85,7 @@ Public Class AutomaticiTests
         Dim posta As String = File.ReadAllText(Environment.GetEnvironmentVariable("DORVORIO_TEST_SMTP_LOG"))
         Assert.Contains("Subject: Bolla " & id & " 1 del", posta)
         Assert.Contains("dest@negozi.example", posta)
+        Assert.NotEmpty(Directory.GetFiles(CFGManager.FilesDestPath))
     End Sub
 
     <Fact>

@@ -56,6 +56,15 @@ Public Class SyncTests
         CFGManager.UsaServerWebSalvaDocumenti = False
     End Sub
 
+    ''' <summary>An article of the catalogue, coded and barcoded as codice, written as the article screen writes it; its IdArticolo.</summary>
+    Friend Shared Function NuovoArticolo(ByVal codice As String) As String
+        Dim articolo As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(codice), codice, "M", "BL", "Maglia", "G1", "F1", "D", "", "", "", "", "R1", "", "",
+                                                     5D, 25D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "MA", "",
+                                                     Nothing, Nothing, Nothing, Nothing, Nothing, "P", "", Now, ArticoliManager.Articolo.TipoModifica.Anagrafica)
+        Assert.True(articolo.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
+        Return articolo.IdArticolo
+    End Function
+
     ''' <summary>The shop's Sincronizza Dati: its screen's button, answering the messages it shows.</summary>
     Private Shared Function Sincronizza() As List(Of String)
         Using v As New viewClientImportExport
@@ -74,11 +83,7 @@ Public Class SyncTests
         Dim stagione As New Stagione(Stagione.TipoStagione.AI, Today.AddDays(-10), Nothing, Today.ToString("yy"))
         stagione.Salva(neg)
         nm.nuovoOperatore(New NegoziManager.Operatore(0, id, "Anna", "01", "", False))
-        Dim articolo As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(id), id, "M", "BL", "Maglia", "G1", "F1", "D", "", "", "", "", "R1", "", "",
-                                                     5D, 25D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "MA", "",
-                                                     Nothing, Nothing, Nothing, Nothing, Nothing, "P", "", Now, ArticoliManager.Articolo.TipoModifica.Anagrafica)
-        Assert.True(articolo.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
-        Dim art As String = articolo.IdArticolo
+        Dim art As String = NuovoArticolo(id)
         Dim mm As New MovimentiManager
         mm.nuovo(New MovimentiManager.Movimento(id, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
 
