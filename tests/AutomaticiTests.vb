@@ -95,16 +95,20 @@ Public Class AutomaticiTests
         Assert.Equal("0/0", Arrivati(id, False))
         CFGManager.UsaServerWebSalvaDocumenti = True
         CFGManager.TentaDiInviareScontriniNonSpediti = True
-        Using main As New frmDorvoRio
-            Esegui(main, "Timer1_Tick", Nothing, EventArgs.Empty)
-            Assert.Equal(Format(Now, "dd/MM/yyyy HH:mm"), Testo(main, "CCCData"))
-            For i As Integer = 1 To 11
+        Try
+            Using main As New frmDorvoRio
+                Esegui(main, "Timer1_Tick", Nothing, EventArgs.Empty)
+                Assert.Equal(Format(Now, "dd/MM/yyyy HH:mm"), Testo(main, "CCCData"))
+                For i As Integer = 1 To 11
+                    Esegui(main, "tmrTask_Tick", Nothing, EventArgs.Empty)
+                Next
+                Assert.Equal("0/0", Arrivati(id, False))
                 Esegui(main, "tmrTask_Tick", Nothing, EventArgs.Empty)
-            Next
-            Assert.Equal("0/0", Arrivati(id, False))
-            Esegui(main, "tmrTask_Tick", Nothing, EventArgs.Empty)
-            Assert.StartsWith("Task: ( ", Testo(main, "CCCTask"))
-        End Using
+                Assert.StartsWith("Task: ( ", Testo(main, "CCCTask"))
+            End Using
+        Finally
+            CFGManager.TentaDiInviareScontriniNonSpediti = False
+        End Try
         Assert.Equal("1/1", Arrivati(id))
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM ScontrinoT WHERE IDScontrinoTServer = @p0", doc.Item1.IDScontrinoTServer))
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM TrasferimentoT WHERE IDTrasferimentoTServer = @p0", doc.Item2.IDTrasferimentoTServer))
