@@ -162,4 +162,28 @@ Public Class SyncTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J159_web_site_data_gets_the_web_shops_and_groups()
+        Dim id As String = "G" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        TestDb.Connetti("SERVER")
+        Dim nm As New NegoziManager
+        nm.nuovo(New NegoziManager.Negozio(id, 0, "Negozio web " & id, "Via Po 3", "Torino", "10100", "TO", "IT", "", "", "", ""))
+        TestDb.Sql("UPDATE Negozio SET ExportWeb = 1 WHERE IDNegozio = @p0", id)
+        CFGManager.CodiceClienteWeb = id
+        TestDb.Sql("INSERT INTO GruppoWeb (Gruppo, Cliente, Descrizione, Sequenza) VALUES ('G1', @p0, 'Centro', 1)", id)
+        ' the web site's database: here the head office's one of the test run
+        CFGManager.cnnWeb = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN")
+        Using f As New frmAggiornaNegoziWeb
+            Assert.Equal({"Aggiornamento dati WEB EFFETTUATO."}, Messaggi(Sub() Clicca(f, "btnAggiorna")))
+        End Using
+        Sede()
+        Try
+            Assert.Equal("Negozio web " & id, TestDb.Sql("SELECT Descrizione FROM Negozio WHERE IDNegozio = @p0", id))
+            Assert.Equal("Centro", TestDb.Sql("SELECT Descrizione FROM GruppoWeb WHERE Cliente = @p0", id))
+        Finally
+            ' the web site's shop row is not one the head office's shops read
+            TestDb.Sql("DELETE FROM Negozio WHERE IDNegozio = @p0", id)
+        End Try
+    End Sub
+
 End Class
