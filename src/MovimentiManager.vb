@@ -4,7 +4,8 @@ Imports DorvoRio.fendalia.common
 ''' <summary>
 ''' Stock movements (table Movimento) and their effect on the store's stock row (Giacenza). Each
 ''' movement is booked with its report columns (rpt*) filled as the inventory and archiving scripts
-''' fill them: loads positive, unloads negative, sales counted in rptVenduto with the opposite sign.
+''' fill them: loads positive, unloads negative; a sale or return counts only in rptVenduto, with the
+''' opposite sign, as the reports take the stock for Disponibilita - Venduto.
 ''' </summary>
 Public Class MovimentiManager
 
@@ -76,14 +77,15 @@ Public Class MovimentiManager
             Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
                 Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
                     Dim qta As Decimal = mov.Quantita
-                    Dim disponibilita As Decimal = qta
-                    Dim venduto As Decimal = If(mov.TipoDocumento = Movimento.TipoDocumentoEnum.Scontrino, -qta, 0D)
+                    Dim vendita As Boolean = mov.TipoDocumento = Movimento.TipoDocumentoEnum.Scontrino
+                    Dim disponibilita As Decimal = If(vendita, 0D, qta)
+                    Dim venduto As Decimal = If(vendita, -qta, 0D)
                     Dim iva As Decimal = (100 + mov.PercIva) / 100
                     Dim valori As Object() = {ContatoreManager.getInstance.getLngContatore(cnn, "Movimento"), mov.IDNegozio, mov.IDArticolo, qta, mov.Data,
                         mov.TipoMovimento.ToString, mov.CodiceDocumento, mov.TipoDocumento.ToString, mov.Prezzo, mov.Costo, mov.Stagione, mov.Anno,
                         If(mov.TipoDocumento = Movimento.TipoDocumentoEnum.PackingList, qta, 0D),
-                        If(mov.TipoDocumento <> Movimento.TipoDocumentoEnum.PackingList AndAlso qta > 0, qta, 0D),
-                        If(qta < 0, qta, 0D),
+                        If(mov.TipoDocumento <> Movimento.TipoDocumentoEnum.PackingList AndAlso disponibilita > 0, qta, 0D),
+                        If(disponibilita < 0, qta, 0D),
                         disponibilita, disponibilita * mov.Costo, disponibilita * mov.Costo * iva,
                         venduto, venduto * mov.Prezzo, venduto * mov.Prezzo / iva, venduto * mov.Costo, venduto * mov.Costo * iva,
                         CurrentUser.GetInstance.Nome, Now, CurrentUser.GetInstance.Nome, Now, mov.FasciaPrezzo, mov.Categoria, mov.Peso, mov.RigaDocumento, mov.Causale, mov.PercIva}

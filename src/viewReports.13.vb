@@ -343,7 +343,7 @@ Partial Public Class viewReports
             "SUM(CASE WHEN 1 = 1" & periodo & " THEN Movimento.rptVenduto ELSE 0 END) AS Venduto, " &
             "SUM(CASE WHEN 1 = 1" & periodo & " THEN Movimento.rptVendutoPrezzoImponibile ELSE 0 END) AS VendutoPrezzoImponibile, " &
             "SUM(CASE WHEN 1 = 1" & periodo & " THEN Movimento.rptVendutoCostoImponibile ELSE 0 END) AS VendutoCostoImponibile, " &
-            "SUM(Movimento.rptDisponibilita) AS Disponibilita " &
+            "SUM(Movimento.Quantita) AS Disponibilita " &
             "FROM Movimento INNER JOIN Articolo ON Movimento.IDArticolo = Articolo.IDArticolo INNER JOIN Negozio ON Movimento.IDNegozio = Negozio.IDNegozio" & JOIN_DESCRIZIONI &
             "WHERE " & CondizioneNegozi("Movimento.IDNegozio") & fine & CondizioneFiltriGenerali() &
             " GROUP BY Negozio.IDNegozio, Negozio.Descrizione, " & GruppoArticolo(True) &
@@ -389,14 +389,14 @@ Partial Public Class viewReports
         Boolean.TryParse(strFiltriAggiuntivi, conZero)
         Dim colonne As String = ""
         For i As Integer = 0 To 9
-            colonne &= If(i < NegoziClienti.Count, "SUM(CASE WHEN Movimento.IDNegozio = " & ParametroRpt(NegoziClienti(i)) & " THEN Movimento.rptDisponibilita ELSE 0 END)", "0") & " AS Giacenza" & (i + 1) & ", "
+            colonne &= If(i < NegoziClienti.Count, "SUM(CASE WHEN Movimento.IDNegozio = " & ParametroRpt(NegoziClienti(i)) & " THEN Movimento.Quantita ELSE 0 END)", "0") & " AS Giacenza" & (i + 1) & ", "
         Next
         If Opzioni <> "" Then Opzioni = vbCrLf
         Opzioni = If(conZero, "Stampa anche gli articoli a giacenza zero", "Stampa solo gli articoli con giacenza")
-        Return "SELECT " & ColonneArticolo(bTgColore) & ", " & colonne & "SUM(Movimento.rptDisponibilita) AS Totale " &
+        Return "SELECT " & ColonneArticolo(bTgColore) & ", " & colonne & "SUM(Movimento.Quantita) AS Totale " &
             "FROM Movimento INNER JOIN Articolo ON Movimento.IDArticolo = Articolo.IDArticolo" & JOIN_DESCRIZIONI &
             "WHERE " & CondizioneNegozi("Movimento.IDNegozio") & CondizioniPeriodo("Movimento.Data", "", DTa) & CondizioneFiltriGenerali() &
-            " GROUP BY " & GruppoArticolo(bTgColore) & If(conZero, "", " HAVING SUM(Movimento.rptDisponibilita) <> 0") &
+            " GROUP BY " & GruppoArticolo(bTgColore) & If(conZero, "", " HAVING SUM(Movimento.Quantita) <> 0") &
             " ORDER BY " & String.Join(", ", (From g In lstRaggruppamenti Where g <> "" Select "Articolo." & g).ToArray) & If(lstRaggruppamenti.Any(Function(g) g <> ""), ", ", "") &
             OrdineArticolo() & If(bTgColore, ", Articolo.Taglia, Articolo.Colore", "")
     End Function

@@ -382,6 +382,7 @@ Namespace Janus.Windows.GridEX.EditControls
         Private mPendingValue As Object
         Private mUpdating As Boolean
         Private mInitializing As Boolean
+        Private mLayout As GridEXLayout
 
         Public Event ValueChanged As EventHandler
         Public Event CloseUp As EventHandler
@@ -436,8 +437,21 @@ Namespace Janus.Windows.GridEX.EditControls
         End Property
 
         Public Property ComboStyle As ComboStyle
-        Public Property DesignTimeLayout As GridEXLayout
         Public Property SelectInDataSource As Boolean
+
+        ''' <summary>The drop-down's columns are the layout's, in its order (the column keys of its LayoutString).</summary>
+        Public Property DesignTimeLayout As GridEXLayout
+            Get
+                Return mLayout
+            End Get
+            Set(value As GridEXLayout)
+                mLayout = value
+                If value Is Nothing OrElse String.IsNullOrEmpty(value.LayoutString) Then Return
+                For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(value.LayoutString, "<Column\d+ ID=""([^""]+)""")
+                    If mList.RootTable.Columns.Find(m.Groups(1).Value) Is Nothing Then mList.RootTable.Columns.AddColumn(m.Groups(1).Value, Nothing)
+                Next
+            End Set
+        End Property
         Public Property VisualStyle As VisualStyle
         Public Property VisualStyleManager As Janus.Windows.Common.VisualStyleManager
 
@@ -510,12 +524,13 @@ Namespace Janus.Windows.GridEX.EditControls
             End Set
         End Property
 
+        ''' <summary>The chosen row's data item; a row added with AddItem has none and stands for itself.</summary>
         Public Property SelectedItem As Object
             Get
-                Return If(mItem Is Nothing, Nothing, mItem.DataRow)
+                Return If(mItem Is Nothing, Nothing, If(mItem.DataRow, mItem))
             End Get
             Set(value As Object)
-                Choose(Items().FirstOrDefault(Function(r) Equals(r.DataRow, value)))
+                Choose(Items().FirstOrDefault(Function(r) Equals(If(r.DataRow, r), value)))
             End Set
         End Property
 
