@@ -398,4 +398,63 @@ Public Class ReportsTests
         Assert.Equal(New Byte() {1, 2, 3}, CType(r("logo"), Byte()))
     End Sub
 
+    ' Impostazioni > Filtri Stampe: the brands ticked are the ones the reports keep; with the exclusions on,
+    ' the brands ticked there are left out.
+    <Fact>
+    Public Sub General_filters_keep_the_ticked_codes_and_leave_out_the_excluded()
+        Dim marchio As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 4), altro As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 4)
+        Dim b As String = Codice()
+        Sql("UPDATE Articolo SET Marchio = @p0 WHERE IDArticolo = @p1", marchio, id)
+        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Anno, Stagione, Costo, Prezzo, Stato) VALUES (@p0 + 'M01', @p0, 'M', '01', 'Art ' + @p0, @p1, '24', 'A', 40, 100, 'Visibile')", b, altro)
+        For Each m As String In {marchio, altro}
+            Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('MAR', @p0, 'Marchio ' + @p0)", m)
+        Next
+        PackingList(5)
+        Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(n, b & "M01", 4, Now.AddDays(-1), MovimentiManager.Movimento.TipoDocumentoEnum.PackingList, "1", 100, 40, 22, "A", "24", 0, 1, 0), MovimentiManager.TipoChiamante.Server)
+        Dim spunta = Sub(f As Form, griglia As String, codice As String, valore As Boolean) Ctl(Of Janus.Windows.GridEX.GridEX)(f, griglia).GetRows.Single(Function(g) CStr(g.Cells("Codice").Value) = codice).IsChecked = valore
+        Dim articoli = Function() (From r In Report(Sub(v) v.avvia("RiepilogoNegozi", New List(Of String) From {n}, "", "", "", "", "False", False, True, "Articolo", False, "", "", 0, True, "", "Codice", False, False, False, False)) Select CStr(r("Articolo"))).ToArray
+
+        ' The ribbon shows the filter modeless; OK writes it.
+        Dim filtra = Sub(imposta As Action(Of Form))
+                         Dim filtro As New frmFiltroGenerale
+                         filtro.Show()
+                         imposta(filtro)
+                         Ctl(Of Button)(filtro, "btnConferma").PerformClick()
+                         Assert.Equal(DialogResult.OK, filtro.DialogResult)
+                     End Sub
+        filtra(Sub(f) spunta(f, "grdMarchio", marchio, True))
+        Assert.Equal({a}, articoli())
+
+        filtra(Sub(f)
+                   spunta(f, "grdMarchio", marchio, False)
+                   spunta(f, "grdEscludiMarchio", marchio, True)
+                   Ctl(Of CheckBox)(f, "chkAttivaEsclusioni").Checked = True
+               End Sub)
+        Assert.Equal({b}, articoli())
+    End Sub
+
+    ' Stampe > Analisi: the query kept in DesVar (QryAnalisi) runs with the value typed for its parameter (QryParametri).
+    <Fact>
+    Public Sub J153_analysis_query_runs_with_the_value_typed()
+        Dim q As String = Codice()
+        Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione, Note) VALUES ('QryAnalisi', @p0, 'Analisi ' + @p0, 'SELECT Articolo, Descrizione FROM Articolo WHERE Articolo = @Art')", q)
+        Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione, Note) VALUES ('QryParametri', @p0, 'Parametro', 'TESTO|Articolo|@Art')", q)
+        Dim forms As Object = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim principale As frmDorvoRio = CType(forms.GetType().GetProperty("frmDorvoRio").GetValue(forms), frmDorvoRio)
+        Using contenitore As New Form
+            Dim vista As New Janus.Windows.UI.Dock.UIPanelInnerContainer With {.Dock = DockStyle.Fill}
+            contenitore.Controls.Add(vista)
+            contenitore.Show()
+            principale.objCurrentView = New CurrentView(vista, "DorvoRio.exe", New Janus.Windows.Common.VisualStyleManager)
+            Assert.True(principale.objCurrentView.LoadObjectView("DorvoRio.viewAnalisiGriglia"))
+            Dim v As viewBase = principale.objCurrentView.myView
+            Dim scelta = Ctl(Of Janus.Windows.EditControls.UIComboBox)(v, "cmbScelta")
+            scelta.SelectedIndex = Enumerable.Range(0, scelta.Items.Count).Single(Function(i) scelta.Items(i).Text = "Analisi " & q)
+            Ctl(Of Control)(v, "filtroTesto").Text = a
+            Ctl(Of Button)(v, "filtroApplica").PerformClick()
+            Dim r As DataRow = CType(Ctl(Of Janus.Windows.GridEX.GridEX)(v, "grdDati").DataSource, DataTable).Rows.Cast(Of DataRow).Single
+            Assert.Equal(a, r("Articolo"))
+        End Using
+    End Sub
+
 End Class
