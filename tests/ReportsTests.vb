@@ -27,6 +27,7 @@ Public Class ReportsTests
         Sql("IF NOT EXISTS (SELECT * FROM tblColore WHERE Codice = '01') INSERT INTO tblColore VALUES ('01', 'Bianco', 1)")
         Call New NegoziManager().setSelezionati(New List(Of String) From {n})
         ' Other tests book movements numbered past the highest one; the program's counter goes on from there.
+        Sql("IF NOT EXISTS (SELECT * FROM Contatore WHERE IDContatore = 'Movimento') INSERT INTO Contatore (IDContatore, Valore) VALUES ('Movimento', 0)")
         Sql("UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
     End Sub
 
