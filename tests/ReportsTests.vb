@@ -460,4 +460,32 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ' A report dialog keeps OK from going on until its required choice is made, and says which.
+    <Fact>
+    Public Sub Report_dialogs_refuse_ok_without_their_required_choice()
+        Call New NegoziManager().setSelezionati(New List(Of String))
+        Dim rifiuta = Sub(f As Form, messaggio As String)
+                          Dim esito As DialogResult
+                          Assert.Equal({messaggio}, Messaggi(Sub() esito = f.ShowDialog(), f))
+                          Assert.NotEqual(DialogResult.OK, esito)
+                      End Sub
+        rifiuta(New frmStampaOrdini, "Selezionare prima almeno un negozio")
+        rifiuta(New frmStampaVenditeCard(Nothing, Nothing), "Selezionare prima almeno un cliente")
+        rifiuta(New frmStampaStatisticaGruppiTaglie, "Selezionare un gruppo taglie.")
+    End Sub
+
+    ' The delivery note printed from the transfers (dlgReport): its lines, at the detail the settings ask for.
+    <Fact>
+    Public Sub Delivery_note_print_shows_the_notes_lines()
+        Dim t As Object = Sql("INSERT INTO TrasferimentoT (IDTrasferimentoTServer, IDNegozio, NumeroTrasferimentoNegozio, DataTrasferimentoNegozio, DescrizioneMittente, IDNegozioDestinazione, Causale) " &
+            "SELECT ISNULL(MAX(IDTrasferimentoTServer), 0) + 1, @p0, 9, GETDATE(), 'Negozio', @p0, 'TRA' FROM TrasferimentoT; SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT", n)
+        Sql("INSERT INTO TrasferimentoD (IDTrasferimentoDServer, IDTrasferimentoTServer, Riga, IDArticolo, Quantita, Prezzo, Importo) SELECT ISNULL(MAX(IDTrasferimentoDServer), 0) + 1, @p0, 1, @p1, 3, 100, 300 FROM TrasferimentoD", t, id)
+        Dim d As New dlgReport
+        Assert.Empty(Messaggi(Sub() d.caricaReportBolla(CInt(t), "Taglia", CFGManager.OrdinamentoStampaBolle, True)))
+        Dim r As DataRow = Riga(Ctl(Of CrystalReportViewer)(d, "CrystalReportViewer1").ReportSource.Dati.Tables("comando").Select())
+        Assert.Equal(3D, CDec(r("Quantita")))
+        Assert.Equal(300D, CDec(r("Importo")))
+        Assert.Equal("M", r("Taglia"))
+    End Sub
+
 End Class
