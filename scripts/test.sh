@@ -110,4 +110,4 @@ done
 # screens need a display: Xvfb where there is none
 XVFB=()
 [ -z "$DISPLAY" ] && XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24")
-cd $RUNNER && "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain
+cd $RUNNER && "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain $XUNIT_ARGS

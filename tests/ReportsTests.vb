@@ -58,10 +58,12 @@ Public Class ReportsTests
 
     ' A receipt of qta pieces at prezzo (list price 100) and its unload.
     Private Function Vendita(ByVal qta As Integer, Optional ByVal prezzo As Decimal = 100, Optional ByVal card As String = Nothing) As Object
-        Dim sc As Object = Sql("INSERT INTO ScontrinoT (IDScontrinoTServer, IDNegozio, Data, Totale, SyncCS, NumeroCassa, NumeroScontrinoCassa, Anno, Stagione, CodiceCard, Sconto, Deduzione) " &
-            "SELECT ISNULL(MAX(IDScontrinoTServer), 0) + 1, @p0, DATEADD(day, -1, GETDATE()), @p1, 'OK', 1, 1, '24', 'A', @p2, 0, 0 FROM ScontrinoT; SELECT MAX(IDScontrinoTServer) FROM ScontrinoT", n, qta * prezzo, card)
-        Dim riga As Object = Sql("INSERT INTO ScontrinoD (IDScontrinoDServer, IDScontrinoTServer, IDArticolo, Prezzo, Quantita, Sconto, Deduzione, Importo, TipoAzione, SyncCS, Peso, CostoAn, PrezzoAn, AnnoAn, StagioneAn, IVA, Categoria) " &
-            "SELECT ISNULL(MAX(IDScontrinoDServer), 0) + 1, @p0, @p1, @p2, @p3, 100 - @p2, 0, @p2 * @p3, 'VEN', 'OK', 1, 40, 100, '24', 'A', 22, 0 FROM ScontrinoD; SELECT MAX(IDScontrinoDServer) FROM ScontrinoD", sc, id, prezzo, qta)
+        Dim sc As Object = MagazzinoTests.Contatore("ScontrinoT")
+        Sql("INSERT INTO ScontrinoT (IDScontrinoTServer, IDNegozio, Data, Totale, SyncCS, NumeroCassa, NumeroScontrinoCassa, Anno, Stagione, CodiceCard, Sconto, Deduzione) " &
+            "VALUES (@p3, @p0, DATEADD(day, -1, GETDATE()), @p1, 'OK', 1, 1, '24', 'A', @p2, 0, 0)", n, qta * prezzo, card, sc)
+        Dim riga As Object = MagazzinoTests.Contatore("ScontrinoD")
+        Sql("INSERT INTO ScontrinoD (IDScontrinoDServer, IDScontrinoTServer, IDArticolo, Prezzo, Quantita, Sconto, Deduzione, Importo, TipoAzione, SyncCS, Peso, CostoAn, PrezzoAn, AnnoAn, StagioneAn, IVA, Categoria) " &
+            "VALUES (@p4, @p0, @p1, @p2, @p3, 100 - @p2, 0, @p2 * @p3, 'VEN', 'OK', 1, 40, 100, '24', 'A', 22, 0)", sc, id, prezzo, qta, riga)
         If card IsNot Nothing Then Sql("INSERT INTO ScontrinoT_Promo (IDScontrinoTServer, Tipo, Circuito, Codice) VALUES (@p0, 'FC', 'NEGOZIO', @p1)", sc, card)
         Movimento(-qta, MovimentiManager.Movimento.TipoDocumentoEnum.Scontrino, CStr(sc), CStr(riga), prezzo)
         Return sc
@@ -179,9 +181,10 @@ Public Class ReportsTests
     Public Sub J133_transfers_report_lists_the_notes_received()
         Dim a_ As String = Codice()
         Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Destinazione')", a_)
-        Dim t As Object = Sql("INSERT INTO TrasferimentoT (IDTrasferimentoTServer, IDNegozio, NumeroTrasferimentoNegozio, DataTrasferimentoNegozio, DescrizioneMittente, IDNegozioDestinazione, DescrizioneDestinazione, Causale, Anno, Stagione) " &
-            "SELECT ISNULL(MAX(IDTrasferimentoTServer), 0) + 1, @p0, 7, GETDATE(), 'Negozio', @p1, 'Destinazione', 'TRA', '24', 'A' FROM TrasferimentoT; SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT", n, a_)
-        Sql("INSERT INTO TrasferimentoD (IDTrasferimentoDServer, IDTrasferimentoTServer, Riga, IDArticolo, Quantita, Prezzo, Importo) SELECT ISNULL(MAX(IDTrasferimentoDServer), 0) + 1, @p0, 1, @p1, 4, 100, 400 FROM TrasferimentoD", t, id)
+        Dim t As Object = MagazzinoTests.Contatore("TrasferimentoT")
+        Sql("INSERT INTO TrasferimentoT (IDTrasferimentoTServer, IDNegozio, NumeroTrasferimentoNegozio, DataTrasferimentoNegozio, DescrizioneMittente, IDNegozioDestinazione, DescrizioneDestinazione, Causale, Anno, Stagione) " &
+            "VALUES (@p2, @p0, 7, GETDATE(), 'Negozio', @p1, 'Destinazione', 'TRA', '24', 'A')", n, a_, t)
+        Sql("INSERT INTO TrasferimentoD (IDTrasferimentoDServer, IDTrasferimentoTServer, Riga, IDArticolo, Quantita, Prezzo, Importo) VALUES (@p2, @p0, 1, @p1, 4, 100, 400)", t, id, MagazzinoTests.Contatore("TrasferimentoD"))
         Dim f As New frmStampaBolleNegozio(Nothing, Nothing)
         Conferma(f, Sub() Ctl(Of Janus.Windows.EditControls.UIComboBox)(f, "cmbCausale").SelectedValue = "")
         Dim r As DataRow = Riga(Report(Sub(v) v.avvia(f.NomeStampa, f.IDNegozio, f.Anno, f.Stagione, f.dataDa, f.dataA, f.FiltroAggiuntivo, False, f.usaFiltriGenerali, "Articolo", False, "", "", 0, True, Nothing, Nothing, False, False, False, False)))
@@ -477,9 +480,10 @@ Public Class ReportsTests
     ' The delivery note printed from the transfers (dlgReport): its lines, at the detail the settings ask for.
     <Fact>
     Public Sub Delivery_note_print_shows_the_notes_lines()
-        Dim t As Object = Sql("INSERT INTO TrasferimentoT (IDTrasferimentoTServer, IDNegozio, NumeroTrasferimentoNegozio, DataTrasferimentoNegozio, DescrizioneMittente, IDNegozioDestinazione, Causale) " &
-            "SELECT ISNULL(MAX(IDTrasferimentoTServer), 0) + 1, @p0, 9, GETDATE(), 'Negozio', @p0, 'TRA' FROM TrasferimentoT; SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT", n)
-        Sql("INSERT INTO TrasferimentoD (IDTrasferimentoDServer, IDTrasferimentoTServer, Riga, IDArticolo, Quantita, Prezzo, Importo) SELECT ISNULL(MAX(IDTrasferimentoDServer), 0) + 1, @p0, 1, @p1, 3, 100, 300 FROM TrasferimentoD", t, id)
+        Dim t As Object = MagazzinoTests.Contatore("TrasferimentoT")
+        Sql("INSERT INTO TrasferimentoT (IDTrasferimentoTServer, IDNegozio, NumeroTrasferimentoNegozio, DataTrasferimentoNegozio, DescrizioneMittente, IDNegozioDestinazione, Causale) " &
+            "VALUES (@p1, @p0, 9, GETDATE(), 'Negozio', @p0, 'TRA')", n, t)
+        Sql("INSERT INTO TrasferimentoD (IDTrasferimentoDServer, IDTrasferimentoTServer, Riga, IDArticolo, Quantita, Prezzo, Importo) VALUES (@p2, @p0, 1, @p1, 3, 100, 300)", t, id, MagazzinoTests.Contatore("TrasferimentoD"))
         Dim d As New dlgReport
         Assert.Empty(Messaggi(Sub() d.caricaReportBolla(CInt(t), "Taglia", CFGManager.OrdinamentoStampaBolle, True)))
         Dim r As DataRow = Riga(Ctl(Of CrystalReportViewer)(d, "CrystalReportViewer1").ReportSource.Dati.Tables("comando").Select())
