@@ -145,8 +145,224 @@ Partial Public Class viewArticoli
         If init Then VisualizzaDati(Nothing, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' The commands of the view's bar and of their keys, by UICommand.Key (the bar copies share
+    ''' the keys); the grid's double click and the export button land here too.
+    ''' </summary>
     Private Sub cmdViewMain_CommandClick(sender As Object, e As Janus.Windows.UI.CommandBars.CommandEventArgs) Handles cmdViewMain.CommandClick
+        Try
+            Select Case e.Command.Key
+                Case "Esci"
+                    frmDorvoRio.objCurrentView.UnloadObjectView()
+                Case "Nuovo"
+                    NuovoArticolo(Nothing)
+                Case "Copia"
+                    If ArticoloSelezionato() Then NuovoArticolo(mArticolo.IdArticolo)
+                Case "Modifica"
+                    If ArticoloSelezionato() Then
+                        Using f As New frmModificaArticolo(mArticolo)
+                            If f.ShowDialog(Me) = DialogResult.OK Then VisualizzaDati(mArticolo.IdArticolo, Nothing)
+                        End Using
+                    End If
+                Case "cmdCancella"
+                    CancellaArticolo()
+                Case "Figli"
+                    If ArticoloSelezionato() Then
+                        Using f As New frmGestioneFigli(mArticolo.IdArticolo, CFGManager.TipoGestioneArticolo)
+                            f.ShowDialog(Me)
+                        End Using
+                        VisualizzaDati(mArticolo.IdArticolo, Nothing)
+                    End If
+                Case "LockArticolo", "StatoArticolo", "StatoPrezzo"
+                    CambiaStato(e.Command.Key)
+                Case "Anomalie"
+                    Using f As New frmFiltriAnomalieArticoli(If(strAnomalieArticolo, ""))
+                        If f.ShowDialog(Me) = DialogResult.OK Then
+                            strAnomalieArticolo = f.Filtro
+                            ' Ticking the box reloads the list; when it is ticked already, the list is reloaded here.
+                            If chkConAnomalie.Checked Then VisualizzaDati(Nothing, Nothing) Else chkConAnomalie.Checked = True
+                        End If
+                    End Using
+                Case "cmdAliquoteIVA"
+                    Using f As New frmAliquoteIva
+                        f.ShowDialog(Me)
+                    End Using
+                Case "Definizioni"
+                    Using f As New frmDefinizioni(frmDefinizioni.tipoDefinizioni.Articolo)
+                        f.ShowDialog(Me)
+                    End Using
+                Case "cmdEsporta"
+                    Esporta()
+                Case "cmdImportSketch"
+                    ImportaFigurini()
+                Case "cmdImportArticoli", "cmdImportTabelle"
+                    ImportaDaDB(e.Command.Key = "cmdImportArticoli")
+                Case "cmdStampaEtichette", "cmdStampaSecondaria"
+                    StampaEtichette(e.Command.Key = "cmdStampaSecondaria")
+                Case "cmdStampaModifichePrezzi"
+                    StampaModifichePrezziPerNegozio()
+            End Select
+        Catch ex As Exception
+            MyLog.SystemError("viewArticoli", "Errore nel comando " & e.Command.Key, ex)
+            frmMsgBox.MostraMessaggio("Errore: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        End Try
+    End Sub
 
+    ''' <summary>
+    ''' Loads the article of the current row into mArticolo; False, with a message, when no article
+    ''' row is selected.
+    ''' </summary>
+    Private Function ArticoloSelezionato() As Boolean
+        If grdArticoli.GetRow Is Nothing OrElse grdArticoli.GetRow.RowType <> Janus.Windows.GridEX.RowType.Record Then
+            frmMsgBox.MostraMessaggio("Selezionare un articolo.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Return False
+        End If
+        mArticolo = New ArticoliManager.Articolo(CStr(grdArticoli.GetValue("IDArticolo")))
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' New article, empty or (Copia) prefilled from the given one; the list shows it once saved.
+    ''' </summary>
+    Private Sub NuovoArticolo(ByVal IDArticoloDaCopiare As String)
+        Using f As New frmNuovoArticolo(IDArticoloDaCopiare)
+            If f.ShowDialog(Me) = DialogResult.OK Then VisualizzaDati(f.ArticoloModificato.IdArticolo, Nothing)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the selected article after confirmation; ArticoliManager refuses articles with
+    ''' documents or inventories.
+    ''' </summary>
+    Private Sub CancellaArticolo()
+        If Not ArticoloSelezionato() Then Exit Sub
+        If frmMsgBox.MostraMessaggio("Cancellare definitivamente l'articolo " & mArticolo.lx & " " & mArticolo.Taglia & " " & mArticolo.Colore & " ?",
+                                     frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then
+            ArticoliManager.cancellaArticolo(mArticolo.IdArticolo)
+            VisualizzaDati(Nothing, Nothing)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Switches, after confirmation, the lock of the article (every size and colour), its state
+    ''' (active / disabled) or the lock of its price (this size and colour).
+    ''' </summary>
+    Private Sub CambiaStato(ByVal comando As String)
+        If Not ArticoloSelezionato() Then Exit Sub
+        Dim domanda As String
+        Select Case comando
+            Case "LockArticolo"
+                domanda = If(mArticolo.LockArticolo = ArticoliManager.Articolo.StatoLockArticolo.Editabile, "Bloccare", "Sbloccare") & " l'articolo "
+            Case "StatoArticolo"
+                domanda = If(mArticolo.Stato = ArticoliManager.Articolo.StatoArticolo.Visibile, "Disabilitare", "Riattivare") & " l'articolo "
+            Case Else
+                domanda = If(mArticolo.StatoPrezzo = ArticoliManager.Articolo.StatoPrezzoArticolo.Aperto, "Bloccare", "Sbloccare") & " il prezzo dell'articolo "
+        End Select
+        If Not frmMsgBox.MostraMessaggio(domanda & mArticolo.lx & " " & mArticolo.Taglia & " " & mArticolo.Colore & " ?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then Exit Sub
+        Select Case comando
+            Case "LockArticolo"
+                mArticolo.SetLockArticolo(If(mArticolo.LockArticolo = ArticoliManager.Articolo.StatoLockArticolo.Editabile, ArticoliManager.Articolo.StatoLockArticolo.Bloccato, ArticoliManager.Articolo.StatoLockArticolo.Editabile))
+            Case "StatoArticolo"
+                mArticolo.SetStatoArticolo(If(mArticolo.Stato = ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.StatoArticolo.Invisibile, ArticoliManager.Articolo.StatoArticolo.Visibile))
+            Case Else
+                mArticolo.SetStatoPrezzoArticolo(If(mArticolo.StatoPrezzo = ArticoliManager.Articolo.StatoPrezzoArticolo.Aperto, ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso, ArticoliManager.Articolo.StatoPrezzoArticolo.Aperto), mArticolo.Taglia, mArticolo.Colore)
+        End Select
+        VisualizzaDati(mArticolo.IdArticolo, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the list as shown (filters applied) to an Excel file chosen by the user.
+    ''' </summary>
+    Private Sub Esporta()
+        Using dlg As New SaveFileDialog
+            dlg.Filter = "Cartella di lavoro di Excel 97-2003 (*.xls)|*.xls|Tutti i files (*.*)|*.*"
+            dlg.DefaultExt = "xls"
+            dlg.AddExtension = True
+            dlg.RestoreDirectory = True
+            dlg.Title = "File di esportazione dell'Anagrafica Articoli"
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Using fs As New IO.FileStream(dlg.FileName, IO.FileMode.Create)
+                GridEXExporter1.GridEX = grdArticoli
+                GridEXExporter1.IncludeHeaders = True
+                GridEXExporter1.Export(fs)
+            End Using
+        End Using
+        frmMsgBox.MostraMessaggio("Esportazione completata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the chosen sketches (files named after the article code) into PathFileFigurini,
+    ''' where the view and the reports look for them.
+    ''' </summary>
+    Private Sub ImportaFigurini()
+        Using dlg As New OpenFileDialog
+            dlg.Multiselect = True
+            dlg.Filter = "Figurini (*" & CFGManager.EstensioneFileFigurini & ")|*" & CFGManager.EstensioneFileFigurini
+            dlg.Title = "Seleziona i figurini da importare"
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            IO.Directory.CreateDirectory(CFGManager.PathFileFigurini)
+            For Each nomeFile As String In dlg.FileNames
+                IO.File.Copy(nomeFile, CFGManager.PathFileFigurini & IO.Path.GetFileName(nomeFile), True)
+            Next
+            frmMsgBox.MostraMessaggio(dlg.FileNames.Length & " figurini importati.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        End Using
+        grdArticoli_SelectionChanged(Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Imports from an old Access database the articles, or the other tables (shops and stock
+    ''' movements), with the progress shown in the article count label.
+    ''' </summary>
+    Private Sub ImportaDaDB(ByVal soloArticoli As Boolean)
+        Using dlg As New OpenFileDialog
+            dlg.Filter = "Database Access (*.mdb)|*.mdb"
+            dlg.Title = "Seleziona il database da importare"
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Dim imp As New ImportaDatiVecchiManager(dlg.FileName, "", lblNrArticoli)
+            Dim esito As Boolean
+            Cursor.Current = Cursors.WaitCursor
+            If soloArticoli Then
+                esito = imp.ImportaArticoliVecchi()
+            Else
+                esito = imp.ImportaNegoziVecchi() And imp.ImportaMovimentiVecchi()
+            End If
+            Cursor.Current = Cursors.Default
+            frmMsgBox.MostraMessaggio(If(esito, "Importazione completata.", "Importazione non riuscita: vedere i log tecnici."), frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        End Using
+        VisualizzaDati(Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' One label for each selected article at its price, on the label printer; the second label is
+    ''' the outlet one.
+    ''' </summary>
+    Private Sub StampaEtichette(ByVal secondaria As Boolean)
+        Dim elenco As New List(Of ArticoliManager.EtichettaArticolo)
+        For Each riga As Janus.Windows.GridEX.GridEXSelectedItem In grdArticoli.SelectedItems
+            If riga.GetRow.RowType = Janus.Windows.GridEX.RowType.Record Then
+                Dim art As New ArticoliManager.Articolo(CStr(riga.GetRow.Cells("IDArticolo").Value))
+                elenco.Add(New ArticoliManager.EtichettaArticolo(art.IdArticolo, art.Prezzo, 1, art.Descrizione))
+            End If
+        Next
+        If elenco.Count = 0 Then
+            frmMsgBox.MostraMessaggio("Selezionare un articolo.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        ElseIf secondaria Then
+            Dim testo As New List(Of Byte)
+            For Each et As ArticoliManager.EtichettaArticolo In elenco
+                testo.AddRange(Functions.GetTestoStampaEtichettaOutlet(et.Qta, False, et.Prezzo, et.IDArticolo, CFGManager.IDNegozio))
+            Next
+            If testo.Count > 0 Then Functions.StampaTestoEtichette(testo.ToArray)
+        Else
+            Dim am As New ArticoliManager(CFGManager.TipoGestioneArticolo)
+            am.StampaEtichetta(elenco, CFGManager.IDNegozio, False, CFGManager.StampanteEtichette)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Typing a code moves to the first article whose code begins with it.
+    ''' </summary>
+    Private Sub edSelezionaArticolo_TextChanged(sender As Object, e As EventArgs) Handles edSelezionaArticolo.TextChanged
+        If edSelezionaArticolo.Text <> "" Then grdArticoli.Find(grdArticoli.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.BeginsWith, edSelezionaArticolo.Text, 0, 1)
     End Sub
 
     Private Sub StampaModifichePrezziPerNegozio()

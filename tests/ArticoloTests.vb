@@ -19,8 +19,47 @@ Public Class ArticoloTests
         Dim generale As String = Path.Combine(cartella, "Generale.xml")
         If Not File.Exists(generale) Then File.WriteAllText(generale, "<configuration><appSettings /></configuration>")
         CFGManager.caricaImpostazioni()
-        SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
-        CFGManager.Modalita = "SERVER"
+        TestDb.Connetti("SERVER")
+        ' as the start does in SERVER mode; the article's price is read from the price list elsewhere
+        CFGManager.IDNegozio = "SERVER"
+        SyncLock GetType(ArticoloTests)
+            If Not tabelle Then
+                ' the lookup tables the article screens list (DesVar)
+                For Each dv As String() In From v In "TAGLIA:48 TAGLIA:50 COLORE:NE FAS:A STAGIONEMETEO:P SES:D GRP:G1 FAM:F1 REP:R1 MAR:M1".Split(" "c) Select v.Split(":"c)
+                    TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (@p0, @p1, @p1)", dv(0), dv(1))
+                Next
+                tabelle = True
+            End If
+        End SyncLock
+    End Sub
+    Private Shared tabelle As Boolean
+
+    Private Shared Function Codice(ByVal lettera As String) As String
+        Return lettera & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
+    End Function
+
+    Private Shared Function NuovoBarcode() As String
+        Return "80" & (New Random().Next(0, 999999) * 100000L + New Random().Next(0, 99999)).ToString("00000000000")
+    End Function
+
+    <Fact>
+    Public Sub J16_nuovo_articolo_dalla_vista_si_salva_col_barcode_e_compare_in_elenco()
+        Dim vista As viewArticoli = Schermi.Ospita(New viewArticoli)
+        Dim art As String = Codice("N"), barcode As String = NuovoBarcode()
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Nuovo"),
+                       Sub(f)
+                           Schermi.Campo(f, "edArticolo").Text = art
+                           Schermi.Campo(f, "edBarcode").Text = barcode
+                           Schermi.Campo(f, "edDescrizione").Text = "Giacca"
+                           Schermi.Campo(f, "edCosto").Value = 40D
+                           Schermi.Campo(f, "edPrezzo").Value = 100D
+                           For Each c As String() In From v In "cmbTaglia:48 cmbColore:NE cmbFascia:A cmbStagione:P cmbSesso:D cmbGruppo:G1 cmbFamiglia:F1 cmbReparto:R1 cmbMarchio:M1".Split(" "c) Select v.Split(":"c)
+                               Schermi.Campo(f, c(0)).SelectedValue = c(1)
+                           Next
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal(100D, CDec(TestDb.Sql("SELECT A.Prezzo FROM Articolo A JOIN Barcode B ON B.IDArticolo = A.IDArticolo WHERE A.Articolo = @p0 AND B.Barcode = @p1", art, barcode)))
+        Assert.Equal(art, Schermi.Campo(vista, "grdArticoli").GetValue("Articolo"))
     End Sub
 
     Private Shared Function Articolo(ByVal codice As String, ByVal prezzo As Decimal, ByVal tipo As ArticoliManager.Articolo.TipoModifica) As ArticoliManager.Articolo

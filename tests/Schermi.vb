@@ -1,0 +1,70 @@
+Imports System.Windows.Forms
+
+' Screens in tests: a view is hosted in a window as the main window hosts it, its commands are
+' clicked on its own command bar, and every modal window that opens meanwhile is handed to the next
+' answer given (message boxes, with no answer left, are answered Si / OK).
+Public Module Schermi
+
+    ''' <summary>Shows the view in a window, so that its Load runs.</summary>
+    Public Function Ospita(Of T As Control)(ByVal vista As T) As T
+        Dim f As New Form With {.Width = 1000, .Height = 700}
+        vista.Dock = DockStyle.Fill
+        f.Controls.Add(vista)
+        f.Show()
+        Application.DoEvents()
+        Return vista
+    End Function
+
+    ''' <summary>Runs azione; the modal windows it opens get the answers in order.</summary>
+    Public Sub Esegui(ByVal azione As Action, ByVal ParamArray risposte() As Action(Of Form))
+        Dim coda As New Queue(Of Action(Of Form))(risposte)
+        Dim visti As New HashSet(Of Form)
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                       If f.Visible AndAlso f.Modal AndAlso visti.Add(f) Then
+                                           Dim risposta As Action(Of Form) = If(coda.Count > 0, coda.Dequeue(), Sub(m) Premi(m, "btnSi", "btnOK"))
+                                           ' from the window's own loop, so that the windows it opens get their turn
+                                           f.BeginInvoke(Sub() risposta(f))
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            azione()
+        End Using
+    End Sub
+
+    ''' <summary>The control of that name (late bound, as the tests run with Strict off).</summary>
+    Public Function Campo(ByVal c As Control, ByVal nome As String) As Object
+        Return c.Controls.Find(nome, True).First
+    End Function
+
+    ''' <summary>Clicks the first of the named buttons that is shown.</summary>
+    Public Sub Premi(ByVal c As Control, ByVal ParamArray nomi() As String)
+        For Each nome As String In nomi
+            Dim b = c.Controls.Find(nome, True).FirstOrDefault
+            If b IsNot Nothing AndAlso b.Visible Then CType(b, IButtonControl).PerformClick() : Exit Sub
+        Next
+    End Sub
+
+    ''' <summary>Clicks the command with that key on the view's command bars.</summary>
+    Public Sub Comando(ByVal vista As Control, ByVal chiave As String)
+        For Each barra As ToolStrip In Discendenti(vista).OfType(Of ToolStrip)
+            For Each voce As ToolStripItem In barra.Items
+                If voce.Tag IsNot Nothing AndAlso TypeOf voce.Tag Is Janus.Windows.UI.CommandBars.UICommand AndAlso
+                   CType(voce.Tag, Janus.Windows.UI.CommandBars.UICommand).Key = chiave Then voce.PerformClick() : Exit Sub
+            Next
+        Next
+        Throw New ArgumentException("comando " & chiave)
+    End Sub
+
+    Private Iterator Function Discendenti(ByVal c As Control) As IEnumerable(Of Control)
+        For Each figlio As Control In c.Controls
+            Yield figlio
+            For Each d As Control In Discendenti(figlio)
+                Yield d
+            Next
+        Next
+    End Function
+
+End Module
