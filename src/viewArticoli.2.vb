@@ -217,7 +217,7 @@ Partial Public Class viewArticoli
             frmMsgBox.MostraMessaggio("Selezionare un articolo.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             Return False
         End If
-        mArticolo = New ArticoliManager.Articolo(CStr(grdArticoli.GetValue("IDArticolo")))
+        mArticolo = New ArticoliManager.Articolo(CStr(grdArticoli.GetValue("IDArticolo")), mStatoArticolo)
         Return True
     End Function
 
@@ -362,7 +362,7 @@ Partial Public Class viewArticoli
     ''' Typing a code moves to the first article whose code begins with it.
     ''' </summary>
     Private Sub edSelezionaArticolo_TextChanged(sender As Object, e As EventArgs) Handles edSelezionaArticolo.TextChanged
-        If edSelezionaArticolo.Text <> "" Then grdArticoli.Find(grdArticoli.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.BeginsWith, edSelezionaArticolo.Text, 0, 1)
+        If edSelezionaArticolo.Text <> "" Then grdArticoli.Find(grdArticoli.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.BeginsWith, edSelezionaArticolo.Text, -1, 1)
     End Sub
 
     Private Sub StampaModifichePrezziPerNegozio()

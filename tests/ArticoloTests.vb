@@ -39,7 +39,39 @@ Public Class ArticoloTests
     End Function
 
     Private Shared Function NuovoBarcode() As String
-        Return "80" & (New Random().Next(0, 999999) * 100000L + New Random().Next(0, 99999)).ToString("00000000000")
+        Return "80" & (BitConverter.ToUInt64(Guid.NewGuid.ToByteArray, 0) Mod 100000000000UL).ToString("00000000000")
+    End Function
+
+    ''' <summary>An article with the codes of the lookup tables above, as the article screens need them.</summary>
+    Private Shared Function Articolo(ByVal codice As String, ByVal prezzo As Decimal, ByVal tipo As ArticoliManager.Articolo.TipoModifica,
+                                     Optional ByVal barcode As String = Nothing, Optional ByVal costo As Decimal = 5D) As ArticoliManager.Articolo
+        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(If(barcode, codice)), codice, "48", "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
+                                            costo, prezzo, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "M1", "",
+                                            0D, 0D, 0D, 0D, 0D, "P", "", Now, tipo)
+    End Function
+
+    ''' <summary>A new article saved in the register; its id.</summary>
+    Private Shared Function Salvato(ByVal codice As String, Optional ByVal costo As Decimal = 5D) As String
+        Dim a As ArticoliManager.Articolo = Articolo(codice, 10D, ArticoliManager.Articolo.TipoModifica.Anagrafica, NuovoBarcode(), costo)
+        a.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False)
+        Return a.IdArticolo
+    End Function
+
+    ''' <summary>The article view, with the article of that code as its current row.</summary>
+    Private Shared Function VistaSu(ByVal codice As String) As viewArticoli
+        Dim vista As viewArticoli = Schermi.Ospita(New viewArticoli)
+        Schermi.Campo(vista, "edSelezionaArticolo").Text = codice
+        Assert.Equal(codice, Schermi.Campo(vista, "grdArticoli").GetValue("Articolo"))
+        Return vista
+    End Function
+
+    Private Shared Function Elenco(ByVal vista As viewArticoli) As List(Of String)
+        Dim codici As New List(Of String)
+        System.Windows.Forms.Application.DoEvents()
+        For Each r In Schermi.Campo(vista, "grdArticoli").GetDataRows()
+            codici.Add(CStr(r.Cells("Articolo").Value))
+        Next
+        Return codici
     End Function
 
     <Fact>
@@ -61,12 +93,6 @@ Public Class ArticoloTests
         Assert.Equal(100D, CDec(TestDb.Sql("SELECT A.Prezzo FROM Articolo A JOIN Barcode B ON B.IDArticolo = A.IDArticolo WHERE A.Articolo = @p0 AND B.Barcode = @p1", art, barcode)))
         Assert.Equal(art, Schermi.Campo(vista, "grdArticoli").GetValue("Articolo"))
     End Sub
-
-    Private Shared Function Articolo(ByVal codice As String, ByVal prezzo As Decimal, ByVal tipo As ArticoliManager.Articolo.TipoModifica) As ArticoliManager.Articolo
-        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(codice), codice, "M", "BL", "Maglia", "G1", "F1", "D", "", "", "", "", "R1", "", "",
-                                            5D, prezzo, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "MA", "",
-                                            Nothing, Nothing, Nothing, Nothing, Nothing, "P", "", Now, tipo)
-    End Function
 
     <Fact>
     Public Sub Articolo_scritto_si_ritrova_e_il_prezzo_cambiato_si_aggiorna_nel_log()
@@ -93,6 +119,110 @@ Public Class ArticoloTests
         ' a change from an order, with AggiornaEsistenti off, leaves the stored article as it is
         Assert.False(Articolo(codice, 15D, ArticoliManager.Articolo.TipoModifica.Ordine).aggiornaDB(ArticoliManager.TipoGestione.Semplice, True, False))
         Assert.Equal(12D, New ArticoliManager.Articolo(nuovo.IdArticolo).Prezzo)
+    End Sub
+
+    <Fact>
+    Public Sub J17_modifica_dalla_vista_aggiorna_il_prezzo()
+        Dim art As String = Codice("M"), id As String = Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Modifica"),
+                       Sub(f)
+                           Schermi.Campo(f, "edPrezzo").Value = 12D
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
+    End Sub
+
+    <Fact>
+    Public Sub J18_cancella_archivia_l_articolo_e_rifiuta_quello_movimentato()
+        Dim art As String = Codice("C"), id As String = Salvato(art)
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "cmdCancella"))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Articolo WHERE IDArticolo = @p0", id)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM _articoloEliminato WHERE IDArticolo = @p0", id)))
+
+        ' an article in an inventory stays, with a message
+        Dim mov As String = Codice("C"), idMov As String = Salvato(mov)
+        TestDb.Sql("INSERT INTO MovimentiInventario (IDNegozio, IDArticolo) VALUES ('SERVER', @p0)", idMov)
+        Dim messaggio As String = Nothing
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(mov), "cmdCancella"),
+                       Sub(f) Schermi.Premi(f, "btnSi"),
+                       Sub(f)
+                           messaggio = Schermi.Campo(f, "lblMsg").Text
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Contains("Impossibile cancellare", messaggio)
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM Articolo WHERE IDArticolo = @p0", idMov)))
+    End Sub
+
+    <Fact>
+    Public Sub J15_J19_stati_dell_articolo_e_elenchi_per_stato()
+        Dim art As String = Codice("S"), id As String = Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        For Each comando As String In {"LockArticolo", "StatoPrezzo", "StatoArticolo"}
+            Schermi.Esegui(Sub() Schermi.Comando(vista, comando))
+        Next
+        Assert.Equal("Bloccato", TestDb.Sql("SELECT LockArticolo FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.Equal("Chiuso", TestDb.Sql("SELECT StatoPrezzo FROM Articolo WHERE IDArticolo = @p0", id))
+        ' disabled, it leaves the active list for the disabled one
+        Assert.Equal("Invisibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.DoesNotContain(art, Elenco(vista))
+        Schermi.Campo(vista, "optArtDisabilitati").Checked = True
+        Assert.Contains(art, Elenco(vista))
+        ' and back
+        Schermi.Campo(vista, "edSelezionaArticolo").Text = ""
+        Schermi.Campo(vista, "edSelezionaArticolo").Text = art
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "StatoArticolo"), Sub(f)
+                                                                                                                                            Schermi.Premi(f, "btnSi", "btnOK")
+                                                                      End Sub)
+        Assert.Equal("Visibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.DoesNotContain(art, Elenco(vista))
+    End Sub
+
+    <Fact>
+    Public Sub J21_anomalie_lasciano_in_elenco_solo_gli_articoli_che_le_hanno()
+        Dim senzaCosto As String = Codice("Z"), conCosto As String = Codice("Z")
+        Salvato(senzaCosto, 0D) : Salvato(conCosto)
+        Dim vista As viewArticoli = Schermi.Ospita(New viewArticoli)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Anomalie"),
+                       Sub(f)
+                           Schermi.Campo(f, "chkCosto").Checked = True
+                           Schermi.Premi(f, "btnConferma")
+                       End Sub)
+        Dim codici As List(Of String) = Elenco(vista)
+        Assert.Contains(senzaCosto, codici)
+        Assert.DoesNotContain(conCosto, codici)
+    End Sub
+
+    <Fact>
+    Public Sub J22_J27_esporta_l_elenco_e_stampa_le_etichette_su_file()
+        Dim art As String = Codice("E") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Dim xls As String = IO.Path.GetTempFileName & ".xls", etichette As String = IO.Path.GetTempFileName & ".txt"
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "UiButton1"), Schermi.NomeFile(xls))
+        Assert.Contains(art, IO.File.ReadAllText(xls))
+        ' the label's mask (a setting of each installation) with two of its fields
+        Dim maschera As String = IO.Path.GetTempFileName
+        IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTBARCODE")
+        CFGManager.FileEtichettaBarcode = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaEtichette"), Schermi.NomeFile(etichette))
+        Assert.StartsWith(art & " 80", IO.File.ReadAllText(etichette))
+    End Sub
+
+    <Fact>
+    Public Sub J20_spezzati_dell_articolo_si_salvano()
+        Dim art As String = Codice("P"), id As String = Salvato(art)
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Figli"),
+                       Sub(f)
+                           Schermi.Campo(f, "edDescrizioneFiglio").Text = "Giacca"
+                           Schermi.Campo(f, "edCostoFiglio").Value = 2D
+                           Schermi.Campo(f, "edPrezzoFiglio").Value = 6D
+                           Schermi.Premi(f, "btnAggiungiFiglio")
+                           Schermi.Campo(f, "edDescrizioneFiglio").Text = "Pantalone"
+                           Schermi.Premi(f, "btnAggiungiFiglio")
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM Spezzato WHERE IDArticolo = @p0", id)))
     End Sub
 
 End Class

@@ -67,7 +67,7 @@ Public Class ManagersTests
         Using conn As DbConnection = Connetti()
             Dim neg As NegoziManager.Negozio = NuovoNegozio(New NegoziManager, 0)
             Dim gm As New GiacenzeManager
-            Esegui(conn, "INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Stagione) VALUES ('ARTG', 'ARTG', 'M', 'BL', 'A')")
+            Esegui(conn, "INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Stagione, Descrizione, Gruppo, Famiglia, Fascia, Reparto, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, Anno, Marchio) VALUES ('ARTG', 'ARTG', 'M', 'BL', 'A', '', '', '', '', '', 0, 0, 0, 0, 0, 0, 0, '', '')")
             gm.importa("ARTG", neg.ma, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
             Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ARTG', 3, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", neg.ma)
             Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ARTG', -1, 1, GETDATE(), 'Scarico', 'Scontrino' FROM Movimento", neg.ma)

@@ -19,19 +19,28 @@ Public Module Schermi
     Public Sub Esegui(ByVal azione As Action, ByVal ParamArray risposte() As Action(Of Form))
         Dim coda As New Queue(Of Action(Of Form))(risposte)
         Dim visti As New HashSet(Of Form)
+        Dim errore As Exception = Nothing
         Using t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.Visible AndAlso f.Modal AndAlso visti.Add(f) Then
                                            Dim risposta As Action(Of Form) = If(coda.Count > 0, coda.Dequeue(), Sub(m) Premi(m, "btnSi", "btnOK"))
                                            ' from the window's own loop, so that the windows it opens get their turn
-                                           f.BeginInvoke(Sub() risposta(f))
+                                           f.BeginInvoke(Sub()
+                                                             Try
+                                                                 risposta(f)
+                                                             Catch ex As Exception
+                                                                 errore = ex
+                                                                 f.Close()
+                                                             End Try
+                                                         End Sub)
                                        End If
                                    Next
                                End Sub
             t.Start()
             azione()
         End Using
+        If errore IsNot Nothing Then Throw New InvalidOperationException("risposta a una finestra", errore)
     End Sub
 
     ''' <summary>The control of that name (late bound, as the tests run with Strict off).</summary>
@@ -46,6 +55,14 @@ Public Module Schermi
             If b IsNot Nothing AndAlso b.Visible Then CType(b, IButtonControl).PerformClick() : Exit Sub
         Next
     End Sub
+
+    ''' <summary>The answer to a file dialog: the file's name typed in it, then its OK button.</summary>
+    Public Function NomeFile(ByVal percorso As String) As Action(Of Form)
+        Return Sub(f)
+                   Discendenti(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
+                   f.AcceptButton.PerformClick()
+               End Sub
+    End Function
 
     ''' <summary>Clicks the command with that key on the view's command bars.</summary>
     Public Sub Comando(ByVal vista As Control, ByVal chiave As String)
