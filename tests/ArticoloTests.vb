@@ -225,4 +225,69 @@ Public Class ArticoloTests
         Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM Spezzato WHERE IDArticolo = @p0", id)))
     End Sub
 
+    <Fact>
+    Public Sub J29_definizioni_salvano_una_taglia_e_rifanno_la_tabella_delle_taglie()
+        Dim taglia As String = Codice("T").Substring(0, 5)
+        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "Definizioni"),
+                       Sub(f)
+                           Dim griglia As Object = Schermi.Campo(f, "GridDesVar")
+                           griglia.MoveToNewRecord()
+                           griglia.SetValue("Codice", taglia)
+                           griglia.UpdateData()
+                           Schermi.Premi(f, "btnOK")
+                           Schermi.Premi(f, "btnAnnulla")
+                       End Sub)
+        Assert.Equal(taglia, TestDb.Sql("SELECT Descrizione FROM Desvar WHERE Chiave = 'TAGLIA' AND Codice = @p0", taglia))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM tblTaglia WHERE Codice = @p0", taglia)))
+    End Sub
+
+    <Fact>
+    Public Sub J26_aliquota_iva_nuova_si_salva()
+        Dim iva As String = Codice("I").Substring(0, 6)
+        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "cmdAliquoteIVA"),
+                       Sub(f)
+                           Dim griglia As Object = Schermi.Campo(f, "gridIva")
+                           griglia.MoveToNewRecord()
+                           griglia.SetValue("cod_iva", iva)
+                           griglia.SetValue("des_iva", "Ridotta")
+                           griglia.SetValue("prc_iva", 10D)
+                           griglia.UpdateData()
+                           Schermi.Premi(f, "btnOK")
+                           Schermi.Premi(f, "btnAnnulla")
+                       End Sub)
+        Assert.Equal(10D, CDec(TestDb.Sql("SELECT prc_iva FROM tblIva WHERE cod_iva = @p0", iva)))
+    End Sub
+
+    <Fact>
+    Public Sub J28_etichette_dei_prezzi_cambiati_per_negozio()
+        Dim negozio As String = Codice("N").Substring(0, 8), art As String = Codice("L"), id As String = Salvato(art)
+        TestDb.Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Negozio etichette')", negozio)
+        TestDb.Sql("INSERT INTO Giacenza (IDArticolo, IDNegozio, GiacenzaTotale) VALUES (@p0, @p1, 2)", id, negozio)
+        TestDb.Sql("INSERT INTO ModifichePrezzi (IDArticolo, IDNegozio, UltimoPrezzo, NuovoPrezzo, Attivo, DataMod) VALUES (@p0, @p1, 10, 8, 1, @p2)", id, negozio, Now)
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', 'UltimoControllo', @p0)", Now.AddDays(-1).ToString("yyyy-MM-dd HH:mm:ss"))
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', @p0, 'Etichette')", negozio)
+        Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
+        IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTPREZZOINTERO")
+        CFGManager.FileEtichettaBarcode = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "cmdStampaModifichePrezzi"),
+                       Sub(f) Schermi.Premi(f, "cmdConferma"), Sub(f) Schermi.Premi(f, "btnSi"), Schermi.NomeFile(etichette))
+        Assert.StartsWith(art & " ", IO.File.ReadAllText(etichette))
+        Assert.Equal(8D, CDec(TestDb.Sql("SELECT UltimoPrezzo FROM ModifichePrezzi WHERE IDNegozio = @p0", negozio)))
+    End Sub
+
+    <Fact>
+    Public Sub J30_gruppo_taglie_nuovo_si_salva_con_le_sue_taglie()
+        Dim gruppo As String = Codice("G")
+        Dim vista As viewGruppiTaglie = Schermi.Ospita(New viewGruppiTaglie)
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnNuovo"),
+                       Sub(f)
+                           Schermi.Campo(f, "edCodice").Text = gruppo
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Schermi.Campo(vista, "edTaglie").Text = "S" & vbCrLf & "M" & vbCrLf & "L"
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
+        Assert.Equal(3, GruppiTaglieManager.caricaGruppoTaglie(gruppo).taglie.Count)
+    End Sub
+
 End Class

@@ -15,8 +15,12 @@ Public Module Schermi
         Return vista
     End Function
 
+    ''' <summary>The texts of the message boxes shown during the last Esegui.</summary>
+    Public ReadOnly Messaggi As New List(Of String)
+
     ''' <summary>Runs azione; the modal windows it opens get the answers in order.</summary>
     Public Sub Esegui(ByVal azione As Action, ByVal ParamArray risposte() As Action(Of Form))
+        Messaggi.Clear()
         Dim coda As New Queue(Of Action(Of Form))(risposte)
         Dim visti As New HashSet(Of Form)
         Dim errore As Exception = Nothing
@@ -24,6 +28,8 @@ Public Module Schermi
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.Visible AndAlso f.Modal AndAlso visti.Add(f) Then
+                                           Dim testo = f.Controls.Find("lblMsg", True).FirstOrDefault
+                                           If testo IsNot Nothing Then Messaggi.Add(testo.Text)
                                            Dim risposta As Action(Of Form) = If(coda.Count > 0, coda.Dequeue(), Sub(m) Premi(m, "btnSi", "btnOK"))
                                            ' from the window's own loop, so that the windows it opens get their turn
                                            f.BeginInvoke(Sub()

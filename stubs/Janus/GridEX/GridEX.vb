@@ -364,7 +364,7 @@ Namespace Janus.Windows.GridEX
 
         Public ReadOnly Property Tables As GridEXTableCollection
             Get
-                Return mRoot.ChildTables
+                Return New GridEXTableCollection(mRoot, mRoot.ChildTables)
             End Get
         End Property
 
@@ -1319,7 +1319,7 @@ Namespace Janus.Windows.GridEX
             StructureChanged()
         End Sub
 
-        Private Function ShowsCheckColumn() As Boolean
+        Friend Function ShowsCheckColumn() As Boolean
             Return mUseCheck OrElse RowCheckStateChangedEvent IsNot Nothing
         End Function
 #End Region

@@ -249,7 +249,8 @@ Namespace Janus.Windows.GridEX
                     End If
             End Select
             Dim u As Object = Nothing
-            Values.TryGetValue(col, u)
+            ' with row checks, an unbound column holding nothing of its own is the layout's selector column
+            If Not Values.TryGetValue(col, u) AndAlso mType = RowType.Record AndAlso Grid.ShowsCheckColumn() Then Return IsChecked
             Return u
         End Function
 

@@ -510,9 +510,17 @@ Namespace Janus.Windows.GridEX
 
         Private ReadOnly mOwner As GridEXTable
         Private ReadOnly mList As New List(Of GridEXTable)
+        Private ReadOnly mWithOwner As Boolean
 
         Friend Sub New(owner As GridEXTable)
             mOwner = owner
+        End Sub
+
+        ''' <summary>The tables of a grid (GridEX.Tables): the root's children, and the root itself.</summary>
+        Friend Sub New(root As GridEXTable, children As GridEXTableCollection)
+            mOwner = root
+            mList = children.mList
+            mWithOwner = True
         End Sub
 
         ''' <summary>A child table by index; the first child of a table with none is made empty (no rows) so that
@@ -527,6 +535,9 @@ Namespace Janus.Windows.GridEX
         Default Public ReadOnly Property Item(key As String) As GridEXTable
             Get
                 Dim t As GridEXTable = Find(key)
+                ' GridEX.Tables holds the root table too: with no layout to name it, a flat grid's only
+                ' table answers to the key the code gives it.
+                If t Is Nothing AndAlso mWithOwner AndAlso mList.Count = 0 Then Return mOwner
                 Return If(t, Add(key, Nothing))
             End Get
         End Property
