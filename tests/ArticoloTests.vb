@@ -290,4 +290,17 @@ Public Class ArticoloTests
         Assert.Equal(3, GruppiTaglieManager.caricaGruppoTaglie(gruppo).taglie.Count)
     End Sub
 
+    <Fact>
+    Public Sub J23_figurini_importati_vanno_nella_cartella_dei_figurini()
+        Dim art As String = Codice("F") : Salvato(art)
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, Codice("D")) & IO.Path.DirectorySeparatorChar
+        CFGManager.PathFileFigurini = cartella
+        Dim figurino As String = IO.Path.Combine(IO.Path.GetTempPath, art & CFGManager.EstensioneFileFigurini)
+        IO.File.WriteAllText(figurino, "figurino")
+        Dim vista As viewArticoli = VistaSu(art)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdImportSketch"), Schermi.NomeFile(figurino))
+        Assert.Equal("figurino", IO.File.ReadAllText(cartella & art & CFGManager.EstensioneFileFigurini))
+        Assert.Equal(CFGManager.PathFileFigurini & art & CFGManager.EstensioneFileFigurini, Schermi.Campo(vista, "PictureBox1").ImageLocation)
+    End Sub
+
 End Class

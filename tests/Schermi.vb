@@ -62,6 +62,23 @@ Public Module Schermi
         Next
     End Sub
 
+    ''' <summary>The program's main window: its default instance, the one the views reach.</summary>
+    Public Function Principale() As DorvoRio.frmDorvoRio
+        Dim forms As Object = GetType(DorvoRio.frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject") _
+            .GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Return CType(forms.GetType.GetProperty("frmDorvoRio").GetValue(forms), DorvoRio.frmDorvoRio)
+    End Function
+
+    ''' <summary>Loads the view by name into a panel of its own, through the main window's CurrentView as the
+    ''' ribbon commands do.</summary>
+    Public Function Carica(ByVal nomeVista As String) As Control
+        Dim principale As DorvoRio.frmDorvoRio = Schermi.Principale()
+        principale.objCurrentView = New DorvoRio.CurrentView(Ospita(New Janus.Windows.UI.Dock.UIPanelInnerContainer), "DorvoRio.exe", Nothing)
+        principale.objCurrentView.LoadObjectView(nomeVista)
+        Application.DoEvents()
+        Return principale.objCurrentView.myView
+    End Function
+
     ''' <summary>The answer to a file dialog: the file's name typed in it, then its OK button.</summary>
     Public Function NomeFile(ByVal percorso As String) As Action(Of Form)
         Return Sub(f)
