@@ -486,7 +486,7 @@ Namespace Janus.Windows.UI.Dock
                 Dim changed As Boolean = mSelected IsNot child
                 mSelected = child
                 ChildStateChanged(Nothing)
-                If changed AndAlso Not Initializing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
+                If changed AndAlso Not Initializing AndAlso mSelected IsNot Nothing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
             End Set
         End Property
 
@@ -505,7 +505,8 @@ Namespace Janus.Windows.UI.Dock
                         Exit For
                     End If
                 Next
-                If Not Initializing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
+                ' with every panel closed there is no new selection to report
+                If Not Initializing AndAlso mSelected IsNot Nothing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
             ElseIf mSelected Is Nothing AndAlso child IsNot Nothing AndAlso Not child.Closed AndAlso mPanels.Contains(child) Then
                 mSelected = child
             End If
