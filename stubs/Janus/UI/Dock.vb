@@ -486,7 +486,7 @@ Namespace Janus.Windows.UI.Dock
                 Dim changed As Boolean = mSelected IsNot child
                 mSelected = child
                 ChildStateChanged(Nothing)
-                If changed AndAlso Not Initializing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
+                If changed AndAlso Not Initializing AndAlso mSelected IsNot Nothing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
             End Set
         End Property
 
