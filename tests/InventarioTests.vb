@@ -24,7 +24,7 @@ Public Class InventarioTests
         Console.WriteLine(String.Join("|", msg))
         Ctl(v, "chkAuto").Checked = True
         For i As Integer = 1 To 2
-            Ctl(v, "txtBarCode").Text = "80" & ids(0)
+            Ctl(v, "txtBarCode").Text = "800" & ids(0)
             msg = Risponde(Sub() Tasto(Ctl(v, "txtBarCode"), Keys.Return))
             Console.WriteLine(String.Join("|", msg))
         Next

@@ -31,7 +31,7 @@ Public Class MagazzinoTests
                        "Gruppo, Famiglia, Sesso, Linea, Tipologia, Fascia, Reparto, Tema, Occasione, Azione, Collezione, Marchio, NumStagione, Uscita, Composizione, Fornitore, Iva, Modello, Note1, Note2, TipoCodice, Um, Categoria, StampaInStagione, DataUltimoPrezzo, DataIns, UserIns) " &
                        "VALUES (@p0, @p1, @p2, 'BL', 'Articolo di prova', '24', 'A', 10, 25, 25, 25, 25, 25, 25, 10, 'Intero', 'N', 'Visibile', 'Aperto', 'Aperto', 'Editabile', " &
                        "'', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', 'N', '', 0, 0, GETDATE(), GETDATE(), 'test')", id, articolo, t)
-            TestDb.Sql("INSERT INTO Barcode (Barcode, IDArticolo) VALUES (@p0, @p1)", "80" & id, id)
+            TestDb.Sql("INSERT INTO Barcode (Barcode, IDArticolo) VALUES (@p0, @p1)", "800" & id, id)
             codici.Add(id)
         Next
         Return codici
