@@ -411,7 +411,7 @@ Public Class ReportsTests
         Dim marchio As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 4), altro As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 4)
         Dim b As String = Codice()
         Sql("UPDATE Articolo SET Marchio = @p0 WHERE IDArticolo = @p1", marchio, id)
-        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Anno, Stagione, Costo, Prezzo, Stato) VALUES (@p0 + 'M01', @p0, 'M', '01', 'Art ' + @p0, @p1, '24', 'A', 40, 100, 'Visibile')", b, altro)
+        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Gruppo, Famiglia, Fascia, Reparto, Anno, Stagione, Costo, Prezzo, Stato) VALUES (@p0 + 'M01', @p0, 'M', '01', 'Art ' + @p0, @p1, '', '', '', '', '24', 'A', 40, 100, 'Visibile')", b, altro)
         For Each m As String In {marchio, altro}
             Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('MAR', @p0, 'Marchio ' + @p0)", m)
         Next
