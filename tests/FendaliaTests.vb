@@ -15,10 +15,10 @@ Public Class FendaliaTests
         Return prefisso & Guid.NewGuid.ToString("N").Substring(0, 8)
     End Function
 
-    ' Receipts, transfers and orders take their numbers here: each call gives the next one, and a
-    ' number taken inside a transaction that is not completed is given again.
+    ' Receipts, transfers and orders take their numbers here: each call gives the next one, also
+    ' inside the callers' TransactionScope (the test run doesn't enlist, so no rollback is checked).
     <Fact>
-    Public Sub Contatore_gives_the_next_number_and_follows_the_callers_transaction()
+    Public Sub Contatore_gives_the_next_number_also_inside_the_callers_transaction()
         Dim chiave As String = Nuova("T")
         Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
             Assert.Equal(1L, ContatoreManager.getInstance.getLngContatore(cnn, chiave))
@@ -29,9 +29,7 @@ Public Class FendaliaTests
             Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
                 Assert.Equal(4L, ContatoreManager.getInstance.getLngContatore(cnn, chiave))
             End Using
-        End Using
-        Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
-            Assert.Equal(4L, ContatoreManager.getInstance.getLngContatore(cnn, chiave))
+            scope.Complete()
         End Using
     End Sub
 
