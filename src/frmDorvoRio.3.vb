@@ -245,7 +245,7 @@ Partial Public Class frmDorvoRio
 
                 Dim GestoreNegozio As New DorvoRio.Manager.NegoziManager
                 'controllo se è presente almeno un negozio
-                If GestoreNegozio.ListaNegozi(False, False) Is Nothing Then
+                If GestoreNegozio.ListaNegozi(False, False) Is Nothing OrElse GestoreNegozio.ListaNegozi(False, False).Count = 0 Then
 
                     'non c'è nessun negozio oltre il server
                     'quindi se non sono sul server devo prima inserire il negozio del server

@@ -40,7 +40,7 @@ Public Class frmNuovoCliente
             edRagSociale.Focus()
             edRagSociale.SelectAll()
             Return False
-        ElseIf frmDorvoRio.objCurrentView.myView.Name = "DorvoRio.viewFatture" AndAlso edPIVA.Text.Trim = "" AndAlso edCodiceFiscale.Text.Trim = "" Then
+        ElseIf frmDorvoRio.objCurrentView IsNot Nothing AndAlso frmDorvoRio.objCurrentView.myView IsNot Nothing AndAlso frmDorvoRio.objCurrentView.myView.Name = "DorvoRio.viewFatture" AndAlso edPIVA.Text.Trim = "" AndAlso edCodiceFiscale.Text.Trim = "" Then
             frmMsgBox.MostraMessaggio("E' necessario inserire la Partita Iva o il Codice Fiscale.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             edPIVA.Focus()
             edPIVA.SelectAll()
@@ -177,7 +177,8 @@ Public Class frmNuovoCliente
             Case Keys.F4
                 Annulla()
             Case Keys.F10
-                CreaCliente()
+                ' F10 is the key of the button shown: Salva (which stores) when OK is hidden.
+                CreaCliente(Not btnOK.Visible)
         End Select
     End Sub
 

@@ -555,6 +555,7 @@ Namespace Janus.Windows.Ribbon
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             mInitializing = False
+            BuildMenu()
             RefreshTabs()
         End Sub
     End Class

@@ -1,0 +1,133 @@
+Imports System.Windows.Forms
+Imports DorvoRio.Manager
+
+' The program's windows as its users drive them: the main window (the default instance its own code
+' reaches), its ribbon commands and the views they load, the modal windows they open answered one
+' after the other.
+Public Module Avvio
+
+    ''' <summary>The main window, the default instance (My.Forms) the program's own code reaches.</summary>
+    Public Function FinestraPrincipale() As frmDorvoRio
+        Dim myProject As Type = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject")
+        Dim forms As Object = myProject.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        Return CType(forms.GetType.GetProperty("frmDorvoRio").GetValue(forms), frmDorvoRio)
+    End Function
+
+    ''' <summary>
+    ''' Clicks the ribbon command of that key and returns the view it loads. The main window's view panel
+    ''' is shown in a window of its own (the main window stays hidden: its Shown is the start), so a view
+    ''' runs its Load before the panel reports it loaded, as in the program.
+    ''' </summary>
+    Public Function VistaDa(ByVal key As String) As DorvoRio.viewBase
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        ' still in the hidden main window (moved out once, it stays in its window)
+        Dim contenitore As Control = f.Controls.Find("uiVistaPanelContainer", True).FirstOrDefault
+        If contenitore IsNot Nothing Then
+            Dim finestra As New Form With {.Width = 1000, .Height = 700}
+            finestra.Controls.Add(contenitore)
+            finestra.Show()
+        End If
+        Comando(key)
+        Return f.objCurrentView.myView
+    End Function
+
+    ''' <summary>The login window's answer: user name and password typed, OK clicked.</summary>
+    Public Function Accedi(ByVal nome As String, ByVal password As String) As Action(Of Form)
+        Return Sub(f)
+                   CType(Campo(f, "txtNome"), TextBox).Text = nome
+                   CType(Campo(f, "txtPassword"), TextBox).Text = password
+                   Premi("btnOK")(f)
+               End Sub
+    End Function
+
+    ''' <summary>Clicks the ribbon command of that key on the main window, as the user does.</summary>
+    Public Sub Comando(ByVal key As String)
+        FinestraPrincipale().Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Clicks the command of that key on a view's command bars.</summary>
+    Public Sub ComandoVista(ByVal vista As Control, ByVal key As String)
+        For Each item As ToolStripItem In Voci(vista)
+            Dim c As Janus.Windows.UI.CommandBars.UICommand = TryCast(item.Tag, Janus.Windows.UI.CommandBars.UICommand)
+            If c IsNot Nothing AndAlso c.Key = key Then
+                item.PerformClick()
+                Return
+            End If
+        Next
+        Throw New ArgumentException("comando " & key & " non trovato")
+    End Sub
+
+    Private Iterator Function Voci(ByVal c As Control) As IEnumerable(Of ToolStripItem)
+        If TypeOf c Is ToolStrip Then
+            For Each i As ToolStripItem In CType(c, ToolStrip).Items
+                Yield i
+            Next
+        End If
+        For Each figlio As Control In c.Controls
+            For Each i As ToolStripItem In Voci(figlio)
+                Yield i
+            Next
+        Next
+    End Function
+
+    ''' <summary>Runs a member of the window that only its own events reach (a handler, a private step).</summary>
+    Public Function Chiama(ByVal oggetto As Object, ByVal nome As String, ByVal ParamArray argomenti() As Object) As Object
+        Return oggetto.GetType.GetMethod(nome, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(oggetto, argomenti)
+    End Function
+
+    ''' <summary>A field or property of the window that the designer keeps Friend (a ribbon command, a private state).</summary>
+    Public Function Membro(ByVal oggetto As Object, ByVal nome As String) As Object
+        Const tutti As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p As Reflection.PropertyInfo = oggetto.GetType.GetProperty(nome, tutti)
+        If p IsNot Nothing Then Return p.GetValue(oggetto)
+        Return oggetto.GetType.GetField(nome, tutti).GetValue(oggetto)
+    End Function
+
+    ''' <summary>The control of that name inside the window (late bound: the designers' fields are Friend).</summary>
+    Public Function Campo(ByVal schermo As Control, ByVal nome As String) As Object
+        Dim trovati() As Control = schermo.Controls.Find(nome, True)
+        If trovati.Length = 0 Then Throw New ArgumentException(nome & " non trovato in " & schermo.Name)
+        Return trovati(0)
+    End Function
+
+    ''' <summary>An answer that clicks the button of that name.</summary>
+    Public Function Premi(ByVal nome As String) As Action(Of Form)
+        Return Sub(f) CType(Campo(f, nome), Button).PerformClick()
+    End Function
+
+    ''' <summary>Pumps the window messages until the condition holds (or the time is up).</summary>
+    Public Sub AttendiChe(ByVal condizione As Func(Of Boolean), Optional ByVal secondi As Integer = 60)
+        Dim fine As Date = Now.AddSeconds(secondi)
+        While Not condizione() AndAlso Now < fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Runs azione; each modal window it opens gets the next answer (a window with none left is
+    ''' closed). Returns the messages of the program's message boxes, in order.
+    ''' </summary>
+    Public Function Rispondendo(ByVal azione As Action, ByVal ParamArray risposte() As Action(Of Form)) As List(Of String)
+        Dim coda As New Queue(Of Action(Of Form))(risposte)
+        Dim visti As New HashSet(Of Form)
+        Dim messaggi As New List(Of String)
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                       If f.Modal AndAlso f.Visible AndAlso visti.Add(f) Then
+                                           Dim msg() As Control = f.Controls.Find("lblMsg", True)
+                                           If msg.Length > 0 Then messaggi.Add(msg(0).Text)
+                                           Dim risposta As Action(Of Form) = If(coda.Count > 0, coda.Dequeue, Sub(x) x.Close())
+                                           f.BeginInvoke(risposta, f)
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            azione()
+        End Using
+        Return messaggi
+    End Function
+
+End Module
