@@ -35,6 +35,9 @@ for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null && break
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a
 # SqlConnection enlists in once the scope ends, so connections here don't enlist.
 RUNNER=tests/bin/Debug/net48
+# the update folder the program checks (AutoUpdate reads RemotePath from appSettings)
+UPDATES="$(dirname "$DB")/updates/"
+mkdir -p "$UPDATES"
 CNN="Data Source=127.0.0.1,$PORT;Initial Catalog=DORVORIO;User ID=sa;Password=sa;Enlist=False;Pooling=True;MultipleActiveResultSets=True"
 export DORVORIO_TEST_CNN="$CNN"
 cat > $RUNNER/xunit.console.exe.config <<CONFIG
@@ -53,6 +56,9 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
       <endpoint address="$DORVORIO_TEST_WEB_URL" binding="basicHttpBinding" contract="SalvaDocumenti.IService1" name="BasicHttpBinding_IService1" />
     </client>
   </system.serviceModel>
+  <appSettings>
+    <add key="RemotePath" value="$UPDATES" />
+  </appSettings>
   <connectionStrings>
     <add name="DorvoRio.My.MySettings.cnnDbNegozi" connectionString="$CNN" providerName="System.Data.SqlClient" />
   </connectionStrings>

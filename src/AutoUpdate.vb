@@ -84,7 +84,8 @@ Namespace AutoUpdate
         End Function
 
         Private Shared Function VersioneInstallata(ByVal cartella As String, ByVal nomeVersione As String) As Version
-            Dim versione As New Version(System.Windows.Forms.Application.ProductVersion)
+            ' The program's own version (its ProductVersion: the program has no version attribute of its own).
+            Dim versione As Version = GetType(AutoUpdate).Assembly.GetName().Version
             Dim fileVersione As String = Path.Combine(cartella, nomeVersione)
             If File.Exists(fileVersione) Then
                 Dim salvata As New Version(File.ReadAllLines(fileVersione)(0).Trim)

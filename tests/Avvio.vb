@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports DorvoRio.Manager
 
 ' The program's windows as its users drive them: the main window (the default instance its own code
 ' reaches), its ribbon commands and the views they load, the modal windows they open answered one
@@ -31,6 +30,22 @@ Public Module Avvio
         Return f.objCurrentView.myView
     End Function
 
+    Private mInizializzate As New List(Of frmDorvoRio)
+
+    ''' <summary>
+    ''' What the start does once the user is in: the view panel opened, Init (the article searches
+    ''' built, the register initialised). Done once for each main window (the default one when none).
+    ''' </summary>
+    Public Sub AvvioInizializzato(Optional ByVal principale As frmDorvoRio = Nothing)
+        If principale Is Nothing Then principale = FinestraPrincipale()
+        If mInizializzate.Contains(principale) Then Exit Sub
+        mInizializzate.Add(principale)
+        Dim vista As Janus.Windows.UI.Dock.UIPanel = Membro(principale, "uiVistaPanel")
+        vista.Closed = False
+        CType(Membro(principale, "uiMainPanel"), Janus.Windows.UI.Dock.UIPanelGroup).SelectedPanel = vista
+        Chiama(principale, "Init")
+    End Sub
+
     ''' <summary>The login window's answer: user name and password typed, OK clicked.</summary>
     Public Function Accedi(ByVal nome As String, ByVal password As String) As Action(Of Form)
         Return Sub(f)
@@ -40,9 +55,11 @@ Public Module Avvio
                End Sub
     End Function
 
-    ''' <summary>Clicks the ribbon command of that key on the main window, as the user does.</summary>
-    Public Sub Comando(ByVal key As String)
-        FinestraPrincipale().Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
+    ''' <summary>Clicks the ribbon command of that key on the main window (the default one when none), as the user does.</summary>
+    Public Sub Comando(ByVal key As String, Optional ByVal principale As frmDorvoRio = Nothing)
+        If principale Is Nothing Then principale = FinestraPrincipale()
+        AvvioInizializzato(principale)
+        principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
         Application.DoEvents()
     End Sub
 
@@ -96,15 +113,6 @@ Public Module Avvio
         Return Sub(f) CType(Campo(f, nome), Button).PerformClick()
     End Function
 
-    ''' <summary>Pumps the window messages until the condition holds (or the time is up).</summary>
-    Public Sub AttendiChe(ByVal condizione As Func(Of Boolean), Optional ByVal secondi As Integer = 60)
-        Dim fine As Date = Now.AddSeconds(secondi)
-        While Not condizione() AndAlso Now < fine
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-    End Sub
-
     ''' <summary>
     ''' Runs azione; each modal window it opens gets the next answer (a window with none left is
     ''' closed). Returns the messages of the program's message boxes, in order.
@@ -113,20 +121,29 @@ Public Module Avvio
         Dim coda As New Queue(Of Action(Of Form))(risposte)
         Dim visti As New HashSet(Of Form)
         Dim messaggi As New List(Of String)
+        Dim errore As Exception = Nothing
         Using t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.Modal AndAlso f.Visible AndAlso visti.Add(f) Then
-                                           Dim msg() As Control = f.Controls.Find("lblMsg", True)
-                                           If msg.Length > 0 Then messaggi.Add(msg(0).Text)
+                                           If TypeOf f Is frmMsgBox Then messaggi.Add(CType(Campo(f, "lblMsg"), Control).Text)
                                            Dim risposta As Action(Of Form) = If(coda.Count > 0, coda.Dequeue, Sub(x) x.Close())
-                                           f.BeginInvoke(risposta, f)
+                                           f.BeginInvoke(Sub()
+                                                             Try
+                                                                 risposta(f)
+                                                             Catch ex As Exception
+                                                                 ' an answer that fails closes its window and fails the test
+                                                                 If errore Is Nothing Then errore = ex
+                                                                 f.Close()
+                                                             End Try
+                                                         End Sub)
                                        End If
                                    Next
                                End Sub
             t.Start()
             azione()
         End Using
+        If errore IsNot Nothing Then Throw New InvalidOperationException("risposta non riuscita", errore)
         Return messaggi
     End Function
 

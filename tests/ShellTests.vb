@@ -102,4 +102,181 @@ Public Class ShellTests
         End Try
     End Sub
 
+    ' The hidden technical settings (Ctrl+Shift+Alt+I): read from the configuration files and the
+    ' settings file, written back on Conferma with what was changed.
+    <Fact>
+    Public Sub J05_server_settings_open_load_and_save()
+        TestDb.Connetti("SERVER")
+        AvvioInizializzato()
+        Dim codice As String = Nuovo("W")
+        Dim msg As List(Of String) = Rispondendo(Sub() Chiama(FinestraPrincipale, "frmDorvoRio_KeyDown", Nothing, New KeyEventArgs(Keys.I Or Keys.Control Or Keys.Shift Or Keys.Alt)),
+                    Sub(f)
+                        CType(Campo(f, "txtCodiceCliente"), TextBox).Text = codice
+                        Premi("UiConferma")(f)
+                    End Sub)
+        Assert.Equal({"Impostazioni salvate con successo!"}, msg.ToArray)
+        Dim generale As New XMLFileConfig(".\ConfigurationFiles\Generale.xml")
+        Assert.Equal(codice, generale.GetSettingDefault("CodiceClienteWeb", ""))
+        Assert.Equal("SERVER", generale.GetSettingDefault("Modalita", ""))
+    End Sub
+
+    ' Impostazioni Generali from the ribbon: the season chosen is written and the title rebuilt with it.
+    <Fact>
+    Public Sub J04_general_settings_rebuild_the_title()
+        TestDb.Connetti("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        Try
+            Rispondendo(Sub() Comando("Impostazioni"),
+                        Sub(f)
+                            CType(Campo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                            CType(Campo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2032
+                            Premi("btnOK")(f)
+                        End Sub)
+            Assert.Equal("PE2032", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("StagioneCorrente", ""))
+            Assert.EndsWith(" - Stagione di Vendita PE2032", FinestraPrincipale().Text)
+        Finally
+            CFGManager.StagioneCorrente = "AI" & Now.Year
+        End Try
+    End Sub
+
+    ' Abilita Modalità RT: the register's serial number is required, then asked to confirm; the mode
+    ' is recorded and the command disabled.
+    <Fact>
+    Public Sub J07_enable_RT_mode()
+        TestDb.Connetti("SERVER")
+        Dim matricola As String = CFGManager.CassaMatricolaFiscale
+        Try
+            Dim msg As List(Of String) = Rispondendo(Sub() Comando("ModalitaRT"),
+                        Sub(f)
+                            CType(Campo(f, "edMatricola"), TextBox).Text = ""
+                            Premi("btnOK")(f)
+                            CType(Campo(f, "edMatricola"), TextBox).Text = "99MEX012345"
+                            Premi("btnOK")(f)
+                        End Sub, Sub(m) m.Close(), Premi("btnSi"))
+            Assert.Equal({"Inserisci la matricola della cassa RT.", "Abilitare la modalità RT per la cassa 99MEX012345?"}, msg.ToArray)
+            Assert.True(CFGManager.CassaModalitaRT)
+            Assert.Equal("99MEX012345", CFGManager.CassaMatricolaFiscale)
+            Assert.False(CType(Membro(FinestraPrincipale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled)
+        Finally
+            CFGManager.CassaModalitaRT = False
+            CFGManager.CassaMatricolaFiscale = matricola
+            CType(Membro(FinestraPrincipale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled = True
+        End Try
+    End Sub
+
+    ' Opzioni Visualizzazione: the memory bar shown makes the clock tick fill it; the status bar hides.
+    <Fact>
+    Public Sub J08_display_options_show_memory_and_status_bars()
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        AvvioInizializzato()
+        Dim premi = Sub(key As String, stato As Boolean) f.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key, .Checked = stato}))
+        premi("BarraDiMemoria", True)
+        Chiama(f, "Timer1_Tick", Nothing, EventArgs.Empty)
+        Assert.True(CType(Membro(f, "CCCMemoria"), Janus.Windows.Ribbon.ContainerControlCommand).Visible)
+        Assert.StartsWith("M.F. Allocata: ", CType(Membro(f, "CCCMemoria"), Janus.Windows.Ribbon.ContainerControlCommand).SuperTipSettings.Text)
+        Assert.Equal(Format(Now, "dd/MM/yyyy HH:mm"), CType(Membro(f, "CCCData"), Janus.Windows.Ribbon.LabelCommand).Text)
+        premi("BarraDiMemoria", False)
+        Assert.False(Membro(f, "ValutoStatoMemoria"))
+
+        premi("BarraDiStato", False)
+        Assert.False(CType(Membro(f, "MainStatusBar"), Control).Visible)
+        premi("BarraDiStato", True)
+    End Sub
+
+    ' Informazioni: owner, where the program is used, its register, and DEMO while not activated.
+    <Fact>
+    Public Sub J09_program_information_shows_installation_and_DEMO()
+        TestDb.Connetti("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        ' the owner is the installation's first customer
+        If TestDb.Sql("SELECT COUNT(*) FROM Cliente WHERE IDCliente = 1") = 0 Then
+            Call New ClientiManager().nuovo(New ClientiManager.Cliente(1, "Titolare", "", "", "", "", "", "", "", "", "", "", "", ClientiManager.TipoCliente.Cliente, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
+        End If
+        Dim testo As String = Nothing
+        Rispondendo(Sub() Comando("Informazioni"),
+                    Sub(f)
+                        testo = CType(Campo(f, "TextBox2"), TextBox).Text
+                        f.Close()
+                    End Sub)
+        Assert.StartsWith(New ClientiManager().leggiCliente("1").RagioneSociale & vbCrLf, testo)
+        Assert.Contains("In utilizzo presso: " & vbCrLf & " SERVER", testo)
+        Assert.Contains(" Cassa: " & CFGManager.CassaPredefinita, testo)
+        Assert.EndsWith("Codice di Attivazione" & vbCrLf & " DEMO", testo)
+    End Sub
+
+    ' Registra: a key that is no number, or not the one of this machine, is refused; the program
+    ' stays in its limited version.
+    <Fact>
+    Public Sub J10_a_wrong_activation_key_is_refused()
+        Dim registra As New frmAboutVersioneLimitata
+        Dim msg As List(Of String) = Rispondendo(Sub()
+                                                     For Each chiave As String In {"abc", "123456789"}
+                                                         CType(Campo(registra, "txtActivationKey"), TextBox).Text = chiave
+                                                         Chiama(registra, "UiAttiva_Click", Nothing, EventArgs.Empty)
+                                                     Next
+                                                 End Sub)
+        Assert.Equal({"Il codice non è valido !", "Il codice non è valido !"}, msg.ToArray)
+        Assert.False(CFGManager.Activated)
+        Assert.NotEqual("123456789", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("ActivationKey", "0"))
+    End Sub
+
+    ' Messaggi: the message selected is marked as seen after the confirmation and leaves the list.
+    <Fact>
+    Public Sub J12_log_message_acknowledged()
+        TestDb.Connetti("SERVER")
+        Dim testo As String = Nuovo("L")
+        TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (GETDATE(), 'ERROR', 'T', @p0, 0)", testo)
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        f.GridEXLog.DataSource = f.CaricaLog()
+        f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo))
+        Rispondendo(Sub() f.ControllaLogUtente(True), Premi("btnSi"))
+        Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
+        Assert.DoesNotContain(f.GridEXLog.GetRows, Function(r) CStr(r.Cells("Messaggio").Value) = testo)
+    End Sub
+
+    ' Aggiornamenti: only the configured update folder is looked at; with nothing newer there the
+    ' program says so, a newer version published there is copied in and the main window closes.
+    <Fact>
+    Public Sub J13_updates_from_the_configured_folder()
+        TestDb.Connetti("SERVER")
+        Dim cartella As String = Configuration.ConfigurationManager.AppSettings("RemotePath")
+        Dim versione As String = Application.ProductName & ".exe.version"
+        Dim msg As List(Of String) = Rispondendo(Sub() Comando("Aggiornamenti"))
+        Assert.Equal({"Nessun aggiornamento disponibile!"}, msg.ToArray)
+
+        File.WriteAllText(Path.Combine(cartella, versione), "99.1.0.0" & vbCrLf & "Leggimi.txt" & vbCrLf)
+        File.WriteAllText(Path.Combine(cartella, "Leggimi.txt"), "nuova versione")
+        Dim f As New frmDorvoRio
+        Assert.NotEqual(IntPtr.Zero, f.Handle)
+        Try
+            msg = Rispondendo(Sub() Comando("Aggiornamenti", f))
+            Assert.Empty(msg)
+            Assert.Equal("nuova versione", File.ReadAllText(Path.Combine(Application.StartupPath, "Leggimi.txt")))
+            Assert.Equal("99.1.0.0", File.ReadAllLines(Path.Combine(Application.StartupPath, versione))(0))
+            Assert.True(f.IsDisposed)
+        Finally
+            For Each nome As String In {versione, "Leggimi.txt"}
+                File.Delete(Path.Combine(cartella, nome))
+                File.Delete(Path.Combine(Application.StartupPath, nome))
+            Next
+        End Try
+    End Sub
+
+    ' Esci: with unsaved data the user is asked, No keeps the program open; then it closes.
+    <Fact>
+    Public Sub J14_exit_asks_about_unsaved_data()
+        TestDb.Connetti("SERVER")
+        Dim f As New frmDorvoRio
+        Assert.NotEqual(IntPtr.Zero, f.Handle)
+        CurrentUser.GetInstance.Login("admin", "admin")
+        f.GetType.GetField("UtenteCorrente", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CurrentUser.GetInstance)
+        f.DatiModificati = True
+        Dim msg As List(Of String) = Rispondendo(Sub() Comando("Esci", f), Premi("btnNo"))
+        Assert.Equal({"SEI SICURO DI VOLER USCIRE SENZA SALVARE I DATI MODIFICATI?"}, msg.ToArray)
+        Assert.False(f.IsDisposed)
+        f.DatiModificati = False
+        Comando("Esci", f)
+        Assert.True(f.IsDisposed)
+    End Sub
+
 End Class
