@@ -1,0 +1,159 @@
+Imports System.Windows.Forms
+Imports DorvoRio.fendalia.common
+Imports DorvoRio.Manager
+Imports Xunit
+
+' Stores, their operators and seasons, and the login users (JOBS §4 D), through Anagrafiche > Negozi
+' and Anagrafiche > Utenti at head office, on the test database.
+Public Class NegoziTests
+
+    Private Shared Function Nuovo(ByVal prefisso As String) As String
+        Return prefisso & Guid.NewGuid.ToString("N").Substring(0, 7)
+    End Function
+
+    ''' <summary>A store of its own, with a customer of its own as owner.</summary>
+    Private Shared Function NuovoNegozio() As NegoziManager.Negozio
+        TestDb.Connetti("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        Dim cliente As New ClientiManager.Cliente(Nuovo("Cliente "), "", "", "", "", "", "", "", "", "", "", "", ClientiManager.TipoCliente.Cliente, "", "", "", "", "", Nothing, Nothing, "", "", "")
+        Call New ClientiManager().nuovo(cliente)
+        Dim negozio As New NegoziManager.Negozio(Nuovo("N"), cliente.IDCliente, "Negozio di prova", "Via Roma 1", "Milano", "20100", "MI", "IT", "", "", "", "")
+        Call New NegoziManager().nuovo(negozio)
+        Return negozio
+    End Function
+
+    ''' <summary>Anagrafiche > Negozi with that store chosen in its list.</summary>
+    Private Shared Function Negozi(ByVal negozio As NegoziManager.Negozio) As viewNegozi
+        Dim v As viewNegozi = VistaDa("AnagraficaNegozi")
+        CType(Campo(v, "cmbIDNegozio"), Object).Value = negozio.ma
+        Application.DoEvents()
+        Return v
+    End Function
+
+    ' Conferma: the store's data changed on screen are written after the confirmation.
+    <Fact>
+    Public Sub J34_store_master_data_saved()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(negozio)
+        Assert.Equal("Via Roma 1", CType(Campo(v, "edIndirizzo"), Control).Text)
+        CType(Campo(v, "edIndirizzo"), Control).Text = "Corso Italia 5"
+        CType(Campo(v, "edTelefono"), Control).Text = "0212345"
+        Dim msg As List(Of String) = Rispondendo(Sub() CType(Campo(v, "btnSalva"), Button).PerformClick(), Premi("btnSi"))
+        Assert.Equal({"Vuoi veramente aggiornare i dati del negozio '" & negozio.ma & "'?", "Modifiche negozio registrate"}, msg.ToArray)
+        Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(negozio.ma)
+        Assert.Equal("Corso Italia 5", letto.Indirizzo)
+        Assert.Equal("0212345", letto.Telefono)
+    End Sub
+
+    ' Nuovo: an empty form; a store needs its code and its owner, then it is created after the
+    ' confirmation (an empty description becomes "Negozio <code>").
+    <Fact>
+    Public Sub J35_new_store_created()
+        Dim esistente As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(esistente)
+        Dim codice As String = Nuovo("N")
+        ComandoVista(v, "NuovoNegozio")
+        Dim salva = Sub() CType(Campo(v, "btnSalva"), Button).PerformClick()
+        Dim msg As List(Of String) = Rispondendo(salva)
+        CType(Campo(v, "edCodice"), Control).Text = codice
+        msg.AddRange(Rispondendo(salva))
+        CType(Campo(v, "cmbIDCliente"), Object).Value = esistente.Cliente
+        CType(Campo(v, "edDescrizione"), Control).Text = ""
+        msg.AddRange(Rispondendo(salva, Premi("btnSi")))
+        Assert.Equal({"Codice Negozio non definito." & vbCr & "Impossibile salvare i dati.", "Codice Cliente non definito." & vbCr & "Impossibile salvare i dati.",
+                      "Vuoi veramente creare il negozio '" & codice & "'?", "Nuovo negozio registrato"}, msg.ToArray)
+        Dim creato As NegoziManager.Negozio = New NegoziManager().leggiNegozio(codice)
+        Assert.Equal(esistente.Cliente, creato.Cliente)
+        Assert.Equal("Negozio " & codice, creato.Descrizione)
+    End Sub
+
+    ' Disabilita marks the store disabled; Cancella deletes a store without movements and refuses one
+    ' with movements.
+    <Fact>
+    Public Sub J36_store_disabled_and_deleted()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(negozio)
+        Rispondendo(Sub() ComandoVista(v, "DisabilitaNegozio"), Premi("btnSi"))
+        Assert.Equal(1, New NegoziManager().leggiNegozio(negozio.ma).disabilitato)
+        Assert.True(CType(Campo(v, "chkDisabilitato"), CheckBox).Checked)
+
+        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", negozio.ma)
+        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "CancellaNegozio"), Premi("btnSi"))
+        Assert.Equal("Il negozio ha dei movimenti di carico/scarico associati: IMPOSSIBILE CANCELLARLO", msg.Last)
+        Assert.NotNull(New NegoziManager().leggiNegozio(negozio.ma))
+
+        Dim senza As NegoziManager.Negozio = NuovoNegozio()
+        v = Negozi(senza)
+        Rispondendo(Sub() ComandoVista(v, "CancellaNegozio"), Premi("btnSi"))
+        Assert.Null(New NegoziManager().leggiNegozio(senza.ma))
+    End Sub
+
+    ''' <summary>The operator window's answer: name and code typed, OK clicked.</summary>
+    Private Shared Function Operatore(ByVal nome As String, ByVal codice As String) As Action(Of Form)
+        Return Sub(f)
+                   CType(Campo(f, "edNome"), Control).Text = nome
+                   CType(Campo(f, "edCodice"), Control).Text = codice
+                   Premi("btnOK")(f)
+               End Sub
+    End Function
+
+    ' Operators of the store: new (a name is required), changed, deleted.
+    <Fact>
+    Public Sub J37_store_operators_new_modify_delete()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(negozio)
+        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "NuovoOperatore"),
+                                                 Sub(f)
+                                                     Premi("btnOK")(f)
+                                                     Operatore("Mario", "M1")(f)
+                                                 End Sub)
+        Assert.Equal({"Nessun nome Operatore inserito"}, msg.ToArray)
+        Assert.Equal("M1", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Mario'", negozio.ma))
+
+        Dim griglia As Janus.Windows.GridEX.GridEX = Campo(v, "grdOperatori")
+        griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Mario"))
+        Rispondendo(Sub() ComandoVista(v, "ModificaOperatore"), Operatore("Maria", "M2"))
+        Assert.Equal("M2", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Maria'", negozio.ma))
+        Assert.Equal(1, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.ma))
+
+        griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Maria"))
+        Rispondendo(Sub() ComandoVista(v, "CancellaOperatore"), Premi("btnOK"))
+        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.ma))
+        Assert.Empty(griglia.GetRows)
+    End Sub
+
+    ' Selling seasons of the store: new (ending before it starts is refused), changed, deleted; the
+    ' season running today is the one the start reads from the calendar.
+    <Fact>
+    Public Sub J38_store_seasons_new_modify_delete()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(negozio)
+        Dim date_ = Sub(f As Form, inizio As Date, fine As Date)
+                        CType(Campo(f, "ccInizio"), Object).Value = inizio
+                        CType(Campo(f, "ccFine"), Object).Value = fine
+                    End Sub
+        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "NuovaStagione"),
+                    Sub(f)
+                        CType(Campo(f, "cmbTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                        CType(Campo(f, "edAnno"), Control).Text = "31"
+                        date_(f, Today.AddDays(1), Today.AddDays(-1))
+                        Premi("btnOK")(f)
+                        date_(f, Today.AddDays(-10), Today.AddDays(10))
+                        Premi("btnOK")(f)
+                    End Sub)
+        Assert.Equal({"Errore nell'aggiornamento della stagione, intervallo date errato"}, msg.ToArray)
+        Assert.Equal("PE31", Stagione.StagioneCorrente(New NegoziManager().leggiNegozio(negozio.ma), Today))
+
+        Dim griglia As Janus.Windows.GridEX.GridEX = Campo(v, "grdStagioni")
+        Assert.Equal({"31P"}, griglia.GetRows.Select(Function(r) CStr(r.Cells("AnnoStagione").Value)).ToArray)
+        Rispondendo(Sub() ComandoVista(v, "ModificaStagione"), Sub(f)
+                                                                   date_(f, Today.AddDays(-30), Today.AddDays(-20))
+                                                                   Premi("btnOK")(f)
+                                                               End Sub)
+        Assert.Equal(Today.AddDays(-20), CDate(TestDb.Sql("SELECT DataFine FROM Stagione WHERE IDNegozio = @p0", negozio.ma)).Date)
+
+        Rispondendo(Sub() ComandoVista(v, "CancellaStagione"), Premi("btnSi"))
+        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Stagione WHERE IDNegozio = @p0", negozio.ma))
+    End Sub
+
+End Class
