@@ -156,4 +156,129 @@ Public Class NegoziTests
         Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Stagione WHERE IDNegozio = @p0", negozio.ma))
     End Sub
 
+    ''' <summary>Clicks the button beside a date, types the date and confirms it with Enter, as the user does.</summary>
+    Private Shared Sub CambiaData(ByVal v As viewNegozi, ByVal pulsante As String, ByVal casella As String, ByVal data As String)
+        Dim bottone As Button = Campo(v, pulsante)
+        ' the tab the dates are on, brought to the front
+        Dim c As Control = bottone
+        While c.Parent IsNot Nothing
+            If TypeOf c.Parent Is TabControl Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        End While
+        bottone.PerformClick()
+        CType(Campo(v, casella), Control).Text = data
+        Chiama(v, casella & "_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    ' The dates of the last exchange with head office, changed by hand after two confirmations; a
+    ' future date is refused.
+    <Fact>
+    Public Sub J40_store_sync_dates_adjusted()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(negozio)
+        Dim data As Date = Today.AddDays(-3).AddHours(9)
+        Dim msg As List(Of String) = Rispondendo(Sub()
+                                                     CambiaData(v, "btnRicezioneSync", "dtaRicezioneSync", Now.AddDays(2).ToString)
+                                                     CambiaData(v, "btnRicezioneSync", "dtaRicezioneSync", data.ToString)
+                                                     CambiaData(v, "btnInvioSync", "dtaInvioSync", data.AddHours(1).ToString)
+                                                 End Sub, Premi("btnSi"), Sub(m) m.Close(), Premi("btnSi"), Premi("btnSi"), Premi("btnSi"), Premi("btnSi"))
+        Assert.Equal("Non è possibile inserire una data futura!", msg(1))
+        Assert.Equal("Confermi la data " & data.ToString & "?", msg(3))
+        Assert.Equal(data, CDate(TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+        Assert.Equal(data.AddHours(1), CDate(TestDb.Sql("SELECT DataInvioAServer FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+    End Sub
+
+    ' The sell-out and fidelity send dates (shown when those exchanges are enabled), and the
+    ' sell-out reset that clears the sell-out and start-up dates.
+    <Fact>
+    Public Sub J41_sell_out_dates_and_reset()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        CFGManager.AbilitaSyncDradetix = True
+        CFGManager.AbilitaSyncFCDradetix = True
+        Try
+            Dim v As viewNegozi = Negozi(negozio)
+            Dim data As Date = Today.AddDays(-5)
+            Rispondendo(Sub()
+                            CambiaData(v, "btnSyncDradetix", "dtaSyncDradetix", data.ToString)
+                            CambiaData(v, "btnSyncFCDradetix", "dtaSyncFCDradetix", data.AddDays(1).ToString)
+                        End Sub, Premi("btnSi"), Premi("btnSi"), Premi("btnSi"), Premi("btnSi"))
+            Assert.Equal(data, CDate(TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+            Assert.Equal(data.AddDays(1), CDate(TestDb.Sql("SELECT SyncFCDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+
+            TestDb.Sql("UPDATE Negozio SET DataStartUP = GETDATE() WHERE IDNegozio = @p0", negozio.ma)
+            Rispondendo(Sub() CType(Campo(v, "btnResetSellout"), Button).PerformClick(), Premi("btnSi"))
+            Assert.Equal(DBNull.Value, TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma))
+            Assert.Equal(DBNull.Value, TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.ma))
+        Finally
+            CFGManager.AbilitaSyncDradetix = False
+            CFGManager.AbilitaSyncFCDradetix = False
+        End Try
+    End Sub
+
+    ' The sell-out start-up: confirming its date writes the start-up file, hands it to the exchange
+    ' tool's folder and records the date.
+    <Fact>
+    Public Sub J42_sell_out_start_up_exported()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, Nuovo("startup"))
+        IO.Directory.CreateDirectory(cartella)
+        CFGManager.AbilitaSyncDradetix = True
+        CFGManager.SyncDradetixByTool = True
+        CFGManager.SyncDradetixByToolPath = cartella
+        Try
+            Dim v As viewNegozi = Negozi(negozio)
+            Dim data As Date = Today.AddDays(-1)
+            Dim msg As List(Of String) = Rispondendo(Sub() CambiaData(v, "btnStartUP", "dtaStartUP", data.ToString), Premi("btnSi"), Premi("btnSi"))
+            Assert.Equal(2, msg.Count)
+            Assert.Equal(data, CDate(TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+            Dim file As String = IO.Directory.GetFiles(cartella).Single
+            Assert.Contains(negozio.ma, IO.Path.GetFileName(file))
+            Dim doc As New Xml.XmlDocument
+            doc.Load(file)
+        Finally
+            CFGManager.AbilitaSyncDradetix = False
+            CFGManager.SyncDradetixByTool = False
+            IO.Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
+    ' Anagrafiche > Utenti: a shop user created with its role and store, changed, deleted; the user
+    ' logged in can't be deleted.
+    <Fact>
+    Public Sub J43_login_users_new_update_delete()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        CurrentUser.GetInstance.Login("admin", "admin")
+        Dim v As viewBase = VistaDa("AnagraficaUtenti")
+        Dim nome As String = Nuovo("u")
+        Dim testo = Sub(casella As String, valore As String) CType(Campo(v, casella), Control).Text = valore
+        Dim salva = Sub() CType(Campo(v, "btnSalva"), Button).PerformClick()
+        ComandoVista(v, "Nuovo")
+        testo("edNome", nome)
+        testo("edDescrizione", "Cassiera")
+        testo("edPassword", "pw1")
+        testo("edConfermaPsw", "pw1")
+        CType(Campo(v, "comboTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "operatore"
+        CType(Campo(v, "cmbIDNegozio"), Object).Value = negozio.ma
+        Rispondendo(salva, Premi("btnSi"))
+        Assert.True(CurrentUser.GetInstance.Login(nome, "pw1"))
+        Assert.Equal(CurrentUser.TipoUtente.operatore, CurrentUser.GetInstance.Tipo)
+        Assert.Equal(negozio.ma, CurrentUser.GetInstance.NegozioAssociato)
+        CurrentUser.GetInstance.Login("admin", "admin")
+
+        Dim griglia As Janus.Windows.GridEX.GridEX = Campo(v, "gridUtenti")
+        griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = nome))
+        testo("edPassword", "pw2")
+        testo("edConfermaPsw", "pw2")
+        Rispondendo(salva, Premi("btnSi"))
+        Assert.True(CurrentUser.GetInstance.Login(nome, "pw2"))
+        CurrentUser.GetInstance.Login("admin", "admin")
+
+        griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "admin"))
+        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "Cancella"))
+        Assert.Equal({"Impossibile cancellare l'utente corrente!"}, msg.ToArray)
+        griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = nome))
+        Rispondendo(Sub() ComandoVista(v, "Cancella"), Premi("btnSi"))
+        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Utente WHERE Nome = @p0", nome))
+    End Sub
+
 End Class
