@@ -33,13 +33,14 @@ Public Module Avvio
     Private mInizializzate As New List(Of frmDorvoRio)
 
     ''' <summary>
-    ''' What the start does once the user is in: the view panel opened, Init (the article searches
+    ''' What the start does: the settings read, then once the user is in the view panel opened, Init (the article searches
     ''' built, the register initialised). Done once for each main window (the default one when none).
     ''' </summary>
     Public Sub AvvioInizializzato(Optional ByVal principale As frmDorvoRio = Nothing)
         If principale Is Nothing Then principale = FinestraPrincipale()
         If mInizializzate.Contains(principale) Then Exit Sub
         mInizializzate.Add(principale)
+        Manager.CFGManager.caricaImpostazioni()
         Dim vista As Janus.Windows.UI.Dock.UIPanel = Membro(principale, "uiVistaPanel")
         vista.Closed = False
         CType(Membro(principale, "uiMainPanel"), Janus.Windows.UI.Dock.UIPanelGroup).SelectedPanel = vista

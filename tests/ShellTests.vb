@@ -279,4 +279,28 @@ Public Class ShellTests
         Assert.True(f.IsDisposed)
     End Sub
 
+    ' Strumenti > copia di sicurezza: the database is backed up into the folder chosen, under a name
+    ' with the date and time.
+    <Fact>
+    Public Sub J161_database_backup_in_the_folder_chosen()
+        TestDb.Connetti("SERVER")
+        Dim cartella As String = Path.Combine(Path.GetTempPath, Nuovo("backup"))
+        Directory.CreateDirectory(cartella)
+        Try
+            Dim msg As List(Of String) = Rispondendo(Sub() Comando("Backup"),
+                        Sub(f)
+                            ' the folder dialog: the folder chosen, OK
+                            Dim dialogo As FolderBrowserDialog = f.GetType.GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                            dialogo.SelectedPath = cartella
+                            f.DialogResult = DialogResult.OK
+                        End Sub)
+            Assert.Equal({"Backup terminato con successo!"}, msg.ToArray)
+            Dim copia As String = Directory.GetFiles(cartella).Single
+            Assert.Matches("^CopiaDB_\d{6}_\d{6}\.bak$", Path.GetFileName(copia))
+            Assert.True(New FileInfo(copia).Length > 0)
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
 End Class

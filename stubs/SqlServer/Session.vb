@@ -533,7 +533,7 @@ Public Class Session
                 Next
             Case TypeOf st Is BackupDatabaseStatement
                 Dim s = DirectCast(st, BackupDatabaseStatement)
-                Dim file = Conv.ToText(Eval(s.Devices(0).PhysicalDevice))
+                Dim file = Conv.ToText(Eval(s.Devices(0).PhysicalDevice)).Replace("\"c, IO.Path.DirectorySeparatorChar)
                 If Not IO.Directory.Exists(IO.Path.GetDirectoryName(IO.Path.GetFullPath(file))) Then Throw New SqlError(3201, "Cannot open backup device '" & file & "'. Operating system error 3(The system cannot find the path specified.).")
                 If IO.File.Exists(file) Then IO.File.Delete(file)
                 Using dst As New SqliteConnection("Data Source=" & file & ";Pooling=False")
@@ -543,7 +543,7 @@ Public Class Session
                 Progress(st, "BACKUP DATABASE successfully processed.")
             Case TypeOf st Is RestoreStatement
                 Dim s = DirectCast(st, RestoreStatement)
-                Dim file = Conv.ToText(Eval(s.Devices(0).PhysicalDevice))
+                Dim file = Conv.ToText(Eval(s.Devices(0).PhysicalDevice)).Replace("\"c, IO.Path.DirectorySeparatorChar)
                 If Not IO.File.Exists(file) Then Throw New SqlError(3201, "Cannot open backup device '" & file & "'. Operating system error 2(The system cannot find the file specified.).")
                 Using src As New SqliteConnection("Data Source=" & file & ";Mode=ReadOnly;Pooling=False")
                     src.Open()
