@@ -26,7 +26,7 @@ Public Module Avvio
             finestra.Controls.Add(contenitore)
             finestra.Show()
         End If
-        Comando(key)
+        Comanda(key)
         Return f.objCurrentView.myView
     End Function
 
@@ -50,14 +50,14 @@ Public Module Avvio
     ''' <summary>The login window's answer: user name and password typed, OK clicked.</summary>
     Public Function Accedi(ByVal nome As String, ByVal password As String) As Action(Of Form)
         Return Sub(f)
-                   CType(Campo(f, "txtNome"), TextBox).Text = nome
-                   CType(Campo(f, "txtPassword"), TextBox).Text = password
-                   Premi("btnOK")(f)
+                   CType(Controllo(f, "txtNome"), TextBox).Text = nome
+                   CType(Controllo(f, "txtPassword"), TextBox).Text = password
+                   Pulsante("btnOK")(f)
                End Sub
     End Function
 
     ''' <summary>Clicks the ribbon command of that key on the main window (the default one when none), as the user does.</summary>
-    Public Sub Comando(ByVal key As String, Optional ByVal principale As frmDorvoRio = Nothing)
+    Public Sub Comanda(ByVal key As String, Optional ByVal principale As frmDorvoRio = Nothing)
         If principale Is Nothing Then principale = FinestraPrincipale()
         AvvioInizializzato(principale)
         principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
@@ -103,15 +103,15 @@ Public Module Avvio
     End Function
 
     ''' <summary>The control of that name inside the window (late bound: the designers' fields are Friend).</summary>
-    Public Function Campo(ByVal schermo As Control, ByVal nome As String) As Object
+    Public Function Controllo(ByVal schermo As Control, ByVal nome As String) As Object
         Dim trovati() As Control = schermo.Controls.Find(nome, True)
         If trovati.Length = 0 Then Throw New ArgumentException(nome & " non trovato in " & schermo.Name)
         Return trovati(0)
     End Function
 
     ''' <summary>An answer that clicks the button of that name.</summary>
-    Public Function Premi(ByVal nome As String) As Action(Of Form)
-        Return Sub(f) CType(Campo(f, nome), Button).PerformClick()
+    Public Function Pulsante(ByVal nome As String) As Action(Of Form)
+        Return Sub(f) CType(Controllo(f, nome), Button).PerformClick()
     End Function
 
     ''' <summary>
@@ -127,7 +127,7 @@ Public Module Avvio
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.Modal AndAlso f.Visible AndAlso visti.Add(f) Then
-                                           If TypeOf f Is frmMsgBox Then messaggi.Add(CType(Campo(f, "lblMsg"), Control).Text)
+                                           If TypeOf f Is frmMsgBox Then messaggi.Add(CType(Controllo(f, "lblMsg"), Control).Text)
                                            Dim risposta As Action(Of Form) = If(coda.Count > 0, coda.Dequeue, Sub(x) x.Close())
                                            f.BeginInvoke(Sub()
                                                              Try

@@ -27,16 +27,16 @@ Public Class ShellTests
         Dim utente As CurrentUser = Nothing
         Dim msg As List(Of String) = Rispondendo(Sub() Call New frmLogin().Avvia(utente),
                                                  Sub(f)
-                                                     CType(Campo(f, "txtNome"), TextBox).Text = "admin"
-                                                     CType(Campo(f, "txtPassword"), TextBox).Text = "sbagliata"
-                                                     Premi("btnOK")(f)
+                                                     CType(Controllo(f, "txtNome"), TextBox).Text = "admin"
+                                                     CType(Controllo(f, "txtPassword"), TextBox).Text = "sbagliata"
+                                                     Pulsante("btnOK")(f)
                                                      Accedi("admin", "admin")(f)
                                                  End Sub)
         Assert.Equal({"Utente o password non validi."}, msg.ToArray)
         Assert.True(utente.Autorizzato)
         Assert.Equal("admin", utente.Nome)
 
-        Rispondendo(Sub() Call New frmLogin().Avvia(utente), Premi("btnAnnulla"))
+        Rispondendo(Sub() Call New frmLogin().Avvia(utente), Pulsante("btnAnnulla"))
         Assert.Null(utente)
     End Sub
 
@@ -50,11 +50,11 @@ Public Class ShellTests
         Dim scelta As New frmSceltaNegozio(CFGManager.IDNegozio, Nothing, True)
         Rispondendo(Sub() scelta.ShowDialog(),
                     Sub(f)
-                        Dim g As Janus.Windows.GridEX.GridEX = Campo(f, "grdNegozi")
+                        Dim g As Janus.Windows.GridEX.GridEX = Controllo(f, "grdNegozi")
                         For Each r As Janus.Windows.GridEX.GridEXRow In g.GetDataRows
                             r.IsChecked = CStr(r.Cells("Negozio").Value) = scelto
                         Next
-                        Premi("btnOK")(f)
+                        Pulsante("btnOK")(f)
                     End Sub)
         Assert.Equal(DialogResult.OK, scelta.DialogResult)
         Assert.Equal({scelto}, scelta.IDNegozio.ToArray)
@@ -82,12 +82,12 @@ Public Class ShellTests
             Dim impostazioni As New frmImpostazioni
             Dim msg As List(Of String) = Rispondendo(Sub() impostazioni.ShowDialog(),
                         Sub(f)
-                            CType(Campo(f, "cmbIDNegozio"), Janus.Windows.EditControls.UIComboBox).SelectedValue = negozio
-                            CType(Campo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
-                            CType(Campo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2031
-                            Premi("btnOK")(f)
-                            CType(Campo(f, "edCassaPredefinita"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2
-                            Premi("btnOK")(f)
+                            CType(Controllo(f, "cmbIDNegozio"), Janus.Windows.EditControls.UIComboBox).SelectedValue = negozio
+                            CType(Controllo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                            CType(Controllo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2031
+                            Pulsante("btnOK")(f)
+                            CType(Controllo(f, "edCassaPredefinita"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2
+                            Pulsante("btnOK")(f)
                         End Sub)
             Assert.Equal({"Indicare la cassa predefinita."}, msg.ToArray)
             Assert.Equal(DialogResult.OK, impostazioni.DialogResult)
@@ -111,8 +111,8 @@ Public Class ShellTests
         Dim codice As String = Nuovo("W")
         Dim msg As List(Of String) = Rispondendo(Sub() Chiama(FinestraPrincipale, "frmDorvoRio_KeyDown", Nothing, New KeyEventArgs(Keys.I Or Keys.Control Or Keys.Shift Or Keys.Alt)),
                     Sub(f)
-                        CType(Campo(f, "txtCodiceCliente"), TextBox).Text = codice
-                        Premi("UiConferma")(f)
+                        CType(Controllo(f, "txtCodiceCliente"), TextBox).Text = codice
+                        Pulsante("UiConferma")(f)
                     End Sub)
         Assert.Equal({"Impostazioni salvate con successo!"}, msg.ToArray)
         Dim generale As New XMLFileConfig(".\ConfigurationFiles\Generale.xml")
@@ -126,11 +126,11 @@ Public Class ShellTests
         TestDb.Connetti("SERVER")
         CFGManager.IDNegozio = "SERVER"
         Try
-            Rispondendo(Sub() Comando("Impostazioni"),
+            Rispondendo(Sub() Comanda("Impostazioni"),
                         Sub(f)
-                            CType(Campo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
-                            CType(Campo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2032
-                            Premi("btnOK")(f)
+                            CType(Controllo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                            CType(Controllo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2032
+                            Pulsante("btnOK")(f)
                         End Sub)
             Assert.Equal("PE2032", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("StagioneCorrente", ""))
             Assert.EndsWith(" - Stagione di Vendita PE2032", FinestraPrincipale().Text)
@@ -146,13 +146,13 @@ Public Class ShellTests
         TestDb.Connetti("SERVER")
         Dim matricola As String = CFGManager.CassaMatricolaFiscale
         Try
-            Dim msg As List(Of String) = Rispondendo(Sub() Comando("ModalitaRT"),
+            Dim msg As List(Of String) = Rispondendo(Sub() Comanda("ModalitaRT"),
                         Sub(f)
-                            CType(Campo(f, "edMatricola"), TextBox).Text = ""
-                            Premi("btnOK")(f)
-                            CType(Campo(f, "edMatricola"), TextBox).Text = "99MEX012345"
-                            Premi("btnOK")(f)
-                        End Sub, Sub(m) m.Close(), Premi("btnSi"))
+                            CType(Controllo(f, "edMatricola"), TextBox).Text = ""
+                            Pulsante("btnOK")(f)
+                            CType(Controllo(f, "edMatricola"), TextBox).Text = "99MEX012345"
+                            Pulsante("btnOK")(f)
+                        End Sub, Sub(m) m.Close(), Pulsante("btnSi"))
             Assert.Equal({"Inserisci la matricola della cassa RT.", "Abilitare la modalità RT per la cassa 99MEX012345?"}, msg.ToArray)
             Assert.True(CFGManager.CassaModalitaRT)
             Assert.Equal("99MEX012345", CFGManager.CassaMatricolaFiscale)
@@ -193,9 +193,9 @@ Public Class ShellTests
             Call New ClientiManager().nuovo(New ClientiManager.Cliente(1, "Titolare", "", "", "", "", "", "", "", "", "", "", "", ClientiManager.TipoCliente.Cliente, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
         End If
         Dim testo As String = Nothing
-        Rispondendo(Sub() Comando("Informazioni"),
+        Rispondendo(Sub() Comanda("Informazioni"),
                     Sub(f)
-                        testo = CType(Campo(f, "TextBox2"), TextBox).Text
+                        testo = CType(Controllo(f, "TextBox2"), TextBox).Text
                         f.Close()
                     End Sub)
         Assert.StartsWith(New ClientiManager().leggiCliente("1").RagioneSociale & vbCrLf, testo)
@@ -211,7 +211,7 @@ Public Class ShellTests
         Dim registra As New frmAboutVersioneLimitata
         Dim msg As List(Of String) = Rispondendo(Sub()
                                                      For Each chiave As String In {"abc", "123456789"}
-                                                         CType(Campo(registra, "txtActivationKey"), TextBox).Text = chiave
+                                                         CType(Controllo(registra, "txtActivationKey"), TextBox).Text = chiave
                                                          Chiama(registra, "UiAttiva_Click", Nothing, EventArgs.Empty)
                                                      Next
                                                  End Sub)
@@ -229,7 +229,7 @@ Public Class ShellTests
         Dim f As frmDorvoRio = FinestraPrincipale()
         f.GridEXLog.DataSource = f.CaricaLog()
         f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo))
-        Rispondendo(Sub() f.ControllaLogUtente(True), Premi("btnSi"))
+        Rispondendo(Sub() f.ControllaLogUtente(True), Pulsante("btnSi"))
         Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
         Assert.DoesNotContain(f.GridEXLog.GetRows, Function(r) CStr(r.Cells("Messaggio").Value) = testo)
     End Sub
@@ -241,7 +241,7 @@ Public Class ShellTests
         TestDb.Connetti("SERVER")
         Dim cartella As String = Configuration.ConfigurationManager.AppSettings("RemotePath")
         Dim versione As String = Application.ProductName & ".exe.version"
-        Dim msg As List(Of String) = Rispondendo(Sub() Comando("Aggiornamenti"))
+        Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Aggiornamenti"))
         Assert.Equal({"Nessun aggiornamento disponibile!"}, msg.ToArray)
 
         File.WriteAllText(Path.Combine(cartella, versione), "99.1.0.0" & vbCrLf & "Leggimi.txt" & vbCrLf)
@@ -249,7 +249,7 @@ Public Class ShellTests
         Dim f As New frmDorvoRio
         Assert.NotEqual(IntPtr.Zero, f.Handle)
         Try
-            msg = Rispondendo(Sub() Comando("Aggiornamenti", f))
+            msg = Rispondendo(Sub() Comanda("Aggiornamenti", f))
             Assert.Empty(msg)
             Assert.Equal("nuova versione", File.ReadAllText(Path.Combine(Application.StartupPath, "Leggimi.txt")))
             Assert.Equal("99.1.0.0", File.ReadAllLines(Path.Combine(Application.StartupPath, versione))(0))
@@ -271,11 +271,11 @@ Public Class ShellTests
         CurrentUser.GetInstance.Login("admin", "admin")
         f.GetType.GetField("UtenteCorrente", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CurrentUser.GetInstance)
         f.DatiModificati = True
-        Dim msg As List(Of String) = Rispondendo(Sub() Comando("Esci", f), Premi("btnNo"))
+        Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Esci", f), Pulsante("btnNo"))
         Assert.Equal({"SEI SICURO DI VOLER USCIRE SENZA SALVARE I DATI MODIFICATI?"}, msg.ToArray)
         Assert.False(f.IsDisposed)
         f.DatiModificati = False
-        Comando("Esci", f)
+        Comanda("Esci", f)
         Assert.True(f.IsDisposed)
     End Sub
 
@@ -287,7 +287,7 @@ Public Class ShellTests
         Dim cartella As String = Path.Combine(Path.GetTempPath, Nuovo("backup"))
         Directory.CreateDirectory(cartella)
         Try
-            Dim msg As List(Of String) = Rispondendo(Sub() Comando("Backup"),
+            Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Backup"),
                         Sub(f)
                             ' the folder dialog: the folder chosen, OK
                             Dim dialogo As FolderBrowserDialog = f.GetType.GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)

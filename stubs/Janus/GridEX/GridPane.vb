@@ -122,13 +122,16 @@ Namespace Janus.Windows.GridEX
             Try
                 If IsCurrentCellInEditMode AndAlso (current Is Nothing OrElse RowAt(CurrentCellAddress.Y) IsNot current) Then EndEdit()
                 Shown = rows
+                ' Mono's DataGridView fails to add rows to a grid without columns: there is nothing to show yet.
+                If Columns.Count = 0 Then Return
                 If rowHeight > 0 AndAlso RowTemplate.Height <> rowHeight Then
                     ' Rows take the template's height when made: they are made again for a new height.
                     RowTemplate.Height = rowHeight
                     Me.Rows.Clear()
                 End If
                 If RowCount <> rows.Count Then
-                    If rows.Count = 0 Then Me.Rows.Clear() Else RowCount = rows.Count
+                    ' Mono's DataGridView makes no rows without columns (and then fails on the count)
+                    If rows.Count = 0 OrElse Columns.Count = 0 Then Me.Rows.Clear() Else RowCount = rows.Count
                 End If
                 Dim idx As Integer = If(current Is Nothing, -1, rows.IndexOf(current))
                 If idx >= 0 AndAlso Columns.Count > 0 Then
@@ -142,7 +145,7 @@ Namespace Janus.Windows.GridEX
                     CurrentCell = Nothing
                 End If
                 If selected IsNot Nothing Then
-                    For i As Integer = 0 To rows.Count - 1
+                    For i As Integer = 0 To Math.Min(rows.Count, Me.Rows.Count) - 1
                         Dim want As Boolean = selected.Contains(rows(i))
                         If Me.Rows(i).Selected <> want Then Me.Rows(i).Selected = want
                     Next
