@@ -143,6 +143,8 @@ Public Class NegoziTests
                     End Sub)
         Assert.Equal({"Errore nell'aggiornamento della stagione, intervallo date errato"}, msg.ToArray)
         Assert.Equal("PE31", Stagione.StagioneCorrente(New NegoziManager().leggiNegozio(negozio.ma), Today))
+        ' the start's season of the store, from its calendar
+        Assert.Equal("PE2031", FinestraPrincipale().CaricaStagioneDaDB(New NegoziManager().leggiNegozio(negozio.ma), False))
 
         Dim griglia As Janus.Windows.GridEX.GridEX = Controllo(v, "grdStagioni")
         Assert.Equal({"31P"}, griglia.GetRows.Select(Function(r) CStr(r.Cells("AnnoStagione").Value)).ToArray)

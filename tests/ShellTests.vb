@@ -220,14 +220,20 @@ Public Class ShellTests
         Assert.NotEqual("123456789", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("ActivationKey", "0"))
     End Sub
 
-    ' Messaggi: the message selected is marked as seen after the confirmation and leaves the list.
+    ' Messaggi: the message selected is marked as seen after the confirmation and leaves the list;
+    ' reading the lists prunes what is older than a month.
     <Fact>
     Public Sub J12_log_message_acknowledged()
         TestDb.Connetti("SERVER")
         Dim testo As String = Nuovo("L")
         TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (GETDATE(), 'ERROR', 'T', @p0, 0)", testo)
+        ' the messages older than a month are pruned when the list is read
+        TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (DATEADD(month, -2, GETDATE()), 'INFO', 'T', @p0, 0)", testo & "v")
+        TestDb.Sql("INSERT INTO LogSistema (Data, Livello, Chiamante, Messaggio) VALUES (DATEADD(month, -2, GETDATE()), 'INFO', 'T', @p0)", testo & "v")
         Dim f As frmDorvoRio = FinestraPrincipale()
+        f.GridEXSystemLog.DataSource = f.CaricaLogSistema()
         f.GridEXLog.DataSource = f.CaricaLog()
+        Assert.Equal(0, TestDb.Sql("SELECT (SELECT COUNT(*) FROM LogUtente WHERE Messaggio = @p0) + (SELECT COUNT(*) FROM LogSistema WHERE Messaggio = @p0)", testo & "v"))
         f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo))
         Rispondendo(Sub() f.ControllaLogUtente(True), Pulsante("btnSi"))
         Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
@@ -277,6 +283,26 @@ Public Class ShellTests
         f.DatiModificati = False
         Comanda("Esci", f)
         Assert.True(f.IsDisposed)
+    End Sub
+
+    ' The task monitor (every 5 s): it counts the background tasks in both modes; on a till, every
+    ' twelfth tick it retries sending the documents not yet sent.
+    <Fact>
+    Public Sub J164_task_monitor_runs_in_both_modes()
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        Try
+            For Each modalita As String In {"SERVER", "CLIENT"}
+                TestDb.Connetti(modalita)
+                CFGManager.TentaDiInviareScontriniNonSpediti = True
+                For i As Integer = 1 To 12
+                    Chiama(f, "tmrTask_Tick", Nothing, EventArgs.Empty)
+                Next
+                Assert.Matches("^Task: \( \d+ / \d+ \)$", CType(Membro(f, "CCCTask"), Janus.Windows.Ribbon.ContainerControlCommand).Text)
+            Next
+        Finally
+            CFGManager.TentaDiInviareScontriniNonSpediti = False
+            TestDb.Connetti("SERVER")
+        End Try
     End Sub
 
     ' Strumenti > copia di sicurezza: the database is backed up into the folder chosen, under a name
