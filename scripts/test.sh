@@ -68,6 +68,8 @@ for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$MPORT) 2>/dev/null && break
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a
 # SqlConnection enlists in once the scope ends, so connections here don't enlist.
 RUNNER=tests/bin/Debug/net48
+# the update folder the program checks (AutoUpdate reads RemotePath from appSettings)
+UPDATES="$(dirname "$DB")/updates/"
 CNN="Data Source=127.0.0.1,$PORT;Initial Catalog=DORVORIO;User ID=sa;Password=sa;Enlist=False;Pooling=True;MultipleActiveResultSets=True"
 export DORVORIO_TEST_CNN="$CNN"
 cat > $RUNNER/xunit.console.exe.config <<CONFIG
@@ -87,7 +89,7 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
     </client>
   </system.serviceModel>
   <appSettings>
-    <add key="RemotePath" value="$(dirname "$DB")/updates/" />
+    <add key="RemotePath" value="$UPDATES" />
   </appSettings>
   <connectionStrings>
     <add name="DorvoRio.My.MySettings.cnnDbNegozi" connectionString="$CNN" providerName="System.Data.SqlClient" />
@@ -110,4 +112,15 @@ done
 # screens need a display: Xvfb where there is none
 XVFB=()
 [ -z "$DISPLAY" ] && XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24")
-cd $RUNNER && "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain $XUNIT_ARGS
+# Each test class runs in a process of its own, starting from the settings files the program ships with: the
+# program keeps its settings process-wide (CFGManager, the main window, the logged user), as from one start of
+# the program to the next.
+CLASSI=$(awk '/^Public Class /{c=$3} /<Fact/ && c{print c}' tests/*.vb | sort -u)
+cp -r $RUNNER/ConfigurationFiles "$(dirname "$DB")/ConfigurationFiles.0"
+cd $RUNNER
+ESITO=0
+for C in $CLASSI; do
+  rm -rf ConfigurationFiles && cp -r "$(dirname "$DB")/ConfigurationFiles.0" ConfigurationFiles
+  "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain -class DorvoRio.Tests.$C $XUNIT_ARGS || ESITO=1
+done
+exit $ESITO
