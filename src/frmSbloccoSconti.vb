@@ -2,10 +2,10 @@ Public Class frmSbloccoSconti
 
     Private Sub txtSblocco_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSblocco.ButtonClick
         Try
-            ' Length includes the '.' group separators in Text; these are stripped before
+            ' Length includes the group separators in Text; these are stripped before
             ' derivation, so only digits reach crypta.
             If (txtCodiceClient.Text.Length > 5) Then
-                txtSblocco.Text = Functions.crypta(txtCodiceClient.Text.Replace(".", ""))
+                txtSblocco.Text = Functions.crypta(txtCodiceClient.Text.Replace(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, ""))
                 fendalia.common.MyLog.SystemInfo("frmSbloccoSconti", String.Format("Abilitato sblocco operazione Client: codice client {0} - codice sblocco {1}", txtCodiceClient.Text, txtSblocco.Text), Nothing)
             Else
                 frmMsgBox.MostraMessaggio("Codice errato. caratteri mancanti!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)

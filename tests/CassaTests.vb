@@ -16,6 +16,8 @@ Public Class CassaTests
         Public ReadOnly Bottoni As New Dictionary(Of String, String)
         Public ReadOnly Messaggi As New List(Of String)
         Public ReadOnly Testi As New Dictionary(Of String, String)
+        ''' <summary>What the user types into a window before answering it, by the window's type name.</summary>
+        Public ReadOnly Azioni As New Dictionary(Of String, Action(Of Form))
         Private ReadOnly visti As New HashSet(Of Form)
 
         Public Sub New()
@@ -31,6 +33,10 @@ Public Class CassaTests
                 Dim nome As String = f.GetType.Name
                 If nome = "frmMsgBox" Then Messaggi.Add(f.Controls.Find("lblMsg", True)(0).Text)
                 Testi(nome) = String.Join("|", Tutti(f).Select(Function(c) c.Text))
+                Dim azione As Action(Of Form) = Nothing
+                If Azioni.TryGetValue(nome, azione) Then azione(f)
+                ' an input box (Interaction.InputBox) is a plain form: Return confirms it
+                If nome = "Form" Then f.AcceptButton.PerformClick() : Continue For
                 Dim bottone As String = Nothing
                 If Not Bottoni.TryGetValue(nome, bottone) Then bottone = If(f.Controls.Find("btnSi", True).Any(Function(c) c.Visible), "btnSi", "btnOK")
                 CType(f.Controls.Find(bottone, True)(0), Button).PerformClick()
@@ -178,6 +184,35 @@ Public Class CassaTests
             Comando(v, "ScontoRighe")
             Assert.Equal(45D, Valore(v, "edTotale"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub J47_line_price_and_quantity_changed_with_the_server_unlock_code()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaScontoSoloDaServer = True
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            r.Azioni("Form") = Sub(f) f.Controls.OfType(Of TextBox).First.Text = "1A1"
+            Comando(v, "Importo")
+            Assert.False(r.Testi.ContainsKey("frmModificaRigaArticolo"))
+            ' the key the till shows is turned into the unlock code on the head office's frmSbloccoSconti
+            r.Azioni("Form") = Sub(f)
+                                   Dim chiave As String = f.Controls.OfType(Of Label).First.Text.Split(":"c)(1).Trim
+                                   Using server As New DorvoRio.frmSbloccoSconti
+                                       CType(Membro(server, "txtCodiceClient"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = CLng(chiave)
+                                       Chiama(server, "txtSblocco_ButtonClick", Nothing, EventArgs.Empty)
+                                       f.Controls.OfType(Of TextBox).First.Text = CType(Membro(server, "txtSblocco"), Control).Text
+                                   End Using
+                               End Sub
+            r.Azioni("frmModificaRigaArticolo") = Sub(f)
+                                                      CType(Membro(f, "edPrezzo"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 40D
+                                                      CType(Membro(f, "edQuantita"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2D
+                                                  End Sub
+            Comando(v, "Importo")
+            Assert.Equal(80D, Valore(v, "edTotale"))
+            Assert.Equal(2D, Valore(v, "edNrCapi"))
+        End Using
+        CFGManager.AbilitaScontoSoloDaServer = False
     End Sub
 
     <Fact>
