@@ -229,6 +229,23 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J49_return_line_carries_the_original_fiscal_receipt()
+        Dim negozio As String = NuovoNegozio()
+        TestDb.Sql("UPDATE ScontrinoT SET NumeroScontrinoCassa = 7, Chiusura = 3 WHERE IDScontrinoTServer = @p0", Salvato(negozio).IDScontrinoTServer)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            Comando(v, "TipoAzione")
+            ' closure and number typed as "closure-number": the date is looked up from the sale
+            r.Azioni("dlgDatiScontrinoReso") = Sub(f) CType(Membro(f, "edNSCF"), Control).Text = "3-7"
+            CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).MoveFirst()
+            Comando(v, "DatiReso")
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal("7 3 " & negozio, CStr(TestDb.Sql("SELECT CAST(R.NumeroScOrigine AS nvarchar(9)) + ' ' + CAST(R.NumChiusuraScOrigine AS nvarchar(9)) + ' ' + R.IDNegozio FROM ScontrinoD_DatiReso R " &
+            "JOIN ScontrinoD D ON D.IDScontrinoDServer = R.IDScontrinoDServer JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0 AND T.Totale = -50", negozio)))
+    End Sub
+
+    <Fact>
     Public Sub J53_receipt_confirmed_is_printed_on_the_register_and_saved()
         Dim negozio As String = NuovoNegozio()
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
