@@ -246,6 +246,38 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J51_sales_operator_changed_on_every_line()
+        Dim negozio As String = NuovoNegozio()
+        TestDb.Sql("INSERT INTO Operatore (IDOperatore, IDNegozio, Commesso, Codice) VALUES (5, @p0, 'Anna', 'A5')", negozio)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            ' the operator's code typed in frmRichiediOperatore
+            r.Azioni("frmRichiediOperatore") = Sub(f) CType(Membro(f, "cmbIDOperatore"), Control).Text = "A5"
+            Comando(v, "cmdCambiaOperatore")
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal(5, CInt(TestDb.Sql("SELECT D.IDOperatore FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+    End Sub
+
+    <Fact>
+    Public Sub J52_promotion_applied_on_the_line_reversed_and_applied_again()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaPromoArticolo = True
+        ' three for the price of two and a 20.00 piece
+        Dim promo As Integer = New Random().Next(100000, 999999)
+        TestDb.Sql("INSERT INTO ArticoliPromoT (ID, Codice, QtaVendita, QtaPromo, PrzPromo, Stato) VALUES (@p0, 'P3', 3, 1, 20, 0)", promo)
+        TestDb.Sql("INSERT INTO ArticoliPromoD (ID, IDT, Articolo, Stato) VALUES (@p0, @p0, @p1, 0)", promo, negozio & "A")
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;3")
+            Assert.Equal(120D, Valore(v, "edTotale"))
+            Comando(v, "cmdStornaPromo")
+            Assert.Equal(150D, Valore(v, "edTotale"))
+            Comando(v, "cmdApplicaPromo")
+            Assert.Equal(120D, Valore(v, "edTotale"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J53_receipt_confirmed_is_printed_on_the_register_and_saved()
         Dim negozio As String = NuovoNegozio()
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
