@@ -1,4 +1,4 @@
-Imports System.Data.Common
+﻿Imports System.Data.Common
 Imports DorvoRio.fendalia.common
 Imports DorvoRio.Manager
 Imports DorvoRio.Manager.Fattura
@@ -9,7 +9,8 @@ Imports Xunit
 Public Class DocumentiTests
 
     Private Shared Function Connetti() As DbConnection
-        SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
+        TestDb.Connetti("SERVER")
+        CFGManager.IDNegozio = "SERVER"
         Return SQLDatabase.getNewOpenConnection()
     End Function
 
