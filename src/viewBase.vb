@@ -5,6 +5,18 @@ Imports Janus.Windows.UI.CommandBars
 ''' </summary>
 Public Class viewBase
 
+    Private mCaricata As Boolean
+
+    ''' <summary>
+    ''' Load is raised once, as the views expect (they register their setup on the main window there): Mono's
+    ''' WinForms raises it a second time when the view's handle is made while it is being added to the window.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        If mCaricata Then Return
+        mCaricata = True
+        MyBase.OnLoad(e)
+    End Sub
+
     Private Sub uiPanelProvaContainer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiPanelProvaContainer.Click
 
     End Sub

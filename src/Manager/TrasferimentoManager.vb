@@ -276,7 +276,7 @@ Namespace Manager
 
 
                         ' Only a positive client ID is written; 0 is stored as NULL.
-                        cmdInsertT.Parameters("@IDClienteDestinazione").Value = IIf(IDClienteDestinazione.HasValue AndAlso IDClienteDestinazione.Value > 0, IDClienteDestinazione.Value, DBNull.Value)
+                        cmdInsertT.Parameters("@IDClienteDestinazione").Value = If(IDClienteDestinazione.HasValue AndAlso IDClienteDestinazione.Value > 0, CObj(IDClienteDestinazione.Value), DBNull.Value)
                         cmdInsertT.Parameters("@Vettore").Value = Me.Vettore
                         If DataMailDestinatario.HasValue AndAlso (DataMailDestinatario.Value >= CType(SqlDateTime.MinValue, Date) And DataMailDestinatario.Value <= CType(SqlDateTime.MaxValue, Date)) Then
                             cmdInsertT.Parameters("@DataMailDestinatario").Value = DataMailDestinatario.Value

@@ -1056,6 +1056,8 @@ Namespace Janus.Windows.GridEX
 
         Public Sub MoveToNewRecord()
             EnsureRows()
+            ' On a new record already filled in, the record is added first: the cursor goes to an empty new-record row.
+            If mNewRow IsNot Nothing AndAlso GetRow() Is mNewRow AndAlso mNewRow.IsDirty AndAlso Not CommitNewRecord(mNewRow) Then Return
             If mNewRow IsNot Nothing AndAlso mRows.Contains(mNewRow) Then MoveToRow(mNewRow)
         End Sub
 

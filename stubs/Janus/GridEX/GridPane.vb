@@ -122,6 +122,8 @@ Namespace Janus.Windows.GridEX
             Try
                 If IsCurrentCellInEditMode AndAlso (current Is Nothing OrElse RowAt(CurrentCellAddress.Y) IsNot current) Then EndEdit()
                 Shown = rows
+                ' Mono's DataGridView fails to add rows to a grid without columns: there is nothing to show yet.
+                If Columns.Count = 0 Then Return
                 If rowHeight > 0 AndAlso RowTemplate.Height <> rowHeight Then
                     ' Rows take the template's height when made: they are made again for a new height.
                     RowTemplate.Height = rowHeight

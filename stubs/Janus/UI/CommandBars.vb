@@ -205,6 +205,13 @@ Namespace Janus.Windows.UI.CommandBars
 
     Public Class UICommandCollection
         Inherits JanusCollection(Of UICommand)
+
+        ''' <summary>The command with that key (Nothing when there is none).</summary>
+        Default Public Overloads ReadOnly Property Item(key As String) As UICommand
+            Get
+                Return Me.FirstOrDefault(Function(c) c.Key = key)
+            End Get
+        End Property
     End Class
 
     Public Class UICommandBarCollection

@@ -497,14 +497,9 @@ Namespace Janus.Windows.UI.Dock
 
         ''' <summary>After a panel opens or closes: pick another panel if the selected one closed, redo the tabs and layout.</summary>
         Friend Sub ChildStateChanged(child As UIPanelBase)
-            If mSelected IsNot Nothing AndAlso mSelected.Closed Then
-                mSelected = Nothing
-                For Each p As UIPanelBase In mPanels
-                    If Not p.Closed Then
-                        mSelected = p
-                        Exit For
-                    End If
-                Next
+            ' with every panel closed the last one stays selected (the program selects a closed panel, then opens it)
+            If mSelected IsNot Nothing AndAlso mSelected.Closed AndAlso mPanels.Any(Function(p) Not p.Closed) Then
+                mSelected = mPanels.First(Function(p) Not p.Closed)
                 If Not Initializing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
             ElseIf mSelected Is Nothing AndAlso child IsNot Nothing AndAlso Not child.Closed AndAlso mPanels.Contains(child) Then
                 mSelected = child

@@ -1,0 +1,26 @@
+Imports System.Windows.Forms
+
+' The views that finish their setup when the main window reports them loaded (CurrentView.LoadedObjectView):
+' the main window's view panel is shown in a window of its own, so a view loaded there runs its Load first, as
+' in the program.
+Public Module Viste
+
+    Private mFinestra As Form
+
+    ''' <summary>Clicks the ribbon command of that key and returns the view it loads in the main window's view panel.</summary>
+    Public Function Vista(ByVal key As String) As DorvoRio.viewBase
+        Dim contenitore As Control = Principale.Controls.Find("uiVistaPanelContainer", True)(0)
+        Principale.scaricaTabViste(Nothing, True)
+        If mFinestra Is Nothing Then
+            ' the article searches the start builds (frmDorvoRio.Init)
+            GetType(frmDorvoRio).GetMethod("Init", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Principale, Nothing)
+            mFinestra = New Form With {.Width = 1000, .Height = 700}
+            mFinestra.Controls.Add(contenitore)
+            mFinestra.Show()
+        End If
+        Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
+        Application.DoEvents()
+        Return Principale.objCurrentView.myView
+    End Function
+
+End Module
