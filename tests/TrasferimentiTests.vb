@@ -83,4 +83,134 @@ Public Class TrasferimentiTests
         Assert.Null(Principale.objCurrentView.myView)
     End Sub
 
+    <Fact>
+    Public Sub J71_lines_discounted_and_deleted_before_saving()
+        Dim negozi() As String = Prepara()
+        Dim primo As String = Carica(negozi(0), 2D), secondo As String = Carica(negozi(0), 2D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        For Each b As String In {primo, secondo}
+            g.MoveToNewRecord()
+            Digita(g, "Barcode", b)
+        Next
+        g.UpdateData()
+        ' F3: 10% off every line
+        Risponde(Sub() Comando(v, "ScontoRighe"),
+                 Sub(f)
+                     Ctl(f, "edSconto3").Value = 10D
+                     Clic("btnSconto3")(f)
+                 End Sub)
+        Assert.Equal({10D, 10D}, g.GetDataRows.Select(Function(r) CDec(r.Cells("Sconto").Value)))
+        ' F5 on the first line, confirmed
+        g.Row = 0
+        Assert.Equal("Cancello la riga selezionata?", Risponde(Sub() Comando(v, "CancellaRiga"), Clic("btnSi")).Single)
+        Assert.Single(g.GetDataRows)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+
+        Dim idT As Object = TestDb.Sql("SELECT IDTrasferimentoTServer FROM TrasferimentoT WHERE IDNegozio = @p0", negozi(0))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", idT)))
+        Assert.Equal(10D, CDec(TestDb.Sql("SELECT D.Sconto FROM TrasferimentoD D INNER JOIN Barcode B ON B.IDArticolo = D.IDArticolo WHERE D.IDTrasferimentoTServer = @p0 AND B.Barcode = @p1", idT, secondo)))
+    End Sub
+
+    <Fact>
+    Public Sub J72_recipient_typed_by_hand_goes_on_the_note()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 1D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        ' a recipient needs a company name; the missing contact data is confirmed
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "DatiClienteMan"),
+                 Sub(f)
+                     Clic("btnOK")(f)
+                     Ctl(f, "edRagSociale").Text = "Rossi Srl"
+                     Ctl(f, "edCitta").Text = "Torino"
+                     Clic("btnOK")(f)
+                 End Sub, Sub(m) m.Close(), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
+        Assert.Equal("E' necessario inserire la Ragione Sociale.", msg(0))
+        Assert.Equal("Rossi Srl", Ctl(v, "edRagSocDestinatario").Text)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Assert.Equal("Torino", TestDb.Sql("SELECT CittaDestinatario FROM TrasferimentoT WHERE IDNegozio = @p0 AND RagSocialeDestinatario = 'Rossi Srl'", negozi(0)))
+    End Sub
+
+    <Fact>
+    Public Sub J73_lines_loaded_from_a_barcode_file_and_written_to_one()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 5D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Dim elenco As String = IO.Path.GetTempFileName
+        IO.File.WriteAllLines(elenco, {barcode & ";2", "0000000000000;1"})
+        ' F11: the known code comes in with its quantity, the unknown one is reported
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "ImportaLista"), FileScelto(elenco))
+        Assert.StartsWith("ATTENZIONE: 1 ARTICOLI NON TROVATI", msg.Single)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        Assert.Equal(2D, CDec(g.GetDataRows.Single.Cells("Quantita").Value))
+        ' Sh+F11: the lines written to a file
+        Dim uscita As String = IO.Path.GetTempFileName & ".txt"
+        Risponde(Sub() Comando(v, "EsportaElenco"), FileScelto(uscita))
+        Dim id As String = TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", barcode)
+        Assert.StartsWith(id & ";2;", IO.File.ReadAllText(uscita))
+    End Sub
+
+    ''' <summary>A mail server on a free local port that keeps what it receives in ricevuto; returns the port.</summary>
+    Private Shared Function ServerPosta(ByVal ricevuto As Text.StringBuilder) As Integer
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim t As New Threading.Thread(Sub()
+                                          Do
+                                              Using client As Net.Sockets.TcpClient = server.AcceptTcpClient()
+                                                  Dim lettore As New IO.StreamReader(client.GetStream)
+                                                  Dim scrittore As New IO.StreamWriter(client.GetStream) With {.NewLine = vbCrLf, .AutoFlush = True}
+                                                  scrittore.WriteLine("220 test")
+                                                  Dim riga As String = lettore.ReadLine
+                                                  While riga IsNot Nothing AndAlso Not riga.StartsWith("QUIT")
+                                                      If riga.StartsWith("DATA") Then
+                                                          scrittore.WriteLine("354 go")
+                                                          riga = lettore.ReadLine
+                                                          While riga IsNot Nothing AndAlso riga <> "."
+                                                              SyncLock ricevuto
+                                                                  ricevuto.AppendLine(riga)
+                                                              End SyncLock
+                                                              riga = lettore.ReadLine
+                                                          End While
+                                                      End If
+                                                      scrittore.WriteLine("250 ok")
+                                                      riga = lettore.ReadLine
+                                                  End While
+                                                  If riga IsNot Nothing Then scrittore.WriteLine("221 bye")
+                                              End Using
+                                          Loop
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+        Return CType(server.LocalEndpoint, Net.IPEndPoint).Port
+    End Function
+
+    <Fact>
+    Public Sub J74_note_saved_and_mailed_to_the_destination_shop()
+        Dim negozi() As String = Prepara()
+        TestDb.Sql("UPDATE Negozio SET Mail = @p1 + '@example.com' WHERE IDNegozio IN (@p0, @p1)", negozi(0), negozi(1))
+        Dim barcode As String = Carica(negozi(0), 1D)
+        Dim ricevuto As New Text.StringBuilder
+        CFGManager.SmtpAddress = "127.0.0.1"
+        CFGManager.SmtpPort = ServerPosta(ricevuto)
+        CFGManager.SmtpSSLEnable = False
+        CFGManager.SmtpUser = "bolle@example.com"
+        CFGManager.OggettoMailBolla = "Bolla"
+        CFGManager.CorpoMailBolla = "In allegato la bolla"
+        CFGManager.InviaMailBollaNegozioDestinatario = True
+        Try
+            Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+            Ctl(v, "cmbNegozioDestinazione").Value = negozi(1)
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+            g.MoveToNewRecord()
+            Digita(g, "Barcode", barcode)
+            Risponde(Sub() Ctl(v, "btnConfermaConMail").PerformClick())
+            Assert.IsType(Of Date)(TestDb.Sql("SELECT DataMailDestinatario FROM TrasferimentoT WHERE IDNegozio = @p0", negozi(0)))
+            Assert.Contains("Subject: Bolla 1 del " & Today.ToShortDateString, ricevuto.ToString)
+        Finally
+            CFGManager.InviaMailBollaNegozioDestinatario = False
+        End Try
+    End Sub
+
 End Class

@@ -9,9 +9,9 @@ Public Module Viste
 
     ''' <summary>Clicks the ribbon command of that key and returns the view it loads in the main window's view panel.</summary>
     Public Function Vista(ByVal key As String) As DorvoRio.viewBase
-        Dim contenitore As Control = Principale.Controls.Find("uiVistaPanelContainer", True)(0)
         Principale.scaricaTabViste(Nothing, True)
         If mFinestra Is Nothing Then
+            Dim contenitore As Control = Principale.Controls.Find("uiVistaPanelContainer", True)(0)
             ' the article searches the start builds (frmDorvoRio.Init)
             GetType(frmDorvoRio).GetMethod("Init", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Principale, Nothing)
             mFinestra = New Form With {.Width = 1000, .Height = 700}
