@@ -15,7 +15,7 @@ INIT=""
 [ -f src/DorvoRio.sql ] && INIT="--init src/DorvoRio.sql"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $PORT "$DB" $INIT &
 SERVER=$!
-trap 'kill $SERVER $SEDE $WEB 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
+trap 'kill $SERVER $SEDE $WEB $CUPS 2>/dev/null; wait $CUPS 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
 for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
 
 # the head office's database on a second replacement, and the web services' replacement (stubs/WebServices)
@@ -30,6 +30,9 @@ export DORVORIO_TEST_WEB_URL="http://localhost:$WPORT/Service1.svc"
 mono stubs/WebServices/bin/Debug/net48/WebServices.exe --port $WPORT --db "$DORVORIO_TEST_WEB_CNN" &
 WEB=$!
 for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null && break; sleep 0.5; done
+
+# printing: a print queue of the run's own (scripts/stampante.sh)
+source scripts/stampante.sh "$(dirname "$DB")/cups"
 
 # the program's connection string (My.Settings cnnDbNegozi) points at it; with -noappdomain the runner's
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a

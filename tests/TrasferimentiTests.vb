@@ -15,6 +15,8 @@ Public Class TrasferimentiTests
     ''' <summary>Head office with two shops and a transfer reason; returns the two shops.</summary>
     Friend Shared Function Prepara() As String()
         TestDb.Connetti("SERVER")
+        ' the settings as the start reads them (Generale.xml, defaults for those not there)
+        CFGManager.caricaImpostazioni()
         CFGManager.IDNegozio = "SERVER"
         CFGManager.StagioneCorrente = "AI2024"
         CurrentUser.GetInstance.Login("admin", "admin")
@@ -51,16 +53,46 @@ Public Class TrasferimentiTests
         pane.EndEdit()
     End Sub
 
-    ''' <summary>A new note from Bolle > Nuovo: the sender chosen, the reason confirmed.</summary>
+    ''' <summary>A new note from Bolle > Nuovo: the sender chosen, the season and the reason confirmed.</summary>
     Friend Shared Function NuovaBolla(ByVal mittente As String) As viewTrasferimenti
         Dim v As viewTrasferimenti = Nothing
         Risponde(Sub() v = Vista("NuovoTR"),
                  Sub(f)
                      Ctl(f, "cmbIDNegozio").Value = mittente
                      Clic("btnOK")(f)
-                 End Sub, Clic("btnOK"))
+                 End Sub, Clic("btnOK"), Clic("btnOK"))
         Return v
     End Function
+
+    ''' <summary>A note of one line from mittente to destinazione, saved through Bolle > Nuovo; returns its ID.</summary>
+    Friend Shared Function SalvaBolla(ByVal mittente As String, ByVal destinazione As String, ByVal barcode As String) As Integer
+        Dim v As viewTrasferimenti = NuovaBolla(mittente)
+        Ctl(v, "cmbNegozioDestinazione").Value = destinazione
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Return CInt(TestDb.Sql("SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0", mittente))
+    End Function
+
+    ''' <summary>Bolle > Storico, filtered on the sending shop.</summary>
+    Friend Shared Function Archivio(ByVal mittente As String) As viewArchivioTrasferimenti
+        Dim a As viewArchivioTrasferimenti = Vista("CaricaTR")
+        Ctl(a, "checkNegozio").Checked = True
+        Ctl(a, "cmbIDNegozio").Value = mittente
+        PrimaBolla(a)
+        Return a
+    End Function
+
+    ''' <summary>Selects the first note of the archive, under its groups.</summary>
+    Friend Shared Sub PrimaBolla(ByVal a As viewArchivioTrasferimenti)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        g.ExpandGroups()
+        g.Row = 0
+        While g.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+            g.Row += 1
+        End While
+    End Sub
 
     <Fact>
     Public Sub J70_transfer_note_saved_with_its_lines()
@@ -210,6 +242,78 @@ Public Class TrasferimentiTests
             Assert.Contains("Subject: Bolla 1 del " & Today.ToShortDateString, ricevuto.ToString)
         Finally
             CFGManager.InviaMailBollaNegozioDestinatario = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J75_archive_filtered_by_shop_and_exported()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 4D)
+        SalvaBolla(negozi(0), negozi(1), barcode)
+        SalvaBolla(negozi(0), negozi(1), barcode)
+        SalvaBolla(negozi(1), negozi(0), Carica(negozi(1), 1D))
+
+        Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        Assert.Equal(2, g.RecordCount)
+        ' the grid exported
+        Dim xls As String = IO.Path.GetTempFileName & ".xls"
+        Assert.Equal("Esportazione completata.", Risponde(Sub() Tasto(a, "Esporta"), FileScelto(xls)).Single)
+        Assert.Contains(negozi(0), IO.File.ReadAllText(xls))
+    End Sub
+
+    <Fact>
+    Public Sub J76_J77_note_reopened_from_the_archive_and_deleted()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 4D)
+        SalvaBolla(negozi(0), negozi(1), barcode)
+        Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+        ' J76: reopened, a line added, saved again over the first copy
+        Tasto(a, "Modifica")
+        Dim v As viewTrasferimenti = Principale.objCurrentView.myView
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        Assert.Single(g.GetDataRows)
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Dim nuovo As Integer = CInt(TestDb.Sql("SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0)))
+        Assert.Equal(2D, CDec(TestDb.Sql("SELECT SUM(Quantita) FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", nuovo)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0))))
+        ' back in the archive: J77, deleted once confirmed
+        a = Principale.objCurrentView.myView
+        PrimaBolla(a)
+        Assert.StartsWith("Vuoi veramente cancellare il trasferimento", Risponde(Sub() Comando(a, "Cancella"), Clic("btnSi")).Single)
+        Assert.Equal(0, CInt(Ctl(a, "gridArchivio").RecordCount))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0))))
+    End Sub
+
+    <Fact>
+    Public Sub J78_note_printed_from_the_archive()
+        Dim negozi() As String = Prepara()
+        Dim id As Integer = SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D))
+        Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+        Dim righe As DataRow() = Nothing
+        Risponde(Sub() Comando(a, "StampaBolla"), Sub(f)
+                                                      Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Ctl(f, "CrystalReportViewer1").ReportSource
+                                                      righe = rpt.Dati.Tables("comando").Select()
+                                                      f.Close()
+                                                  End Sub)
+        Assert.NotEmpty(righe)
+        Assert.All(righe, Sub(r) Assert.Equal(id, CInt(r("IDTrasferimentoTServer"))))
+    End Sub
+
+    <Fact>
+    Public Sub J80_note_invoiced_from_the_archive()
+        Dim negozi() As String = Prepara()
+        SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D))
+        CFGManager.AbilitaFatture = True
+        Try
+            Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+            Risponde(Sub() Comando(a, "Fattura"))
+            Dim f As viewFatture = Principale.objCurrentView.myView
+            Assert.Single(CType(Ctl(f, "gridArticoli"), Janus.Windows.GridEX.GridEX).GetDataRows)
+        Finally
+            CFGManager.AbilitaFatture = False
         End Try
     End Sub
 

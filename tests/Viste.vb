@@ -23,4 +23,13 @@ Public Module Viste
         Return Principale.objCurrentView.myView
     End Function
 
+    ''' <summary>Presses the shortcut key of the view's command of that key, as the user does (the command manager runs it).</summary>
+    Public Sub Tasto(ByVal vista As DorvoRio.viewBase, ByVal key As String)
+        Dim manager As Janus.Windows.UI.CommandBars.UICommandManager = vista.cmdViewManager
+        Dim tasti As Keys = CType(manager.Commands(key).Shortcut, Keys)
+        If Not CBool(manager.GetType.GetMethod("ProcessShortcut", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(manager, {tasti})) Then
+            Throw New ArgumentException("tasto di " & key & " non attivo")
+        End If
+    End Sub
+
 End Module

@@ -79,7 +79,7 @@ Namespace AegisImplicitMail
 
         ''' <summary>Sends the message in the background, with User and Password unless UseDefault (then without login); SendCompleted tells how it ended.</summary>
         Public Sub SendMailAsync(ByVal message As MimeMailMessage)
-            Dim client As New SmtpClient(host, port) With {.EnableSsl = SslType <> SslMode.None}
+            Dim client As New SmtpClient(host, port) With {.EnableSsl = SslType = SslMode.Ssl OrElse SslType = SslMode.Tls}
             If AuthenticationMode <> AuthenticationType.UseDefault AndAlso Not String.IsNullOrEmpty(User) Then
                 client.Credentials = New NetworkCredential(User, Password)
             End If

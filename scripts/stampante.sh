@@ -1,0 +1,50 @@
+# Printing, sourced by test.sh and start.sh with a folder: a CUPS scheduler of the run's own (Debian
+# cups-daemon) listening on a socket in that folder, with one raw queue, the default, that writes what the
+# program prints to out/stampa.prn there. Mono's printing (page settings included) needs an installed printer.
+# Sets CUPS_SERVER (exported, read by the program's printing) and CUPS (the scheduler's process id).
+CUPSDIR=$1
+mkdir -p "$CUPSDIR/spool" "$CUPSDIR/cache" "$CUPSDIR/state" "$CUPSDIR/log" "$CUPSDIR/out" "$CUPSDIR/bin/backend"
+# the queue's backend appends each job to the file its device names (salva:/path)
+printf '#!/bin/sh\n[ $# -eq 0 ] && { echo "direct salva \\"Unknown\\" \\"DorvoRio\\""; exit 0; }\ncat "${6:--}" >> "${DEVICE_URI#salva:}"\n' > "$CUPSDIR/bin/backend/salva"
+cat > "$CUPSDIR/cupsd.conf" <<CONF
+Listen $CUPSDIR/cups.sock
+WebInterface No
+Browsing No
+<Location />
+  Order allow,deny
+  Allow all
+</Location>
+<Location /admin>
+  Order allow,deny
+  Allow all
+</Location>
+<Policy default>
+  <Limit All>
+    Order deny,allow
+  </Limit>
+</Policy>
+CONF
+cat > "$CUPSDIR/cups-files.conf" <<CONF
+ServerRoot $CUPSDIR
+ServerBin $CUPSDIR/bin
+RequestRoot $CUPSDIR/spool
+TempDir $CUPSDIR/spool
+CacheDir $CUPSDIR/cache
+StateDir $CUPSDIR/state
+ErrorLog $CUPSDIR/log/error_log
+AccessLog $CUPSDIR/log/access_log
+PageLog $CUPSDIR/log/page_log
+User nobody
+Group nogroup
+Sandboxing relaxed
+CONF
+chmod -R a+rwX "$CUPSDIR"
+chmod a+x "$(dirname "$CUPSDIR")"   # the backend runs as nobody
+chmod 755 "$CUPSDIR/bin" "$CUPSDIR/bin/backend" "$CUPSDIR/bin/backend/salva"
+for d in daemon filter; do ln -sfn /usr/lib/cups/$d "$CUPSDIR/bin/$d"; done
+cupsd -f -c "$CUPSDIR/cupsd.conf" -s "$CUPSDIR/cups-files.conf" &
+CUPS=$!
+export CUPS_SERVER=$CUPSDIR/cups.sock
+for i in $(seq 1 40); do lpstat -r >/dev/null 2>&1 && break; sleep 0.25; done
+lpadmin -p DorvoRio -E -v "salva:$CUPSDIR/out/stampa.prn" -m raw 2>/dev/null
+lpadmin -d DorvoRio
