@@ -317,4 +317,68 @@ Public Class TrasferimentiTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub J81_notes_to_a_customer_listed_for_grouping()
+        Dim negozi() As String = Prepara()
+        Dim cliente As String = "Cliente " & Codice()
+        Call New ClientiManager().nuovo(New ClientiManager.Cliente(cliente, "", "", "Via Po 1", "Torino", "TO", "10100", "IT", "", "", "", "", 0, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Risponde(Sub() Comando(v, "DatiClienteMan"), Sub(f)
+                                                         Ctl(f, "edRagSociale").Text = cliente
+                                                         Clic("btnOK")(f)
+                                                     End Sub, Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
+        Ctl(v, "gridArticoli").MoveToNewRecord()
+        Digita(Ctl(v, "gridArticoli"), "Barcode", Carica(negozi(0), 1D))
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+
+        Dim a As viewAssociaTrasferimenti = Vista("AssegnaBL")
+        Ctl(a, "comboIDNegozio").Value = negozi(0)
+        Dim clienti As Object = Ctl(a, "comboClienti")
+        clienti.SelectedItem = CType(clienti.DataSource, List(Of ClientiManager.Cliente)).Single(Function(c) c.RagioneSociale = cliente)
+        Ctl(a, "btnVisualizza").PerformClick()
+        Dim righe As DataTable = Ctl(a, "gridArchivio").DataSource
+        Assert.Equal(negozi(0), righe.Rows.Cast(Of DataRow).Single()("IDNegozio"))
+    End Sub
+
+    <Fact>
+    Public Sub J82_notes_exported_as_a_packing_list_file()
+        Dim negozi() As String = Prepara()
+        SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D))
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, Codice())
+        IO.Directory.CreateDirectory(cartella)
+        CFGManager.FilesDestPath = cartella
+        CFGManager.ChiediPathBolleToPL = False
+
+        Dim v As viewBollaToPL = Vista("EsportaTR")
+        Ctl(v, "cmbIDNegozioDest").Value = negozi(1)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArchivio")
+        g.CheckAllRecords()
+        Dim msg As String = Risponde(Sub() Ctl(v, "btnOK").PerformClick()).Single
+        Assert.StartsWith("PackingList esportata nel file ", msg)
+        ' the file reads back as a packing list with the note's article
+        Dim letti As List(Of PL) = New PLManager().CaricaDatiDaFile(msg.Substring(31))
+        Assert.Equal(1D, letti.Single.Righe.Sum(Function(r) r.Quantita))
+        Assert.True(IO.File.Exists(IO.Path.Combine(cartella, "Tabelle.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub J83_transfer_preferences_saved()
+        Prepara()
+        Dim v As viewPreferenzeTR = Vista("PreferenzeTR")
+        Try
+            Ctl(v, "optStampaTagliaColore").Checked = True
+            Ctl(v, "txtDicituraPrivacy").Text = "Privacy " & Codice()
+            Dim privacy As String = Ctl(v, "txtDicituraPrivacy").Text
+            Ctl(v, "btnOK").PerformClick()
+            Assert.Equal("Taglia", CFGManager.DettaglioStampaBolle)
+            ' saved in the settings file the start reads
+            CFGManager.caricaImpostazioni()
+            Assert.Equal(privacy, CFGManager.DicituraPrivacy)
+            Assert.Equal("Taglia", CFGManager.DettaglioStampaBolle)
+            Assert.Null(Principale.objCurrentView.myView)
+        Finally
+            CFGManager.DettaglioStampaBolle = "Articolo"
+        End Try
+    End Sub
+
 End Class
