@@ -11,8 +11,7 @@ Public Class DocumentiTests
     Private Shared Function Connetti() As DbConnection
         TestDb.Connetti("SERVER")
         CFGManager.IDNegozio = "SERVER"
-        ' other tests insert movements by MAX + 1: the program's counter starts past them
-        TestDb.Sql("UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
+        ContatoreMovimenti()
         Return SQLDatabase.getNewOpenConnection()
     End Function
 

@@ -33,8 +33,7 @@ Public Class TrasferimentiTests
     ''' <summary>Loads qta pieces of a new article at the shop through a packing list, as goods arrive; returns its barcode.</summary>
     Friend Shared Function Carica(ByVal negozio As String, ByVal qta As Decimal) As String
         mBarcode += 1
-        ' other tests insert movements by MAX + 1: the program's counter starts past them
-        TestDb.Sql("UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
+        ContatoreMovimenti()
         Dim pl As New PL(Today, "0001", negozio, "", "", "", "F", "", "", "", "", "", "", 0, 0, negozio)
         pl.AggiungiRiga("", "", 0, "24AXA", Codice(), qta, "BL", "M", "24", "A", "X", "A", "", Today, "", Codice(), 1, "", "", "", "", mBarcode.ToString, "Maglia", "", "", "", "", "",
                         "", "", "", "", "", "", 25D, 10D, 0, "", "")

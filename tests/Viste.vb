@@ -32,4 +32,10 @@ Public Module Viste
         End If
     End Sub
 
+    ''' <summary>Other tests insert movements by MAX + 1: the program's movement counter is moved past them.</summary>
+    Public Sub ContatoreMovimenti()
+        TestDb.Sql("IF NOT EXISTS (SELECT 1 FROM Contatore WHERE IDContatore = 'Movimento') INSERT INTO Contatore (IDContatore, Valore) VALUES ('Movimento', 0); " &
+                   "UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
+    End Sub
+
 End Module
