@@ -423,6 +423,9 @@ Namespace Janus.Windows.GridEX
         Friend Function IsListProperty(pd As PropertyDescriptor) As Boolean
             Dim t As Type = pd.PropertyType
             If t Is GetType(String) OrElse t.IsArray Then Return False
+            ' a list of plain values (List(Of String)) holds no records to show as a child table
+            Dim elemento As Type = If(t.IsGenericType AndAlso t.GetGenericArguments().Length = 1, t.GetGenericArguments()(0), GetType(Object))
+            If elemento Is GetType(String) OrElse elemento.IsPrimitive Then Return False
             Return GetType(IList).IsAssignableFrom(t) OrElse GetType(IListSource).IsAssignableFrom(t)
         End Function
 

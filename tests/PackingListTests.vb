@@ -1,0 +1,75 @@
+Imports System.Windows.Forms
+Imports DorvoRio.Manager
+Imports Xunit
+
+' Packing lists (JOBS.md §4 H): the screens of the PackingList tab as the user drives them, at head office.
+Public Class PackingListTests
+
+    ''' <summary>
+    ''' A packing-list file for the shop, as the supplier's program sends them (written by PLManager.creaFilePL from a
+    ''' draft), dropped in the folder the program reads (FilesSrcPath); returns its DDT number.
+    ''' </summary>
+    Friend Shared Function FileRicevuto(ByVal negozio As String, ByVal articolo As String, ByVal qta As Integer) As String
+        Dim ddt As String = CStr(1000000 + CInt(Date.Now.Ticks Mod 8000000))
+        Dim idT As Integer = CInt(TestDb.Sql("INSERT INTO DocumentiT (TipoDocumento, IDNegozio, Fornitore, NumeroDocumento, DataDocumento, NumeroViaggio) " &
+                                             "VALUES ('PL', @p0, 'F', @p1, @p2, '0042'); SELECT CAST(SCOPE_IDENTITY() AS int)", negozio, ddt, Today))
+        TestDb.Sql("INSERT INTO DocumentiD (IDT, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Quantita) VALUES (@p0, @p1, 'M', 'BL', 'Maglia', '24', 'A', 8, 20, @p2)", idT, articolo, qta)
+        Dim files As List(Of String) = New PLManager().creaFilePL(New List(Of Long) From {idT}, CFGManager.FilesSrcPath, True, 0, 0, ddt, PLManager.tipoOriginePL.PL)
+        Assert.NotEmpty(files)
+        Return ddt
+    End Function
+
+    ''' <summary>Head office with a shop; the folder of the files received emptied.</summary>
+    Friend Shared Function Prepara() As String
+        Dim negozi() As String = TrasferimentiTests.Prepara()
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, TrasferimentiTests.Codice()) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(cartella)
+        CFGManager.FilesSrcPath = cartella
+        Return negozi(0)
+    End Function
+
+    <Fact>
+    Public Sub J84_J85_packing_list_files_shown_and_deleted()
+        Dim neg As String = Prepara()
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim ddt As String = FileRicevuto(neg, art, 3)
+        Dim v As viewVisualizzaPL = Nothing
+        Risponde(Sub() v = Vista("MostraPL"))
+        Dim letti As List(Of PL) = Ctl(v, "gridPL").DataSource
+        Dim pl As PL = letti.Single(Function(p) p.NumeroDDT = ddt)
+        Assert.Equal(art, pl.Righe.Single.Articolo)
+        Assert.Equal(3D, pl.Righe.Single.Quantita)
+        ' the list printed through the preview
+        Dim pagine As Integer = 0
+        Risponde(Sub() Ctl(v, "btnStampa").PerformClick(), Sub(f)
+                                                 Dim doc As Drawing.Printing.PrintDocument = CType(f, PrintPreviewDialog).Document
+                                                 AddHandler doc.PrintPage, Sub() pagine += 1
+                                                 doc.Print()
+                                                 f.Close()
+                                             End Sub)
+        Assert.True(pagine > 0)
+        ' J85: the file deleted from the working folder
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "CancellaFile"), FileScelto(pl.FilePL), Clic("btnSi"), Clic("btnSi"))
+        Assert.False(IO.File.Exists(pl.FilePL))
+    End Sub
+
+    <Fact>
+    Public Sub J86_packing_lists_imported_load_the_stock()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim ddt As String = FileRicevuto(neg, art, 4)
+        Dim v As viewPackingList = Vista("ImportaPL")
+        Risponde(Sub() Ctl(v, "btnLeggi").PerformClick())
+        Dim letti As DataTable = Ctl(v, "grdPL").DataSource
+        Assert.Contains(letti.Rows.Cast(Of DataRow), Function(r) CStr(r("NumeroDDT")) = ddt)
+        Dim msg As List(Of String) = Risponde(Sub() Ctl(v, "btnImporta").PerformClick())
+        Assert.Equal(4D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM PLT WHERE IDNegozio = @p0", neg)))
+        ' the file is archived: read again, nothing of it is left
+        Risponde(Sub() Ctl(v, "btnLeggi").PerformClick())
+        letti = Ctl(v, "grdPL").DataSource
+        Assert.DoesNotContain(letti.Rows.Cast(Of DataRow), Function(r) CStr(r("NumeroDDT")) = ddt)
+    End Sub
+
+End Class
