@@ -490,7 +490,7 @@ Module Functions
                                 Dim listaTaglie As List(Of fendalia.common.DesvarManager.DesVar)
                                 listaTaglie = myDesvarManager.leggi("Taglia", strTaglia)
                                 If Not listaTaglie Is Nothing Then
-                                    Dim objDesvar As fendalia.common.DesvarManager.DesVar = listaTaglie.First
+                                    Dim objDesvar As fendalia.common.DesvarManager.DesVar = listaTaglie.FirstOrDefault
                                     If Not objDesvar Is Nothing Then
                                         If objDesvar.Descrizione <> "" Then
                                             strTagliaApp = objDesvar.Descrizione
@@ -541,7 +541,7 @@ Module Functions
                                 Dim listaColori As List(Of fendalia.common.DesvarManager.DesVar)
                                 listaColori = myDesvarManager.leggi("Colore", strColore)
                                 If Not listaColori Is Nothing Then
-                                    Dim objDesvar As fendalia.common.DesvarManager.DesVar = listaColori.First
+                                    Dim objDesvar As fendalia.common.DesvarManager.DesVar = listaColori.FirstOrDefault
                                     If Not objDesvar Is Nothing Then
                                         If objDesvar.Descrizione <> "" Then
                                             strColoreApp = objDesvar.Descrizione

@@ -32,6 +32,8 @@ Public Class viewArchivioPackingList
         Me.cmbIDNegozio.DataSource = negozi
         Me.gridArchivio.DropDowns("Negozio").SetDataBinding(negozi, "Negozio")
         Me.gridArchivio.DropDowns("CittaNegozio").SetDataBinding(negozi, "CittaNegozio")
+        ' the shop column of the grid's layout shows the packing list's shop
+        Me.gridArchivio.RootTable.Columns("Negozio").DataMember = "IDNegozio"
         negozi = Nothing
         manager = Nothing
     End Sub

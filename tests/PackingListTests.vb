@@ -72,4 +72,41 @@ Public Class PackingListTests
         Assert.DoesNotContain(letti.Rows.Cast(Of DataRow), Function(r) CStr(r("NumeroDDT")) = ddt)
     End Sub
 
+    ''' <summary>PackingList > Storico on the shop's packing lists, the first one selected.</summary>
+    Private Shared Function Storico(ByVal negozio As String) As viewArchivioPackingList
+        Dim a As viewArchivioPackingList = Vista("StoricoPL")
+        Ctl(a, "checkNegozio").Checked = True
+        Ctl(a, "cmbIDNegozio").Value = negozio
+        Ctl(a, "btnVisualizza").PerformClick()
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        g.ExpandGroups()
+        g.Row = 0
+        While g.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+            g.Row += 1
+        End While
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub J87_J88_packing_list_archive_labels_printed_and_deleted()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        TrasferimentiTests.Carica(neg, 2D)
+        Dim a As viewArchivioPackingList = Storico(neg)
+        ' J88: the labels of the packing list, as many as its pieces
+        Dim idPLT As Integer = CInt(TestDb.Sql("SELECT IDPLT FROM PLT WHERE IDNegozio = @p0", neg))
+        ' the label printer's mask (a setting of the installation)
+        CFGManager.FileEtichettaBarcode = IO.Path.GetTempFileName
+        IO.File.WriteAllText(CFGManager.FileEtichettaBarcode, "^XA^FDTXTCODICEARTICOLO^FS^XZ")
+        Risponde(Sub() Comando(a, "StampaBarcode"), Clic("btnSi"), Sub(f)
+                                                                       CType(Ctl(f, "grdEtichette"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+                                                                       Clic("OK_Button")(f)
+                                                                   End Sub)
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT SUM(Qta) FROM TrackPrint WHERE Note LIKE @p0", "PL " & idPLT & " DDT%")))
+        ' J87: deleted once confirmed, with its stock movements
+        Assert.StartsWith("Vuoi veramente cancellare la Packing List", Risponde(Sub() Comando(a, "Cancella"), Clic("btnSi")).Single)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM PLT WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(0D, CDec(TestDb.Sql("SELECT SUM(GiacenzaTotale) FROM Giacenza WHERE IDNegozio = @p0", neg)))
+    End Sub
+
 End Class

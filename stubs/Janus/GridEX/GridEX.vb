@@ -426,11 +426,23 @@ Namespace Janus.Windows.GridEX
                         c.ValueType = If(Nullable.GetUnderlyingType(pd.PropertyType), pd.PropertyType)
                     End If
                     seen.Add(c)
+                    ' columns of other keys set to show this field (DataMember)
+                    For Each altra As GridEXColumn In table.Columns
+                        If altra IsNot c AndAlso String.Equals(altra.Campo, pd.Name, StringComparison.OrdinalIgnoreCase) Then
+                            altra.Descriptor = pd
+                            altra.ValueType = c.ValueType
+                            seen.Add(altra)
+                        End If
+                    Next
                 End If
             Next
             For Each c As GridEXColumn In table.Columns
                 If c.Descriptor IsNot Nothing AndAlso Not seen.Contains(c) Then
-                    If depth = 0 OrElse props.Count > 0 Then table.Columns.Remove(c)
+                    If c.Campo IsNot Nothing Then
+                        c.Descriptor = Nothing
+                    ElseIf depth = 0 OrElse props.Count > 0 Then
+                        table.Columns.Remove(c)
+                    End If
                 End If
             Next
         End Sub

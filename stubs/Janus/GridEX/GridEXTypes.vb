@@ -143,11 +143,17 @@ Namespace Janus.Windows.GridEX
             End Get
         End Property
 
-        Public ReadOnly Property DataMember As String
+        ''' <summary>The field of the data the column shows: its own key unless set (as a layout sets it).</summary>
+        Public Property DataMember As String
             Get
-                Return If(Descriptor Is Nothing, "", Descriptor.Name)
+                Return If(Descriptor Is Nothing, If(Campo, ""), Descriptor.Name)
             End Get
+            Set(value As String)
+                Campo = value
+                If Table IsNot Nothing AndAlso Table.Grid IsNot Nothing Then Table.Grid.StructureChanged()
+            End Set
         End Property
+        Friend Campo As String
 
         Public ReadOnly Property Index As Integer
             Get
