@@ -489,7 +489,7 @@ Partial Public Class viewCreaPL
     ''' </summary>
     Private Function togliNuovaRiga() As Boolean
         If gridRighe.GetRow Is Nothing Then Return True
-        If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso DBNull2STR(gridRighe.GetValue("Articolo")).Trim = "" Then
+        If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso Cella("Articolo") = "" Then
             Try
                 cancellaDati = True
                 gridRighe.CancelCurrentEdit()
@@ -500,7 +500,7 @@ Partial Public Class viewCreaPL
         End If
         gridRighe.UpdateData()
         ' A row still waiting to be added after the commit was refused by its checks.
-        Return gridRighe.GetRow Is Nothing OrElse gridRighe.GetRow.RowType <> RowType.NewRecord OrElse DBNull2STR(gridRighe.GetValue("Articolo")).Trim = ""
+        Return gridRighe.GetRow Is Nothing OrElse gridRighe.GetRow.RowType <> RowType.NewRecord OrElse Cella("Articolo") = ""
     End Function
 
     ''' <summary>
@@ -532,15 +532,15 @@ Partial Public Class viewCreaPL
     Private Function validaRiga(ByVal permettiNuovo As Boolean) As Boolean
         If Not validaDati OrElse cancellaDati Then Return True
         Try
-            Dim articolo As String = DBNull2STR(gridRighe.GetValue("Articolo")).Trim
+            Dim articolo As String = Cella("Articolo")
             If articolo = ART_NON_ESISTENTE Then Return True
             If articolo = "" OrElse articolo.IndexOfAny(charNonOK) >= 0 Then
                 Return rigaNonValida("Articolo", "Codice ARTICOLO mancante o con caratteri non ammessi (" & New String(charNonOK) & ").")
             End If
             If DBNull2STR(gridRighe.GetValue("Articolo")) <> articolo Then gridRighe.SetValue("Articolo", articolo)
 
-            Dim taglia As String = DBNull2STR(gridRighe.GetValue("Taglia")).Trim
-            Dim colore As String = DBNull2STR(gridRighe.GetValue("Colore")).Trim
+            Dim taglia As String = Cella("Taglia")
+            Dim colore As String = Cella("Colore")
             Dim esiste As Boolean = lstArticoli IsNot Nothing AndAlso lstArticoli.Exists(Function(a) a.codice = articolo)
             If CFGManager.DisabilitaTagliaColore Then
                 If taglia = "" Then taglia = CFGManager.TagliaDefault
@@ -564,9 +564,9 @@ Partial Public Class viewCreaPL
                 Return rigaNonValida("Articolo", "Articolo " & articolo & " " & taglia & " " & colore & " NON PRESENTE: sono ammessi solo articoli già esistenti.")
             End If
 
-            If DBNull2STR(gridRighe.GetValue("Barcode")).Trim = "" AndAlso Not CFGManager.RichiediBarcode Then
-                Dim anno As String = "00" & DBNull2STR(gridRighe.GetValue("Anno")).Trim
-                gridRighe.SetValue("Barcode", DocumentiManager.getBarcode(articolo, taglia, colore, anno.Substring(anno.Length - 2, 2) & DBNull2STR(gridRighe.GetValue("Stagione")).Trim))
+            If Cella("Barcode") = "" AndAlso Not CFGManager.RichiediBarcode Then
+                Dim anno As String = "00" & Cella("Anno")
+                gridRighe.SetValue("Barcode", DocumentiManager.getBarcode(articolo, taglia, colore, anno.Substring(anno.Length - 2, 2) & Cella("Stagione")))
             End If
             If Val(DBNull2STR(gridRighe.GetValue("Quantita"))) <= 0 Then Return rigaNonValida("Quantita", "QUANTITA' non inserita.")
             Return True
@@ -575,6 +575,11 @@ Partial Public Class viewCreaPL
             MyLog.SystemError("viewCreaPL", "Errore nel controllo dati riga", ex)
             Return False
         End Try
+    End Function
+
+    ''' <summary>The text of a cell of the current row, trimmed; "" when empty (a cell of the new row not filled in is Nothing).</summary>
+    Private Function Cella(ByVal colonna As String) As String
+        Return If(DBNull2STR(gridRighe.GetValue(colonna)), "").Trim
     End Function
 
     ''' <summary>Shows why the row is refused, puts the cursor on the cell and returns False.</summary>

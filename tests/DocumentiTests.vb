@@ -104,8 +104,8 @@ Public Class DocumentiTests
     Public Sub File_PL_creato_dal_documento_si_rilegge()
         Using conn As DbConnection = Connetti()
             Dim neg As String = Codice()
-            Dim idT As Integer = CInt(Esegui(conn, "INSERT INTO DocumentiT (TipoDocumento, IDNegozio, Fornitore, NumeroDocumento, DataDocumento, NumeroViaggio) " &
-                                                   "VALUES ('PL', @p0, 'F', '0000123', @p1, '0042'); SELECT CAST(SCOPE_IDENTITY() AS int)", neg, Today))
+            Dim idT As Integer = CInt(Esegui(conn, "INSERT INTO DocumentiT (TipoDocumento, IDNegozio, Fornitore, NumeroDocumento, DataDocumento, NumeroViaggio, Anno, Stagione, Stato) " &
+                                                   "VALUES ('PL', @p0, 'F', '0000123', @p1, '0042', '2024', 'AI', 'EXP'); SELECT CAST(SCOPE_IDENTITY() AS int)", neg, Today))
             Esegui(conn, "INSERT INTO DocumentiD (IDT, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Quantita) VALUES (@p0, 'ART9', 'M', 'BL', 'Maglia', '24', 'A', 8.5, 20, 2)", idT)
             Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), Codice())
             IO.Directory.CreateDirectory(dir)

@@ -11,8 +11,8 @@ Public Class PackingListTests
     ''' </summary>
     Friend Shared Function FileRicevuto(ByVal negozio As String, ByVal articolo As String, ByVal qta As Integer) As String
         Dim ddt As String = CStr(1000000 + CInt(Date.Now.Ticks Mod 8000000))
-        Dim idT As Integer = CInt(TestDb.Sql("INSERT INTO DocumentiT (TipoDocumento, IDNegozio, Fornitore, NumeroDocumento, DataDocumento, NumeroViaggio) " &
-                                             "VALUES ('PL', @p0, 'F', @p1, @p2, '0042'); SELECT CAST(SCOPE_IDENTITY() AS int)", negozio, ddt, Today))
+        Dim idT As Integer = CInt(TestDb.Sql("INSERT INTO DocumentiT (TipoDocumento, IDNegozio, Fornitore, NumeroDocumento, DataDocumento, NumeroViaggio, Anno, Stagione, Stato) " &
+                                             "VALUES ('PL', @p0, 'F', @p1, @p2, '0042', '2024', 'AI', 'EXP'); SELECT CAST(SCOPE_IDENTITY() AS int)", negozio, ddt, Today))
         TestDb.Sql("INSERT INTO DocumentiD (IDT, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Quantita) VALUES (@p0, @p1, 'M', 'BL', 'Maglia', '24', 'A', 8, 20, @p2)", idT, articolo, qta)
         Dim files As List(Of String) = New PLManager().creaFilePL(New List(Of Long) From {idT}, CFGManager.FilesSrcPath, True, 0, 0, ddt, PLManager.tipoOriginePL.PL)
         Assert.NotEmpty(files)
@@ -107,6 +107,68 @@ Public Class PackingListTests
         Assert.StartsWith("Vuoi veramente cancellare la Packing List", Risponde(Sub() Comando(a, "Cancella"), Clic("btnSi")).Single)
         Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM PLT WHERE IDNegozio = @p0", neg)))
         Assert.Equal(0D, CDec(TestDb.Sql("SELECT SUM(GiacenzaTotale) FROM Giacenza WHERE IDNegozio = @p0", neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J89_packing_list_rows_discounted()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        TrasferimentiTests.Carica(neg, 2D)
+        Dim v As viewScontaPackingList = Vista("ScontaPL")
+        Ctl(v, "checkNegozio").Checked = True
+        Ctl(v, "cmbIDNegozio").Value = neg
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArchivio")
+        g.CheckAllRecords()
+        ' a discount out of range is refused
+        Ctl(v, "edSconto").Text = "150"
+        Assert.Equal("Inserisci uno valore di sconto tra 0 e 100!", Risponde(Sub() Ctl(v, "Sconta").PerformClick()).Single)
+        Ctl(v, "edSconto").Text = "10"
+        Assert.StartsWith("Sei sicuro di voler applicare lo sconto del 10%", Risponde(Sub() Ctl(v, "Sconta").PerformClick(), Clic("btnSi")).Single)
+        ' the cost of 10 of the packing list's movement is now 9
+        Assert.Equal(9D, CDec(TestDb.Sql("SELECT Costo FROM Movimento WHERE TipoDocumento = 'PackingList' AND IDNegozio = @p0", neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J90_packing_list_made_by_hand_imported()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim fornitore As String = "Fornitore " & TrasferimentiTests.Codice()
+        Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 2)
+        Call New ClientiManager().nuovo(New ClientiManager.Cliente(fornitore, "", "", "", "", "", "", "", "", "", "", codiceFornitore, ClientiManager.TipoCliente.Fornitore, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
+        Dim v As viewCreaPL = Nothing
+        Risponde(Sub() v = Vista("CreaPL"))
+        Risponde(Sub() Comando(v, "cmdNuovo"), Clic("btnNo"))
+        ' the header typed in, each box written to the document as the user leaves it for the grid
+        Dim scrivi As Action(Of String, String, Object) = Sub(nome, proprieta, valore)
+                                                              Dim c As Control = Ctl(v, nome)
+                                                              c.Focus()
+                                                              CallByName(c, proprieta, CallType.Let, valore)
+                                                              Ctl(v, "gridRighe").Focus()
+                                                              For Each b As Binding In c.DataBindings
+                                                                  b.WriteValue()
+                                                              Next
+                                                          End Sub
+        scrivi("cmbIDNegozio", "Value", neg)
+        scrivi("cmbFornitore", "Value", codiceFornitore)
+        scrivi("NumeroDocumentoEditBox", "Text", "4711")
+        scrivi("DataDocumentoCalendarCombo", "Value", Today)
+        scrivi("cmbStagione", "SelectedValue", "AI")
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        g.MoveToNewRecord()
+        Dim art As String = TrasferimentiTests.Codice()
+        ' a line typed in the grid
+        Dim riga()() As String = {({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", "5"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
+        Risponde(Sub()
+                     For Each cella As String() In riga
+                         TrasferimentiTests.Digita(g, cella(0), cella(1))
+                     Next
+                     g.UpdateData()
+                 End Sub, Conferma())
+        Assert.Single(g.GetDataRows)
+        ' saved (the missing barcode confirmed), its file made and imported into stock
+        Assert.Equal("PackingList importata.", Risponde(Sub() Ctl(v, "btnImporta").PerformClick(), Conferma(), Conferma()).Last)
+        Assert.Equal(5D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
     End Sub
 
 End Class

@@ -42,12 +42,25 @@ Public Class TrasferimentiTests
         Return mBarcode.ToString
     End Function
 
+    ''' <summary>The grid's table (a DataGridView; the one holding the current cell in a grid split in panes).</summary>
+    Private Shared Function Riquadro(ByVal griglia As Control) As DataGridView
+        Dim tutti As New List(Of DataGridView)
+        Dim cerca As Action(Of Control) = Sub(c)
+                                              If TypeOf c Is DataGridView Then tutti.Add(c)
+                                              For Each f As Control In c.Controls
+                                                  cerca(f)
+                                              Next
+                                          End Sub
+        cerca(griglia)
+        Return If(tutti.FirstOrDefault(Function(p) p.CurrentCell IsNot Nothing), tutti.First)
+    End Function
+
     ''' <summary>Types text in a cell of the grid's current row, as the user does.</summary>
     Friend Shared Sub Digita(ByVal griglia As Janus.Windows.GridEX.GridEX, ByVal colonna As String, ByVal testo As String)
         griglia.Col = griglia.RootTable.Columns(colonna).Index
         Application.DoEvents()
-        Dim pane As DataGridView = griglia.Controls.OfType(Of DataGridView).First
-        pane.BeginEdit(True)
+        Dim pane As DataGridView = Riquadro(griglia)
+        If Not pane.BeginEdit(True) Then Throw New ArgumentException("DBG no edit " & colonna & " cur=" & If(pane.CurrentCell Is Nothing, "null", pane.CurrentCell.ColumnIndex & "/" & pane.CurrentCell.RowIndex & " ro=" & pane.CurrentCell.ReadOnly) & " col=" & griglia.Col & " idx=" & griglia.RootTable.Columns(colonna).Index & " vis=" & griglia.RootTable.Columns(colonna).Visible)
         pane.EditingControl.Text = testo
         pane.EndEdit()
     End Sub

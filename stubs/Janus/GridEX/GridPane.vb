@@ -383,7 +383,12 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            MyBase.OnPaint(e)
+            Try
+                MyBase.OnPaint(e)
+            Catch ex As ArgumentOutOfRangeException
+                ' Mono's grid can paint once more with the column indexes it had before its columns changed
+                Return
+            End Try
             If Not IsDetail Then mGrid.PaintWatermark(e.Graphics, ClientRectangle)
         End Sub
     End Class
