@@ -74,6 +74,11 @@ for f in $RUNNER/ConfigurationFiles/*Log4Net.config; do
   sed -i "s|<connectionString value=\"[^\"]*\"|<connectionString value=\"$CNN\"|" "$f"
 done
 
+# the file dialogs (Mono's own) keep their last folder in the home folder and open on the desktop: the run has a
+# home of its own, with its desktop folder, so that no other run's choices reach it
+export HOME="$(dirname "$DB")/home"
+mkdir -p "$HOME/Desktop"
+
 # screens need a display: Xvfb where there is none
 XVFB=()
 [ -z "$DISPLAY" ] && XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24")

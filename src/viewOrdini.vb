@@ -677,6 +677,10 @@ Public Class viewOrdini
     ''' </summary>
     Private Sub ConfiguraGriglie()
         Dim condizione As GridEXFormatCondition
+        ' the columns of the orders' layout, in the order CaricaListaOrdini gives their values (AddItem)
+        For Each colonna As String In {"Importa", "Negozio", "DescrizioneNegozio", "Ordine", "Data", "Stagione", "AzioneVendita", "Quantita", "Righe", "StatoSalvataggio", "StagioneCorrente", "Stagioni", "NomeFile", "File"}
+            gridTestate.RootTable.Columns.Add(colonna, ColumnType.Text, EditType.NoEdit)
+        Next
         If Not CFGManager.DisabilitaTagliaColore Then
             gridRighe.CollapseGroups()
         Else

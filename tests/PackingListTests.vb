@@ -19,12 +19,15 @@ Public Class PackingListTests
         Return ddt
     End Function
 
-    ''' <summary>Head office with a shop; the folder of the files received emptied.</summary>
+    ''' <summary>Head office with a shop; a new folder of files received.</summary>
     Friend Shared Function Prepara() As String
         Dim negozi() As String = TrasferimentiTests.Prepara()
         Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, TrasferimentiTests.Codice()) & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(cartella)
         CFGManager.FilesSrcPath = cartella
+        ' the program's working folder of files received: only this test's files in it
+        Dim lavoro As String = IO.Path.Combine(Application.StartupPath, "WorkingDir")
+        If IO.Directory.Exists(lavoro) Then IO.Directory.Delete(lavoro, True)
         Return negozi(0)
     End Function
 
@@ -169,6 +172,18 @@ Public Class PackingListTests
         ' saved (the missing barcode confirmed), its file made and imported into stock
         Assert.Equal("PackingList importata.", Risponde(Sub() Ctl(v, "btnImporta").PerformClick(), Conferma(), Conferma()).Last)
         Assert.Equal(5D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J91_packing_list_preferences_saved()
+        Prepara()
+        Dim valore As Boolean = Not CFGManager.PreferenzePLRigheParieDispari
+        Dim v As viewPreferenzePL = Vista("PreferenzePL")
+        Ctl(v, "chkRigheParieDispari").Checked = valore
+        Ctl(v, "btnOK").PerformClick()
+        CFGManager.caricaImpostazioni()
+        Assert.Equal(valore, CFGManager.PreferenzePLRigheParieDispari)
+        Assert.Null(Principale.objCurrentView.myView)
     End Sub
 
 End Class

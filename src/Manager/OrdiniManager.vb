@@ -193,8 +193,10 @@ Namespace Manager
                         Using dr As DbDataReader = comm.ExecuteReader
                             While dr.Read
                                 Dim r As Char() = t.NuovoRecord
-                                Dim stagione As String = Functions.DBNull2STR(dr("StagioneT"))
-                                Dim anno As String = Functions.DBNull2STR(dr("AnnoT"))
+                                ' the header's season as the order files and viewOrdini read it: the letter of the
+                                ' document's season and the year's last two digits (AI 2024 gives A and 24)
+                                Dim stagione As String = Left(Functions.DBNull2STR(dr("StagioneT")), 1)
+                                Dim anno As String = Right(Functions.DBNull2STR(dr("AnnoT")), 2)
                                 Dim marchio As String = Functions.DBNull2STR(dr("Marchio"))
                                 t.Scrivi(r, "NUMORD", If(String.IsNullOrEmpty(NumeroDocumento), Functions.DBNull2STR(dr("NumeroDocumento")), NumeroDocumento))
                                 t.Scrivi(r, "DATAORD", CDate(dr("DataDocumento")))

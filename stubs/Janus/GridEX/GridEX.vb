@@ -546,9 +546,11 @@ Namespace Janus.Windows.GridEX
                     row.Values(col) = values(i)
                 Next
             End If
+            ' the first record added becomes current, with its events (also when the refresh already made it current)
+            Dim primo As Boolean = mCurrent Is Nothing OrElse mCurrent.RowType <> RowType.Record OrElse Not mCache.ContainsValue(mCurrent)
             DataViewChanged()
             EnsureRows()
-            If mCurrent Is Nothing Then MoveToRowCore(row, True)
+            If primo OrElse mCurrent Is Nothing Then MoveToRowCore(row, True)
             Return row
         End Function
 

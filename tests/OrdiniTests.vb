@@ -1,0 +1,45 @@
+Imports System.Windows.Forms
+Imports DorvoRio.Manager
+Imports Xunit
+
+' Supplier orders (JOBS.md §4 I): the screens of the Ordini tab as the user drives them, at head office.
+Public Class OrdiniTests
+
+    ''' <summary>
+    ''' An order file for the shop, as the order program sends them (written by OrdiniManager.creaFileOrdine from a
+    ''' draft), dropped in the folder the program reads (FilesSrcPath); returns the order's number.
+    ''' </summary>
+    Friend Shared Function FileOrdine(ByVal negozio As String, ByVal articolo As String, ByVal qta As Integer) As String
+        Dim numero As String = CStr(1000000 + CInt(Date.Now.Ticks Mod 8000000))
+        Dim idT As Integer = CInt(TestDb.Sql("INSERT INTO DocumentiT (TipoDocumento, IDNegozio, Fornitore, NumeroDocumento, DataDocumento, Anno, Stagione, Stato) " &
+                                             "VALUES ('ORD', @p0, 'F', @p1, @p2, '2024', 'AI', 'EXP'); SELECT CAST(SCOPE_IDENTITY() AS int)", negozio, numero, Today))
+        TestDb.Sql("INSERT INTO DocumentiD (IDT, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Quantita) VALUES (@p0, @p1, 'M', 'BL', 'Maglia', '24', 'A', 8, 20, @p2)", idT, articolo, qta)
+        Dim files As List(Of String) = New OrdiniManager().creaFileOrdine(New List(Of Long) From {idT}, CFGManager.FilesSrcPath, False, 0, 0, numero, "F", OrdiniManager.tipoOrigineOrdine.ORD)
+        Assert.NotEmpty(files)
+        Return numero
+    End Function
+
+    <Fact>
+    Public Sub J92_order_files_read_and_imported()
+        Dim neg As String = PackingListTests.Prepara()
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim numero As String = FileOrdine(neg, art, 6)
+        ' the order list writes dates as dd/MM/yyyy and reads them back in the machine's (Italian) settings
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Dim v As viewOrdini = Nothing
+            Risponde(Sub() v = Vista("ImportaORD"))
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridTestate")
+            Assert.Equal(numero, g.GetDataRows.Single.Cells("Ordine").Value)
+            g.CheckAllRecords()
+            Assert.Equal("Salvataggio Ordini Selezionati Completato", Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick()).Last)
+            Assert.Equal(6D, CDec(TestDb.Sql("SELECT SUM(D.Quantita) FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.IDNegozio = @p0 AND T.NumOrd = @p1", neg, numero)))
+            ' the file is archived: nothing is left to read
+            Assert.Empty(g.GetDataRows)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+End Class
