@@ -15,7 +15,7 @@ INIT=""
 [ -f src/DorvoRio.sql ] && INIT="--init src/DorvoRio.sql"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $PORT "$DB" $INIT &
 SERVER=$!
-trap 'kill $SERVER $SEDE $WEB $CUPS 2>/dev/null; wait $CUPS 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
+trap 'kill $SERVER $SEDE $WEB $CUPS $FTP $SMTP 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
 for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
 
 # the head office's database on a second replacement, and the web services' replacement (stubs/WebServices)
@@ -34,10 +34,42 @@ for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$WPORT) 2>/dev/null && break
 # printing: a print queue of the run's own (scripts/stampante.sh)
 source scripts/stampante.sh "$(dirname "$DB")/cups"
 
+# the FTP server the head office and the shops exchange their packages on (FilesManager): a shop logs in with
+# its code and the settings' FTPPassword, its folder holds IN (from the head office) and OUT (to it)
+for FPORT in $(seq 2130 2230); do (echo > /dev/tcp/127.0.0.1/$FPORT) 2>/dev/null || break; done
+export DORVORIO_TEST_FTP="ftp://127.0.0.1:$FPORT/" DORVORIO_TEST_FTP_DIR="$(dirname "$DB")/ftp"
+mkdir -p "$DORVORIO_TEST_FTP_DIR" "$(dirname "$DB")/updates"
+/usr/bin/python3 - "$DORVORIO_TEST_FTP_DIR" $FPORT dorvorio > "$(dirname "$DB")/ftp.log" 2>&1 <<'PYTHON' &
+import os, sys
+from pyftpdlib.authorizers import DummyAuthorizer, AuthenticationFailed
+from pyftpdlib.handlers import FTPHandler
+from pyftpdlib.servers import FTPServer
+root, port, password = sys.argv[1], int(sys.argv[2]), sys.argv[3]
+class Negozi(DummyAuthorizer):
+    def validate_authentication(self, username, pw, handler):
+        if pw != password: raise AuthenticationFailed("Authentication failed.")
+        if not self.has_user(username):
+            for d in ("IN", "OUT"): os.makedirs(os.path.join(root, username, d), exist_ok=True)
+            self.add_user(username, password, os.path.join(root, username), perm="elradfmwMT")
+FTPHandler.authorizer = Negozi()
+FTPServer(("127.0.0.1", port), FTPHandler).serve_forever()
+PYTHON
+FTP=$!
+for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$FPORT) 2>/dev/null && break; sleep 0.5; done
+
+# the SMTP server the program's mails go to (Functions.SendMail): what it receives is written to DORVORIO_TEST_SMTP_LOG
+for MPORT in $(seq 2530 2630); do (echo > /dev/tcp/127.0.0.1/$MPORT) 2>/dev/null || break; done
+export DORVORIO_TEST_SMTP_PORT=$MPORT DORVORIO_TEST_SMTP_LOG="$(dirname "$DB")/smtp.log"
+/usr/bin/python3 -u -m aiosmtpd -n -l 127.0.0.1:$MPORT > "$DORVORIO_TEST_SMTP_LOG" 2>&1 &
+SMTP=$!
+for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$MPORT) 2>/dev/null && break; sleep 0.5; done
+
 # the program's connection string (My.Settings cnnDbNegozi) points at it; with -noappdomain the runner's
 # config is the one in force. Enlist=False: Mono's System.Transactions fails every TransactionScope that a
 # SqlConnection enlists in once the scope ends, so connections here don't enlist.
 RUNNER=tests/bin/Debug/net48
+# the update folder the program checks (AutoUpdate reads RemotePath from appSettings)
+UPDATES="$(dirname "$DB")/updates/"
 CNN="Data Source=127.0.0.1,$PORT;Initial Catalog=DORVORIO;User ID=sa;Password=sa;Enlist=False;Pooling=True;MultipleActiveResultSets=True"
 export DORVORIO_TEST_CNN="$CNN"
 cat > $RUNNER/xunit.console.exe.config <<CONFIG
@@ -56,6 +88,9 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
       <endpoint address="$DORVORIO_TEST_WEB_URL" binding="basicHttpBinding" contract="SalvaDocumenti.IService1" name="BasicHttpBinding_IService1" />
     </client>
   </system.serviceModel>
+  <appSettings>
+    <add key="RemotePath" value="$UPDATES" />
+  </appSettings>
   <connectionStrings>
     <add name="DorvoRio.My.MySettings.cnnDbNegozi" connectionString="$CNN" providerName="System.Data.SqlClient" />
   </connectionStrings>
@@ -82,4 +117,15 @@ mkdir -p "$HOME/Desktop"
 # screens need a display: Xvfb where there is none
 XVFB=()
 [ -z "$DISPLAY" ] && XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24")
-cd $RUNNER && "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain
+# Each test class runs in a process of its own, starting from the settings files the program ships with: the
+# program keeps its settings process-wide (CFGManager, the main window, the logged user), as from one start of
+# the program to the next.
+CLASSI=$(awk '/^Public Class /{c=$3} /<Fact/ && c{print c}' tests/*.vb | sort -u)
+cp -r $RUNNER/ConfigurationFiles "$(dirname "$DB")/ConfigurationFiles.0"
+cd $RUNNER
+ESITO=0
+for C in $CLASSI; do
+  rm -rf ConfigurationFiles && cp -r "$(dirname "$DB")/ConfigurationFiles.0" ConfigurationFiles
+  "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain -class DorvoRio.Tests.$C $XUNIT_ARGS || ESITO=1
+done
+exit $ESITO

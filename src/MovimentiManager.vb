@@ -4,7 +4,8 @@ Imports DorvoRio.fendalia.common
 ''' <summary>
 ''' Stock movements (table Movimento) and their effect on the store's stock row (Giacenza). Each
 ''' movement is booked with its report columns (rpt*) filled as the inventory and archiving scripts
-''' fill them: loads positive, unloads negative, sales counted in rptVenduto with the opposite sign.
+''' fill them: loads positive, unloads negative; a sale or return counts only in rptVenduto, with the
+''' opposite sign, as the reports take the stock for Disponibilita - Venduto.
 ''' </summary>
 Public Class MovimentiManager
 
@@ -76,14 +77,15 @@ Public Class MovimentiManager
             Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
                 Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
                     Dim qta As Decimal = mov.Quantita
-                    Dim disponibilita As Decimal = qta
-                    Dim venduto As Decimal = If(mov.TipoDocumento = Movimento.TipoDocumentoEnum.Scontrino, -qta, 0D)
+                    Dim vendita As Boolean = mov.TipoDocumento = Movimento.TipoDocumentoEnum.Scontrino
+                    Dim disponibilita As Decimal = If(vendita, 0D, qta)
+                    Dim venduto As Decimal = If(vendita, -qta, 0D)
                     Dim iva As Decimal = (100 + mov.PercIva) / 100
                     Dim valori As Object() = {ContatoreManager.getInstance.getLngContatore(cnn, "Movimento"), mov.IDNegozio, mov.IDArticolo, qta, mov.Data,
                         mov.TipoMovimento.ToString, mov.CodiceDocumento, mov.TipoDocumento.ToString, mov.Prezzo, mov.Costo, mov.Stagione, mov.Anno,
                         If(mov.TipoDocumento = Movimento.TipoDocumentoEnum.PackingList, qta, 0D),
-                        If(mov.TipoDocumento <> Movimento.TipoDocumentoEnum.PackingList AndAlso qta > 0, qta, 0D),
-                        If(qta < 0, qta, 0D),
+                        If(mov.TipoDocumento <> Movimento.TipoDocumentoEnum.PackingList AndAlso disponibilita > 0, qta, 0D),
+                        If(disponibilita < 0, qta, 0D),
                         disponibilita, disponibilita * mov.Costo, disponibilita * mov.Costo * iva,
                         venduto, venduto * mov.Prezzo, venduto * mov.Prezzo / iva, venduto * mov.Costo, venduto * mov.Costo * iva,
                         CurrentUser.GetInstance.Nome, Now, CurrentUser.GetInstance.Nome, Now, mov.FasciaPrezzo, mov.Categoria, mov.Peso, mov.RigaDocumento, mov.Causale, mov.PercIva}
@@ -116,6 +118,36 @@ Public Class MovimentiManager
             MyLog.SystemError(strChiave_Log, "Errore nell'inserimento del movimento dell'articolo " & mov.IDArticolo & " per il negozio " & mov.IDNegozio, ex)
             Throw New Exception("Errore nell'inserimento del movimento dell'articolo " & mov.IDArticolo, ex)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Takes back the movements of a document that is deleted: each is removed and its quantity is
+    ''' taken off the stock row it was added to.
+    ''' </summary>
+    Public Sub elimina(ByVal TipoDocumento As Movimento.TipoDocumentoEnum, ByVal CodiceDocumento As String, ByVal chiamante As TipoChiamante)
+        Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
+            Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
+                Dim movimenti As New List(Of Movimento)
+                Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT IDNegozio, IDArticolo, Quantita FROM Movimento WHERE TipoDocumento = @TipoDocumento AND CodiceDocumento = @CodiceDocumento", cnn)
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@TipoDocumento", MyCastDB.tipiDati.Testo, 50))
+                cmd.Parameters.Add(MyCastDB.NuovoParametro("@CodiceDocumento", MyCastDB.tipiDati.Testo, 50))
+                cmd.Parameters("@TipoDocumento").Value = TipoDocumento.ToString
+                cmd.Parameters("@CodiceDocumento").Value = CodiceDocumento
+                Using rdr As DbDataReader = cmd.ExecuteReader
+                    While rdr.Read
+                        movimenti.Add(New Movimento(CStr(rdr("IDNegozio")), CStr(rdr("IDArticolo")), CInt(rdr("Quantita")), Now, TipoDocumento, CodiceDocumento, 0D, 0D, 0D, "", "", 0, 1D, 0))
+                    End While
+                End Using
+                For Each mov As Movimento In movimenti
+                    Dim colonna As String = mov.ColonnaGiacenza(chiamante)
+                    Dim cmdGiac As DbCommand = ComandoGiacenza("UPDATE Giacenza SET " & colonna & " = " & colonna & " - @Quantita, GiacenzaTotale = GiacenzaTotale - @Quantita2, UserMod = @Utente, DataMod = @Data WHERE IDArticolo = @IDArticolo AND IDNegozio = @IDNegozio", cnn, mov)
+                    cmdGiac.ExecuteNonQuery()
+                Next
+                cmd.CommandText = "DELETE FROM Movimento WHERE TipoDocumento = @TipoDocumento AND CodiceDocumento = @CodiceDocumento"
+                cmd.ExecuteNonQuery()
+            End Using
+            scope.Complete()
+        End Using
     End Sub
 
     ''' <summary>

@@ -19,15 +19,80 @@ Public Class ArticoloTests
         Dim generale As String = Path.Combine(cartella, "Generale.xml")
         If Not File.Exists(generale) Then File.WriteAllText(generale, "<configuration><appSettings /></configuration>")
         CFGManager.caricaImpostazioni()
-        SQLDatabase.ConnectionString = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
-        CFGManager.Modalita = "SERVER"
+        TestDb.Connetti("SERVER")
+        ' as the start does in SERVER mode; the article's price is read from the price list elsewhere
+        CFGManager.IDNegozio = "SERVER"
+        SyncLock GetType(ArticoloTests)
+            If Not tabelle Then
+                ' the lookup tables the article screens list (DesVar)
+                For Each dv As String() In From v In "TAGLIA:48 TAGLIA:50 COLORE:NE FAS:A STAGIONEMETEO:P SES:D GRP:G1 FAM:F1 REP:R1 MAR:M1".Split(" "c) Select v.Split(":"c)
+                    TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (@p0, @p1, @p1)", dv(0), dv(1))
+                Next
+                tabelle = True
+            End If
+        End SyncLock
     End Sub
+    Private Shared tabelle As Boolean
 
-    Private Shared Function Articolo(ByVal codice As String, ByVal prezzo As Decimal, ByVal tipo As ArticoliManager.Articolo.TipoModifica) As ArticoliManager.Articolo
-        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(codice), codice, "M", "BL", "Maglia", "G1", "F1", "D", "", "", "", "", "R1", "", "",
-                                            5D, prezzo, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "MA", "",
-                                            Nothing, Nothing, Nothing, Nothing, Nothing, "P", "", Now, tipo)
+    Private Shared Function Codice(ByVal lettera As String) As String
+        Return lettera & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
     End Function
+
+    Private Shared Function NuovoBarcode() As String
+        Return "80" & (BitConverter.ToUInt64(Guid.NewGuid.ToByteArray, 0) Mod 100000000000UL).ToString("00000000000")
+    End Function
+
+    ''' <summary>An article with the codes of the lookup tables above, as the article screens need them.</summary>
+    Private Shared Function Articolo(ByVal codice As String, ByVal prezzo As Decimal, ByVal tipo As ArticoliManager.Articolo.TipoModifica,
+                                     Optional ByVal barcode As String = Nothing, Optional ByVal costo As Decimal = 5D) As ArticoliManager.Articolo
+        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(If(barcode, codice)), codice, "48", "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
+                                            costo, prezzo, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "M1", "",
+                                            0D, 0D, 0D, 0D, 0D, "P", "", Now, tipo)
+    End Function
+
+    ''' <summary>A new article saved in the register; its id.</summary>
+    Private Shared Function Salvato(ByVal codice As String, Optional ByVal costo As Decimal = 5D) As String
+        Dim a As ArticoliManager.Articolo = Articolo(codice, 10D, ArticoliManager.Articolo.TipoModifica.Anagrafica, NuovoBarcode(), costo)
+        a.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False)
+        Return a.IdArticolo
+    End Function
+
+    ''' <summary>The article view, with the article of that code as its current row.</summary>
+    Private Shared Function VistaSu(ByVal codice As String) As viewArticoli
+        Dim vista As viewArticoli = Schermi.Ospita(New viewArticoli)
+        Schermi.Campo(vista, "edSelezionaArticolo").Text = codice
+        Assert.Equal(codice, Schermi.Campo(vista, "grdArticoli").GetValue("Articolo"))
+        Return vista
+    End Function
+
+    Private Shared Function Elenco(ByVal vista As viewArticoli) As List(Of String)
+        Dim codici As New List(Of String)
+        System.Windows.Forms.Application.DoEvents()
+        For Each r In Schermi.Campo(vista, "grdArticoli").GetDataRows()
+            codici.Add(CStr(r.Cells("Articolo").Value))
+        Next
+        Return codici
+    End Function
+
+    <Fact>
+    Public Sub J16_nuovo_articolo_dalla_vista_si_salva_col_barcode_e_compare_in_elenco()
+        Dim vista As viewArticoli = Schermi.Ospita(New viewArticoli)
+        Dim art As String = Codice("N"), barcode As String = NuovoBarcode()
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Nuovo"),
+                       Sub(f)
+                           Schermi.Campo(f, "edArticolo").Text = art
+                           Schermi.Campo(f, "edBarcode").Text = barcode
+                           Schermi.Campo(f, "edDescrizione").Text = "Giacca"
+                           Schermi.Campo(f, "edCosto").Value = 40D
+                           Schermi.Campo(f, "edPrezzo").Value = 100D
+                           For Each c As String() In From v In "cmbTaglia:48 cmbColore:NE cmbFascia:A cmbStagione:P cmbSesso:D cmbGruppo:G1 cmbFamiglia:F1 cmbReparto:R1 cmbMarchio:M1".Split(" "c) Select v.Split(":"c)
+                               Schermi.Campo(f, c(0)).SelectedValue = c(1)
+                           Next
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal(100D, CDec(TestDb.Sql("SELECT A.Prezzo FROM Articolo A JOIN Barcode B ON B.IDArticolo = A.IDArticolo WHERE A.Articolo = @p0 AND B.Barcode = @p1", art, barcode)))
+        Assert.Equal(art, Schermi.Campo(vista, "grdArticoli").GetValue("Articolo"))
+    End Sub
 
     <Fact>
     Public Sub Articolo_scritto_si_ritrova_e_il_prezzo_cambiato_si_aggiorna_nel_log()
@@ -54,6 +119,188 @@ Public Class ArticoloTests
         ' a change from an order, with AggiornaEsistenti off, leaves the stored article as it is
         Assert.False(Articolo(codice, 15D, ArticoliManager.Articolo.TipoModifica.Ordine).aggiornaDB(ArticoliManager.TipoGestione.Semplice, True, False))
         Assert.Equal(12D, New ArticoliManager.Articolo(nuovo.IdArticolo).Prezzo)
+    End Sub
+
+    <Fact>
+    Public Sub J17_modifica_dalla_vista_aggiorna_il_prezzo()
+        Dim art As String = Codice("M"), id As String = Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Modifica"),
+                       Sub(f)
+                           Schermi.Campo(f, "edPrezzo").Value = 12D
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
+    End Sub
+
+    <Fact>
+    Public Sub J18_cancella_archivia_l_articolo_e_rifiuta_quello_movimentato()
+        Dim art As String = Codice("C"), id As String = Salvato(art)
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "cmdCancella"))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Articolo WHERE IDArticolo = @p0", id)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM _articoloEliminato WHERE IDArticolo = @p0", id)))
+
+        ' an article in an inventory stays, with a message
+        Dim mov As String = Codice("C"), idMov As String = Salvato(mov)
+        TestDb.Sql("INSERT INTO MovimentiInventario (IDNegozio, IDArticolo) VALUES ('SERVER', @p0)", idMov)
+        Dim messaggio As String = Nothing
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(mov), "cmdCancella"),
+                       Sub(f) Schermi.Premi(f, "btnSi"),
+                       Sub(f)
+                           messaggio = Schermi.Campo(f, "lblMsg").Text
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Contains("Impossibile cancellare", messaggio)
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM Articolo WHERE IDArticolo = @p0", idMov)))
+    End Sub
+
+    <Fact>
+    Public Sub J15_J19_stati_dell_articolo_e_elenchi_per_stato()
+        Dim art As String = Codice("S"), id As String = Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        For Each comando As String In {"LockArticolo", "StatoPrezzo", "StatoArticolo"}
+            Schermi.Esegui(Sub() Schermi.Comando(vista, comando))
+        Next
+        Assert.Equal("Bloccato", TestDb.Sql("SELECT LockArticolo FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.Equal("Chiuso", TestDb.Sql("SELECT StatoPrezzo FROM Articolo WHERE IDArticolo = @p0", id))
+        ' disabled, it leaves the active list for the disabled one
+        Assert.Equal("Invisibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.DoesNotContain(art, Elenco(vista))
+        Schermi.Campo(vista, "optArtDisabilitati").Checked = True
+        Assert.Contains(art, Elenco(vista))
+        ' and back
+        Schermi.Campo(vista, "edSelezionaArticolo").Text = ""
+        Schermi.Campo(vista, "edSelezionaArticolo").Text = art
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "StatoArticolo"), Sub(f)
+                                                                                                                                            Schermi.Premi(f, "btnSi", "btnOK")
+                                                                      End Sub)
+        Assert.Equal("Visibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.DoesNotContain(art, Elenco(vista))
+    End Sub
+
+    <Fact>
+    Public Sub J21_anomalie_lasciano_in_elenco_solo_gli_articoli_che_le_hanno()
+        Dim senzaCosto As String = Codice("Z"), conCosto As String = Codice("Z")
+        Salvato(senzaCosto, 0D) : Salvato(conCosto)
+        Dim vista As viewArticoli = Schermi.Ospita(New viewArticoli)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Anomalie"),
+                       Sub(f)
+                           Schermi.Campo(f, "chkCosto").Checked = True
+                           Schermi.Premi(f, "btnConferma")
+                       End Sub)
+        Dim codici As List(Of String) = Elenco(vista)
+        Assert.Contains(senzaCosto, codici)
+        Assert.DoesNotContain(conCosto, codici)
+    End Sub
+
+    <Fact>
+    Public Sub J22_J27_esporta_l_elenco_e_stampa_le_etichette_su_file()
+        Dim art As String = Codice("E") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Dim xls As String = IO.Path.GetTempFileName & ".xls", etichette As String = IO.Path.GetTempFileName & ".txt"
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "UiButton1"), Schermi.NomeFile(xls))
+        Assert.Contains(art, IO.File.ReadAllText(xls))
+        ' the label's mask (a setting of each installation) with two of its fields
+        Dim maschera As String = IO.Path.GetTempFileName
+        IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTBARCODE")
+        CFGManager.FileEtichettaBarcode = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaEtichette"), Schermi.NomeFile(etichette))
+        Assert.StartsWith(art & " 80", IO.File.ReadAllText(etichette))
+    End Sub
+
+    <Fact>
+    Public Sub J20_spezzati_dell_articolo_si_salvano()
+        Dim art As String = Codice("P"), id As String = Salvato(art)
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Figli"),
+                       Sub(f)
+                           Schermi.Campo(f, "edDescrizioneFiglio").Text = "Giacca"
+                           Schermi.Campo(f, "edCostoFiglio").Value = 2D
+                           Schermi.Campo(f, "edPrezzoFiglio").Value = 6D
+                           Schermi.Premi(f, "btnAggiungiFiglio")
+                           Schermi.Campo(f, "edDescrizioneFiglio").Text = "Pantalone"
+                           Schermi.Premi(f, "btnAggiungiFiglio")
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM Spezzato WHERE IDArticolo = @p0", id)))
+    End Sub
+
+    <Fact>
+    Public Sub J29_definizioni_salvano_una_taglia_e_rifanno_la_tabella_delle_taglie()
+        Dim taglia As String = Codice("T").Substring(0, 5)
+        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "Definizioni"),
+                       Sub(f)
+                           Dim griglia As Object = Schermi.Campo(f, "GridDesVar")
+                           griglia.MoveToNewRecord()
+                           griglia.SetValue("Codice", taglia)
+                           griglia.UpdateData()
+                           Schermi.Premi(f, "btnOK")
+                           Schermi.Premi(f, "btnAnnulla")
+                       End Sub)
+        Assert.Equal(taglia, TestDb.Sql("SELECT Descrizione FROM Desvar WHERE Chiave = 'TAGLIA' AND Codice = @p0", taglia))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM tblTaglia WHERE Codice = @p0", taglia)))
+    End Sub
+
+    <Fact>
+    Public Sub J26_aliquota_iva_nuova_si_salva()
+        Dim iva As String = Codice("I").Substring(0, 6)
+        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "cmdAliquoteIVA"),
+                       Sub(f)
+                           Dim griglia As Object = Schermi.Campo(f, "gridIva")
+                           griglia.MoveToNewRecord()
+                           griglia.SetValue("cod_iva", iva)
+                           griglia.SetValue("des_iva", "Ridotta")
+                           griglia.SetValue("prc_iva", 10D)
+                           griglia.UpdateData()
+                           Schermi.Premi(f, "btnOK")
+                           Schermi.Premi(f, "btnAnnulla")
+                       End Sub)
+        Assert.Equal(10D, CDec(TestDb.Sql("SELECT prc_iva FROM tblIva WHERE cod_iva = @p0", iva)))
+    End Sub
+
+    <Fact>
+    Public Sub J28_etichette_dei_prezzi_cambiati_per_negozio()
+        Dim negozio As String = Codice("N").Substring(0, 8), art As String = Codice("L"), id As String = Salvato(art)
+        TestDb.Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Negozio etichette')", negozio)
+        TestDb.Sql("INSERT INTO Giacenza (IDArticolo, IDNegozio, GiacenzaTotale) VALUES (@p0, @p1, 2)", id, negozio)
+        TestDb.Sql("INSERT INTO ModifichePrezzi (IDArticolo, IDNegozio, UltimoPrezzo, NuovoPrezzo, Attivo, DataMod) VALUES (@p0, @p1, 10, 8, 1, @p2)", id, negozio, Now)
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', 'UltimoControllo', @p0)", Now.AddDays(-1).ToString("yyyy-MM-dd HH:mm:ss"))
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', @p0, 'Etichette')", negozio)
+        Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
+        IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTPREZZOINTERO")
+        CFGManager.FileEtichettaBarcode = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "cmdStampaModifichePrezzi"),
+                       Sub(f) Schermi.Premi(f, "cmdConferma"), Sub(f) Schermi.Premi(f, "btnSi"), Schermi.NomeFile(etichette))
+        Assert.StartsWith(art & " ", IO.File.ReadAllText(etichette))
+        Assert.Equal(8D, CDec(TestDb.Sql("SELECT UltimoPrezzo FROM ModifichePrezzi WHERE IDNegozio = @p0", negozio)))
+    End Sub
+
+    <Fact>
+    Public Sub J30_gruppo_taglie_nuovo_si_salva_con_le_sue_taglie()
+        Dim gruppo As String = Codice("G")
+        Dim vista As viewGruppiTaglie = Schermi.Ospita(New viewGruppiTaglie)
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnNuovo"),
+                       Sub(f)
+                           Schermi.Campo(f, "edCodice").Text = gruppo
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Schermi.Campo(vista, "edTaglie").Text = "S" & vbCrLf & "M" & vbCrLf & "L"
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
+        Assert.Equal(3, GruppiTaglieManager.caricaGruppoTaglie(gruppo).taglie.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J23_figurini_importati_vanno_nella_cartella_dei_figurini()
+        Dim art As String = Codice("F") : Salvato(art)
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, Codice("D")) & IO.Path.DirectorySeparatorChar
+        CFGManager.PathFileFigurini = cartella
+        Dim figurino As String = IO.Path.Combine(IO.Path.GetTempPath, art & CFGManager.EstensioneFileFigurini)
+        IO.File.WriteAllText(figurino, "figurino")
+        Dim vista As viewArticoli = VistaSu(art)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdImportSketch"), Schermi.NomeFile(figurino))
+        Assert.Equal("figurino", IO.File.ReadAllText(cartella & art & CFGManager.EstensioneFileFigurini))
+        Assert.Equal(CFGManager.PathFileFigurini & art & CFGManager.EstensioneFileFigurini, Schermi.Campo(vista, "PictureBox1").ImageLocation)
     End Sub
 
 End Class

@@ -270,7 +270,7 @@ Public Class TrasferimentiTests
         Assert.Equal(2, g.RecordCount)
         ' the grid exported
         Dim xls As String = IO.Path.GetTempFileName & ".xls"
-        Assert.Equal("Esportazione completata.", Risponde(Sub() Tasto(a, "Esporta"), FileScelto(xls)).Single)
+        Assert.Equal("Esportazione completata.", Risponde(Sub() Scorciatoia(a, "Esporta"), FileScelto(xls)).Single)
         Assert.Contains(negozi(0), IO.File.ReadAllText(xls))
     End Sub
 
@@ -281,7 +281,7 @@ Public Class TrasferimentiTests
         SalvaBolla(negozi(0), negozi(1), barcode)
         Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
         ' J76: reopened, a line added, saved again over the first copy
-        Tasto(a, "Modifica")
+        Scorciatoia(a, "Modifica")
         Dim v As viewTrasferimenti = Principale.objCurrentView.myView
         Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
         Assert.Single(g.GetDataRows)

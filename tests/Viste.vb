@@ -24,7 +24,7 @@ Public Module Viste
     End Function
 
     ''' <summary>Presses the shortcut key of the view's command of that key, as the user does (the command manager runs it).</summary>
-    Public Sub Tasto(ByVal vista As DorvoRio.viewBase, ByVal key As String)
+    Public Sub Scorciatoia(ByVal vista As DorvoRio.viewBase, ByVal key As String)
         Dim manager As Janus.Windows.UI.CommandBars.UICommandManager = vista.cmdViewManager
         Dim tasti As Keys = CType(manager.Commands(key).Shortcut, Keys)
         If Not CBool(manager.GetType.GetMethod("ProcessShortcut", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(manager, {tasti})) Then

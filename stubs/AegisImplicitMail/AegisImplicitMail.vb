@@ -1,5 +1,5 @@
 ' Small replacement for AegisImplicitMail (not to be had here) over System.Net.Mail: MimeMailer sends a
-' message to the SMTP server it is given, with STARTTLS when SslType asks for encryption (implicit SSL on
+' message to the SMTP server it is given, with STARTTLS when SslType is Ssl or Tls (implicit SSL on
 ' connect is not offered by System.Net.Mail), and TestConnection really connects to that server.
 Imports System.ComponentModel
 Imports System.IO

@@ -486,7 +486,7 @@ Namespace Janus.Windows.UI.Dock
                 Dim changed As Boolean = mSelected IsNot child
                 mSelected = child
                 ChildStateChanged(Nothing)
-                If changed AndAlso Not Initializing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
+                If changed AndAlso Not Initializing AndAlso mSelected IsNot Nothing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
             End Set
         End Property
 
@@ -497,8 +497,9 @@ Namespace Janus.Windows.UI.Dock
 
         ''' <summary>After a panel opens or closes: pick another panel if the selected one closed, redo the tabs and layout.</summary>
         Friend Sub ChildStateChanged(child As UIPanelBase)
-            ' with every panel closed the last one stays selected (the program selects a closed panel, then opens it)
             If mSelected IsNot Nothing AndAlso mSelected.Closed AndAlso mPanels.Any(Function(p) Not p.Closed) Then
+                ' another open panel takes the place of a closed one; with none open, the closed one stays
+                ' selected (a panel may be selected first and opened after)
                 mSelected = mPanels.First(Function(p) Not p.Closed)
                 If Not Initializing Then RaiseEvent SelectedPanelChanged(Me, New PanelActionEventArgs)
             ElseIf mSelected Is Nothing AndAlso child IsNot Nothing AndAlso Not child.Closed AndAlso mPanels.Contains(child) Then

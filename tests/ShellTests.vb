@@ -1,0 +1,332 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports DorvoRio.fendalia.common
+Imports DorvoRio.Manager
+Imports Xunit
+
+' The session, the shell and its settings (JOBS §4 A), through the main window and the windows it
+' opens, on the test database and the settings files of the test run. (The start itself, frmDorvoRio's
+' Shown, reads the runner's product version "2.9.3+…" as a Version: it is run by hand, see README.)
+Public Class ShellTests
+
+    Private Shared Function Nuovo(ByVal prefisso As String) As String
+        Return prefisso & Guid.NewGuid.ToString("N").Substring(0, 7)
+    End Function
+
+    Private Shared Function NuovoNegozio() As String
+        Dim codice As String = Nuovo("S")
+        Call New NegoziManager().nuovo(New NegoziManager.Negozio(codice, 0, "Negozio " & codice, "", "", "", "", "", "", "", "", ""))
+        Return codice
+    End Function
+
+    ' The login of the start: a wrong password is refused and the window stays for another try, the
+    ' right one opens the session; Annulla gives no user.
+    <Fact>
+    Public Sub J01_login_opens_the_session_and_refuses_a_wrong_password()
+        TestDb.Connetti("SERVER")
+        Dim utente As CurrentUser = Nothing
+        Dim msg As List(Of String) = Rispondendo(Sub() Call New frmLogin().Avvia(utente),
+                                                 Sub(f)
+                                                     CType(Controllo(f, "txtNome"), TextBox).Text = "admin"
+                                                     CType(Controllo(f, "txtPassword"), TextBox).Text = "sbagliata"
+                                                     Pulsante("btnOK")(f)
+                                                     Accedi("admin", "admin")(f)
+                                                 End Sub)
+        Assert.Equal({"Utente o password non validi."}, msg.ToArray)
+        Assert.True(utente.Autorizzato)
+        Assert.Equal("admin", utente.Nome)
+
+        Rispondendo(Sub() Call New frmLogin().Avvia(utente), Pulsante("btnAnnulla"))
+        Assert.Null(utente)
+    End Sub
+
+    ' Head office, an operator without a shop of its own and more shops: the shop ticked is the one
+    ' the session works for.
+    <Fact>
+    Public Sub J02_choose_the_working_store()
+        TestDb.Connetti("SERVER")
+        NuovoNegozio()
+        Dim scelto As String = NuovoNegozio()
+        Dim scelta As New frmSceltaNegozio(CFGManager.IDNegozio, Nothing, True)
+        Rispondendo(Sub() scelta.ShowDialog(),
+                    Sub(f)
+                        Dim g As Janus.Windows.GridEX.GridEX = Controllo(f, "grdNegozi")
+                        For Each r As Janus.Windows.GridEX.GridEXRow In g.GetDataRows
+                            r.IsChecked = CStr(r.Cells("Negozio").Value) = scelto
+                        Next
+                        Pulsante("btnOK")(f)
+                    End Sub)
+        Assert.Equal(DialogResult.OK, scelta.DialogResult)
+        Assert.Equal({scelto}, scelta.IDNegozio.ToArray)
+    End Sub
+
+    ' What the start checks before the ribbon opens: a shop the mode accepts (a till is never the
+    ' head office), a known season code with its year; the first-run window records shop, season and,
+    ' on a till, a register other than 0.
+    <Fact>
+    Public Sub J03_first_run_setup_records_store_season_and_register()
+        Dim principale As frmDorvoRio = FinestraPrincipale()
+        TestDb.Connetti("SERVER")
+        Assert.True(principale.VerificaNegozioImpostato("SERVER"))
+        Assert.False(principale.VerificaNegozioImpostato("NONCE"))
+        Assert.True(principale.VerificaStagioneImpostata("AI2026"))
+        Assert.False(principale.VerificaStagioneImpostata("XX2026"))
+        Assert.False(principale.VerificaStagioneImpostata("AI"))
+
+        TestDb.Connetti("CLIENT")
+        Dim negozio As String = NuovoNegozio()
+        Assert.False(principale.VerificaNegozioImpostato("SERVER"))
+        Assert.True(principale.VerificaNegozioImpostato(negozio))
+        Try
+            CFGManager.CassaPredefinita = 0
+            Dim impostazioni As New frmImpostazioni
+            Dim msg As List(Of String) = Rispondendo(Sub() impostazioni.ShowDialog(),
+                        Sub(f)
+                            CType(Controllo(f, "cmbIDNegozio"), Janus.Windows.EditControls.UIComboBox).SelectedValue = negozio
+                            CType(Controllo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                            CType(Controllo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2031
+                            Pulsante("btnOK")(f)
+                            CType(Controllo(f, "edCassaPredefinita"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2
+                            Pulsante("btnOK")(f)
+                        End Sub)
+            Assert.Equal({"Indicare la cassa predefinita."}, msg.ToArray)
+            Assert.Equal(DialogResult.OK, impostazioni.DialogResult)
+            Dim generale As New XMLFileConfig(".\ConfigurationFiles\Generale.xml")
+            Assert.Equal(negozio, generale.GetSettingDefault("IDNegozio", ""))
+            Assert.Equal("PE2031", generale.GetSettingDefault("StagioneCorrente", ""))
+            Assert.Equal("2", generale.GetSettingDefault("CassaPredefinita", ""))
+        Finally
+            TestDb.Connetti("SERVER")
+            CFGManager.IDNegozio = "SERVER"
+            CFGManager.StagioneCorrente = "AI" & Now.Year
+        End Try
+    End Sub
+
+    ' The hidden technical settings (Ctrl+Shift+Alt+I): read from the configuration files and the
+    ' settings file, written back on Conferma with what was changed.
+    <Fact>
+    Public Sub J05_server_settings_open_load_and_save()
+        TestDb.Connetti("SERVER")
+        AvvioInizializzato()
+        Dim codice As String = Nuovo("W")
+        Dim msg As List(Of String) = Rispondendo(Sub() Chiama(FinestraPrincipale, "frmDorvoRio_KeyDown", Nothing, New KeyEventArgs(Keys.I Or Keys.Control Or Keys.Shift Or Keys.Alt)),
+                    Sub(f)
+                        CType(Controllo(f, "txtCodiceCliente"), TextBox).Text = codice
+                        Pulsante("UiConferma")(f)
+                    End Sub)
+        Assert.Equal({"Impostazioni salvate con successo!"}, msg.ToArray)
+        Dim generale As New XMLFileConfig(".\ConfigurationFiles\Generale.xml")
+        Assert.Equal(codice, generale.GetSettingDefault("CodiceClienteWeb", ""))
+        Assert.Equal("SERVER", generale.GetSettingDefault("Modalita", ""))
+    End Sub
+
+    ' Impostazioni Generali from the ribbon: the season chosen is written and the title rebuilt with it.
+    <Fact>
+    Public Sub J04_general_settings_rebuild_the_title()
+        TestDb.Connetti("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        Try
+            Rispondendo(Sub() Comanda("Impostazioni"),
+                        Sub(f)
+                            CType(Controllo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                            CType(Controllo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2032
+                            Pulsante("btnOK")(f)
+                        End Sub)
+            Assert.Equal("PE2032", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("StagioneCorrente", ""))
+            Assert.EndsWith(" - Stagione di Vendita PE2032", FinestraPrincipale().Text)
+        Finally
+            CFGManager.StagioneCorrente = "AI" & Now.Year
+        End Try
+    End Sub
+
+    ' Abilita Modalità RT: the register's serial number is required, then asked to confirm; the mode
+    ' is recorded and the command disabled.
+    <Fact>
+    Public Sub J07_enable_RT_mode()
+        TestDb.Connetti("SERVER")
+        Dim matricola As String = CFGManager.CassaMatricolaFiscale
+        Try
+            Dim msg As List(Of String) = Rispondendo(Sub() Comanda("ModalitaRT"),
+                        Sub(f)
+                            CType(Controllo(f, "edMatricola"), TextBox).Text = ""
+                            Pulsante("btnOK")(f)
+                            CType(Controllo(f, "edMatricola"), TextBox).Text = "99MEX012345"
+                            Pulsante("btnOK")(f)
+                        End Sub, Sub(m) m.Close(), Pulsante("btnSi"))
+            Assert.Equal({"Inserisci la matricola della cassa RT.", "Abilitare la modalità RT per la cassa 99MEX012345?"}, msg.ToArray)
+            Assert.True(CFGManager.CassaModalitaRT)
+            Assert.Equal("99MEX012345", CFGManager.CassaMatricolaFiscale)
+            Assert.False(CType(Membro(FinestraPrincipale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled)
+        Finally
+            CFGManager.CassaModalitaRT = False
+            CFGManager.CassaMatricolaFiscale = matricola
+            CType(Membro(FinestraPrincipale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled = True
+        End Try
+    End Sub
+
+    ' Opzioni Visualizzazione: the memory bar shown makes the clock tick fill it; the status bar hides.
+    <Fact>
+    Public Sub J08_display_options_show_memory_and_status_bars()
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        AvvioInizializzato()
+        Dim premi = Sub(key As String, stato As Boolean) f.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key, .Checked = stato}))
+        premi("BarraDiMemoria", True)
+        Chiama(f, "Timer1_Tick", Nothing, EventArgs.Empty)
+        Assert.True(CType(Membro(f, "CCCMemoria"), Janus.Windows.Ribbon.ContainerControlCommand).Visible)
+        Assert.StartsWith("M.F. Allocata: ", CType(Membro(f, "CCCMemoria"), Janus.Windows.Ribbon.ContainerControlCommand).SuperTipSettings.Text)
+        Assert.Equal(Format(Now, "dd/MM/yyyy HH:mm"), CType(Membro(f, "CCCData"), Janus.Windows.Ribbon.LabelCommand).Text)
+        premi("BarraDiMemoria", False)
+        Assert.False(Membro(f, "ValutoStatoMemoria"))
+
+        premi("BarraDiStato", False)
+        Assert.False(CType(Membro(f, "MainStatusBar"), Control).Visible)
+        premi("BarraDiStato", True)
+    End Sub
+
+    ' Informazioni: owner, where the program is used, its register, and DEMO while not activated.
+    <Fact>
+    Public Sub J09_program_information_shows_installation_and_DEMO()
+        TestDb.Connetti("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        ' the owner is the installation's first customer
+        If TestDb.Sql("SELECT COUNT(*) FROM Cliente WHERE IDCliente = 1") = 0 Then
+            Call New ClientiManager().nuovo(New ClientiManager.Cliente(1, "Titolare", "", "", "", "", "", "", "", "", "", "", "", ClientiManager.TipoCliente.Cliente, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
+        End If
+        Dim testo As String = Nothing
+        Rispondendo(Sub() Comanda("Informazioni"),
+                    Sub(f)
+                        testo = CType(Controllo(f, "TextBox2"), TextBox).Text
+                        f.Close()
+                    End Sub)
+        Assert.StartsWith(New ClientiManager().leggiCliente("1").RagioneSociale & vbCrLf, testo)
+        Assert.Contains("In utilizzo presso: " & vbCrLf & " SERVER", testo)
+        Assert.Contains(" Cassa: " & CFGManager.CassaPredefinita, testo)
+        Assert.EndsWith("Codice di Attivazione" & vbCrLf & " DEMO", testo)
+    End Sub
+
+    ' Registra: a key that is no number, or not the one of this machine, is refused; the program
+    ' stays in its limited version.
+    <Fact>
+    Public Sub J10_a_wrong_activation_key_is_refused()
+        Dim registra As New frmAboutVersioneLimitata
+        Dim msg As List(Of String) = Rispondendo(Sub()
+                                                     For Each chiave As String In {"abc", "123456789"}
+                                                         CType(Controllo(registra, "txtActivationKey"), TextBox).Text = chiave
+                                                         Chiama(registra, "UiAttiva_Click", Nothing, EventArgs.Empty)
+                                                     Next
+                                                 End Sub)
+        Assert.Equal({"Il codice non è valido !", "Il codice non è valido !"}, msg.ToArray)
+        Assert.False(CFGManager.Activated)
+        Assert.NotEqual("123456789", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("ActivationKey", "0"))
+    End Sub
+
+    ' Messaggi: the message selected is marked as seen after the confirmation and leaves the list;
+    ' reading the lists prunes what is older than a month.
+    <Fact>
+    Public Sub J12_log_message_acknowledged()
+        TestDb.Connetti("SERVER")
+        Dim testo As String = Nuovo("L")
+        TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (GETDATE(), 'ERROR', 'T', @p0, 0)", testo)
+        ' the messages older than a month are pruned when the list is read
+        TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (DATEADD(month, -2, GETDATE()), 'INFO', 'T', @p0, 0)", testo & "v")
+        TestDb.Sql("INSERT INTO LogSistema (Data, Livello, Chiamante, Messaggio) VALUES (DATEADD(month, -2, GETDATE()), 'INFO', 'T', @p0)", testo & "v")
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        f.GridEXSystemLog.DataSource = f.CaricaLogSistema()
+        f.GridEXLog.DataSource = f.CaricaLog()
+        Assert.Equal(0, TestDb.Sql("SELECT (SELECT COUNT(*) FROM LogUtente WHERE Messaggio = @p0) + (SELECT COUNT(*) FROM LogSistema WHERE Messaggio = @p0)", testo & "v"))
+        f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo))
+        Rispondendo(Sub() f.ControllaLogUtente(True), Pulsante("btnSi"))
+        Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
+        Assert.DoesNotContain(f.GridEXLog.GetRows, Function(r) CStr(r.Cells("Messaggio").Value) = testo)
+    End Sub
+
+    ' Aggiornamenti: only the configured update folder is looked at; with nothing newer there the
+    ' program says so, a newer version published there is copied in and the main window closes.
+    <Fact>
+    Public Sub J13_updates_from_the_configured_folder()
+        TestDb.Connetti("SERVER")
+        Dim cartella As String = Configuration.ConfigurationManager.AppSettings("RemotePath")
+        Dim versione As String = Application.ProductName & ".exe.version"
+        Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Aggiornamenti"))
+        Assert.Equal({"Nessun aggiornamento disponibile!"}, msg.ToArray)
+
+        File.WriteAllText(Path.Combine(cartella, versione), "99.1.0.0" & vbCrLf & "Leggimi.txt" & vbCrLf)
+        File.WriteAllText(Path.Combine(cartella, "Leggimi.txt"), "nuova versione")
+        Dim f As New frmDorvoRio
+        Assert.NotEqual(IntPtr.Zero, f.Handle)
+        Try
+            msg = Rispondendo(Sub() Comanda("Aggiornamenti", f))
+            Assert.Empty(msg)
+            Assert.Equal("nuova versione", File.ReadAllText(Path.Combine(Application.StartupPath, "Leggimi.txt")))
+            Assert.Equal("99.1.0.0", File.ReadAllLines(Path.Combine(Application.StartupPath, versione))(0))
+            Assert.True(f.IsDisposed)
+        Finally
+            For Each nome As String In {versione, "Leggimi.txt"}
+                File.Delete(Path.Combine(cartella, nome))
+                File.Delete(Path.Combine(Application.StartupPath, nome))
+            Next
+        End Try
+    End Sub
+
+    ' Esci: with unsaved data the user is asked, No keeps the program open; then it closes.
+    <Fact>
+    Public Sub J14_exit_asks_about_unsaved_data()
+        TestDb.Connetti("SERVER")
+        Dim f As New frmDorvoRio
+        Assert.NotEqual(IntPtr.Zero, f.Handle)
+        CurrentUser.GetInstance.Login("admin", "admin")
+        f.GetType.GetField("UtenteCorrente", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CurrentUser.GetInstance)
+        f.DatiModificati = True
+        Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Esci", f), Pulsante("btnNo"))
+        Assert.Equal({"SEI SICURO DI VOLER USCIRE SENZA SALVARE I DATI MODIFICATI?"}, msg.ToArray)
+        Assert.False(f.IsDisposed)
+        f.DatiModificati = False
+        Comanda("Esci", f)
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    ' The task monitor (every 5 s): it counts the background tasks in both modes; on a till, every
+    ' twelfth tick it retries sending the documents not yet sent.
+    <Fact>
+    Public Sub J164_task_monitor_runs_in_both_modes()
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        Try
+            For Each modalita As String In {"SERVER", "CLIENT"}
+                TestDb.Connetti(modalita)
+                CFGManager.TentaDiInviareScontriniNonSpediti = True
+                For i As Integer = 1 To 12
+                    Chiama(f, "tmrTask_Tick", Nothing, EventArgs.Empty)
+                Next
+                Assert.Matches("^Task: \( \d+ / \d+ \)$", CType(Membro(f, "CCCTask"), Janus.Windows.Ribbon.ContainerControlCommand).Text)
+            Next
+        Finally
+            CFGManager.TentaDiInviareScontriniNonSpediti = False
+            TestDb.Connetti("SERVER")
+        End Try
+    End Sub
+
+    ' Strumenti > copia di sicurezza: the database is backed up into the folder chosen, under a name
+    ' with the date and time.
+    <Fact>
+    Public Sub J161_database_backup_in_the_folder_chosen()
+        TestDb.Connetti("SERVER")
+        Dim cartella As String = Path.Combine(Path.GetTempPath, Nuovo("backup"))
+        Directory.CreateDirectory(cartella)
+        Try
+            Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Backup"),
+                        Sub(f)
+                            ' the folder dialog: the folder chosen, OK
+                            Dim dialogo As FolderBrowserDialog = f.GetType.GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                            dialogo.SelectedPath = cartella
+                            f.DialogResult = DialogResult.OK
+                        End Sub)
+            Assert.Equal({"Backup terminato con successo!"}, msg.ToArray)
+            Dim copia As String = Directory.GetFiles(cartella).Single
+            Assert.Matches("^CopiaDB_\d{6}_\d{6}\.bak$", Path.GetFileName(copia))
+            Assert.True(New FileInfo(copia).Length > 0)
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
+End Class
