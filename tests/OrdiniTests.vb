@@ -42,4 +42,16 @@ Public Class OrdiniTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub J97_order_preferences_saved()
+        TrasferimentiTests.Prepara()
+        Dim valore As Boolean = Not CFGManager.PreferenzeOrdiniRigheParieDispari
+        Dim v As viewPreferenzeORD = Vista("PreferenzeORD")
+        Ctl(v, "chkRigheParieDispari").Checked = valore
+        Ctl(v, "btnOK").PerformClick()
+        CFGManager.caricaImpostazioni()
+        Assert.Equal(valore, CFGManager.PreferenzeOrdiniRigheParieDispari)
+        Assert.Null(Principale.objCurrentView.myView)
+    End Sub
+
 End Class
