@@ -1,0 +1,189 @@
+Imports System.Windows.Forms
+Imports DorvoRio.Manager
+Imports Xunit
+
+' Packing lists (JOBS.md §4 H): the screens of the PackingList tab as the user drives them, at head office.
+Public Class PackingListTests
+
+    ''' <summary>
+    ''' A packing-list file for the shop, as the supplier's program sends them (written by PLManager.creaFilePL from a
+    ''' draft), dropped in the folder the program reads (FilesSrcPath); returns its DDT number.
+    ''' </summary>
+    Friend Shared Function FileRicevuto(ByVal negozio As String, ByVal articolo As String, ByVal qta As Integer) As String
+        Dim ddt As String = CStr(1000000 + CInt(Date.Now.Ticks Mod 8000000))
+        Dim idT As Integer = CInt(TestDb.Sql("INSERT INTO DocumentiT (TipoDocumento, IDNegozio, Fornitore, NumeroDocumento, DataDocumento, NumeroViaggio, Anno, Stagione, Stato) " &
+                                             "VALUES ('PL', @p0, 'F', @p1, @p2, '0042', '2024', 'AI', 'EXP'); SELECT CAST(SCOPE_IDENTITY() AS int)", negozio, ddt, Today))
+        TestDb.Sql("INSERT INTO DocumentiD (IDT, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Quantita) VALUES (@p0, @p1, 'M', 'BL', 'Maglia', '24', 'A', 8, 20, @p2)", idT, articolo, qta)
+        Dim files As List(Of String) = New PLManager().creaFilePL(New List(Of Long) From {idT}, CFGManager.FilesSrcPath, True, 0, 0, ddt, PLManager.tipoOriginePL.PL)
+        Assert.NotEmpty(files)
+        Return ddt
+    End Function
+
+    ''' <summary>Head office with a shop; a new folder of files received.</summary>
+    Friend Shared Function Prepara() As String
+        Dim negozi() As String = TrasferimentiTests.Prepara()
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, TrasferimentiTests.Codice()) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(cartella)
+        CFGManager.FilesSrcPath = cartella
+        ' the program's working folder of files received: only this test's files in it
+        Dim lavoro As String = IO.Path.Combine(Application.StartupPath, "WorkingDir")
+        If IO.Directory.Exists(lavoro) Then IO.Directory.Delete(lavoro, True)
+        Return negozi(0)
+    End Function
+
+    <Fact>
+    Public Sub J84_J85_packing_list_files_shown_and_deleted()
+        Dim neg As String = Prepara()
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim ddt As String = FileRicevuto(neg, art, 3)
+        Dim v As viewVisualizzaPL = Nothing
+        Risponde(Sub() v = Vista("MostraPL"))
+        Dim letti As List(Of PL) = Ctl(v, "gridPL").DataSource
+        Dim pl As PL = letti.Single(Function(p) p.NumeroDDT = ddt)
+        Assert.Equal(art, pl.Righe.Single.Articolo)
+        Assert.Equal(3D, pl.Righe.Single.Quantita)
+        ' the list printed through the preview
+        Dim pagine As Integer = 0
+        Risponde(Sub() Ctl(v, "btnStampa").PerformClick(), Sub(f)
+                                                 Dim doc As Drawing.Printing.PrintDocument = CType(f, PrintPreviewDialog).Document
+                                                 AddHandler doc.PrintPage, Sub() pagine += 1
+                                                 doc.Print()
+                                                 f.Close()
+                                             End Sub)
+        Assert.True(pagine > 0)
+        ' J85: the file deleted from the working folder
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "CancellaFile"), FileScelto(pl.FilePL), Clic("btnSi"), Clic("btnSi"))
+        Assert.False(IO.File.Exists(pl.FilePL))
+    End Sub
+
+    <Fact>
+    Public Sub J86_packing_lists_imported_load_the_stock()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim ddt As String = FileRicevuto(neg, art, 4)
+        Dim v As viewPackingList = Vista("ImportaPL")
+        Risponde(Sub() Ctl(v, "btnLeggi").PerformClick())
+        Dim letti As DataTable = Ctl(v, "grdPL").DataSource
+        Assert.Contains(letti.Rows.Cast(Of DataRow), Function(r) CStr(r("NumeroDDT")) = ddt)
+        Dim msg As List(Of String) = Risponde(Sub() Ctl(v, "btnImporta").PerformClick())
+        Assert.Equal(4D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM PLT WHERE IDNegozio = @p0", neg)))
+        ' the file is archived: read again, nothing of it is left
+        Risponde(Sub() Ctl(v, "btnLeggi").PerformClick())
+        letti = Ctl(v, "grdPL").DataSource
+        Assert.DoesNotContain(letti.Rows.Cast(Of DataRow), Function(r) CStr(r("NumeroDDT")) = ddt)
+    End Sub
+
+    ''' <summary>PackingList > Storico on the shop's packing lists, the first one selected.</summary>
+    Private Shared Function Storico(ByVal negozio As String) As viewArchivioPackingList
+        Dim a As viewArchivioPackingList = Vista("StoricoPL")
+        Ctl(a, "checkNegozio").Checked = True
+        Ctl(a, "cmbIDNegozio").Value = negozio
+        Ctl(a, "btnVisualizza").PerformClick()
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        g.ExpandGroups()
+        g.Row = 0
+        While g.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+            g.Row += 1
+        End While
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub J87_J88_packing_list_archive_labels_printed_and_deleted()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        TrasferimentiTests.Carica(neg, 2D)
+        Dim a As viewArchivioPackingList = Storico(neg)
+        ' J88: the labels of the packing list, as many as its pieces
+        Dim idPLT As Integer = CInt(TestDb.Sql("SELECT IDPLT FROM PLT WHERE IDNegozio = @p0", neg))
+        ' the label printer's mask (a setting of the installation)
+        CFGManager.FileEtichettaBarcode = IO.Path.GetTempFileName
+        IO.File.WriteAllText(CFGManager.FileEtichettaBarcode, "^XA^FDTXTCODICEARTICOLO^FS^XZ")
+        Risponde(Sub() Comando(a, "StampaBarcode"), Clic("btnSi"), Sub(f)
+                                                                       CType(Ctl(f, "grdEtichette"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+                                                                       Clic("OK_Button")(f)
+                                                                   End Sub)
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT SUM(Qta) FROM TrackPrint WHERE Note LIKE @p0", "PL " & idPLT & " DDT%")))
+        ' J87: deleted once confirmed, with its stock movements
+        Assert.StartsWith("Vuoi veramente cancellare la Packing List", Risponde(Sub() Comando(a, "Cancella"), Clic("btnSi")).Single)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM PLT WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(0D, CDec(TestDb.Sql("SELECT SUM(GiacenzaTotale) FROM Giacenza WHERE IDNegozio = @p0", neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J89_packing_list_rows_discounted()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        TrasferimentiTests.Carica(neg, 2D)
+        Dim v As viewScontaPackingList = Vista("ScontaPL")
+        Ctl(v, "checkNegozio").Checked = True
+        Ctl(v, "cmbIDNegozio").Value = neg
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArchivio")
+        g.CheckAllRecords()
+        ' a discount out of range is refused
+        Ctl(v, "edSconto").Text = "150"
+        Assert.Equal("Inserisci uno valore di sconto tra 0 e 100!", Risponde(Sub() Ctl(v, "Sconta").PerformClick()).Single)
+        Ctl(v, "edSconto").Text = "10"
+        Assert.StartsWith("Sei sicuro di voler applicare lo sconto del 10%", Risponde(Sub() Ctl(v, "Sconta").PerformClick(), Clic("btnSi")).Single)
+        ' the cost of 10 of the packing list's movement is now 9
+        Assert.Equal(9D, CDec(TestDb.Sql("SELECT Costo FROM Movimento WHERE TipoDocumento = 'PackingList' AND IDNegozio = @p0", neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J90_packing_list_made_by_hand_imported()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim fornitore As String = "Fornitore " & TrasferimentiTests.Codice()
+        Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 2)
+        Call New ClientiManager().nuovo(New ClientiManager.Cliente(fornitore, "", "", "", "", "", "", "", "", "", "", codiceFornitore, ClientiManager.TipoCliente.Fornitore, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
+        Dim v As viewCreaPL = Nothing
+        Risponde(Sub() v = Vista("CreaPL"))
+        Risponde(Sub() Comando(v, "cmdNuovo"), Clic("btnNo"))
+        ' the header typed in, each box written to the document as the user leaves it for the grid
+        Dim scrivi As Action(Of String, String, Object) = Sub(nome, proprieta, valore)
+                                                              Dim c As Control = Ctl(v, nome)
+                                                              c.Focus()
+                                                              CallByName(c, proprieta, CallType.Let, valore)
+                                                              Ctl(v, "gridRighe").Focus()
+                                                              For Each b As Binding In c.DataBindings
+                                                                  b.WriteValue()
+                                                              Next
+                                                          End Sub
+        scrivi("cmbIDNegozio", "Value", neg)
+        scrivi("cmbFornitore", "Value", codiceFornitore)
+        scrivi("NumeroDocumentoEditBox", "Text", "4711")
+        scrivi("DataDocumentoCalendarCombo", "Value", Today)
+        scrivi("cmbStagione", "SelectedValue", "AI")
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        g.MoveToNewRecord()
+        Dim art As String = TrasferimentiTests.Codice()
+        ' a line typed in the grid
+        Dim riga()() As String = {({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", "5"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
+        Risponde(Sub()
+                     For Each cella As String() In riga
+                         TrasferimentiTests.Digita(g, cella(0), cella(1))
+                     Next
+                     g.UpdateData()
+                 End Sub, Conferma())
+        Assert.Single(g.GetDataRows)
+        ' saved (the missing barcode confirmed), its file made and imported into stock
+        Assert.Equal("PackingList importata.", Risponde(Sub() Ctl(v, "btnImporta").PerformClick(), Conferma(), Conferma()).Last)
+        Assert.Equal(5D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J91_packing_list_preferences_saved()
+        Prepara()
+        Dim valore As Boolean = Not CFGManager.PreferenzePLRigheParieDispari
+        Dim v As viewPreferenzePL = Vista("PreferenzePL")
+        Ctl(v, "chkRigheParieDispari").Checked = valore
+        Ctl(v, "btnOK").PerformClick()
+        CFGManager.caricaImpostazioni()
+        Assert.Equal(valore, CFGManager.PreferenzePLRigheParieDispari)
+        Assert.Null(Principale.objCurrentView.myView)
+    End Sub
+
+End Class

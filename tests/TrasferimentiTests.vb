@@ -1,0 +1,396 @@
+Imports System.Windows.Forms
+Imports DorvoRio.Manager
+Imports DorvoRio.fendalia.common
+Imports Xunit
+
+' Transfers / DDT (JOBS.md §4 G): the screens of the Bolle tab as the user drives them, at head office.
+Public Class TrasferimentiTests
+
+    Private Shared mBarcode As Long = 2000000000000 + (Date.Now.Ticks \ 10000000) Mod 1000000000
+
+    Friend Shared Function Codice() As String
+        Return "T" & Guid.NewGuid.ToString("N").Substring(0, 8)
+    End Function
+
+    ''' <summary>Head office with two shops and a transfer reason; returns the two shops.</summary>
+    Friend Shared Function Prepara() As String()
+        TestDb.Connetti("SERVER")
+        ' the settings as the start reads them (Generale.xml, defaults for those not there)
+        CFGManager.caricaImpostazioni()
+        CFGManager.IDNegozio = "SERVER"
+        CFGManager.StagioneCorrente = "AI2024"
+        CurrentUser.GetInstance.Login("admin", "admin")
+        Dim negozi() As String = {Codice(), Codice()}
+        For Each n As String In negozi
+            TestDb.Sql("INSERT INTO Negozio (IDNegozio, Descrizione, Indirizzo, Citta) VALUES (@p0, @p0, 'Via Roma 1', 'Milano')", n)
+        Next
+        If CInt(TestDb.Sql("SELECT COUNT(*) FROM Desvar WHERE Chiave = 'CAUSALE' AND Codice = 'TRA'")) = 0 Then
+            TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('CAUSALE', 'TRA', 'Trasferimento')")
+        End If
+        Return negozi
+    End Function
+
+    ''' <summary>Loads qta pieces of a new article at the shop through a packing list, as goods arrive; returns its barcode.</summary>
+    Friend Shared Function Carica(ByVal negozio As String, ByVal qta As Decimal) As String
+        mBarcode += 1
+        ContatoreMovimenti()
+        Dim pl As New PL(Today, "0001", negozio, "", "", "", "F", "", "", "", "", "", "", 0, 0, negozio)
+        pl.AggiungiRiga("", "", 0, "24AXA", Codice(), qta, "BL", "M", "24", "A", "X", "A", "", Today, "", Codice(), 1, "", "", "", "", mBarcode.ToString, "Maglia", "", "", "", "", "",
+                        "", "", "", "", "", "", 25D, 10D, 0, "", "")
+        pl.Salva(False, Now, False)
+        Assert.Equal(PLManager.statoImportPL.OK.ToString, pl.StatoSalvataggio)
+        Return mBarcode.ToString
+    End Function
+
+    ''' <summary>The grid's table (a DataGridView; the one holding the current cell in a grid split in panes).</summary>
+    Private Shared Function Riquadro(ByVal griglia As Control) As DataGridView
+        Dim tutti As New List(Of DataGridView)
+        Dim cerca As Action(Of Control) = Sub(c)
+                                              If TypeOf c Is DataGridView Then tutti.Add(c)
+                                              For Each f As Control In c.Controls
+                                                  cerca(f)
+                                              Next
+                                          End Sub
+        cerca(griglia)
+        Return If(tutti.FirstOrDefault(Function(p) p.CurrentCell IsNot Nothing), tutti.First)
+    End Function
+
+    ''' <summary>Types text in a cell of the grid's current row, as the user does.</summary>
+    Friend Shared Sub Digita(ByVal griglia As Janus.Windows.GridEX.GridEX, ByVal colonna As String, ByVal testo As String)
+        griglia.Col = griglia.RootTable.Columns(colonna).Index
+        Application.DoEvents()
+        Dim pane As DataGridView = Riquadro(griglia)
+        If Not pane.BeginEdit(True) Then Throw New ArgumentException("DBG no edit " & colonna & " cur=" & If(pane.CurrentCell Is Nothing, "null", pane.CurrentCell.ColumnIndex & "/" & pane.CurrentCell.RowIndex & " ro=" & pane.CurrentCell.ReadOnly) & " col=" & griglia.Col & " idx=" & griglia.RootTable.Columns(colonna).Index & " vis=" & griglia.RootTable.Columns(colonna).Visible)
+        pane.EditingControl.Text = testo
+        pane.EndEdit()
+    End Sub
+
+    ''' <summary>A new note from Bolle > Nuovo: the sender chosen, the season and the reason confirmed.</summary>
+    Friend Shared Function NuovaBolla(ByVal mittente As String) As viewTrasferimenti
+        Dim v As viewTrasferimenti = Nothing
+        Risponde(Sub() v = Vista("NuovoTR"),
+                 Sub(f)
+                     Ctl(f, "cmbIDNegozio").Value = mittente
+                     Clic("btnOK")(f)
+                 End Sub, Clic("btnOK"), Clic("btnOK"))
+        Return v
+    End Function
+
+    ''' <summary>A note of one line from mittente to destinazione, saved through Bolle > Nuovo; returns its ID.</summary>
+    Friend Shared Function SalvaBolla(ByVal mittente As String, ByVal destinazione As String, ByVal barcode As String) As Integer
+        Dim v As viewTrasferimenti = NuovaBolla(mittente)
+        Ctl(v, "cmbNegozioDestinazione").Value = destinazione
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Return CInt(TestDb.Sql("SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0", mittente))
+    End Function
+
+    ''' <summary>Bolle > Storico, filtered on the sending shop.</summary>
+    Friend Shared Function Archivio(ByVal mittente As String) As viewArchivioTrasferimenti
+        Dim a As viewArchivioTrasferimenti = Vista("CaricaTR")
+        Ctl(a, "checkNegozio").Checked = True
+        Ctl(a, "cmbIDNegozio").Value = mittente
+        PrimaBolla(a)
+        Return a
+    End Function
+
+    ''' <summary>Selects the first note of the archive, under its groups.</summary>
+    Friend Shared Sub PrimaBolla(ByVal a As viewArchivioTrasferimenti)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        g.ExpandGroups()
+        g.Row = 0
+        While g.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+            g.Row += 1
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub J70_transfer_note_saved_with_its_lines()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 3D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        ' a note without lines is not saved
+        Assert.Equal("NESSUNA RIGA INSERITA. Impossibile salvare i dati.", Risponde(Sub() Ctl(v, "btnConferma").PerformClick()).Single)
+
+        Ctl(v, "cmbNegozioDestinazione").Value = negozi(1)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        Assert.Empty(Risponde(Sub() Ctl(v, "btnConferma").PerformClick()))
+
+        Dim idT As Object = TestDb.Sql("SELECT IDTrasferimentoTServer FROM TrasferimentoT WHERE IDNegozio = @p0 AND IDNegozioDestinazione = @p1 AND NumeroTrasferimentoNegozio = '1'", negozi(0), negozi(1))
+        Assert.NotNull(idT)
+        Assert.Equal(barcode, TestDb.Sql("SELECT B.Barcode FROM TrasferimentoD D INNER JOIN Barcode B ON B.IDArticolo = D.IDArticolo WHERE D.IDTrasferimentoTServer = @p0 AND D.Quantita = 1", idT))
+        ' the view is left once saved
+        Assert.Null(Principale.objCurrentView.myView)
+    End Sub
+
+    <Fact>
+    Public Sub J71_lines_discounted_and_deleted_before_saving()
+        Dim negozi() As String = Prepara()
+        Dim primo As String = Carica(negozi(0), 2D), secondo As String = Carica(negozi(0), 2D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        For Each b As String In {primo, secondo}
+            g.MoveToNewRecord()
+            Digita(g, "Barcode", b)
+        Next
+        g.UpdateData()
+        ' F3: 10% off every line
+        Risponde(Sub() Comando(v, "ScontoRighe"),
+                 Sub(f)
+                     Ctl(f, "edSconto3").Value = 10D
+                     Clic("btnSconto3")(f)
+                 End Sub)
+        Assert.Equal({10D, 10D}, g.GetDataRows.Select(Function(r) CDec(r.Cells("Sconto").Value)))
+        ' F5 on the first line, confirmed
+        g.Row = 0
+        Assert.Equal("Cancello la riga selezionata?", Risponde(Sub() Comando(v, "CancellaRiga"), Clic("btnSi")).Single)
+        Assert.Single(g.GetDataRows)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+
+        Dim idT As Object = TestDb.Sql("SELECT IDTrasferimentoTServer FROM TrasferimentoT WHERE IDNegozio = @p0", negozi(0))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", idT)))
+        Assert.Equal(10D, CDec(TestDb.Sql("SELECT D.Sconto FROM TrasferimentoD D INNER JOIN Barcode B ON B.IDArticolo = D.IDArticolo WHERE D.IDTrasferimentoTServer = @p0 AND B.Barcode = @p1", idT, secondo)))
+    End Sub
+
+    <Fact>
+    Public Sub J72_recipient_typed_by_hand_goes_on_the_note()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 1D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        ' a recipient needs a company name; the missing contact data is confirmed
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "DatiClienteMan"),
+                 Sub(f)
+                     Clic("btnOK")(f)
+                     Ctl(f, "edRagSociale").Text = "Rossi Srl"
+                     Ctl(f, "edCitta").Text = "Torino"
+                     Clic("btnOK")(f)
+                 End Sub, Sub(m) m.Close(), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
+        Assert.Equal("E' necessario inserire la Ragione Sociale.", msg(0))
+        Assert.Equal("Rossi Srl", Ctl(v, "edRagSocDestinatario").Text)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Assert.Equal("Torino", TestDb.Sql("SELECT CittaDestinatario FROM TrasferimentoT WHERE IDNegozio = @p0 AND RagSocialeDestinatario = 'Rossi Srl'", negozi(0)))
+    End Sub
+
+    <Fact>
+    Public Sub J73_lines_loaded_from_a_barcode_file_and_written_to_one()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 5D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Dim elenco As String = IO.Path.GetTempFileName
+        IO.File.WriteAllLines(elenco, {barcode & ";2", "0000000000000;1"})
+        ' F11: the known code comes in with its quantity, the unknown one is reported
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "ImportaLista"), FileScelto(elenco))
+        Assert.StartsWith("ATTENZIONE: 1 ARTICOLI NON TROVATI", msg.Single)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        Assert.Equal(2D, CDec(g.GetDataRows.Single.Cells("Quantita").Value))
+        ' Sh+F11: the lines written to a file
+        Dim uscita As String = IO.Path.GetTempFileName & ".txt"
+        Risponde(Sub() Comando(v, "EsportaElenco"), FileScelto(uscita))
+        Dim id As String = TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", barcode)
+        Assert.StartsWith(id & ";2;", IO.File.ReadAllText(uscita))
+    End Sub
+
+    ''' <summary>A mail server on a free local port that keeps what it receives in ricevuto; returns the port.</summary>
+    Private Shared Function ServerPosta(ByVal ricevuto As Text.StringBuilder) As Integer
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Dim t As New Threading.Thread(Sub()
+                                          Do
+                                              Using client As Net.Sockets.TcpClient = server.AcceptTcpClient()
+                                                  Dim lettore As New IO.StreamReader(client.GetStream)
+                                                  Dim scrittore As New IO.StreamWriter(client.GetStream) With {.NewLine = vbCrLf, .AutoFlush = True}
+                                                  scrittore.WriteLine("220 test")
+                                                  Dim riga As String = lettore.ReadLine
+                                                  While riga IsNot Nothing AndAlso Not riga.StartsWith("QUIT")
+                                                      If riga.StartsWith("DATA") Then
+                                                          scrittore.WriteLine("354 go")
+                                                          riga = lettore.ReadLine
+                                                          While riga IsNot Nothing AndAlso riga <> "."
+                                                              SyncLock ricevuto
+                                                                  ricevuto.AppendLine(riga)
+                                                              End SyncLock
+                                                              riga = lettore.ReadLine
+                                                          End While
+                                                      End If
+                                                      scrittore.WriteLine("250 ok")
+                                                      riga = lettore.ReadLine
+                                                  End While
+                                                  If riga IsNot Nothing Then scrittore.WriteLine("221 bye")
+                                              End Using
+                                          Loop
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+        Return CType(server.LocalEndpoint, Net.IPEndPoint).Port
+    End Function
+
+    <Fact>
+    Public Sub J74_note_saved_and_mailed_to_the_destination_shop()
+        Dim negozi() As String = Prepara()
+        TestDb.Sql("UPDATE Negozio SET Mail = @p1 + '@example.com' WHERE IDNegozio IN (@p0, @p1)", negozi(0), negozi(1))
+        Dim barcode As String = Carica(negozi(0), 1D)
+        Dim ricevuto As New Text.StringBuilder
+        CFGManager.SmtpAddress = "127.0.0.1"
+        CFGManager.SmtpPort = ServerPosta(ricevuto)
+        CFGManager.SmtpSSLEnable = False
+        CFGManager.SmtpUser = "bolle@example.com"
+        CFGManager.OggettoMailBolla = "Bolla"
+        CFGManager.CorpoMailBolla = "In allegato la bolla"
+        CFGManager.InviaMailBollaNegozioDestinatario = True
+        Try
+            Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+            Ctl(v, "cmbNegozioDestinazione").Value = negozi(1)
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+            g.MoveToNewRecord()
+            Digita(g, "Barcode", barcode)
+            Risponde(Sub() Ctl(v, "btnConfermaConMail").PerformClick())
+            Assert.IsType(Of Date)(TestDb.Sql("SELECT DataMailDestinatario FROM TrasferimentoT WHERE IDNegozio = @p0", negozi(0)))
+            Assert.Contains("Subject: Bolla 1 del " & Today.ToShortDateString, ricevuto.ToString)
+        Finally
+            CFGManager.InviaMailBollaNegozioDestinatario = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J75_archive_filtered_by_shop_and_exported()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 4D)
+        SalvaBolla(negozi(0), negozi(1), barcode)
+        SalvaBolla(negozi(0), negozi(1), barcode)
+        SalvaBolla(negozi(1), negozi(0), Carica(negozi(1), 1D))
+
+        Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        Assert.Equal(2, g.RecordCount)
+        ' the grid exported
+        Dim xls As String = IO.Path.GetTempFileName & ".xls"
+        Assert.Equal("Esportazione completata.", Risponde(Sub() Scorciatoia(a, "Esporta"), FileScelto(xls)).Single)
+        Assert.Contains(negozi(0), IO.File.ReadAllText(xls))
+    End Sub
+
+    <Fact>
+    Public Sub J76_J77_note_reopened_from_the_archive_and_deleted()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 4D)
+        SalvaBolla(negozi(0), negozi(1), barcode)
+        Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+        ' J76: reopened, a line added, saved again over the first copy
+        Scorciatoia(a, "Modifica")
+        Dim v As viewTrasferimenti = Principale.objCurrentView.myView
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        Assert.Single(g.GetDataRows)
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Dim nuovo As Integer = CInt(TestDb.Sql("SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0)))
+        Assert.Equal(2D, CDec(TestDb.Sql("SELECT SUM(Quantita) FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", nuovo)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0))))
+        ' back in the archive: J77, deleted once confirmed
+        a = Principale.objCurrentView.myView
+        PrimaBolla(a)
+        Assert.StartsWith("Vuoi veramente cancellare il trasferimento", Risponde(Sub() Comando(a, "Cancella"), Clic("btnSi")).Single)
+        Assert.Equal(0, CInt(Ctl(a, "gridArchivio").RecordCount))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0))))
+    End Sub
+
+    <Fact>
+    Public Sub J78_note_printed_from_the_archive()
+        Dim negozi() As String = Prepara()
+        Dim id As Integer = SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D))
+        Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+        Dim righe As DataRow() = Nothing
+        Risponde(Sub() Comando(a, "StampaBolla"), Sub(f)
+                                                      Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Ctl(f, "CrystalReportViewer1").ReportSource
+                                                      righe = rpt.Dati.Tables("comando").Select()
+                                                      f.Close()
+                                                  End Sub)
+        Assert.NotEmpty(righe)
+        Assert.All(righe, Sub(r) Assert.Equal(id, CInt(r("IDTrasferimentoTServer"))))
+    End Sub
+
+    <Fact>
+    Public Sub J80_note_invoiced_from_the_archive()
+        Dim negozi() As String = Prepara()
+        SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D))
+        CFGManager.AbilitaFatture = True
+        Try
+            Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+            Risponde(Sub() Comando(a, "Fattura"))
+            Dim f As viewFatture = Principale.objCurrentView.myView
+            Assert.Single(CType(Ctl(f, "gridArticoli"), Janus.Windows.GridEX.GridEX).GetDataRows)
+        Finally
+            CFGManager.AbilitaFatture = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J81_notes_to_a_customer_listed_for_grouping()
+        Dim negozi() As String = Prepara()
+        Dim cliente As String = "Cliente " & Codice()
+        Call New ClientiManager().nuovo(New ClientiManager.Cliente(cliente, "", "", "Via Po 1", "Torino", "TO", "10100", "IT", "", "", "", "", 0, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Risponde(Sub() Comando(v, "DatiClienteMan"), Sub(f)
+                                                         Ctl(f, "edRagSociale").Text = cliente
+                                                         Clic("btnOK")(f)
+                                                     End Sub, Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
+        Ctl(v, "gridArticoli").MoveToNewRecord()
+        Digita(Ctl(v, "gridArticoli"), "Barcode", Carica(negozi(0), 1D))
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+
+        Dim a As viewAssociaTrasferimenti = Vista("AssegnaBL")
+        Ctl(a, "comboIDNegozio").Value = negozi(0)
+        Dim clienti As Object = Ctl(a, "comboClienti")
+        clienti.SelectedItem = CType(clienti.DataSource, List(Of ClientiManager.Cliente)).Single(Function(c) c.RagioneSociale = cliente)
+        Ctl(a, "btnVisualizza").PerformClick()
+        Dim righe As DataTable = Ctl(a, "gridArchivio").DataSource
+        Assert.Equal(negozi(0), righe.Rows.Cast(Of DataRow).Single()("IDNegozio"))
+    End Sub
+
+    <Fact>
+    Public Sub J82_notes_exported_as_a_packing_list_file()
+        Dim negozi() As String = Prepara()
+        SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D))
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, Codice())
+        IO.Directory.CreateDirectory(cartella)
+        CFGManager.FilesDestPath = cartella
+        CFGManager.ChiediPathBolleToPL = False
+
+        Dim v As viewBollaToPL = Vista("EsportaTR")
+        Ctl(v, "cmbIDNegozioDest").Value = negozi(1)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArchivio")
+        g.CheckAllRecords()
+        Dim msg As String = Risponde(Sub() Ctl(v, "btnOK").PerformClick()).Single
+        Assert.StartsWith("PackingList esportata nel file ", msg)
+        ' the file reads back as a packing list with the note's article
+        Dim letti As List(Of PL) = New PLManager().CaricaDatiDaFile(msg.Substring(31))
+        Assert.Equal(1D, letti.Single.Righe.Sum(Function(r) r.Quantita))
+        Assert.True(IO.File.Exists(IO.Path.Combine(cartella, "Tabelle.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub J83_transfer_preferences_saved()
+        Prepara()
+        Dim v As viewPreferenzeTR = Vista("PreferenzeTR")
+        Try
+            Ctl(v, "optStampaTagliaColore").Checked = True
+            Ctl(v, "txtDicituraPrivacy").Text = "Privacy " & Codice()
+            Dim privacy As String = Ctl(v, "txtDicituraPrivacy").Text
+            Ctl(v, "btnOK").PerformClick()
+            Assert.Equal("Taglia", CFGManager.DettaglioStampaBolle)
+            ' saved in the settings file the start reads
+            CFGManager.caricaImpostazioni()
+            Assert.Equal(privacy, CFGManager.DicituraPrivacy)
+            Assert.Equal("Taglia", CFGManager.DettaglioStampaBolle)
+            Assert.Null(Principale.objCurrentView.myView)
+        Finally
+            CFGManager.DettaglioStampaBolle = "Articolo"
+        End Try
+    End Sub
+
+End Class
