@@ -1,9 +1,11 @@
 # Printing, sourced by test.sh and start.sh with a folder: a CUPS scheduler of the run's own (Debian
 # cups-daemon) listening on a socket in that folder, with one raw queue, the default, that writes what the
-# program prints to stampa.prn there. Mono's printing (page settings included) needs an installed printer.
+# program prints to out/stampa.prn there. Mono's printing (page settings included) needs an installed printer.
 # Sets CUPS_SERVER (exported, read by the program's printing) and CUPS (the scheduler's process id).
 CUPSDIR=$1
-mkdir -p "$CUPSDIR/spool" "$CUPSDIR/cache" "$CUPSDIR/state" "$CUPSDIR/log"
+mkdir -p "$CUPSDIR/spool" "$CUPSDIR/cache" "$CUPSDIR/state" "$CUPSDIR/log" "$CUPSDIR/out" "$CUPSDIR/bin/backend"
+# the queue's backend appends each job to the file its device names (salva:/path)
+printf '#!/bin/sh\n[ $# -eq 0 ] && { echo "direct salva \\"Unknown\\" \\"DorvoRio\\""; exit 0; }\ncat "${6:--}" >> "${DEVICE_URI#salva:}"\n' > "$CUPSDIR/bin/backend/salva"
 cat > "$CUPSDIR/cupsd.conf" <<CONF
 Listen $CUPSDIR/cups.sock
 WebInterface No
@@ -23,8 +25,8 @@ Browsing No
 </Policy>
 CONF
 cat > "$CUPSDIR/cups-files.conf" <<CONF
-FileDevice Yes
 ServerRoot $CUPSDIR
+ServerBin $CUPSDIR/bin
 RequestRoot $CUPSDIR/spool
 TempDir $CUPSDIR/spool
 CacheDir $CUPSDIR/cache
@@ -37,9 +39,12 @@ Group nogroup
 Sandboxing relaxed
 CONF
 chmod -R a+rwX "$CUPSDIR"
+chmod a+x "$(dirname "$CUPSDIR")"   # the backend runs as nobody
+chmod 755 "$CUPSDIR/bin" "$CUPSDIR/bin/backend" "$CUPSDIR/bin/backend/salva"
+for d in daemon filter; do ln -sfn /usr/lib/cups/$d "$CUPSDIR/bin/$d"; done
 cupsd -f -c "$CUPSDIR/cupsd.conf" -s "$CUPSDIR/cups-files.conf" &
 CUPS=$!
 export CUPS_SERVER=$CUPSDIR/cups.sock
 for i in $(seq 1 40); do lpstat -r >/dev/null 2>&1 && break; sleep 0.25; done
-lpadmin -p DorvoRio -E -v "file://$CUPSDIR/stampa.prn" -m raw 2>/dev/null
+lpadmin -p DorvoRio -E -v "salva:$CUPSDIR/out/stampa.prn" -m raw 2>/dev/null
 lpadmin -d DorvoRio

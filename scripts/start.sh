@@ -148,7 +148,7 @@ up $FTP ftp
 $PY -u -m aiosmtpd -n -l 127.0.0.1:$SMTP > "$DIR/smtp.log" 2>&1 &
 up $SMTP smtp
 
-# printing: what the program prints is written to run/MODE/cups/stampa.prn (scripts/stampante.sh)
+# printing: what the program prints is written to run/MODE/cups/out/stampa.prn (scripts/stampante.sh)
 source scripts/stampante.sh "$DIR/cups"
 PIDS="$PIDS $CUPS"
 

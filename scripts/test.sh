@@ -15,7 +15,7 @@ INIT=""
 [ -f src/DorvoRio.sql ] && INIT="--init src/DorvoRio.sql"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll $PORT "$DB" $INIT &
 SERVER=$!
-trap 'kill $SERVER $SEDE $WEB $CUPS $FTP $SMTP 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
+trap 'kill $SERVER $SEDE $WEB $CUPS $FTP $SMTP 2>/dev/null; wait $CUPS 2>/dev/null; rm -rf "$(dirname "$DB")"' EXIT
 for i in $(seq 1 120); do (echo > /dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.5; done
 
 # the head office's database on a second replacement, and the web services' replacement (stubs/WebServices)

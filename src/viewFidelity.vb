@@ -45,7 +45,7 @@ Partial Public Class viewFidelity
             ' Selection events are muted while the data source is swapped. Without this, each row
             ' passed during binding would call VisualizzaFidelity and hit the manager again.
             Init = False
-            Me.gridFidelity.DataSource = PromozioniManager.elencaFidelity(-1)
+            Me.gridFidelity.DataSource = PromozioniManager.elencaFidelity(-1, False)
             Init = True
 
             ' On first load, or when nothing is selected, the first data row is shown.
@@ -516,7 +516,7 @@ Partial Public Class viewFidelity
                 ' are ignored because the save already succeeded.
                 Try
                     Init = False
-                    Me.gridFidelity.DataSource = PromozioniManager.elencaFidelity(-1)
+                    Me.gridFidelity.DataSource = PromozioniManager.elencaFidelity(-1, False)
                     Init = True
                     Me.gridFidelity.MoveToRowIndex(Me.gridFidelity.GetDataRows.First.RowIndex)
                 Catch ex As Exception

@@ -370,8 +370,8 @@ Public Class viewGestioneSconti
 
     Private Sub grdArticoli_FormattingRow(ByVal sender As System.Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs) Handles grdArticoli.FormattingRow
         Dim ct As Integer
-        For ct = 17 To 21
-            ' Columns 17 to 21 are taken by position. A value of zero or below is shown as its
+        For ct = grdArticoli.RootTable.Columns("PrezzoFascia1").Index To grdArticoli.RootTable.Columns("PrezzoFascia1").Index + 4
+            ' The five band columns PrezzoFascia1-5, taken by position. A value of zero or below is shown as its
             ' absolute value followed by "%", so a stored -0.25 is shown as "0.25%". Masked
             ' columns are skipped, so nothing is rewritten while the update runs.
             If grdArticoli.RootTable.Columns(ct).PasswordChar = Nothing AndAlso CDec(e.Row.Cells(ct).Value) <= 0 Then

@@ -369,6 +369,10 @@ Partial Public Class viewInventario
                 EliminaStagione()
             Case "cmdMantieniSoloStagione"
                 MantieniStagione()
+            Case "cmdELContinuativi"
+                EliminaContinuativi(False)
+            Case "cmdELNONContinuativi"
+                EliminaContinuativi(True)
         End Select
     End Sub
     ''' <summary>

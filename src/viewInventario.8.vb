@@ -403,4 +403,27 @@ Partial Public Class viewInventario
         End If
     End Sub
 
+    ''' <summary>
+    ''' Takes the continuative articles out of the current count ("Elimina Continuativi"), or keeps
+    ''' only them ("Mantieni Solo Continuativi"): continuative are the articles whose Continuativo is
+    ''' set, as the season commands count them.
+    ''' </summary>
+    Private Sub EliminaContinuativi(ByVal mantieniSoloContinuativi As Boolean)
+        Try
+            DuplicaTaBellaInventario(True, False)
+            Dim CMD As DbCommand = NuovoCommand("delete FROM [MovimentiInventario]  FROM [MovimentiInventario] LEFT JOIN Articolo on [MovimentiInventario].idArticolo=Articolo.IDArticolo " & _
+                     " where " & If(mantieniSoloContinuativi, "", "NOT ") & "(Articolo.Continuativo='' or Articolo.Continuativo is null)  AND (IdInventario = @IDInventario AND IDNegozio = @IDNegozio) ", _
+                     fendalia.common.SQLDatabase.getDefaultOpenConnection())
+            CMD.Parameters.Add(NuovoParametro("@IDInventario", tipiDati.Intero, 50))
+            CMD.Parameters.Add(NuovoParametro("@IDNegozio", tipiDati.Testo, 10))
+            CMD.Parameters("@IDInventario").Value = NumeroInventario
+            CMD.Parameters("@IDNegozio").Value = IDNegozio
+            CMD.ExecuteNonQuery()
+            visualizzaDati(1, IDNegozio, NumeroInventario, False, "")
+            frmMsgBox.MostraMessaggio("Operazione completata", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        Catch ex As Exception
+            frmMsgBox.MostraMessaggio("Errore nella procedura di eliminazione dei continuativi", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            fendalia.common.MyLog.SystemError("viewInventario", "Errore nella procedura di eliminazione dei continuativi", ex)
+        End Try
+    End Sub
 End Class

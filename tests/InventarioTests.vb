@@ -17,19 +17,170 @@ Public Class InventarioTests
 
     <Fact>
     Public Sub J101_new_inventory_and_count_by_barcode()
-        Dim neg As String = MagazzinoTests.NuovoNegozio()
-        Dim ids As List(Of String) = MagazzinoTests.NuovoArticolo("I" & Guid.NewGuid.ToString("N").Substring(0, 8), "M")
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT Quantita FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM Desvar WHERE Chiave = 'Inventario' AND Codice = @p0", neg)))
+    End Sub
+
+    ''' <summary>A new inventory of a new shop, an article with stock 5 there, counted 2 by barcode.</summary>
+    Private Shared Function Contato(ByRef neg As String, ByRef id As String) As viewInventario
+        neg = MagazzinoTests.NuovoNegozio()
+        id = MagazzinoTests.NuovoArticolo("I" & Guid.NewGuid.ToString("N").Substring(0, 8), "M")(0)
+        Call New GiacenzeManager().importa(id, neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento, Anno, Stagione) VALUES (@p0, @p1, @p2, 5, 1, @p3, 'Carico', 'Rettifica', '24', 'A')",
+                   MagazzinoTests.Contatore("Movimento"), neg, id, Today.AddDays(-1))
+        Call New GiacenzeManager().RicalcoloTotaleGiacenze(neg)
+        CFGManager.StagioneCorrente = "AI2024"
         Dim v As viewInventario = Inventario()
-        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "cmdNuovoInventario"), Clic("btnSi"), Clic("btnOK"), Clic("btnOK"))
-        Console.WriteLine(String.Join("|", msg))
+        Risponde(Sub() Comando(v, "cmdNuovoInventario"), Conferma, Conferma, Conferma)
+        ' each read of the barcode counts one piece
         Ctl(v, "chkAuto").Checked = True
         For i As Integer = 1 To 2
-            Ctl(v, "txtBarCode").Text = "800" & ids(0)
-            msg = Risponde(Sub() Tasto(Ctl(v, "txtBarCode"), Keys.Return))
-            Console.WriteLine(String.Join("|", msg))
+            Ctl(v, "txtBarCode").Text = "80" & id
+            Tasto(Ctl(v, "txtBarCode"), Keys.Return)
         Next
-        Assert.Equal(2, CInt(TestDb.Sql("SELECT Quantita FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, ids(0))))
-        v.FindForm.Close()
+        Return v
+    End Function
+
+    <Fact>
+    Public Sub J103_J104_book_stock_compared_and_differences_posted()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "cmdConfrontaGiacenza"), Conferma, Conferma, Conferma, Conferma)
+        Assert.Equal(5, CInt(TestDb.Sql("SELECT GiacenzaInData FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
+        msg = Risponde(Sub() Comando(v, "cmdCompletaInventario"), Conferma, Conferma, Conferma, Conferma, Conferma)
+        Assert.Equal(2D, MagazzinoTests.Giacenza(id, neg))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM MovimentiInventario WHERE IDNegozio = @p0", neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J105_inventory_cancelled_only_when_confirmed()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        ' No at the second question (rows already counted) keeps the count
+        Risponde(Sub() Comando(v, "cmdCancellaInventario"), Clic("btnSi"), Clic("btnNo"))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM MovimentiInventario WHERE IDNegozio = @p0", neg)))
+        Risponde(Sub() Comando(v, "cmdCancellaInventario"), Clic("btnSi"), Clic("btnSi"))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM MovimentiInventario WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Desvar WHERE Chiave = 'Inventario' AND Codice = @p0", neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J106_count_moved_to_an_earlier_date()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        ' one piece arrived today, after the new cut-off date
+        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento, rptDisponibilita, rptVenduto) VALUES (@p0, @p1, @p2, 1, 1, GETDATE(), 'Carico', 'Rettifica', 1, 0)",
+                   MagazzinoTests.Contatore("Movimento"), neg, id)
+        Dim ieri As Date = Today.AddDays(-1)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Risponde(Sub() Comando(v, "cmdAnticipaAData"),
+                     Sub(f)
+                         f.Controls.Cast(Of Control).Concat(f.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control))).OfType(Of TextBox).First.Text = ieri.ToString("dd/MM/yyyy")
+                         f.AcceptButton.PerformClick()
+                     End Sub, Conferma, Conferma, Conferma)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT Quantita FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
+        Assert.StartsWith(ieri.ToString("yyyyMMdd"), CStr(TestDb.Sql("SELECT DescInv FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
+    End Sub
+
+    <Fact>
+    Public Sub J107_count_pruned_by_continuative_and_season()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        Dim continuativo As String = MagazzinoTests.NuovoArticolo("C" & Guid.NewGuid.ToString("N").Substring(0, 8), "M")(0)
+        TestDb.Sql("UPDATE Articolo SET Continuativo = 'Y' WHERE IDArticolo = @p0", continuativo)
+        Ctl(v, "txtBarCode").Text = "80" & continuativo
+        Tasto(Ctl(v, "txtBarCode"), Keys.Return)
+        Dim righe As Func(Of Integer) = Function() CInt(TestDb.Sql("SELECT COUNT(*) FROM MovimentiInventario WHERE IDNegozio = @p0", neg))
+        Assert.Equal(2, righe())
+        ' keeping only the continuative ones (no backup copy) leaves that row; the season commands leave it too
+        Risponde(Sub() Comando(v, "cmdELNONContinuativi"), Clic("btnNo"), Conferma)
+        Assert.Equal(continuativo, TestDb.Sql("SELECT IDArticolo FROM MovimentiInventario WHERE IDNegozio = @p0", neg))
+        Risponde(Sub() Comando(v, "cmdElStagione"), Conferma, Clic("btnNo"), Conferma)
+        Assert.Equal(1, righe())
+        Risponde(Sub() Comando(v, "cmdELContinuativi"), Clic("btnNo"), Conferma)
+        Assert.Equal(0, righe())
+    End Sub
+
+    <Fact>
+    Public Sub J102_count_file_imported()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath, "T" & Guid.NewGuid.ToString("N").Substring(0, 8) & ".inv")
+        IO.File.WriteAllLines(file, {"80" & id & ";3", "999999999999;1"})
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "cmdImportaFileInventario"), FileScelto(file), Conferma, Conferma)
+        ' the quantity read takes the place of the one counted; the unknown code is reported
+        Assert.Equal(3, CInt(TestDb.Sql("SELECT Quantita FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
+        Assert.StartsWith("ATTENZIONE: 1 righe non riconosciute", msg(0))
+    End Sub
+
+    <Fact>
+    Public Sub J108_count_exported_and_printed()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        Ctl(v, "btnRicaricaTestata").PerformClick()
+        Dim xls As String = IO.Path.Combine(IO.Path.GetTempPath, "T" & Guid.NewGuid.ToString("N").Substring(0, 8) & ".xls")
+        Assert.Equal("Esportazione completata.", Risponde(Sub() Ctl(v, "btnEsporta").PerformClick(), FileScelto(xls)).Single)
+        Assert.Contains(CStr(TestDb.Sql("SELECT Articolo FROM Articolo WHERE IDArticolo = @p0", id)), IO.File.ReadAllText(xls))
+
+        ' the preview's print goes to the default queue, which writes it to its file
+        Dim stampa As String = IO.Path.Combine(IO.Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "stampa.prn")
+        Dim prima As Long = If(IO.File.Exists(stampa), New IO.FileInfo(stampa).Length, 0)
+        Risponde(Sub() Ctl(v, "btnStampa").PerformClick(),
+                 Sub(f)
+                     ' what the preview's Print button does (Mono's own does nothing)
+                     Dim doc As Drawing.Printing.PrintDocument = CType(f, PrintPreviewDialog).Document
+                     doc.PrintController = New Drawing.Printing.StandardPrintController
+                     doc.Print()
+                     f.Close()
+                 End Sub)
+        For i As Integer = 1 To 40
+            If IO.File.Exists(stampa) AndAlso New IO.FileInfo(stampa).Length > prima Then Exit For
+            Threading.Thread.Sleep(250)
+        Next
+        Assert.True(New IO.FileInfo(stampa).Length > prima)
+    End Sub
+
+    <Fact>
+    Public Sub J110_files_for_the_handheld_and_the_management_program()
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, "T" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        CFGManager.EsportaFileInventarioPath = cartella
+        CFGManager.EsportaFileInventarioChiedi = False
+        CFGManager.FilesDestPath = cartella
+        CFGManager.ModalitaLibri = True
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        Try
+            ' the article register for the handheld, to the configured folder
+            Risponde(Sub() Comando(v, "cmdEsportaAnagrafica"), Conferma)
+            Assert.Contains("80" & id & vbTab & id & vbTab, IO.File.ReadAllText(IO.Path.Combine(cartella, "Articoli.inv")))
+            ' stock and articles for the management program, to the folder confirmed
+            Risponde(Sub() Comando(v, "cmdSyncGiacenzaNegozio"), Conferma, Conferma, Conferma)
+            Assert.Contains(id & ";5", IO.File.ReadAllLines(IO.Path.Combine(cartella, "Giacenze_" & neg & ".inv")))
+            Risponde(Sub() Comando(v, "cmdSyncArticoli"), Conferma, Conferma, Conferma)
+            Assert.True(IO.File.Exists(IO.Path.Combine(cartella, "Articoli_" & neg & ".inv")))
+        Finally
+            CFGManager.ModalitaLibri = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J109_sales_generated_from_the_count()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        ' before the book stock is compared there is nothing to sell
+        Assert.StartsWith("Nessuna vendita da generare", Risponde(Sub() Comando(v, "cmdGeneraVendite")).Single)
+        Risponde(Sub() Comando(v, "cmdConfrontaGiacenza"), Conferma, Conferma)
+        Risponde(Sub() Comando(v, "cmdGeneraVendite"), Conferma, Conferma)
+        ' the three pieces missing sold on one receipt of the count date
+        Assert.Equal(3D, CDec(TestDb.Sql("SELECT SUM(Quantita) FROM ScontrinoD WHERE IDArticolo = @p0", id)))
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT GiacenzaInData FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
     End Sub
 
 End Class

@@ -6,7 +6,7 @@ Imports Xunit
 ' Warehouse, stock and inventory (JOBS.md §4 J): the screens of the Magazzino tab as the user drives them.
 Public Class MagazzinoTests
 
-    Private Shared mProgressivo As Long = (Date.Now.Ticks \ 10000000) Mod 100000000
+    Private Shared mProgressivo As Long = (Date.Now.Ticks \ 10000) Mod 900000000
 
     ''' <summary>A new shop, the program set on it as a shop's installation (CLIENT) is.</summary>
     Friend Shared Function NuovoNegozio(Optional ByVal modalita As String = "CLIENT") As String
@@ -14,10 +14,14 @@ Public Class MagazzinoTests
         Dim neg As New NegoziManager.Negozio("T" & Guid.NewGuid.ToString("N").Substring(0, 8), 0, "Negozio di prova", "Via Roma 1", "Milano", "20100", "MI", "IT", "", "", "", "")
         Call New NegoziManager().nuovo(neg)
         CFGManager.IDNegozio = neg.ma
+        CFGManager.IVA = "22"
         CurrentUser.GetInstance.Login("admin", "admin")
-        ' other tests insert movements by MAX + 1: the program's counter starts past them
-        TestDb.Sql("IF NOT EXISTS (SELECT * FROM Contatore WHERE IDContatore = 'Movimento') INSERT INTO Contatore (IDContatore, Valore) SELECT 'Movimento', ISNULL(MAX(IDMovimento), 0) FROM Movimento " &
-                   "ELSE UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
+        ' other tests insert rows by MAX + 1: the program's counters start past them
+        For Each c As String() In {New String() {"Movimento", "IDMovimento"}, New String() {"ScontrinoT", "IDScontrinoTServer"}, New String() {"ScontrinoD", "IDScontrinoDServer"}}
+            Dim massimo As String = "(SELECT ISNULL(MAX(" & c(1) & "), 0) FROM " & c(0) & ")"
+            TestDb.Sql("IF NOT EXISTS (SELECT * FROM Contatore WHERE IDContatore = @p0) INSERT INTO Contatore (IDContatore, Valore) SELECT @p0, " & massimo &
+                       " ELSE UPDATE Contatore SET Valore = " & massimo & " WHERE IDContatore = @p0 AND Valore < " & massimo, c(0))
+        Next
         Return neg.ma
     End Function
 
@@ -29,9 +33,9 @@ Public Class MagazzinoTests
             Dim id As String = "9" & mProgressivo.ToString("000000000")
             TestDb.Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, CMP, Tipo, Continuativo, Stato, StatoPrezzo, StatoPrezzoClient, LockArticolo, " &
                        "Gruppo, Famiglia, Sesso, Linea, Tipologia, Fascia, Reparto, Tema, Occasione, Azione, Collezione, Marchio, NumStagione, Uscita, Composizione, Fornitore, Iva, Modello, Note1, Note2, TipoCodice, Um, Categoria, StampaInStagione, DataUltimoPrezzo, DataIns, UserIns) " &
-                       "VALUES (@p0, @p1, @p2, 'BL', 'Articolo di prova', '24', 'A', 10, 25, 25, 25, 25, 25, 25, 10, 'Intero', 'N', 'Visibile', 'Aperto', 'Aperto', 'Editabile', " &
+                       "VALUES (@p0, @p1, @p2, 'BL', 'Articolo di prova', '24', 'A', 10, 25, 25, 25, 25, 25, 25, 10, 'Intero', '', 'Visibile', 'Aperto', 'Aperto', 'Editabile', " &
                        "'', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', '', 'N', '', 0, 0, GETDATE(), GETDATE(), 'test')", id, articolo, t)
-            TestDb.Sql("INSERT INTO Barcode (Barcode, IDArticolo) VALUES (@p0, @p1)", "800" & id, id)
+            TestDb.Sql("INSERT INTO Barcode (Barcode, IDArticolo) VALUES (@p0, @p1)", "80" & id, id)
             codici.Add(id)
         Next
         Return codici
@@ -136,7 +140,6 @@ Public Class MagazzinoTests
         Assert.Equal(1, supply.Count)
         Assert.Equal(ids(0), supply(0).Attributes("artId").Value)
         Assert.Equal("5,00", supply(0).Attributes("qty").Value)
-        v.FindForm.Close()
     End Sub
 
     <Fact>
@@ -166,7 +169,6 @@ Public Class MagazzinoTests
         Dim dt As DataTable = Ctl(v, "grdGiacenze").DataSource
         Assert.Equal(altri(0), dt.Rows.Cast(Of DataRow).Single()("IDNegozio"))
         Assert.Equal(2D, CDec(dt.Rows(0)("Giacenza")))
-        v.FindForm.Close()
     End Sub
 
     <Fact>

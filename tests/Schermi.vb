@@ -18,24 +18,29 @@ Public Module Schermi
         Return v
     End Function
 
+    Private mFinestra As Form
+    Private mRisposteAttive As Integer
+
     ''' <summary>
-    ''' Clicks the ribbon command of that key (frmDorvoRio.Ribbon1_CommandClick) on its tab and shows the view it
-    ''' loads in a window of its own (the main window stays hidden), so that the view's Load runs.
+    ''' Clicks the ribbon command of that key (frmDorvoRio.Ribbon1_CommandClick) on its tab. The main window
+    ''' stays hidden; its view panel is shown in a window of its own, so that a view loaded there runs its
+    ''' Load before the main window reports it loaded, as in the program. Returns the view loaded.
     ''' </summary>
     Public Function Ribbon(ByVal key As String) As DorvoRio.viewBase
-        ' the tab holding the command is chosen first, which opens the view panel (Ribbon1_SelectedTabChanged)
-        Principale.scaricaTabViste(Nothing, True)
-        Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
-        Dim v As DorvoRio.viewBase = Principale.objCurrentView.myView
-        If v Is Nothing Then Return Nothing
-        Dim f As New Form With {.Width = 1000, .Height = 700}
-        f.Controls.Add(v)
-        ' a window the Load opens unasked (an error) is closed
-        Risponde(Sub()
-                     f.Show()
-                     Application.DoEvents()
-                 End Sub)
-        Return v
+        If mFinestra Is Nothing Then
+            mFinestra = New Form With {.Width = 1000, .Height = 700}
+            mFinestra.Controls.Add(Principale.Controls.Find("uiVistaPanelContainer", True)(0))
+            mFinestra.Show()
+        End If
+        Dim clic As Action = Sub()
+                                 ' the tab holding the command is chosen first, which opens the view panel (Ribbon1_SelectedTabChanged)
+                                 Principale.scaricaTabViste(Nothing, True)
+                                 Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
+                                 Application.DoEvents()
+                             End Sub
+        ' a window the load opens unasked (an error) is closed, unless the caller answers them
+        If mRisposteAttive > 0 Then clic() Else Risponde(clic)
+        Return Principale.objCurrentView.myView
     End Function
 
     ''' <summary>The program's main window, the default instance (My.Forms) its own code reaches.</summary>
@@ -82,6 +87,14 @@ Public Module Schermi
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(key)})
     End Sub
 
+    ''' <summary>An answer that confirms: Si, else OK, whichever the window shows, else its accept button.</summary>
+    Public Function Conferma() As Action(Of Form)
+        Return Sub(f)
+                   Dim b As Button = f.Controls.Find("btnSi", True).Concat(f.Controls.Find("btnOK", True)).OfType(Of Button).FirstOrDefault(Function(x) x.Visible)
+                   If b IsNot Nothing Then b.PerformClick() Else f.AcceptButton.PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>An answer that clicks the button of that name.</summary>
     Public Function Clic(ByVal nome As String) As Action(Of Form)
         Return Sub(f) CType(Ctl(f, nome), Button).PerformClick()
@@ -104,6 +117,7 @@ Public Module Schermi
         Dim coda As New Queue(Of Action(Of Form))(risposte)
         Dim visti As New HashSet(Of Form)
         Dim messaggi As New List(Of String)
+        mRisposteAttive += 1
         Using t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
@@ -116,7 +130,13 @@ Public Module Schermi
                                    Next
                                End Sub
             t.Start()
-            azione()
+            Try
+                azione()
+                ' the screen settles (what the program posted to itself runs)
+                Application.DoEvents()
+            Finally
+                mRisposteAttive -= 1
+            End Try
         End Using
         Return messaggi
     End Function

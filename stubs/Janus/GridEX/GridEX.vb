@@ -52,6 +52,7 @@ Namespace Janus.Windows.GridEX
         Private mRoot As GridEXTable
 
         Private mRows As New List(Of GridEXRow)
+        Private mPosizione As CurrencyManager
         Private ReadOnly mRecords As New List(Of GridEXRow)
         Private ReadOnly mCache As New Dictionary(Of Object, GridEXRow)
         Private ReadOnly mChildCache As New Dictionary(Of Object, GridEXRow)
@@ -382,6 +383,9 @@ Namespace Janus.Windows.GridEX
             End Try
             mBindingList = TryCast(mList, IBindingList)
             If mBindingList IsNot Nothing Then AddHandler mBindingList.ListChanged, AddressOf OnListChanged
+            If mPosizione IsNot Nothing Then RemoveHandler mPosizione.PositionChanged, AddressOf OnPositionChanged
+            mPosizione = If(TypeOf mDataSource Is BindingSource, DirectCast(mDataSource, BindingSource).CurrencyManager, Nothing)
+            If mPosizione IsNot Nothing Then AddHandler mPosizione.PositionChanged, AddressOf OnPositionChanged
             mCache.Clear()
             mChildCache.Clear()
             mCurrent = Nothing
@@ -440,6 +444,18 @@ Namespace Janus.Windows.GridEX
             mRoot = New GridEXTable(Me, "Root", Nothing)
             mMain.Table = mRoot
             Bind()
+        End Sub
+
+        ''' <summary>The grid follows its BindingSource's position (MoveLast, MoveFirst… called on the source).</summary>
+        Private Sub OnPositionChanged(sender As Object, e As EventArgs)
+            If mPosizione.Position < 0 OrElse mPosizione.Position >= mPosizione.Count Then Return
+            EnsureRows()
+            For Each r As GridEXRow In mRows
+                If r.RowType = RowType.Record AndAlso r.Item Is mPosizione.Current Then
+                    If r IsNot mCurrent Then MoveToRowCore(r, True)
+                    Exit For
+                End If
+            Next
         End Sub
 
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
@@ -970,7 +986,9 @@ Namespace Janus.Windows.GridEX
             If col.DefaultValue IsNot Nothing Then Return col.DefaultValue
             Dim dv As DataView = TryCast(If(TypeOf mList Is BindingSource, DirectCast(mList, BindingSource).List, mList), DataView)
             If dv IsNot Nothing AndAlso col.Descriptor IsNot Nothing AndAlso dv.Table.Columns.Contains(col.Descriptor.Name) Then
-                Return dv.Table.Columns(col.Descriptor.Name).DefaultValue
+                ' a column with no default gives Nothing, as an unset DefaultValue does
+                Dim d As Object = dv.Table.Columns(col.Descriptor.Name).DefaultValue
+                If Not IsDBNull(d) Then Return d
             End If
             Return Nothing
         End Function

@@ -781,6 +781,7 @@ Namespace Janus.Windows.GridEX
             Me.Value1 = value1
         End Sub
 
+        Public Property Key As String = ""
         Public Property Value1 As Object
         Public Property TargetColumn As GridEXColumn
         Public Property Enabled As Boolean = True
@@ -811,6 +812,19 @@ Namespace Janus.Windows.GridEX
             mList.Clear()
             If mTable.Grid IsNot Nothing Then mTable.Grid.InvalidateGrid()
         End Sub
+
+        ''' <summary>The condition of that key. One that only the grid's saved layout (not in the checkout) held is
+        ''' made here on no column, so it formats no row while the code sets its values.</summary>
+        Default Public ReadOnly Property Item(key As String) As GridEXFormatCondition
+            Get
+                Dim c As GridEXFormatCondition = mList.Find(Function(x) x.Key = key)
+                If c Is Nothing Then
+                    c = New GridEXFormatCondition(Nothing, ConditionOperator.Equal, Nothing) With {.Key = key}
+                    mList.Add(c)
+                End If
+                Return c
+            End Get
+        End Property
 
         Public Function GetEnumerator() As IEnumerator(Of GridEXFormatCondition) Implements IEnumerable(Of GridEXFormatCondition).GetEnumerator
             Return mList.ToList().GetEnumerator()

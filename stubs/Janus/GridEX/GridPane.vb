@@ -130,8 +130,7 @@ Namespace Janus.Windows.GridEX
                     Me.Rows.Clear()
                 End If
                 If RowCount <> rows.Count Then
-                    ' Mono's DataGridView makes no rows without columns (and then fails on the count)
-                    If rows.Count = 0 OrElse Columns.Count = 0 Then Me.Rows.Clear() Else RowCount = rows.Count
+                    If rows.Count = 0 OrElse ColumnCount = 0 Then Me.Rows.Clear() Else RowCount = rows.Count   ' (Mono's grid takes no rows without columns)
                 End If
                 Dim idx As Integer = If(current Is Nothing, -1, rows.IndexOf(current))
                 If idx >= 0 AndAlso Columns.Count > 0 Then
@@ -144,8 +143,8 @@ Namespace Janus.Windows.GridEX
                 ElseIf idx < 0 AndAlso CurrentCell IsNot Nothing Then
                     CurrentCell = Nothing
                 End If
-                If selected IsNot Nothing Then
-                    For i As Integer = 0 To Math.Min(rows.Count, Me.Rows.Count) - 1
+                If selected IsNot Nothing AndAlso RowCount = rows.Count Then
+                    For i As Integer = 0 To rows.Count - 1
                         Dim want As Boolean = selected.Contains(rows(i))
                         If Me.Rows(i).Selected <> want Then Me.Rows(i).Selected = want
                     Next

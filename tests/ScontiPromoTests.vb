@@ -1,0 +1,208 @@
+Imports System.Windows.Forms
+Imports DorvoRio.Manager
+Imports Xunit
+
+' Discounts, promotions, fidelity and price lists (JOBS.md §4 L), through their screens as the user drives them.
+Public Class ScontiPromoTests
+
+    <Fact>
+    Public Sub J120_J121_price_band_discount_applied_and_promotions_loaded_from_file()
+        MagazzinoTests.NuovoNegozio("SERVER")
+        Dim art As String = "S" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim ids As List(Of String) = MagazzinoTests.NuovoArticolo(art, "M", "L")
+        Dim promoArticolo As Boolean = CFGManager.AbilitaPromoArticolo
+        CFGManager.AbilitaPromoArticolo = True
+        Dim v As viewGestioneSconti = Ribbon("Sconti")
+        CFGManager.AbilitaPromoArticolo = promoArticolo
+        Dim grd As Janus.Windows.GridEX.GridEX = Ctl(v, "grdArticoli")
+        ' the articles filtered by code, 20% on the second band
+        grd.RootTable.FilterCondition = New Janus.Windows.GridEX.GridEXFilterCondition(grd.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.Equal, art)
+        Assert.Equal("Seleziona una fascia prezzo!", Risponde(Sub() Ctl(v, "btnSalva").PerformClick()).Single)
+        Ctl(v, "Prezzo2").Checked = True
+        Ctl(v, "Valore").Text = "150%"
+        Assert.Equal("Sconto percentuale: immetti un valore tra 1 e 99!", Risponde(Sub() Ctl(v, "btnSalva").PerformClick()).Single)
+        Ctl(v, "Valore").Text = "20%"
+        Assert.Empty(Risponde(Sub() Ctl(v, "btnSalva").PerformClick()))
+        For Each id As String In ids
+            Assert.Equal(-0.2D, CDec(TestDb.Sql("SELECT Prezzo2 FROM Articolo WHERE IDArticolo = @p0", id)))
+            Assert.Equal(25D, CDec(TestDb.Sql("SELECT Prezzo1 FROM Articolo WHERE IDArticolo = @p0", id)))
+        Next
+
+        ' J121: a promotion of two articles for the price of one, from its CSV file (first line a heading)
+        Dim promo As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim csv As String = IO.Path.Combine(IO.Path.GetTempPath, promo & ".csv")
+        IO.File.WriteAllLines(csv, {"Codice;Descrizione;Inizio;Fine;QtaVendita;QtaPromo;PrzVendita;PrzPromo;Articolo;Taglia;Colore;Anno;Stagione",
+                                    promo & ";Prendi 2 paghi 1;01/01/2024;31/12/2030;2;1;25;0;" & art & ";M;BL;24;A",
+                                    promo & ";Prendi 2 paghi 1;01/01/2024;31/12/2030;2;1;25;0;" & art & ";L;BL;24;A"})
+        Dim msg As List(Of String) = Risponde(Sub() Comando(v, "cmdFilePromo"), FileScelto(csv), Conferma, Conferma)
+        Assert.Equal("Caricamento file completato.", msg.Last)
+        Dim idPromo As Integer = CInt(TestDb.Sql("SELECT ID FROM ArticoliPromoT WHERE Codice = @p0", promo))
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ArticoliPromoD WHERE IDT = @p0 AND Articolo = @p1", idPromo, art)))
+    End Sub
+
+    ''' <summary>The size grid of an item (SelectArticolo, SelectTaglieColori): that quantity of the first colour in the size given, then OK.</summary>
+    Friend Shared Function Quantita(ByVal taglia As String, ByVal qta As Integer) As Action(Of Form)
+        Return Sub(f)
+                   CType(Ctl(f, "grdTagliaColore"), DataGridView).Rows(0).Cells(taglia & "Sel").Value = qta
+                   Clic("btnOK")(f)
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub J122_article_promotion_created_with_its_articles_and_shops_then_cancelled()
+        Dim neg As String = MagazzinoTests.NuovoNegozio("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        CFGManager.StagioneCorrente = "AI2024"
+        Dim art As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        ' the variants with stock in some shop are the ones a promotion can take
+        For Each variante As String In MagazzinoTests.NuovoArticolo(art, "M", "L")
+            Call New GiacenzeManager().importa(variante, neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+        Next
+        Dim promo As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim v As viewArticoliPromo = Ribbon("PromoArticoli")
+
+        ' a new promotion: two pieces for the price of one
+        Risponde(Sub() Comando(v, "cmdNuovo"),
+                 Sub(f)
+                     Ctl(f, "edCodice").Text = promo
+                     Ctl(f, "edDescrizione").Text = "Prendi 2 paghi 1"
+                     Ctl(f, "edQtaVendita").Value = 2
+                     Ctl(f, "edQtaPromo").Value = 1
+                     Ctl(f, "edPrzVendita").Value = 25
+                     Clic("btnOK")(f)
+                 End Sub)
+        Dim id As Integer = CInt(TestDb.Sql("SELECT ID FROM ArticoliPromoT WHERE Codice = @p0", promo))
+        Assert.Equal(id.ToString, Ctl(v, "edID").Text)
+
+        ' its articles, size L chosen, and the shops, all of them, saved
+        Risponde(Sub() Ctl(v, "btnAggiungiArticolo").PerformClick(),
+                 Sub(f)
+                     Ctl(f, "txtCodice").Text = art
+                     Ctl(f, "chkUsaStagioneArticolo").Checked = False
+                     Clic("btnOK")(f)
+                 End Sub, Quantita("L", 1))
+        Assert.Equal("Dati correttamente salvati.", Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma).Single)
+        Assert.Equal("L", TestDb.Sql("SELECT Taglia FROM ArticoliPromoD WHERE IDT = @p0 AND Articolo = @p1", id, art))
+        Assert.True(CInt(TestDb.Sql("SELECT COUNT(*) FROM Accesso WHERE Tabella = 'PromoArticoli' AND Chiave = @p0 AND Accesso = 1", id)) > 0)
+
+        ' cancelled only once confirmed
+        Risponde(Sub() Comando(v, "cmdCancella"), Clic("btnNo"))
+        Assert.Equal(0, CInt(If(TestDb.Sql("SELECT Stato FROM ArticoliPromoT WHERE ID = @p0", id), 0)))
+        Risponde(Sub() Comando(v, "cmdCancella"), Clic("btnSi"))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT Stato FROM ArticoliPromoT WHERE ID = @p0", id)))
+    End Sub
+
+    ''' <summary>The fidelity view at the head office, with the shop circuit its cards take.</summary>
+    Private Shared Function Fidelity() As viewFidelity
+        MagazzinoTests.NuovoNegozio("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        TestDb.Sql("IF NOT EXISTS (SELECT * FROM Desvar WHERE Chiave = 'CIRCUITOFIDELITY' AND Codice = 'NEGOZIO') INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES ('CIRCUITOFIDELITY', 'NEGOZIO', 'Negozio', 0)")
+        Return Ribbon("Fidelity")
+    End Function
+
+    ''' <summary>A new card of the shop circuit, through the view's New Card.</summary>
+    Private Shared Function NuovaCard(ByVal v As viewFidelity) As String
+        Dim card As String = "F" & Guid.NewGuid.ToString("N").Substring(0, 9)
+        Risponde(Sub() Comando(v, "cmdNuovaCard"),
+                 Sub(f)
+                     Ctl(f, "edCodice").Text = card
+                     Ctl(f, "edRagioneSociale").Text = "Bianchi Luisa"
+                     Clic("btnOK")(f)
+                 End Sub)
+        Return card
+    End Function
+
+    <Fact>
+    Public Sub J123_J126_fidelity_card_created_exported_and_disabled()
+        Dim v As viewFidelity = Fidelity()
+        Dim card As String = NuovaCard(v)
+        Assert.Equal("Bianchi Luisa", TestDb.Sql("SELECT RagioneSociale FROM Fidelity WHERE CodiceCard = @p0 AND CodiceCircuito = 'NEGOZIO'", card))
+
+        ' J126: the card list, the new card shown and selected, exported
+        Dim xls As String = IO.Path.Combine(IO.Path.GetTempPath, card & ".xls")
+        Assert.Equal("Esportazione avvenuta.", Risponde(Sub() Comando(v, "cmdEsportaFidelity"), FileScelto(xls)).Single)
+        Assert.Contains(card, IO.File.ReadAllText(xls))
+
+        ' disabled once confirmed, with no reason given
+        Dim stato As Object = TestDb.Sql("SELECT Stato FROM Fidelity WHERE CodiceCard = @p0", card)
+        Risponde(Sub() Comando(v, "cmdDisabilitaCard"), Clic("btnSi"), Clic("btnNo"))
+        Assert.NotEqual(stato, TestDb.Sql("SELECT Stato FROM Fidelity WHERE CodiceCard = @p0", card))
+    End Sub
+
+    <Fact>
+    Public Sub J124_J125_fidelity_promotion_activated_points_credited_reversed_voucher_issued()
+        Dim v As viewFidelity = Fidelity()
+        Dim card As String = NuovaCard(v)
+        Dim promo As String = "Promo " & card
+        ' J124: a promotion of 1 point a euro, 0.10 euro a point, activated on the card
+        Risponde(Sub() Comando(v, "cmdNuovaPromo"),
+                 Sub(f)
+                     Ctl(f, "edDescrizione").Text = promo
+                     Ctl(f, "edPuntiPerEuro").Value = 1
+                     Ctl(f, "edEuroPerPunto").Value = 0.1
+                     Ctl(f, "edPuntiRichiesti").Value = 100
+                     Clic("btnOK")(f)
+                 End Sub)
+        Dim idPromo As Long = CLng(TestDb.Sql("SELECT IDPromo FROM Promozione WHERE Descrizione = @p0", promo))
+        Risponde(Sub() Comando(v, "cmdAttivaPromoFide"),
+                 Sub(f)
+                     Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "GridEX")
+                     g.MoveTo(g.GetRows.First(Function(r) CStr(r.Cells("Descrizione").Value) = promo))
+                     Clic("btnOK")(f)
+                 End Sub)
+        Dim attiva As Object = TestDb.Sql("SELECT Stato FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)
+        Assert.NotNull(attiva)
+
+        ' J125: 30 points credited, 10 reversed, then all reset
+        Risponde(Sub() Ctl(v, "btnAggiungiPunti").PerformClick(),
+                 Sub(f)
+                     Ctl(f, "edPunti").Value = 30
+                     Clic("btnOK")(f)
+                 End Sub)
+        Risponde(Sub() Ctl(v, "btnStornaPunti").PerformClick(),
+                 Sub(f)
+                     Ctl(f, "edPunti").Value = 10
+                     Clic("btnOK")(f)
+                 End Sub)
+        Assert.Equal(20D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))
+        Assert.Equal(20D, CDec(Ctl(v, "edPunti").Value))
+        ' a voucher of 5 euro issued on the promotion
+        Risponde(Sub() Ctl(v, "btnEmettiBuono").PerformClick(),
+                 Sub(f)
+                     Ctl(f, "edCodiceBuono").Text = "B" & card
+                     Ctl(f, "chkPercentuale").Checked = False
+                     Ctl(f, "edSconto").Value = 5
+                     Clic("btnOK")(f)
+                 End Sub)
+        Assert.Equal(5D, CDec(TestDb.Sql("SELECT ScontoAValore FROM BuonoSconto WHERE CodiceBuono = @p0", "B" & card)))
+        Risponde(Sub() Ctl(v, "btnAzzeraPunti").PerformClick(), Clic("btnSi"), Clic("btnNo"))
+        Assert.Equal(0D, CDec(Ctl(v, "edPunti").Value))
+
+        ' J124: the promotion deactivated once confirmed
+        Risponde(Sub() Comando(v, "cmdDisattivaPromoFide"), Clic("btnSi"))
+        Assert.NotEqual(attiva, TestDb.Sql("SELECT Stato FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo))
+    End Sub
+
+    <Fact>
+    Public Sub J127_discount_unlock_code_for_a_shop()
+        MagazzinoTests.NuovoNegozio("SERVER")
+        Dim codici As New List(Of String)
+        ' the code the shop's till shows (six digits at least), then one too short
+        Dim msg As List(Of String) = Risponde(Sub() Ribbon("btnAbilitaSconti"),
+                 Sub(f)
+                     Dim sblocco As Control = Ctl(f, "txtSblocco")
+                     For Each codice As String In {"123.456", "1234"}
+                         Ctl(f, "txtCodiceClient").Text = codice
+                         sblocco.Controls.OfType(Of Button).First.PerformClick()
+                         codici.Add(sblocco.Text)
+                     Next
+                     f.Close()
+                 End Sub, Conferma)
+        ' the code given is logged with the shop's code
+        Assert.NotEqual("", codici(0))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM LogSistema WHERE Messaggio LIKE @p0", "%codice client 123.456 - codice sblocco " & codici(0) & "%")))
+        Assert.Equal("", codici(1))
+        Assert.Equal("Codice errato. caratteri mancanti!", msg.Single)
+    End Sub
+
+End Class
