@@ -6,8 +6,6 @@ Imports Xunit
 ' Warehouse, stock and inventory (JOBS.md §4 J): the screens of the Magazzino tab as the user drives them.
 Public Class MagazzinoTests
 
-    Private Shared mProgressivo As Long = (Date.Now.Ticks \ 10000) Mod 900000000
-
     ''' <summary>A new shop, the program set on it as a shop's installation (CLIENT) is.</summary>
     Friend Shared Function NuovoNegozio(Optional ByVal modalita As String = "CLIENT") As String
         TestDb.Connetti(modalita)
@@ -29,8 +27,7 @@ Public Class MagazzinoTests
     Friend Shared Function NuovoArticolo(ByVal articolo As String, ByVal ParamArray taglie() As String) As List(Of String)
         Dim codici As New List(Of String)
         For Each t As String In taglie
-            mProgressivo += 1
-            Dim id As String = "9" & mProgressivo.ToString("000000000")
+            Dim id As String = "9" & Contatore("Articolo").ToString("000000000")
             TestDb.Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, CMP, Tipo, Continuativo, Stato, StatoPrezzo, StatoPrezzoClient, LockArticolo, " &
                        "Gruppo, Famiglia, Sesso, Linea, Tipologia, Fascia, Reparto, Tema, Occasione, Azione, Collezione, Marchio, NumStagione, Uscita, Composizione, Fornitore, Iva, Modello, Note1, Note2, TipoCodice, Um, Categoria, StampaInStagione, DataUltimoPrezzo, DataIns, UserIns) " &
                        "VALUES (@p0, @p1, @p2, 'BL', 'Articolo di prova', '24', 'A', 10, 25, 25, 25, 25, 25, 25, 10, 'Intero', '', 'Visibile', 'Aperto', 'Aperto', 'Editabile', " &

@@ -21,8 +21,8 @@ Public Class ReportsTests
         CFGManager.StagioneCorrente = "AI2024"
         CFGManager.IDNegozio = n
         Sql("INSERT INTO Negozio (IDNegozio, Descrizione, Citta) VALUES (@p0, 'Negozio ' + @p0, 'Milano')", n)
-        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Reparto, Gruppo, Famiglia, Fascia, Sesso, Anno, Stagione, Costo, Prezzo, CMP, Stato) " &
-            "VALUES (@p0, @p1, 'M', '01', 'Art ' + @p1, 'MR', 'RP', 'GR', 'FM', 'FS', 'D', '24', 'A', 40, 100, 40, 'Visibile')", id, a)
+        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Reparto, Gruppo, Famiglia, Fascia, Sesso, Anno, Stagione, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, CMP, Stato) " &
+            "VALUES (@p0, @p1, 'M', '01', 'Art ' + @p1, 'MR', 'RP', 'GR', 'FM', 'FS', 'D', '24', 'A', 40, 100, 100, 100, 100, 100, 100, 40, 'Visibile')", id, a)
         Sql("IF NOT EXISTS (SELECT * FROM tblTaglia WHERE Codice = 'M') INSERT INTO tblTaglia VALUES ('M', 'Media', 2)")
         Sql("IF NOT EXISTS (SELECT * FROM tblColore WHERE Codice = '01') INSERT INTO tblColore VALUES ('01', 'Bianco', 1)")
         Call New NegoziManager().setSelezionati(New List(Of String) From {n})
@@ -411,7 +411,7 @@ Public Class ReportsTests
         Dim marchio As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 4), altro As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 4)
         Dim b As String = Codice()
         Sql("UPDATE Articolo SET Marchio = @p0 WHERE IDArticolo = @p1", marchio, id)
-        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Gruppo, Famiglia, Fascia, Reparto, Anno, Stagione, Costo, Prezzo, Stato) VALUES (@p0 + 'M01', @p0, 'M', '01', 'Art ' + @p0, @p1, '', '', '', '', '24', 'A', 40, 100, 'Visibile')", b, altro)
+        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Gruppo, Famiglia, Fascia, Reparto, Anno, Stagione, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, Stato) VALUES (@p0 + 'M01', @p0, 'M', '01', 'Art ' + @p0, @p1, '', '', '', '', '24', 'A', 40, 100, 100, 100, 100, 100, 100, 'Visibile')", b, altro)
         For Each m As String In {marchio, altro}
             Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('MAR', @p0, 'Marchio ' + @p0)", m)
         Next

@@ -983,12 +983,10 @@ Namespace Janus.Windows.GridEX
         End Function
 
         Friend Function NewRecordDefault(col As GridEXColumn) As Object
-            If col.DefaultValue IsNot Nothing Then Return col.DefaultValue
+            If col.DefaultValueSet Then Return col.DefaultValue
             Dim dv As DataView = TryCast(If(TypeOf mList Is BindingSource, DirectCast(mList, BindingSource).List, mList), DataView)
             If dv IsNot Nothing AndAlso col.Descriptor IsNot Nothing AndAlso dv.Table.Columns.Contains(col.Descriptor.Name) Then
-                ' a column with no default gives Nothing, as an unset DefaultValue does
-                Dim d As Object = dv.Table.Columns(col.Descriptor.Name).DefaultValue
-                If Not IsDBNull(d) Then Return d
+                Return dv.Table.Columns(col.Descriptor.Name).DefaultValue
             End If
             Return Nothing
         End Function

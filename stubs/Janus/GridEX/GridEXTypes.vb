@@ -248,7 +248,18 @@ Namespace Janus.Windows.GridEX
         Public Property HeaderAlignment As TextAlignment
         Public Property Selectable As Boolean = True
         Public Property SelectableCells As SelectableCells
+        Private mDefaultValue As Object
+        ''' <summary>A new record's value; once set, Nothing included, it stands in place of the data column's default.</summary>
         Public Property DefaultValue As Object
+            Get
+                Return mDefaultValue
+            End Get
+            Set(value As Object)
+                mDefaultValue = value
+                DefaultValueSet = True
+            End Set
+        End Property
+        Friend DefaultValueSet As Boolean
         Public Property HasValueList As Boolean
         Public Property MaxLength As Integer
         Public Property PasswordChar As Char
