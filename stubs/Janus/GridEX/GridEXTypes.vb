@@ -254,7 +254,18 @@ Namespace Janus.Windows.GridEX
         Public Property HeaderAlignment As TextAlignment
         Public Property Selectable As Boolean = True
         Public Property SelectableCells As SelectableCells
+        Private mDefaultValue As Object
+        ''' <summary>A new record's value; once set, Nothing included, it stands in place of the data column's default.</summary>
         Public Property DefaultValue As Object
+            Get
+                Return mDefaultValue
+            End Get
+            Set(value As Object)
+                mDefaultValue = value
+                DefaultValueSet = True
+            End Set
+        End Property
+        Friend DefaultValueSet As Boolean
         Public Property HasValueList As Boolean
         Public Property MaxLength As Integer
         Public Property PasswordChar As Char
@@ -787,6 +798,7 @@ Namespace Janus.Windows.GridEX
             Me.Value1 = value1
         End Sub
 
+        Public Property Key As String = ""
         Public Property Value1 As Object
         Public Property TargetColumn As GridEXColumn
         Public Property Enabled As Boolean = True
@@ -817,6 +829,19 @@ Namespace Janus.Windows.GridEX
             mList.Clear()
             If mTable.Grid IsNot Nothing Then mTable.Grid.InvalidateGrid()
         End Sub
+
+        ''' <summary>The condition of that key. One that only the grid's saved layout (not in the checkout) held is
+        ''' made here on no column, so it formats no row while the code sets its values.</summary>
+        Default Public ReadOnly Property Item(key As String) As GridEXFormatCondition
+            Get
+                Dim c As GridEXFormatCondition = mList.Find(Function(x) x.Key = key)
+                If c Is Nothing Then
+                    c = New GridEXFormatCondition(Nothing, ConditionOperator.Equal, Nothing) With {.Key = key}
+                    mList.Add(c)
+                End If
+                Return c
+            End Get
+        End Property
 
         Public Function GetEnumerator() As IEnumerator(Of GridEXFormatCondition) Implements IEnumerable(Of GridEXFormatCondition).GetEnumerator
             Return mList.ToList().GetEnumerator()
