@@ -38,12 +38,4 @@ Public Module Viste
                    "UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
     End Sub
 
-    ''' <summary>An answer that confirms a message: Si on a question, OK on a notice.</summary>
-    Public Function Conferma() As Action(Of Form)
-        Return Sub(f)
-                   Dim si As Control = f.Controls.Find("btnSi", True).FirstOrDefault
-                   CType(If(si IsNot Nothing AndAlso si.Visible, si, f.Controls.Find("btnOK", True).First), Button).PerformClick()
-               End Sub
-    End Function
-
 End Module
