@@ -58,6 +58,7 @@ Partial Public Class frmDorvoRio
             End If
             If autoupdate.AutoUpdate("", RemotePath, RemoteIPPing, "", "", numnegozi) Then
                 Close()
+                AvviaProgramma = False
             Else
                 Using mc1 As DbConnection = fendalia.common.SQLDatabase.getNewOpenConnection()
                     Dim gior, giov As Long

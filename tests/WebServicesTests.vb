@@ -39,7 +39,7 @@ Public Class WebServicesTests
     End Sub
 
     <Fact>
-    Public Sub Movimento_fidelity_reaches_the_head_office_once_it_knows_the_shop()
+    Public Sub J167_fidelity_movement_reaches_the_head_office_once_it_knows_the_shop()
         Dim cartella As String = Path.Combine(System.Windows.Forms.Application.StartupPath, "ConfigurationFiles")
         Directory.CreateDirectory(cartella)
         If Not File.Exists(Path.Combine(cartella, "Generale.xml")) Then File.WriteAllText(Path.Combine(cartella, "Generale.xml"), "<configuration><appSettings /></configuration>")
