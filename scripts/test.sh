@@ -104,6 +104,8 @@ cat > $RUNNER/xunit.console.exe.config <<CONFIG
   </runtime>
 </configuration>
 CONFIG
+# the settings files as the program ships them (a run's tests change the copy beside the runner)
+rm -rf $RUNNER/ConfigurationFiles && cp -r src/ConfigurationFiles $RUNNER/
 # the program's log4net configurations write to the same database
 for f in $RUNNER/ConfigurationFiles/*Log4Net.config; do
   sed -i "s|<connectionString value=\"[^\"]*\"|<connectionString value=\"$CNN\"|" "$f"
