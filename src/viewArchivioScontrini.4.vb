@@ -143,8 +143,8 @@ Partial Public Class viewArchivioScontrini
 
                 Dim strNote As String = RigaScontrino.Cells("Note").Value
 
-                ' With no braces in Note, the closing number of the original receipt is taken as
-                ' 0.
+                ' With no braces in Note, the closing number is the one the register gave the
+                ' receipt (ScontrinoT.Chiusura).
                 If InStr(strNote, "{", CompareMethod.Binary) > 0 And InStr(strNote, "}", CompareMethod.Binary) > 0 Then
                     ' InStr is 1-based and Substring is 0-based, so this takes the text strictly
                     ' between the braces. For "ab{12}", InStr gives 3 and 6, and Substring(3, 6 -
@@ -153,7 +153,7 @@ Partial Public Class viewArchivioScontrini
 
                     NumChiusuraScontrinoFiscaleOrigine = CType(strNote, Integer)
                 Else
-                    NumChiusuraScontrinoFiscaleOrigine = 0
+                    NumChiusuraScontrinoFiscaleOrigine = New Manager.ScontrinoManager.Scontrino(idscontrinoserver, New List(Of Threading.Thread), True, True).NumeroChiusura
                 End If
 
                 ' Returns are matched on the original receipt's closing number and fiscal number,

@@ -525,6 +525,20 @@ Partial Public Class viewScontrini
                 If boolTouchVisibile Then ChiudiTouch() Else ApriTouch()
             Case "StampaComanda"
                 StampaRigheComanda()
+            Case "ApriVistaTavoli"
+                Dim frmTavoli As New dlgVisualizzaTavoli
+                If frmTavoli.ShowDialog(frmDorvoRio) = DialogResult.OK Then
+                    If frmTavoli.Risultato = dlgVisualizzaTavoli.RisultatoSceltaTavoli.NuovoTavolo Then
+                        ' the table just laid (its TestataNN.csv in the first free slot) opens in a new receipt tab
+                        frmDorvoRio.caricaTabViste()
+                    Else
+                        ' the tab of the table chosen comes forward
+                        For Each pannello As Janus.Windows.UI.Dock.UIPanel In frmDorvoRio.uiTabVistaPanel.Panels
+                            If pannello.Name = "uiVista" & If(frmTavoli.TavoloScelto = 0, "", frmTavoli.TavoloScelto.ToString) & "Panel" Then frmDorvoRio.uiTabVistaPanel.SelectPanel(pannello, True)
+                        Next
+                    End If
+                End If
+                frmTavoli.Dispose()
             Case "cmdAperturaCassetto", "cmdChiusuraFiscale"
                 Try
                     Dim CS As New CassaManager(CFGManager.TipoCassa, CFGManager.COMPorta, CFGManager.COMVelocita, CFGManager.GetCOMParita, CFGManager.COMDataBits, CFGManager.GetCOMStop, CFGManager.StampaBarcodeInScontrino)

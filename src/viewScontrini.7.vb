@@ -199,6 +199,8 @@ Partial Public Class viewScontrini
             ' Season C is shown as CCC, any other season as season followed by year.
             gridArticoli.SetValue("Stagione", CType(IIf(Articolo.Stagione = "C", "CCC", Articolo.Stagione & Articolo.Anno), String))
             gridArticoli.SetValue("Iva", strAppIva)
+            ' a line read in goes on the next kitchen order (Comanda)
+            If gridArticoli.GetRow.RowType = Janus.Windows.GridEX.RowType.NewRecord Then elencoNuoviArticoliComanda.Add(valRiga.Quantita.ToString("0.##") & " x " & strDescrizione)
 
 
             If cmbIDOperatore.SelectedIndex >= 0 Then

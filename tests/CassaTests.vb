@@ -19,6 +19,7 @@ Public Class CassaTests
         ''' <summary>What the user types into a window before answering it, by the window's type name.</summary>
         Public ReadOnly Azioni As New Dictionary(Of String, Action(Of Form))
         Private ReadOnly visti As New HashSet(Of Form)
+        Private ReadOnly risposti As New HashSet(Of Form)
 
         Public Sub New()
             AddHandler timer.Tick, AddressOf Rispondi
@@ -29,7 +30,7 @@ Public Class CassaTests
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                 If Not f.Modal OrElse Not f.Visible Then Continue For
                 ' answered the tick after it is seen, once its Shown has run
-                If visti.Add(f) Then Continue For
+                If visti.Add(f) OrElse Not risposti.Add(f) Then Continue For
                 Dim nome As String = f.GetType.Name
                 If nome = "frmMsgBox" Then Messaggi.Add(f.Controls.Find("lblMsg", True)(0).Text)
                 Testi(nome) = String.Join("|", Tutti(f).Select(Function(c) c.Text))
@@ -39,7 +40,8 @@ Public Class CassaTests
                 If nome = "Form" Then f.AcceptButton.PerformClick() : Continue For
                 Dim bottone As String = Nothing
                 If Not Bottoni.TryGetValue(nome, bottone) Then bottone = If(f.Controls.Find("btnSi", True).Any(Function(c) c.Visible), "btnSi", "btnOK")
-                CType(f.Controls.Find(bottone, True)(0), Button).PerformClick()
+                ' a window without that button is answered by its action alone (a file dialog, the tables' map)
+                If f.Controls.Find(bottone, True).Any Then CType(f.Controls.Find(bottone, True)(0), Button).PerformClick()
             Next
         End Sub
 
@@ -95,8 +97,11 @@ Public Class CassaTests
         pannello.Closed = False
         CType(Membro(Principale, "uiTabVistaPanel"), Janus.Windows.UI.Dock.UIPanelGroup).SelectedPanel = pannello
         Dim finestra As New Form With {.Width = 1200, .Height = 800}
+        ' in the panel's container, as LoadObjectView hosts it: the receipt's title is the panel's text
+        Dim contenitore As New Panel With {.Dock = DockStyle.Fill}
         vista.Dock = DockStyle.Fill
-        finestra.Controls.Add(vista)
+        contenitore.Controls.Add(vista)
+        finestra.Controls.Add(contenitore)
         If Principale.objCurrentView Is Nothing Then Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand))
         finestra.Show()
         Application.DoEvents()
@@ -146,9 +151,12 @@ Public Class CassaTests
 
     ''' <summary>A receipt of 50.00 in cash saved as the till saves it (Scontrino.Salva).</summary>
     Private Shared Function Salvato(negozio As String) As ScontrinoManager.Scontrino
-        Dim sc As New ScontrinoManager.Scontrino(negozio, 50D, New List(Of Threading.Thread), 50D, 0D, 0D, 0D, 50D, Cassa:=1, Data:=Now, Anno:="24", stagione:="P")
+        Dim fili As New List(Of Threading.Thread)
+        Dim sc As New ScontrinoManager.Scontrino(negozio, 50D, fili, 50D, 0D, 0D, 0D, 50D, Cassa:=1, Data:=Now, Anno:="24", stagione:="P")
         sc.AggiungiRiga(negozio & "A", 50D, 1D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.VEN)
         sc.Salva("CLIENT", Now)
+        ' its copy to the web services ends before the next write (the SQL replacement takes one writer at a time)
+        fili.ForEach(Sub(t) t.Join())
         Return sc
     End Function
 
@@ -278,6 +286,32 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J58_table_laid_on_the_map_and_its_kitchen_order_printed()
+        Dim negozio As String = NuovoNegozio()
+        Dim tavoli As String = Path.Combine(Path.GetTempPath, negozio), comanda As String = Path.Combine(Path.GetTempPath, negozio & ".txt")
+        CFGManager.ScontriniSalvaTavoli = True
+        CFGManager.ScontriniPathTavoli = tavoli
+        CFGManager.TERMICAStampaCommessa = True
+        CFGManager.StampaDirettamenteEtichette = False
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            ' a table dragged from the palette onto the room and titled
+            r.Azioni("dlgVisualizzaTavoli") = Sub(f) f.BeginInvoke(Sub() Chiama(f, "pnlLocale_DragDrop", Membro(f, "pnlLocale"), New DragEventArgs(New DataObject(Membro(f, "lblTavolo")), 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)))
+            r.Azioni("Form") = Sub(f) f.Controls.OfType(Of TextBox).First.Text = "Tavolo 5"
+            Comando(v, "ApriVistaTavoli")
+            Assert.EndsWith(";1;Tavolo 5", File.ReadAllText(Path.Combine(tavoli, "Testata01.csv")))
+            ' the kitchen order of the lines read in, on the thermal printer
+            Righe(v, negozio & "A;2")
+            r.Azioni("DialogForm") = Sub(f) f.BeginInvoke(Sub() Schermi.NomeFile(comanda)(f))
+            Comando(v, "StampaComanda")
+        End Using
+        Assert.Contains("2 x Giacca prova" & vbLf, File.ReadAllText(comanda))
+        CFGManager.ScontriniSalvaTavoli = False
+        DorvoRio.frmDorvoRio.objCurrentViewShow = Nothing
+        Directory.Delete(tavoli, True)
+        File.Delete(comanda)
+    End Sub
+
+    <Fact>
     Public Sub J53_receipt_confirmed_is_printed_on_the_register_and_saved()
         Dim negozio As String = NuovoNegozio()
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
@@ -347,6 +381,26 @@ Public Class CassaTests
             Comando(v, "CancellaScontrino")
             Assert.Equal("EL", CStr(TestDb.Sql("SELECT Stato FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub J68_returns_of_a_fiscal_receipt_listed_from_the_archive()
+        Dim negozio As String = NuovoNegozio()
+        Dim chiusura As Integer = New Random().Next(1000, 99999)
+        Dim vendita As ScontrinoManager.Scontrino = Salvato(negozio)
+        ' the receipt's number and closure on the register, as the till saves them after printing
+        TestDb.Sql("UPDATE ScontrinoT SET NumeroScontrinoCassa = 7, Chiusura = @p1 WHERE IDScontrinoTServer = @p0", vendita.IDScontrinoTServer, chiusura)
+        Dim reso As New ScontrinoManager.Scontrino(negozio, -50D, New List(Of Threading.Thread), -50D, Cassa:=1, Data:=Now, Anno:="24", stagione:="P")
+        reso.AggiungiRiga(negozio & "A", 50D, 1D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.RES, IDNegozioScReso:=negozio, NumCassaScReso:=1, DataScReso:=Now.Date, NumScReso:=7, NumChiusuraScReso:=chiusura)
+        reso.Salva("CLIENT", Now)
+        Dim resi As New List(Of String)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewArchivioScontrini)
+            r.Azioni("SelectDialog") = Sub(f) resi.AddRange(CType(Membro(f, "GridEX"), Janus.Windows.GridEX.GridEX).GetDataRows.Select(Function(x) CStr(x.Cells("Articolo").Value)))
+            Dim griglia = CType(Membro(v, "gridArchivio"), Janus.Windows.GridEX.GridEX)
+            griglia.Row = griglia.GetDataRows.First(Function(x) x.Table Is griglia.RootTable AndAlso CInt(x.Cells("IDScontrinoTServer").Value) = vendita.IDScontrinoTServer).Position
+            Comando(v, "ViewResi")
+        End Using
+        Assert.Equal({negozio & "A"}, resi)
     End Sub
 
     <Fact>
