@@ -299,6 +299,11 @@ Public Class CassaTests
             r.Azioni("Form") = Sub(f) f.Controls.OfType(Of TextBox).First.Text = "Tavolo 5"
             Comando(v, "ApriVistaTavoli")
             Assert.EndsWith(";1;Tavolo 5", File.ReadAllText(Path.Combine(tavoli, "Testata01.csv")))
+            ' the table chosen on the map (a double click on its tile) brings its receipt tab forward
+            CType(Membro(Principale, "uiTabVistaPanel"), Janus.Windows.UI.Dock.UIPanelGroup).SelectedPanel = CType(Membro(Principale, "uiVistaPanel"), Janus.Windows.UI.Dock.UIPanel)
+            r.Azioni("dlgVisualizzaTavoli") = Sub(f) f.BeginInvoke(Sub() Chiama(CType(Membro(f, "pnlLocale"), Control).Controls.OfType(Of DorvoRio.ctrTavolo).First(Function(t) t.Iesimo = 1), "immagine_DoubleClick", Nothing, EventArgs.Empty))
+            Comando(v, "ApriVistaTavoli")
+            Assert.Equal("uiVista1Panel", CType(Membro(Principale, "uiTabVistaPanel"), Janus.Windows.UI.Dock.UIPanelGroup).SelectedPanel.Name)
             ' the kitchen order of the lines read in, on the thermal printer
             Righe(v, negozio & "A;2")
             r.Azioni("DialogForm") = Sub(f) f.BeginInvoke(Sub() Schermi.NomeFile(comanda)(f))
