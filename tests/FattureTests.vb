@@ -18,6 +18,16 @@ Public Class FattureTests
     End Sub
 
     ''' <summary>
+    ''' The shop gets a company of its own (Cliente), as the shops made through Anagrafiche have; returns its ID. With
+    ''' False the shop leaves it: the web groups' test (NegoziTests.J39) lists every shop that has one.
+    ''' </summary>
+    Friend Shared Function Societa(ByVal negozio As String, Optional ByVal con As Boolean = True) As Integer
+        If Not con Then Return TestDb.Sql("UPDATE Negozio SET IDCliente = NULL WHERE IDNegozio = @p0", negozio)
+        Return CInt(TestDb.Sql("DECLARE @id int = (SELECT ISNULL(MAX(IDCliente), 0) + 1 FROM Cliente); " &
+                               "INSERT INTO Cliente (IDCliente, RagioneSociale, Tipo) VALUES (@id, @p0, 'C'); UPDATE Negozio SET IDCliente = @id WHERE IDNegozio = @p0; SELECT @id", negozio))
+    End Function
+
+    ''' <summary>
     ''' A note of one piece from the shop, invoiced from the transfers' archive ('Crea Fattura') to a recipient typed by
     ''' hand, and saved (F10); returns the invoice's ID.
     ''' </summary>
@@ -49,10 +59,42 @@ Public Class FattureTests
     End Sub
 
     <Fact>
+    Public Sub J116_J117_invoice_archive_printed_and_deleted()
+        Dim negozi() As String = TrasferimentiTests.Prepara()
+        Societa(negozi(0))
+        Try
+            Dim id As Integer = Fattura(negozi, "Verdi Snc")
+            Dim a As viewArchivioFatture = Vista("btnStoricoFatture")
+            Ctl(a, "checkNegozio").Checked = True
+            Ctl(a, "cmbIDNegozio").Value = negozi(0)
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+            Assert.Equal(1, g.RecordCount)
+            g.ExpandGroups()
+            g.Row = 0
+            While g.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+                g.Row = g.GetRow.GetChildRecords().First().Position
+            End While
+            ' J117: F5 prints the invoice
+            Dim righe As DataRow() = Nothing
+            Risponde(Sub() Comando(a, "StampaFattura"), Sub(f)
+                                                            Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Ctl(f, "CrystalReportViewer1").ReportSource
+                                                            righe = rpt.Dati.Tables(0).Select()
+                                                            f.Close()
+                                                        End Sub)
+            Assert.Equal("Verdi Snc", Assert.Single(righe)("RagSocCliente"))
+            ' deleted once confirmed, with its lines
+            Assert.StartsWith("Sei proprio sicuro", Risponde(Sub() Comando(a, "CancellaFattura"), Clic("btnSi")).Single)
+            Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM FatturaD WHERE IDFatturaTServer = @p0", id)))
+            Assert.Equal(0, CInt(g.RecordCount))
+        Finally
+            Societa(negozi(0), False)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J118_invoice_counter_added_for_the_shop()
         Dim neg As String = TrasferimentiTests.Prepara()(0)
-        Dim cliente As Integer = CInt(TestDb.Sql("DECLARE @id int = (SELECT ISNULL(MAX(IDCliente), 0) + 1 FROM Cliente); " &
-                                                 "INSERT INTO Cliente (IDCliente, RagioneSociale, Tipo) VALUES (@id, @p0, 'C'); UPDATE Negozio SET IDCliente = @id WHERE IDNegozio = @p0; SELECT @id", neg))
+        Dim cliente As Integer = Societa(neg)
         ' in the shop, as the start leaves it: the counters of its own client and shop
         TestDb.Connetti("CLIENT")
         CFGManager.IDNegozio = neg
@@ -70,8 +112,7 @@ Public Class FattureTests
                      Clic("btnOK")(f)
                  End Sub)
         Assert.Equal("T", TestDb.Sql("SELECT Prefisso FROM ContatoreFatture WHERE IDNegozio = @p0 AND Anno = 2031 AND IDCliente = @p1", neg, cliente))
-        ' the shop leaves its client: the web groups' test (NegoziTests.J39) lists every shop that has one
-        TestDb.Sql("UPDATE Negozio SET IDCliente = NULL WHERE IDNegozio = @p0", neg)
+        Societa(neg, False)
     End Sub
 
 End Class
