@@ -43,6 +43,45 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J94_J95_order_archive_labels_printed_and_order_deleted()
+        Dim neg As String = PackingListTests.Prepara()
+        Dim numero As String = FileOrdine(neg, TrasferimentiTests.Codice(), 3)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Dim v As viewOrdini = Nothing
+            Risponde(Sub() v = Vista("ImportaORD"))
+            CType(Ctl(v, "gridTestate"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+            Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        ' Ordini > Storico, on the shop
+        Dim a As viewArchivioOrdini = Vista("StoricoORD")
+        Ctl(a, "checkNegozio").Checked = True
+        Ctl(a, "cmbIDNegozio").Value = neg
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        Assert.Equal(1, g.RecordCount)
+        g.ExpandGroups()
+        g.Row = 0
+        While g.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+            g.Row = g.GetRow.GetChildRecords().First().Position
+        End While
+        ' J95: the order's labels, as many as its pieces
+        CFGManager.FileEtichettaBarcode = IO.Path.GetTempFileName
+        IO.File.WriteAllText(CFGManager.FileEtichettaBarcode, "^XA^FDTXTCODICEARTICOLO^FS^XZ")
+        Risponde(Sub() Comando(a, "StampaBarcode"), Clic("btnSi"), Sub(f)
+                                                                       CType(Ctl(f, "grdEtichette"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+                                                                       Clic("OK_Button")(f)
+                                                                   End Sub)
+        Assert.Equal(3, CInt(TestDb.Sql("SELECT SUM(Qta) FROM TrackPrint WHERE Note LIKE @p0", "ORD " & numero & "%")))
+        ' J94: deleted once confirmed
+        Assert.StartsWith("Vuoi veramente cancellare l'ordine", Risponde(Sub() Comando(a, "Cancella"), Clic("btnSi")).Single)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM OrdineT WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(0, CInt(g.RecordCount))
+    End Sub
+
+    <Fact>
     Public Sub J97_order_preferences_saved()
         TrasferimentiTests.Prepara()
         Dim valore As Boolean = Not CFGManager.PreferenzeOrdiniRigheParieDispari
