@@ -43,6 +43,18 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J93_tables_loaded_from_the_order_programs_file()
+        PackingListTests.Prepara()
+        Dim codice As String = TrasferimentiTests.Codice().Substring(0, 6)
+        ' the tables' file, as the order program sends it: key, code and description, tab-separated
+        IO.File.WriteAllLines(IO.Path.Combine(CFGManager.FilesSrcPath, "Tabelle.txt"), {"COLORE" & vbTab & codice & vbTab & "Blu notte", "COLORE" & vbTab & vbTab & "senza codice"}, Text.Encoding.Default)
+        Dim v As viewOrdini = Nothing
+        Risponde(Sub() v = Vista("ImportaORD"))
+        Assert.Empty(Risponde(Sub() Comando(v, "CaricaTabelle")))
+        Assert.Equal("Blu notte", TestDb.Sql("SELECT Descrizione FROM Desvar WHERE Chiave = 'COLORE' AND Codice = @p0", codice))
+    End Sub
+
+    <Fact>
     Public Sub J94_J95_order_archive_labels_printed_and_order_deleted()
         Dim neg As String = PackingListTests.Prepara()
         Dim numero As String = FileOrdine(neg, TrasferimentiTests.Codice(), 3)
