@@ -431,7 +431,7 @@ Partial Public Class viewCreaOrdine
     ''' </summary>
     Private Function togliNuovaRiga() As Boolean
         If gridRighe.GetRow Is Nothing Then Return True
-        If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso DBNull2STR(gridRighe.GetValue("Articolo")).Trim = "" Then
+        If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso If(DBNull2STR(gridRighe.GetValue("Articolo")), "").Trim = "" Then
             Try
                 cancellaDati = True
                 gridRighe.CancelCurrentEdit()
@@ -441,7 +441,7 @@ Partial Public Class viewCreaOrdine
             Return True
         End If
         gridRighe.UpdateData()
-        Return gridRighe.GetRow Is Nothing OrElse gridRighe.GetRow.RowType <> RowType.NewRecord OrElse DBNull2STR(gridRighe.GetValue("Articolo")).Trim = ""
+        Return gridRighe.GetRow Is Nothing OrElse gridRighe.GetRow.RowType <> RowType.NewRecord OrElse If(DBNull2STR(gridRighe.GetValue("Articolo")), "").Trim = ""
     End Function
 
     ''' <summary>
