@@ -43,6 +43,99 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J93_tables_loaded_from_the_order_programs_file()
+        PackingListTests.Prepara()
+        Dim codice As String = TrasferimentiTests.Codice().Substring(0, 6)
+        ' the tables' file, as the order program sends it: key, code and description, tab-separated
+        IO.File.WriteAllLines(IO.Path.Combine(CFGManager.FilesSrcPath, "Tabelle.txt"), {"COLORE" & vbTab & codice & vbTab & "Blu notte", "COLORE" & vbTab & vbTab & "senza codice"}, Text.Encoding.Default)
+        Dim v As viewOrdini = Nothing
+        Risponde(Sub() v = Vista("ImportaORD"))
+        Assert.Empty(Risponde(Sub() Comando(v, "CaricaTabelle")))
+        Assert.Equal("Blu notte", TestDb.Sql("SELECT Descrizione FROM Desvar WHERE Chiave = 'COLORE' AND Codice = @p0", codice))
+    End Sub
+
+    <Fact>
+    Public Sub J94_J95_order_archive_labels_printed_and_order_deleted()
+        Dim neg As String = PackingListTests.Prepara()
+        Dim numero As String = FileOrdine(neg, TrasferimentiTests.Codice(), 3)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Dim v As viewOrdini = Nothing
+            Risponde(Sub() v = Vista("ImportaORD"))
+            CType(Ctl(v, "gridTestate"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+            Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        ' Ordini > Storico, on the shop
+        Dim a As viewArchivioOrdini = Vista("StoricoORD")
+        Ctl(a, "checkNegozio").Checked = True
+        Ctl(a, "cmbIDNegozio").Value = neg
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        Assert.Equal(1, g.RecordCount)
+        g.ExpandGroups()
+        g.Row = 0
+        While g.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+            g.Row = g.GetRow.GetChildRecords().First().Position
+        End While
+        ' J95: the order's labels, as many as its pieces
+        CFGManager.FileEtichettaBarcode = IO.Path.GetTempFileName
+        IO.File.WriteAllText(CFGManager.FileEtichettaBarcode, "^XA^FDTXTCODICEARTICOLO^FS^XZ")
+        Risponde(Sub() Comando(a, "StampaBarcode"), Clic("btnSi"), Sub(f)
+                                                                       CType(Ctl(f, "grdEtichette"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+                                                                       Clic("OK_Button")(f)
+                                                                   End Sub)
+        Assert.Equal(3, CInt(TestDb.Sql("SELECT SUM(Qta) FROM TrackPrint WHERE Note LIKE @p0", "ORD " & numero & "%")))
+        ' J94: deleted once confirmed
+        Assert.StartsWith("Vuoi veramente cancellare l'ordine", Risponde(Sub() Comando(a, "Cancella"), Clic("btnSi")).Single)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM OrdineT WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(0, CInt(g.RecordCount))
+    End Sub
+
+    <Fact>
+    Public Sub J96_order_made_by_hand_imported()
+        Dim neg As String = PackingListTests.Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim fornitore As String = "Fornitore " & TrasferimentiTests.Codice()
+        Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 2)
+        Call New ClientiManager().nuovo(New ClientiManager.Cliente(fornitore, "", "", "", "", "", "", "", "", "", "", codiceFornitore, ClientiManager.TipoCliente.Fornitore, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
+        Dim v As viewCreaOrdine = Nothing
+        Risponde(Sub() v = Vista("CreaORD"))
+        Risponde(Sub() Comando(v, "cmdNuovo"), Clic("btnNo"))
+        ' the header typed in, each box written to the document as the user leaves it for the grid
+        Dim scrivi As Action(Of String, String, Object) = Sub(nome, proprieta, valore)
+                                                              Dim c As Control = Ctl(v, nome)
+                                                              c.Focus()
+                                                              CallByName(c, proprieta, CallType.Let, valore)
+                                                              Ctl(v, "gridRighe").Focus()
+                                                              For Each b As Binding In c.DataBindings
+                                                                  b.WriteValue()
+                                                              Next
+                                                          End Sub
+        Dim numero As String = CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000))
+        scrivi("cmbIDNegozio", "Value", neg)
+        scrivi("cmbFornitore", "Value", codiceFornitore)
+        scrivi("NumeroDocumentoEditBox", "Text", numero)
+        scrivi("DataDocumentoCalendarCombo", "Value", Today)
+        scrivi("cmbStagione", "SelectedValue", "AI")
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        g.MoveToNewRecord()
+        Dim riga()() As String = {({"Articolo", TrasferimentiTests.Codice()}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", "4"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
+        Risponde(Sub()
+                     For Each cella As String() In riga
+                         TrasferimentiTests.Digita(g, cella(0), cella(1))
+                     Next
+                     g.UpdateData()
+                 End Sub, Conferma())
+        Assert.Single(g.GetDataRows)
+        ' saved, its order file made and imported as the shop's order
+        Dim msg As List(Of String) = Risponde(Sub() Ctl(v, "btnImportaOrdine").PerformClick(), Conferma(), Conferma(), Conferma())
+        Assert.Equal("Ordine importato.", msg.Last)
+        Assert.Equal(4D, CDec(TestDb.Sql("SELECT SUM(D.Quantita) FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.IDNegozio = @p0 AND T.NumOrd = @p1", neg, numero)))
+    End Sub
+
+    <Fact>
     Public Sub J97_order_preferences_saved()
         TrasferimentiTests.Prepara()
         Dim valore As Boolean = Not CFGManager.PreferenzeOrdiniRigheParieDispari
