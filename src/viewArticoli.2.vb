@@ -195,6 +195,10 @@ Partial Public Class viewArticoli
                     Esporta()
                 Case "cmdImportSketch"
                     ImportaFigurini()
+                Case "cmdImportaDaEsterno"
+                    Using f As New frmSceltaMarchioStagione
+                        f.ShowDialog(Me)
+                    End Using
                 Case "cmdImportArticoli", "cmdImportTabelle"
                     ImportaDaDB(e.Command.Key = "cmdImportArticoli")
                 Case "cmdStampaEtichette", "cmdStampaSecondaria"

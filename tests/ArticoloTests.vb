@@ -303,4 +303,27 @@ Public Class ArticoloTests
         Assert.Equal(CFGManager.PathFileFigurini & art & CFGManager.EstensioneFileFigurini, Schermi.Campo(vista, "PictureBox1").ImageLocation)
     End Sub
 
+    <Fact>
+    Public Sub J25_importa_da_xls_sceglie_stagione_e_marchio_dell_anagrafica_esterna()
+        ' the external article register (CnnImportAnagrafica), here in the test database
+        Dim stagione As String = Codice("S"), marchio As String = Codice("M")
+        If TestDb.Sql("SELECT OBJECT_ID('VMATERIAL')") Is DBNull.Value Then
+            TestDb.Sql("CREATE TABLE VMATERIAL (SEASON varchar(20), TIPLIS varchar(2), SETMER varchar(20)); CREATE TABLE LOV_TVM3T (CODICE varchar(20), DESCRIZIONE varchar(50), SPRAS varchar(2))")
+        End If
+        TestDb.Sql("INSERT INTO VMATERIAL VALUES (@p0, '1I', @p1); INSERT INTO LOV_TVM3T VALUES (@p1, 'Marchio esterno', 'IT')", stagione, marchio)
+        CFGManager.CnnImportAnagrafica = SQLDatabase.ConnectionString
+        Dim scelta As frmSceltaMarchioStagione = Nothing
+        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "cmdImportaDaEsterno"),
+                       Sub(f)
+                           scelta = f
+                           Schermi.Campo(f, "cmbStagione").SelectedIndex = -1
+                           Schermi.Premi(f, "btnOK")
+                           Schermi.Campo(f, "cmbStagione").SelectedValue = stagione
+                           Schermi.Campo(f, "cmbMarchio").SelectedValue = marchio
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal({"Seleziona una stagione da importare!", "Avvio l'importazione degli articoli " & vbCrLf & "della stagione '" & stagione & "' " & vbCrLf & " e del marchio 'Marchio esterno'  ?"}, Schermi.Messaggi)
+        Assert.Equal({stagione, marchio}, {scelta.stagione, scelta.marchio})
+    End Sub
+
 End Class
