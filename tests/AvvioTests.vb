@@ -141,4 +141,63 @@ Public Class AvvioTests
         End Try
     End Sub
 
+    ' The start takes the store's season from its calendar: the one running today becomes the current season,
+    ' kept in the settings, and takes the old one's place in the title.
+    <Fact>
+    Public Sub J173_current_season_taken_from_the_store_calendar()
+        TestDb.Connetti("SERVER")
+        Dim negozio As New NegoziManager.Negozio(Nuovo("N"), 0, "Negozio di prova", "", "", "", "", "", "", "", "", "")
+        TestDb.Sql("INSERT INTO Stagione (IDStagione, IDNegozio, DataInizio, DataFine, Anno, Stagione) VALUES (@p0, @p1, @p2, @p3, '31', 'PE')",
+                   New Random().Next(1000000, Integer.MaxValue), negozio.ma, Today.AddDays(-10), Today.AddDays(10))
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim stagione As String = CFGManager.StagioneCorrente
+        Try
+            CFGManager.StagioneCorrente = "AI2030"
+            f.Text = "DorvoRio - Stagione di Vendita AI2030"
+            Assert.Equal("PE2031", f.CaricaStagioneDaDB(negozio))
+            Assert.Equal("PE2031", CFGManager.StagioneCorrente)
+            Assert.Equal("PE2031", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("StagioneCorrente", ""))
+            Assert.Equal("DorvoRio - Stagione di Vendita PE2031", f.Text)
+        Finally
+            CFGManager.StagioneCorrente = stagione
+        End Try
+    End Sub
+
+    ' The start stamps the program's version in the database (tblAppoggioFiltri, key 1): written the first
+    ' time, rewritten when it differs. The start reads the version of the program it runs as (the entry
+    ' assembly), which under the test runner is the runner's ("2.9.3+…", no Version): the start runs in an
+    ' application domain of its own, where there is none and the program's own assembly answers, as DorvoRio.exe.
+    <Fact>
+    Public Sub J174_start_stamps_the_program_version()
+        TestDb.Connetti("SERVER")
+        Dim stampa = Function() TestDb.Sql("SELECT Descrizione FROM tblAppoggioFiltri WHERE Chiave = 1")
+        ' the installation's first start ends at the trial window (Mono's WMI has no fingerprint to show)
+        If TestDb.Sql("SELECT COUNT(*) FROM tblAppoggioFiltri WHERE Chiave = 2") = 0 Then AvvioInDominio()
+        TestDb.Sql("DELETE FROM tblAppoggioFiltri WHERE Chiave = 1")
+        AvvioInDominio()
+        Assert.Equal("Versione: 0.0.0.0", stampa())
+        TestDb.Sql("UPDATE tblAppoggioFiltri SET Descrizione = 'Versione: 1.2.0.0' WHERE Chiave = 1")
+        AvvioInDominio()
+        Assert.Equal("Versione: 0.0.0.0", stampa())
+    End Sub
+
+    Private Shared Sub AvvioInDominio()
+        Dim dominio As AppDomain = AppDomain.CreateDomain("DorvoRio", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            dominio.DoCallBack(AddressOf Avvia)
+        Finally
+            AppDomain.Unload(dominio)
+        End Try
+    End Sub
+
+    ''' <summary>The start in its domain: the program's settings (My.Settings) point at the test database; admin logs in.</summary>
+    Private Shared Sub Avvia()
+        TestDb.Connetti("SERVER")
+        Dim impostazioni As Object = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        CType(impostazioni, Configuration.ApplicationSettingsBase)("cnnDbNegozi") = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
+        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim risposta As Action(Of Form) = Sub(x) If TypeOf x Is frmLogin Then Accedi("admin", "admin")(x) Else x.Close()
+        Rispondendo(Sub() Chiama(f, "frmDorvoRio_Shown", f, EventArgs.Empty), risposta, risposta, risposta, risposta)
+    End Sub
+
 End Class
