@@ -299,6 +299,17 @@ Partial Public Class frmDorvoRio
             Case "ForzaInvioTotaleScontrini"
                 frmReinvioScontrini.ShowDialog(Me)
 
+            Case "DropDownCommand3"
+                ' The receipts of the file are listed for the shops of this database.
+                Dim dlgFile As New OpenFileDialog
+                dlgFile.Filter = "File CSV|*.csv|Tutti i file|*.*"
+                dlgFile.RestoreDirectory = True
+                If dlgFile.ShowDialog = DialogResult.OK Then
+                    Dim fCSV As New dlgScontrinoCSV(dlgFile.FileName, ";", New Manager.NegoziManager().getListaCodiciNegozi())
+                    fCSV.ShowDialog(Me)
+                    fCSV.Dispose()
+                End If
+
             Case "RicalcolaGiacenze"
                 Dim divaRG As New frmRicalcoloGiacenze
                 divaRG.ShowDialog(Me)

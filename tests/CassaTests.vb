@@ -449,6 +449,24 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J61_receipts_read_from_a_file_listed_for_the_shops_of_the_database()
+        Dim negozio As String = NuovoNegozio()
+        Dim csv As String = Path.GetTempFileName
+        File.WriteAllLines(csv, {"Data;Giorno;Negozio;Cliente;Stagione;Articolo;Descrizione;Colore;Taglia;Metrics;Qta;Importo",
+                                 "2024-03-04;lun;" & negozio & ";;P24;" & negozio & "A;Giacca prova;NE;48;;1;50",
+                                 "2024-03-04;lun;X" & negozio & ";;P24;" & negozio & "A;Giacca prova;NE;48;;2;100"})
+        Dim negozi As New List(Of String)
+        Using r As New Risposte
+            r.Azioni("DialogForm") = Sub(f) f.BeginInvoke(Sub() Schermi.NomeFile(csv)(f))
+            r.Azioni("dlgScontrinoCSV") = Sub(f) negozi.AddRange(CType(CType(Membro(f, "GridEX1"), Janus.Windows.GridEX.GridEX).DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(x) CStr(x("Negozio"))))
+            r.Bottoni("dlgScontrinoCSV") = "OK_button"
+            Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = "DropDownCommand3"}))
+        End Using
+        File.Delete(csv)
+        Assert.Equal({negozio}, negozi)
+    End Sub
+
+    <Fact>
     Public Sub J63_archived_receipt_reopened_unless_it_is_fiscal()
         Dim negozio As String = NuovoNegozio()
         Dim sc As ScontrinoManager.Scontrino = Salvato(negozio)
