@@ -154,11 +154,29 @@ Partial Public Class viewArchivioScontrini
                 ChiusuraGiornata()
             Case "StampaScontrino"
                 StampaScontrinoCortesia()
+            Case "Fattura"
+                FatturaScontrino()
             Case "Esci"
                 frmDorvoRio.SelezioneDataIniArchivioSC = Now.Date
                 frmDorvoRio.SelezioneDataFineArchivioSC = Now.Date
                 frmDorvoRio.objCurrentView.UnloadObjectView()
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' The invoice of the selected receipt: the receipt is loaded before this view is unloaded,
+    ''' then the invoice view of its shop is filled with it.
+    ''' </summary>
+    Private Sub FatturaScontrino()
+        If gridArchivio.GetRow Is Nothing Then Exit Sub
+        Dim gridEXRow As GridEXRow = gridArchivio.GetRow
+        If gridEXRow.Table IsNot gridArchivio.RootTable Then gridEXRow = gridEXRow.Parent
+        Dim sc As New ScontrinoManager.Scontrino(CInt(gridEXRow.Cells("IDScontrinoTServer").Value), frmDorvoRio.lstofThread, False, True)
+        frmDorvoRio.objCurrentView.UnloadObjectView()
+
+        Dim ff As New viewFatture(sc.IDNegozio, Nothing)
+        frmDorvoRio.objCurrentView.LoadObjectView(ff)
+        ff.CaricaFatturaDaScontrino(sc)
     End Sub
 
     ''' <summary>

@@ -744,6 +744,42 @@ SaltaCaricamento:
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The invoice of a receipt: its shop, its customer when it has one, and its rows as sold.
+    ''' </summary>
+    Public Sub CaricaFatturaDaScontrino(ByVal Sc As ScontrinoManager.Scontrino)
+        Try
+            appSc = Sc
+            If negozioMittente Is Nothing OrElse negozioMittente.ma <> Sc.IDNegozio Then
+                negozioMittente = NGMng.leggiNegozio(Sc.IDNegozio)
+                VisualizzaDatiMittente(negozioMittente)
+            End If
+
+            VisualizzaDocumentoOrigine(Manager.Fattura.FatturaManager.TipoDocumento.SCONTRINO.ToString, Sc.IDScontrinoTServer, Sc.IDScontrinoTClient, Sc.IDNegozio,
+                                       Sc.NumeroScFiscale.ToString, Sc.Data)
+            If Sc.IDCliente <> 0 Then VisualizzaDatiDestinatario(CLMng.leggiCliente(Sc.IDCliente.ToString))
+            edNote.Text = Sc.Note
+
+            Dim dt As DataTable = CType(gridArticoli.DataSource, DataTable)
+            For Each riga As ScontrinoManager.Scontrino.Riga In Sc.Righe
+                Dim art As New Manager.ArticoliManager.Articolo(riga.IDArticolo)
+                Dim valori As Dictionary(Of String, Object) = ValoriRiga(art, art.Descrizione, If(riga.PrezzoArticolo = 0, riga.Prezzo, riga.PrezzoArticolo), riga.Prezzo,
+                                                                        riga.Sconto, riga.Deduzione, riga.Quantita, riga.Importo, riga.NRiga)
+                valori("Note") = riga.Note
+                valori("Barcode") = If(art.Barcode = "", riga.IDArticolo, art.Barcode)
+                AggiungiRiga(dt, valori)
+            Next
+
+            CalcolaTotale()
+            VisualizzaStatoGiacenza()
+            AttivaRiga(True)
+            frmDorvoRio.AbilitazioneMenu(False)
+        Catch ex As Exception
+            MyLog.SystemError("viewFatture", "Errore in CaricaFatturaDaScontrino", ex)
+            frmMsgBox.MostraMessaggio("Errore nel caricamento dello scontrino in fattura:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        End Try
+    End Sub
+
     Private Shared Sub AggiungiRiga(ByVal dt As DataTable, ByVal valori As Dictionary(Of String, Object))
         Dim dr As DataRow = dt.NewRow
         For Each kv As KeyValuePair(Of String, Object) In valori

@@ -467,6 +467,28 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J66_invoice_made_from_an_archived_receipt_is_saved_and_shown_on_it()
+        Dim negozio As String = NuovoNegozio()
+        Dim sc As ScontrinoManager.Scontrino = Salvato(negozio)
+        ' the receipt's customer, whom the invoice goes to
+        TestDb.Sql("DECLARE @id int = (SELECT ISNULL(MAX(IDCliente), 0) + 1 FROM Cliente); INSERT INTO Cliente (IDCliente, RagioneSociale, PIva, Tipo) VALUES (@id, @p1, '12345678903', 'C'); " &
+                   "UPDATE ScontrinoT SET IDCliente = @id WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer, "Rossi " & negozio)
+        CFGManager.ChiediStampaAlSalvaFattura = False
+        Using r As New Risposte
+            Dim a As Control = Vista("CaricaSC")
+            CType(Membro(a, "gridArchivio"), Janus.Windows.GridEX.GridEX).MoveFirst()
+            Comando(a, "Fattura")
+            Comando(Principale.objCurrentView.myView, "Conferma")
+        End Using
+        Assert.Equal(50D, CDec(TestDb.Sql("SELECT SUM(D.Importo) FROM FatturaT AS T INNER JOIN FatturaD AS D ON D.IDFatturaTServer = T.IDFatturaTServer WHERE T.IDNegozio = @p0 AND T.RagioneSociale = @p1", negozio, "Rossi " & negozio)))
+        Using r As New Risposte
+            Dim griglia = CType(Membro(Vista("CaricaSC"), "gridArchivio"), Janus.Windows.GridEX.GridEX)
+            griglia.MoveFirst()
+            Assert.Equal(TestDb.Sql("SELECT Numero FROM FatturaT WHERE IDNegozio = @p0", negozio), griglia.GetRow.Cells("Fattura").Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J63_archived_receipt_reopened_unless_it_is_fiscal()
         Dim negozio As String = NuovoNegozio()
         Dim sc As ScontrinoManager.Scontrino = Salvato(negozio)
