@@ -53,7 +53,7 @@ Namespace Janus.Windows.Ribbon
 
     ''' <summary>What shows commands: runs their clicks and finds images by key.</summary>
     Friend Interface ICommandHost
-        Sub RunCommand(command As ButtonCommand)
+        Sub RunCommand(command As CommandBase)
         Function GetImage(key As String) As Image
     End Interface
 
@@ -240,6 +240,8 @@ Namespace Janus.Windows.Ribbon
             For Each c As CommandBase In Commands
                 item.DropDownItems.AddRange(c.CreateItems(host, True))
             Next
+            ' one with no commands of its own is clicked as a button is
+            If Commands.Count = 0 Then AddHandler item.Click, Sub() host.RunCommand(Me)
             Return {item}
         End Function
     End Class
@@ -538,9 +540,9 @@ Namespace Janus.Windows.Ribbon
             Next
         End Sub
 
-        Private Sub RunCommand(command As ButtonCommand) Implements ICommandHost.RunCommand
+        Private Sub RunCommand(command As CommandBase) Implements ICommandHost.RunCommand
             Dim e As New CommandEventArgs(command)
-            command.RaiseClick(e)
+            TryCast(command, ButtonCommand)?.RaiseClick(e)
             RaiseEvent CommandClick(Me, e)
         End Sub
 
@@ -620,8 +622,8 @@ Namespace Janus.Windows.Ribbon
             Next
         End Sub
 
-        Private Sub RunCommand(command As ButtonCommand) Implements ICommandHost.RunCommand
-            command.RaiseClick(New CommandEventArgs(command))
+        Private Sub RunCommand(command As CommandBase) Implements ICommandHost.RunCommand
+            TryCast(command, ButtonCommand)?.RaiseClick(New CommandEventArgs(command))
         End Sub
 
         Private Function GetImage(key As String) As Image Implements ICommandHost.GetImage
