@@ -5,20 +5,13 @@ Imports System.Windows.Forms
 ' after the other.
 Public Module Avvio
 
-    ''' <summary>The main window, the default instance (My.Forms) the program's own code reaches.</summary>
-    Public Function FinestraPrincipale() As frmDorvoRio
-        Dim myProject As Type = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject")
-        Dim forms As Object = myProject.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-        Return CType(forms.GetType.GetProperty("frmDorvoRio").GetValue(forms), frmDorvoRio)
-    End Function
-
     ''' <summary>
     ''' Clicks the ribbon command of that key and returns the view it loads. The main window's view panel
     ''' is shown in a window of its own (the main window stays hidden: its Shown is the start), so a view
     ''' runs its Load before the panel reports it loaded, as in the program.
     ''' </summary>
     Public Function VistaDa(ByVal key As String) As DorvoRio.viewBase
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         ' still in the hidden main window (moved out once, it stays in its window)
         Dim contenitore As Control = f.Controls.Find("uiVistaPanelContainer", True).FirstOrDefault
         If contenitore IsNot Nothing Then
@@ -37,7 +30,7 @@ Public Module Avvio
     ''' built, the register initialised). Done once for each main window (the default one when none).
     ''' </summary>
     Public Sub AvvioInizializzato(Optional ByVal principale As frmDorvoRio = Nothing)
-        If principale Is Nothing Then principale = FinestraPrincipale()
+        If principale Is Nothing Then principale = Schermi.Principale()
         If mInizializzate.Contains(principale) Then Exit Sub
         mInizializzate.Add(principale)
         Manager.CFGManager.caricaImpostazioni()
@@ -50,44 +43,19 @@ Public Module Avvio
     ''' <summary>The login window's answer: user name and password typed, OK clicked.</summary>
     Public Function Accedi(ByVal nome As String, ByVal password As String) As Action(Of Form)
         Return Sub(f)
-                   CType(Controllo(f, "txtNome"), TextBox).Text = nome
-                   CType(Controllo(f, "txtPassword"), TextBox).Text = password
-                   Pulsante("btnOK")(f)
+                   CType(Ctl(f, "txtNome"), TextBox).Text = nome
+                   CType(Ctl(f, "txtPassword"), TextBox).Text = password
+                   Clic("btnOK")(f)
                End Sub
     End Function
 
     ''' <summary>Clicks the ribbon command of that key on the main window (the default one when none), as the user does.</summary>
     Public Sub Comanda(ByVal key As String, Optional ByVal principale As frmDorvoRio = Nothing)
-        If principale Is Nothing Then principale = FinestraPrincipale()
+        If principale Is Nothing Then principale = Schermi.Principale()
         AvvioInizializzato(principale)
         principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key}))
         Application.DoEvents()
     End Sub
-
-    ''' <summary>Clicks the command of that key on a view's command bars.</summary>
-    Public Sub ComandoVista(ByVal vista As Control, ByVal key As String)
-        For Each item As ToolStripItem In Voci(vista)
-            Dim c As Janus.Windows.UI.CommandBars.UICommand = TryCast(item.Tag, Janus.Windows.UI.CommandBars.UICommand)
-            If c IsNot Nothing AndAlso c.Key = key Then
-                item.PerformClick()
-                Return
-            End If
-        Next
-        Throw New ArgumentException("comando " & key & " non trovato")
-    End Sub
-
-    Private Iterator Function Voci(ByVal c As Control) As IEnumerable(Of ToolStripItem)
-        If TypeOf c Is ToolStrip Then
-            For Each i As ToolStripItem In CType(c, ToolStrip).Items
-                Yield i
-            Next
-        End If
-        For Each figlio As Control In c.Controls
-            For Each i As ToolStripItem In Voci(figlio)
-                Yield i
-            Next
-        Next
-    End Function
 
     ''' <summary>Runs a member of the window that only its own events reach (a handler, a private step).</summary>
     Public Function Chiama(ByVal oggetto As Object, ByVal nome As String, ByVal ParamArray argomenti() As Object) As Object
@@ -100,18 +68,6 @@ Public Module Avvio
         Dim p As Reflection.PropertyInfo = oggetto.GetType.GetProperty(nome, tutti)
         If p IsNot Nothing Then Return p.GetValue(oggetto)
         Return oggetto.GetType.GetField(nome, tutti).GetValue(oggetto)
-    End Function
-
-    ''' <summary>The control of that name inside the window (late bound: the designers' fields are Friend).</summary>
-    Public Function Controllo(ByVal schermo As Control, ByVal nome As String) As Object
-        Dim trovati() As Control = schermo.Controls.Find(nome, True)
-        If trovati.Length = 0 Then Throw New ArgumentException(nome & " non trovato in " & schermo.Name)
-        Return trovati(0)
-    End Function
-
-    ''' <summary>An answer that clicks the button of that name.</summary>
-    Public Function Pulsante(ByVal nome As String) As Action(Of Form)
-        Return Sub(f) CType(Controllo(f, nome), Button).PerformClick()
     End Function
 
     ''' <summary>
@@ -127,7 +83,7 @@ Public Module Avvio
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.Modal AndAlso f.Visible AndAlso visti.Add(f) Then
-                                           If TypeOf f Is frmMsgBox Then messaggi.Add(CType(Controllo(f, "lblMsg"), Control).Text)
+                                           If TypeOf f Is frmMsgBox Then messaggi.Add(CType(Ctl(f, "lblMsg"), Control).Text)
                                            Dim risposta As Action(Of Form) = If(coda.Count > 0, coda.Dequeue, Sub(x) x.Close())
                                            f.BeginInvoke(Sub()
                                                              Try

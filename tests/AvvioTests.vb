@@ -24,7 +24,7 @@ Public Class AvvioTests
         ' handlers: not shown, as Mono's grid keeps repainting lists longer than their box.
         Dim f As New frmFiltroGenerale
         Chiama(f, "frmFiltroGenerale_Load", f, EventArgs.Empty)
-        Dim riga = Function(griglia As String) CType(Controllo(f, griglia), GridEX).GetRows.Single(Function(r) CStr(r.Cells("Codice").Value) = marchio)
+        Dim riga = Function(griglia As String) CType(Ctl(f, griglia), GridEX).GetRows.Single(Function(r) CStr(r.Cells("Codice").Value) = marchio)
         riga("grdMarchio").IsChecked = True
 
         ' Registra selezioni: the name typed in the box lists the filter; Imposta esclusione ticks its
@@ -35,13 +35,13 @@ Public Class AvvioTests
                         d.Controls.OfType(Of TextBox).Single.Text = nome
                         d.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()
                     End Sub)
-        Dim filtri As GridEX = Controllo(f, "grdFiltro")
+        Dim filtri As GridEX = Ctl(f, "grdFiltro")
         filtri.MoveTo(filtri.GetRows.Single(Function(r) CStr(r.Cells("Filtro").Value) = nome))
         Chiama(f, "cmdImpostaFiltro_Click", Membro(f, "cmdImpostaEsclusione"), EventArgs.Empty)
-        Assert.Same(Membro(f, "tabEsclusione"), CType(Controllo(f, "UiTab1"), Janus.Windows.UI.Tab.UITab).SelectedTab)
+        Assert.Same(Membro(f, "tabEsclusione"), CType(Ctl(f, "UiTab1"), Janus.Windows.UI.Tab.UITab).SelectedTab)
         Assert.True(riga("grdEscludiMarchio").IsChecked)
-        Assert.True(CType(Controllo(f, "chkAttivaEsclusioni"), CheckBox).Checked)
-        Dim msg As List(Of String) = Rispondendo(Sub() Chiama(f, "cmdEliminaFiltro_Click", Nothing, EventArgs.Empty), Pulsante("btnSi"))
+        Assert.True(CType(Ctl(f, "chkAttivaEsclusioni"), CheckBox).Checked)
+        Dim msg As List(Of String) = Rispondendo(Sub() Chiama(f, "cmdEliminaFiltro_Click", Nothing, EventArgs.Empty), Clic("btnSi"))
         Assert.Equal({"Eliminare il filtro " & nome & "?"}, msg.ToArray)
         Assert.DoesNotContain(filtri.GetRows, Function(r) CStr(r.Cells("Filtro").Value) = nome)
 
@@ -56,7 +56,7 @@ Public Class AvvioTests
     <Fact>
     Public Sub J170_packing_lists_waiting_are_announced()
         TestDb.Connetti("SERVER")
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         CurrentUser.GetInstance.Login("admin", "admin")
         f.GetType.GetField("UtenteCorrente", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CurrentUser.GetInstance)
         Dim cartella As String = Path.Combine(Path.GetTempPath, Nuovo("pl")) & Path.DirectorySeparatorChar
@@ -97,7 +97,7 @@ Public Class AvvioTests
     <Fact>
     Public Sub J176_register_serial_port_set_up_from_the_settings()
         TestDb.Connetti("SERVER")
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         Dim tipo As Integer = CFGManager.TipoCassa
         Try
             Dim errori As String = "SELECT COUNT(*) FROM LogSistema WHERE Messaggio = 'Errore nell''apertura della cassa fiscale XON/XOFF'"
@@ -149,7 +149,7 @@ Public Class AvvioTests
         Dim negozio As New NegoziManager.Negozio(Nuovo("N"), 0, "Negozio di prova", "", "", "", "", "", "", "", "", "")
         TestDb.Sql("INSERT INTO Stagione (IDStagione, IDNegozio, DataInizio, DataFine, Anno, Stagione) VALUES (@p0, @p1, @p2, @p3, '31', 'PE')",
                    New Random().Next(1000000, Integer.MaxValue), negozio.ma, Today.AddDays(-10), Today.AddDays(10))
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         Dim stagione As String = CFGManager.StagioneCorrente
         Try
             CFGManager.StagioneCorrente = "AI2030"
@@ -195,7 +195,7 @@ Public Class AvvioTests
         TestDb.Connetti("SERVER")
         Dim impostazioni As Object = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MySettings").GetProperty("Default").GetValue(Nothing)
         CType(impostazioni, Configuration.ApplicationSettingsBase)("cnnDbNegozi") = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         Dim risposta As Action(Of Form) = Sub(x) If TypeOf x Is frmLogin Then Accedi("admin", "admin")(x) Else x.Close()
         Rispondendo(Sub() Chiama(f, "frmDorvoRio_Shown", f, EventArgs.Empty), risposta, risposta, risposta, risposta)
     End Sub

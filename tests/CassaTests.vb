@@ -80,13 +80,6 @@ Public Class CassaTests
         Chiama(vista, "cmdViewManager_CommandClick", cm, New Janus.Windows.UI.CommandBars.CommandEventArgs(cm.Commands.Cast(Of Janus.Windows.UI.CommandBars.UICommand).First(Function(c) c.Key = chiave)))
     End Sub
 
-    ''' <summary>The main window's default instance (My.Forms), through which the program opens its views.</summary>
-    Private Shared Function Principale() As DorvoRio.frmDorvoRio
-        Dim my As Type = GetType(DorvoRio.frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject")
-        Dim forms As Object = my.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
-        Return CType(forms.GetType.GetProperty("frmDorvoRio").GetValue(forms), DorvoRio.frmDorvoRio)
-    End Function
-
     ''' <summary>
     ''' Shows a view as the main window's panel does, and starts it as its LoadedObjectView
     ''' notification does (VistaCaricata); the view is disposed with its window.

@@ -25,7 +25,7 @@ Public Class NegoziTests
     ''' <summary>Anagrafiche > Negozi with that store chosen in its list.</summary>
     Private Shared Function Negozi(ByVal negozio As NegoziManager.Negozio) As viewNegozi
         Dim v As viewNegozi = VistaDa("AnagraficaNegozi")
-        CType(Controllo(v, "cmbIDNegozio"), Object).Value = negozio.ma
+        CType(Ctl(v, "cmbIDNegozio"), Object).Value = negozio.ma
         Application.DoEvents()
         Return v
     End Function
@@ -35,10 +35,10 @@ Public Class NegoziTests
     Public Sub J34_store_master_data_saved()
         Dim negozio As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(negozio)
-        Assert.Equal("Via Roma 1", CType(Controllo(v, "edIndirizzo"), Control).Text)
-        CType(Controllo(v, "edIndirizzo"), Control).Text = "Corso Italia 5"
-        CType(Controllo(v, "edTelefono"), Control).Text = "0212345"
-        Dim msg As List(Of String) = Rispondendo(Sub() CType(Controllo(v, "btnSalva"), Button).PerformClick(), Pulsante("btnSi"))
+        Assert.Equal("Via Roma 1", CType(Ctl(v, "edIndirizzo"), Control).Text)
+        CType(Ctl(v, "edIndirizzo"), Control).Text = "Corso Italia 5"
+        CType(Ctl(v, "edTelefono"), Control).Text = "0212345"
+        Dim msg As List(Of String) = Rispondendo(Sub() CType(Ctl(v, "btnSalva"), Button).PerformClick(), Clic("btnSi"))
         Assert.Equal({"Vuoi veramente aggiornare i dati del negozio '" & negozio.ma & "'?", "Modifiche negozio registrate"}, msg.ToArray)
         Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(negozio.ma)
         Assert.Equal("Corso Italia 5", letto.Indirizzo)
@@ -52,14 +52,14 @@ Public Class NegoziTests
         Dim esistente As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(esistente)
         Dim codice As String = Nuovo("N")
-        ComandoVista(v, "NuovoNegozio")
-        Dim salva = Sub() CType(Controllo(v, "btnSalva"), Button).PerformClick()
+        Comando(v, "NuovoNegozio")
+        Dim salva = Sub() CType(Ctl(v, "btnSalva"), Button).PerformClick()
         Dim msg As List(Of String) = Rispondendo(salva)
-        CType(Controllo(v, "edCodice"), Control).Text = codice
+        CType(Ctl(v, "edCodice"), Control).Text = codice
         msg.AddRange(Rispondendo(salva))
-        CType(Controllo(v, "cmbIDCliente"), Object).Value = esistente.Cliente
-        CType(Controllo(v, "edDescrizione"), Control).Text = ""
-        msg.AddRange(Rispondendo(salva, Pulsante("btnSi")))
+        CType(Ctl(v, "cmbIDCliente"), Object).Value = esistente.Cliente
+        CType(Ctl(v, "edDescrizione"), Control).Text = ""
+        msg.AddRange(Rispondendo(salva, Clic("btnSi")))
         Assert.Equal({"Codice Negozio non definito." & vbCr & "Impossibile salvare i dati.", "Codice Cliente non definito." & vbCr & "Impossibile salvare i dati.",
                       "Vuoi veramente creare il negozio '" & codice & "'?", "Nuovo negozio registrato"}, msg.ToArray)
         Dim creato As NegoziManager.Negozio = New NegoziManager().leggiNegozio(codice)
@@ -73,27 +73,27 @@ Public Class NegoziTests
     Public Sub J36_store_disabled_and_deleted()
         Dim negozio As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(negozio)
-        Rispondendo(Sub() ComandoVista(v, "DisabilitaNegozio"), Pulsante("btnSi"))
+        Rispondendo(Sub() Comando(v, "DisabilitaNegozio"), Clic("btnSi"))
         Assert.Equal(1, New NegoziManager().leggiNegozio(negozio.ma).disabilitato)
-        Assert.True(CType(Controllo(v, "chkDisabilitato"), CheckBox).Checked)
+        Assert.True(CType(Ctl(v, "chkDisabilitato"), CheckBox).Checked)
 
         TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", negozio.ma)
-        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "CancellaNegozio"), Pulsante("btnSi"))
+        Dim msg As List(Of String) = Rispondendo(Sub() Comando(v, "CancellaNegozio"), Clic("btnSi"))
         Assert.Equal("Il negozio ha dei movimenti di carico/scarico associati: IMPOSSIBILE CANCELLARLO", msg.Last)
         Assert.NotNull(New NegoziManager().leggiNegozio(negozio.ma))
 
         Dim senza As NegoziManager.Negozio = NuovoNegozio()
         v = Negozi(senza)
-        Rispondendo(Sub() ComandoVista(v, "CancellaNegozio"), Pulsante("btnSi"))
+        Rispondendo(Sub() Comando(v, "CancellaNegozio"), Clic("btnSi"))
         Assert.Null(New NegoziManager().leggiNegozio(senza.ma))
     End Sub
 
     ''' <summary>The operator window's answer: name and code typed, OK clicked.</summary>
     Private Shared Function Operatore(ByVal nome As String, ByVal codice As String) As Action(Of Form)
         Return Sub(f)
-                   CType(Controllo(f, "edNome"), Control).Text = nome
-                   CType(Controllo(f, "edCodice"), Control).Text = codice
-                   Pulsante("btnOK")(f)
+                   CType(Ctl(f, "edNome"), Control).Text = nome
+                   CType(Ctl(f, "edCodice"), Control).Text = codice
+                   Clic("btnOK")(f)
                End Sub
     End Function
 
@@ -102,22 +102,22 @@ Public Class NegoziTests
     Public Sub J37_store_operators_new_modify_delete()
         Dim negozio As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(negozio)
-        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "NuovoOperatore"),
+        Dim msg As List(Of String) = Rispondendo(Sub() Comando(v, "NuovoOperatore"),
                                                  Sub(f)
-                                                     Pulsante("btnOK")(f)
+                                                     Clic("btnOK")(f)
                                                      Operatore("Mario", "M1")(f)
                                                  End Sub)
         Assert.Equal({"Nessun nome Operatore inserito"}, msg.ToArray)
         Assert.Equal("M1", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Mario'", negozio.ma))
 
-        Dim griglia As Janus.Windows.GridEX.GridEX = Controllo(v, "grdOperatori")
+        Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(v, "grdOperatori")
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Mario"))
-        Rispondendo(Sub() ComandoVista(v, "ModificaOperatore"), Operatore("Maria", "M2"))
+        Rispondendo(Sub() Comando(v, "ModificaOperatore"), Operatore("Maria", "M2"))
         Assert.Equal("M2", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Maria'", negozio.ma))
         Assert.Equal(1, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.ma))
 
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Maria"))
-        Rispondendo(Sub() ComandoVista(v, "CancellaOperatore"), Pulsante("btnOK"))
+        Rispondendo(Sub() Comando(v, "CancellaOperatore"), Clic("btnOK"))
         Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.ma))
         Assert.Empty(griglia.GetRows)
     End Sub
@@ -129,32 +129,32 @@ Public Class NegoziTests
         Dim negozio As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(negozio)
         Dim date_ = Sub(f As Form, inizio As Date, fine As Date)
-                        CType(Controllo(f, "ccInizio"), Object).Value = inizio
-                        CType(Controllo(f, "ccFine"), Object).Value = fine
+                        CType(Ctl(f, "ccInizio"), Object).Value = inizio
+                        CType(Ctl(f, "ccFine"), Object).Value = fine
                     End Sub
-        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "NuovaStagione"),
+        Dim msg As List(Of String) = Rispondendo(Sub() Comando(v, "NuovaStagione"),
                     Sub(f)
-                        CType(Controllo(f, "cmbTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
-                        CType(Controllo(f, "edAnno"), Control).Text = "31"
+                        CType(Ctl(f, "cmbTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                        CType(Ctl(f, "edAnno"), Control).Text = "31"
                         date_(f, Today.AddDays(1), Today.AddDays(-1))
-                        Pulsante("btnOK")(f)
+                        Clic("btnOK")(f)
                         date_(f, Today.AddDays(-10), Today.AddDays(10))
-                        Pulsante("btnOK")(f)
+                        Clic("btnOK")(f)
                     End Sub)
         Assert.Equal({"Errore nell'aggiornamento della stagione, intervallo date errato"}, msg.ToArray)
         Assert.Equal("PE31", Stagione.StagioneCorrente(New NegoziManager().leggiNegozio(negozio.ma), Today))
         ' the start's season of the store, from its calendar
-        Assert.Equal("PE2031", FinestraPrincipale().CaricaStagioneDaDB(New NegoziManager().leggiNegozio(negozio.ma), False))
+        Assert.Equal("PE2031", Schermi.Principale().CaricaStagioneDaDB(New NegoziManager().leggiNegozio(negozio.ma), False))
 
-        Dim griglia As Janus.Windows.GridEX.GridEX = Controllo(v, "grdStagioni")
+        Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(v, "grdStagioni")
         Assert.Equal({"31P"}, griglia.GetRows.Select(Function(r) CStr(r.Cells("AnnoStagione").Value)).ToArray)
-        Rispondendo(Sub() ComandoVista(v, "ModificaStagione"), Sub(f)
+        Rispondendo(Sub() Comando(v, "ModificaStagione"), Sub(f)
                                                                    date_(f, Today.AddDays(-30), Today.AddDays(-20))
-                                                                   Pulsante("btnOK")(f)
+                                                                   Clic("btnOK")(f)
                                                                End Sub)
         Assert.Equal(Today.AddDays(-20), CDate(TestDb.Sql("SELECT DataFine FROM Stagione WHERE IDNegozio = @p0", negozio.ma)).Date)
 
-        Rispondendo(Sub() ComandoVista(v, "CancellaStagione"), Pulsante("btnSi"))
+        Rispondendo(Sub() Comando(v, "CancellaStagione"), Clic("btnSi"))
         Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Stagione WHERE IDNegozio = @p0", negozio.ma))
     End Sub
 
@@ -178,15 +178,15 @@ Public Class NegoziTests
         ' the window the Gruppi Web command of the stores' view opens
         Dim msg As List(Of String) = Rispondendo(Sub() Call New frmGruppiNegozi().ShowDialog(),
                     Sub(f)
-                        Dim g As Janus.Windows.GridEX.GridEX = Controllo(f, "grdGruppo")
+                        Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "grdGruppo")
                         g.MoveToNewRecord()
                         g.SetValue("Gruppo", gruppo)
                         g.SetValue("Descrizione", "Gruppo di prova")
                         g.UpdateData()
-                        spunta(Controllo(f, "grdNegozi"), "Negozio", negozio.ma)
-                        spunta(Controllo(f, "grdMarchi"), "Codice", marchio)
-                        Pulsante("btnOK")(f)
-                        Pulsante("btnEsporta")(f)
+                        spunta(Ctl(f, "grdNegozi"), "Negozio", negozio.ma)
+                        spunta(Ctl(f, "grdMarchi"), "Codice", marchio)
+                        Clic("btnOK")(f)
+                        Clic("btnEsporta")(f)
                         f.Close()
                     End Sub)
         Assert.Equal({"Aggiornamento Gruppi Negozi EFFETTUATO."}, msg.ToArray)
@@ -203,7 +203,7 @@ Public Class NegoziTests
 
     ''' <summary>Clicks the button beside a date, types the date and confirms it with Enter, as the user does.</summary>
     Private Shared Sub CambiaData(ByVal v As viewNegozi, ByVal pulsante As String, ByVal casella As String, ByVal data As String)
-        Dim bottone As Button = Controllo(v, pulsante)
+        Dim bottone As Button = Ctl(v, pulsante)
         ' the tab the dates are on, brought to the front
         Dim c As Control = bottone
         While c.Parent IsNot Nothing
@@ -211,7 +211,7 @@ Public Class NegoziTests
             c = c.Parent
         End While
         bottone.PerformClick()
-        CType(Controllo(v, casella), Control).Text = data
+        CType(Ctl(v, casella), Control).Text = data
         Chiama(v, casella & "_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
     End Sub
 
@@ -226,7 +226,7 @@ Public Class NegoziTests
                                                      CambiaData(v, "btnRicezioneSync", "dtaRicezioneSync", Now.AddDays(2).ToString)
                                                      CambiaData(v, "btnRicezioneSync", "dtaRicezioneSync", data.ToString)
                                                      CambiaData(v, "btnInvioSync", "dtaInvioSync", data.AddHours(1).ToString)
-                                                 End Sub, Pulsante("btnSi"), Sub(m) m.Close(), Pulsante("btnSi"), Pulsante("btnSi"), Pulsante("btnSi"), Pulsante("btnSi"))
+                                                 End Sub, Clic("btnSi"), Sub(m) m.Close(), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
         Assert.Equal("Non è possibile inserire una data futura!", msg(1))
         Assert.Equal("Confermi la data " & data.ToString & "?", msg(3))
         Assert.Equal(data, CDate(TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
@@ -246,12 +246,12 @@ Public Class NegoziTests
             Rispondendo(Sub()
                             CambiaData(v, "btnSyncDradetix", "dtaSyncDradetix", data.ToString)
                             CambiaData(v, "btnSyncFCDradetix", "dtaSyncFCDradetix", data.AddDays(1).ToString)
-                        End Sub, Pulsante("btnSi"), Pulsante("btnSi"), Pulsante("btnSi"), Pulsante("btnSi"))
+                        End Sub, Clic("btnSi"), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
             Assert.Equal(data, CDate(TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
             Assert.Equal(data.AddDays(1), CDate(TestDb.Sql("SELECT SyncFCDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
 
             TestDb.Sql("UPDATE Negozio SET DataStartUP = GETDATE() WHERE IDNegozio = @p0", negozio.ma)
-            Rispondendo(Sub() CType(Controllo(v, "btnResetSellout"), Button).PerformClick(), Pulsante("btnSi"))
+            Rispondendo(Sub() CType(Ctl(v, "btnResetSellout"), Button).PerformClick(), Clic("btnSi"))
             Assert.Equal(DBNull.Value, TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma))
             Assert.Equal(DBNull.Value, TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.ma))
         Finally
@@ -273,7 +273,7 @@ Public Class NegoziTests
         Try
             Dim v As viewNegozi = Negozi(negozio)
             Dim data As Date = Today.AddDays(-1)
-            Dim msg As List(Of String) = Rispondendo(Sub() CambiaData(v, "btnStartUP", "dtaStartUP", data.ToString), Pulsante("btnSi"), Pulsante("btnSi"))
+            Dim msg As List(Of String) = Rispondendo(Sub() CambiaData(v, "btnStartUP", "dtaStartUP", data.ToString), Clic("btnSi"), Clic("btnSi"))
             Assert.Equal(2, msg.Count)
             Assert.Equal(data, CDate(TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
             Dim file As String = IO.Directory.GetFiles(cartella).Single
@@ -295,34 +295,34 @@ Public Class NegoziTests
         CurrentUser.GetInstance.Login("admin", "admin")
         Dim v As viewBase = VistaDa("AnagraficaUtenti")
         Dim nome As String = Nuovo("u")
-        Dim testo = Sub(casella As String, valore As String) CType(Controllo(v, casella), Control).Text = valore
-        Dim salva = Sub() CType(Controllo(v, "btnSalva"), Button).PerformClick()
-        ComandoVista(v, "Nuovo")
+        Dim testo = Sub(casella As String, valore As String) CType(Ctl(v, casella), Control).Text = valore
+        Dim salva = Sub() CType(Ctl(v, "btnSalva"), Button).PerformClick()
+        Comando(v, "Nuovo")
         testo("edNome", nome)
         testo("edDescrizione", "Cassiera")
         testo("edPassword", "pw1")
         testo("edConfermaPsw", "pw1")
-        CType(Controllo(v, "comboTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "operatore"
-        CType(Controllo(v, "cmbIDNegozio"), Object).Value = negozio.ma
-        Rispondendo(salva, Pulsante("btnSi"))
+        CType(Ctl(v, "comboTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "operatore"
+        CType(Ctl(v, "cmbIDNegozio"), Object).Value = negozio.ma
+        Rispondendo(salva, Clic("btnSi"))
         Assert.True(CurrentUser.GetInstance.Login(nome, "pw1"))
         Assert.Equal(CurrentUser.TipoUtente.operatore, CurrentUser.GetInstance.Tipo)
         Assert.Equal(negozio.ma, CurrentUser.GetInstance.NegozioAssociato)
         CurrentUser.GetInstance.Login("admin", "admin")
 
-        Dim griglia As Janus.Windows.GridEX.GridEX = Controllo(v, "gridUtenti")
+        Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(v, "gridUtenti")
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = nome))
         testo("edPassword", "pw2")
         testo("edConfermaPsw", "pw2")
-        Rispondendo(salva, Pulsante("btnSi"))
+        Rispondendo(salva, Clic("btnSi"))
         Assert.True(CurrentUser.GetInstance.Login(nome, "pw2"))
         CurrentUser.GetInstance.Login("admin", "admin")
 
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "admin"))
-        Dim msg As List(Of String) = Rispondendo(Sub() ComandoVista(v, "Cancella"))
+        Dim msg As List(Of String) = Rispondendo(Sub() Comando(v, "Cancella"))
         Assert.Equal({"Impossibile cancellare l'utente corrente!"}, msg.ToArray)
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = nome))
-        Rispondendo(Sub() ComandoVista(v, "Cancella"), Pulsante("btnSi"))
+        Rispondendo(Sub() Comando(v, "Cancella"), Clic("btnSi"))
         Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Utente WHERE Nome = @p0", nome))
     End Sub
 

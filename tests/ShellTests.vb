@@ -27,16 +27,16 @@ Public Class ShellTests
         Dim utente As CurrentUser = Nothing
         Dim msg As List(Of String) = Rispondendo(Sub() Call New frmLogin().Avvia(utente),
                                                  Sub(f)
-                                                     CType(Controllo(f, "txtNome"), TextBox).Text = "admin"
-                                                     CType(Controllo(f, "txtPassword"), TextBox).Text = "sbagliata"
-                                                     Pulsante("btnOK")(f)
+                                                     CType(Ctl(f, "txtNome"), TextBox).Text = "admin"
+                                                     CType(Ctl(f, "txtPassword"), TextBox).Text = "sbagliata"
+                                                     Clic("btnOK")(f)
                                                      Accedi("admin", "admin")(f)
                                                  End Sub)
         Assert.Equal({"Utente o password non validi."}, msg.ToArray)
         Assert.True(utente.Autorizzato)
         Assert.Equal("admin", utente.Nome)
 
-        Rispondendo(Sub() Call New frmLogin().Avvia(utente), Pulsante("btnAnnulla"))
+        Rispondendo(Sub() Call New frmLogin().Avvia(utente), Clic("btnAnnulla"))
         Assert.Null(utente)
     End Sub
 
@@ -50,11 +50,11 @@ Public Class ShellTests
         Dim scelta As New frmSceltaNegozio(CFGManager.IDNegozio, Nothing, True)
         Rispondendo(Sub() scelta.ShowDialog(),
                     Sub(f)
-                        Dim g As Janus.Windows.GridEX.GridEX = Controllo(f, "grdNegozi")
+                        Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "grdNegozi")
                         For Each r As Janus.Windows.GridEX.GridEXRow In g.GetDataRows
                             r.IsChecked = CStr(r.Cells("Negozio").Value) = scelto
                         Next
-                        Pulsante("btnOK")(f)
+                        Clic("btnOK")(f)
                     End Sub)
         Assert.Equal(DialogResult.OK, scelta.DialogResult)
         Assert.Equal({scelto}, scelta.IDNegozio.ToArray)
@@ -65,7 +65,7 @@ Public Class ShellTests
     ' on a till, a register other than 0.
     <Fact>
     Public Sub J03_first_run_setup_records_store_season_and_register()
-        Dim principale As frmDorvoRio = FinestraPrincipale()
+        Dim principale As frmDorvoRio = Schermi.Principale()
         TestDb.Connetti("SERVER")
         Assert.True(principale.VerificaNegozioImpostato("SERVER"))
         Assert.False(principale.VerificaNegozioImpostato("NONCE"))
@@ -82,12 +82,12 @@ Public Class ShellTests
             Dim impostazioni As New frmImpostazioni
             Dim msg As List(Of String) = Rispondendo(Sub() impostazioni.ShowDialog(),
                         Sub(f)
-                            CType(Controllo(f, "cmbIDNegozio"), Janus.Windows.EditControls.UIComboBox).SelectedValue = negozio
-                            CType(Controllo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
-                            CType(Controllo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2031
-                            Pulsante("btnOK")(f)
-                            CType(Controllo(f, "edCassaPredefinita"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2
-                            Pulsante("btnOK")(f)
+                            CType(Ctl(f, "cmbIDNegozio"), Janus.Windows.EditControls.UIComboBox).SelectedValue = negozio
+                            CType(Ctl(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                            CType(Ctl(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2031
+                            Clic("btnOK")(f)
+                            CType(Ctl(f, "edCassaPredefinita"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2
+                            Clic("btnOK")(f)
                         End Sub)
             Assert.Equal({"Indicare la cassa predefinita."}, msg.ToArray)
             Assert.Equal(DialogResult.OK, impostazioni.DialogResult)
@@ -109,10 +109,10 @@ Public Class ShellTests
         TestDb.Connetti("SERVER")
         AvvioInizializzato()
         Dim codice As String = Nuovo("W")
-        Dim msg As List(Of String) = Rispondendo(Sub() Chiama(FinestraPrincipale, "frmDorvoRio_KeyDown", Nothing, New KeyEventArgs(Keys.I Or Keys.Control Or Keys.Shift Or Keys.Alt)),
+        Dim msg As List(Of String) = Rispondendo(Sub() Chiama(Schermi.Principale, "frmDorvoRio_KeyDown", Nothing, New KeyEventArgs(Keys.I Or Keys.Control Or Keys.Shift Or Keys.Alt)),
                     Sub(f)
-                        CType(Controllo(f, "txtCodiceCliente"), TextBox).Text = codice
-                        Pulsante("UiConferma")(f)
+                        CType(Ctl(f, "txtCodiceCliente"), TextBox).Text = codice
+                        Clic("UiConferma")(f)
                     End Sub)
         Assert.Equal({"Impostazioni salvate con successo!"}, msg.ToArray)
         Dim generale As New XMLFileConfig(".\ConfigurationFiles\Generale.xml")
@@ -128,12 +128,12 @@ Public Class ShellTests
         Try
             Rispondendo(Sub() Comanda("Impostazioni"),
                         Sub(f)
-                            CType(Controllo(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
-                            CType(Controllo(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2032
-                            Pulsante("btnOK")(f)
+                            CType(Ctl(f, "cmbStagione"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "PE"
+                            CType(Ctl(f, "edAnnoStagione"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 2032
+                            Clic("btnOK")(f)
                         End Sub)
             Assert.Equal("PE2032", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("StagioneCorrente", ""))
-            Assert.EndsWith(" - Stagione di Vendita PE2032", FinestraPrincipale().Text)
+            Assert.EndsWith(" - Stagione di Vendita PE2032", Schermi.Principale().Text)
         Finally
             CFGManager.StagioneCorrente = "AI" & Now.Year
         End Try
@@ -148,26 +148,26 @@ Public Class ShellTests
         Try
             Dim msg As List(Of String) = Rispondendo(Sub() Comanda("ModalitaRT"),
                         Sub(f)
-                            CType(Controllo(f, "edMatricola"), TextBox).Text = ""
-                            Pulsante("btnOK")(f)
-                            CType(Controllo(f, "edMatricola"), TextBox).Text = "99MEX012345"
-                            Pulsante("btnOK")(f)
-                        End Sub, Sub(m) m.Close(), Pulsante("btnSi"))
+                            CType(Ctl(f, "edMatricola"), TextBox).Text = ""
+                            Clic("btnOK")(f)
+                            CType(Ctl(f, "edMatricola"), TextBox).Text = "99MEX012345"
+                            Clic("btnOK")(f)
+                        End Sub, Sub(m) m.Close(), Clic("btnSi"))
             Assert.Equal({"Inserisci la matricola della cassa RT.", "Abilitare la modalità RT per la cassa 99MEX012345?"}, msg.ToArray)
             Assert.True(CFGManager.CassaModalitaRT)
             Assert.Equal("99MEX012345", CFGManager.CassaMatricolaFiscale)
-            Assert.False(CType(Membro(FinestraPrincipale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled)
+            Assert.False(CType(Membro(Schermi.Principale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled)
         Finally
             CFGManager.CassaModalitaRT = False
             CFGManager.CassaMatricolaFiscale = matricola
-            CType(Membro(FinestraPrincipale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled = True
+            CType(Membro(Schermi.Principale, "btnAbilitamodalitaRT"), Janus.Windows.Ribbon.ButtonCommand).Enabled = True
         End Try
     End Sub
 
     ' Opzioni Visualizzazione: the memory bar shown makes the clock tick fill it; the status bar hides.
     <Fact>
     Public Sub J08_display_options_show_memory_and_status_bars()
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         AvvioInizializzato()
         Dim premi = Sub(key As String, stato As Boolean) f.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = key, .Checked = stato}))
         premi("BarraDiMemoria", True)
@@ -195,7 +195,7 @@ Public Class ShellTests
         Dim testo As String = Nothing
         Rispondendo(Sub() Comanda("Informazioni"),
                     Sub(f)
-                        testo = CType(Controllo(f, "TextBox2"), TextBox).Text
+                        testo = CType(Ctl(f, "TextBox2"), TextBox).Text
                         f.Close()
                     End Sub)
         Assert.StartsWith(New ClientiManager().leggiCliente("1").RagioneSociale & vbCrLf, testo)
@@ -211,7 +211,7 @@ Public Class ShellTests
         Dim registra As New frmAboutVersioneLimitata
         Dim msg As List(Of String) = Rispondendo(Sub()
                                                      For Each chiave As String In {"abc", "123456789"}
-                                                         CType(Controllo(registra, "txtActivationKey"), TextBox).Text = chiave
+                                                         CType(Ctl(registra, "txtActivationKey"), TextBox).Text = chiave
                                                          Chiama(registra, "UiAttiva_Click", Nothing, EventArgs.Empty)
                                                      Next
                                                  End Sub)
@@ -230,12 +230,12 @@ Public Class ShellTests
         ' the messages older than a month are pruned when the list is read
         TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (DATEADD(month, -2, GETDATE()), 'INFO', 'T', @p0, 0)", testo & "v")
         TestDb.Sql("INSERT INTO LogSistema (Data, Livello, Chiamante, Messaggio) VALUES (DATEADD(month, -2, GETDATE()), 'INFO', 'T', @p0)", testo & "v")
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         f.GridEXSystemLog.DataSource = f.CaricaLogSistema()
         f.GridEXLog.DataSource = f.CaricaLog()
         Assert.Equal(0, TestDb.Sql("SELECT (SELECT COUNT(*) FROM LogUtente WHERE Messaggio = @p0) + (SELECT COUNT(*) FROM LogSistema WHERE Messaggio = @p0)", testo & "v"))
         f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo))
-        Rispondendo(Sub() f.ControllaLogUtente(True), Pulsante("btnSi"))
+        Rispondendo(Sub() f.ControllaLogUtente(True), Clic("btnSi"))
         Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
         Assert.DoesNotContain(f.GridEXLog.GetRows, Function(r) CStr(r.Cells("Messaggio").Value) = testo)
     End Sub
@@ -277,7 +277,7 @@ Public Class ShellTests
         CurrentUser.GetInstance.Login("admin", "admin")
         f.GetType.GetField("UtenteCorrente", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CurrentUser.GetInstance)
         f.DatiModificati = True
-        Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Esci", f), Pulsante("btnNo"))
+        Dim msg As List(Of String) = Rispondendo(Sub() Comanda("Esci", f), Clic("btnNo"))
         Assert.Equal({"SEI SICURO DI VOLER USCIRE SENZA SALVARE I DATI MODIFICATI?"}, msg.ToArray)
         Assert.False(f.IsDisposed)
         f.DatiModificati = False
@@ -289,7 +289,7 @@ Public Class ShellTests
     ' twelfth tick it retries sending the documents not yet sent.
     <Fact>
     Public Sub J164_task_monitor_runs_in_both_modes()
-        Dim f As frmDorvoRio = FinestraPrincipale()
+        Dim f As frmDorvoRio = Schermi.Principale()
         Try
             For Each modalita As String In {"SERVER", "CLIENT"}
                 TestDb.Connetti(modalita)
