@@ -725,13 +725,7 @@ SaltaCaricamento:
 
             Dim dt As DataTable = CType(gridArticoli.DataSource, DataTable)
             For Each riga As Manager.TrasferimentoManager.RigaTrasferimento In Trasf.Righe
-                Dim art As New Manager.ArticoliManager.Articolo(riga.IDArticolo)
-                Dim valori As Dictionary(Of String, Object) = ValoriRiga(art, art.Descrizione, If(riga.PrezzoArticolo = 0, riga.Prezzo, riga.PrezzoArticolo), riga.Prezzo,
-                                                                        riga.Sconto, riga.Deduzione, riga.Quantita, riga.Importo, riga.NRiga)
-                valori("IDArticolo") = riga.IDArticolo
-                valori("Note") = riga.Note
-                valori("Barcode") = If(art.Barcode = "", riga.IDArticolo, art.Barcode)
-                AggiungiRiga(dt, valori)
+                AggiungiRigaDocumento(dt, riga.IDArticolo, riga.PrezzoArticolo, riga.Prezzo, riga.Sconto, riga.Deduzione, riga.Quantita, riga.Importo, riga.NRiga, riga.Note)
             Next
 
             CalcolaTotale()
@@ -762,12 +756,7 @@ SaltaCaricamento:
 
             Dim dt As DataTable = CType(gridArticoli.DataSource, DataTable)
             For Each riga As ScontrinoManager.Scontrino.Riga In Sc.Righe
-                Dim art As New Manager.ArticoliManager.Articolo(riga.IDArticolo)
-                Dim valori As Dictionary(Of String, Object) = ValoriRiga(art, art.Descrizione, If(riga.PrezzoArticolo = 0, riga.Prezzo, riga.PrezzoArticolo), riga.Prezzo,
-                                                                        riga.Sconto, riga.Deduzione, riga.Quantita, riga.Importo, riga.NRiga)
-                valori("Note") = riga.Note
-                valori("Barcode") = If(art.Barcode = "", riga.IDArticolo, art.Barcode)
-                AggiungiRiga(dt, valori)
+                AggiungiRigaDocumento(dt, riga.IDArticolo, riga.PrezzoArticolo, riga.Prezzo, riga.Sconto, riga.Deduzione, riga.Quantita, riga.Importo, riga.NRiga, riga.Note)
             Next
 
             CalcolaTotale()
@@ -778,6 +767,21 @@ SaltaCaricamento:
             MyLog.SystemError("viewFatture", "Errore in CaricaFatturaDaScontrino", ex)
             frmMsgBox.MostraMessaggio("Errore nel caricamento dello scontrino in fattura:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A row of the source document (a transfer's or a receipt's line) added to the invoice as it was sold;
+    ''' the article's own price when the line kept none.
+    ''' </summary>
+    Private Sub AggiungiRigaDocumento(ByVal dt As DataTable, ByVal IDArticolo As String, ByVal PrezzoArticolo As Decimal, ByVal Prezzo As Decimal, ByVal Sconto As Decimal,
+                                      ByVal Deduzione As Decimal, ByVal Quantita As Decimal, ByVal Importo As Decimal, ByVal NRiga As Integer, ByVal Note As String)
+        Dim art As New Manager.ArticoliManager.Articolo(IDArticolo)
+        Dim valori As Dictionary(Of String, Object) = ValoriRiga(art, art.Descrizione, If(PrezzoArticolo = 0, Prezzo, PrezzoArticolo), Prezzo,
+                                                                Sconto, Deduzione, Quantita, Importo, NRiga)
+        valori("IDArticolo") = IDArticolo
+        valori("Note") = Note
+        valori("Barcode") = If(art.Barcode = "", IDArticolo, art.Barcode)
+        AggiungiRiga(dt, valori)
     End Sub
 
     Private Shared Sub AggiungiRiga(ByVal dt As DataTable, ByVal valori As Dictionary(Of String, Object))

@@ -8,13 +8,7 @@ Public Class FattureTests
     <Fact>
     Public Sub J119_invoice_preferences_saved()
         TrasferimentiTests.Prepara()
-        Dim valore As Boolean = Not CFGManager.ChiediNDocOrigineFattura
-        Dim v As viewPreferenzeFatture = Vista("btnPreferenzaFAT")
-        Ctl(v, "chkChiediNDocOrigine").Checked = valore
-        Ctl(v, "btnOK").PerformClick()
-        CFGManager.caricaImpostazioni()
-        Assert.Equal(valore, CFGManager.ChiediNDocOrigineFattura)
-        Assert.Null(Principale.objCurrentView.myView)
+        PreferenzaSalvata("btnPreferenzaFAT", "chkChiediNDocOrigine", Function() CFGManager.ChiediNDocOrigineFattura)
     End Sub
 
     ''' <summary>

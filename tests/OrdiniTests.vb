@@ -97,38 +97,8 @@ Public Class OrdiniTests
     Public Sub J96_order_made_by_hand_imported()
         Dim neg As String = PackingListTests.Prepara()
         CFGManager.FilesDestPath = CFGManager.FilesSrcPath
-        Dim fornitore As String = "Fornitore " & TrasferimentiTests.Codice()
-        Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 2)
-        Call New ClientiManager().nuovo(New ClientiManager.Cliente(fornitore, "", "", "", "", "", "", "", "", "", "", codiceFornitore, ClientiManager.TipoCliente.Fornitore, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
-        Dim v As viewCreaOrdine = Nothing
-        Risponde(Sub() v = Vista("CreaORD"))
-        Risponde(Sub() Comando(v, "cmdNuovo"), Clic("btnNo"))
-        ' the header typed in, each box written to the document as the user leaves it for the grid
-        Dim scrivi As Action(Of String, String, Object) = Sub(nome, proprieta, valore)
-                                                              Dim c As Control = Ctl(v, nome)
-                                                              c.Focus()
-                                                              CallByName(c, proprieta, CallType.Let, valore)
-                                                              Ctl(v, "gridRighe").Focus()
-                                                              For Each b As Binding In c.DataBindings
-                                                                  b.WriteValue()
-                                                              Next
-                                                          End Sub
         Dim numero As String = CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000))
-        scrivi("cmbIDNegozio", "Value", neg)
-        scrivi("cmbFornitore", "Value", codiceFornitore)
-        scrivi("NumeroDocumentoEditBox", "Text", numero)
-        scrivi("DataDocumentoCalendarCombo", "Value", Today)
-        scrivi("cmbStagione", "SelectedValue", "AI")
-        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
-        g.MoveToNewRecord()
-        Dim riga()() As String = {({"Articolo", TrasferimentiTests.Codice()}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", "4"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
-        Risponde(Sub()
-                     For Each cella As String() In riga
-                         TrasferimentiTests.Digita(g, cella(0), cella(1))
-                     Next
-                     g.UpdateData()
-                 End Sub, Conferma())
-        Assert.Single(g.GetDataRows)
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, numero, TrasferimentiTests.Codice(), 4)
         ' saved, its order file made and imported as the shop's order
         Dim msg As List(Of String) = Risponde(Sub() Ctl(v, "btnImportaOrdine").PerformClick(), Conferma(), Conferma(), Conferma())
         Assert.Equal("Ordine importato.", msg.Last)
@@ -138,13 +108,7 @@ Public Class OrdiniTests
     <Fact>
     Public Sub J97_order_preferences_saved()
         TrasferimentiTests.Prepara()
-        Dim valore As Boolean = Not CFGManager.PreferenzeOrdiniRigheParieDispari
-        Dim v As viewPreferenzeORD = Vista("PreferenzeORD")
-        Ctl(v, "chkRigheParieDispari").Checked = valore
-        Ctl(v, "btnOK").PerformClick()
-        CFGManager.caricaImpostazioni()
-        Assert.Equal(valore, CFGManager.PreferenzeOrdiniRigheParieDispari)
-        Assert.Null(Principale.objCurrentView.myView)
+        PreferenzaSalvata("PreferenzeORD", "chkRigheParieDispari", Function() CFGManager.PreferenzeOrdiniRigheParieDispari)
     End Sub
 
 End Class

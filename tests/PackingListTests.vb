@@ -131,18 +131,18 @@ Public Class PackingListTests
         Assert.Equal(9D, CDec(TestDb.Sql("SELECT Costo FROM Movimento WHERE TipoDocumento = 'PackingList' AND IDNegozio = @p0", neg)))
     End Sub
 
-    <Fact>
-    Public Sub J90_packing_list_made_by_hand_imported()
-        Dim neg As String = Prepara()
-        ContatoreMovimenti()
-        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+    ''' <summary>
+    ''' A new document made by hand in the view of that ribbon command (viewCreaPL, viewCreaOrdine) for a new supplier:
+    ''' the header typed in, each box written to the document as the user leaves it for the grid, then one line
+    ''' of the article typed in the grid. Returns the view.
+    ''' </summary>
+    Friend Shared Function DocumentoAMano(ByVal key As String, ByVal neg As String, ByVal numero As String, ByVal art As String, ByVal quantita As Integer) As DorvoRio.viewBase
         Dim fornitore As String = "Fornitore " & TrasferimentiTests.Codice()
         Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 2)
         Call New ClientiManager().nuovo(New ClientiManager.Cliente(fornitore, "", "", "", "", "", "", "", "", "", "", codiceFornitore, ClientiManager.TipoCliente.Fornitore, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
-        Dim v As viewCreaPL = Nothing
-        Risponde(Sub() v = Vista("CreaPL"))
+        Dim v As DorvoRio.viewBase = Nothing
+        Risponde(Sub() v = Vista(key))
         Risponde(Sub() Comando(v, "cmdNuovo"), Clic("btnNo"))
-        ' the header typed in, each box written to the document as the user leaves it for the grid
         Dim scrivi As Action(Of String, String, Object) = Sub(nome, proprieta, valore)
                                                               Dim c As Control = Ctl(v, nome)
                                                               c.Focus()
@@ -154,14 +154,12 @@ Public Class PackingListTests
                                                           End Sub
         scrivi("cmbIDNegozio", "Value", neg)
         scrivi("cmbFornitore", "Value", codiceFornitore)
-        scrivi("NumeroDocumentoEditBox", "Text", "4711")
+        scrivi("NumeroDocumentoEditBox", "Text", numero)
         scrivi("DataDocumentoCalendarCombo", "Value", Today)
         scrivi("cmbStagione", "SelectedValue", "AI")
         Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
         g.MoveToNewRecord()
-        Dim art As String = TrasferimentiTests.Codice()
-        ' a line typed in the grid
-        Dim riga()() As String = {({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", "5"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
+        Dim riga()() As String = {({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", CStr(quantita)}), ({"Costo", "10"}), ({"Prezzo", "25"})}
         Risponde(Sub()
                      For Each cella As String() In riga
                          TrasferimentiTests.Digita(g, cella(0), cella(1))
@@ -169,6 +167,16 @@ Public Class PackingListTests
                      g.UpdateData()
                  End Sub, Conferma())
         Assert.Single(g.GetDataRows)
+        Return v
+    End Function
+
+    <Fact>
+    Public Sub J90_packing_list_made_by_hand_imported()
+        Dim neg As String = Prepara()
+        ContatoreMovimenti()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, "4711", art, 5)
         ' saved (the missing barcode confirmed), its file made and imported into stock
         Assert.Equal("PackingList importata.", Risponde(Sub() Ctl(v, "btnImporta").PerformClick(), Conferma(), Conferma()).Last)
         Assert.Equal(5D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
@@ -177,13 +185,7 @@ Public Class PackingListTests
     <Fact>
     Public Sub J91_packing_list_preferences_saved()
         Prepara()
-        Dim valore As Boolean = Not CFGManager.PreferenzePLRigheParieDispari
-        Dim v As viewPreferenzePL = Vista("PreferenzePL")
-        Ctl(v, "chkRigheParieDispari").Checked = valore
-        Ctl(v, "btnOK").PerformClick()
-        CFGManager.caricaImpostazioni()
-        Assert.Equal(valore, CFGManager.PreferenzePLRigheParieDispari)
-        Assert.Null(Principale.objCurrentView.myView)
+        PreferenzaSalvata("PreferenzePL", "chkRigheParieDispari", Function() CFGManager.PreferenzePLRigheParieDispari)
     End Sub
 
 End Class

@@ -38,4 +38,18 @@ Public Module Viste
                    "UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento' AND Valore < (SELECT MAX(IDMovimento) FROM Movimento)")
     End Sub
 
+    ''' <summary>
+    ''' A preferences view of that ribbon command: its check box turned over and OK clicked; the setting reads back
+    ''' from the settings file and the view is closed.
+    ''' </summary>
+    Public Sub PreferenzaSalvata(ByVal key As String, ByVal casella As String, ByVal impostazione As Func(Of Boolean))
+        Dim valore As Boolean = Not impostazione()
+        Dim v As DorvoRio.viewBase = Vista(key)
+        Ctl(v, casella).Checked = valore
+        Ctl(v, "btnOK").PerformClick()
+        DorvoRio.Manager.CFGManager.caricaImpostazioni()
+        Xunit.Assert.Equal(valore, impostazione())
+        Xunit.Assert.Null(Principale.objCurrentView.myView)
+    End Sub
+
 End Module
