@@ -152,6 +152,9 @@ up $SMTP smtp
 source scripts/stampante.sh "$DIR/cups"
 PIDS="$PIDS $CUPS"
 
+# the program's users run it on Italian Windows: Italian culture, and its ANSI code page (1252) for Encoding.Default
+# (Debian locales-all)
+export LC_ALL=it_IT.ISO-8859-1
 cd "$DIR"
 if [ -z "$DISPLAY" ]; then
   xvfb-run -a -s "-screen 0 1280x1024x24" mono DorvoRio.exe

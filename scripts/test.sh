@@ -119,11 +119,14 @@ mkdir -p "$HOME/Desktop"
 # screens need a display: Xvfb where there is none
 XVFB=()
 [ -z "$DISPLAY" ] && XVFB=(xvfb-run -a -s "-screen 0 1280x1024x24")
-# Each test class runs in a process of its own, starting from the settings files the program ships with: the
+# Each test class (or those named in CLASSI) runs in a process of its own, starting from the settings files the program ships with: the
 # program keeps its settings process-wide (CFGManager, the main window, the logged user), as from one start of
 # the program to the next.
-CLASSI=$(awk '/^Public Class /{c=$3} /<Fact/ && c{print c}' tests/*.vb | sort -u)
+CLASSI=${CLASSI:-$(awk '/^Public Class /{c=$3} /<Fact/ && c{print c}' tests/*.vb | sort -u)}
 cp -r $RUNNER/ConfigurationFiles "$(dirname "$DB")/ConfigurationFiles.0"
+# the program's users run it on Italian Windows: Italian culture, and its ANSI code page (1252) for Encoding.Default
+# (Debian locales-all)
+export LC_ALL=it_IT.ISO-8859-1
 cd $RUNNER
 ESITO=0
 for C in $CLASSI; do

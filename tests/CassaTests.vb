@@ -337,7 +337,7 @@ Public Class CassaTests
             Assert.Equal(righeGiornale, Giornale.Count)
             Assert.Equal(0, CInt(TestDb.Sql("SELECT NumeroScontrinoCassa FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
             Comando(v, "Totali")
-            Assert.Contains("|50.0000|", r.Testi("frmTotaliSC"))
+            Assert.Contains("|50,0000|", r.Testi("frmTotaliSC"))
         End Using
     End Sub
 

@@ -74,17 +74,11 @@ Public Class InventarioTests
         TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento, rptDisponibilita, rptVenduto) VALUES (@p0, @p1, @p2, 1, 1, GETDATE(), 'Carico', 'Rettifica', 1, 0)",
                    MagazzinoTests.Contatore("Movimento"), neg, id)
         Dim ieri As Date = Today.AddDays(-1)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
-        Try
-            Risponde(Sub() Comando(v, "cmdAnticipaAData"),
-                     Sub(f)
-                         f.Controls.Cast(Of Control).Concat(f.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control))).OfType(Of TextBox).First.Text = ieri.ToString("dd/MM/yyyy")
-                         f.AcceptButton.PerformClick()
-                     End Sub, Conferma, Conferma, Conferma)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
+        Risponde(Sub() Comando(v, "cmdAnticipaAData"),
+                 Sub(f)
+                     f.Controls.Cast(Of Control).Concat(f.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control))).OfType(Of TextBox).First.Text = ieri.ToString("dd/MM/yyyy")
+                     f.AcceptButton.PerformClick()
+                 End Sub, Conferma, Conferma, Conferma)
         Assert.Equal(1, CInt(TestDb.Sql("SELECT Quantita FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
         Assert.StartsWith(ieri.ToString("yyyyMMdd"), CStr(TestDb.Sql("SELECT DescInv FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
     End Sub

@@ -25,21 +25,15 @@ Public Class OrdiniTests
         Dim art As String = TrasferimentiTests.Codice()
         Dim numero As String = FileOrdine(neg, art, 6)
         ' the order list writes dates as dd/MM/yyyy and reads them back in the machine's (Italian) settings
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
-        Try
-            Dim v As viewOrdini = Nothing
-            Risponde(Sub() v = Vista("ImportaORD"))
-            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridTestate")
-            Assert.Equal(numero, g.GetDataRows.Single.Cells("Ordine").Value)
-            g.CheckAllRecords()
-            Assert.Equal("Salvataggio Ordini Selezionati Completato", Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick()).Last)
-            Assert.Equal(6D, CDec(TestDb.Sql("SELECT SUM(D.Quantita) FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.IDNegozio = @p0 AND T.NumOrd = @p1", neg, numero)))
-            ' the file is archived: nothing is left to read
-            Assert.Empty(g.GetDataRows)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
+        Dim v As viewOrdini = Nothing
+        Risponde(Sub() v = Vista("ImportaORD"))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridTestate")
+        Assert.Equal(numero, g.GetDataRows.Single.Cells("Ordine").Value)
+        g.CheckAllRecords()
+        Assert.Equal("Salvataggio Ordini Selezionati Completato", Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick()).Last)
+        Assert.Equal(6D, CDec(TestDb.Sql("SELECT SUM(D.Quantita) FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.IDNegozio = @p0 AND T.NumOrd = @p1", neg, numero)))
+        ' the file is archived: nothing is left to read
+        Assert.Empty(g.GetDataRows)
     End Sub
 
     <Fact>
@@ -58,16 +52,10 @@ Public Class OrdiniTests
     Public Sub J94_J95_order_archive_labels_printed_and_order_deleted()
         Dim neg As String = PackingListTests.Prepara()
         Dim numero As String = FileOrdine(neg, TrasferimentiTests.Codice(), 3)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
-        Try
-            Dim v As viewOrdini = Nothing
-            Risponde(Sub() v = Vista("ImportaORD"))
-            CType(Ctl(v, "gridTestate"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
-            Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick())
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
+        Dim v As viewOrdini = Nothing
+        Risponde(Sub() v = Vista("ImportaORD"))
+        CType(Ctl(v, "gridTestate"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+        Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick())
         ' Ordini > Storico, on the shop
         Dim a As viewArchivioOrdini = Vista("StoricoORD")
         Ctl(a, "checkNegozio").Checked = True
