@@ -1,6 +1,7 @@
 # Printing, sourced by test.sh and start.sh with a folder: a CUPS scheduler of the run's own (Debian
 # cups-daemon) listening on a socket in that folder, with one raw queue, the default, that writes what the
-# program prints to out/stampa.prn there. Mono's printing (page settings included) needs an installed printer.
+# program prints to out/stampa.prn there, and raw queues under the printer names that the settings default to.
+# Mono's printing (page settings included) needs an installed printer.
 # Sets CUPS_SERVER (exported, read by the program's printing) and CUPS (the scheduler's process id).
 CUPSDIR=$1
 mkdir -p "$CUPSDIR/spool" "$CUPSDIR/cache" "$CUPSDIR/state" "$CUPSDIR/log" "$CUPSDIR/out" "$CUPSDIR/bin/backend"
@@ -48,3 +49,6 @@ export CUPS_SERVER=$CUPSDIR/cups.sock
 for i in $(seq 1 40); do lpstat -r >/dev/null 2>&1 && break; sleep 0.25; done
 lpadmin -p DorvoRio -E -v "salva:$CUPSDIR/out/stampa.prn" -m raw 2>/dev/null
 lpadmin -d DorvoRio
+# the printers that the settings name by default (the courtesy receipt's and the kitchen order's PosPrinter, the
+# thermal POS-80C), each writing to out/NAME.prn
+for Q in PosPrinter POS-80C; do lpadmin -p $Q -E -v "salva:$CUPSDIR/out/$Q.prn" -m raw 2>/dev/null; done

@@ -59,7 +59,7 @@ for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$FPORT) 2>/dev/null && break
 
 # the SMTP server the program's mails go to (Functions.SendMail): what it receives is written to DORVORIO_TEST_SMTP_LOG
 for MPORT in $(seq 2530 2630); do (echo > /dev/tcp/127.0.0.1/$MPORT) 2>/dev/null || break; done
-export DORVORIO_TEST_SMTP_PORT=$MPORT DORVORIO_TEST_SMTP_LOG="$(dirname "$DB")/smtp.log"
+export DORVORIO_TEST_SMTP_LOG="$(dirname "$DB")/smtp.log"
 /usr/bin/python3 -u -m aiosmtpd -n -l 127.0.0.1:$MPORT > "$DORVORIO_TEST_SMTP_LOG" 2>&1 &
 SMTP=$!
 for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$MPORT) 2>/dev/null && break; sleep 0.5; done
@@ -110,6 +110,8 @@ rm -rf $RUNNER/ConfigurationFiles && cp -r src/ConfigurationFiles $RUNNER/
 for f in $RUNNER/ConfigurationFiles/*Log4Net.config; do
   sed -i "s|<connectionString value=\"[^\"]*\"|<connectionString value=\"$CNN\"|" "$f"
 done
+# the mails go to the run's SMTP server, sent from an address there, as in the start's settings
+sed -i "s|<appSettings>|&<add key=\"SmtpAddress\" value=\"127.0.0.1\" /><add key=\"SmtpPort\" value=\"$MPORT\" /><add key=\"SmtpUser\" value=\"dorvorio@localhost\" />|" $RUNNER/ConfigurationFiles/Generale.xml
 
 # the file dialogs (Mono's own) keep their last folder in the home folder and open on the desktop: the run has a
 # home of its own, with its desktop folder, so that no other run's choices reach it

@@ -68,11 +68,6 @@ Public Class AutomaticiTests
     <Fact>
     Public Sub J165_J166_saved_receipt_and_transfer_reach_the_head_office_and_the_transfer_is_mailed_and_packed()
         Dim id As String = "M" & Guid.NewGuid.ToString("N").Substring(0, 7)
-        CFGManager.SmtpAddress = "127.0.0.1"
-        CFGManager.SmtpPort = CInt(Environment.GetEnvironmentVariable("DORVORIO_TEST_SMTP_PORT"))
-        CFGManager.SmtpSSLEnable = False
-        CFGManager.SmtpUser = "negozi@dorvorio.example"
-        CFGManager.SmtpPassword = ""
         CFGManager.InviaMailBollaNegozioDestinatario = True
         CFGManager.OggettoMailBolla = "Bolla " & id
         CFGManager.CreaPLdaBolla = True

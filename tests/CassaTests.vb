@@ -142,6 +142,12 @@ Public Class CassaTests
         Return If(File.Exists("PointOfService.journal.txt"), File.ReadAllLines("PointOfService.journal.txt").ToList, New List(Of String))
     End Function
 
+    ''' <summary>The bytes that the print queue of that name (scripts/stampante.sh) has written so far.</summary>
+    Private Shared Function Stampato(ByVal coda As String) As Long
+        Dim uscita As New FileInfo(Path.Combine(Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", coda & ".prn"))
+        Return If(uscita.Exists, uscita.Length, 0)
+    End Function
+
     ''' <summary>A receipt of 50.00 in cash saved as the till saves it (Scontrino.Salva).</summary>
     Private Shared Function Salvato(negozio As String) As ScontrinoManager.Scontrino
         Dim fili As New List(Of Threading.Thread)
@@ -301,6 +307,12 @@ Public Class CassaTests
             Righe(v, negozio & "A;2")
             r.Azioni("DialogForm") = Sub(f) f.BeginInvoke(Sub() Schermi.NomeFile(comanda)(f))
             Comando(v, "StampaComanda")
+            ' a line more, on the printer of the till's kitchen order (not the thermal one), that the settings name by default
+            CFGManager.TERMICAStampaCommessa = False
+            Dim prima As Long = Stampato("PosPrinter")
+            Righe(v, negozio & "A;1")
+            Comando(v, "StampaComanda")
+            Assert.True(Threading.SpinWait.SpinUntil(Function() Stampato("PosPrinter") > prima, 10000))
         End Using
         Assert.Contains("2 x Giacca prova" & vbLf, File.ReadAllText(comanda))
         CFGManager.ScontriniSalvaTavoli = False
@@ -326,19 +338,24 @@ Public Class CassaTests
     End Sub
 
     <Fact>
-    Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_and_counts_in_the_takings()
+    Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_its_courtesy_copy_printed_and_counts_in_the_takings()
         Dim negozio As String = NuovoNegozio()
-        Dim righeGiornale As Integer = Giornale.Count
+        Dim righeGiornale As Integer = Giornale.Count, prima As Long = Stampato("PosPrinter")
+        CFGManager.StampaScontrinoAggiuntivo = True
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
             r.Bottoni("frmTotaliSC") = "btnAnnulla"
             Righe(v, negozio & "A;1")
             Comando(v, "SCFiscale")
+            ' the courtesy receipt ticked: it goes to the printer that the settings name by default
+            CType(Membro(v, "chkStampaScontrinoSupplementareAggiuntivo"), CheckBox).Checked = True
             Comando(v, "Salva")
+            Assert.True(Threading.SpinWait.SpinUntil(Function() Stampato("PosPrinter") > prima, 10000))
             Assert.Equal(righeGiornale, Giornale.Count)
             Assert.Equal(0, CInt(TestDb.Sql("SELECT NumeroScontrinoCassa FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
             Comando(v, "Totali")
             Assert.Contains("|50,0000|", r.Testi("frmTotaliSC"))
         End Using
+        CFGManager.StampaScontrinoAggiuntivo = False
     End Sub
 
     <Fact>

@@ -204,17 +204,22 @@ Public Class ShellTests
         Assert.EndsWith("Codice di Attivazione" & vbCrLf & " DEMO", testo)
     End Sub
 
-    ' Registra: a key that is no number, or not the one of this machine, is refused; the program
-    ' stays in its limited version.
+    ' Registra DorvoRio (Strumenti): the window shows this machine's code for the maker; a key that is no number, or
+    ' not the one of this machine, is refused; the program stays in its limited version.
     <Fact>
     Public Sub J10_a_wrong_activation_key_is_refused()
-        Dim registra As New frmAboutVersioneLimitata
-        Dim msg As List(Of String) = Rispondendo(Sub()
+        TestDb.Connetti("SERVER")
+        Dim codice As String = Nothing
+        Dim msg As List(Of String) = Rispondendo(Sub() Comanda("btnRegistraSw"),
+                                                 Sub(registra)
+                                                     codice = CType(Ctl(registra, "txtFingerPrint"), TextBox).Text
                                                      For Each chiave As String In {"abc", "123456789"}
                                                          CType(Ctl(registra, "txtActivationKey"), TextBox).Text = chiave
-                                                         Chiama(registra, "UiAttiva_Click", Nothing, EventArgs.Empty)
+                                                         Clic("UiAttiva")(registra)
                                                      Next
+                                                     Clic("UiAnnulla")(registra)
                                                  End Sub)
+        Assert.Matches("^[0-9]+$", codice)
         Assert.Equal({"Il codice non è valido !", "Il codice non è valido !"}, msg.ToArray)
         Assert.False(CFGManager.Activated)
         Assert.NotEqual("123456789", New XMLFileConfig(".\ConfigurationFiles\Generale.xml").GetSettingDefault("ActivationKey", "0"))

@@ -195,52 +195,17 @@ Public Class TrasferimentiTests
         Risponde(Sub() Comando(v, "EsportaElenco"), FileScelto(uscita))
         Dim id As String = TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", barcode)
         Assert.StartsWith(id & ";2;", IO.File.ReadAllText(uscita))
+        ' F11 again: the file written loads back, its line added to the one there
+        Assert.Empty(Risponde(Sub() Comando(v, "ImportaLista"), FileScelto(uscita)))
+        Assert.Equal(4D, g.GetDataRows.Sum(Function(r) CDec(r.Cells("Quantita").Value)))
     End Sub
-
-    ''' <summary>A mail server on a free local port that keeps what it receives in ricevuto; returns the port.</summary>
-    Private Shared Function ServerPosta(ByVal ricevuto As Text.StringBuilder) As Integer
-        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        server.Start()
-        Dim t As New Threading.Thread(Sub()
-                                          Do
-                                              Using client As Net.Sockets.TcpClient = server.AcceptTcpClient()
-                                                  Dim lettore As New IO.StreamReader(client.GetStream)
-                                                  Dim scrittore As New IO.StreamWriter(client.GetStream) With {.NewLine = vbCrLf, .AutoFlush = True}
-                                                  scrittore.WriteLine("220 test")
-                                                  Dim riga As String = lettore.ReadLine
-                                                  While riga IsNot Nothing AndAlso Not riga.StartsWith("QUIT")
-                                                      If riga.StartsWith("DATA") Then
-                                                          scrittore.WriteLine("354 go")
-                                                          riga = lettore.ReadLine
-                                                          While riga IsNot Nothing AndAlso riga <> "."
-                                                              SyncLock ricevuto
-                                                                  ricevuto.AppendLine(riga)
-                                                              End SyncLock
-                                                              riga = lettore.ReadLine
-                                                          End While
-                                                      End If
-                                                      scrittore.WriteLine("250 ok")
-                                                      riga = lettore.ReadLine
-                                                  End While
-                                                  If riga IsNot Nothing Then scrittore.WriteLine("221 bye")
-                                              End Using
-                                          Loop
-                                      End Sub) With {.IsBackground = True}
-        t.Start()
-        Return CType(server.LocalEndpoint, Net.IPEndPoint).Port
-    End Function
 
     <Fact>
     Public Sub J74_note_saved_and_mailed_to_the_destination_shop()
         Dim negozi() As String = Prepara()
         TestDb.Sql("UPDATE Negozio SET Mail = @p1 + '@example.com' WHERE IDNegozio IN (@p0, @p1)", negozi(0), negozi(1))
         Dim barcode As String = Carica(negozi(0), 1D)
-        Dim ricevuto As New Text.StringBuilder
-        CFGManager.SmtpAddress = "127.0.0.1"
-        CFGManager.SmtpPort = ServerPosta(ricevuto)
-        CFGManager.SmtpSSLEnable = False
-        CFGManager.SmtpUser = "bolle@example.com"
-        CFGManager.OggettoMailBolla = "Bolla"
+        CFGManager.OggettoMailBolla = "Bolla " & negozi(0)
         CFGManager.CorpoMailBolla = "In allegato la bolla"
         CFGManager.InviaMailBollaNegozioDestinatario = True
         Try
@@ -251,7 +216,8 @@ Public Class TrasferimentiTests
             Digita(g, "Barcode", barcode)
             Risponde(Sub() Ctl(v, "btnConfermaConMail").PerformClick())
             Assert.IsType(Of Date)(TestDb.Sql("SELECT DataMailDestinatario FROM TrasferimentoT WHERE IDNegozio = @p0", negozi(0)))
-            Assert.Contains("Subject: Bolla 1 del " & Today.ToShortDateString, ricevuto.ToString)
+            ' the run's SMTP server got it, from the settings' sender
+            Assert.Contains("Subject: Bolla " & negozi(0) & " 1 del " & Today.ToShortDateString, IO.File.ReadAllText(Environment.GetEnvironmentVariable("DORVORIO_TEST_SMTP_LOG")))
         Finally
             CFGManager.InviaMailBollaNegozioDestinatario = False
         End Try
