@@ -6,6 +6,9 @@
 
 -- ===================================================================== master data
 
+-- The shops' copy of an article (ArticoliManager's insert of the rows the head office sends) leaves
+-- out StampaInStagione and CMP, which the article reads as numbers: 0, a new article's StampaInStagione
+-- and its CMP when it has no cost.
 CREATE TABLE Articolo (
     IDArticolo nvarchar(50) NOT NULL PRIMARY KEY,
     Articolo nvarchar(50) NULL,
@@ -47,8 +50,8 @@ CREATE TABLE Articolo (
     LockArticolo nvarchar(10) NULL,
     Categoria int NULL,
     StatoPrezzoClient nvarchar(10) NULL,
-    StampaInStagione int NULL,
-    CMP decimal(18,4) NULL,
+    StampaInStagione int NOT NULL DEFAULT 0,
+    CMP decimal(18,4) NOT NULL DEFAULT 0,
     Iva nvarchar(50) NULL,
     TipoCodice nvarchar(5) NULL,
     Fornitore nvarchar(5) NULL,

@@ -326,6 +326,30 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J53_article_sent_by_the_head_office_is_sold_on_the_shop_till()
+        Dim negozio As String = NuovoNegozio()
+        ' the head office: the shop and an article in stock there, sent with Invia Dati (as SyncTests does)
+        SyncTests.Sede()
+        Dim nm As New NegoziManager
+        nm.nuovo(New NegoziManager.Negozio(negozio, 0, "Cassa di prova", "", "Milano", "", "", "", "", "", "", ""))
+        Dim art As String = SyncTests.NuovoArticolo(negozio)
+        Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(negozio, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
+        CFGManager.FTPPath = Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP")
+        CFGManager.FTPPassword = "dorvorio"
+        Dim neg As NegoziManager.Negozio = nm.leggiNegozio(negozio)
+        Assert.True(New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath).putFTPFiles(New SyncManager(New List(Of Threading.Thread)).esportaDati(neg, False, False, False, Date.MinValue), neg, FilesManager.TipoChiamante.Server))
+        ' the shop's Sincronizza Dati, then the article's barcode read on the till and the receipt saved
+        SyncTests.Negozio(negozio)
+        Assert.Equal({"Sincronizzazione completata con successo!"}, SyncTests.Sincronizza())
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & ";1")
+            Comando(v, "Salva")
+            Assert.Empty(r.Messaggi)
+        End Using
+        Assert.Equal(25D, CDec(TestDb.Sql("SELECT D.Importo FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0 AND D.IDArticolo = @p1", negozio, art)))
+    End Sub
+
+    <Fact>
     Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_and_counts_in_the_takings()
         Dim negozio As String = NuovoNegozio()
         Dim righeGiornale As Integer = Giornale.Count

@@ -66,7 +66,7 @@ Public Class SyncTests
     End Function
 
     ''' <summary>The shop's Sincronizza Dati: its screen's button, answering the messages it shows.</summary>
-    Private Shared Function Sincronizza() As List(Of String)
+    Friend Shared Function Sincronizza() As List(Of String)
         Using v As New viewClientImportExport
             Return Messaggi(Sub() Clicca(v, "btnEsporta"))
         End Using
