@@ -1717,6 +1717,33 @@ INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'PE',
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'AI', N'Autunno/Inverno')
 GO
 
+-- The weather seasons an article takes (Articolo.Stagione), which the commercial ones group: P and E in
+-- PE, A and I in AI (frmNuovoArticolo, viewCreaOrdine.5, PL). The new-article window and the inventory
+-- require one; no screen defines them.
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'P', N'Primavera')
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'E', N'Estate')
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'A', N'Autunno')
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'I', N'Inverno')
+GO
+
+-- The fidelity cards' circuit: the shop's own (PromozioniManager.circuitoPromo.NEGOZIO), the one a new
+-- card takes (frmFidelity).
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'CIRCUITOFIDELITY', N'NEGOZIO', N'Negozio')
+GO
+
+-- The kinds of a receipt line (ScontrinoManager.TipoVendita) the till lists, sale first: a new line
+-- takes the first.
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'VEN', N'Vendita', 1)
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'RES', N'Reso', 2)
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'OMG', N'Omaggio', 3)
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'SCA', N'Sconto merce', 4)
+GO
+
+-- 'Prezzi Aggiornati' lists the price changes made since the last check, whose date it keeps here
+-- (yyyy-MM-dd HH:mm:ss, viewArticoli.2) and only rewrites: the installation's date at first.
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'StampaEtic', N'UltimoControllo', CONVERT(nvarchar(19), GETDATE(), 120))
+GO
+
 -- Users are created from the users view, which needs a logged-in administrator first.
 INSERT INTO Utente (Nome, Descrizione, Password, Tipo, IDNegozio)
 VALUES (N'admin', N'Amministratore', N'admin', N'amministratore', NULL)

@@ -25,7 +25,7 @@ Public Class ArticoloTests
         SyncLock GetType(ArticoloTests)
             If Not tabelle Then
                 ' the lookup tables the article screens list (DesVar)
-                For Each dv As String() In From v In "TAGLIA:48 TAGLIA:50 COLORE:NE FAS:A STAGIONEMETEO:P SES:D GRP:G1 FAM:F1 REP:R1 MAR:M1".Split(" "c) Select v.Split(":"c)
+                For Each dv As String() In From v In "TAGLIA:48 TAGLIA:50 COLORE:NE FAS:A SES:D GRP:G1 FAM:F1 REP:R1 MAR:M1".Split(" "c) Select v.Split(":"c)
                     TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (@p0, @p1, @p1)", dv(0), dv(1))
                 Next
                 tabelle = True
@@ -264,7 +264,6 @@ Public Class ArticoloTests
         TestDb.Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Negozio etichette')", negozio)
         TestDb.Sql("INSERT INTO Giacenza (IDArticolo, IDNegozio, GiacenzaTotale) VALUES (@p0, @p1, 2)", id, negozio)
         TestDb.Sql("INSERT INTO ModifichePrezzi (IDArticolo, IDNegozio, UltimoPrezzo, NuovoPrezzo, Attivo, DataMod) VALUES (@p0, @p1, 10, 8, 1, @p2)", id, negozio, Now)
-        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', 'UltimoControllo', @p0)", Now.AddDays(-1).ToString("yyyy-MM-dd HH:mm:ss"))
         TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', @p0, 'Etichette')", negozio)
         Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
         IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTPREZZOINTERO")

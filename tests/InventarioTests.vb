@@ -7,8 +7,8 @@ Public Class InventarioTests
 
     ''' <summary>The inventory view of a new shop, with the article searches the start prepares (frmDorvoRio.Init).</summary>
     Private Shared Function Inventario() As viewInventario
-        ' the sizes, colours and seasons the head office sends: those of the test articles
-        For Each d As String() In {New String() {"TAGLIA", "M"}, New String() {"TAGLIA", "L"}, New String() {"COLORE", "BL"}, New String() {"STAGIONEMETEO", "A"}}
+        ' the sizes and colours the head office sends: those of the test articles
+        For Each d As String() In {New String() {"TAGLIA", "M"}, New String() {"TAGLIA", "L"}, New String() {"COLORE", "BL"}}
             TestDb.Sql("IF NOT EXISTS (SELECT * FROM Desvar WHERE Chiave = @p0 AND Codice = @p1) INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (@p0, @p1, @p1, 0)", d(0), d(1))
         Next
         GetType(frmDorvoRio).GetMethod("Init", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Principale, Nothing)

@@ -96,7 +96,6 @@ Public Class ScontiPromoTests
     Private Shared Function Fidelity() As viewFidelity
         MagazzinoTests.NuovoNegozio("SERVER")
         CFGManager.IDNegozio = "SERVER"
-        TestDb.Sql("IF NOT EXISTS (SELECT * FROM Desvar WHERE Chiave = 'CIRCUITOFIDELITY' AND Codice = 'NEGOZIO') INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES ('CIRCUITOFIDELITY', 'NEGOZIO', 'Negozio', 0)")
         Return Ribbon("Fidelity")
     End Function
 
