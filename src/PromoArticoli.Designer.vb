@@ -1072,10 +1072,10 @@ Public Class PromoArticoli
             Me.columnDataIns.AllowDBNull = false
             Me.columnUserMod.MaxLength = 50
             Me.columnDescrizione.MaxLength = 100
-            Me.columnGruppo.MaxLength = 5
+            Me.columnGruppo.MaxLength = 10
             Me.columnReparto.MaxLength = 5
             Me.columnMarchio.MaxLength = 5
-            Me.columnFamiglia.MaxLength = 5
+            Me.columnFamiglia.MaxLength = 10
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _

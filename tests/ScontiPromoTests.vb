@@ -54,9 +54,14 @@ Public Class ScontiPromoTests
         CFGManager.IDNegozio = "SERVER"
         CFGManager.StagioneCorrente = "AI2024"
         Dim art As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 8)
-        ' the variants with stock in some shop are the ones a promotion can take
-        For Each variante As String In MagazzinoTests.NuovoArticolo(art, "M", "L")
-            Call New GiacenzeManager().importa(variante, neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+        ' the variants with stock in some shop are the ones a promotion can take: written as the article screen writes
+        ' them, group and family codes as long as the register takes
+        For Each taglia As String In {"M", "L"}
+            Dim a As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(art & taglia), art, taglia, "BL", "Giacca", "CAPISPALLA", "GIACCHE123", "D", "", "", "", "", "R1", "", "",
+                                                  10D, 25D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "A", "MA", "",
+                                                  Nothing, Nothing, Nothing, Nothing, Nothing, "A", "", Now, ArticoliManager.Articolo.TipoModifica.Anagrafica)
+            Assert.True(a.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
+            Call New GiacenzeManager().importa(a.IdArticolo, neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
         Next
         Dim promo As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
         Dim v As viewArticoliPromo = Ribbon("PromoArticoli")
