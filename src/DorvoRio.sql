@@ -1213,7 +1213,8 @@ CREATE TABLE ListinoT (
 GO
 
 -- New rows of the price-list editor get their ID from the database (ListinoArticoloManager); the
--- shops' import (ListinoPrezziManager.salvaListinoPrezziD) writes the head office's IDs.
+-- shops' import (ListinoPrezziManager.salvaListinoPrezziD) writes the head office's IDs and leaves out
+-- MagPerc, MagVal and PrzOrig, which the editor reads as numbers: 0.
 CREATE TABLE ListinoD (
     IDListD int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     IDListT int NULL,
@@ -1225,9 +1226,9 @@ CREATE TABLE ListinoD (
     AQta decimal(18,4) NULL,
     Attivo int NULL,
     Note nvarchar(250) NULL,
-    MagPerc decimal(18,4) NULL,
-    MagVal decimal(18,4) NULL,
-    PrzOrig decimal(18,4) NULL,
+    MagPerc decimal(18,4) NOT NULL DEFAULT 0,
+    MagVal decimal(18,4) NOT NULL DEFAULT 0,
+    PrzOrig decimal(18,4) NOT NULL DEFAULT 0,
     UserIns nvarchar(50) NULL,
     DataIns datetime NULL,
     UserMod nvarchar(50) NULL,
