@@ -6,6 +6,9 @@
 
 -- ===================================================================== master data
 
+-- The shops' copy of an article (ArticoliManager's insert of the rows the head office sends) leaves
+-- out StampaInStagione and CMP, which the article reads as numbers: 0, a new article's StampaInStagione
+-- and its CMP when it has no cost.
 CREATE TABLE Articolo (
     IDArticolo nvarchar(50) NOT NULL PRIMARY KEY,
     Articolo nvarchar(50) NULL,
@@ -47,8 +50,8 @@ CREATE TABLE Articolo (
     LockArticolo nvarchar(10) NULL,
     Categoria int NULL,
     StatoPrezzoClient nvarchar(10) NULL,
-    StampaInStagione int NULL,
-    CMP decimal(18,4) NULL,
+    StampaInStagione int NOT NULL DEFAULT 0,
+    CMP decimal(18,4) NOT NULL DEFAULT 0,
     Iva nvarchar(50) NULL,
     TipoCodice nvarchar(5) NULL,
     Fornitore nvarchar(5) NULL,
@@ -1210,7 +1213,8 @@ CREATE TABLE ListinoT (
 GO
 
 -- New rows of the price-list editor get their ID from the database (ListinoArticoloManager); the
--- shops' import (ListinoPrezziManager.salvaListinoPrezziD) writes the head office's IDs.
+-- shops' import (ListinoPrezziManager.salvaListinoPrezziD) writes the head office's IDs and leaves out
+-- MagPerc, MagVal and PrzOrig, which the editor reads as numbers: 0.
 CREATE TABLE ListinoD (
     IDListD int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     IDListT int NULL,
@@ -1222,9 +1226,9 @@ CREATE TABLE ListinoD (
     AQta decimal(18,4) NULL,
     Attivo int NULL,
     Note nvarchar(250) NULL,
-    MagPerc decimal(18,4) NULL,
-    MagVal decimal(18,4) NULL,
-    PrzOrig decimal(18,4) NULL,
+    MagPerc decimal(18,4) NOT NULL DEFAULT 0,
+    MagVal decimal(18,4) NOT NULL DEFAULT 0,
+    PrzOrig decimal(18,4) NOT NULL DEFAULT 0,
     UserIns nvarchar(50) NULL,
     DataIns datetime NULL,
     UserMod nvarchar(50) NULL,
@@ -1712,6 +1716,33 @@ GO
 -- (viewCreaOrdine.5: A/I -> AI, P/E -> PE).
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'PE', N'Primavera/Estate')
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'AI', N'Autunno/Inverno')
+GO
+
+-- The weather seasons an article takes (Articolo.Stagione), which the commercial ones group: P and E in
+-- PE, A and I in AI (frmNuovoArticolo, viewCreaOrdine.5, PL). The new-article window and the inventory
+-- require one; no screen defines them.
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'P', N'Primavera')
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'E', N'Estate')
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'A', N'Autunno')
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'I', N'Inverno')
+GO
+
+-- The fidelity cards' circuit: the shop's own (PromozioniManager.circuitoPromo.NEGOZIO), the one a new
+-- card takes (frmFidelity).
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'CIRCUITOFIDELITY', N'NEGOZIO', N'Negozio')
+GO
+
+-- The kinds of a receipt line (ScontrinoManager.TipoVendita) the till lists, sale first: a new line
+-- takes the first.
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'VEN', N'Vendita', 1)
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'RES', N'Reso', 2)
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'OMG', N'Omaggio', 3)
+INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE', N'SCA', N'Sconto merce', 4)
+GO
+
+-- 'Prezzi Aggiornati' lists the price changes made since the last check, whose date it keeps here
+-- (yyyy-MM-dd HH:mm:ss, viewArticoli.2) and only rewrites: the installation's date at first.
+INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'StampaEtic', N'UltimoControllo', CONVERT(nvarchar(19), GETDATE(), 120))
 GO
 
 -- Users are created from the users view, which needs a logged-in administrator first.
