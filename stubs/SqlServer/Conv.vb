@@ -216,19 +216,25 @@ Public Module Conv
                 Return CLng(Math.Truncate(ToNumber(v)))
             Case "bit"
                 If TypeOf v Is String Then
+                    ' text: TRUE/FALSE, a whole number, or empty (0)
                     Dim s = CStr(v).Trim().ToLowerInvariant()
-                    If s = "true" Then Return 1L
-                    If s = "false" Then Return 0L
+                    Dim l As Long
+                    If s = "true" OrElse s = "false" Then Return If(s = "true", 1L, 0L)
+                    If s = "" OrElse Long.TryParse(s, NumberStyles.Integer, Inv, l) Then Return If(l <> 0, 1L, 0L)
+                    Throw New SqlError(245, "Conversion failed when converting the nvarchar value '" & CStr(v) & "' to data type bit.")
                 End If
                 Return If(ToNumber(v) <> 0, 1L, 0L)
-            Case "decimal", "money"
-                Return Math.Round(ToNumber(v), t.Scale, MidpointRounding.AwayFromZero)
-            Case "float"
-                Return ToNumber(v)
+            Case "decimal", "money", "float"
+                ' empty text is 0 as money or float (as decimal it is no number)
+                If TypeOf v Is String AndAlso t.Kind <> "decimal" AndAlso CStr(v).Trim() = "" Then Return 0.0
+                If t.Kind = "float" Then Return ToNumber(v)
+                Return Math.Round(ToNumber(v), Math.Min(t.Scale, 15), MidpointRounding.AwayFromZero)
+
             Case "datetime"
                 If TypeOf v Is String Then
                     Dim s = CStr(v)
                     If IsDateText(s) Then Return s
+                    If s.Trim() = "" Then Return DateText(New DateTime(1900, 1, 1))
                     Return DateText(ParseDate(s, style))
                 End If
                 If TypeOf v Is Byte() Then Throw New SqlError(529, "Explicit conversion from data type varbinary to datetime is not allowed.")

@@ -56,7 +56,13 @@ Public Class Translator
         Else
             Dim b = DirectCast(qe, BinaryQueryExpression)
             Dim op = If(b.BinaryQueryExpressionType = BinaryQueryExpressionType.Union, "UNION", If(b.BinaryQueryExpressionType = BinaryQueryExpressionType.Except, "EXCEPT", "INTERSECT"))
-            sql = Part(b.FirstQueryExpression, cols) & " " & op & If(b.All, " ALL ", " ") & Part(b.SecondQueryExpression, New List(Of Column))
+            Dim more As New List(Of Column)
+            sql = Part(b.FirstQueryExpression, cols) & " " & op & If(b.All, " ALL ", " ") & Part(b.SecondQueryExpression, more)
+            ' each column of the type of highest precedence among the parts
+            For i = 0 To Math.Min(cols.Count, more.Count) - 1
+                If cols(i) IsNot Nothing AndAlso more(i) IsNot Nothing Then cols(i) = New Column With {.Name = cols(i).Name, .Type = Unify({New Ex("", cols(i).Type), New Ex("", more(i).Type)})}
+            Next
+
         End If
         If qe.OrderByClause IsNot Nothing AndAlso Not TypeOf qe Is QuerySpecification Then sql &= OrderBy(qe.OrderByClause)
         Return sql
@@ -337,9 +343,10 @@ Public Class Translator
             Case TypeOf e Is IntegerLiteral
                 Return New Ex(DirectCast(e, Literal).Value, IntT)
             Case TypeOf e Is NumericLiteral, TypeOf e Is MoneyLiteral
+                ' decimal(p, s) of its own digits: 12.50 is decimal(4,2)
                 Dim v = DirectCast(e, Literal).Value.TrimStart("$"c)
-                Dim dot = v.IndexOf("."c)
-                Return New Ex(If(dot = 0, "0" & v, v), SqlType.Parse("decimal(38," & If(dot < 0, 0, v.Length - dot - 1) & ")"))
+                Dim dot = v.IndexOf("."c), sc = If(dot < 0, 0, v.Length - dot - 1)
+                Return New Ex(If(dot = 0, "0" & v, v), SqlType.Parse("decimal(" & Math.Max(1, v.Substring(0, v.Length - sc - If(dot < 0, 0, 1)).TrimStart("0"c).Length + sc) & "," & sc & ")"))
             Case TypeOf e Is RealLiteral
                 Return New Ex(DirectCast(e, Literal).Value, FloatT)
             Case TypeOf e Is StringLiteral
@@ -383,7 +390,8 @@ Public Class Translator
             Case TypeOf e Is IIfCall
                 Dim c = DirectCast(e, IIfCall)
                 Dim a = Expr(c.ThenExpression), b = Expr(c.ElseExpression)
-                Return New Ex("CASE WHEN " & Cond(c.Predicate) & " THEN " & a.Sql & " ELSE " & b.Sql & " END", If(a.T, b.T))
+                Dim t = Unify({a, b})
+                Return New Ex("CASE WHEN " & Cond(c.Predicate) & " THEN " & Coerce(a, t) & " ELSE " & Coerce(b, t) & " END", t)
             Case TypeOf e Is ScalarSubquery
                 Dim cols As New List(Of Column)
                 Dim sql = SubQuery(DirectCast(e, ScalarSubquery).QueryExpression, cols)
@@ -412,13 +420,59 @@ Public Class Translator
         Throw New SqlError(40000, "This server does not take the expression " & e.GetType().Name & ".")
     End Function
 
+    ''' <summary>The type of values of several types together (CASE, COALESCE, UNION): the one of highest
+    ''' precedence; as decimal, with the most integer digits and the largest scale among them.</summary>
     Private Shared Function Unify(xs As IEnumerable(Of Ex)) As SqlType
+        Dim ts = xs.Select(Function(x) x.T).Where(Function(x) x IsNot Nothing).ToList()
         Dim t As SqlType = Nothing
-        For Each x In xs
-            If x.T Is Nothing Then Continue For
-            If t Is Nothing OrElse Rank(x.T) > Rank(t) OrElse (x.T.IsString AndAlso t.IsString AndAlso (x.T.Len < 0 OrElse (t.Len >= 0 AndAlso x.T.Len > t.Len))) Then t = x.T
-        Next
+        For Each x In ts : t = Higher(t, x) : Next
+        If t Is Nothing OrElse t.Kind <> "decimal" Then Return t
+        Dim ds = ts.Where(Function(x) x.IsNumber).Select(Function(x) Digits(x)).ToList()
+        Dim i = ds.Max(Function(d) d(0) - d(1)), sc = ds.Max(Function(d) d(1))
+        Return Dec(i + sc, sc, i, False)
+    End Function
+
+    Private Shared Function Higher(t As SqlType, x As SqlType) As SqlType
+        If t Is Nothing OrElse x IsNot Nothing AndAlso (Rank(x) > Rank(t) OrElse (x.IsString AndAlso t.IsString AndAlso (x.Len < 0 OrElse (t.Len >= 0 AndAlso x.Len > t.Len)))) Then Return x
         Return t
+    End Function
+
+    ''' <summary>Precision and scale of a number type as T-SQL takes them into a decimal.</summary>
+    Private Shared Function Digits(t As SqlType) As Integer()
+        Select Case t.Kind
+            Case "decimal", "money" : Return {t.Prec, t.Scale}
+            Case "bigint" : Return {19, 0}
+            Case "int" : Return {10, 0}
+            Case "smallint" : Return {5, 0}
+            Case "tinyint" : Return {3, 0}
+            Case Else : Return {1, 0}
+        End Select
+    End Function
+
+    ''' <summary>decimal(p, s) with p at most 38: past it the scale gives way to the i integer digits, but a
+    ''' product or quotient whose integer part passes 32 digits keeps up to 6 decimals.</summary>
+    Private Shared Function Dec(p As Integer, s As Integer, i As Integer, product As Boolean) As SqlType
+        If p > 38 Then
+            s = If(product AndAlso i >= 32, Math.Min(s, 6), Math.Max(0, Math.Min(s, 38 - i)))
+            p = 38
+        End If
+        Return SqlType.Parse("decimal(" & p & "," & s & ")")
+    End Function
+
+    ''' <summary>The type of a + - * / % result: the operand's of higher precedence (text takes the number's);
+    ''' with a decimal, its precision and scale by T-SQL's rules for the operator.</summary>
+    Private Shared Function Arith(op As BinaryExpressionType, a As SqlType, b As SqlType) As SqlType
+        Dim t = Higher(a, b)
+        If t Is Nothing OrElse t.Kind <> "decimal" OrElse a Is Nothing OrElse b Is Nothing OrElse Not a.IsNumber OrElse Not b.IsNumber Then Return t
+        Dim p1 = Digits(a)(0), s1 = Digits(a)(1), p2 = Digits(b)(0), s2 = Digits(b)(1)
+        Select Case op
+            Case BinaryExpressionType.Multiply : Return Dec(p1 + p2 + 1, s1 + s2, p1 - s1 + p2 - s2 + 1, True)
+            Case BinaryExpressionType.Divide
+                Dim s = Math.Max(6, s1 + p2 + 1)
+                Return Dec(p1 - s1 + s2 + s, s, p1 - s1 + s2, True)
+            Case BinaryExpressionType.Modulo : Return Dec(Math.Min(p1 - s1, p2 - s2) + Math.Max(s1, s2), Math.Max(s1, s2), 0, False)
+            Case Else : Return Dec(Math.Max(s1, s2) + Math.Max(p1 - s1, p2 - s2) + 1, Math.Max(s1, s2), Math.Max(p1 - s1, p2 - s2), False)
+        End Select
     End Function
 
     ''' <summary>T-SQL's type precedence, higher wins.</summary>
@@ -454,7 +508,7 @@ Public Class Translator
                     If a.T.IsString AndAlso c.T.IsString Then Return New Ex(a.Sql & " || " & c.Sql, SqlType.Parse("nvarchar(" & If(a.T.Len < 0 OrElse c.T.Len < 0, "max", CStr(a.T.Len + c.T.Len)) & ")"))
                     If a.T.Kind = "datetime" AndAlso c.T.IsNumber Then Return New Ex("tdateadd('day', " & c.Sql & ", " & a.Sql & ")", DateT)
                     If c.T.Kind = "datetime" AndAlso a.T.IsNumber Then Return New Ex("tdateadd('day', " & a.Sql & ", " & c.Sql & ")", DateT)
-                    If a.T.IsNumber AndAlso c.T.IsNumber Then Return New Ex(a.Sql & " + " & c.Sql, Unify({a, c}))
+                    If a.T.IsNumber AndAlso c.T.IsNumber Then Return New Ex(a.Sql & " + " & c.Sql, Arith(b.BinaryExpressionType, a.T, c.T))
                     If a.T.IsNumber OrElse c.T.IsNumber Then
                         Dim t = If(a.T.IsNumber, a.T, c.T)
                         Return New Ex(Coerce(a, t) & " + " & Coerce(c, t), t)
@@ -463,16 +517,16 @@ Public Class Translator
                 Return New Ex("tadd(" & a.Sql & ", " & c.Sql & ")", If(a.T IsNot Nothing AndAlso a.T.IsString OrElse c.T IsNot Nothing AndAlso c.T.IsString, TextT, If(a.T, c.T)))
             Case BinaryExpressionType.Subtract
                 If a.T IsNot Nothing AndAlso a.T.Kind = "datetime" AndAlso c.T IsNot Nothing AndAlso c.T.IsNumber Then Return New Ex("tdateadd('day', -(" & c.Sql & "), " & a.Sql & ")", DateT)
-                Return New Ex(a.Sql & " - " & c.Sql, Unify({a, c}))
+                Return New Ex(a.Sql & " - " & c.Sql, Arith(b.BinaryExpressionType, a.T, c.T))
             Case BinaryExpressionType.Multiply
-                Return New Ex(a.Sql & " * " & c.Sql, Unify({a, c}))
+                Return New Ex(a.Sql & " * " & c.Sql, Arith(b.BinaryExpressionType, a.T, c.T))
             Case BinaryExpressionType.Divide
-                Dim t = Unify({a, c})
+                Dim t = Arith(b.BinaryExpressionType, a.T, c.T)
                 If t IsNot Nothing AndAlso t.IsInteger Then Return New Ex(a.Sql & " / " & c.Sql, t)
-                If t IsNot Nothing AndAlso t.Kind = "decimal" Then t = SqlType.Parse("decimal(38," & Math.Max(6, t.Scale) & ")")
                 Return New Ex("CAST(" & a.Sql & " AS REAL) / " & c.Sql, If(t, FloatT))
             Case BinaryExpressionType.Modulo
-                Return New Ex(a.Sql & " % " & c.Sql, Unify({a, c}))
+                Return New Ex(a.Sql & " % " & c.Sql, Arith(b.BinaryExpressionType, a.T, c.T))
+
             Case BinaryExpressionType.BitwiseAnd
                 Return New Ex(a.Sql & " & " & c.Sql, Unify({a, c}))
             Case BinaryExpressionType.BitwiseOr
@@ -563,12 +617,18 @@ Public Class Translator
 
     ' ---------------------------------------------------------------- conditions
 
-    ''' <summary>A comparison as T-SQL makes it: dates as dates, strings by collation TSQL.</summary>
+    ''' <summary>A comparison as T-SQL makes it: the operand of lower precedence converted to the other's type
+    ''' first (text to a number or a date, a number to a date), strings by collation TSQL.</summary>
     Private Function Compare(a As Ex, op As String, b As Ex) As String
-        If a.T IsNot Nothing AndAlso b.T IsNot Nothing AndAlso a.T.Kind = "datetime" AndAlso Not b.T.Kind = "datetime" Then b = Convert(a.T, b, Nothing)
-        If a.T IsNot Nothing AndAlso b.T IsNot Nothing AndAlso b.T.Kind = "datetime" AndAlso Not a.T.Kind = "datetime" Then a = Convert(b.T, a, Nothing)
+        a = Align(a, b.T) : b = Align(b, a.T)
         If a.T IsNot Nothing AndAlso b.T IsNot Nothing AndAlso a.T.IsNumber AndAlso b.T.IsNumber Then Return a.Sql & " " & op & " " & b.Sql
         Return a.Sql & " " & op & " (" & b.Sql & ") COLLATE TSQL"
+    End Function
+
+    ''' <summary>x converted to t where t is a number or date type of higher precedence and another kind.</summary>
+    Private Function Align(x As Ex, t As SqlType) As Ex
+        If x.T Is Nothing OrElse t Is Nothing OrElse Rank(t) <= Rank(x.T) OrElse Not (t.IsNumber OrElse t.Kind = "datetime") OrElse x.T.IsNumber AndAlso t.IsNumber Then Return x
+        Return Convert(t, x, Nothing)
     End Function
 
     Public Function Cond(b As BooleanExpression) As String
@@ -606,13 +666,18 @@ Public Class Translator
             Case TypeOf b Is InPredicate
                 Dim c = DirectCast(b, InPredicate)
                 Dim a = Expr(c.Expression)
-                Dim lhs = If(a.T IsNot Nothing AndAlso a.T.IsNumber, a.Sql, "(" & a.Sql & ") COLLATE TSQL")
                 Dim rhs As String
                 If c.Subquery IsNot Nothing Then
-                    rhs = SubQuery(c.Subquery.QueryExpression, New List(Of Column))
+                    Dim cols As New List(Of Column)
+                    rhs = SubQuery(c.Subquery.QueryExpression, cols)
+                    If cols.Count > 0 AndAlso cols(0) IsNot Nothing Then a = Align(a, cols(0).Type)
                 Else
-                    rhs = String.Join(", ", c.Values.Select(Function(v) If(a.T IsNot Nothing AndAlso a.T.Kind = "datetime", Convert(a.T, Expr(v), Nothing).Sql, Expr(v).Sql)))
+                    Dim vs = c.Values.Select(Function(v) Expr(v)).ToList()
+                    a = Align(a, Unify(vs))
+                    rhs = String.Join(", ", vs.Select(Function(v) Align(v, a.T).Sql))
                 End If
+                Dim lhs = If(a.T IsNot Nothing AndAlso a.T.IsNumber, a.Sql, "(" & a.Sql & ") COLLATE TSQL")
+
                 Return lhs & If(c.NotDefined, " NOT IN (", " IN (") & rhs & ")"
             Case TypeOf b Is ExistsPredicate
                 Return "EXISTS (" & SubQuery(DirectCast(b, ExistsPredicate).Subquery.QueryExpression, New List(Of Column)) & ")"
