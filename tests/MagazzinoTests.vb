@@ -53,6 +53,7 @@ Public Class MagazzinoTests
         Dim neg As String = NuovoNegozio()
         Dim art As String = "R" & Guid.NewGuid.ToString("N").Substring(0, 8)
         Dim ids As List(Of String) = NuovoArticolo(art, "M", "L")
+        TestDb.Sql("UPDATE Articolo SET Costo = 12.5 WHERE IDArticolo = @p0", ids(0))
 
         ' J99: three of size M loaded through the size/colour grid, then saved
         Dim moma As viewMoMa = Apri(Of viewMoMa)()
@@ -67,6 +68,8 @@ Public Class MagazzinoTests
         Assert.Contains("Rettifica salvata.", msg)
         Assert.Equal(3D, Giacenza(ids(0), neg))
         Assert.Equal(3D, CDec(TestDb.Sql("SELECT SUM(Quantita) FROM Movimento WHERE IDArticolo = @p0 AND IDNegozio = @p1 AND TipoDocumento = 'Rettifica'", ids(0), neg)))
+        ' the pieces valued at the article's cost, 3 x 12,50
+        Assert.Equal(37.5D, CDec(TestDb.Sql("SELECT rptDisponibilitaCostoImponibile FROM Movimento WHERE IDArticolo = @p0 AND TipoDocumento = 'Rettifica'", ids(0))))
         ' nothing to save once saved
         Assert.Equal("Nessuna riga da salvare.", Risponde(Sub() Ctl(moma, "btnSalva").PerformClick())(0))
         moma.FindForm.Close()

@@ -68,6 +68,24 @@ Public Class ReportsTests
         Movimento(-qta, MovimentiManager.Movimento.TipoDocumentoEnum.Scontrino, CStr(sc), CStr(riga), prezzo)
         Return sc
     End Function
+
+    ' An article of cost 12,50 (coded by number, as the size grid reads codes) and a stock adjustment of the shop
+    ' made yesterday on Magazzino > Rettifiche (viewMoMa) loading qta pieces of it; returns its code.
+    Private Function Rettifica(ByVal qta As Integer) As String
+        Dim articolo As String = Codice()
+        Sql("UPDATE Articolo SET Costo = 12.5 WHERE IDArticolo = @p0", MagazzinoTests.NuovoArticolo(articolo, "M")(0))
+        Dim v As viewMoMa = Apri(Of viewMoMa)()
+        Ctl(Of Janus.Windows.EditControls.UIComboBox)(v, "cmbNegozio").SelectedValue = n
+        Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(v, "ccData").Value = Today.AddDays(-1)
+        Ctl(Of Control)(v, "edArticolo").Text = articolo
+        Risponde(Sub() Ctl(Of Button)(v, "btnAggiungi").PerformClick(), Sub(f)
+                                                                          Ctl(Of DataGridView)(f, "grdTagliaColore").Rows(0).Cells("MSel").Value = qta
+                                                                          Clic("btnOK")(f)
+                                                                      End Sub)
+        Assert.Contains("Rettifica salvata.", Risponde(Sub() Ctl(Of Button)(v, "btnSalva").PerformClick(), Clic("btnSi"), Clic("btnOK")))
+        v.FindForm.Close()
+        Return articolo
+    End Function
     ' The article's sketch, in the folder the settings name.
     Private Sub Figurino()
         Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, "DorvoRioFigurini") & IO.Path.DirectorySeparatorChar
@@ -207,10 +225,13 @@ Public Class ReportsTests
     Public Sub J135_inventory_report_values_the_stock_at_the_date()
         PackingList(5)
         Vendita(2)
+        Dim rettificato As String = Rettifica(3)
         Dim f As New frmStampaInventario
         Assert.Contains(Conferma(f), Function(m) m.StartsWith("Hai richiesto la Stampa ALLA DATA"))
-        Dim r As DataRow = Riga(Report(Sub(v) v.avvia(f.TipoStampa, f.IDNegozio, f.Anno, f.Stagione, Giorno(f, "dtaDaData"), Giorno(f, "dtaAData"), f.FiltroAggiuntivo, False, f.usaFiltriGenerali, "Articolo", f.StampaStagionale, "", "", 0, True, f.RaggruppaPer, f.Ordinamento, False, False, False, False)))
-        Assert.Equal(3D, CDec(r("Giac")))
+        Dim righe As DataRow() = Report(Sub(v) v.avvia(f.TipoStampa, f.IDNegozio, f.Anno, f.Stagione, Giorno(f, "dtaDaData"), Giorno(f, "dtaAData"), f.FiltroAggiuntivo, False, f.usaFiltriGenerali, "Articolo", f.StampaStagionale, "", "", 0, True, f.RaggruppaPer, f.Ordinamento, False, False, False, False))
+        Assert.Equal(3D, CDec(Riga(righe)("Giac")))
+        ' the adjusted pieces valued at their cost: 3 x 12,50
+        Assert.Equal(37.5D, CDec(righe.Single(Function(x) CStr(x("Articolo")) = rettificato)("GiacCosto")))
     End Sub
 
     <Fact>
@@ -268,12 +289,16 @@ Public Class ReportsTests
     Public Sub J140_shops_summary_shows_loaded_sold_and_available()
         PackingList(5)
         Vendita(2)
+        Dim rettificato As String = Rettifica(9)
         Dim f As New frmStampaRiepilogoNegozi
         Conferma(f)
-        Dim r As DataRow = Riga(Report(Sub(v) v.avvia("RiepilogoNegozi", f.IDNegozio, f.Anno, f.Stagione, f.dataDa, f.dataA, f.stampaRiepilogativa.ToString, Ctl(Of CheckBox)(f, "chkDettaglio").Checked, f.usaFiltriGenerali, f.DettaglioFinoA, False, "", "", 0, True, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)))
+        Dim righe As DataRow() = Report(Sub(v) v.avvia("RiepilogoNegozi", f.IDNegozio, f.Anno, f.Stagione, f.dataDa, f.dataA, f.stampaRiepilogativa.ToString, Ctl(Of CheckBox)(f, "chkDettaglio").Checked, f.usaFiltriGenerali, f.DettaglioFinoA, False, "", "", 0, True, f.RaggruppaPer, f.OrdinaPer, False, False, False, False))
+        Dim r As DataRow = Riga(righe)
         Assert.Equal(5D, CDec(r("PackingList")))
         Assert.Equal(2D, CDec(r("Venduto")))
         Assert.Equal(5D, CDec(r("Disponibilita")))
+        ' the adjusted pieces valued at their cost: 9 x 12,50
+        Assert.Equal(112.5D, CDec(righe.Single(Function(x) CStr(x("Articolo")) = rettificato)("DisponibilitaCostoImponibile")))
     End Sub
 
     <Fact>
@@ -295,6 +320,8 @@ Public Class ReportsTests
         Conferma(f)
         Dim r As DataRow = Riga(Report(Sub(v) v.avvia("StatisticaPiuVenduto", f.negozio, f.Anno, f.Stagione, f.dataDA, f.dataA, f.venduto.ToString & ";" & f.ordinamento & ";" & f.decrescente.ToString, f.dettaglioTgColore, f.usaFiltriGenerali, "Articolo", f.StampaStagionale, "", "", f.NumeroMassimoRigaPerNegozio, True, Nothing, Nothing, False, False, False, False)))
         Assert.Equal(2D, CDec(r("Venduto")))
+        ' two pieces at 100 with VAT 22% included: 200 / 1,22
+        Assert.Equal(163.9344D, CDec(r("VendutoPrezzoImponibile")))
     End Sub
 
     <Fact>
@@ -357,6 +384,7 @@ Public Class ReportsTests
         Dim r As DataRow = Riga(Report(Sub(v) v.avvia("OrdinatoCaricatoVenduto", f.IDNegozio, f.Anno, f.Stagione, Giorno(f, "dtaDaData"), Giorno(f, "dtaAData"), f.valorizzaPer & ";" & f.TipoCosto & ";" & f.StampaSoloOrdinato & ";" & Ctl(Of CheckBox)(f, "chkStampaImportoIvaInclusa").Checked, Ctl(Of CheckBox)(f, "chkDettaglio").Checked, f.usaFiltriGenerali, f.DettaglioFinoA, f.StampaStagionale, "", "", 0, f.TipoPercentuale, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)))
         Assert.Equal(7D, CDec(r("Ordinato")))
         Assert.Equal(2D, CDec(r("Venduto")))
+        Assert.Equal(163.9344D, CDec(r("VendutoPrezzoImponibile")))
     End Sub
 
     <Fact>

@@ -84,6 +84,8 @@ Public Class SyncTests
         stagione.Salva(neg)
         nm.nuovoOperatore(New NegoziManager.Operatore(0, id, "Anna", "01", "", False))
         Dim art As String = NuovoArticolo(id)
+        ' a delivery-note reason with no flags (Lingue empty)
+        Call New DesvarManager().nuovo(New DesvarManager.DesVar("CAUSALE", id, "Causale " & id))
         Dim mm As New MovimentiManager
         mm.nuovo(New MovimentiManager.Movimento(id, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
 
@@ -107,6 +109,7 @@ Public Class SyncTests
         Assert.Equal("Maglia", TestDb.Sql("SELECT Descrizione FROM Articolo WHERE IDArticolo = @p0", art))
         Assert.Equal(art, TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", id))
         Assert.Equal("Anna", TestDb.Sql("SELECT Commesso FROM Operatore WHERE IDNegozio = @p0", id))
+        Assert.False(CBool(TestDb.Sql("SELECT StampaImporto FROM tblCausaleBolle WHERE Codice = @p0", id)))
         Assert.Equal(4D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", art, id)))
         Assert.Equal("AI20" & Today.ToString("yy"), CFGManager.StagioneCorrente)
         Assert.Equal("SPE", TestDb.Sql("SELECT SyncCS FROM ScontrinoT WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer))

@@ -229,7 +229,6 @@ Public Module Conv
                 If TypeOf v Is String AndAlso t.Kind <> "decimal" AndAlso CStr(v).Trim() = "" Then Return 0.0
                 If t.Kind = "float" Then Return ToNumber(v)
                 Return Math.Round(ToNumber(v), Math.Min(t.Scale, 15), MidpointRounding.AwayFromZero)
-
             Case "datetime"
                 If TypeOf v Is String Then
                     Dim s = CStr(v)

@@ -487,7 +487,6 @@ Public Class Tokens
             Case "decimal"
                 If isNull Then B(0) : Return
                 Dim d = Math.Round(CDec(CDbl(Conv.ToType(v, t))), Math.Min(t.Scale, 28), MidpointRounding.AwayFromZero)
-
                 Dim mag = BigInteger.Parse(Math.Abs(d).ToString("F" & t.Scale, Globalization.CultureInfo.InvariantCulture).Replace(".", ""))
                 Dim raw = mag.ToByteArray()
                 B(17) : B(If(d < 0, 0, 1))

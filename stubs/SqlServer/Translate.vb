@@ -62,7 +62,6 @@ Public Class Translator
             For i = 0 To Math.Min(cols.Count, more.Count) - 1
                 If cols(i) IsNot Nothing AndAlso more(i) IsNot Nothing Then cols(i) = New Column With {.Name = cols(i).Name, .Type = Unify({New Ex("", cols(i).Type), New Ex("", more(i).Type)})}
             Next
-
         End If
         If qe.OrderByClause IsNot Nothing AndAlso Not TypeOf qe Is QuerySpecification Then sql &= OrderBy(qe.OrderByClause)
         Return sql
@@ -526,7 +525,6 @@ Public Class Translator
                 Return New Ex("CAST(" & a.Sql & " AS REAL) / " & c.Sql, If(t, FloatT))
             Case BinaryExpressionType.Modulo
                 Return New Ex(a.Sql & " % " & c.Sql, Arith(b.BinaryExpressionType, a.T, c.T))
-
             Case BinaryExpressionType.BitwiseAnd
                 Return New Ex(a.Sql & " & " & c.Sql, Unify({a, c}))
             Case BinaryExpressionType.BitwiseOr
@@ -677,7 +675,6 @@ Public Class Translator
                     rhs = String.Join(", ", vs.Select(Function(v) Align(v, a.T).Sql))
                 End If
                 Dim lhs = If(a.T IsNot Nothing AndAlso a.T.IsNumber, a.Sql, "(" & a.Sql & ") COLLATE TSQL")
-
                 Return lhs & If(c.NotDefined, " NOT IN (", " IN (") & rhs & ")"
             Case TypeOf b Is ExistsPredicate
                 Return "EXISTS (" & SubQuery(DirectCast(b, ExistsPredicate).Subquery.QueryExpression, New List(Of Column)) & ")"
