@@ -63,6 +63,13 @@ Public Class SqlType
         End Get
     End Property
 
+    ''' <summary>Whether a number of this type changes when stored as dst: a fraction as a whole number or bit,
+    ''' more decimals than dst keeps.</summary>
+    Public Function NarrowsTo(dst As SqlType) As Boolean
+        If Not IsNumber OrElse Not dst.IsNumber OrElse Kind = dst.Kind AndAlso (Kind <> "decimal" OrElse Scale <= dst.Scale) Then Return False
+        Return dst.Kind = "bit" OrElse dst.IsInteger AndAlso Not IsInteger OrElse (dst.Kind = "decimal" OrElse dst.Kind = "money") AndAlso (Kind = "float" OrElse Scale > dst.Scale)
+    End Function
+
     ''' <summary>The column declaration SQLite keeps, read back by Parse.</summary>
     Public Function Decl() As String
         Dim l = If(Len < 0 OrElse Len > 4000, "-1", CStr(Math.Max(Len, 1)))

@@ -724,7 +724,7 @@ Public Class Session
 
     Private Shared Function NeedsConversion(src As SqlType, dst As SqlType) As Boolean
         If src Is Nothing OrElse dst Is Nothing Then Return dst IsNot Nothing AndAlso dst.Kind = "datetime"
-        Return src.Kind <> dst.Kind AndAlso (dst.Kind = "datetime" OrElse src.Kind = "datetime" OrElse (dst.IsNumber AndAlso src.IsString))
+        Return src.Kind <> dst.Kind AndAlso (dst.Kind = "datetime" OrElse src.Kind = "datetime" OrElse (dst.IsNumber AndAlso src.IsString)) OrElse src.NarrowsTo(dst)
     End Function
 
     Private Sub Update(spec As UpdateSpecification)

@@ -479,10 +479,11 @@ Public Class Translator
         Return Array.IndexOf({"varbinary", "nvarchar", "uniqueidentifier", "bit", "tinyint", "smallint", "int", "bigint", "money", "decimal", "float", "datetime"}, t.Kind)
     End Function
 
-    ''' <summary>An expression made to a result type where stored forms differ (dates, numbers from text).</summary>
+    ''' <summary>An expression made to a result type where stored forms differ (dates, numbers from text) or
+    ''' the type keeps less of a number (decimals, fractions).</summary>
     Private Function Coerce(x As Ex, t As SqlType) As String
         If t Is Nothing OrElse x.T Is Nothing OrElse x.Sql = "NULL" Then Return x.Sql
-        If t.Kind = x.T.Kind OrElse (t.IsNumber AndAlso x.T.IsNumber) OrElse (t.IsString AndAlso x.T.IsString) Then Return x.Sql
+        If Not x.T.NarrowsTo(t) AndAlso (t.Kind = x.T.Kind OrElse (t.IsNumber AndAlso x.T.IsNumber) OrElse (t.IsString AndAlso x.T.IsString)) Then Return x.Sql
         Return Convert(t, x, Nothing).Sql
     End Function
 
