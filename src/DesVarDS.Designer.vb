@@ -304,6 +304,8 @@ Partial Public Class DesVarDS
             MyBase.Columns.Add(Me.columnUserMod)
             Me.columnDataMod = New Global.System.Data.DataColumn("DataMod", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDataMod)
+            ' how many articles use the colour or size (frmDefinizioni keeps those rows from changes and deletion)
+            MyBase.Columns.Add(New Global.System.Data.DataColumn("Usato", GetType(Integer), Nothing, Global.System.Data.MappingType.Element))
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID}, true))
             Me.columnID.AutoIncrement = true
             Me.columnID.AutoIncrementSeed = -1

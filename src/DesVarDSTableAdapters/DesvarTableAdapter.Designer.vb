@@ -106,6 +106,7 @@ Namespace DesVarDSTableAdapters
             tableMapping.ColumnMappings.Add("DataIns", "DataIns")
             tableMapping.ColumnMappings.Add("UserMod", "UserMod")
             tableMapping.ColumnMappings.Add("DataMod", "DataMod")
+            tableMapping.ColumnMappings.Add("Usato", "Usato")
             Me._adapter.TableMappings.Add(tableMapping)
             Me._adapter.DeleteCommand = New Global.System.Data.SqlClient.SqlCommand()
             Me._adapter.DeleteCommand.Connection = Me.Connection
@@ -165,7 +166,8 @@ Namespace DesVarDSTableAdapters
             Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
             Me._commandCollection(0).CommandText = "SELECT ID, Chiave, Codice, Descrizione, Sequenza, Lingue, Note, UserIns, DataIns"& _ 
-                ", UserMod, DataMod FROM Desvar ORDER BY Chiave, Sequenza"
+                ", UserMod, DataMod, (SELECT COUNT(*) FROM Articolo WHERE (Desvar.Chiave = N'COLORE' AND Articolo.Colore = Desvar.Codice)"& _ 
+                " OR (Desvar.Chiave = N'TAGLIA' AND Articolo.Taglia = Desvar.Codice)) AS Usato FROM Desvar ORDER BY Chiave, Sequenza"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
         End Sub
         

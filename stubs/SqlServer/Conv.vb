@@ -218,7 +218,7 @@ Public Module Conv
                 If TypeOf v Is String Then
                     Dim s = CStr(v).Trim().ToLowerInvariant()
                     If s = "true" Then Return 1L
-                    If s = "false" Then Return 0L
+                    If s = "false" OrElse s = "" Then Return 0L ' as an empty string read as int
                 End If
                 Return If(ToNumber(v) <> 0, 1L, 0L)
             Case "decimal", "money"

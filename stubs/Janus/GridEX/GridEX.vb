@@ -118,7 +118,6 @@ Namespace Janus.Windows.GridEX
         Public Property ColumnAutoSizeMode As ColumnAutoSizeMode
         Public Property DefaultAlphaMode As AlphaMode
         Public Property DefaultFilterRowComparison As FilterConditionOperator = FilterConditionOperator.Contains
-        Public Property DesignTimeLayout As GridEXLayout
         Public Property DynamicFiltering As Boolean
         Public Property EmptyRows As Boolean
         Public Property EnterKeyBehavior As EnterKeyBehavior
@@ -169,6 +168,50 @@ Namespace Janus.Windows.GridEX
 #End Region
 
 #Region "Settings that change the view"
+        Private mDesignTimeLayout As GridEXLayout
+
+        ''' <summary>The designer's layout: the columns its LayoutString holds are the grid's (ReadLayout).</summary>
+        Public Property DesignTimeLayout As GridEXLayout
+            Get
+                Return mDesignTimeLayout
+            End Get
+            Set(value As GridEXLayout)
+                mDesignTimeLayout = value
+                If value IsNot Nothing Then ReadLayout(value.LayoutString)
+            End Set
+        End Property
+
+        ''' <summary>True once a layout gave the root table its columns: the data's other fields are hidden columns.</summary>
+        Friend Property HasLayout As Boolean
+
+        ''' <summary>Reads the columns of a layout (GridEXLayoutData/RootTable/Columns): key, caption, data member,
+        ''' position, check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
+        Private Sub ReadLayout(layoutString As String)
+            If String.IsNullOrEmpty(layoutString) Then Return
+            Dim doc As New Xml.XmlDocument()
+            doc.LoadXml(layoutString)
+            Dim columns As Xml.XmlNode = doc.SelectSingleNode("/GridEXLayoutData/RootTable/Columns")
+            If columns Is Nothing Then Return
+            For Each n As Xml.XmlNode In columns.ChildNodes
+                Dim key As String = n.SelectSingleNode("Key").InnerText
+                Dim c As GridEXColumn = If(mRoot.Columns.Find(key), mRoot.Columns.AddColumn(key, Nothing))
+                Dim v As Xml.XmlNode = n.SelectSingleNode("Caption")
+                If v IsNot Nothing Then c.Caption = v.InnerText
+                v = n.SelectSingleNode("DataMember")
+                If v IsNot Nothing Then c.Campo = v.InnerText
+                v = n.SelectSingleNode("Position")
+                If v IsNot Nothing Then c.Position = CInt(v.InnerText)
+                v = n.SelectSingleNode("ColumnType")
+                If v IsNot Nothing AndAlso v.InnerText = "CheckBox" Then c.ValueType = GetType(Boolean)
+                v = n.SelectSingleNode("ActAsSelector")
+                If v IsNot Nothing AndAlso v.InnerText = "True" Then
+                    c.Selector = True
+                    UseCheckColumn()
+                End If
+            Next
+            HasLayout = True
+        End Sub
+
         Public Property AllowAddNew As InheritableBoolean
             Get
                 Return mAllowAddNew
@@ -453,6 +496,7 @@ Namespace Janus.Windows.GridEX
 
         ''' <summary>Builds the columns again from the bound data, dropping settings made so far.</summary>
         Public Sub RetrieveStructure()
+            HasLayout = False
             mRoot = New GridEXTable(Me, "Root", Nothing)
             mMain.Table = mRoot
             Bind()
@@ -562,11 +606,9 @@ Namespace Janus.Windows.GridEX
                     row.Values(col) = values(i)
                 Next
             End If
-            ' the first record added becomes current, with its events (also when the refresh already made it current)
-            Dim primo As Boolean = mCurrent Is Nothing OrElse mCurrent.RowType <> RowType.Record OrElse Not mCache.ContainsValue(mCurrent)
+            ' the current row stays (the first record becomes current without events: a move to it raises them)
             DataViewChanged()
             EnsureRows()
-            If primo OrElse mCurrent Is Nothing Then MoveToRowCore(row, True)
             Return row
         End Function
 
@@ -1104,7 +1146,11 @@ Namespace Janus.Windows.GridEX
                 Return True
             End If
             mDetailActive = False
-            If target Is mCurrent Then Return True
+            If target Is mCurrent Then
+                ' a row made current without events (the first rows added) gets them when the code moves to it
+                RaiseMoveEvents()
+                Return True
+            End If
             If Not LeaveRow(mCurrent, target) Then Return False
             MoveToRowCore(target, True)
             Return True

@@ -232,6 +232,7 @@ Namespace Janus.Windows.GridEX
         ''' <summary>The value of a column in this row.</summary>
         Friend Function GetCellValue(col As GridEXColumn) As Object
             If col Is Nothing Then Return Nothing
+            If col.Selector AndAlso mType = RowType.Record Then Return IsChecked
             Select Case mType
                 Case RowType.GroupHeader
                     Return If(GroupObject IsNot Nothing AndAlso GroupObject.Column Is col, GroupValue, Nothing)

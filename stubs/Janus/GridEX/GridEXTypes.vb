@@ -1,7 +1,7 @@
 ' Stand-in for the Janus GridEX grid (not to be had here), built on WinForms: the grid's structure objects
 ' (tables, columns, styles, sort keys, groups, filter and format conditions, layouts, drop-downs, event data).
-' Layouts come from .resx files that are not in the checkout, so a table's columns are built from the bound data
-' and a column the code names that the data lacks is made as an unbound column (as the layout would have held it).
+' A table's columns are those of the designer's layout where the form's .resx holds one, else they are built from
+' the bound data; a column the code names that the data lacks is made as an unbound column (as a layout holds it).
 
 Imports System.Collections
 Imports System.ComponentModel
@@ -135,7 +135,23 @@ Namespace Janus.Windows.GridEX
             Me.Table = table
             mKey = key
             mCaption = key
+            ' beside a layout's columns, the data's other fields and the keys the code names are hidden
+            mVisible = table.ParentTable IsNot Nothing OrElse table.Grid Is Nothing OrElse Not table.Grid.HasLayout
         End Sub
+
+        ''' <summary>The layout's row selector column: its cells are the rows' check states (shown by the row check column).</summary>
+        Friend Selector As Boolean
+
+        ''' <summary>Made because the code named its key, which the data didn't hold then.</summary>
+        Friend Implicit As Boolean
+
+        ''' <summary>A key that neither the layout nor the data holds: the real grid has no such column, so a
+        ''' condition on it names no column.</summary>
+        Friend ReadOnly Property Unknown As Boolean
+            Get
+                Return Implicit AndAlso Descriptor Is Nothing AndAlso Table.Grid IsNot Nothing AndAlso Table.Grid.HasLayout
+            End Get
+        End Property
 
         Public ReadOnly Property Key As String
             Get
@@ -360,7 +376,10 @@ Namespace Janus.Windows.GridEX
         Default Public ReadOnly Property Item(key As String) As GridEXColumn
             Get
                 Dim c As GridEXColumn = Find(key)
-                If c Is Nothing AndAlso Not String.IsNullOrEmpty(key) Then c = AddColumn(key, Nothing)
+                If c Is Nothing AndAlso Not String.IsNullOrEmpty(key) Then
+                    c = AddColumn(key, Nothing)
+                    c.Implicit = True
+                End If
                 Return c
             End Get
         End Property
@@ -404,7 +423,7 @@ Namespace Janus.Windows.GridEX
         Friend Function Shown() As List(Of GridEXColumn)
             Dim l As New List(Of GridEXColumn)
             For Each c As GridEXColumn In mList
-                If c.Visible Then l.Add(c)
+                If c.Visible AndAlso Not c.Selector Then l.Add(c)
             Next
             Dim order As New Dictionary(Of GridEXColumn, Integer)
             For i As Integer = 0 To mList.Count - 1
@@ -779,7 +798,7 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Friend Function Evaluate(row As GridEXRow) As Boolean
-            If Column IsNot Nothing AndAlso Not GridEXData.Matches(row.GetCellValue(Column), ConditionOperator, Value1, Value2) Then Return False
+            If Column IsNot Nothing AndAlso Not Column.Unknown AndAlso Not GridEXData.Matches(row.GetCellValue(Column), ConditionOperator, Value1, Value2) Then Return False
             For Each c As GridEXFilterCondition In mConditions
                 If Not c.Evaluate(row) Then Return False
             Next
@@ -856,7 +875,7 @@ Namespace Janus.Windows.GridEX
 
 #Region "Layouts, drop-downs, selection"
 
-    ''' <summary>A saved grid layout. Its LayoutString comes from a .resx that is not in the checkout (Nothing);
+    ''' <summary>A saved grid layout. Its LayoutString comes from the form's .resx (Nothing where that holds none);
     ''' the grid then keeps the structure it built from the data.</summary>
     Public Class GridEXLayout
         Public Property Key As String
