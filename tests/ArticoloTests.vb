@@ -223,6 +223,16 @@ Public Class ArticoloTests
                            Schermi.Premi(f, "btnOK")
                        End Sub)
         Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM Spezzato WHERE IDArticolo = @p0", id)))
+        ' opened again, the pieces are listed under their columns
+        Dim pezzi As New List(Of String)
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Figli"),
+                       Sub(f)
+                           For Each r As Janus.Windows.GridEX.GridEXRow In CType(Schermi.Campo(f, "gridFigli"), Janus.Windows.GridEX.GridEX).GetRows
+                               pezzi.Add(r.Cells("Descrizione").Text & " " & CDec(r.Cells("Prezzo").Value).ToString("0.00"))
+                           Next
+                           Schermi.Premi(f, "btnAnnulla")
+                       End Sub)
+        Assert.Equal({"Giacca 6,00", "Pantalone 4,00"}, pezzi.ToArray)
     End Sub
 
     <Fact>

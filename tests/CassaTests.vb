@@ -345,8 +345,10 @@ Public Class CassaTests
     Public Sub J56_lines_read_from_a_file_and_unknown_codes_reported()
         Dim negozio As String = NuovoNegozio()
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
-            Righe(v, negozio & "A;2", negozio & "X;1")
-            Assert.Equal(100D, Valore(v, "edTotale"))
+            ' every line read goes on a line of its own (the grid moves on to a new line after each)
+            Righe(v, negozio & "A;2", negozio & "X;1", negozio & "A;1")
+            Assert.Equal(150D, Valore(v, "edTotale"))
+            Assert.Equal(2, CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).GetDataRows.Length)
             Assert.Contains(r.Messaggi, Function(m) m.StartsWith("ATTENZIONE: 1 ARTICOLI NON TROVATI"))
         End Using
     End Sub
@@ -367,6 +369,10 @@ Public Class CassaTests
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewArchivioScontrini)
             Dim griglia = CType(Membro(v, "gridArchivio"), Janus.Windows.GridEX.GridEX)
             Assert.Single(griglia.GetDataRows.Where(Function(x) x.Table Is griglia.RootTable))
+            ' the printout: the columns past the page's width go on the following pages
+            r.Azioni("PrintPreviewDialog") = Sub(f) f.Close()
+            Comando(v, "Stampa")
+            Assert.True(PagineStampate(CType(Membro(v, "GridEXPrintDocument1"), Drawing.Printing.PrintDocument)).Count > 1)
             griglia.MoveFirst()
             Comando(v, "StampaScontrino")
             Assert.Contains(Giornale.Skip(Giornale.Count - 4), Function(l) l.Contains("TEXT 'Giacca prova"))

@@ -126,10 +126,20 @@ Public Class InventarioTests
         ' the preview's print goes to the default queue, which writes it to its file
         Dim stampa As String = IO.Path.Combine(IO.Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "stampa.prn")
         Dim prima As Long = If(IO.File.Exists(stampa), New IO.FileInfo(stampa).Length, 0)
+        Dim righe As Integer = 0
         Risponde(Sub() Ctl(v, "btnStampa").PerformClick(),
                  Sub(f)
                      ' what the preview's Print button does (Mono's own does nothing)
                      Dim doc As Drawing.Printing.PrintDocument = CType(f, PrintPreviewDialog).Document
+                     ' the counted row, the grid's selected one, prints in dark text: below the margin, the headings and it
+                     Dim pagina As Drawing.Bitmap = PagineStampate(doc)(0)
+                     Dim sopra As Boolean = False
+                     For riga As Integer = doc.DefaultPageSettings.Margins.Top To pagina.Height \ 2
+                         Dim y As Integer = riga
+                         Dim testo As Boolean = Enumerable.Range(0, pagina.Width).Any(Function(x) pagina.GetPixel(x, y).R < 100)
+                         If testo AndAlso Not sopra Then righe += 1
+                         sopra = testo
+                     Next
                      doc.PrintController = New Drawing.Printing.StandardPrintController
                      doc.Print()
                      f.Close()
@@ -139,6 +149,7 @@ Public Class InventarioTests
             Threading.Thread.Sleep(250)
         Next
         Assert.True(New IO.FileInfo(stampa).Length > prima)
+        Assert.True(righe >= 2, righe & " righe di testo")
     End Sub
 
     <Fact>

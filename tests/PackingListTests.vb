@@ -101,8 +101,12 @@ Public Class PackingListTests
         ' the label printer's mask (a setting of the installation)
         CFGManager.FileEtichettaBarcode = IO.Path.GetTempFileName
         IO.File.WriteAllText(CFGManager.FileEtichettaBarcode, "^XA^FDTXTCODICEARTICOLO^FS^XZ")
+        ' the rows are checked in the dialog's row check column, as the user clicks them
         Risponde(Sub() Comando(a, "StampaBarcode"), Clic("btnSi"), Sub(f)
-                                                                       CType(Ctl(f, "grdEtichette"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+                                                                       Dim tabella As DataGridView = CType(Ctl(f, "grdEtichette"), Control).Controls.OfType(Of DataGridView).First
+                                                                       For Each riga As DataGridViewRow In tabella.Rows
+                                                                           riga.Cells("RowCheck").Value = True
+                                                                       Next
                                                                        Clic("OK_Button")(f)
                                                                    End Sub)
         Assert.Equal(2, CInt(TestDb.Sql("SELECT SUM(Qta) FROM TrackPrint WHERE Note LIKE @p0", "PL " & idPLT & " DDT%")))

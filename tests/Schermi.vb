@@ -218,6 +218,23 @@ Public Module Schermi
     End Function
 
 
+    ''' <summary>The pages a print document prints, drawn on white (as its preview draws them).</summary>
+    Public Function PagineStampate(ByVal doc As Drawing.Printing.PrintDocument) As List(Of Drawing.Bitmap)
+        Dim anteprima As New Drawing.Printing.PreviewPrintController
+        doc.PrintController = anteprima
+        doc.Print()
+        Dim pagine As New List(Of Drawing.Bitmap)
+        For Each p As Drawing.Printing.PreviewPageInfo In anteprima.GetPreviewPageInfo
+            Dim bmp As New Drawing.Bitmap(p.Image.Width, p.Image.Height)
+            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                g.Clear(Drawing.Color.White)
+                g.DrawImage(p.Image, 0, 0)
+            End Using
+            pagine.Add(bmp)
+        Next
+        Return pagine
+    End Function
+
     Private Iterator Function Discendenti(ByVal c As Control) As IEnumerable(Of Control)
         For Each figlio As Control In c.Controls
             Yield figlio

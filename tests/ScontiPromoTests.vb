@@ -83,6 +83,9 @@ Public Class ScontiPromoTests
                  End Sub, Quantita("L", 1))
         Assert.Equal("Dati correttamente salvati.", Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma).Single)
         Assert.Equal("L", TestDb.Sql("SELECT Taglia FROM ArticoliPromoD WHERE IDT = @p0 AND Articolo = @p1", id, art))
+        ' the new line's defaults make no line of their own
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM ArticoliPromoD WHERE IDT = @p0", id)))
+        Assert.Single(CType(Ctl(v, "gridRighe"), Janus.Windows.GridEX.GridEX).GetDataRows)
         Assert.True(CInt(TestDb.Sql("SELECT COUNT(*) FROM Accesso WHERE Tabella = 'PromoArticoli' AND Chiave = @p0 AND Accesso = 1", id)) > 0)
 
         ' cancelled only once confirmed
@@ -117,6 +120,11 @@ Public Class ScontiPromoTests
         Dim v As viewFidelity = Fidelity()
         Dim card As String = NuovaCard(v)
         Assert.Equal("Bianchi Luisa", TestDb.Sql("SELECT RagioneSociale FROM Fidelity WHERE CodiceCard = @p0 AND CodiceCircuito = 'NEGOZIO'", card))
+        ' the card highlighted in the list is the one its data show (Dati Carta)
+        NuovaCard(v)
+        Dim elenco As Janus.Windows.GridEX.GridEX = Ctl(v, "gridFidelity")
+        elenco.MoveTo(elenco.GetRows.First(Function(r) CStr(r.Cells("CodiceCard").Value) = card))
+        Assert.Equal(card, Ctl(v, "edCarta").Text)
 
         ' J126: the card list, the new card shown and selected, exported
         Dim xls As String = IO.Path.Combine(IO.Path.GetTempPath, card & ".xls")

@@ -233,6 +233,8 @@ Public Class ShellTests
         Dim f As frmDorvoRio = Schermi.Principale()
         f.GridEXSystemLog.DataSource = f.CaricaLogSistema()
         f.GridEXLog.DataSource = f.CaricaLog()
+        ' as the start: rows coloured by level, filtered on the caller, which the list doesn't read (every message stays)
+        f.AddConditionalFormatting(f.GridEXLog)
         Assert.Equal(0, TestDb.Sql("SELECT (SELECT COUNT(*) FROM LogUtente WHERE Messaggio = @p0) + (SELECT COUNT(*) FROM LogSistema WHERE Messaggio = @p0)", testo & "v"))
         f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo))
         Rispondendo(Sub() f.ControllaLogUtente(True), Clic("btnSi"))

@@ -330,6 +330,30 @@ Public Class TrasferimentiTests
     End Sub
 
     <Fact>
+    Public Sub J80_J166_reason_flags_ticked_in_the_definitions_reach_the_reasons_table()
+        Prepara()
+        Dim causale As String = Codice()
+        ' Bolle > Definizioni: a new reason, its Fattura and CreaFilePL boxes ticked as the user clicks them, saved
+        Rispondendo(Sub() Vista("DefinizioniTR"), Sub(f)
+                                                    CType(Ctl(f, "cmbGruppi"), Object).SelectedValue = "CAUSALE"
+                                                    Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(f, "GridDesVar")
+                                                    griglia.MoveToNewRecord()
+                                                    griglia.SetValue("Codice", causale)
+                                                    griglia.UpdateData()
+                                                    Application.DoEvents()
+                                                    Dim tabella As DataGridView = Riquadro(griglia)
+                                                    Dim riga As Integer = griglia.GetDataRows.Single(Function(r) CStr(r.Cells("Codice").Value) = causale).Position
+                                                    For Each colonna As String In {"Fattura", "CreaFilePL"}
+                                                        tabella.CurrentCell = tabella.Rows(riga).Cells(colonna)
+                                                        tabella.CurrentCell.Value = True
+                                                    Next
+                                                    Premi(f, "btnOK")
+                                                    Premi(f, "btnAnnulla")
+                                                End Sub)
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM tblCausaleBolle WHERE Codice = @p0 AND Fattura = 1 AND CreaFilePL = 1 AND CaricaPL = 0", causale)))
+    End Sub
+
+    <Fact>
     Public Sub J81_notes_to_a_customer_listed_for_grouping()
         Dim negozi() As String = Prepara()
         Dim cliente As String = "Cliente " & Codice()

@@ -1234,7 +1234,12 @@ Namespace Janus.Windows.GridEX
         Friend Function CommitNewRecord(row As GridEXRow) As Boolean
             If row Is Nothing OrElse Not row.IsDirty Then Return True
             Dim ce As New CancelEventArgs()
-            RaiseEvent AddingRecord(Me, ce)
+            mAdding = True
+            Try
+                RaiseEvent AddingRecord(Me, ce)
+            Finally
+                mAdding = False
+            End Try
             If ce.Cancel Then Return False
             Dim src As IList = RecordSource()
             Dim added As GridEXRow
@@ -1322,13 +1327,31 @@ Namespace Janus.Windows.GridEX
         Public Sub SetValue(columnKey As String, value As Object)
             Dim r As GridEXRow = GetRow()
             If r Is Nothing Then Return
-            r.SetCellValue(r.Table.Columns(columnKey), value, True)
+            SetValue(r.Table.Columns(columnKey), value)
         End Sub
 
         Public Sub SetValue(column As GridEXColumn, value As Object)
             Dim r As GridEXRow = GetRow()
             If r Is Nothing Then Return
             r.SetCellValue(column, value, True)
+            If r.RowType = RowType.NewRecord AndAlso UpdateMode = UpdateMode.CellUpdate AndAlso mUserEdits = 0 AndAlso Not mAdding Then PostNewRecord()
+        End Sub
+
+        Private mUserEdits As Integer
+        Private mAdding As Boolean
+        Private mNewRecordPosted As Boolean
+
+        ''' <summary>With cell updates, the new-record row the code filled (outside the user's edits) is added once the
+        ''' code yields to the message loop, and the grid stays on a fresh new-record row for the next line; not while
+        ''' a modal window waits for the user (the code's next value posts it again).</summary>
+        Private Sub PostNewRecord()
+            If mNewRecordPosted OrElse Not IsHandleCreated OrElse IsDisposed Then Return
+            mNewRecordPosted = True
+            BeginInvoke(New MethodInvoker(Sub()
+                                              mNewRecordPosted = False
+                                              If Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot FindForm()) Then Return
+                                              If mNewRow IsNot Nothing AndAlso GetRow() Is mNewRow Then CommitNewRecord(mNewRow)
+                                          End Sub))
         End Sub
 
         ''' <summary>Deletes the selected rows (or the current one): DeletingRecords, DeletingRecord per row.</summary>
@@ -1482,6 +1505,15 @@ Namespace Janus.Windows.GridEX
         ''' <summary>A value the user entered: set, CellValueChanged, UpdatingCell (may cancel or change it), then
         ''' CellUpdated and CellEdited. During UpdatingCell GetValue already returns the new value.</summary>
         Friend Sub UserSetCell(row As GridEXRow, col As GridEXColumn, value As Object)
+            mUserEdits += 1
+            Try
+                UserSetCellCore(row, col, value)
+            Finally
+                mUserEdits -= 1
+            End Try
+        End Sub
+
+        Private Sub UserSetCellCore(row As GridEXRow, col As GridEXColumn, value As Object)
             If row.RowType = RowType.FilterRow Then
                 row.SetCellValue(col, value)
                 Return
@@ -1753,7 +1785,8 @@ Namespace Janus.Windows.GridEX
             Return s
         End Function
 
-        Friend Sub ApplyStyles(row As GridEXRow, col As GridEXColumn, style As DataGridViewCellStyle)
+        ''' <summary>Lays the row's and cell's styles over a cell style; a printout takes no selection style.</summary>
+        Friend Sub ApplyStyles(row As GridEXRow, col As GridEXColumn, style As DataGridViewCellStyle, Optional printing As Boolean = False)
             Select Case row.RowType
                 Case RowType.FilterRow
                     style.BackColor = Color.LightYellow
@@ -1776,7 +1809,7 @@ Namespace Janus.Windows.GridEX
             Next
             Dim cs As GridEXFormatStyle = Nothing
             If row.Styles.TryGetValue(col, cs) AndAlso cs IsNot Nothing Then cs.ApplyTo(style)
-            If mSelected.Contains(row) Then SelectedFormatStyle.ApplyTo(style)
+            If mSelected.Contains(row) AndAlso Not printing Then SelectedFormatStyle.ApplyTo(style)
         End Sub
 
         ''' <summary>Items of a combo column: the column's value list, or its drop-down's ValueMember/DisplayMember.</summary>

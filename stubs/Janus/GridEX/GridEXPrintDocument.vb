@@ -1,5 +1,7 @@
 ' Stand-in for the Janus GridEX grid (not to be had here), built on WinForms: prints a grid's visible columns
-' and rows through PrintDocument (page header and footer texts, column headers, cell texts and colours).
+' and rows through PrintDocument (page header and footer texts, column headers, cell texts as the grid formats
+' them, cell colours without the selection's). Columns are fitted to the page width (FitPageWidth) or keep their
+' widths, those past the page's width going on the following pages (SizingColumns).
 ' PrintPage is raised before each page is drawn, with Page already set to that page's number.
 
 Imports System.Drawing.Printing
@@ -14,6 +16,9 @@ Namespace Janus.Windows.GridEX
         Private mColumns As List(Of GridEXColumn)
         Private mNext As Integer
         Private mPage As Integer
+        Private mBands As List(Of List(Of Integer))
+        Private mWidths As List(Of Single)
+        Private mBand As Integer
 
         Public Property GridEX As GridEX
         Public Property FitColumns As FitColumnsMode = FitColumnsMode.FitPageWidth
@@ -36,6 +41,8 @@ Namespace Janus.Windows.GridEX
         Protected Overrides Sub OnBeginPrint(e As PrintEventArgs)
             mPage = 0
             mNext = 0
+            mBand = 0
+            mBands = Nothing
             mRows = If(GridEX Is Nothing, New List(Of GridEXRow), GridEX.PrintableRows(PrintCollapsedRows, PrintHierarchical))
             mColumns = If(GridEX Is Nothing, New List(Of GridEXColumn), GridEX.RootTable.Columns.Shown())
             MyBase.OnBeginPrint(e)
@@ -46,7 +53,9 @@ Namespace Janus.Windows.GridEX
             MyBase.OnPrintPage(e)
             If e.Cancel Then Return
             Dim g As Graphics = e.Graphics
-            Dim area As Rectangle = e.MarginBounds
+            ' the margins within the page as it is printed (Mono's landscape margin bounds lie across a portrait page)
+            Dim m As Margins = e.PageSettings.Margins
+            Dim area As New Rectangle(e.PageBounds.Left + m.Left, e.PageBounds.Top + m.Top, e.PageBounds.Width - m.Left - m.Right, e.PageBounds.Height - m.Top - m.Bottom)
             Dim font As Font = If(GridEX IsNot Nothing, GridEX.Font, SystemFonts.DefaultFont)
             Dim bold As New Font(font, FontStyle.Bold)
             Dim centre As New StringFormat() With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
@@ -62,31 +71,24 @@ Namespace Janus.Windows.GridEX
                 Return
             End If
 
-            ' Column widths: the grid's, scaled to the page width when asked or when wider than the page.
-            Dim widths As New List(Of Single)
-            For Each c As GridEXColumn In mColumns
-                Dim w As Single = GridEX.ShownWidth(c)
-                If w <= 0 Then w = Math.Max(g.MeasureString(If(c.Caption, c.Key), bold).Width + 8, 60)
-                widths.Add(w)
-            Next
+            If mBands Is Nothing Then MakeBands(g, bold, area.Width)
+            ' this page's columns: those of the current band, at their widths
+            Dim band As List(Of Integer) = mBands(mBand)
+            Dim widths As List(Of Single) = band.Select(Function(i) mWidths(i)).ToList()
             Dim total As Single = widths.Sum()
-            If FitColumns <> FitColumnsMode.SizingColumns OrElse total > area.Width Then
-                For i As Integer = 0 To widths.Count - 1
-                    widths(i) = widths(i) * area.Width / total
-                Next
-            End If
             Dim lineH As Single = font.GetHeight(g) + 4
             Dim y As Single = area.Top
             Dim cellFormat As New StringFormat(StringFormatFlags.NoWrap) With {.Trimming = StringTrimming.EllipsisCharacter, .LineAlignment = StringAlignment.Center}
 
             ' Column headers.
             Dim x As Single = area.Left
-            For i As Integer = 0 To mColumns.Count - 1
-                Dim r As New RectangleF(x, y, widths(i), lineH)
+            For b As Integer = 0 To band.Count - 1
+                Dim c As GridEXColumn = mColumns(band(b))
+                Dim r As New RectangleF(x, y, widths(b), lineH)
                 g.FillRectangle(Brushes.Gainsboro, r)
                 g.DrawRectangle(Pens.Gray, r.X, r.Y, r.Width, r.Height)
-                g.DrawString(If(mColumns(i).Caption, mColumns(i).Key), bold, Brushes.Black, New RectangleF(r.X + 2, r.Y, r.Width - 4, r.Height), cellFormat)
-                x += widths(i)
+                g.DrawString(If(c.Caption, c.Key), bold, Brushes.Black, New RectangleF(r.X + 2, r.Y, r.Width - 4, r.Height), cellFormat)
+                x += widths(b)
             Next
             y += lineH
 
@@ -97,7 +99,7 @@ Namespace Janus.Windows.GridEX
                 If row.RowType = RowType.GroupHeader Then
                     Dim r As New RectangleF(area.Left, y, total * area.Width / Math.Max(total, area.Width), lineH)
                     g.FillRectangle(Brushes.WhiteSmoke, r)
-                    g.DrawString(GridEX.DisplayText(row, mColumns(0), True), bold, Brushes.Black, New RectangleF(r.X + 2, r.Y, area.Width - 4, r.Height), cellFormat)
+                    g.DrawString(GridEX.DisplayText(row, mColumns(band(0)), True), bold, Brushes.Black, New RectangleF(r.X + 2, r.Y, area.Width - 4, r.Height), cellFormat)
                 ElseIf row.Table IsNot GridEX.RootTable Then
                     ' A child record: its own columns in one line under the parent.
                     Dim parts As New List(Of String)
@@ -107,11 +109,13 @@ Namespace Janus.Windows.GridEX
                     g.DrawString(String.Join("   ", parts), font, Brushes.Black, New RectangleF(area.Left + indent, y, area.Width - indent, lineH), cellFormat)
                 Else
                     GridEX.RaiseFormattingRow(row)
-                    For i As Integer = 0 To mColumns.Count - 1
-                        Dim r As New RectangleF(x, y, widths(i), lineH)
+                    For k As Integer = 0 To band.Count - 1
+                        Dim i As Integer = band(k)
+                        Dim r As New RectangleF(x, y, widths(k), lineH)
                         Dim style As New DataGridViewCellStyle() With {.BackColor = Color.White, .ForeColor = Color.Black, .Font = font}
-                        GridEX.ApplyStyles(row, mColumns(i), style)
-                        If PrintCellBackground AndAlso style.BackColor <> Color.White Then
+                        GridEX.ApplyStyles(row, mColumns(i), style, True)
+                        Dim sfondo As Boolean = PrintCellBackground AndAlso style.BackColor <> Color.White
+                        If sfondo Then
                             Using b As New SolidBrush(style.BackColor)
                                 g.FillRectangle(b, r)
                             End Using
@@ -123,16 +127,54 @@ Namespace Janus.Windows.GridEX
                         ElseIf style.Alignment = DataGridViewContentAlignment.MiddleCenter Then
                             cf.Alignment = StringAlignment.Center
                         End If
-                        Using fb As New SolidBrush(If(style.ForeColor.IsEmpty, Color.Black, style.ForeColor))
-                            g.DrawString(GridEX.DisplayText(row, mColumns(i), i = 0), If(style.Font, font), fb, New RectangleF(r.X + 2, r.Y, r.Width - 4, r.Height), cf)
+                        ' a light text meant for a background that isn't printed prints black
+                        Dim testo As Color = If(style.ForeColor.IsEmpty OrElse (Not sfondo AndAlso style.ForeColor.GetBrightness() > 0.8F), Color.Black, style.ForeColor)
+                        Using fb As New SolidBrush(testo)
+                            g.DrawString(GridEX.DisplayText(row, mColumns(i), k = 0), If(style.Font, font), fb, New RectangleF(r.X + 2, r.Y, r.Width - 4, r.Height), cf)
                         End Using
-                        x += widths(i)
+                        x += widths(k)
                     Next
                 End If
                 y += lineH
                 mNext += 1
             End While
+            ' the rows done, the next band of columns starts on a new page
+            If mNext >= mRows.Count AndAlso mBand < mBands.Count - 1 Then
+                mBand += 1
+                mNext = 0
+            End If
             e.HasMorePages = mNext < mRows.Count
+        End Sub
+
+        ''' <summary>Column widths (the grid's, widened to the caption and the texts printed) and the bands of columns
+        ''' each page shows: one band fitted to the page width, or with SizingColumns the columns at their widths, as
+        ''' many as a page takes.</summary>
+        Private Sub MakeBands(g As Graphics, bold As Font, pageWidth As Single)
+            mWidths = New List(Of Single)
+            Dim font As Font = GridEX.Font
+            For Each c As GridEXColumn In mColumns
+                Dim w As Single = Math.Max(GridEX.ShownWidth(c), g.MeasureString(If(c.Caption, c.Key), bold).Width + 8)
+                For Each row As GridEXRow In mRows
+                    If row.RowType = RowType.Record AndAlso row.Table Is GridEX.RootTable Then w = Math.Max(w, g.MeasureString(GridEX.DisplayText(row, c, False), font).Width + 8)
+                Next
+                mWidths.Add(Math.Min(w, pageWidth))
+            Next
+            mBands = New List(Of List(Of Integer)) From {New List(Of Integer)}
+            Dim used As Single = 0
+            For i As Integer = 0 To mColumns.Count - 1
+                If FitColumns = FitColumnsMode.SizingColumns AndAlso used + mWidths(i) > pageWidth AndAlso mBands.Last().Count > 0 Then
+                    mBands.Add(New List(Of Integer))
+                    used = 0
+                End If
+                mBands.Last().Add(i)
+                used += mWidths(i)
+            Next
+            If FitColumns <> FitColumnsMode.SizingColumns Then
+                Dim total As Single = mWidths.Sum()
+                For i As Integer = 0 To mWidths.Count - 1
+                    mWidths(i) = mWidths(i) * pageWidth / total
+                Next
+            End If
         End Sub
 
         Private Shared Function IsNumericColumn(c As GridEXColumn) As Boolean
