@@ -118,7 +118,6 @@ Namespace Janus.Windows.GridEX
         Public Property ColumnAutoSizeMode As ColumnAutoSizeMode
         Public Property DefaultAlphaMode As AlphaMode
         Public Property DefaultFilterRowComparison As FilterConditionOperator = FilterConditionOperator.Contains
-        Public Property DesignTimeLayout As GridEXLayout
         Public Property DynamicFiltering As Boolean
         Public Property EmptyRows As Boolean
         Public Property EnterKeyBehavior As EnterKeyBehavior
@@ -169,6 +168,50 @@ Namespace Janus.Windows.GridEX
 #End Region
 
 #Region "Settings that change the view"
+        Private mDesignTimeLayout As GridEXLayout
+
+        ''' <summary>The designer's layout: the columns its LayoutString holds are the grid's (ReadLayout).</summary>
+        Public Property DesignTimeLayout As GridEXLayout
+            Get
+                Return mDesignTimeLayout
+            End Get
+            Set(value As GridEXLayout)
+                mDesignTimeLayout = value
+                If value IsNot Nothing Then ReadLayout(value.LayoutString)
+            End Set
+        End Property
+
+        ''' <summary>True once a layout gave the root table its columns: the data's other fields are hidden columns.</summary>
+        Friend Property HasLayout As Boolean
+
+        ''' <summary>Reads the columns of a layout (GridEXLayoutData/RootTable/Columns): key, caption, data member,
+        ''' position, check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
+        Private Sub ReadLayout(layoutString As String)
+            If String.IsNullOrEmpty(layoutString) Then Return
+            Dim doc As New Xml.XmlDocument()
+            doc.LoadXml(layoutString)
+            Dim columns As Xml.XmlNode = doc.SelectSingleNode("/GridEXLayoutData/RootTable/Columns")
+            If columns Is Nothing Then Return
+            For Each n As Xml.XmlNode In columns.ChildNodes
+                Dim key As String = n.SelectSingleNode("Key").InnerText
+                Dim c As GridEXColumn = If(mRoot.Columns.Find(key), mRoot.Columns.AddColumn(key, Nothing))
+                Dim v As Xml.XmlNode = n.SelectSingleNode("Caption")
+                If v IsNot Nothing Then c.Caption = v.InnerText
+                v = n.SelectSingleNode("DataMember")
+                If v IsNot Nothing Then c.Campo = v.InnerText
+                v = n.SelectSingleNode("Position")
+                If v IsNot Nothing Then c.Position = CInt(v.InnerText)
+                v = n.SelectSingleNode("ColumnType")
+                If v IsNot Nothing AndAlso v.InnerText = "CheckBox" Then c.ValueType = GetType(Boolean)
+                v = n.SelectSingleNode("ActAsSelector")
+                If v IsNot Nothing AndAlso v.InnerText = "True" Then
+                    c.Selector = True
+                    UseCheckColumn()
+                End If
+            Next
+            HasLayout = True
+        End Sub
+
         Public Property AllowAddNew As InheritableBoolean
             Get
                 Return mAllowAddNew
@@ -453,6 +496,7 @@ Namespace Janus.Windows.GridEX
 
         ''' <summary>Builds the columns again from the bound data, dropping settings made so far.</summary>
         Public Sub RetrieveStructure()
+            HasLayout = False
             mRoot = New GridEXTable(Me, "Root", Nothing)
             mMain.Table = mRoot
             Bind()
@@ -562,11 +606,9 @@ Namespace Janus.Windows.GridEX
                     row.Values(col) = values(i)
                 Next
             End If
-            ' the first record added becomes current, with its events (also when the refresh already made it current)
-            Dim primo As Boolean = mCurrent Is Nothing OrElse mCurrent.RowType <> RowType.Record OrElse Not mCache.ContainsValue(mCurrent)
+            ' the current row stays (the first record becomes current without events: a move to it raises them)
             DataViewChanged()
             EnsureRows()
-            If primo OrElse mCurrent Is Nothing Then MoveToRowCore(row, True)
             Return row
         End Function
 
@@ -1104,7 +1146,11 @@ Namespace Janus.Windows.GridEX
                 Return True
             End If
             mDetailActive = False
-            If target Is mCurrent Then Return True
+            If target Is mCurrent Then
+                ' a row made current without events (the first rows added) gets them when the code moves to it
+                RaiseMoveEvents()
+                Return True
+            End If
             If Not LeaveRow(mCurrent, target) Then Return False
             MoveToRowCore(target, True)
             Return True
@@ -1188,7 +1234,12 @@ Namespace Janus.Windows.GridEX
         Friend Function CommitNewRecord(row As GridEXRow) As Boolean
             If row Is Nothing OrElse Not row.IsDirty Then Return True
             Dim ce As New CancelEventArgs()
-            RaiseEvent AddingRecord(Me, ce)
+            mAdding = True
+            Try
+                RaiseEvent AddingRecord(Me, ce)
+            Finally
+                mAdding = False
+            End Try
             If ce.Cancel Then Return False
             Dim src As IList = RecordSource()
             Dim added As GridEXRow
@@ -1276,13 +1327,31 @@ Namespace Janus.Windows.GridEX
         Public Sub SetValue(columnKey As String, value As Object)
             Dim r As GridEXRow = GetRow()
             If r Is Nothing Then Return
-            r.SetCellValue(r.Table.Columns(columnKey), value, True)
+            SetValue(r.Table.Columns(columnKey), value)
         End Sub
 
         Public Sub SetValue(column As GridEXColumn, value As Object)
             Dim r As GridEXRow = GetRow()
             If r Is Nothing Then Return
             r.SetCellValue(column, value, True)
+            If r.RowType = RowType.NewRecord AndAlso UpdateMode = UpdateMode.CellUpdate AndAlso mUserEdits = 0 AndAlso Not mAdding Then PostNewRecord()
+        End Sub
+
+        Private mUserEdits As Integer
+        Private mAdding As Boolean
+        Private mNewRecordPosted As Boolean
+
+        ''' <summary>With cell updates, the new-record row the code filled (outside the user's edits) is added once the
+        ''' code yields to the message loop, and the grid stays on a fresh new-record row for the next line; not while
+        ''' a modal window waits for the user (the code's next value posts it again).</summary>
+        Private Sub PostNewRecord()
+            If mNewRecordPosted OrElse Not IsHandleCreated OrElse IsDisposed Then Return
+            mNewRecordPosted = True
+            BeginInvoke(New MethodInvoker(Sub()
+                                              mNewRecordPosted = False
+                                              If Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot FindForm()) Then Return
+                                              If mNewRow IsNot Nothing AndAlso GetRow() Is mNewRow Then CommitNewRecord(mNewRow)
+                                          End Sub))
         End Sub
 
         ''' <summary>Deletes the selected rows (or the current one): DeletingRecords, DeletingRecord per row.</summary>
@@ -1436,6 +1505,15 @@ Namespace Janus.Windows.GridEX
         ''' <summary>A value the user entered: set, CellValueChanged, UpdatingCell (may cancel or change it), then
         ''' CellUpdated and CellEdited. During UpdatingCell GetValue already returns the new value.</summary>
         Friend Sub UserSetCell(row As GridEXRow, col As GridEXColumn, value As Object)
+            mUserEdits += 1
+            Try
+                UserSetCellCore(row, col, value)
+            Finally
+                mUserEdits -= 1
+            End Try
+        End Sub
+
+        Private Sub UserSetCellCore(row As GridEXRow, col As GridEXColumn, value As Object)
             If row.RowType = RowType.FilterRow Then
                 row.SetCellValue(col, value)
                 Return
@@ -1707,7 +1785,8 @@ Namespace Janus.Windows.GridEX
             Return s
         End Function
 
-        Friend Sub ApplyStyles(row As GridEXRow, col As GridEXColumn, style As DataGridViewCellStyle)
+        ''' <summary>Lays the row's and cell's styles over a cell style; a printout takes no selection style.</summary>
+        Friend Sub ApplyStyles(row As GridEXRow, col As GridEXColumn, style As DataGridViewCellStyle, Optional printing As Boolean = False)
             Select Case row.RowType
                 Case RowType.FilterRow
                     style.BackColor = Color.LightYellow
@@ -1730,7 +1809,7 @@ Namespace Janus.Windows.GridEX
             Next
             Dim cs As GridEXFormatStyle = Nothing
             If row.Styles.TryGetValue(col, cs) AndAlso cs IsNot Nothing Then cs.ApplyTo(style)
-            If mSelected.Contains(row) Then SelectedFormatStyle.ApplyTo(style)
+            If mSelected.Contains(row) AndAlso Not printing Then SelectedFormatStyle.ApplyTo(style)
         End Sub
 
         ''' <summary>Items of a combo column: the column's value list, or its drop-down's ValueMember/DisplayMember.</summary>
