@@ -1,5 +1,6 @@
 ' Stand-in for the Janus Windows Forms controls (Janus.Windows.CalendarCombo), built on a WinForms
-' DateTimePicker; a null date (IsNullDate) shows an empty box, and Delete empties a Nullable one.
+' DateTimePicker; a null date (IsNullDate) shows an empty box, Delete empties a Nullable one, and typing a date or
+' picking a day fills it.
 Imports System.ComponentModel
 Imports Janus.Windows.Common
 
@@ -44,7 +45,7 @@ Namespace Janus.Windows.CalendarCombo
         Inherits UserControl
         Implements ISupportInitialize
 
-        Private ReadOnly mPicker As New DateTimePicker With {.Dock = DockStyle.Fill, .Format = DateTimePickerFormat.Short}
+        Private ReadOnly mPicker As New DateTimePicker With {.Dock = DockStyle.Fill, .Format = DateTimePickerFormat.Custom}
         Private mNull As Boolean
         Private mFormat As DateFormat
         Private mReadOnly As Boolean
@@ -54,6 +55,7 @@ Namespace Janus.Windows.CalendarCombo
 
         Public Sub New()
             Controls.Add(mPicker)
+            ApplyFormat()
             Height = mPicker.Height
             AddHandler mPicker.ValueChanged, Sub()
                                                  mNull = False
@@ -61,7 +63,21 @@ Namespace Janus.Windows.CalendarCombo
                                                  RaiseEvent ValueChanged(Me, EventArgs.Empty)
                                              End Sub
             AddHandler mPicker.CloseUp, Sub() RaiseEvent CloseUp(Me, EventArgs.Empty)
+            ' a day picked in the drop-down calendar (Mono's, inside the picker), Today too, fills an empty box even
+            ' when it is the date the picker already holds
+            Dim calendar As MonthCalendar = TryCast(GetType(DateTimePicker).GetField("month_calendar", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(mPicker), MonthCalendar)
+            If calendar IsNot Nothing Then AddHandler calendar.DateSelected, Sub() IsNullDate = False
+            ' Mono's calendar draws no day whose text is taller than its cells, as in the fallback font here
+            ' (DejaVu Sans); Arial's metrics fit them
+            AddHandler mPicker.FontChanged, Sub() mPicker.CalendarFont = New Font("Arial", mPicker.Font.SizeInPoints)
+            mPicker.CalendarFont = New Font("Arial", mPicker.Font.SizeInPoints)
             AddHandler mPicker.KeyDown, AddressOf PickerKeyDown
+            ' a date separator typed moves on to the next part, so that a date is typed as it reads (15/12/2026)
+            AddHandler mPicker.KeyPress, Sub(s, e)
+                                             If "/.-".Contains(e.KeyChar) OrElse e.KeyChar.ToString() = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.DateSeparator Then
+                                                 PickerPart("SelectNextPart")
+                                             End If
+                                         End Sub
             AddHandler mPicker.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler mPicker.LostFocus, Sub(s, e) OnLostFocus(e)
         End Sub
@@ -167,20 +183,34 @@ Namespace Janus.Windows.CalendarCombo
             End Set
         End Property
 
+        ''' <summary>
+        ''' The picker keeps its custom format (a change of format makes it anew, and the focus is lost while the user
+        ''' types): the date's pattern, or nothing for a null date.
+        ''' </summary>
         Private Sub ApplyFormat()
-            If mNull Then
-                mPicker.Format = DateTimePickerFormat.Custom
-                mPicker.CustomFormat = " "
-            ElseIf mFormat = DateFormat.Long OrElse mFormat = DateFormat.Day Then
-                mPicker.Format = DateTimePickerFormat.Long
-            Else
-                mPicker.Format = DateTimePickerFormat.Short
+            Dim dates As Globalization.DateTimeFormatInfo = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
+            mPicker.CustomFormat = If(mNull, " ", If(mFormat = DateFormat.Long OrElse mFormat = DateFormat.Day, dates.LongDatePattern, dates.ShortDatePattern))
+            mPicker.Invalidate()
+        End Sub
+
+        ''' <summary>
+        ''' Delete empties a Nullable box; in an empty box a digit or an arrow key first shows the date, which the
+        ''' picker then edits (it types digits after its own KeyDown).
+        ''' </summary>
+        Private Sub PickerKeyDown(sender As Object, e As KeyEventArgs)
+            OnKeyDown(e)
+            If Nullable AndAlso Not e.Handled AndAlso (e.KeyCode = Keys.Delete OrElse e.KeyCode = Keys.Back) Then
+                IsNullDate = True
+            ElseIf mNull AndAlso (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9 OrElse e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 OrElse e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down) Then
+                IsNullDate = False
+                ' the picker types into its selected part: the first one, as an empty box had none to select
+                PickerPart("SelectPart", 0)
             End If
         End Sub
 
-        Private Sub PickerKeyDown(sender As Object, e As KeyEventArgs)
-            OnKeyDown(e)
-            If Nullable AndAlso Not e.Handled AndAlso (e.KeyCode = Keys.Delete OrElse e.KeyCode = Keys.Back) Then IsNullDate = True
+        ''' <summary>Moves the part of the date that the picker (Mono's) types into.</summary>
+        Private Sub PickerPart(move As String, ParamArray index() As Object)
+            GetType(DateTimePicker).GetMethod(move, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.Invoke(mPicker, index)
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)

@@ -174,7 +174,8 @@ Namespace Janus.Windows.GridEX.EditControls
                 Dim v As Object = Typed(value)
                 Dim changed As Boolean = Not Equals(v, mValue)
                 mValue = v
-                ShowValue()
+                ' what the user is typing stays as typed when the value set is the one it already holds
+                If changed OrElse Not Focused Then ShowValue()
                 If changed Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
@@ -230,14 +231,16 @@ Namespace Janus.Windows.GridEX.EditControls
             End Try
         End Sub
 
+        ''' <summary>The value follows the text as it is typed, before the TextChanged handlers read it.</summary>
         Protected Overrides Sub OnTextChanged(e As EventArgs)
-            MyBase.OnTextChanged(e)
-            If mUpdating Then Return
-            Dim v As Object = Typed(Text)
-            If Not Equals(v, mValue) Then
+            Dim changed As Boolean = False
+            If Not mUpdating Then
+                Dim v As Object = Typed(Text)
+                changed = Not Equals(v, mValue)
                 mValue = v
-                RaiseEvent ValueChanged(Me, EventArgs.Empty)
             End If
+            MyBase.OnTextChanged(e)
+            If changed Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)

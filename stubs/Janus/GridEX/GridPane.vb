@@ -383,6 +383,9 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            ' columns that fill the width need no horizontal bar; with both bars, Mono's grid can show each in turn without end
+            Dim bars As ScrollBars = If(AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, ScrollBars.Vertical, ScrollBars.Both)
+            If ScrollBars <> bars Then ScrollBars = bars
             Try
                 MyBase.OnPaint(e)
             Catch ex As ArgumentOutOfRangeException

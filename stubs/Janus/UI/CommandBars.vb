@@ -1,6 +1,7 @@
 ' Stand-in for the Janus Windows Forms controls (Janus.Windows.UI.CommandBars), built on WinForms ToolStrips:
 ' a command manager holds the commands, command bars show copies of them (linked by Key) as tool strips,
-' shortcut keys run them while the manager's container is shown, context menus open as ContextMenuStrips.
+' shortcut keys run them while the manager's container is shown in the active window, context menus open as
+' ContextMenuStrips.
 Imports System.ComponentModel
 Imports System.Linq
 Imports Janus.Windows.Common
@@ -273,7 +274,7 @@ Namespace Janus.Windows.UI.CommandBars
             End Get
         End Property
 
-        ''' <summary>Shortcut keys work while the focus is in this control (or it is shown in the active form).</summary>
+        ''' <summary>Shortcut keys work while this control is shown in the active window (the focus in it first).</summary>
         Public Property ContainerControl As ContainerControl
         Public Property TopRebar As UIRebar
         Public Property BottomRebar As UIRebar
@@ -338,9 +339,21 @@ Namespace Janus.Windows.UI.CommandBars
             Return True
         End Function
 
-        ''' <summary>Managers whose container shows in the form of the focused control, the innermost containing the focus first.</summary>
+        ''' <summary>
+        ''' The window the keys are for: a modal window open in front of the others (wherever the focus was left),
+        ''' else the window of the focused control, else the active or last shown one.
+        ''' </summary>
+        Private Shared Function ActiveWindow(focused As Control) As Form
+            Dim shown As List(Of Form) = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+            Dim modal As Form = shown.LastOrDefault(Function(f) f.Modal)
+            If modal IsNot Nothing Then Return modal
+            If focused IsNot Nothing AndAlso focused.FindForm() IsNot Nothing Then Return focused.FindForm()
+            Return If(Form.ActiveForm, shown.LastOrDefault())
+        End Function
+
+        ''' <summary>Managers whose container shows in the active window, the innermost containing the focus first.</summary>
         Private Shared Function Candidates(focused As Control) As List(Of UICommandManager)
-            Dim form As Form = If(focused IsNot Nothing, focused.FindForm(), Form.ActiveForm)
+            Dim form As Form = ActiveWindow(focused)
             Dim list As New List(Of UICommandManager)
             SyncLock Managers
                 For Each m As UICommandManager In Managers
@@ -394,7 +407,7 @@ Namespace Janus.Windows.UI.CommandBars
         End Sub
     End Class
 
-    ''' <summary>A tool bar showing its commands as tool strip buttons; a click runs the command through the manager.</summary>
+    ''' <summary>A tool bar showing its commands as tool strip buttons, on as many rows as they need; a click runs the command through the manager.</summary>
     Public Class UICommandBar
         Inherits ToolStrip
         Implements ISupportInitialize
@@ -407,6 +420,9 @@ Namespace Janus.Windows.UI.CommandBars
         Public Sub New()
             MyBase.New()
             GripStyle = ToolStripGripStyle.Hidden
+            ' the commands that don't fit go on further rows, all in sight (Mono's overflow button leaves some drawn
+            ' over others), as a wrappable bar does
+            LayoutStyle = ToolStripLayoutStyle.Flow
             mCommands.Added = Sub(c)
                                   AddHandler c.Changed, AddressOf CommandChanged
                                   RebuildItems()
@@ -448,6 +464,23 @@ Namespace Janus.Windows.UI.CommandBars
         Public Property View As View
         Public Property VisualStyle As VisualStyle
         Public Property Wrappable As InheritableBoolean
+
+        ''' <summary>The height the bar needs at that width: its tallest command, on each row its commands fill.</summary>
+        Friend Function RowsHeight(width As Integer) As Integer
+            Dim x As Integer = 0, row As Integer = 0, total As Integer = 0
+            For Each item As ToolStripItem In Items
+                If Not item.Available Then Continue For
+                Dim s As Size = item.GetPreferredSize(Size.Empty) + item.Margin.Size
+                If x > 0 AndAlso x + s.Width > width - Padding.Horizontal Then
+                    total += row
+                    x = 0
+                    row = 0
+                End If
+                x += s.Width
+                row = Math.Max(row, s.Height)
+            Next
+            Return total + row + Padding.Vertical
+        End Function
 
         Private Sub CommandChanged(sender As Object, e As EventArgs)
             RefreshItems()
@@ -493,6 +526,8 @@ Namespace Janus.Windows.UI.CommandBars
                     c.ApplyTo(item, master)
                 End If
             Next
+            ' the band sizes the bar to the commands now shown
+            If Parent IsNot Nothing Then Parent.PerformLayout()
         End Sub
 
         Private Sub ItemClick(sender As Object, e As EventArgs)
@@ -547,11 +582,30 @@ Namespace Janus.Windows.UI.CommandBars
         End Property
 
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
-            If TypeOf e.Control Is UICommandBar Then e.Control.Dock = If(Vertical, DockStyle.Left, DockStyle.Top)
+            If TypeOf e.Control Is UICommandBar AndAlso Vertical Then e.Control.Dock = DockStyle.Left
             MyBase.OnControlAdded(e)
         End Sub
 
+        ''' <summary>
+        ''' Sizes the band to its bars: along the top or bottom the bars go one under the other by RowIndex, the width
+        ''' of the band, each as high as its commands need at that width.
+        ''' </summary>
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            If Not Vertical AndAlso Dock <> DockStyle.None AndAlso Dock <> DockStyle.Fill Then
+                Dim y As Integer = 0
+                For Each bar As UICommandBar In Controls.OfType(Of UICommandBar)().Where(Function(b) b.OwnVisible).OrderBy(Function(b) b.RowIndex).ToList()
+                    bar.AutoSize = False
+                    Dim h As Integer = bar.RowsHeight(Width)
+                    bar.Bounds = New Rectangle(0, y, Width, h)
+                    y += h
+                Next
+                If Not mSizing Then
+                    mSizing = True
+                    Height = y
+                    mSizing = False
+                End If
+                Exit Sub
+            End If
             MyBase.OnLayout(e)
             If mSizing OrElse Dock = DockStyle.None OrElse Dock = DockStyle.Fill Then Exit Sub
             Dim total As Integer = 0

@@ -586,9 +586,14 @@ Namespace Janus.Windows.UI.Dock
         Private ReadOnly mDock As New Dictionary(Of Guid, KeyValuePair(Of PanelDockStyle, Size))
 
         Public Sub New()
-            mPanels.Added = Sub(p) p.Manager = Me
+            mPanels.Added = Sub(p)
+                                p.Manager = Me
+                                AddHandler p.ParentChanged, AddressOf PanelParentChanged
+                                PanelParentChanged(p, EventArgs.Empty)
+                            End Sub
             mPanels.Removed = Sub(p)
                                   p.Manager = Nothing
+                                  RemoveHandler p.ParentChanged, AddressOf PanelParentChanged
                                   If p.Parent IsNot Nothing Then p.Parent.Controls.Remove(p)
                               End Sub
         End Sub
@@ -666,7 +671,32 @@ Namespace Janus.Windows.UI.Dock
             ApplyDocking()
         End Sub
 
-        ''' <summary>Docks each top-level panel as its info says; fill panels go in front so they take what the others leave.</summary>
+        Private Sub PanelParentChanged(sender As Object, e As EventArgs)
+            Dim container As Control = CType(sender, Control).Parent
+            If container Is Nothing Then Exit Sub
+            RemoveHandler container.Layout, AddressOf ContainerLayout
+            AddHandler container.Layout, AddressOf ContainerLayout
+        End Sub
+
+        ''' <summary>
+        ''' Before the container lays out its controls, a fill panel goes just in front of the container's other
+        ''' docked controls (one brought to the front after it, such as a ribbon), so that it takes what they leave;
+        ''' controls that aren't docked stay in front of it.
+        ''' </summary>
+        Private Sub ContainerLayout(sender As Object, e As LayoutEventArgs)
+            Dim container As Control = CType(sender, Control)
+            For Each p As UIPanelBase In mPanels
+                If p.Parent IsNot container OrElse p.Dock <> DockStyle.Fill Then Continue For
+                Dim index As Integer = container.Controls.GetChildIndex(p)
+                Dim front As Integer = index
+                For Each c As Control In container.Controls
+                    If c.Dock <> DockStyle.None AndAlso c.Dock <> DockStyle.Fill Then front = Math.Min(front, container.Controls.GetChildIndex(c))
+                Next
+                If front < index Then container.Controls.SetChildIndex(p, front)
+            Next
+        End Sub
+
+        ''' <summary>Docks each top-level panel as its info says (a fill panel takes what the others leave: ContainerLayout).</summary>
         Private Sub ApplyDocking()
             For Each p As UIPanelBase In mPanels
                 Dim info As KeyValuePair(Of PanelDockStyle, Size)
@@ -680,7 +710,6 @@ Namespace Janus.Windows.UI.Dock
                         If info.Value.Height > 0 Then p.Height = info.Value.Height
                     Case Else
                         p.Dock = DockStyle.Fill
-                        p.BringToFront()
                 End Select
                 If p.Group Is Nothing Then p.Visible = Not p.Closed
             Next
