@@ -325,6 +325,29 @@ Public Class CassaTests
         Assert.Equal(-1D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
+    ' The payment window (ChiediDatiPagamento): the amount applied typed key by key, 40 of 50, stays as typed and
+    ' deducts 10 from the receipt saved.
+    <Fact>
+    Public Sub J53_amount_typed_in_the_payment_window_deducts_from_the_receipt()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiediDatiPagamento = True
+        Dim scritto As String = Nothing
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            r.Azioni("frmPagamentoScontrino") = Sub(f)
+                                                     Dim importo As TextBox = CType(Membro(f, "edImportoDedotto"), TextBox)
+                                                     importo.Focus()
+                                                     importo.SelectAll()
+                                                     Schermi.Scrivi(importo, "40")
+                                                     scritto = importo.Text
+                                                     Schermi.Tasto(f, Keys.F1)
+                                                 End Sub
+            Righe(v, negozio & "A;1")
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal("40", scritto)
+        Assert.Equal(10D, CDec(TestDb.Sql("SELECT Deduzione FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+    End Sub
+
     <Fact>
     Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_and_counts_in_the_takings()
         Dim negozio As String = NuovoNegozio()

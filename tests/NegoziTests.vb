@@ -158,6 +158,21 @@ Public Class NegoziTests
         Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Stagione WHERE IDNegozio = @p0", negozio.ma))
     End Sub
 
+    ' A new season's end typed in its empty box, as the user types a date, is saved with the season.
+    <Fact>
+    Public Sub J38_season_end_typed_in_its_empty_box_is_saved()
+        Dim negozio As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(negozio)
+        Rispondendo(Sub() Comando(v, "NuovaStagione"),
+                    Sub(f)
+                        CType(Ctl(f, "cmbTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "AI"
+                        CType(Ctl(f, "edAnno"), Control).Text = "32"
+                        Scrivi(CType(Ctl(f, "ccFine"), Control).Controls(0), "31/12/2032")
+                        Clic("btnOK")(f)
+                    End Sub)
+        Assert.Equal(New Date(2032, 12, 31), CDate(TestDb.Sql("SELECT DataFine FROM Stagione WHERE IDNegozio = @p0", negozio.ma)).Date)
+    End Sub
+
     ' Gruppi Web: a group of the site's customer with a store and a brand ticked, saved, then published
     ' to the web site's database.
     <Fact>

@@ -87,6 +87,16 @@ Public Module Schermi
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(key)})
     End Sub
 
+    ''' <summary>Types the text in the control key by key, as the user does: each key down, its character, and in a text box the character written where the caret is.</summary>
+    Public Sub Scrivi(ByVal c As Control, ByVal testo As String)
+        For Each ch As Char In testo
+            Tasto(c, If(Char.IsDigit(ch), Keys.D0 + (AscW(ch) - AscW("0"c)), Keys.Divide))
+            Dim e As New KeyPressEventArgs(ch)
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e})
+            If Not e.Handled AndAlso TypeOf c Is TextBoxBase Then CType(c, TextBoxBase).SelectedText = ch
+        Next
+    End Sub
+
     ''' <summary>An answer that confirms: Si, else OK, whichever the window shows, else its accept button.</summary>
     Public Function Conferma() As Action(Of Form)
         Return Sub(f)

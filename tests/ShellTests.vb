@@ -183,6 +183,17 @@ Public Class ShellTests
         premi("BarraDiStato", True)
     End Sub
 
+    ' A shop's start brings the receipts' ribbon tab to the front (frmDorvoRio.7): the views' panel still lies
+    ' under the ribbon, not beneath it, so each view's command bar is in sight.
+    <Fact>
+    Public Sub J44_views_open_below_the_ribbon_the_shop_start_brings_forward()
+        Dim f As frmDorvoRio = Schermi.Principale()
+        CType(Membro(f, "RTScontrini"), Janus.Windows.Ribbon.RibbonTab).Ribbon.BringToFront()
+        f.PerformLayout()
+        Dim viste As Control = CType(Membro(f, "uiMainPanel"), Control)
+        Assert.True(viste.Top >= CType(Membro(f, "Ribbon1"), Control).Bottom, "pannello delle viste sotto il ribbon: " & viste.Bounds.ToString)
+    End Sub
+
     ' Informazioni: owner, where the program is used, its register, and DEMO while not activated.
     <Fact>
     Public Sub J09_program_information_shows_installation_and_DEMO()
