@@ -76,8 +76,10 @@ Public Class viewExport
                 lblEsportazione.Text = "Esportazione " & negozio.ToString
                 Application.DoEvents()
                 Try
-                    Dim files As List(Of String) = SM.esportaDati(negozio, chkTuttiGliArticoli.Checked, chkSenzaAnagrafica.Checked, chkSoloModificati.Checked, _
-                                                                 If(chkSoloModificati.Checked, ccDaData.Value.Date, Date.MinValue))
+                    ' Strumenti > 'Forza invio al client tutti i dati da sincronizzare' sends every article, whatever is chosen here
+                    Dim tutto As Boolean = frmDorvoRio.btnSincronizzaTutto.Checked
+                    Dim files As List(Of String) = SM.esportaDati(negozio, chkTuttiGliArticoli.Checked OrElse tutto, chkSenzaAnagrafica.Checked AndAlso Not tutto, chkSoloModificati.Checked AndAlso Not tutto, _
+                                                                 If(chkSoloModificati.Checked AndAlso Not tutto, ccDaData.Value.Date, Date.MinValue))
                     Dim fm As New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath)
                     If fm.putFTPFiles(files, negozio, FilesManager.TipoChiamante.Server) Then
                         If negozio.dataInvioAServer.HasValue AndAlso negozio.dataInvioAServer.Value > Date.MinValue Then

@@ -133,6 +133,30 @@ Public Class SyncTests
     End Sub
 
     <Fact>
+    Public Sub J158_forced_send_gives_the_shop_every_article()
+        Dim id As String = "T" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        Sede()
+        Dim nm As New NegoziManager
+        nm.nuovo(New NegoziManager.Negozio(id, 0, "Negozio " & id, "", "", "", "", "", "", "", "", ""))
+        ' an article the shop has never stocked
+        Dim art As String = NuovoArticolo(id)
+        Dim tutto As Janus.Windows.Ribbon.ButtonCommand = CType(Membro(Principale, "btnSincronizzaTutto"), Janus.Windows.Ribbon.ButtonCommand)
+        tutto.Checked = True
+        Try
+            Dim v As Control = Carica("DorvoRio.viewExport")
+            CType(Ctl(v, "grdNegozi"), GridEX).GetRows().First(Function(r) r.Cells("IDNegozio").Value.ToString = id).Cells("Invia").Value = True
+            Assert.Equal({"Esportazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnEsporta")))
+        Finally
+            tutto.Checked = False
+        End Try
+        Using zip As New ICSharpCode.SharpZipLib.Zip.ZipFile(Cartella(id, "IN").Single)
+            Using sr As New StreamReader(zip.GetInputStream(zip.GetEntry("Articoli.xml")))
+                Assert.Contains("<IDArticolo>" & art & "</IDArticolo>", sr.ReadToEnd)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J157_forced_resend_puts_confirmed_receipts_of_the_period_back_on_the_way()
         Dim id As String = "R" & Guid.NewGuid.ToString("N").Substring(0, 7)
         Negozio(id)
