@@ -115,6 +115,24 @@ Public Class AutomaticiTests
     End Sub
 
     <Fact>
+    Public Sub J164_a_receipt_left_behind_waits_the_minutes_of_the_settings()
+        Dim id As String = "A" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        Dim nm As New NegoziManager
+        SyncTests.Sede()
+        nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+        SyncTests.Negozio(id)
+        nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+        CFGManager.UsaServerWebSalvaDocumenti = False
+        Dim sc As New ScontrinoManager.Scontrino(id, 10D, lst, 10D, 0D, 0D, 0D, 10D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
+        sc.AggiungiRiga("ART1", 10D, 1D, 0D, 0D, 10D, ScontrinoManager.TipoVendita.VEN)
+        sc.Salva("CLIENT", Now.AddMinutes(-3))
+        CFGManager.UsaServerWebSalvaDocumenti = True
+        ' MinutiAttesaInvioScontriniNoninInviati as shipped: 2
+        Call New ScontrinoManager(lst).InviaScontrinoPiuVecchio()
+        Assert.Equal("1/0", Arrivati(id, False))
+    End Sub
+
+    <Fact>
     Public Sub J172_J175_start_prunes_old_user_messages_and_provides_the_free_gift_VAT()
         TestDb.Connetti("SERVER")
         Dim marca As String = Guid.NewGuid.ToString("N")

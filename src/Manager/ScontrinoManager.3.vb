@@ -434,13 +434,13 @@ Partial Public Class ScontrinoManager
 
     ''' <summary>
     ''' Nel client rimanda al servizio web fino a tre scontrini del negozio non ancora accettati (NEW o
-    ''' CAN) e inseriti da almeno cinque minuti, così da non sovrapporsi all'invio fatto dal salvataggio.
+    ''' CAN) e inseriti da almeno MinutiAttesaInvioScontriniNoninInviati minuti, così da non sovrapporsi all'invio fatto dal salvataggio.
     ''' </summary>
     Public Sub InviaScontrinoPiuVecchio()
         Dim lstID As New List(Of Integer)
         Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
             cmdElencoScontriniDaInviareViaWeb.Connection = cn
-            cmdElencoScontriniDaInviareViaWeb.Parameters("@DataMassima").Value = Now.AddMinutes(-5)
+            cmdElencoScontriniDaInviareViaWeb.Parameters("@DataMassima").Value = Now.AddMinutes(-CFGManager.MinutiAttesaInvioScontriniNoninInviati)
             cmdElencoScontriniDaInviareViaWeb.Parameters("@IDNegozio").Value = CFGManager.IDNegozio
             cmdElencoScontriniDaInviareViaWeb.Parameters("@SyncAttivo").Value = "NEW"
             cmdElencoScontriniDaInviareViaWeb.Parameters("@SyncEliminato").Value = "CAN"
