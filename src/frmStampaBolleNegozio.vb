@@ -309,7 +309,7 @@ Public Class frmStampaBolleNegozio
                     sRaggruppaPer = cmbRaggruppaPer.SelectedValue.ToString
                 End If
 
-                sCausale = cmbCausale.SelectedValue.ToString
+                sCausale = If(cmbCausale.SelectedValue, "").ToString
                 ' Positional filter "number;year;grouping;mittente;causale". The year is empty
                 ' unless a note number was typed. For example, "125;2024;bolla;True;" or
                 ' ";;destinazione;False;".

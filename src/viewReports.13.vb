@@ -290,11 +290,12 @@ Partial Public Class viewReports
         Return s
     End Function
 
-    Private Function CondizioneStagione(ByVal tabella As String, ByVal anno As String, ByVal stagione As String) As String
+    ' colonnaAnno: the season's year (a transfer keeps it in AnnoStagione, its Anno being the year its number runs in).
+    Private Function CondizioneStagione(ByVal tabella As String, ByVal anno As String, ByVal stagione As String, Optional ByVal colonnaAnno As String = "Anno") As String
         If anno = "" OrElse stagione = "" Then Return ""
         If Opzioni <> "" Then Opzioni = vbCrLf
         Opzioni = "Stampa per la stagione " & anno & stagione
-        Return " AND " & tabella & ".Anno = " & ParametroRpt(anno) & " AND " & tabella & ".Stagione = " & ParametroRpt(stagione)
+        Return " AND " & tabella & "." & colonnaAnno & " = " & ParametroRpt(anno) & " AND " & tabella & ".Stagione = " & ParametroRpt(stagione)
     End Function
 
     Private Function CondizioneFiltriGenerali() As String
@@ -361,7 +362,7 @@ Partial Public Class viewReports
         If campi(2) <> "" Then strRaggruppaPer = campi(2)
         Dim comeMittente As Boolean = campi(3).ToLower = "true"
         Dim where As String = "WHERE " & CondizioneNegozi(If(comeMittente, "TrasferimentoT.IDNegozio", "TrasferimentoT.IDNegozioDestinazione")) &
-            CondizioneStagione("TrasferimentoT", Anno, Stagione) & CondizioniPeriodo("TrasferimentoT.DataTrasferimentoNegozio", DTda, DTa) & CondizioneFiltriGenerali()
+            CondizioneStagione("TrasferimentoT", Anno, Stagione, "AnnoStagione") & CondizioniPeriodo("TrasferimentoT.DataTrasferimentoNegozio", DTda, DTa) & CondizioneFiltriGenerali()
         If campi(0) <> "" Then
             where &= " AND TrasferimentoT.NumeroTrasferimentoNegozio = " & ParametroRpt(campi(0))
             If campi(1) <> "" Then where &= " AND YEAR(TrasferimentoT.DataTrasferimentoNegozio) = " & ParametroRpt(CInt(campi(1)))

@@ -181,12 +181,15 @@ Public Class ReportsTests
     Public Sub J133_transfers_report_lists_the_notes_received()
         Dim a_ As String = Codice()
         Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Destinazione')", a_)
-        Dim t As Object = MagazzinoTests.Contatore("TrasferimentoT")
-        Sql("INSERT INTO TrasferimentoT (IDTrasferimentoTServer, IDNegozio, NumeroTrasferimentoNegozio, DataTrasferimentoNegozio, DescrizioneMittente, IDNegozioDestinazione, DescrizioneDestinazione, Causale, Anno, Stagione) " &
-            "VALUES (@p2, @p0, 7, GETDATE(), 'Negozio', @p1, 'Destinazione', 'TRA', '24', 'A')", n, a_, t)
-        Sql("INSERT INTO TrasferimentoD (IDTrasferimentoDServer, IDTrasferimentoTServer, Riga, IDArticolo, Quantita, Prezzo, Importo) VALUES (@p2, @p0, 1, @p1, 4, 100, 400)", t, id, MagazzinoTests.Contatore("TrasferimentoD"))
+        ' saved as Bolle > Nuovo saves it: numbered in this year, for the season 24A
+        Dim tr As New TrasferimentoManager.Trasferimento(New List(Of Threading.Thread), n, 7, Today.Year.ToString, Today, "Negozio", IDNegozioDestinazione:=a_, DescrizioneDestinazione:="Destinazione",
+                                                         Causale:="TRA", AnnoStagione:="24", Stagione:="A")
+        tr.InserisciRiga(id, 100D, 4D, 0D, 0D, 400D, AnnoArticolo:="24", StagioneArticolo:="A")
+        tr.Salva("SERVER", Now)
+        ' 'Stampa solo causale' left as saved: empty, every causale
         Dim f As New frmStampaBolleNegozio(Nothing, Nothing)
-        Conferma(f, Sub() Ctl(Of Janus.Windows.EditControls.UIComboBox)(f, "cmbCausale").SelectedValue = "")
+        Conferma(f)
+        Assert.Equal("24", f.Anno)
         Dim r As DataRow = Riga(Report(Sub(v) v.avvia(f.NomeStampa, f.IDNegozio, f.Anno, f.Stagione, f.dataDa, f.dataA, f.FiltroAggiuntivo, False, f.usaFiltriGenerali, "Articolo", False, "", "", 0, True, Nothing, Nothing, False, False, False, False)))
         Assert.Equal(4D, CDec(r("Quantita")))
         Assert.Equal(a_, r("IDNegozioDestinazione"))
