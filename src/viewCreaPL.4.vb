@@ -464,9 +464,9 @@ Partial Public Class viewCreaPL
         Next
         Dim messaggio As String = Nothing
         Dim controllo As Control = Nothing
-        If DBNull2STR(cmbIDNegozio.Value).Trim = "" Then
+        If Trim(DBNull2STR(cmbIDNegozio.Value)) = "" Then
             messaggio = "Selezionare il NEGOZIO destinatario." : controllo = cmbIDNegozio
-        ElseIf DBNull2STR(cmbFornitore.Value).Trim = "" Then
+        ElseIf Trim(DBNull2STR(cmbFornitore.Value)) = "" Then
             messaggio = "Selezionare il FORNITORE." : controllo = cmbFornitore
         ElseIf numero.Trim = "" Then
             messaggio = "Inserire il NUMERO del documento." : controllo = NumeroDocumentoEditBox
@@ -474,7 +474,7 @@ Partial Public Class viewCreaPL
             messaggio = "Il NUMERO del documento deve essere numerico." : controllo = NumeroDocumentoEditBox
         ElseIf DataDocumentoCalendarCombo.IsNullDate Then
             messaggio = "Inserire la DATA del documento." : controllo = DataDocumentoCalendarCombo
-        ElseIf Not CFGManager.DisabilitaStagione AndAlso DBNull2STR(cmbStagione.SelectedValue).Trim = "" Then
+        ElseIf Not CFGManager.DisabilitaStagione AndAlso Trim(DBNull2STR(cmbStagione.SelectedValue)) = "" Then
             messaggio = "Selezionare la STAGIONE del documento." : controllo = cmbStagione
         End If
         If messaggio Is Nothing Then Return True

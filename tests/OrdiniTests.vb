@@ -94,6 +94,16 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J96_J90_a_new_document_with_an_empty_header_is_not_saved()
+        PackingListTests.Prepara()
+        For Each key As String In {"CreaORD", "CreaPL"}
+            Dim v As DorvoRio.viewBase = Nothing
+            Risponde(Sub() v = Vista(key))
+            Assert.StartsWith("Selezionare il NEGOZIO destinatario.", Risponde(Sub() Ctl(v, "btnOK").PerformClick()).Single)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub J97_order_preferences_saved()
         TrasferimentiTests.Prepara()
         PreferenzaSalvata("PreferenzeORD", "chkRigheParieDispari", Function() CFGManager.PreferenzeOrdiniRigheParieDispari)
