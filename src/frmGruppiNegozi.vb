@@ -225,8 +225,8 @@ Public Class frmGruppiNegozi
 
         ' Reloading replaces both lower grids from the database, so unsaved ticks and positions
         ' for the previously selected group are lost.
-        caricaNegozi(CStr(Me.grdGruppo.CurrentRow.Cells("Cliente").Value), CStr(Me.grdGruppo.CurrentRow.Cells("Gruppo").Value))
-        caricaMarchi(CStr(Me.grdGruppo.CurrentRow.Cells("Cliente").Value), CStr(Me.grdGruppo.CurrentRow.Cells("Gruppo").Value))
+        caricaNegozi(DBNull2STR(Me.grdGruppo.CurrentRow.Cells("Cliente").Value), DBNull2STR(Me.grdGruppo.CurrentRow.Cells("Gruppo").Value))
+        caricaMarchi(DBNull2STR(Me.grdGruppo.CurrentRow.Cells("Cliente").Value), DBNull2STR(Me.grdGruppo.CurrentRow.Cells("Gruppo").Value))
 
     End Sub
 

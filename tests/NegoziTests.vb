@@ -199,6 +199,13 @@ Public Class NegoziTests
             c.Parameters.AddWithValue("@c", cliente)
             Assert.Equal("Gruppo di prova", c.ExecuteScalar)
         End Using
+        ' a second group begun in the new row below the first: the shops are listed to choose from
+        Rispondendo(Sub() Call New frmGruppiNegozi().ShowDialog(),
+                    Sub(f)
+                        CType(Ctl(f, "grdGruppo"), Janus.Windows.GridEX.GridEX).MoveToNewRecord()
+                        Assert.Contains(CType(Ctl(f, "grdNegozi"), Janus.Windows.GridEX.GridEX).GetRows, Function(r) CStr(r.Cells("Negozio").Value) = negozio.ma)
+                        f.Close()
+                    End Sub)
     End Sub
 
     ''' <summary>Clicks the button beside a date, types the date and confirms it with Enter, as the user does.</summary>
