@@ -94,9 +94,15 @@ Public Class viewAssociaTrasferimenti
     End Sub
 
 
-    Private Sub ListTR_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
-
-
+    ''' <summary>The note double-clicked in the list joins the chosen ones (lTRSel, the second list), once.</summary>
+    Private Sub ListTR_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArchivio.DoubleClick
+        Dim r As GridEXRow = gridArchivio.GetRow
+        If r Is Nothing OrElse r.RowType <> RowType.Record Then Exit Sub
+        Dim id As Integer = CInt(r.Cells("IDTrasferimentoTServer").Value)
+        If lTRSel.Exists(Function(t) t.IDTrasferimentoTServer = id) Then Exit Sub
+        lTRSel.Add(TrMng.CaricaTrasferimento(id, frmDorvoRio.lstofThread, True))
+        If gridSelezione.DataSource Is Nothing Then gridSelezione.DataSource = CType(gridArchivio.DataSource, DataTable).Clone
+        CType(gridSelezione.DataSource, DataTable).ImportRow(CType(r.DataRow, DataRowView).Row)
     End Sub
 
     Private Sub ListTR_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -105,9 +111,13 @@ Public Class viewAssociaTrasferimenti
     End Sub
 
 
-    Private Sub listTRSel_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
-
-
+    ''' <summary>The note double-clicked among the chosen ones leaves them.</summary>
+    Private Sub listTRSel_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridSelezione.DoubleClick
+        Dim r As GridEXRow = gridSelezione.GetRow
+        If r Is Nothing OrElse r.RowType <> RowType.Record Then Exit Sub
+        Dim id As Integer = CInt(r.Cells("IDTrasferimentoTServer").Value)
+        lTRSel.RemoveAll(Function(t) t.IDTrasferimentoTServer = id)
+        CType(r.DataRow, DataRowView).Row.Delete()
     End Sub
 
     Private Sub viewAssociaTrasferimenti_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -350,6 +350,15 @@ Public Class TrasferimentiTests
         Ctl(a, "btnVisualizza").PerformClick()
         Dim righe As DataTable = Ctl(a, "gridArchivio").DataSource
         Assert.Equal(negozi(0), righe.Rows.Cast(Of DataRow).Single()("IDNegozio"))
+        ' double-clicked, the note joins the chosen ones; double-clicked there, it leaves them
+        Dim archivio As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        Dim scelti As Janus.Windows.GridEX.GridEX = Ctl(a, "gridSelezione")
+        archivio.MoveFirst()
+        Chiama(archivio, "RaiseRowDoubleClick", archivio.GetRow)
+        Assert.Equal(righe.Rows(0)("IDTrasferimentoTServer"), scelti.GetRows.Single.Cells("IDTrasferimentoTServer").Value)
+        scelti.MoveFirst()
+        Chiama(scelti, "RaiseRowDoubleClick", scelti.GetRow)
+        Assert.Empty(scelti.GetRows)
     End Sub
 
     <Fact>
