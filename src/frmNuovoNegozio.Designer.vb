@@ -105,7 +105,6 @@ Partial Class frmNuovoNegozio
         'btnNuovoCliente
         '
         Me.btnNuovoCliente.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnNuovoCliente.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnNuovoCliente.Image = My.Resources.Resources.Operatore_32
         Me.btnNuovoCliente.ImageSize = New System.Drawing.Size(24, 24)
         Me.btnNuovoCliente.Location = New System.Drawing.Point(8, 319)

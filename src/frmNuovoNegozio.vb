@@ -150,9 +150,6 @@ Public Class frmNuovoNegozio
         Dim mForm As New frmNuovoCliente(True, False, False, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", 0)
         mForm.ShowDialog(Me)
         If mForm.DialogResult = Windows.Forms.DialogResult.OK AndAlso Not mForm.Cliente Is Nothing Then Me.CaricaClienti(mForm.Cliente)
-        ' btnNuovoCliente has DialogResult Cancel in the designer, so without this reset the click
-        ' would also close this dialog as cancelled.
-        Me.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 
     '----------------------------------------------------

@@ -100,6 +100,24 @@ Public Class ShellTests
             CFGManager.IDNegozio = "SERVER"
             CFGManager.StagioneCorrente = "AI" & Now.Year
         End Try
+
+        ' the shop's window: its customer made on the way with 'Nuovo Cliente - F1', the window staying open meanwhile
+        ' (under Mono a modal window whose DialogResult is set closes, even if it is set back)
+        Dim codice As String = Nuovo("S"), ragione As String = Nuovo("Cliente ")
+        Dim fatto As String = Nothing, finestra As Form = Nothing
+        Rispondendo(Sub() fatto = principale.GeneraNegozio(codice, 0, "", "", "", "", "", ""),
+                    Sub(f)
+                        finestra = f
+                        Clic("btnNuovoCliente")(f)
+                        Clic("btnOK")(f)
+                    End Sub,
+                    Sub(f)
+                        Assert.Equal(DialogResult.None, finestra.DialogResult)
+                        CType(Ctl(f, "edRagSociale"), Control).Text = ragione
+                        Clic("btnSalva")(f)
+                    End Sub, Conferma(), Conferma(), Conferma())
+        Assert.Equal(codice, fatto)
+        Assert.Equal(ragione, TestDb.Sql("SELECT c.RagioneSociale FROM Negozio n JOIN Cliente c ON c.IDCliente = n.IDCliente WHERE n.IDNegozio = @p0", codice))
     End Sub
 
     ' The hidden technical settings (Ctrl+Shift+Alt+I): read from the configuration files and the
