@@ -45,6 +45,8 @@ Partial Public Class frmDorvoRio
             ' loaded below is the one displayed.
             uiVistaPanel.BringToFront()
             uiMainPanel.SelectedPanel = uiVistaPanel
+            ' the view shown is the one the keys act on (frmDorvoRio_KeyDown), as scaricaTabViste sets it with more receipts
+            objCurrentViewShow = objCurrentView
 
             'controlla se siamo sui multiscontrini manda la chiusura 
         ElseIf e.Command.Key <> "NuovoSC" Then

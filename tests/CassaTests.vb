@@ -482,6 +482,19 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J62_F2_in_the_archive_opened_from_the_ribbon_is_no_discount()
+        NuovoNegozio()
+        ' as the start leaves it: the view tab selected, the shown view set before any view was made; then Storico clicked
+        CType(Membro(Principale, "uiTabVistaPanel"), Janus.Windows.UI.Dock.UIPanelGroup).SelectedPanel = CType(Membro(Principale, "uiVistaPanel"), Janus.Windows.UI.Dock.UIPanel)
+        DorvoRio.frmDorvoRio.objCurrentViewShow = Nothing
+        Using r As New Risposte
+            Principale.Ribbon1_CommandClick(Nothing, New Janus.Windows.Ribbon.CommandEventArgs(New Janus.Windows.Ribbon.ButtonCommand With {.Key = "CaricaSC"}))
+            Chiama(Principale, "frmDorvoRio_KeyDown", Nothing, New KeyEventArgs(Keys.F2))
+            Assert.IsType(Of DorvoRio.viewArchivioScontrini)(DorvoRio.frmDorvoRio.objCurrentViewShow.myView)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J63_archived_receipt_reopened_unless_it_is_fiscal()
         Dim negozio As String = NuovoNegozio()
         Dim sc As ScontrinoManager.Scontrino = Salvato(negozio)
