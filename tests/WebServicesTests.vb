@@ -55,6 +55,12 @@ Public Class WebServicesTests
         Try
             PromozioniManager.creaFidelity(card, "CIR", PromozioniManager.statoFidelity.ABILITATA, Nothing, "Rossi Anna", "Via Po 2", "Torino", "TO", "10100", "IT",
                                            "", "", "", #3/4/1980#, "F", "", Nothing, "NEW")
+            ' the card saved goes on by itself, and is marked received once the head office has it
+            Dim fine As Date = Now.AddSeconds(20)
+            While CStr(Negozio("SELECT SyncCS FROM Fidelity WHERE CodiceCard = @p0", card)) <> "RIC" AndAlso Now < fine
+                Thread.Sleep(200)
+            End While
+            Assert.Equal("Rossi Anna", Sede("SELECT RagioneSociale FROM Fidelity WHERE CodiceCard = @p0", card))
             PromozioniManager.creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.CARICO_PER_CLIENTE, card, "CIR", idNegozio, "prova")
 
             ' a shop the head office doesn't know is refused: the movement waits as SPE

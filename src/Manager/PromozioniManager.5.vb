@@ -515,6 +515,7 @@ Partial Public Class PromozioniManager
             TipiNulli(cmd)
             cmd.ExecuteNonQuery()
         End Using
+        RichiediSalvaFidelityNelWeb(codice, circuito, SyncCS)
     End Sub
 
     ''' <summary>Con controllaEsistenza una card già presente solleva FidelityEsistente_Exception.</summary>
@@ -529,6 +530,7 @@ Partial Public Class PromozioniManager
             TipiNulli(cmd)
             cmd.ExecuteNonQuery()
         End Using
+        RichiediSalvaFidelityNelWeb(codice, circuito, SyncCS)
     End Sub
 
     Private Shared Sub TipiNulli(ByVal cmd As DbCommand)
@@ -550,6 +552,18 @@ Partial Public Class PromozioniManager
             Next
             ts.Complete()
         End Using
+        RichiediSalvaFidelityNelWeb(codice, circuito, SyncLocale())
+    End Sub
+
+    ''' <summary>
+    ''' Nel client la card appena scritta da questa postazione (NEW) va in un thread al servizio web della sede
+    ''' (SalvaFidelityNelWeb), come il salvataggio di uno scontrino o di una bolla invia i suoi.
+    ''' </summary>
+    Private Shared Sub RichiediSalvaFidelityNelWeb(ByVal codice As String, ByVal circuito As String, ByVal SyncCS As String)
+        If CFGManager.Modalita.ToUpper <> "CLIENT" OrElse SyncCS <> SyncLocale() OrElse Not CFGManager.UsaServerWebSalvaDocumenti OrElse CFGManager.ServerWebSalvaDocumenti = "" Then Exit Sub
+        Dim t As New Threading.Thread(AddressOf getFidelity(codice, circuito).SalvaFidelityNelWeb)
+        t.IsBackground = True
+        t.Start()
     End Sub
 
     Public Shared Sub CambiaStatoFidelitySync(ByVal codice As String, ByVal circuito As String, ByVal SyncCS As String)
