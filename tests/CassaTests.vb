@@ -182,6 +182,24 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J45_touch_panel_closed_and_opened_again_restores_each_layout_s_columns()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ScontriniApriTouchAllAvvio = True
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            Dim colonne = CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).RootTable.Columns
+            Comando(v, "cmdApriTouch")
+            Dim standard = colonne.Select(Function(c) c.Key & c.Visible & c.Width).ToList
+            Comando(v, "cmdApriTouch")
+            Assert.Equal({"Barcode", "Descrizione", "Importo"}, colonne.Where(Function(c) c.Visible).Select(Function(c) c.Key).OrderBy(Function(k) k))
+            Assert.Equal(110, colonne("Importo").Width)
+            Comando(v, "cmdApriTouch")
+            Assert.Equal(standard, colonne.Select(Function(c) c.Key & c.Visible & c.Width).ToList)
+            Assert.Equal(50D, Valore(v, "edTotale"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J46_discount_applied_to_every_line()
         Dim negozio As String = NuovoNegozio()
         CFGManager.Sconto1 = 10

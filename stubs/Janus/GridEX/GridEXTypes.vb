@@ -394,7 +394,7 @@ Namespace Janus.Windows.GridEX
                 If String.Equals(c.Key, key, StringComparison.OrdinalIgnoreCase) Then Return c
             Next
             For Each c As GridEXColumn In mList
-                If c.Descriptor IsNot Nothing AndAlso String.Equals(c.DataMember, key, StringComparison.OrdinalIgnoreCase) Then Return c
+                If String.Equals(c.DataMember, key, StringComparison.OrdinalIgnoreCase) Then Return c
             Next
             Return Nothing
         End Function
