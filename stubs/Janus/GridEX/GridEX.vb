@@ -185,7 +185,7 @@ Namespace Janus.Windows.GridEX
         Friend Property HasLayout As Boolean
 
         ''' <summary>Reads the columns of a layout (GridEXLayoutData/RootTable/Columns): key, caption, data member,
-        ''' position, check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
+        ''' position, visibility, check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
         Private Sub ReadLayout(layoutString As String)
             If String.IsNullOrEmpty(layoutString) Then Return
             Dim doc As New Xml.XmlDocument()
@@ -201,6 +201,8 @@ Namespace Janus.Windows.GridEX
                 If v IsNot Nothing Then c.Campo = v.InnerText
                 v = n.SelectSingleNode("Position")
                 If v IsNot Nothing Then c.Position = CInt(v.InnerText)
+                v = n.SelectSingleNode("Visible")
+                If v IsNot Nothing Then c.Visible = CBool(v.InnerText)
                 v = n.SelectSingleNode("ColumnType")
                 If v IsNot Nothing AndAlso v.InnerText = "CheckBox" Then c.ValueType = GetType(Boolean)
                 v = n.SelectSingleNode("ActAsSelector")
