@@ -211,6 +211,31 @@ CREATE TABLE ModifichePrezzi (
 )
 GO
 
+-- Keeps ModifichePrezzi in step with the articles' prices for 'Prezzi Aggiornati' (viewArticoli.2), which
+-- prints, shop by shop, a label for each article whose price changed since the last print: when an
+-- article's Prezzo changes, each shop's row of it takes the new price (NuovoPrezzo) and the time
+-- (DataMod); a shop with no row yet gets one, with the price before the change as the one last printed
+-- (UltimoPrezzo, which the print moves on to NuovoPrezzo).
+CREATE TRIGGER dbo.trgArticoloModifichePrezzi ON Articolo
+AFTER UPDATE
+AS
+BEGIN
+    SET NOCOUNT ON
+    UPDATE M SET NuovoPrezzo = i.Prezzo, DataMod = GETDATE()
+    FROM ModifichePrezzi AS M
+         INNER JOIN inserted AS i ON M.IDArticolo = i.IDArticolo
+         INNER JOIN deleted AS d ON d.IDArticolo = i.IDArticolo
+    WHERE i.Prezzo <> d.Prezzo
+    INSERT INTO ModifichePrezzi (IDArticolo, IDNegozio, UltimoPrezzo, NuovoPrezzo, Attivo, DataMod)
+    SELECT i.IDArticolo, N.IDNegozio, d.Prezzo, i.Prezzo, 1, GETDATE()
+    FROM inserted AS i
+         INNER JOIN deleted AS d ON d.IDArticolo = i.IDArticolo
+         CROSS JOIN Negozio AS N
+    WHERE i.Prezzo <> d.Prezzo
+      AND NOT EXISTS (SELECT 1 FROM ModifichePrezzi AS M WHERE M.IDArticolo = i.IDArticolo AND M.IDNegozio = N.IDNegozio)
+END
+GO
+
 -- Generic code table (Chiave: GRP, LIN, REP, FAM, MAR, RAV, TIP, STAGIONEMETEO, STAGIONECOMM, FAS,
 -- OCC, SES, TAGLIA, COLORE, CAUSALE, MOD, COM ...). New rows from the definitions grid get their ID
 -- from the database.

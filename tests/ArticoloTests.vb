@@ -273,15 +273,21 @@ Public Class ArticoloTests
         Dim negozio As String = Codice("N").Substring(0, 8), art As String = Codice("L"), id As String = Salvato(art)
         TestDb.Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Negozio etichette')", negozio)
         TestDb.Sql("INSERT INTO Giacenza (IDArticolo, IDNegozio, GiacenzaTotale) VALUES (@p0, @p1, 2)", id, negozio)
-        TestDb.Sql("INSERT INTO ModifichePrezzi (IDArticolo, IDNegozio, UltimoPrezzo, NuovoPrezzo, Attivo, DataMod) VALUES (@p0, @p1, 10, 8, 1, @p2)", id, negozio, Now)
         TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', @p0, 'Etichette')", negozio)
+        ' the price lowered from 10 to 8 in the article's window
+        Dim vista As viewArticoli = VistaSu(art)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Modifica"),
+                       Sub(f)
+                           Schermi.Campo(f, "edPrezzo").Value = 8D
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
         Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
         IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTPREZZOINTERO")
         CFGManager.FileEtichettaBarcode = maschera
         CFGManager.StampaDirettamenteEtichette = False
-        Schermi.Esegui(Sub() Schermi.Comando(Schermi.Ospita(New viewArticoli), "cmdStampaModifichePrezzi"),
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaModifichePrezzi"),
                        Sub(f) Schermi.Premi(f, "cmdConferma"), Sub(f) Schermi.Premi(f, "btnSi"), Schermi.NomeFile(etichette))
-        Assert.StartsWith(art & " ", IO.File.ReadAllText(etichette))
+        Assert.Matches("^" & art & " +8$", IO.File.ReadAllText(etichette))
         Assert.Equal(8D, CDec(TestDb.Sql("SELECT UltimoPrezzo FROM ModifichePrezzi WHERE IDNegozio = @p0", negozio)))
     End Sub
 

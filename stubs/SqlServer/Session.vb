@@ -1,8 +1,8 @@
 ' Replacement for SQL Server (not to be had here), serving the program's T-SQL on SQLite: one client
 ' session. Parses each batch with ScriptDom and runs its statements: queries and data changes through the
 ' Translator on the session's own SQLite connection (so #temp tables live per connection, across batches),
-' variables, IF/WHILE/TRY, cursors, transactions, dynamic SQL, procedures and functions kept in the database,
-' tables and views, BACKUP/RESTORE as copies of the database file.
+' variables, IF/WHILE/TRY, cursors, transactions, dynamic SQL, procedures, functions and AFTER UPDATE triggers
+' kept in the database, tables and views, BACKUP/RESTORE as copies of the database file.
 Imports System.Collections.Concurrent
 Imports System.IO
 Imports Microsoft.Data.Sqlite
@@ -508,9 +508,13 @@ Public Class Session
                 Dim sql = tr.Query(s.SelectStatement.QueryExpression, New List(Of Column))
                 If Not TypeOf st Is CreateViewStatement Then Run("DROP VIEW IF EXISTS " & name)
                 Run("CREATE VIEW " & name & If(s.Columns IsNot Nothing AndAlso s.Columns.Count > 0, " (" & String.Join(", ", s.Columns.Select(Function(c) Translator.Q(c.Value))) & ")", "") & " AS " & sql)
-            Case TypeOf st Is ProcedureStatementBody, TypeOf st Is FunctionStatementBody
-                Dim name = If(TypeOf st Is ProcedureStatementBody, DirectCast(st, ProcedureStatementBody).ProcedureReference.Name, DirectCast(st, FunctionStatementBody).Name).BaseIdentifier.Value
-                If (TypeOf st Is CreateProcedureStatement OrElse TypeOf st Is CreateFunctionStatement) AndAlso Modules.ContainsKey(name) Then
+            Case TypeOf st Is ProcedureStatementBody, TypeOf st Is FunctionStatementBody, TypeOf st Is TriggerStatementBody
+                Dim trg = TryCast(st, TriggerStatementBody)
+                If trg IsNot Nothing AndAlso (trg.TriggerType = TriggerType.InsteadOf OrElse trg.TriggerActions.Any(Function(a) a.TriggerActionType <> TriggerActionType.Update)) Then
+                    Throw New SqlError(40000, "This server takes only AFTER UPDATE triggers.")
+                End If
+                Dim name = If(TypeOf st Is ProcedureStatementBody, DirectCast(st, ProcedureStatementBody).ProcedureReference.Name, If(trg IsNot Nothing, trg.Name, DirectCast(st, FunctionStatementBody).Name)).BaseIdentifier.Value
+                If (TypeOf st Is CreateProcedureStatement OrElse TypeOf st Is CreateFunctionStatement OrElse TypeOf st Is CreateTriggerStatement) AndAlso Modules.ContainsKey(name) Then
                     Throw New SqlError(2714, "There is already an object named '" & name & "' in the database.")
                 End If
                 Dim body = SourceOf(st)
@@ -735,7 +739,7 @@ Public Class Session
         Dim tcols = Existing(table)
         Dim sets = spec.SetClauses.OfType(Of AssignmentSetClause)().ToList()
         If sets.Count <> spec.SetClauses.Count OrElse sets.Any(Function(s) s.Column Is Nothing) Then Throw New SqlError(40000, "This server takes only column = value in UPDATE ... SET.")
-        Dim sql As String
+        Dim sql, keys As String
         If hit IsNot Nothing Then
             ' UPDATE alias SET ... FROM t AS alias JOIN ...: each value from the joined row of the same target row
             tr.OpenScope()
@@ -747,14 +751,61 @@ Public Class Session
             sql = "UPDATE " & Translator.Q(table) & " AS ""__u"" SET " &
                 String.Join(", ", sets.Select(Function(s) Translator.Q(ColName(s.Column)) & " = (SELECT " & tr.ValueFor(s.NewValue, TypeIn(tcols, ColName(s.Column))) & fromPart & cond & " LIMIT 1)")) &
                 " WHERE ""__u"".rowid IN (SELECT " & own & fromPart & where & ")"
+            keys = "SELECT " & own & fromPart & where
         Else
             tr.OpenScope(target, tcols)
             Dim fw = If(spec.FromClause Is Nothing, If(spec.WhereClause Is Nothing, "", " WHERE " & tr.Cond(spec.WhereClause.SearchCondition)), "")
             If spec.FromClause IsNot Nothing Then fw = tr.FromWhere(spec.FromClause, spec.WhereClause)
             sql = "UPDATE " & Translator.Q(table) & " SET " & String.Join(", ", sets.Select(Function(s) Translator.Q(ColName(s.Column)) & " = " & tr.ValueFor(s.NewValue, TypeIn(tcols, ColName(s.Column))))) & fw
+            keys = "SELECT " & Translator.Q(table) & ".rowid" & If(spec.FromClause Is Nothing, " FROM " & Translator.Q(table) & fw, fw.Insert(6, Translator.Q(table) & ", "))
         End If
-        Done(Run(sql, tr.Params), &HC5)
+        Dim triggers = Modules.Keys.Select(Function(k) TryCast(GetModule(k), TriggerStatementBody)).Where(Function(t) t IsNot Nothing AndAlso t.TriggerObject.Name.BaseIdentifier.Value.Equals(table, StringComparison.OrdinalIgnoreCase)).ToList()
+        If triggers.Count = 0 Then
+            Done(Run(sql, tr.Params), &HC5)
+        Else
+            Done(WithTriggers(table, triggers, keys, tr.Params, Function() Run(sql, tr.Params)), &HC5)
+        End If
     End Sub
+
+    ''' <summary>A data change on a table with triggers, as SQL Server makes it: the rows it changes, before
+    ''' (deleted) and after (inserted), in temp tables of those names; then the body of each trigger, once for the
+    ''' statement and in its transaction, with no counts of its own (SET NOCOUNT ON).</summary>
+    Private Function WithTriggers(table As String, triggers As List(Of TriggerStatementBody), keys As String, names As IEnumerable(Of String), change As Func(Of Integer)) As Integer
+        Dim cols = String.Join(", ", Existing(table).Select(Function(c) Translator.Q(c.Name) & " " & c.Type.Decl()))
+        Dim rows = " SELECT * FROM " & Translator.Q(table) & " WHERE rowid IN (SELECT id FROM temp.""__changed"")"
+        Dim own = _tranCount = 0
+        If own Then Run("BEGIN")
+        Try
+            Run("CREATE TEMP TABLE ""__changed"" (id INTEGER)")
+            Run("INSERT INTO temp.""__changed"" " & keys, names)
+            Run("CREATE TEMP TABLE ""deleted"" (" & cols & ")")
+            Run("CREATE TEMP TABLE ""inserted"" (" & cols & ")")
+            Run("INSERT INTO temp.""deleted""" & rows)
+            Dim n = change()
+            Run("INSERT INTO temp.""inserted""" & rows)
+            Dim saved = _vars
+            _silent += 1
+            Try
+                For Each t In triggers
+                    _vars = New Dictionary(Of String, Variable)(StringComparer.OrdinalIgnoreCase)
+                    Try
+                        For Each st In t.StatementList.Statements : Exec(st) : Next
+                    Catch r As ReturnSignal
+                    End Try
+                Next
+            Finally
+                _silent -= 1
+                _vars = saved
+            End Try
+            If own Then Run("COMMIT")
+            Return n
+        Catch
+            If own Then Run("ROLLBACK")
+            Throw
+        Finally
+            For Each t In {"__changed", "deleted", "inserted"} : Run("DROP TABLE IF EXISTS temp." & Translator.Q(t)) : Next
+        End Try
+    End Function
 
     Private Sub Delete(spec As DeleteSpecification)
         Dim target = TargetName(spec.Target)
