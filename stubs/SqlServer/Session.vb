@@ -333,7 +333,9 @@ Public Class Session
 
     Public Sub BeginTran(fromClient As Boolean)
         If _tranCount = 0 Then
-            Run("BEGIN")
+            ' the write lock is taken at the start, so that a transaction that reads before it writes waits for
+            ' another connection's write (as SQL Server's locks block) instead of failing on a stale snapshot
+            Run("BEGIN IMMEDIATE")
             _tranId += 1
             Out.EnvChange(8, BitConverter.GetBytes(_tranId), Array.Empty(Of Byte)())
         End If
