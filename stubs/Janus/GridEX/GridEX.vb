@@ -185,7 +185,7 @@ Namespace Janus.Windows.GridEX
         Friend Property HasLayout As Boolean
 
         ''' <summary>Reads the columns of a layout (GridEXLayoutData/RootTable/Columns): key, caption, data member,
-        ''' position, visibility, check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
+        ''' position, visibility, total, check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
         Private Sub ReadLayout(layoutString As String)
             If String.IsNullOrEmpty(layoutString) Then Return
             Dim doc As New Xml.XmlDocument()
@@ -203,6 +203,8 @@ Namespace Janus.Windows.GridEX
                 If v IsNot Nothing Then c.Position = CInt(v.InnerText)
                 v = n.SelectSingleNode("Visible")
                 If v IsNot Nothing Then c.Visible = CBool(v.InnerText)
+                v = n.SelectSingleNode("AggregateFunction")
+                If v IsNot Nothing Then c.Aggregate = CType([Enum].Parse(GetType(AggregateFunction), v.InnerText), AggregateFunction)
                 v = n.SelectSingleNode("ColumnType")
                 If v IsNot Nothing AndAlso v.InnerText = "CheckBox" Then c.ValueType = GetType(Boolean)
                 v = n.SelectSingleNode("ActAsSelector")
@@ -1671,6 +1673,8 @@ Namespace Janus.Windows.GridEX
                 End If
             End If
             Dim size As Single = If(mRoot.RowFormatStyle.FontSize > 0, mRoot.RowFormatStyle.FontSize, RowFormatStyle.FontSize)
+            ' a row is as high as the largest font of its cells (a column's own larger font would not be drawn)
+            If size > 0 Then size = Math.Max(size, mRoot.Columns.Shown().Select(Function(c) c.CellStyle.FontSize).DefaultIfEmpty(0).Max())
             If mRoot.RowHeaderWidth > 0 Then mMain.RowHeadersWidth = mRoot.RowHeaderWidth
             Dim shown As New List(Of GridEXRow)
             If mFilterMode = FilterMode.Automatic Then shown.Add(FilterRow)
@@ -1755,6 +1759,11 @@ Namespace Janus.Windows.GridEX
         ''' <summary>The text a cell shows (group caption in the first column of a group header).</summary>
         Friend Function DisplayText(row As GridEXRow, col As GridEXColumn, firstColumn As Boolean) As String
             Dim t As String = Nothing
+            ' a column with a total shows it, over any text the code left in the total row
+            If row.RowType = RowType.TotalRow AndAlso col.Aggregate <> 0 Then
+                Dim total As Object = GetTotal(col, col.Aggregate)
+                Return If(String.IsNullOrEmpty(col.TotalFormatString), total.ToString(), CDec(total).ToString(col.TotalFormatString))
+            End If
             If row.Texts.TryGetValue(col, t) Then Return t
             Select Case row.RowType
                 Case RowType.GroupHeader

@@ -290,6 +290,8 @@ Namespace Janus.Windows.GridEX
         Public Property FilterEditType As FilterEditType
         Public Property HideWhenGrouped As InheritableBoolean
         Public Property TotalFormatString As String
+        ''' <summary>What the total row shows under the column (the layout's AggregateFunction; 0: nothing).</summary>
+        Friend Aggregate As AggregateFunction
         Public ReadOnly Property CellStyle As New GridEXFormatStyle()
         Public ReadOnly Property ValueList As New GridEXValueListItemCollection(Me)
 

@@ -187,7 +187,7 @@ Namespace Janus.Windows.GridEX
             Dim row As GridEXRow = RowAt(e.RowIndex)
             If row Is Nothing Then Return
             Dim col As GridEXColumn = ColumnAt(e.ColumnIndex)
-            If col IsNot Nothing AndAlso TypeOf Columns(e.ColumnIndex) Is DataGridViewTextBoxColumn Then
+            If col IsNot Nothing AndAlso (TypeOf Columns(e.ColumnIndex) Is DataGridViewTextBoxColumn OrElse TypeOf Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn) Then
                 e.Value = mGrid.DisplayText(row, col, e.ColumnIndex = FirstVisibleColumn())
                 e.FormattingApplied = True
             End If
@@ -203,6 +203,12 @@ Namespace Janus.Windows.GridEX
                     e.PaintBackground(e.ClipBounds, (e.State And DataGridViewElementStates.Selected) <> 0)
                     e.Handled = True
                 End If
+            ElseIf e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso TypeOf Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then
+                ' Mono's combo cell draws no text in the rows of a virtual grid: the text shown is drawn here
+                e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+                Dim colore As Color = If((e.State And DataGridViewElementStates.Selected) <> 0, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor)
+                TextRenderer.DrawText(e.Graphics, Convert.ToString(e.FormattedValue), e.CellStyle.Font, e.CellBounds, colore, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix)
+                e.Handled = True
             End If
         End Sub
 
