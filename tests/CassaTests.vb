@@ -378,28 +378,58 @@ Public Class CassaTests
         Assert.Equal(10D, CDec(TestDb.Sql("SELECT Deduzione FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
     End Sub
 
-    <Fact>
-    Public Sub J53_article_sent_by_the_head_office_is_sold_on_the_shop_till()
-        Dim negozio As String = NuovoNegozio()
-        ' the head office: the shop and an article in stock there, sent with Invia Dati (as SyncTests does)
+    ''' <summary>
+    ''' The head office's article of that code and barcode, in stock at the shop, sent with Invia Dati (as SyncTests
+    ''' does) and received by the shop's Sincronizza Dati; its IdArticolo.
+    ''' </summary>
+    Private Shared Function ArticoloDallaSede(negozio As String, codice As String) As String
         SyncTests.Sede()
         Dim nm As New NegoziManager
         nm.nuovo(New NegoziManager.Negozio(negozio, 0, "Cassa di prova", "", "Milano", "", "", "", "", "", "", ""))
-        Dim art As String = SyncTests.NuovoArticolo(negozio)
+        Dim art As String = SyncTests.NuovoArticolo(codice)
         Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(negozio, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
         CFGManager.FTPPath = Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP")
         CFGManager.FTPPassword = "dorvorio"
         Dim neg As NegoziManager.Negozio = nm.leggiNegozio(negozio)
         Assert.True(New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath).putFTPFiles(New SyncManager(New List(Of Threading.Thread)).esportaDati(neg, False, False, False, Date.MinValue), neg, FilesManager.TipoChiamante.Server))
-        ' the shop's Sincronizza Dati, then the article's barcode read on the till and the receipt saved
         SyncTests.Negozio(negozio)
         Assert.Equal({"Sincronizzazione completata con successo!"}, SyncTests.Sincronizza())
+        Return art
+    End Function
+
+    <Fact>
+    Public Sub J53_article_sent_by_the_head_office_is_sold_on_the_shop_till()
+        Dim negozio As String = NuovoNegozio()
+        Dim art As String = ArticoloDallaSede(negozio, negozio)
+        ' the article's code read on the till and the receipt saved
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
             Righe(v, negozio & ";1")
             Comando(v, "Salva")
             Assert.Empty(r.Messaggi)
         End Using
         Assert.Equal(25D, CDec(TestDb.Sql("SELECT D.Importo FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0 AND D.IDArticolo = @p1", negozio, art)))
+    End Sub
+
+    ' J45: the barcode typed in the till's grid (the grid's cell edit, then Enter) makes a line of that article, and
+    ' Conferma saves it with its article, amount and action.
+    <Fact>
+    Public Sub J45_J53_barcode_typed_in_the_grid_is_saved_as_the_receipt_s_line()
+        Dim negozio As String = NuovoNegozio()
+        Dim barcode As String = "80" & (Now.Ticks Mod 100000000000L).ToString("00000000000")
+        Dim art As String = ArticoloDallaSede(negozio, barcode)
+        ' the article searches the start prepares (frmDorvoRio.Init)
+        Chiama(Principale, "Init")
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Dim griglia = CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX)
+            TrasferimentiTests.Digita(griglia, "Barcode", barcode)
+            Chiama(griglia.Controls.OfType(Of DataGridView).First, "ProcessDialogKey", Keys.Enter)
+            Assert.Equal(25D, Valore(v, "edTotale"))
+            Comando(v, "Salva")
+            Assert.Empty(r.Messaggi)
+        End Using
+        Dim righe As String = "FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0"
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) " & righe, negozio)))
+        Assert.Equal(art & " VEN 25", CStr(TestDb.Sql("SELECT D.IDArticolo + ' ' + D.TipoAzione + ' ' + CAST(CAST(D.Importo AS int) AS nvarchar(10)) " & righe, negozio)))
     End Sub
 
     <Fact>
