@@ -121,15 +121,20 @@ Public Class ArticoloTests
         Assert.Equal(12D, New ArticoliManager.Articolo(nuovo.IdArticolo).Prezzo)
     End Sub
 
+    ''' <summary>The article's price changed in its window (Modifica, OK).</summary>
+    Private Shared Sub NuovoPrezzo(vista As viewArticoli, prezzo As Decimal)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "Modifica"),
+                       Sub(f)
+                           Schermi.Campo(f, "edPrezzo").Value = prezzo
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+    End Sub
+
     <Fact>
     Public Sub J17_modifica_dalla_vista_aggiorna_il_prezzo()
         Dim art As String = Codice("M"), id As String = Salvato(art)
         Dim vista As viewArticoli = VistaSu(art)
-        Schermi.Esegui(Sub() Schermi.Comando(vista, "Modifica"),
-                       Sub(f)
-                           Schermi.Campo(f, "edPrezzo").Value = 12D
-                           Schermi.Premi(f, "btnOK")
-                       End Sub)
+        NuovoPrezzo(vista, 12D)
         Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
     End Sub
 
@@ -276,11 +281,7 @@ Public Class ArticoloTests
         TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', @p0, 'Etichette')", negozio)
         ' the price lowered from 10 to 8 in the article's window
         Dim vista As viewArticoli = VistaSu(art)
-        Schermi.Esegui(Sub() Schermi.Comando(vista, "Modifica"),
-                       Sub(f)
-                           Schermi.Campo(f, "edPrezzo").Value = 8D
-                           Schermi.Premi(f, "btnOK")
-                       End Sub)
+        NuovoPrezzo(vista, 8D)
         Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
         IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTPREZZOINTERO")
         CFGManager.FileEtichettaBarcode = maschera

@@ -776,7 +776,7 @@ Public Class Session
         Dim cols = String.Join(", ", Existing(table).Select(Function(c) Translator.Q(c.Name) & " " & c.Type.Decl()))
         Dim rows = " SELECT * FROM " & Translator.Q(table) & " WHERE rowid IN (SELECT id FROM temp.""__changed"")"
         Dim own = _tranCount = 0
-        If own Then Run("BEGIN")
+        If own Then Run("BEGIN IMMEDIATE")
         Try
             Run("CREATE TEMP TABLE ""__changed"" (id INTEGER)")
             Run("INSERT INTO temp.""__changed"" " & keys, names)
