@@ -132,7 +132,15 @@ export LC_ALL=it_IT.ISO-8859-1
 cd $RUNNER
 ESITO=0
 for C in $CLASSI; do
-  rm -rf ConfigurationFiles && cp -r "$(dirname "$DB")/ConfigurationFiles.0" ConfigurationFiles
-  "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain -class DorvoRio.Tests.$C $XUNIT_ARGS || ESITO=1
+  # a class whose Mono process dies of a native crash (libgdiplus draws text through pango, which aborted once in
+  # CI with a double free) or hangs (a window no answer closes) is stopped and run once more; failed tests fail
+  for PROVA in 1 2; do
+    rm -rf ConfigurationFiles && cp -r "$(dirname "$DB")/ConfigurationFiles.0" ConfigurationFiles
+    RC=0
+    timeout -k 30 900 "${XVFB[@]}" mono xunit.console.exe DorvoRio.Tests.dll -noappdomain -class DorvoRio.Tests.$C $XUNIT_ARGS || RC=$?
+    [ $RC -lt 124 ] && break
+    echo "$C: Mono ended with $RC (run $PROVA)"
+  done
+  [ $RC = 0 ] || ESITO=1
 done
 exit $ESITO
