@@ -46,8 +46,8 @@ for d in daemon filter; do ln -sfn /usr/lib/cups/$d "$CUPSDIR/bin/$d"; done
 cupsd -f -c "$CUPSDIR/cupsd.conf" -s "$CUPSDIR/cups-files.conf" &
 CUPS=$!
 export CUPS_SERVER=$CUPSDIR/cups.sock
-for i in $(seq 1 40); do lpstat -r >/dev/null 2>&1 && break; sleep 0.25; done
-lpadmin -p DorvoRio -E -v "salva:$CUPSDIR/out/stampa.prn" -m raw 2>/dev/null
+# until the scheduler answers (lpstat -r exits 0 either way)
+for i in $(seq 1 40); do lpadmin -p DorvoRio -E -v "salva:$CUPSDIR/out/stampa.prn" -m raw 2>/dev/null && break; sleep 0.25; done
 lpadmin -d DorvoRio
 # the printers that the settings name by default (the courtesy receipt's and the kitchen order's PosPrinter, the
 # thermal POS-80C), each writing to out/NAME.prn
