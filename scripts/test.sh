@@ -117,6 +117,9 @@ sed -i "s|<appSettings>|&<add key=\"SmtpAddress\" value=\"127.0.0.1\" /><add key
 # home of its own, with its desktop folder, so that no other run's choices reach it
 export HOME="$(dirname "$DB")/home"
 mkdir -p "$HOME/Desktop"
+# the tests' files (Path.GetTempPath) in a folder of the run's own, which the file dialogs list
+export TMPDIR="$(dirname "$DB")/tmp"
+mkdir -p "$TMPDIR"
 
 # screens need a display: Xvfb where there is none
 XVFB=()

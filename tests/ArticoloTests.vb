@@ -311,7 +311,9 @@ Public Class ArticoloTests
         Dim art As String = Codice("F") : Salvato(art)
         Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, Codice("D")) & IO.Path.DirectorySeparatorChar
         CFGManager.PathFileFigurini = cartella
-        Dim figurino As String = IO.Path.Combine(IO.Path.GetTempPath, art & CFGManager.EstensioneFileFigurini)
+        ' in a folder of its own: a file dialog that lists a folder with pictures makes their thumbnails on a thread of
+        ' Mono's, which locks up with the dialog's Open (and draws beside the screens)
+        Dim figurino As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, Codice("G"))).FullName, art & CFGManager.EstensioneFileFigurini)
         IO.File.WriteAllText(figurino, "figurino")
         Dim vista As viewArticoli = VistaSu(art)
         Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdImportSketch"), Schermi.NomeFile(figurino))

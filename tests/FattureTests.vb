@@ -33,12 +33,13 @@ Public Class FattureTests
         Dim v As viewFatture = Principale.objCurrentView.myView
         ' the note has no recipient: refused
         Assert.StartsWith("E' necessario inserire la Ragione Sociale", Risponde(Sub() Ctl(v, "btnConferma").PerformClick()).Single)
+        ' Si to each warning that the VAT number is already a customer's (the runs before this one leave some)
         Risponde(Sub() Comando(v, "DatiClienteMan"),
-                 Sub(f)
-                     Ctl(f, "edRagSociale").Text = ragioneSociale
-                     Ctl(f, "edPIVA").Text = "12345678903"
-                     Clic("btnOK")(f)
-                 End Sub, Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
+                 New Action(Of Form)() {Sub(f)
+                                            Ctl(f, "edRagSociale").Text = ragioneSociale
+                                            Ctl(f, "edPIVA").Text = "12345678903"
+                                            Clic("btnOK")(f)
+                                        End Sub}.Concat(Enumerable.Repeat(Clic("btnSi"), 10)).ToArray)
         Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
         Return CInt(TestDb.Sql("SELECT MAX(IDFatturaTServer) FROM FatturaT WHERE IDNegozio = @p0 AND RagioneSociale = @p1", negozio, ragioneSociale))
     End Function
