@@ -135,8 +135,8 @@ export LC_ALL=it_IT.ISO-8859-1
 cd $RUNNER
 ESITO=0
 for C in $CLASSI; do
-  # a class whose Mono process dies of a native crash (libgdiplus draws text through pango, which aborted once in
-  # CI with a double free) or hangs (a window no answer closes) is stopped and run once more; failed tests fail
+  # a class whose Mono process dies of a native crash (one libgdiplus abort in CI) or hangs (a window no answer
+  # closes) is stopped and run once more; failed tests fail
   for PROVA in 1 2; do
     rm -rf ConfigurationFiles && cp -r "$(dirname "$DB")/ConfigurationFiles.0" ConfigurationFiles
     RC=0

@@ -313,7 +313,8 @@ Public Class ArticoloTests
         CFGManager.PathFileFigurini = cartella
         ' in a folder of its own: a file dialog that lists a folder with pictures makes their thumbnails on a thread of
         ' Mono's, which locks up with the dialog's Open (and draws beside the screens)
-        Dim figurino As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, Codice("G"))).FullName, art & CFGManager.EstensioneFileFigurini)
+        Dim figurino As String = IO.Path.Combine(IO.Path.GetTempPath, Codice("G"), art & CFGManager.EstensioneFileFigurini)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(figurino))
         IO.File.WriteAllText(figurino, "figurino")
         Dim vista As viewArticoli = VistaSu(art)
         Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdImportSketch"), Schermi.NomeFile(figurino))
