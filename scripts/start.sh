@@ -88,7 +88,9 @@ for key, value in (("Modalita", mode), ("FTPPath", "ftp://127.0.0.1:%s/" % ftp),
                    ("FilesSrcPath", dir + "/IN/"), ("FilesDestPath", dir + "/OUT/"),
                    ("SmtpAddress", "127.0.0.1"), ("SmtpPort", smtp), ("SmtpSSLEnable", "False"), ("SmtpUser", "dorvorio@localhost"),
                    ("ServerWebSalvaDocumenti", "http://localhost:%s/Service1.svc" % web), ("UsaServerWebSalvaDocumenti", "True"),
-                   ("ServerWebGiacenze", "http://localhost:%s/wcfGiacenze/Service1.svc" % web), ("UsaServerWebGiacenze", "True")):
+                   ("ServerWebGiacenze", "http://localhost:%s/wcfGiacenze/Service1.svc" % web), ("UsaServerWebGiacenze", "True"),
+                   ("FileEtichettaBarcode", dir + "/ConfigurationFiles/EtichettaBarcode.txt"),
+                   ("AbilitaStampeBarcode", "True"), ("StampaDirettamenteEtichette", "True"), ("StampanteEtichette", "DorvoRio")):
     child(app, "add", key=key).setAttribute("value", value)
 save(doc, path)
 PYTHON

@@ -278,17 +278,19 @@ Public Class ArticoloTests
         Dim negozio As String = Codice("N").Substring(0, 8), art As String = Codice("L"), id As String = Salvato(art)
         TestDb.Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Negozio etichette')", negozio)
         TestDb.Sql("INSERT INTO Giacenza (IDArticolo, IDNegozio, GiacenzaTotale) VALUES (@p0, @p1, 2)", id, negozio)
-        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', @p0, 'Etichette')", negozio)
+        ' the shop's label printer, named as the README says: the print queue DorvoRio
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('StampaEtic', @p0, 'DorvoRio')", negozio)
         ' the price lowered from 10 to 8 in the article's window
         Dim vista As viewArticoli = VistaSu(art)
         NuovoPrezzo(vista, 8D)
-        Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
-        IO.File.WriteAllText(maschera, "TXTCODICEARTICOLO TXTPREZZOINTERO")
-        CFGManager.FileEtichettaBarcode = maschera
-        CFGManager.StampaDirettamenteEtichette = False
-        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaModifichePrezzi"),
-                       Sub(f) Schermi.Premi(f, "cmdConferma"), Sub(f) Schermi.Premi(f, "btnSi"), Schermi.NomeFile(etichette))
-        Assert.Matches("^" & art & " +8$", IO.File.ReadAllText(etichette))
+        ' the label the program ships, printed straight to the queue, which writes it to its file
+        CFGManager.FileEtichettaBarcode = Path.Combine(System.Windows.Forms.Application.StartupPath, "ConfigurationFiles", "EtichettaBarcode.txt")
+        CFGManager.StampaDirettamenteEtichette = True
+        Dim stampa As String = Path.Combine(Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "stampa.prn")
+        Dim prima As Long = If(File.Exists(stampa), New FileInfo(stampa).Length, 0)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaModifichePrezzi"), Sub(f) Schermi.Premi(f, "cmdConferma"), Sub(f) Schermi.Premi(f, "btnSi"))
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(stampa) AndAlso New FileInfo(stampa).Length > prima, 10000))
+        Assert.Matches("\^FD" & art & "\^FS[\s\S]*\^FD  8,00\^FS[\s\S]*\^PQ0001", File.ReadAllText(stampa).Substring(CInt(prima)))
         Assert.Equal(8D, CDec(TestDb.Sql("SELECT UltimoPrezzo FROM ModifichePrezzi WHERE IDNegozio = @p0", negozio)))
     End Sub
 
