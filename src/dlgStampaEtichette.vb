@@ -137,7 +137,7 @@ Public Class dlgStampaEtichette
                             " as modifiche ON Modifiche.IDArticolo=Articolo.IDArticolo INNER JOIN" & _
                         " PLD ON Articolo.IDArticolo = PLD.IDArticolo INNER JOIN " & _
                         " PLT ON PLD.IDPLT = PLT.IDPLT LEFT JOIN " & _
-                        " TrackPrint ON PLD.IDPLD = TrackPrint.IDRiga  LEFT OUTER JOIN " & _
+                        " TrackPrint ON PLD.IDPLD = TrackPrint.IDRiga AND TrackPrint.Origine = N'PL' LEFT OUTER JOIN " & _
                         " tblTaglia ON Articolo.Taglia = tblTaglia.Codice LEFT OUTER JOIN " & _
                         " tblColore ON Articolo.Colore = tblColore.Codice " & _
                         " WHERE (TrackPrint.Origine = N'PL' OR TrackPrint.Origine IS NULL) " & _
@@ -169,7 +169,7 @@ Public Class dlgStampaEtichette
                             " as modifiche ON Modifiche.IDArticolo=Articolo.IDArticolo INNER JOIN" & _
                         " OrdineD ON Articolo.IDArticolo = OrdineD.IDArticolo INNER JOIN " & _
                         " OrdineT ON OrdineD.IDOrdineT = OrdineT.IDOrdineT LEFT JOIN " & _
-                        " TrackPrint ON OrdineD.IDOrdineD = TrackPrint.IDRiga  LEFT OUTER JOIN " & _
+                        " TrackPrint ON OrdineD.IDOrdineD = TrackPrint.IDRiga AND TrackPrint.Origine = N'ORD' LEFT OUTER JOIN " & _
                         " tblTaglia ON Articolo.Taglia = tblTaglia.Codice LEFT OUTER JOIN " & _
                         " tblColore ON Articolo.Colore = tblColore.Codice " & _
                         " WHERE ((TrackPrint.Origine = N'ORD' OR TrackPrint.Origine IS NULL)) " & _
