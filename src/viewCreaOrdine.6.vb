@@ -473,15 +473,15 @@ Partial Public Class viewCreaOrdine
     Private Function validaRiga(ByVal permettiNuovo As Boolean) As Boolean
         If Not validaDati OrElse cancellaDati Then Return True
         Try
-            Dim articolo As String = DBNull2STR(gridRighe.GetValue("Articolo")).Trim
+            Dim articolo As String = Trim(DBNull2STR(gridRighe.GetValue("Articolo")))
             If articolo = ART_NON_ESISTENTE Then Return True
             If articolo = "" OrElse articolo.IndexOfAny(charNonOK) >= 0 Then
                 Return rigaNonValida("Articolo", "Codice ARTICOLO mancante o con caratteri non ammessi (" & New String(charNonOK) & ").")
             End If
             If DBNull2STR(gridRighe.GetValue("Articolo")) <> articolo Then gridRighe.SetValue("Articolo", articolo)
 
-            Dim taglia As String = DBNull2STR(gridRighe.GetValue("Taglia")).Trim
-            Dim colore As String = DBNull2STR(gridRighe.GetValue("Colore")).Trim
+            Dim taglia As String = Trim(DBNull2STR(gridRighe.GetValue("Taglia")))
+            Dim colore As String = Trim(DBNull2STR(gridRighe.GetValue("Colore")))
             Dim esiste As Boolean = lstArticoli IsNot Nothing AndAlso lstArticoli.Exists(Function(a) a.codice = articolo)
             If CFGManager.DisabilitaTagliaColore Then
                 If taglia = "" Then taglia = CFGManager.TagliaDefault
@@ -505,9 +505,9 @@ Partial Public Class viewCreaOrdine
                 Return rigaNonValida("Articolo", "Articolo " & articolo & " " & taglia & " " & colore & " NON PRESENTE: sono ammessi solo articoli già esistenti.")
             End If
 
-            If DBNull2STR(gridRighe.GetValue("Barcode")).Trim = "" AndAlso Not CFGManager.RichiediBarcode Then
-                Dim anno As String = "00" & DBNull2STR(gridRighe.GetValue("Anno")).Trim
-                gridRighe.SetValue("Barcode", DocumentiManager.getBarcode(articolo, taglia, colore, anno.Substring(anno.Length - 2, 2) & DBNull2STR(gridRighe.GetValue("Stagione")).Trim))
+            If Trim(DBNull2STR(gridRighe.GetValue("Barcode"))) = "" AndAlso Not CFGManager.RichiediBarcode Then
+                Dim anno As String = "00" & Trim(DBNull2STR(gridRighe.GetValue("Anno")))
+                gridRighe.SetValue("Barcode", DocumentiManager.getBarcode(articolo, taglia, colore, anno.Substring(anno.Length - 2, 2) & Trim(DBNull2STR(gridRighe.GetValue("Stagione")))))
             End If
             If Val(DBNull2STR(gridRighe.GetValue("Quantita"))) <= 0 Then Return rigaNonValida("Quantita", "QUANTITA' non inserita.")
             Return True
@@ -536,7 +536,7 @@ Partial Public Class viewCreaOrdine
             {"Prezzo", art.prezzo(DBNull2STR(cmbIDNegozio.Value), dataDocumento)}, {"PrezzoOriginale", art.prezzoOriginale},
             {"Sconto", If(art.Sconto = 0, CInt(txtScontoOutlet.Value), art.Sconto)}}
         For Each kv As KeyValuePair(Of String, Object) In valori
-            If DBNull2STR(gridRighe.GetValue(kv.Key)).Trim = "" Then gridRighe.SetValue(kv.Key, kv.Value)
+            If Trim(DBNull2STR(gridRighe.GetValue(kv.Key))) = "" Then gridRighe.SetValue(kv.Key, kv.Value)
         Next
     End Sub
 

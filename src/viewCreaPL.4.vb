@@ -604,7 +604,7 @@ Partial Public Class viewCreaPL
             {"Sconto", If(art.Sconto = 0, CInt(txtScontoOutlet.Value), art.Sconto)}}
         If soloVuote Then valori.Add("Barcode", art.barcode)
         For Each kv As KeyValuePair(Of String, Object) In valori
-            If Not soloVuote OrElse DBNull2STR(gridRighe.GetValue(kv.Key)).Trim = "" Then
+            If Not soloVuote OrElse Cella(kv.Key) = "" Then
                 gridRighe.SetValue(kv.Key, kv.Value)
             End If
         Next

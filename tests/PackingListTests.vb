@@ -138,9 +138,10 @@ Public Class PackingListTests
     ''' <summary>
     ''' A new document made by hand in the view of that ribbon command (viewCreaPL, viewCreaOrdine) for a new supplier:
     ''' the header typed in, each box written to the document as the user leaves it for the grid, then one line
-    ''' of the article typed in the grid. Returns the view.
+    ''' of the new article art (unless Nothing) typed in the grid, and one line of each article of the register in
+    ''' esistenti with its code, size, colour and quantity only. Returns the view.
     ''' </summary>
-    Friend Shared Function DocumentoAMano(ByVal key As String, ByVal neg As String, ByVal numero As String, ByVal art As String, ByVal quantita As Integer) As DorvoRio.viewBase
+    Friend Shared Function DocumentoAMano(ByVal key As String, ByVal neg As String, ByVal numero As String, ByVal art As String, ByVal quantita As Integer, ByVal ParamArray esistenti() As String) As DorvoRio.viewBase
         Dim fornitore As String = "Fornitore " & TrasferimentiTests.Codice()
         Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 2)
         Call New ClientiManager().nuovo(New ClientiManager.Cliente(fornitore, "", "", "", "", "", "", "", "", "", "", codiceFornitore, ClientiManager.TipoCliente.Fornitore, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
@@ -162,15 +163,21 @@ Public Class PackingListTests
         scrivi("DataDocumentoCalendarCombo", "Value", Today)
         scrivi("cmbStagione", "SelectedValue", "AI")
         Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
-        g.MoveToNewRecord()
-        Dim riga()() As String = {({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", CStr(quantita)}), ({"Costo", "10"}), ({"Prezzo", "25"})}
+        Dim righe As New List(Of String()())
+        If art IsNot Nothing Then righe.Add({({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", CStr(quantita)}), ({"Costo", "10"}), ({"Prezzo", "25"})})
+        For Each e As String In esistenti
+            righe.Add({({"Articolo", e}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Quantita", CStr(quantita)})})
+        Next
         Risponde(Sub()
-                     For Each cella As String() In riga
-                         TrasferimentiTests.Digita(g, cella(0), cella(1))
+                     For Each riga As String()() In righe
+                         g.MoveToNewRecord()
+                         For Each cella As String() In riga
+                             TrasferimentiTests.Digita(g, cella(0), cella(1))
+                         Next
+                         g.UpdateData()
                      Next
-                     g.UpdateData()
                  End Sub, Conferma())
-        Assert.Single(g.GetDataRows)
+        Assert.Equal(righe.Count, g.GetDataRows.Length)
         Return v
     End Function
 
@@ -184,6 +191,19 @@ Public Class PackingListTests
         ' saved (the missing barcode confirmed), its file made and imported into stock
         Assert.Equal("PackingList importata.", Risponde(Sub() Ctl(v, "btnImporta").PerformClick(), Conferma(), Conferma()).Last)
         Assert.Equal(5D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J90_packing_list_line_of_an_existing_article_filled_from_the_register()
+        Dim neg As String = Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim art As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(art)
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, "4712", Nothing, 2, art)
+        ' Crea File: saved and written with the article's description, barcode, cost and price
+        Risponde(Sub() Ctl(v, "btnEsportaTxt").PerformClick())
+        Dim riga As PL.RigaPL = New PLManager().CaricaDatiDaFile(IO.Directory.GetFiles(CFGManager.FilesDestPath, "PL*.txt").Single).Single.Righe.Single
+        Assert.Equal({"Maglia", art, "5", "25"}, {riga.Descrizione, riga.Barcode, CStr(riga.Costo), CStr(riga.Prezzo)})
     End Sub
 
     <Fact>
