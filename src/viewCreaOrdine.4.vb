@@ -203,9 +203,8 @@ Partial Public Class viewCreaOrdine
                     ' Dots and underscores are stripped from the number: "12.3_A" becomes "123A".
                     Dim numDocumento As String = gridDocumenti.GetValue("NumeroDocumento").ToString.Replace(".", "").Replace("_", "")
                     lID.Add(CType(gridDocumenti.GetValue("ID"), Long))
-                    ' Only the first character of the supplier is passed, or "-" when the supplier
-                    ' is null.
-                    Dim fileOrdine As List(Of String) = dm.creaFileOrdine(lID, CFGManager.FilesDestPath, False, 0, 0, numDocumento, If(gridDocumenti.GetValue("Fornitore"), "-").ToString.Substring(0, 1), Manager.OrdiniManager.tipoOrigineOrdine.ORD)
+                    ' The supplier's code is passed, or "-" when the supplier is null.
+                    Dim fileOrdine As List(Of String) = dm.creaFileOrdine(lID, CFGManager.FilesDestPath, False, 0, 0, numDocumento, If(gridDocumenti.GetValue("Fornitore"), "-").ToString, Manager.OrdiniManager.tipoOrigineOrdine.ORD)
                     If fileOrdine Is Nothing OrElse fileOrdine.Count = 0 Then
                         frmDorvoRio.segnalaErrore("Impossibile creare il file dell'ordine")
                         Exit Sub

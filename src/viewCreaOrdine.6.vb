@@ -174,6 +174,7 @@ Partial Public Class viewCreaOrdine
             InitializeComponent()
 
             ctx = New DocumentiDataContext
+            validaDati = True
             lenViaggio = 4
             lenDDT = 7
             charNonOK = New Char() {"_"c, "."c, ","c}

@@ -94,6 +94,28 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J96_J92_order_of_an_existing_article_made_into_a_file_loaded_back_and_archived()
+        Dim neg As String = PackingListTests.Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim numero As String = CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000))
+        Dim art As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(art)
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, numero, Nothing, 3, art)
+        ' Crea File (F9), then Ordini > Carica: the line comes back with the register's description, barcode, cost and
+        ' price, the order with the document's supplier, and the file is archived
+        Risponde(Sub() Scorciatoia(v, "cmdCreaFilePL"))
+        Dim fornitore As String = CStr(TestDb.Sql("SELECT Fornitore FROM DocumentiT WHERE TipoDocumento = 'ORD' AND NumeroDocumento = @p0", numero))
+        Dim o As viewOrdini = Nothing
+        Risponde(Sub() o = Vista("ImportaORD"))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(o, "gridTestate")
+        g.CheckAllRecords()
+        Assert.Equal("Salvataggio Ordini Selezionati Completato", Risponde(Sub() Ctl(o, "btnSalvaToSQL").PerformClick()).Last)
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.NumOrd = @p0 AND T.Fornitore = @p1 " &
+                                        "AND D.Descrizione = 'Maglia' AND D.BarCode = @p2 AND D.Costo = 5 AND D.Prezzo = 25 AND D.Quantita = 3", numero, fornitore, art)))
+        Assert.Empty(g.GetDataRows)
+    End Sub
+
+    <Fact>
     Public Sub J96_J90_a_new_document_with_an_empty_header_is_not_saved()
         PackingListTests.Prepara()
         For Each key As String In {"CreaORD", "CreaPL"}
