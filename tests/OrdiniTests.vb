@@ -94,6 +94,26 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J96_a_line_without_description_is_refused_and_shown()
+        Dim neg As String = PackingListTests.Prepara()
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000)), TrasferimentiTests.Codice(), 4)
+        ' a second line, with no description
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        Dim art As String = TrasferimentiTests.Codice()
+        g.MoveToNewRecord()
+        Risponde(Sub()
+                     For Each cella As String() In {({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Quantita", "2"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
+                         TrasferimentiTests.Digita(g, cella(0), cella(1))
+                     Next
+                     g.UpdateData()
+                 End Sub, Conferma())
+        g.MoveFirst()
+        ' not saved, the grid on that line
+        Assert.Equal("Alcune righe presentano DESCRIZIONE non inserita!" & vbCrLf & "Impossibile salvare i dati inseriti.", Risponde(Sub() Ctl(v, "btnOK").PerformClick()).Single)
+        Assert.Equal(art, g.GetValue("Articolo"))
+    End Sub
+
+    <Fact>
     Public Sub J96_J90_a_new_document_with_an_empty_header_is_not_saved()
         PackingListTests.Prepara()
         For Each key As String In {"CreaORD", "CreaPL"}

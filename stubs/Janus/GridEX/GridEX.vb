@@ -447,9 +447,11 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         ''' <summary>Builds the table's columns (and child tables) from the data's properties, keeping the settings
-        ''' of columns that are already there.</summary>
+        ''' of columns that are already there; a child table of a list the items no longer have (the items the source held
+        ''' before: headers, whose lines are the items now) goes.</summary>
         Private Sub MergeStructure(table As GridEXTable, props As PropertyDescriptorCollection, accessors As PropertyDescriptor(), depth As Integer)
             Dim seen As New HashSet(Of GridEXColumn)
+            Dim tables As New HashSet(Of GridEXTable)
             For Each pd As PropertyDescriptor In props
                 If GridEXData.IsListProperty(pd) Then
                     If depth >= 2 Then Continue For
@@ -461,6 +463,7 @@ Namespace Janus.Windows.GridEX
                     End If
                     If t Is Nothing Then t = table.ChildTables.Add(pd.Name, pd)
                     t.Relation = pd
+                    tables.Add(t)
                     Dim acc As New List(Of PropertyDescriptor)(accessors)
                     acc.Add(pd)
                     Try
@@ -495,6 +498,9 @@ Namespace Janus.Windows.GridEX
                         table.Columns.Remove(c)
                     End If
                 End If
+            Next
+            For Each t As GridEXTable In table.ChildTables
+                If t.Relation IsNot Nothing AndAlso Not tables.Contains(t) AndAlso props.Count > 0 Then table.ChildTables.Remove(t)
             Next
         End Sub
 

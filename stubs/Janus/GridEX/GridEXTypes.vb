@@ -601,6 +601,11 @@ Namespace Janus.Windows.GridEX
             Return t
         End Function
 
+        Friend Sub Remove(t As GridEXTable)
+            mList.Remove(t)
+            If mOwner.Grid IsNot Nothing Then mOwner.Grid.StructureChanged()
+        End Sub
+
         Public Function GetEnumerator() As IEnumerator(Of GridEXTable) Implements IEnumerable(Of GridEXTable).GetEnumerator
             Return mList.ToList().GetEnumerator()
         End Function
