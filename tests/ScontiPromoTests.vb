@@ -92,6 +92,13 @@ Public Class ScontiPromoTests
         Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM ArticoliPromoD WHERE IDT = @p0", id)))
         Assert.Single(CType(Ctl(v, "gridRighe"), Janus.Windows.GridEX.GridEX).GetDataRows)
         Assert.True(CInt(TestDb.Sql("SELECT COUNT(*) FROM Accesso WHERE Tabella = 'PromoArticoli' AND Chiave = @p0 AND Accesso = 1", id)) > 0)
+        ' saved again, the line read back is not added twice; removed and saved, it is cancelled
+        Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma)
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM ArticoliPromoD WHERE IDT = @p0", id)))
+        Risponde(Sub() Ctl(v, "btnRimuoviArticolo").PerformClick(), Clic("btnSi"))
+        Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM ArticoliPromoD WHERE IDT = @p0 AND ISNULL(Stato, 0) = 0", id)))
+        Assert.Empty(CType(Ctl(v, "gridRighe"), Janus.Windows.GridEX.GridEX).GetDataRows)
 
         ' cancelled only once confirmed
         Risponde(Sub() Comando(v, "cmdCancella"), Clic("btnNo"))

@@ -573,12 +573,10 @@ Namespace Janus.Windows.GridEX
             Return bound <> n
         End Function
 
-        ''' <summary>Reads the data again: rows are rebuilt and loaded anew (LoadingRow fires again).</summary>
+        ''' <summary>Reads the data again: the rows are made anew and loaded (LoadingRow fires again); the current row is
+        ''' the new one at its place, which a move of the code to it tells of (SelectionChanged).</summary>
         Public Sub Refetch()
-            For Each r As GridEXRow In mCache.Values
-                r.Loaded = False
-                r.Texts.Clear()
-            Next
+            mCache.Clear()
             mChildCache.Clear()
             DataViewChanged()
             EnsureRows()
@@ -1108,7 +1106,11 @@ Namespace Janus.Windows.GridEX
             Return Math.Min(FirstRow + Math.Max(shown, 1) - 1, mRows.Count - 1)
         End Function
 
+        ''' <summary>Moves to a row; a row read before a Refetch stands for its record's row now.</summary>
         Public Sub MoveTo(row As GridEXRow)
+            Dim ora As GridEXRow = Nothing
+            EnsureRows()
+            If row IsNot Nothing AndAlso row.RowType = RowType.Record AndAlso row.Table Is mRoot AndAlso mCache.TryGetValue(GridEXData.ItemKey(row.Item), ora) Then row = ora
             MoveToRow(row)
         End Sub
 
