@@ -131,9 +131,11 @@ Public Class ScontiPromoTests
         Dim v As viewFidelity = Fidelity()
         Dim card As String = NuovaCard(v)
         Assert.Equal("Bianchi Luisa", TestDb.Sql("SELECT RagioneSociale FROM Fidelity WHERE CodiceCard = @p0 AND CodiceCircuito = 'NEGOZIO'", card))
-        ' the card highlighted in the list is the one its data show (Dati Carta)
-        NuovaCard(v)
+        ' the new card is the one highlighted in the list and the one its data show (Dati Carta)
         Dim elenco As Janus.Windows.GridEX.GridEX = Ctl(v, "gridFidelity")
+        Assert.Equal(card, elenco.GetValue("CodiceCard"))
+        Assert.Equal(card, Ctl(v, "edCarta").Text)
+        NuovaCard(v)
         elenco.MoveTo(elenco.GetRows.First(Function(r) CStr(r.Cells("CodiceCard").Value) = card))
         Assert.Equal(card, Ctl(v, "edCarta").Text)
 
@@ -146,6 +148,9 @@ Public Class ScontiPromoTests
         Dim stato As Object = TestDb.Sql("SELECT Stato FROM Fidelity WHERE CodiceCard = @p0", card)
         Risponde(Sub() Comando(v, "cmdDisabilitaCard"), Clic("btnSi"), Clic("btnNo"))
         Assert.NotEqual(stato, TestDb.Sql("SELECT Stato FROM Fidelity WHERE CodiceCard = @p0", card))
+        ' no longer listed: the card shown is the one the list highlights
+        Assert.NotEqual(card, Ctl(v, "edCarta").Text)
+        Assert.Equal(elenco.GetValue("CodiceCard"), Ctl(v, "edCarta").Text)
     End Sub
 
     <Fact>

@@ -72,6 +72,7 @@ Namespace Janus.Windows.GridEX
         Private mSelected As New List(Of GridEXRow)
         Private mLastRaisedCurrent As GridEXRow
         Private mLastRaisedSelection As New List(Of GridEXRow)
+        Private mBound As GridEXRow
 
         Private mRowsDirty As Boolean = True
         Private mColumnsDirty As Boolean = True
@@ -443,6 +444,7 @@ Namespace Janus.Windows.GridEX
             mRowsDirty = True
             EnsureRows()
             MoveToRowCore(FirstRecordRow(), raise)
+            mBound = mCurrent
             StructureChanged()
         End Sub
 
@@ -1159,7 +1161,10 @@ Namespace Janus.Windows.GridEX
             End If
             mDetailActive = False
             If target Is mCurrent Then
-                ' a row made current without events (the first rows added) gets them when the code moves to it
+                ' a row made current without events (the first rows added) gets them when the code moves to it; so
+                ' does the row a new data source made current, told of while it bound (MoveFirst after DataSource)
+                If target Is mBound Then mLastRaisedCurrent = Nothing
+                mBound = Nothing
                 RaiseMoveEvents()
                 Return True
             End If
@@ -1180,6 +1185,7 @@ Namespace Janus.Windows.GridEX
 
         Private Sub MoveToRowCore(target As GridEXRow, raise As Boolean)
             mCurrent = target
+            mBound = Nothing
             mSelected.Clear()
             If target IsNot Nothing AndAlso target.RowType <> RowType.FilterRow Then mSelected.Add(target)
             LoadDetail()
@@ -1462,6 +1468,7 @@ Namespace Janus.Windows.GridEX
                 mDetailActive = False
                 If target IsNot mCurrent Then
                     mCurrent = target
+                    mBound = Nothing
                     mSelected = If(pane.MultiSelect, pane.SelectedShownRows(), New List(Of GridEXRow))
                     If Not mSelected.Contains(target) AndAlso target.RowType <> RowType.FilterRow Then mSelected.Add(target)
                     LoadDetail()
