@@ -463,7 +463,10 @@ Namespace Janus.Windows.GridEX
                             If ct.Relation Is Nothing Then t = ct : Exit For
                         Next
                     End If
-                    If t Is Nothing Then t = table.ChildTables.Add(pd.Name, pd)
+                    If t Is Nothing Then
+                        t = table.ChildTables.Add(pd.Name, pd)
+                        If table Is mRoot Then ExpandRecords()
+                    End If
                     t.Relation = pd
                     tables.Add(t)
                     Dim acc As New List(Of PropertyDescriptor)(accessors)
@@ -502,7 +505,11 @@ Namespace Janus.Windows.GridEX
                 End If
             Next
             For Each t As GridEXTable In table.ChildTables
-                If t.Relation IsNot Nothing AndAlso Not tables.Contains(t) AndAlso props.Count > 0 Then table.ChildTables.Remove(t)
+                If t.Relation IsNot Nothing AndAlso Not tables.Contains(t) AndAlso props.Count > 0 Then
+                    table.ChildTables.Remove(t)
+                    ' the lower grid of child rows shows while the root has a child table
+                    If table Is mRoot AndAlso table.ChildTables.Count = 0 Then CollapseRecords()
+                End If
             Next
         End Sub
 
