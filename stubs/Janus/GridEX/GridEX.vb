@@ -72,6 +72,7 @@ Namespace Janus.Windows.GridEX
         Private mSelected As New List(Of GridEXRow)
         Private mLastRaisedCurrent As GridEXRow
         Private mLastRaisedSelection As New List(Of GridEXRow)
+        Private mBound As GridEXRow
 
         Private mRowsDirty As Boolean = True
         Private mColumnsDirty As Boolean = True
@@ -443,13 +444,16 @@ Namespace Janus.Windows.GridEX
             mRowsDirty = True
             EnsureRows()
             MoveToRowCore(FirstRecordRow(), raise)
+            mBound = mCurrent
             StructureChanged()
         End Sub
 
         ''' <summary>Builds the table's columns (and child tables) from the data's properties, keeping the settings
-        ''' of columns that are already there.</summary>
+        ''' of columns that are already there; a child table of a list the items no longer have (the items the source held
+        ''' before: headers, whose lines are the items now) goes.</summary>
         Private Sub MergeStructure(table As GridEXTable, props As PropertyDescriptorCollection, accessors As PropertyDescriptor(), depth As Integer)
             Dim seen As New HashSet(Of GridEXColumn)
+            Dim tables As New HashSet(Of GridEXTable)
             For Each pd As PropertyDescriptor In props
                 If GridEXData.IsListProperty(pd) Then
                     If depth >= 2 Then Continue For
@@ -459,8 +463,12 @@ Namespace Janus.Windows.GridEX
                             If ct.Relation Is Nothing Then t = ct : Exit For
                         Next
                     End If
-                    If t Is Nothing Then t = table.ChildTables.Add(pd.Name, pd)
+                    If t Is Nothing Then
+                        t = table.ChildTables.Add(pd.Name, pd)
+                        If table Is mRoot Then ExpandRecords()
+                    End If
                     t.Relation = pd
+                    tables.Add(t)
                     Dim acc As New List(Of PropertyDescriptor)(accessors)
                     acc.Add(pd)
                     Try
@@ -494,6 +502,13 @@ Namespace Janus.Windows.GridEX
                     ElseIf depth = 0 OrElse props.Count > 0 Then
                         table.Columns.Remove(c)
                     End If
+                End If
+            Next
+            For Each t As GridEXTable In table.ChildTables
+                If t.Relation IsNot Nothing AndAlso Not tables.Contains(t) AndAlso props.Count > 0 Then
+                    table.ChildTables.Remove(t)
+                    ' the lower grid of child rows shows while the root has a child table
+                    If table Is mRoot AndAlso table.ChildTables.Count = 0 Then CollapseRecords()
                 End If
             Next
         End Sub
@@ -567,12 +582,10 @@ Namespace Janus.Windows.GridEX
             Return bound <> n
         End Function
 
-        ''' <summary>Reads the data again: rows are rebuilt and loaded anew (LoadingRow fires again).</summary>
+        ''' <summary>Reads the data again: the rows are made anew and loaded (LoadingRow fires again); the current row is
+        ''' the new one at its place, which a move of the code to it tells of (SelectionChanged).</summary>
         Public Sub Refetch()
-            For Each r As GridEXRow In mCache.Values
-                r.Loaded = False
-                r.Texts.Clear()
-            Next
+            mCache.Clear()
             mChildCache.Clear()
             DataViewChanged()
             EnsureRows()
@@ -1102,7 +1115,11 @@ Namespace Janus.Windows.GridEX
             Return Math.Min(FirstRow + Math.Max(shown, 1) - 1, mRows.Count - 1)
         End Function
 
+        ''' <summary>Moves to a row; a row read before a Refetch stands for its record's row now.</summary>
         Public Sub MoveTo(row As GridEXRow)
+            Dim ora As GridEXRow = Nothing
+            EnsureRows()
+            If row IsNot Nothing AndAlso row.RowType = RowType.Record AndAlso row.Table Is mRoot AndAlso mCache.TryGetValue(GridEXData.ItemKey(row.Item), ora) Then row = ora
             MoveToRow(row)
         End Sub
 
@@ -1151,7 +1168,10 @@ Namespace Janus.Windows.GridEX
             End If
             mDetailActive = False
             If target Is mCurrent Then
-                ' a row made current without events (the first rows added) gets them when the code moves to it
+                ' a row made current without events (the first rows added) gets them when the code moves to it; so
+                ' does the row a new data source made current, told of while it bound (MoveFirst after DataSource)
+                If target Is mBound Then mLastRaisedCurrent = Nothing
+                mBound = Nothing
                 RaiseMoveEvents()
                 Return True
             End If
@@ -1172,6 +1192,7 @@ Namespace Janus.Windows.GridEX
 
         Private Sub MoveToRowCore(target As GridEXRow, raise As Boolean)
             mCurrent = target
+            mBound = Nothing
             mSelected.Clear()
             If target IsNot Nothing AndAlso target.RowType <> RowType.FilterRow Then mSelected.Add(target)
             LoadDetail()
@@ -1454,6 +1475,7 @@ Namespace Janus.Windows.GridEX
                 mDetailActive = False
                 If target IsNot mCurrent Then
                     mCurrent = target
+                    mBound = Nothing
                     mSelected = If(pane.MultiSelect, pane.SelectedShownRows(), New List(Of GridEXRow))
                     If Not mSelected.Contains(target) AndAlso target.RowType <> RowType.FilterRow Then mSelected.Add(target)
                     LoadDetail()
