@@ -382,12 +382,14 @@ Public Class CassaTests
     ''' The head office's article of that code and barcode, in stock at the shop, sent with Invia Dati (as SyncTests
     ''' does) and received by the shop's Sincronizza Dati; its IdArticolo.
     ''' </summary>
-    Private Shared Function ArticoloDallaSede(negozio As String, codice As String) As String
+    Private Shared Function ArticoloDallaSede(negozio As String, codice As String, Optional sede As Action(Of String) = Nothing) As String
         SyncTests.Sede()
         Dim nm As New NegoziManager
         nm.nuovo(New NegoziManager.Negozio(negozio, 0, "Cassa di prova", "", "Milano", "", "", "", "", "", "", ""))
         Dim art As String = SyncTests.NuovoArticolo(codice)
         Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(negozio, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
+        ' what else the head office holds for the shop, with the article
+        If sede IsNot Nothing Then sede(art)
         CFGManager.FTPPath = Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP")
         CFGManager.FTPPassword = "dorvorio"
         Dim neg As NegoziManager.Negozio = nm.leggiNegozio(negozio)
@@ -430,6 +432,27 @@ Public Class CassaTests
         Dim righe As String = "FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0"
         Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) " & righe, negozio)))
         Assert.Equal(art & " VEN 25", CStr(TestDb.Sql("SELECT D.IDArticolo + ' ' + D.TipoAzione + ' ' + CAST(CAST(D.Importo AS int) AS nvarchar(10)) " & righe, negozio)))
+    End Sub
+
+    ' J45: a touch category and its button, open to the shop (Accesso) as the head office's sync sends them: the new
+    ' receipt's touch panel shows the category, the category its button, and the button adds its article.
+    <Fact>
+    Public Sub J45_touch_button_sent_by_the_head_office_adds_its_article()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.TouchAbilitato = True
+        Dim id As Integer = New Random().Next(100000, 999999)
+        ArticoloDallaSede(negozio, negozio, Sub(art)
+                                                TestDb.Sql("INSERT INTO TouchCategoria (IDCategoria, Descrizione, Sequenza, IDStile, Note) VALUES (@p0, 'Giacche', 1, 0, '')", id)
+                                                TestDb.Sql("INSERT INTO TouchPulsante (IDPulsante, IDCategoria, Sequenza, IDArticolo, Descrizione, Altezza, Larghezza, IDStile, Note, Coefficente, Prezzo) VALUES (@p0, @p0, 1, @p1, 'Giacca', 60, 120, 0, '', 1, 0)", id, art)
+                                                TestDb.Sql("INSERT INTO Accesso (Tabella, Chiave, IDNegozio, Accesso) VALUES ('TouchCategoria', @p0, @p1, 1), ('TouchPulsante', @p0, @p1, 1)", id, negozio)
+                                            End Sub)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Comando(v, "cmdApriTouch")
+            CType(v.Controls.Find("btnGrp" & id, True).Single, Button).PerformClick()
+            CType(v.Controls.Find("btnArt" & id, True).Single, Button).PerformClick()
+            Assert.Equal(25D, Valore(v, "edTotale"))
+        End Using
+        CFGManager.TouchAbilitato = False
     End Sub
 
     <Fact>

@@ -399,8 +399,10 @@ Namespace Janus.Windows.UI.Dock
             End Set
         End Property
 
+        ''' <summary>Where the panel's controls go: the designer gives its own; a panel made in code has one of its own.</summary>
         Public Property InnerContainer As UIPanelInnerContainer
             Get
+                If mInner Is Nothing Then Me.InnerContainer = New UIPanelInnerContainer
                 Return mInner
             End Get
             Set(value As UIPanelInnerContainer)
