@@ -284,6 +284,31 @@ Public Class CassaTests
         Assert.Equal(5, CInt(TestDb.Sql("SELECT D.IDOperatore FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
     End Sub
 
+    ' J51: the operator picked in the combo's list (its drop-down opened, the row clicked), OK: the window is disposed
+    ' after use, and the next one takes the user's click on its OK through its message loop.
+    <Fact>
+    Public Sub J51_operator_picked_from_the_combo_s_list()
+        Dim negozio As String = NuovoNegozio()
+        TestDb.Sql("INSERT INTO Operatore (IDOperatore, IDNegozio, Commesso, Codice) VALUES (6, @p0, 'Bruno', 'B6')", negozio)
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            r.Azioni("frmRichiediOperatore") = Sub(f)
+                                                   Dim combo = CType(Membro(f, "cmbIDOperatore"), Janus.Windows.GridEX.EditControls.MultiColumnCombo)
+                                                   combo.Controls.OfType(Of Button).First.PerformClick()
+                                                   Chiama(combo.DropDownList, "OnClick", EventArgs.Empty)
+                                               End Sub
+            Comando(v, "cmdCambiaOperatore")
+            r.Bottoni("frmRichiediOperatore") = "nessuno"
+            r.Azioni("frmRichiediOperatore") = Sub(f)
+                                                   Schermi.Accoda(CType(Membro(f, "btnOK"), Control), &H201, 1, &H50005)
+                                                   Schermi.Accoda(CType(Membro(f, "btnOK"), Control), &H202, 0, &H50005)
+                                               End Sub
+            Comando(v, "cmdCambiaOperatore")
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal(6, CInt(TestDb.Sql("SELECT D.IDOperatore FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+    End Sub
+
     <Fact>
     Public Sub J52_promotion_applied_on_the_line_reversed_and_applied_again()
         Dim negozio As String = NuovoNegozio()

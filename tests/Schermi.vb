@@ -97,6 +97,15 @@ Public Module Schermi
         Next
     End Sub
 
+    ''' <summary>
+    ''' Queues the window message (a mouse button, a key) for the control as the display's input comes, for the message
+    ''' loop to take: Application.DoEvents, or the loop of the modal window opened next.
+    ''' </summary>
+    Public Sub Accoda(ByVal c As Control, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+        Dim post As Reflection.MethodInfo = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters()(0).ParameterType Is GetType(IntPtr))
+        post.Invoke(Nothing, {c.Handle, [Enum].ToObject(post.GetParameters()(1).ParameterType, msg), New IntPtr(wParam), New IntPtr(lParam)})
+    End Sub
+
     ''' <summary>An answer that confirms: Si, else OK, whichever the window shows, else its accept button.</summary>
     Public Function Conferma() As Action(Of Form)
         Return Sub(f)

@@ -378,7 +378,7 @@ Namespace Janus.Windows.GridEX.EditControls
         Private ReadOnly mText As New TextBox()
         Private ReadOnly mButton As New Button()
         Private ReadOnly mList As New GridEX()
-        Private ReadOnly mPopup As New ToolStripDropDown()
+        Private ReadOnly mPopup As New DropDown()
         Private mDisplayMember As String
         Private mValueMember As String
         Private mItem As GridEXRow
@@ -655,7 +655,7 @@ Namespace Janus.Windows.GridEX.EditControls
 
         Private Sub ToggleDropDown()
             If mPopup.Visible Then
-                mPopup.Close()
+                mPopup.CloseUp()
                 Return
             End If
             mList.Width = Math.Max(Width, 300)
@@ -669,7 +669,7 @@ Namespace Janus.Windows.GridEX.EditControls
             Dim r As GridEXRow = mList.GetRow()
             If r Is Nothing OrElse r.RowType <> RowType.Record Then Return
             Choose(r)
-            mPopup.Close()
+            mPopup.CloseUp()
             mText.Focus()
         End Sub
 
@@ -678,7 +678,7 @@ Namespace Janus.Windows.GridEX.EditControls
                 ChooseFromList()
                 e.Handled = True
             ElseIf e.KeyCode = Keys.Escape Then
-                mPopup.Close()
+                mPopup.CloseUp()
                 e.Handled = True
             End If
         End Sub
@@ -722,6 +722,19 @@ Namespace Janus.Windows.GridEX.EditControls
             mInitializing = False
             ListChanged()
         End Sub
+
+        ''' <summary>
+        ''' The drop-down closes as its Escape key closes it: Mono's message loop gives the keyboard back from a shown
+        ''' drop-down only then or at a click outside it. One closed with Close keeps it, the loop sends it the keys and
+        ''' clicks, and fails on it once it is disposed with its window.
+        ''' </summary>
+        Private Class DropDown
+            Inherits ToolStripDropDown
+
+            Friend Sub CloseUp()
+                If Not ProcessDialogKey(Keys.Escape) Then Close()
+            End Sub
+        End Class
     End Class
 
     ''' <summary>A combo of check boxes: the drop-down lists the items of DropDownDataSource (DropDownDisplayMember
