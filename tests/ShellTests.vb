@@ -276,6 +276,42 @@ Public Class ShellTests
         Assert.DoesNotContain(f.GridEXLog.GetRows, Function(r) CStr(r.Cells("Messaggio").Value) = testo)
     End Sub
 
+    ' Messaggi after a message window (a confirmation refused): the row clicked takes the keyboard, clicked again its
+    ' cell's editor does, and F11 pressed there passes to the main window (KeyPreview), which marks that message as seen.
+    <Fact>
+    Public Sub J12_F11_on_the_message_row_clicked()
+        TestDb.Connetti("SERVER")
+        Dim testo As String = Nuovo("L")
+        For Each messaggio As String In {testo, testo & "b"}
+            TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (GETDATE(), 'ERROR', 'T', @p0, 0)", messaggio)
+        Next
+        Using f As New frmDorvoRio
+            ' the main window shown without its Shown, which is the start
+            GetType(Form).GetEvent("Shown").RemoveEventHandler(f, [Delegate].CreateDelegate(GetType(EventHandler), f, "frmDorvoRio_Shown"))
+            f.Show()
+            CType(Membro(f, "uiMainPanel"), Janus.Windows.UI.Dock.UIPanelGroup).SelectedPanel = CType(Membro(f, "uiMessaggiPanel"), Janus.Windows.UI.Dock.UIPanel)
+            f.GridEXLog.DataSource = f.CaricaLog()
+            Dim griglia As DataGridView = f.GridEXLog.Controls.OfType(Of DataGridView).First
+            f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo))
+            Application.DoEvents()
+            Dim cella As Drawing.Rectangle = griglia.GetCellDisplayRectangle(0, griglia.CurrentCell.RowIndex, False)
+            f.GridEXLog.MoveTo(f.GridEXLog.GetRows.First(Function(r) CStr(r.Cells("Messaggio").Value) = testo & "b"))
+            Rispondendo(Sub() f.ControllaLogUtente(False), Clic("btnNo"))
+            For Each volta As Integer In {1, 2}
+                Accoda(griglia, &H201, 1, (cella.Y + 2) << 16 Or (cella.X + 2))
+                Accoda(griglia, &H202, 0, (cella.Y + 2) << 16 Or (cella.X + 2))
+                Application.DoEvents()
+                Assert.True(If(griglia.EditingControl, griglia).Focused)
+            Next
+            Assert.NotNull(griglia.EditingControl)
+            Rispondendo(Sub()
+                            Accoda(griglia.EditingControl, &H100, Keys.F11, 0)
+                            Application.DoEvents()
+                        End Sub, Clic("btnSi"))
+        End Using
+        Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
+    End Sub
+
     ' Aggiornamenti: only the configured update folder is looked at; with nothing newer there the
     ' program says so, a newer version published there is copied in and the main window closes.
     <Fact>

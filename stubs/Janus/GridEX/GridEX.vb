@@ -1620,6 +1620,11 @@ Namespace Janus.Windows.GridEX
             OnKeyDown(e)
         End Sub
 
+        ''' <summary>A key of the pane's cell editor, to the grid's parents and the form's KeyPreview.</summary>
+        Friend Function PaneKeyPreview(ByRef m As Message) As Boolean
+            Return ProcessKeyPreview(m)
+        End Function
+
         Friend Sub RaisePaneKeyPress(e As KeyPressEventArgs)
             OnKeyPress(e)
         End Sub

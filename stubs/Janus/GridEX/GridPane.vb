@@ -335,6 +335,21 @@ Namespace Janus.Windows.GridEX
             Return MyBase.ProcessDialogKey(keyData)
         End Function
 
+        ' A click gives the grid the keyboard, also when its window has not had it back since a modal window closed (Mono
+        ' moves the focus on a click only inside the window that holds it).
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If Not Focused AndAlso CanFocus Then Focus()
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        ' A key that the cell's editor takes goes to the form first (KeyPreview), as the grid's other keys do: Mono's grid
+        ' keeps it from its parents.
+        Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+            Dim editor As IDataGridViewEditingControl = TryCast(EditingControl, IDataGridViewEditingControl)
+            If m.Msg = &H100 AndAlso editor IsNot Nothing AndAlso editor.EditingControlWantsInputKey(CType(m.WParam.ToInt32(), Keys) Or ModifierKeys, False) Then Return mGrid.PaneKeyPreview(m)
+            Return MyBase.ProcessKeyPreview(m)
+        End Function
+
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             mGrid.PaneKeyDown(Me, e)
             If Not e.Handled Then MyBase.OnKeyDown(e)
