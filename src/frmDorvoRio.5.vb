@@ -181,8 +181,9 @@ Partial Public Class frmDorvoRio
                     objCurrentView.LoadObjectView("DorvoRio.viewScontrini")
                     Dim view As viewScontrini = CType(objCurrentView.myView, viewScontrini)
                     ' The cast relies on the line above having loaded viewScontrini. Tab number 0
-                    ' marks the single receipt.
-                    view.NumeroTabScontrino = 0
+                    ' marks the single receipt. A receipt cancelled in 'Dati Scontrino' has already
+                    ' unloaded its view.
+                    If view IsNot Nothing Then view.NumeroTabScontrino = 0
                 Else
 
                     caricaTabViste()

@@ -170,6 +170,18 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' Scontrini > Nuovo, then Annulla in 'Dati Scontrino': the receipt's view unloads itself and the main window stays, empty.
+    <Fact>
+    Public Sub J44_new_receipt_cancelled_leaves_the_main_window_empty()
+        NuovoNegozio()
+        Using r As New Risposte
+            r.Bottoni("frmRichiediNegozioData") = "btnAnnulla"
+            Vista("NuovoSC")
+            Assert.True(r.Testi.ContainsKey("frmRichiediNegozioData"))
+        End Using
+        Assert.Null(Principale.objCurrentView.myView)
+    End Sub
+
     <Fact>
     Public Sub J45_last_article_repeated_adds_a_line()
         Dim negozio As String = NuovoNegozio()
