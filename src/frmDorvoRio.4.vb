@@ -136,7 +136,8 @@ Partial Public Class frmDorvoRio
 				Case Keys.F12
 					If uiMessaggiPanel.ContainsFocus Then ControllaLogUtente(False)
 				Case Keys.F2
-					' The view is recognised by its Name before the cast. Other views ignore F2.
+					' The view is recognised by its Name before the cast. Other views, or none shown, ignore F2.
+					If frmDorvoRio.objCurrentViewShow Is Nothing OrElse frmDorvoRio.objCurrentViewShow.myView Is Nothing Then Exit Select
 					If frmDorvoRio.objCurrentViewShow.myView.Name = "viewScontrini" Then
 						DirectCast(frmDorvoRio.objCurrentViewShow.myView, viewScontrini).ApplicaScontoSuRiga()
 					ElseIf frmDorvoRio.objCurrentViewShow.myView.Name = "viewTrasferimenti" Then

@@ -212,6 +212,18 @@ Public Class ShellTests
         Assert.True(viste.Top >= CType(Membro(f, "Ribbon1"), Control).Bottom, "pannello delle viste sotto il ribbon: " & viste.Bounds.ToString)
     End Sub
 
+    ' F2 (the line discount of the receipt or transfer shown) on the main window with no view shown, none made yet or
+    ' the view panel empty as the start leaves it: nothing happens.
+    <Fact>
+    Public Sub J46_F2_with_no_view_shown_does_nothing()
+        Dim f As frmDorvoRio = Schermi.Principale()
+        frmDorvoRio.objCurrentViewShow = Nothing
+        Tasto(f, Keys.F2)
+        f.scaricaTabViste(Nothing, True)
+        Assert.Null(frmDorvoRio.objCurrentViewShow.myView)
+        Tasto(f, Keys.F2)
+    End Sub
+
     ' Informazioni: owner, where the program is used, its register, and DEMO while not activated.
     <Fact>
     Public Sub J09_program_information_shows_installation_and_DEMO()
