@@ -18,6 +18,7 @@ Partial Public Class frmDorvoRio
         Public Property Nome As String
         Public Property Titolo As String
         Public Property IDNegozio As String
+        ' The day of its receipt, with no time, as NuovoScontrino dates a receipt.
         Public Property Data As Date
         Public Property Posizione As Point
         ' The tag of the palette label it was dropped from: "0" counter, "1" table, "2" bill, other.
@@ -25,7 +26,7 @@ Partial Public Class frmDorvoRio
 
         Public Sub New(ByVal Nome As String, ByVal Titolo As String, ByVal IDNegozio As String, ByVal Data As Date, ByVal Posizione As Point, ByVal TipoConto As String)
             Me.Nome = Nome : Me.Titolo = Titolo : Me.IDNegozio = IDNegozio
-            Me.Data = Data : Me.Posizione = Posizione : Me.TipoConto = TipoConto
+            Me.Data = Data.Date : Me.Posizione = Posizione : Me.TipoConto = TipoConto
         End Sub
 
         ''' <summary>Reads the text of a TestataNN.csv file.</summary>

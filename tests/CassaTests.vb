@@ -351,6 +351,30 @@ Public Class CassaTests
         File.Delete(comanda)
     End Sub
 
+    ' The table laid opens its receipt in a tab of its own from its heading (TestataNN.csv), dated the day the register keeps.
+    <Fact>
+    Public Sub J58_table_laid_is_billed_on_the_register_and_saved()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ScontriniSalvaTavoli = True
+        CFGManager.ScontriniPathTavoli = Path.Combine(Path.GetTempPath, negozio)
+        ' the table's tab shown, so that its receipt loads as in the program (the main window stays hidden)
+        Dim tab As Control = Principale.Controls.Find("uiVista1PanelContainer", True)(0), pannello As Control = tab.Parent
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini), finestra As New Form
+            finestra.Controls.Add(tab)
+            finestra.Show()
+            r.Azioni("dlgVisualizzaTavoli") = Sub(f) f.BeginInvoke(Sub() Chiama(f, "pnlLocale_DragDrop", Membro(f, "pnlLocale"), New DragEventArgs(New DataObject(Membro(f, "lblTavolo")), 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)))
+            Comando(v, "ApriVistaTavoli")
+            Dim tavolo As Control = Principale.objCurrentView1.myView
+            Righe(tavolo, negozio & "A;1")
+            Comando(tavolo, "Salva")
+            pannello.Controls.Add(tab)
+            Assert.Empty(r.Messaggi)
+        End Using
+        Assert.Equal(50D, CDec(TestDb.Sql("SELECT Totale FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+        CFGManager.ScontriniSalvaTavoli = False
+        DorvoRio.frmDorvoRio.objCurrentViewShow = Nothing
+    End Sub
+
     <Fact>
     Public Sub J53_receipt_confirmed_is_printed_on_the_register_and_saved()
         Dim negozio As String = NuovoNegozio()
