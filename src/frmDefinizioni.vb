@@ -68,7 +68,7 @@ Public Class frmDefinizioni
         GridDesVar.Tables("DesVar").Columns("DataIns").DefaultValue = Now
         GridDesVar.Tables("DesVar").Columns("Note").DefaultValue = ""
         GridDesVar.Tables("DesVar").Columns("Codice").DefaultValue = ""
-        GridDesVar.Tables("DesVar").Columns("TipoImporto").DefaultValue = "C"
+        GridDesVar.Tables("DesVar").Columns("TipoImporto").DefaultValue = "C "
         GridDesVar.Tables("DesVar").Columns("StampaImporto").DefaultValue = False
         GridDesVar.Tables("DesVar").Columns("Fattura").DefaultValue = False
         GridDesVar.Tables("DesVar").Columns("CaricaPL").DefaultValue = False

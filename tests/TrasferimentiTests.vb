@@ -65,20 +65,23 @@ Public Class TrasferimentiTests
         pane.EndEdit()
     End Sub
 
-    ''' <summary>A new note from Bolle > Nuovo: the sender chosen, the season and the reason confirmed.</summary>
-    Friend Shared Function NuovaBolla(ByVal mittente As String) As viewTrasferimenti
+    ''' <summary>A new note from Bolle > Nuovo: the sender chosen, the season confirmed, the reason (the one given, else the one proposed) confirmed.</summary>
+    Friend Shared Function NuovaBolla(ByVal mittente As String, Optional ByVal causale As String = Nothing) As viewTrasferimenti
         Dim v As viewTrasferimenti = Nothing
         Risponde(Sub() v = Vista("NuovoTR"),
                  Sub(f)
                      Ctl(f, "cmbIDNegozio").Value = mittente
                      Clic("btnOK")(f)
-                 End Sub, Clic("btnOK"), Clic("btnOK"))
+                 End Sub, Clic("btnOK"), Sub(f)
+                                             If causale IsNot Nothing Then Ctl(f, "cmbCausale").SelectedValue = causale
+                                             Clic("btnOK")(f)
+                                         End Sub)
         Return v
     End Function
 
     ''' <summary>A note of one line from mittente to destinazione, saved through Bolle > Nuovo; returns its ID.</summary>
-    Friend Shared Function SalvaBolla(ByVal mittente As String, ByVal destinazione As String, ByVal barcode As String) As Integer
-        Dim v As viewTrasferimenti = NuovaBolla(mittente)
+    Friend Shared Function SalvaBolla(ByVal mittente As String, ByVal destinazione As String, ByVal barcode As String, Optional ByVal causale As String = Nothing) As Integer
+        Dim v As viewTrasferimenti = NuovaBolla(mittente, causale)
         Ctl(v, "cmbNegozioDestinazione").Value = destinazione
         Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
         g.MoveToNewRecord()
@@ -296,27 +299,29 @@ Public Class TrasferimentiTests
     End Sub
 
     <Fact>
-    Public Sub J80_J166_reason_flags_ticked_in_the_definitions_reach_the_reasons_table()
-        Prepara()
+    Public Sub J80_J166_new_reason_with_Fattura_ticked_reaches_the_reasons_table_and_its_note_is_invoiced()
+        Dim negozi() As String = Prepara()
         Dim causale As String = Codice()
-        ' Bolle > Definizioni: a new reason, its Fattura and CreaFilePL boxes ticked as the user clicks them, saved
-        Rispondendo(Sub() Vista("DefinizioniTR"), Sub(f)
-                                                    CType(Ctl(f, "cmbGruppi"), Object).SelectedValue = "CAUSALE"
-                                                    Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(f, "GridDesVar")
-                                                    griglia.MoveToNewRecord()
-                                                    griglia.SetValue("Codice", causale)
-                                                    griglia.UpdateData()
-                                                    Application.DoEvents()
-                                                    Dim tabella As DataGridView = Riquadro(griglia)
-                                                    Dim riga As Integer = griglia.GetDataRows.Single(Function(r) CStr(r.Cells("Codice").Value) = causale).Position
-                                                    For Each colonna As String In {"Fattura", "CreaFilePL"}
-                                                        tabella.CurrentCell = tabella.Rows(riga).Cells(colonna)
-                                                        tabella.CurrentCell.Value = True
-                                                    Next
-                                                    Premi(f, "btnOK")
-                                                    Premi(f, "btnAnnulla")
-                                                End Sub)
-        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM tblCausaleBolle WHERE Codice = @p0 AND Fattura = 1 AND CreaFilePL = 1 AND CaricaPL = 0", causale)))
+        ' Bolle > Definizioni: a new reason typed, its Fattura box ticked in the new row as the user clicks it ('Tipo importo' as it comes), saved
+        Dim msg As List(Of String) = Rispondendo(Sub() Vista("DefinizioniTR"), Sub(f)
+                                                                                  CType(Ctl(f, "cmbGruppi"), Object).SelectedValue = "CAUSALE"
+                                                                                  Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(f, "GridDesVar")
+                                                                                  griglia.MoveToNewRecord()
+                                                                                  Digita(griglia, "Codice", causale)
+                                                                                  Dim tabella As DataGridView = Riquadro(griglia)
+                                                                                  tabella.CurrentCell = tabella.CurrentRow.Cells("Fattura")
+                                                                                  tabella.CurrentCell.Value = True
+                                                                                  Premi(f, "btnOK")
+                                                                                  Premi(f, "btnAnnulla")
+                                                                              End Sub)
+        Assert.Equal({"Modifiche salvate con successo"}, msg.ToArray)
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM tblCausaleBolle WHERE Codice = @p0 AND TipoImporto = 'C' AND Fattura = 1 AND StampaImporto = 0", causale)))
+        ' a note with that reason: 'Crea Fattura' in the archive opens the invoice with its line
+        SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D), causale)
+        Dim a As viewArchivioTrasferimenti = Archivio(negozi(0))
+        Assert.Equal(Janus.Windows.UI.InheritableBoolean.True, a.cmdViewManager.Commands("Fattura").Enabled)
+        Risponde(Sub() Scorciatoia(a, "Fattura"))
+        Assert.Single(CType(Ctl(Principale.objCurrentView.myView, "gridArticoli"), Janus.Windows.GridEX.GridEX).GetDataRows)
     End Sub
 
     <Fact>
