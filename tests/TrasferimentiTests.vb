@@ -268,6 +268,31 @@ Public Class TrasferimentiTests
         Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0))))
     End Sub
 
+    ''' <summary>The article's stock at each shop, as Magazzino > Giacenze shows it.</summary>
+    Private Shared Function Giacenze(ByVal barcode As String, ByVal negozi() As String) As Decimal()
+        Dim v As viewMagazzino = Vista("SituazioneMG")
+        Ctl(v, "edArticolo").Text = TestDb.Sql("SELECT A.Articolo FROM Articolo A INNER JOIN Barcode B ON B.IDArticolo = A.IDArticolo WHERE B.Barcode = @p0", barcode)
+        Return negozi.Select(Function(n)
+                                 Ctl(v, "cmbNegozio").SelectedValue = n
+                                 Ctl(v, "btnCerca").PerformClick()
+                                 Return CType(Ctl(v, "grdGiacenze").DataSource, DataTable).AsEnumerable.Sum(Function(r) CDec(r("Giacenza")))
+                             End Function).ToArray
+    End Function
+
+    <Fact>
+    Public Sub J70_J77_note_moves_the_stock_of_both_shops_and_its_deletion_moves_it_back()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 3D)
+        Dim id As Integer = SalvaBolla(negozi(0), negozi(1), barcode)
+        ' the piece left the sender and reached the destination, each a movement of the note
+        Assert.Equal({2D, 1D}, Giacenze(barcode, negozi))
+        Assert.Equal({-1D, 1D}, negozi.Select(Function(n) CDec(TestDb.Sql("SELECT Quantita FROM Movimento WHERE TipoDocumento = 'Bolla' AND CodiceDocumento = @p0 AND IDNegozio = @p1", id, n))))
+        ' deleted from the archive, the note takes them back
+        Risponde(Sub() Comando(Archivio(negozi(0)), "Cancella"), Clic("btnSi"))
+        Assert.Equal({3D, 0D}, Giacenze(barcode, negozi))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Movimento WHERE TipoDocumento = 'Bolla' AND CodiceDocumento = @p0", id)))
+    End Sub
+
     <Fact>
     Public Sub J78_note_printed_from_the_archive()
         Dim negozi() As String = Prepara()

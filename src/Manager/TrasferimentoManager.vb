@@ -497,7 +497,7 @@ Namespace Manager
             Private DataIns As Date
             Private UserMod As String
             Private DataMod As Date
-            Private OrigineTrasferimento As MovimentiManager.TipoChiamante
+            Friend OrigineTrasferimento As MovimentiManager.TipoChiamante
             Private mTipoTrasferimento As impostazioniTrasferimento
             Private NegMng As NegoziManager
             Private TrasfMng As TrasferimentoManager
@@ -696,6 +696,17 @@ Namespace Manager
                     ScontrinoManager.Scontrino.AggiungiParametri(cmd, valori)
                     cmd.ExecuteNonQuery()
                 End Using
+                ' The line moves the stock (Movimento, Giacenza) as a receipt's line does: the pieces leave the
+                ' sending shop and reach the destination shop, when there is one; a line marked Esclusione moves nothing.
+                If Not Esclusione Then
+                    Dim iva As IvaManager.Iva = IvaManager.leggiIva(CFGManager.IVA)
+                    Dim movMng As New MovimentiManager
+                    Dim muovi As Action(Of String, Integer) = Sub(negozio, pezzi) movMng.nuovo(New MovimentiManager.Movimento(negozio, IDArticolo, pezzi, tr.DataTrasferimentoNegozio,
+                        MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, tr.IDTrasferimentoTServer.ToString, If(Quantita = 0, 0D, Importo / Quantita), CostoArticolo,
+                        If(iva Is Nothing, 0D, iva.percentuale), StagioneArticolo, AnnoArticolo, FasciaPrezzo, Peso, CInt(Categoria), tr.Causale, IDTrasferimentoDServer.ToString), tr.OrigineTrasferimento)
+                    muovi(tr.IDNegozioMittente, -CInt(Quantita))
+                    If Not String.IsNullOrEmpty(tr.IDNegozioDestinazione) Then muovi(tr.IDNegozioDestinazione, CInt(Quantita))
+                End If
             End Sub
 
         End Class
@@ -785,19 +796,21 @@ Namespace Manager
         ''' Cancella una bolla. Con SoloStato testata e righe restano e si segnano cancellate (SyncCS CAN
         ''' nel client, ELI nel server); altrimenti righe e testata sono eliminate.
         Public Sub CancellaTrasferimento(ByVal IDTrasferimentoTServer As Integer, ByVal SoloStato As Boolean)
-            If SoloStato Then
-                CambiaStatoSync(IDTrasferimentoTServer, If(CFGManager.Modalita.ToUpper = "CLIENT", "CAN", "ELI"))
-                Exit Sub
-            End If
             Using ts As New TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
-                Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
-                    For Each tabella As String In New String() {"TrasferimentoD", "TrasferimentoT"}
-                        Dim cmd As DbCommand = MyCastDB.NuovoCommand("DELETE FROM " & tabella & " WHERE IDTrasferimentoTServer = @ID", cn)
-                        cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
-                        cmd.Parameters("@ID").Value = IDTrasferimentoTServer
-                        cmd.ExecuteNonQuery()
-                    Next
-                End Using
+                If SoloStato Then
+                    CambiaStatoSync(IDTrasferimentoTServer, If(CFGManager.Modalita.ToUpper = "CLIENT", "CAN", "ELI"))
+                Else
+                    Using cn As DbConnection = SQLDatabase.getNewOpenConnection()
+                        For Each tabella As String In New String() {"TrasferimentoD", "TrasferimentoT"}
+                            Dim cmd As DbCommand = MyCastDB.NuovoCommand("DELETE FROM " & tabella & " WHERE IDTrasferimentoTServer = @ID", cn)
+                            cmd.Parameters.Add(MyCastDB.NuovoParametro("@ID", MyCastDB.tipiDati.Intero, 50))
+                            cmd.Parameters("@ID").Value = IDTrasferimentoTServer
+                            cmd.ExecuteNonQuery()
+                        Next
+                    End Using
+                End If
+                ' The stock the transfer moved returns as it was, as a deleted receipt's does.
+                Call New MovimentiManager().elimina(MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, IDTrasferimentoTServer.ToString, If(CFGManager.Modalita.ToUpper = "SERVER", MovimentiManager.TipoChiamante.Server, MovimentiManager.TipoChiamante.Client))
                 ts.Complete()
             End Using
         End Sub
