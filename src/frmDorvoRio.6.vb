@@ -25,20 +25,21 @@ Partial Public Class frmDorvoRio
 
     ''' <summary>
     ''' Backs up the database to a folder the user picks, with a timestamped file name. Any TipoDB
-    ''' other than "SQL2005" is treated as the local Access file.
+    ''' other than "SQL2005" is treated as the local Access file. Given a folder (the archiving's automatic
+    ''' backup), it asks for none. True once the copy is made.
     ''' </summary>
-    Private Sub Backup()
+    Friend Function Backup(Optional ByVal cartella As String = Nothing) As Boolean
         If Manager.CFGManager.TipoDB = "SQL2005" Then
             Try
                 Cursor.Current = Cursors.WaitCursor
 
                 Dim fdd As New FolderBrowserDialog
-                Dim oDlgResult As System.Windows.Forms.DialogResult = fdd.ShowDialog
-                Dim BackupPath As String = fdd.SelectedPath
+                Dim oDlgResult As System.Windows.Forms.DialogResult = If(cartella Is Nothing, fdd.ShowDialog, DialogResult.OK)
+                Dim BackupPath As String = If(cartella, fdd.SelectedPath)
                 Dim sDBName As String = SQLDatabase.getDefaultOpenConnection().Database
 
                 If oDlgResult = Windows.Forms.DialogResult.Cancel Then
-                    Exit Sub
+                    Exit Function
                 End If
 
                 ' The format is day, month, two-digit year, then 24-hour time to the second. Two
@@ -65,6 +66,7 @@ Partial Public Class frmDorvoRio
 
                 Cursor.Current = Cursors.Default
                 frmMsgBox.MostraMessaggio("Backup terminato con successo!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                Return True
             Catch ex As Exception
                 frmMsgBox.MostraMessaggio("Errore nella creazione della copia di Backup: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             End Try
@@ -74,12 +76,12 @@ Partial Public Class frmDorvoRio
                 Cursor.Current = Cursors.WaitCursor
 
                 Dim fdd As New FolderBrowserDialog
-                Dim oDlgResult As System.Windows.Forms.DialogResult = fdd.ShowDialog
-                Dim BackupPath As String = fdd.SelectedPath
+                Dim oDlgResult As System.Windows.Forms.DialogResult = If(cartella Is Nothing, fdd.ShowDialog, DialogResult.OK)
+                Dim BackupPath As String = If(cartella, fdd.SelectedPath)
 
 
                 If oDlgResult = Windows.Forms.DialogResult.Cancel Then
-                    Exit Sub
+                    Exit Function
                 End If
 
                 Dim sFilename As String = "CopiaDB_" & Format(Now, "ddMMyy_HHmmss") & ".mdb"
@@ -89,6 +91,7 @@ Partial Public Class frmDorvoRio
 
                 Cursor.Current = Cursors.Default
                 frmMsgBox.MostraMessaggio("Backup terminato con successo!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                Return True
             Catch ex As Exception
                 frmMsgBox.MostraMessaggio("Errore nella creazione della copia di Backup: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             End Try
@@ -97,7 +100,7 @@ Partial Public Class frmDorvoRio
 
         ' The Catch blocks don't reset the cursor, so it is reset here.
         Cursor.Current = Cursors.Default
-    End Sub
+    End Function
 
 #End Region
 

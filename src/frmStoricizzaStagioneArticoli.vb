@@ -114,6 +114,9 @@ Public Class frmStoricizzaStagioneArticoli
             Exit Sub
         End If
 
+        ' The program's own backup comes first when the technical settings ask for one; without it nothing is archived.
+        If CFGManager.BackupAutomaticoStoricizzazione AndAlso Not frmDorvoRio.Backup(CFGManager.PathBackupStoricizzazione) Then Exit Sub
+
         ' ok, storicizzo
         storicizzaArticoli_con_MOMA(annoStoricizza, stagioneStoricizza, annoCorrente, stagioneCorrente)
     End Sub

@@ -173,6 +173,8 @@ Public Class MagazzinoTests
 
     <Fact>
     Public Sub J162_archiving_moves_old_season_stock_to_the_newest_item()
+        ' the settings as the start reads them: the technical ones ask for a backup before archiving (on by default)
+        CFGManager.caricaImpostazioni()
         Dim neg As String = NuovoNegozio()
         Dim art As String = "H" & Guid.NewGuid.ToString("N").Substring(0, 8)
         Dim vecchio As String = NuovoArticolo(art, "M")(0)
@@ -185,6 +187,9 @@ Public Class MagazzinoTests
         TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) VALUES (@p0, @p1, @p2, 2, 1, GETDATE(), 'Carico', 'Rettifica')", Contatore("Movimento"), neg, vecchio)
         Call New GiacenzeManager().RicalcoloTotaleGiacenze(neg)
         Principale.stagioneCorrente = "A"
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, art)
+        IO.Directory.CreateDirectory(cartella)
+        CFGManager.PathBackupStoricizzazione = cartella
 
         ' the autumn season of 05 chosen in the list of seasons, archived, the window closed
         Dim msg As List(Of String) = Risponde(Sub() Ribbon("StoricizzazioneDati"),
@@ -193,8 +198,9 @@ Public Class MagazzinoTests
                      g.MoveTo(g.GetRows.First(Function(r) r.Cells("Stagione").Value.ToString = "05I"))
                      Ctl(f, "btnStoricizza").PerformClick()
                      f.Close()
-                 End Sub, Clic("btnSi"), Clic("btnOK"))
-        Assert.Contains("Storicizzazione completata con successo!", msg)
+                 End Sub, Clic("btnSi"), Clic("btnOK"), Clic("btnOK"))
+        Assert.Equal({"Backup terminato con successo!", "Storicizzazione completata con successo!"}, msg.Skip(1))
+        Assert.Matches("^CopiaDB_\d{6}_\d{6}\.bak$", IO.Path.GetFileName(IO.Directory.GetFiles(cartella).Single))
         Assert.Equal("Invisibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", vecchio))
         Assert.Equal("Visibile", TestDb.Sql("SELECT Stato FROM Articolo WHERE IDArticolo = @p0", nuovo))
         Assert.Equal(0D, Giacenza(vecchio, neg))
