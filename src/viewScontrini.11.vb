@@ -654,11 +654,10 @@ Partial Public Class viewScontrini
         Dim promo As PromoArticolo.ArticoloPromo = Nothing
         Try
             promo = PromoArticolo.getArticoloPromo(Articolo.lx, Articolo.Taglia, Articolo.Colore, Articolo.Anno, Articolo.Collezione, prezzoUnitario, dataScontrino, IDNegozio)
-            ' The promo is kept only when the absolute quantity is greater than quantitaDaScontare
-            ' and an exact multiple of it. Example with quantitaDaScontare 2: quantity 4 or -4
-            ' keeps it, while 2 or 3 drops it. A zero quantitaDaScontare makes the Decimal Mod
-            ' throw, and the catch turns that into Nothing.
-            If promo Is Nothing OrElse Math.Abs(decAppQuantita) <= promo.quantitaDaScontare OrElse Not Math.Abs(decAppQuantita) Mod CType(promo.quantitaDaScontare, Decimal) = 0 Then
+            ' The promo is kept when the line's quantity fits it as applicaPromo takes it: no more
+            ' than quantitaVenduta (APPL. Prom. groups such lines) or an exact multiple of it.
+            ' Example with quantitaVenduta 2: quantity 1, 2, 4 or -4 keeps it, while 3 drops it.
+            If promo Is Nothing OrElse Math.Abs(decAppQuantita) > promo.quantitaVenduta AndAlso Not Math.Abs(decAppQuantita) Mod CType(promo.quantitaVenduta, Decimal) = 0 Then
                 promo = Nothing
             End If
         Catch ex As Exception

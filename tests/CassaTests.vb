@@ -303,6 +303,50 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J52_head_office_promotion_applied_and_reversed_on_the_shop_till_and_saved()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaPromoArticolo = True
+        ' at the head office, on its article of 25.00: a new promotion "2 for 40.00", the article added, saved for its shops
+        ArticoloDallaSede(negozio, negozio,
+            Sub()
+                ' the screen's table adapters reach the head office's database through the program's setting
+                Dim impostazioni = CType(GetType(DorvoRio.frmDorvoRio).Assembly.GetType("DorvoRio.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+                impostazioni("cnnDbNegozi") = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN")
+                DorvoRio.fendalia.common.CurrentUser.GetInstance.Login("admin", "admin")
+                Using r As New Risposte, v As Control = Apri(New DorvoRio.viewArticoliPromo)
+                    r.Azioni("frmNuovaPromoArticoli") = Sub(f)
+                                                             CType(Membro(f, "edCodice"), Control).Text = "P" & negozio
+                                                             Membro(f, "edQtaVendita").Value = 2D
+                                                             Membro(f, "edPrzVendita").Value = 25D
+                                                             Membro(f, "edImportoPromoRichiesto").Value = 40D
+                                                         End Sub
+                    Comando(v, "cmdNuovo")
+                    r.Azioni("frmCodiceArticolo") = Sub(f) CType(Membro(f, "txtCodice"), Control).Text = negozio
+                    r.Azioni("SelectTaglieColori") = Sub(f) CType(Membro(f, "grdTagliaColore"), DataGridView).Rows(0).Cells("MSel").Value = 1
+                    CType(Membro(v, "btnAggiungiArticolo"), Button).PerformClick()
+                    CType(Membro(v, "btnOK"), Button).PerformClick()
+                End Using
+                impostazioni("cnnDbNegozi") = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
+            End Sub)
+        Dim promo As Integer = CInt(TestDb.Sql("SELECT ID FROM ArticoliPromoT WHERE Codice = @p0", "P" & negozio))
+        ' two pieces read on the shop's till, one a line
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & ";1", negozio & ";1")
+            Assert.Equal(50D, Valore(v, "edTotale"))
+            Scorciatoia(CType(v, DorvoRio.viewBase), "cmdApplicaPromo")
+            Assert.Equal(40D, Valore(v, "edTotale"))
+            Scorciatoia(CType(v, DorvoRio.viewBase), "cmdStornaPromo")
+            Assert.Equal(50D, Valore(v, "edTotale"))
+            Scorciatoia(CType(v, DorvoRio.viewBase), "cmdApplicaPromo")
+            Comando(v, "Salva")
+            Assert.Empty(r.Messaggi)
+        End Using
+        Dim promozione As String = "FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0 AND D.FasciaPrezzo = @p1"
+        Assert.Equal(40D, CDec(TestDb.Sql("SELECT SUM(D.Importo) " & promozione, negozio, promo)))
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) " & promozione, negozio, promo)))
+    End Sub
+
+    <Fact>
     Public Sub J58_table_laid_on_the_map_and_its_kitchen_order_printed()
         Dim negozio As String = NuovoNegozio()
         Dim tavoli As String = Path.Combine(Path.GetTempPath, negozio), comanda As String = Path.Combine(Path.GetTempPath, negozio & ".txt")
@@ -380,9 +424,9 @@ Public Class CassaTests
 
     ''' <summary>
     ''' The head office's article of that code and barcode, in stock at the shop, sent with Invia Dati (as SyncTests
-    ''' does) and received by the shop's Sincronizza Dati; its IdArticolo.
+    ''' does) and received by the shop's Sincronizza Dati; its IdArticolo. inSede runs at the head office before the sending.
     ''' </summary>
-    Private Shared Function ArticoloDallaSede(negozio As String, codice As String) As String
+    Private Shared Function ArticoloDallaSede(negozio As String, codice As String, Optional inSede As Action = Nothing) As String
         SyncTests.Sede()
         Dim nm As New NegoziManager
         nm.nuovo(New NegoziManager.Negozio(negozio, 0, "Cassa di prova", "", "Milano", "", "", "", "", "", "", ""))
@@ -390,6 +434,7 @@ Public Class CassaTests
         Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(negozio, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
         CFGManager.FTPPath = Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP")
         CFGManager.FTPPassword = "dorvorio"
+        If inSede IsNot Nothing Then inSede()
         Dim neg As NegoziManager.Negozio = nm.leggiNegozio(negozio)
         Assert.True(New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath).putFTPFiles(New SyncManager(New List(Of Threading.Thread)).esportaDati(neg, False, False, False, Date.MinValue), neg, FilesManager.TipoChiamante.Server))
         SyncTests.Negozio(negozio)

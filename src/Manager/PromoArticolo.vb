@@ -62,15 +62,17 @@ Namespace Manager
 
         ''' <summary>
         ''' The latest active promotion of the article (a promotion row with empty size, colour, year
-        ''' or season covers all of them) valid on the date, for the unit price (when the promotion
-        ''' names one) and the shop (when the promotion has Accesso rows); Nothing when none.
+        ''' or season covers all of them, and so do the year 'CC' and season 'C' that the promotion
+        ''' screen gives its rows, as getIDArticolo takes them) valid on the date, for the unit price
+        ''' (when the promotion names one) and the shop (when the promotion has Accesso rows); Nothing
+        ''' when none.
         ''' </summary>
         Public Shared Function getArticoloPromo(ByVal Articolo As String, ByVal Taglia As String, ByVal Colore As String, ByVal Anno As String, ByVal Stagione As String,
                                                 ByVal PrezzoUnitario As Decimal, ByVal Data As Date, ByVal IDNegozio As String) As ArticoloPromo
             Using conn As DbConnection = SQLDatabase.getNewOpenConnection
                 Dim comm As DbCommand = MyCastDB.NuovoCommand("SELECT T.ID, T.Codice, T.QtaVendita, T.QtaPromo, T.PrzPromo FROM ArticoliPromoT AS T INNER JOIN ArticoliPromoD AS D ON D.IDT = T.ID " &
                     "WHERE D.Articolo = @Articolo AND (COALESCE(D.Taglia, '') = '' OR D.Taglia = @Taglia) AND (COALESCE(D.Colore, '') = '' OR D.Colore = @Colore) " &
-                    "AND (COALESCE(D.Anno, '') = '' OR D.Anno = @Anno) AND (COALESCE(D.Stagione, '') = '' OR D.Stagione = @Stagione) " &
+                    "AND (COALESCE(D.Anno, '') IN ('', 'CC') OR D.Anno = @Anno) AND (COALESCE(D.Stagione, '') IN ('', 'C') OR D.Stagione = @Stagione) " &
                     "AND COALESCE(T.Stato, 0) = 0 AND COALESCE(D.Stato, 0) = 0 AND (T.InizioValidita IS NULL OR T.InizioValidita <= @Data1) " &
                     "AND (T.FineValidita IS NULL OR T.FineValidita >= @Data2) AND (COALESCE(T.PrzVendita, 0) = 0 OR T.PrzVendita = @Prezzo) " &
                     "AND COALESCE(T.QtaVendita, 0) > 0 AND (NOT EXISTS (SELECT * FROM Accesso WHERE Accesso.Tabella = 'PromoArticoli' AND Accesso.Chiave = T.ID) " &
