@@ -14,6 +14,12 @@ Public Interface ICassa
 
     Sub ChiusuraGiornata(ByVal obj As Object)
 
+    Sub StampaUltimoScontrino()
+
+    Sub StampaGiornata(ByVal Data As Date)
+
+    Sub StampaFinanziario()
+
     Sub AperturaCassetto()
 
     Function DataCassaFiscale() As Date

@@ -539,12 +539,19 @@ Partial Public Class viewScontrini
                     End If
                 End If
                 frmTavoli.Dispose()
-            Case "cmdAperturaCassetto", "cmdChiusuraFiscale"
+            Case "cmdAperturaCassetto", "cmdChiusuraFiscale", "cmdUltimoScontrino", "cmdStampaGiornata", "cmdFinanziarioGenerale"
                 Try
                     Dim CS As New CassaManager(CFGManager.TipoCassa, CFGManager.COMPorta, CFGManager.COMVelocita, CFGManager.GetCOMParita, CFGManager.COMDataBits, CFGManager.GetCOMStop, CFGManager.StampaBarcodeInScontrino)
                     CS.MessaggiDebug = CFGManager.MessaggiDebugCassa
                     If e.Command.Key = "cmdAperturaCassetto" Then
                         CS.AperturaCassetto()
+                    ElseIf e.Command.Key = "cmdUltimoScontrino" Then
+                        CS.StampaUltimoScontrino()
+                    ElseIf e.Command.Key = "cmdStampaGiornata" Then
+                        ' the receipts of the view's day
+                        CS.StampaGiornata(Data)
+                    ElseIf e.Command.Key = "cmdFinanziarioGenerale" Then
+                        CS.StampaFinanziario()
                     ElseIf frmMsgBox.MostraMessaggio("Eseguire la chiusura fiscale della cassa?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
                         CS.ChiusuraGiornata()
                     End If

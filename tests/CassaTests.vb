@@ -511,12 +511,30 @@ Public Class CassaTests
     End Sub
 
     <Fact>
-    Public Sub J57_cash_drawer_opened_from_the_till()
-        NuovoNegozio()
+    Public Sub J57_register_bar_opens_the_drawer_prints_the_last_receipt_the_day_the_financial_report_and_closes_the_day()
+        Dim negozio As String = NuovoNegozio()
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
             Comando(v, "cmdAperturaCassetto")
+            Assert.EndsWith("[CashDrawer/- NESSUNA -] DRAWER OPENED", Giornale.Last)
+            Righe(v, negozio & "A;1")
+            Comando(v, "Salva")
         End Using
-        Assert.EndsWith("[CashDrawer/- NESSUNA -] DRAWER OPENED", Giornale.Last)
+        Dim chiuso As String = Giornale.Last(Function(l) l.Contains("RECEIPT CLOSED #"))
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Comando(v, "cmdUltimoScontrino")
+            Assert.EndsWith("DUPLICATE RECEIPT #" & chiuso.Substring(chiuso.IndexOf("#") + 1), Giornale.Last)
+            Comando(v, "cmdStampaGiornata")
+            Assert.EndsWith("REPORT Date " & Today.ToString("ddMMyyyy") & "0000-" & Today.ToString("ddMMyyyy") & "2359", Giornale.Last)
+            Comando(v, "cmdFinanziarioGenerale")
+            Assert.EndsWith("] X REPORT", Giornale.Last)
+            ' the day closed only once confirmed
+            r.Bottoni("frmMsgBox") = "btnNo"
+            Comando(v, "cmdChiusuraFiscale")
+            Assert.EndsWith("] X REPORT", Giornale.Last)
+            r.Bottoni.Remove("frmMsgBox")
+            Comando(v, "cmdChiusuraFiscale")
+            Assert.EndsWith("[FiscalPrinter/- NESSUNA -] Z REPORT", Giornale.Last)
+        End Using
     End Sub
 
     <Fact>
@@ -687,6 +705,8 @@ Public Class CassaTests
         Dim ultime As List(Of String) = Giornale.Skip(Giornale.Count - 5).ToList
         Assert.Contains(ultime, Function(l) l.Contains("[FiscalPrinter/EpsonFP1] ITEM 'Giacca prova'"))
         Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime.Last)
+        epson.ChiusuraGiornata()
+        Assert.EndsWith("[FiscalPrinter/EpsonFP1] Z REPORT", Giornale.Last)
         ' the FASY/ASEM register takes its commands as files (stubs/CassaFasy answers them)
         Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
         Directory.CreateDirectory(cartella)

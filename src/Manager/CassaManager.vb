@@ -161,6 +161,27 @@ Namespace Manager
         End Sub
 
         ''' <summary>
+        ''' Ristampa dell'ultimo scontrino della cassa.
+        ''' </summary>
+        Public Sub StampaUltimoScontrino()
+            Driver.StampaUltimoScontrino()
+        End Sub
+
+        ''' <summary>
+        ''' Stampa sulla cassa degli scontrini della giornata indicata.
+        ''' </summary>
+        Public Sub StampaGiornata(ByVal Data As Date)
+            Driver.StampaGiornata(Data)
+        End Sub
+
+        ''' <summary>
+        ''' Rapporto finanziario (X) della giornata: non la chiude.
+        ''' </summary>
+        Public Sub StampaFinanziario()
+            Driver.StampaFinanziario()
+        End Sub
+
+        ''' <summary>
         ''' Scrive due righe sul display del cliente: quello della cassa, o quello esterno se la
         ''' cassa non ha driver.
         ''' </summary>

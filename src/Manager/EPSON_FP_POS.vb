@@ -42,7 +42,45 @@ Namespace Manager
 
         End Sub
 
+        ''' <summary>
+        ''' The day's fiscal closure: the printer's Z report.
+        ''' </summary>
         Public Sub ChiusuraGiornata(obj As Object) Implements ICassa.ChiusuraGiornata
+            Esegui("chiusura fiscale", Sub() fiscalPrinterEpson.PrintZReport())
+        End Sub
+
+        Public Sub StampaUltimoScontrino() Implements ICassa.StampaUltimoScontrino
+            Esegui("stampa dell'ultimo scontrino", Sub() fiscalPrinterEpson.PrintDuplicateReceipt())
+        End Sub
+
+        ''' <summary>
+        ''' The fiscal memory's report of the day, from 00:00 to 23:59.
+        ''' </summary>
+        Public Sub StampaGiornata(ByVal Data As Date) Implements ICassa.StampaGiornata
+            Esegui("stampa della giornata", Sub() fiscalPrinterEpson.PrintReport(Microsoft.PointOfService.ReportType.Date, Data.ToString("ddMMyyyy") & "0000", Data.ToString("ddMMyyyy") & "2359"))
+        End Sub
+
+        ''' <summary>
+        ''' The day's financial report: the printer's X report.
+        ''' </summary>
+        Public Sub StampaFinanziario() Implements ICassa.StampaFinanziario
+            Esegui("stampa del finanziario", Sub() fiscalPrinterEpson.PrintXReport())
+        End Sub
+
+        ''' <summary>
+        ''' Runs a printer command outside a receipt, the printer opened, enabled and its pending
+        ''' state reset as Stampa does.
+        ''' </summary>
+        Private Sub Esegui(ByVal operazione As String, ByVal comando As Action)
+            Try
+                fiscalPrinterEpson.Open()
+                fiscalPrinterEpson.PowerNotify = Microsoft.PointOfService.PowerNotification.Enabled
+                fiscalPrinterEpson.DeviceEnabled = True
+                fiscalPrinterEpson.ResetPrinter()
+                comando()
+            Catch ex As Exception
+                Throw New Exception("Errore nella " & operazione, ex)
+            End Try
         End Sub
 
         Public Sub ErroreStampa(ex As System.Exception) Implements ICassa.ErroreStampa

@@ -145,6 +145,18 @@ Namespace Manager
 
         End Sub
 
+        Public Sub StampaUltimoScontrino() Implements ICassa.StampaUltimoScontrino
+
+        End Sub
+
+        Public Sub StampaGiornata(ByVal Data As Date) Implements ICassa.StampaGiornata
+
+        End Sub
+
+        Public Sub StampaFinanziario() Implements ICassa.StampaFinanziario
+
+        End Sub
+
         ''' <summary>
         ''' Returns the PC clock; the register is not queried.
         ''' </summary>

@@ -258,8 +258,45 @@ Namespace Manager
             End Try
         End Sub
 
+        ''' <summary>
+        ''' The day's fiscal closure: the printer's Z report.
+        ''' </summary>
         Public Sub ChiusuraGiornata(ByVal obj As Object) Implements ICassa.ChiusuraGiornata
+            Esegui("chiusura fiscale", Sub() m_FiscalPrinter.PrintZReport())
+        End Sub
 
+        Public Sub StampaUltimoScontrino() Implements ICassa.StampaUltimoScontrino
+            Esegui("stampa dell'ultimo scontrino", Sub() m_FiscalPrinter.PrintDuplicateReceipt())
+        End Sub
+
+        ''' <summary>
+        ''' The fiscal memory's report of the day, from 00:00 to 23:59.
+        ''' </summary>
+        Public Sub StampaGiornata(ByVal Data As Date) Implements ICassa.StampaGiornata
+            Esegui("stampa della giornata", Sub() m_FiscalPrinter.PrintReport(ReportType.Date, Data.ToString("ddMMyyyy") & "0000", Data.ToString("ddMMyyyy") & "2359"))
+        End Sub
+
+        ''' <summary>
+        ''' The day's financial report: the printer's X report.
+        ''' </summary>
+        Public Sub StampaFinanziario() Implements ICassa.StampaFinanziario
+            Esegui("stampa del finanziario", Sub() m_FiscalPrinter.PrintXReport())
+        End Sub
+
+        ''' <summary>
+        ''' Runs a printer command outside a receipt in its own inizializza/Rilascia cycle, its
+        ''' pending state reset as Stampa does.
+        ''' </summary>
+        Private Sub Esegui(ByVal operazione As String, ByVal comando As Action)
+            Try
+                inizializza()
+                m_FiscalPrinter.ResetPrinter()
+                comando()
+                Rilascia()
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "ERRORE nella " & operazione, ex)
+                Throw New CassaManager.CassaException("ERRORE nella " & operazione, ex)
+            End Try
         End Sub
 
         ''' <summary>

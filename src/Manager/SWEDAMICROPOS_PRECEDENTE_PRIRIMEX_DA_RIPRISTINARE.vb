@@ -62,6 +62,18 @@ Public Class SWEDAMICROPOS_PRECEDENTE_PRIRIMEX_DA_RIPRISTINARE
         Throw New CassaManager.CassaException("Chiusura Giornata non implementata", Nothing)
     End Sub
 
+    Public Sub StampaUltimoScontrino() Implements Manager.ICassa.StampaUltimoScontrino
+        Throw New CassaManager.CassaException("Stampa Ultimo Scontrino non implementata", Nothing)
+    End Sub
+
+    Public Sub StampaGiornata(ByVal Data As Date) Implements Manager.ICassa.StampaGiornata
+        Throw New CassaManager.CassaException("Stampa Giornata non implementata", Nothing)
+    End Sub
+
+    Public Sub StampaFinanziario() Implements Manager.ICassa.StampaFinanziario
+        Throw New CassaManager.CassaException("Finanziario non implementato", Nothing)
+    End Sub
+
     Public Sub ErroreStampa(ex As Exception) Implements Manager.ICassa.ErroreStampa
 
     End Sub

@@ -2,8 +2,8 @@
 ' devices not to be had here. Every device name is served. The devices keep the state of their calls
 ' (open, claimed, enabled, receipt under way), refuse calls out of that state with PosControlException as
 ' a device does, and append what they receive (receipt lines, adjustments, totals, payments, non-fiscal
-' text, drawer openings) to the journal file PointOfService.journal.txt in the working folder, so a run
-' can be read back. Fiscal document numbers are counted on from that journal.
+' text, reports and day closures, drawer openings) to the journal file PointOfService.journal.txt in the
+' working folder, so a run can be read back. Fiscal document numbers are counted on from that journal.
 Imports System.IO
 Imports System.Linq
 Imports System.Threading
@@ -27,6 +27,10 @@ Namespace Microsoft.PointOfService
 
     Public Enum FiscalData
         FiscalDocument
+    End Enum
+
+    Public Enum ReportType
+        [Date]
     End Enum
 
     Public Class PosControlException
@@ -306,6 +310,26 @@ Namespace Microsoft.PointOfService
         Public Sub EndNonFiscal()
             Riga({Stato.NonFiscale}, "NONFISCAL END")
             mStato = Stato.Monitor
+        End Sub
+
+        ''' <summary>The last fiscal receipt printed again, outside a receipt.</summary>
+        Public Sub PrintDuplicateReceipt()
+            Riga({Stato.Monitor}, "DUPLICATE RECEIPT #" & UltimoDocumento())
+        End Sub
+
+        ''' <summary>The fiscal memory's report between two dates (ddMMyyyyHHmm).</summary>
+        Public Sub PrintReport(ByVal reportType As ReportType, ByVal startNum As String, ByVal endNum As String)
+            Riga({Stato.Monitor}, "REPORT " & reportType.ToString & " " & startNum & "-" & endNum)
+        End Sub
+
+        ''' <summary>The day's financial report; the fiscal day stays open.</summary>
+        Public Sub PrintXReport()
+            Riga({Stato.Monitor}, "X REPORT")
+        End Sub
+
+        ''' <summary>The day's fiscal closure.</summary>
+        Public Sub PrintZReport()
+            Riga({Stato.Monitor}, "Z REPORT")
         End Sub
     End Class
 
