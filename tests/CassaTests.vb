@@ -340,6 +340,50 @@ Public Class CassaTests
     End Sub
 
     <Fact>
+    Public Sub J52_head_office_promotion_applied_and_reversed_on_the_shop_till_and_saved()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaPromoArticolo = True
+        ' at the head office, on its article of 25.00: a new promotion "2 for 40.00", the article added, saved for its shops
+        ArticoloDallaSede(negozio, negozio,
+            Sub(art)
+                ' the screen's table adapters reach the head office's database through the program's setting
+                Dim impostazioni = CType(GetType(DorvoRio.frmDorvoRio).Assembly.GetType("DorvoRio.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+                impostazioni("cnnDbNegozi") = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN")
+                DorvoRio.fendalia.common.CurrentUser.GetInstance.Login("admin", "admin")
+                Using r As New Risposte, v As Control = Apri(New DorvoRio.viewArticoliPromo)
+                    r.Azioni("frmNuovaPromoArticoli") = Sub(f)
+                                                             CType(Membro(f, "edCodice"), Control).Text = "P" & negozio
+                                                             Membro(f, "edQtaVendita").Value = 2D
+                                                             Membro(f, "edPrzVendita").Value = 25D
+                                                             Membro(f, "edImportoPromoRichiesto").Value = 40D
+                                                         End Sub
+                    Comando(v, "cmdNuovo")
+                    r.Azioni("frmCodiceArticolo") = Sub(f) CType(Membro(f, "txtCodice"), Control).Text = negozio
+                    r.Azioni("SelectTaglieColori") = Sub(f) CType(Membro(f, "grdTagliaColore"), DataGridView).Rows(0).Cells("MSel").Value = 1
+                    CType(Membro(v, "btnAggiungiArticolo"), Button).PerformClick()
+                    CType(Membro(v, "btnOK"), Button).PerformClick()
+                End Using
+                impostazioni("cnnDbNegozi") = Environment.GetEnvironmentVariable("DORVORIO_TEST_CNN")
+            End Sub)
+        Dim promo As Integer = CInt(TestDb.Sql("SELECT ID FROM ArticoliPromoT WHERE Codice = @p0", "P" & negozio))
+        ' two pieces read on the shop's till, one a line
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & ";1", negozio & ";1")
+            Assert.Equal(50D, Valore(v, "edTotale"))
+            Scorciatoia(CType(v, DorvoRio.viewBase), "cmdApplicaPromo")
+            Assert.Equal(40D, Valore(v, "edTotale"))
+            Scorciatoia(CType(v, DorvoRio.viewBase), "cmdStornaPromo")
+            Assert.Equal(50D, Valore(v, "edTotale"))
+            Scorciatoia(CType(v, DorvoRio.viewBase), "cmdApplicaPromo")
+            Comando(v, "Salva")
+            Assert.Empty(r.Messaggi)
+        End Using
+        Dim promozione As String = "FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0 AND D.FasciaPrezzo = @p1"
+        Assert.Equal(40D, CDec(TestDb.Sql("SELECT SUM(D.Importo) " & promozione, negozio, promo)))
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) " & promozione, negozio, promo)))
+    End Sub
+
+    <Fact>
     Public Sub J58_table_laid_on_the_map_and_its_kitchen_order_printed()
         Dim negozio As String = NuovoNegozio()
         Dim tavoli As String = Path.Combine(Path.GetTempPath, negozio), comanda As String = Path.Combine(Path.GetTempPath, negozio & ".txt")
@@ -441,7 +485,7 @@ Public Class CassaTests
 
     ''' <summary>
     ''' The head office's article of that code and barcode, in stock at the shop, sent with Invia Dati (as SyncTests
-    ''' does) and received by the shop's Sincronizza Dati; its IdArticolo.
+    ''' does) and received by the shop's Sincronizza Dati; its IdArticolo. sede runs at the head office, with the article, before the sending.
     ''' </summary>
     Private Shared Function ArticoloDallaSede(negozio As String, codice As String, Optional sede As Action(Of String) = Nothing) As String
         SyncTests.Sede()
@@ -550,12 +594,30 @@ Public Class CassaTests
     End Sub
 
     <Fact>
-    Public Sub J57_cash_drawer_opened_from_the_till()
-        NuovoNegozio()
+    Public Sub J57_register_bar_opens_the_drawer_prints_the_last_receipt_the_day_the_financial_report_and_closes_the_day()
+        Dim negozio As String = NuovoNegozio()
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
             Comando(v, "cmdAperturaCassetto")
+            Assert.EndsWith("[CashDrawer/- NESSUNA -] DRAWER OPENED", Giornale.Last)
+            Righe(v, negozio & "A;1")
+            Comando(v, "Salva")
         End Using
-        Assert.EndsWith("[CashDrawer/- NESSUNA -] DRAWER OPENED", Giornale.Last)
+        Dim chiuso As String = Giornale.Last(Function(l) l.Contains("RECEIPT CLOSED #"))
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Comando(v, "cmdUltimoScontrino")
+            Assert.EndsWith("DUPLICATE RECEIPT #" & chiuso.Substring(chiuso.IndexOf("#") + 1), Giornale.Last)
+            Comando(v, "cmdStampaGiornata")
+            Assert.EndsWith("REPORT Date " & Today.ToString("ddMMyyyy") & "0000-" & Today.ToString("ddMMyyyy") & "2359", Giornale.Last)
+            Comando(v, "cmdFinanziarioGenerale")
+            Assert.EndsWith("] X REPORT", Giornale.Last)
+            ' the day closed only once confirmed
+            r.Bottoni("frmMsgBox") = "btnNo"
+            Comando(v, "cmdChiusuraFiscale")
+            Assert.EndsWith("] X REPORT", Giornale.Last)
+            r.Bottoni.Remove("frmMsgBox")
+            Comando(v, "cmdChiusuraFiscale")
+            Assert.EndsWith("[FiscalPrinter/- NESSUNA -] Z REPORT", Giornale.Last)
+        End Using
     End Sub
 
     <Fact>
@@ -726,6 +788,8 @@ Public Class CassaTests
         Dim ultime As List(Of String) = Giornale.Skip(Giornale.Count - 5).ToList
         Assert.Contains(ultime, Function(l) l.Contains("[FiscalPrinter/EpsonFP1] ITEM 'Giacca prova'"))
         Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime.Last)
+        epson.ChiusuraGiornata()
+        Assert.EndsWith("[FiscalPrinter/EpsonFP1] Z REPORT", Giornale.Last)
         ' the FASY/ASEM register takes its commands as files (stubs/CassaFasy answers them)
         Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
         Directory.CreateDirectory(cartella)
