@@ -293,6 +293,21 @@ Public Class TrasferimentiTests
         Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Movimento WHERE TipoDocumento = 'Bolla' AND CodiceDocumento = @p0", id)))
     End Sub
 
+    ' The head office's import (Salva "SERVER") of a shop's note: received, it moves the stock; received again
+    ' cancelled, it replaces the copy, takes its movements back and moves nothing itself.
+    <Fact>
+    Public Sub J70_J77_note_received_cancelled_takes_back_the_stock_it_moved()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 3D)
+        For Each stato As String In {"SPE", "CAN"}
+            Dim tr As New TrasferimentoManager.Trasferimento(New List(Of Threading.Thread), negozi(0), 1, "24", Today, IDNegozioDestinazione:=negozi(1), Causale:="TRA", IDTrClient:=7, SyncCS:=stato)
+            tr.InserisciRiga(CStr(TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", barcode)), 25D, 1D, 0D, 0D, 25D, Sync:=stato)
+            tr.Salva("SERVER", Now)
+            Assert.Equal(If(stato = "SPE", {2D, 1D}, {3D, 0D}), Giacenze(barcode, negozi))
+        Next
+        Assert.Equal("ELI", TestDb.Sql("SELECT SyncCS FROM TrasferimentoD WHERE IDTrasferimentoTServer = (SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0)", negozi(0)))
+    End Sub
+
     <Fact>
     Public Sub J78_note_printed_from_the_archive()
         Dim negozi() As String = Prepara()

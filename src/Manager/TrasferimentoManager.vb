@@ -697,8 +697,9 @@ Namespace Manager
                     cmd.ExecuteNonQuery()
                 End Using
                 ' The line moves the stock (Movimento, Giacenza) as a receipt's line does: the pieces leave the
-                ' sending shop and reach the destination shop, when there is one; a line marked Esclusione moves nothing.
-                If Not Esclusione Then
+                ' sending shop and reach the destination shop, when there is one; a line marked Esclusione, or one
+                ' of a transfer that reaches the head office cancelled (ELI), moves nothing.
+                If Not Esclusione AndAlso SyncCS <> "ELI" Then
                     Dim iva As IvaManager.Iva = IvaManager.leggiIva(CFGManager.IVA)
                     Dim movMng As New MovimentiManager
                     Dim muovi As Action(Of String, Integer) = Sub(negozio, pezzi) movMng.nuovo(New MovimentiManager.Movimento(negozio, IDArticolo, pezzi, tr.DataTrasferimentoNegozio,
