@@ -79,4 +79,55 @@ Public Class WebServicesTests
         End Try
     End Sub
 
+    ''' <summary>The head office's stock row of the article at the shop: the columns named, then its total.</summary>
+    Private Shared Function Giacenza(ByVal articolo As String, ByVal negozio As String, ByVal ParamArray colonne() As String) As Decimal()
+        Return colonne.Concat({"GiacenzaTotale"}).Select(Function(c) CDec(Sede("SELECT " & c & " FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", articolo, negozio))).ToArray
+    End Function
+
+    ' A sale and a transfer saved on the shop reach the head office through the web service and move its stock as
+    ' its own import books them; cancelled on the shop and sent again, they replace the copies and take it back.
+    <Fact>
+    Public Sub J165_J70_documents_received_move_the_head_office_stock_and_cancelled_take_it_back()
+        Dim lst As New List(Of Thread)
+        Dim id As String = "V" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        Dim art As String = Nothing
+        CFGManager.caricaImpostazioni()
+        CFGManager.UsaServerWebSalvaDocumenti = True
+        CFGManager.ServerWebSalvaDocumenti = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_URL")
+        CFGManager.UsernameWebSalvaDocumenti = ""
+        ' the shop, the destination and the article, at the head office and on the shop
+        For Each sede As Boolean In {True, False}
+            If sede Then SyncTests.Sede() Else SyncTests.Negozio(id)
+            Dim nm As New NegoziManager
+            nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+            nm.nuovo(New NegoziManager.Negozio(id & "D", 0, "Destinazione", "", "", "", "", "", "", "", "", ""))
+            art = SyncTests.NuovoArticolo(id)
+        Next
+        Dim sc As New ScontrinoManager.Scontrino(id, 50D, lst, 50D, 0D, 0D, 0D, 50D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
+        sc.AggiungiRiga(art, 25D, 2D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.VEN)
+        sc.Salva("CLIENT", Now)
+        Dim tr As New TrasferimentoManager.Trasferimento(lst, id, 1, "24", Today, IDNegozioDestinazione:=id & "D", Causale:="TRA", IDTrClient:=0)
+        tr.InserisciRiga(art, 25D, 1D, 0D, 0D, 25D)
+        tr.Salva("CLIENT", Now)
+        lst.ForEach(Sub(t) t.Join())
+        Dim fine As Date = Now.AddSeconds(20)
+        While CStr(TestDb.Sql("SELECT SyncCS FROM TrasferimentoT WHERE IDTrasferimentoTServer = @p0", tr.IDTrasferimentoTServer)) <> "RIC" AndAlso Now < fine
+            Thread.Sleep(200)
+        End While
+        Assert.Equal({-2D, -1D, -3D}, Giacenza(art, id, "ScaricoScontriniServer", "ScaricoBolleServer"))
+        Assert.Equal({1D, 1D}, Giacenza(art, id & "D", "CaricoBolleServer"))
+        Assert.Equal(3, CInt(Sede("SELECT COUNT(*) FROM Movimento WHERE IDArticolo = @p0", art)))
+
+        ' cancelled on the shop and sent again as the shop resends them
+        Call New ScontrinoManager(lst).CancellaScontrino(sc.IDScontrinoTServer, True, False)
+        Call New ScontrinoManager.Scontrino(sc.IDScontrinoTServer, lst, False, False).SalvaScontrinoNelWeb()
+        Dim trm As New TrasferimentoManager(lst)
+        trm.CancellaTrasferimento(tr.IDTrasferimentoTServer, True)
+        trm.CaricaTrasferimento(tr.IDTrasferimentoTServer, lst, True).RichiediSalvaTrasferimentoNelWebNoThread()
+        Assert.Equal({0D, 0D, 0D}, Giacenza(art, id, "ScaricoScontriniServer", "ScaricoBolleServer"))
+        Assert.Equal({0D, 0D}, Giacenza(art, id & "D", "CaricoBolleServer"))
+        Assert.Equal(0, CInt(Sede("SELECT COUNT(*) FROM Movimento WHERE IDArticolo = @p0", art)))
+        Assert.Equal("ELI", Sede("SELECT SyncCS FROM TrasferimentoT WHERE IDNegozio = @p0", id))
+    End Sub
+
 End Class

@@ -1,7 +1,7 @@
 ' Part of the small replacement of the NegoziWCF web service (see Program.vb): stores the documents a shop
 ' sends in the head-office database, as the program itself stores those it receives from the shops
 ' (server keys from the counters, earlier copies of the same shop document replaced, SyncCS NEW/SPE ->
-' RIC, NEWELI/CAN -> ELI).
+' RIC, NEWELI/CAN -> ELI), with the head office's stock moved as its import books them (Movimento, Giacenza).
 Imports System.Data.SqlClient
 Imports DorvoRio.SalvaDocumenti
 
@@ -42,6 +42,7 @@ Namespace WebServices
                 Sub(tr)
                     For Each id As Integer In Elenco(tr, "SELECT IDScontrinoTServer FROM ScontrinoT WHERE IDNegozio = @IDNegozio AND IDScontrinoTClient = @IDClient AND SyncCS NOT LIKE 'SER%'",
                                                      "@IDNegozio", sc.IDNegozio, "@IDClient", sc.IDScontrinoTClient)
+                        Storna(tr, "Scontrino", id, sc.IDNegozio)
                         For Each sql As String In {"DELETE FROM ScontrinoD_DatiReso WHERE IDScontrinoDServer IN (SELECT IDScontrinoDServer FROM ScontrinoD WHERE IDScontrinoTServer = @ID)",
                                                    "DELETE FROM ScontrinoD WHERE IDScontrinoTServer = @ID", "DELETE FROM ScontrinoT_Promo WHERE IDScontrinoTServer = @ID",
                                                    "DELETE FROM ScontrinoT WHERE IDScontrinoTServer = @ID"}
@@ -67,6 +68,15 @@ Namespace WebServices
                             "PrezzoAn", r.mPrezzoArticolo, "CostoAn", r.mCostoArticolo, "PrezzoFascia", r.mPrezzoFascia, "AnnoAn", r.mAnnoArticolo,
                             "StagioneAn", r.mStagioneArticolo, "IVA", r.AliquotaIva, "IDOperatore", r.mIDOperatore,
                             "UserIns", sc.IDNegozio, "DataIns", Now, "UserMod", sc.IDNegozio, "DataMod", Now)
+                        ' as a receipt's line (ScontrinoManager Riga.Salva): a sale or gift takes the pieces out, a
+                        ' return puts them back, an annulled line moves nothing
+                        If r.Stato = "AT" OrElse r.Stato = "CH" Then
+                            Dim iva As Decimal
+                            Decimal.TryParse(r.AliquotaIva, iva)
+                            Muovi(tr, sc.IDNegozio, r.mIDArticolo, CInt(If(r.TipoAzione = "RES", r.Quantita, -r.Quantita)), sc.Data, "Scontrino", idT,
+                                  If(r.Quantita = 0, 0D, r.Importo / r.Quantita), r.mCostoArticolo, iva, r.mStagioneArticolo, r.mAnnoArticolo, r.mFasciaPrezzo,
+                                  r.mPeso, r.mCategoria, "", idD, sc.IDNegozio)
+                        End If
                     Next
                     If sc.Promo IsNot Nothing Then
                         For Each p As wcfPromoScontrino In sc.Promo
@@ -83,6 +93,7 @@ Namespace WebServices
                 Sub(tr)
                     For Each id As Integer In Elenco(tr, "SELECT IDTrasferimentoTServer FROM TrasferimentoT WHERE IDNegozio = @IDNegozio AND IDTrasferimentoTClient = @IDClient AND SyncCS NOT LIKE 'SER%'",
                                                      "@IDNegozio", t.IDNegozioMittente, "@IDClient", t.mIDTrasferimentoTClient)
+                        Storna(tr, "Bolla", id, t.IDNegozioMittente)
                         Comando(tr, "DELETE FROM TrasferimentoD WHERE IDTrasferimentoTServer = @ID", "@ID", id).ExecuteNonQuery()
                         Comando(tr, "DELETE FROM TrasferimentoT WHERE IDTrasferimentoTServer = @ID", "@ID", id).ExecuteNonQuery()
                     Next
@@ -110,8 +121,77 @@ Namespace WebServices
                             "Sconto", r.Sconto, "Deduzione", r.Deduzione, "Importo", r.Importo, "Note", r.Note, "SyncCS", Ricevuto(r.SyncCS),
                             "Categoria", r.mCategoria, "Peso", r.mPeso, "PrezzoAn", r.mPrezzoArticolo, "CostoAn", r.mCostoArticolo,
                             "PrezzoFascia", r.mPrezzoFascia, "FasciaPrezzo", r.mFasciaPrezzo, "AnnoAn", r.mAnnoArticolo, "StagioneAn", r.mStagioneArticolo)
+                        ' as a transfer's line (RigaTrasferimento.Salva): the pieces leave the sender and reach the
+                        ' destination, if any, at the VAT the head office gave the article; a cancelled one moves nothing
+                        If Ricevuto(r.SyncCS) <> "ELI" Then
+                            Dim iva As Object = Comando(tr, "SELECT I.prc_iva FROM tblIva I INNER JOIN Articolo A ON A.Iva = I.cod_iva WHERE A.IDArticolo = @IDArticolo",
+                                                        "@IDArticolo", r.mIDArticolo).ExecuteScalar()
+                            Dim sposta As Action(Of String, Integer) = Sub(negozio, pezzi) Muovi(tr, negozio, r.mIDArticolo, pezzi, t.DataTrasferimentoNegozio, "Bolla", idT,
+                                If(r.Quantita = 0, 0D, r.Importo / r.Quantita), r.mCostoArticolo, If(iva Is Nothing OrElse iva Is DBNull.Value, 0D, CDec(iva)),
+                                r.mStagioneArticolo, r.mAnnoArticolo, r.mFasciaPrezzo, r.mPeso, r.mCategoria, t.Causale, idD, t.IDNegozioMittente)
+                            sposta(t.IDNegozioMittente, -CInt(r.Quantita))
+                            If Not String.IsNullOrEmpty(t.IDNegozioDestinazione) Then sposta(t.IDNegozioDestinazione, CInt(r.Quantita))
+                        End If
                     Next
                 End Sub)
+        End Function
+
+        ''' A stock movement booked as the head office books it (MovimentiManager.nuovo, Server columns): the
+        ''' Movimento row with its report columns, its quantity added to the shop's Giacenza row (made when missing).
+        Private Shared Sub Muovi(ByVal tr As SqlTransaction, ByVal IDNegozio As String, ByVal IDArticolo As String, ByVal Quantita As Integer, ByVal Data As Date,
+                                 ByVal TipoDocumento As String, ByVal CodiceDocumento As Integer, ByVal Prezzo As Decimal, ByVal Costo As Decimal, ByVal PercIva As Decimal,
+                                 ByVal Stagione As String, ByVal Anno As String, ByVal FasciaPrezzo As Integer, ByVal Peso As Decimal, ByVal Categoria As Long,
+                                 ByVal Causale As String, ByVal RigaDocumento As Integer, ByVal Utente As String)
+            ' a sale counts in rptVenduto only, with the opposite sign
+            Dim disponibilita As Decimal = If(TipoDocumento = "Scontrino", 0D, Quantita)
+            Dim venduto As Decimal = If(TipoDocumento = "Scontrino", -Quantita, 0D)
+            Dim iva As Decimal = (100 + PercIva) / 100
+            Inserisci(tr, "Movimento", "IDMovimento", Contatore(tr, "Movimento"), "IDNegozio", IDNegozio, "IDArticolo", IDArticolo, "Quantita", Quantita, "Data", Data,
+                "TipoMovimento", If(Quantita < 0, "Scarico", "Carico"), "CodiceDocumento", CodiceDocumento.ToString, "TipoDocumento", TipoDocumento, "Prezzo", Prezzo,
+                "Costo", Costo, "Stagione", Stagione, "Anno", Anno, "rptPackingList", 0D, "rptCarico", If(disponibilita > 0, disponibilita, 0D),
+                "rptScarico", If(disponibilita < 0, disponibilita, 0D), "rptDisponibilita", disponibilita, "rptDisponibilitaCostoImponibile", disponibilita * Costo,
+                "rptDisponibilitaCostoIvato", disponibilita * Costo * iva, "rptVenduto", venduto, "rptVendutoPrezzoIvato", venduto * Prezzo,
+                "rptVendutoPrezzoImponibile", venduto * Prezzo / iva, "rptVendutoCostoImponibile", venduto * Costo, "rptVendutoCostoIvato", venduto * Costo * iva,
+                "UserIns", Utente, "DataIns", Now, "UserMod", Utente, "DataMod", Now, "FasciaPrezzo", FasciaPrezzo, "Categoria", Categoria, "Peso", Peso,
+                "RigaDocumento", RigaDocumento, "Causale", Causale, "PercIva", PercIva)
+            Dim colonna As String = ColonnaGiacenza(TipoDocumento, Quantita)
+            If Giacenza(tr, IDNegozio, IDArticolo, colonna, Quantita, Utente) = 0 Then
+                Dim valori As New List(Of Object)
+                For Each c As String In {"Ordinato", "PackingList", "CaricoBolleServer", "ScaricoBolleServer", "CaricoScontriniServer", "ScaricoScontriniServer",
+                                         "CaricoBolleClient", "ScaricoBolleClient", "CaricoScontriniClient", "ScaricoScontriniClient", "CaricoRettifica", "ScaricoRettifica"}
+                    valori.AddRange({c, If(c = colonna, Quantita, 0)})
+                Next
+                valori.AddRange({"GiacenzaTotale", Quantita, "UserIns", Utente, "DataIns", Now, "IDArticolo", IDArticolo, "IDNegozio", IDNegozio})
+                Inserisci(tr, "Giacenza", valori.ToArray)
+            End If
+        End Sub
+
+        ''' Takes back the movements of an earlier copy of a document (MovimentiManager.elimina): each quantity
+        ''' leaves the Giacenza column it was added to, and the movements are deleted.
+        Private Shared Sub Storna(ByVal tr As SqlTransaction, ByVal TipoDocumento As String, ByVal CodiceDocumento As Integer, ByVal Utente As String)
+            Dim movimenti As New List(Of Object())
+            Using dr As SqlDataReader = Comando(tr, "SELECT IDNegozio, IDArticolo, Quantita FROM Movimento WHERE TipoDocumento = @TipoDocumento AND CodiceDocumento = @CodiceDocumento",
+                                                "@TipoDocumento", TipoDocumento, "@CodiceDocumento", CodiceDocumento.ToString).ExecuteReader()
+                While dr.Read()
+                    movimenti.Add({dr(0), dr(1), CInt(dr(2))})
+                End While
+            End Using
+            For Each m As Object() In movimenti
+                Giacenza(tr, CStr(m(0)), CStr(m(1)), ColonnaGiacenza(TipoDocumento, CInt(m(2))), -CInt(m(2)), Utente)
+            Next
+            Comando(tr, "DELETE FROM Movimento WHERE TipoDocumento = @TipoDocumento AND CodiceDocumento = @CodiceDocumento",
+                    "@TipoDocumento", TipoDocumento, "@CodiceDocumento", CodiceDocumento.ToString).ExecuteNonQuery()
+        End Sub
+
+        ''' Adds pezzi to the column and to the total of the shop's stock row; the rows changed.
+        Private Shared Function Giacenza(ByVal tr As SqlTransaction, ByVal IDNegozio As String, ByVal IDArticolo As String, ByVal colonna As String, ByVal pezzi As Integer, ByVal Utente As String) As Integer
+            Return Comando(tr, "UPDATE Giacenza SET " & colonna & " = " & colonna & " + @Pezzi, GiacenzaTotale = GiacenzaTotale + @Pezzi, UserMod = @Utente, DataMod = @Data " &
+                           "WHERE IDArticolo = @IDArticolo AND IDNegozio = @IDNegozio", "@Pezzi", pezzi, "@Utente", Utente, "@Data", Now, "@IDArticolo", IDArticolo, "@IDNegozio", IDNegozio).ExecuteNonQuery()
+        End Function
+
+        ''' The Giacenza column a movement of the head office adds to, e.g. ScaricoScontriniServer for a sale.
+        Private Shared Function ColonnaGiacenza(ByVal TipoDocumento As String, ByVal Quantita As Integer) As String
+            Return If(Quantita < 0, "Scarico", "Carico") & If(TipoDocumento = "Bolla", "Bolle", "Scontrini") & "Server"
         End Function
 
         ''' The state a document sent by a shop takes in the head office.
