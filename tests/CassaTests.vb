@@ -142,6 +142,11 @@ Public Class CassaTests
         Return If(File.Exists("PointOfService.journal.txt"), File.ReadAllLines("PointOfService.journal.txt").ToList, New List(Of String))
     End Function
 
+    ''' <summary>What the fiscal printer of that name has journalled since line da, entry after entry ("|").</summary>
+    Private Shared Function Registrato(da As Integer, stampante As String) As String
+        Return String.Join("|", Giornale.Skip(da).Where(Function(l) l.Contains("[FiscalPrinter/" & stampante & "] ")).Select(Function(l) l.Substring(l.IndexOf("] ") + 2)))
+    End Function
+
     ''' <summary>The bytes that the print queue of that name (scripts/stampante.sh) has written so far.</summary>
     Private Shared Function Stampato(ByVal coda As String) As Long
         Dim uscita As New FileInfo(Path.Combine(Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", coda & ".prn"))
@@ -481,6 +486,55 @@ Public Class CassaTests
         End Using
         Assert.Equal("40", scritto)
         Assert.Equal(10D, CDec(TestDb.Sql("SELECT Deduzione FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+    End Sub
+
+    ' The Epson register (EPSON_FP), ChiudiScontrino off: the view prints the lines with Stampa and ends the receipt with
+    ' AnnullaStampa or FineStampa on CassaManagers of their own, on the device that began it. Annulla in the payment
+    ' window voids it and saves nothing; the lines stay, and the next Conferma prints, closes and saves them.
+    <Fact>
+    Public Sub J53_Epson_receipt_cancelled_in_the_payment_window_is_voided_and_saved_at_the_next_Conferma()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.TipoCassa = CassaManager.TipoCassa.EPSON_FP
+        CFGManager.ChiediDatiPagamento = True
+        Dim inizio As Integer = Giornale.Count
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            r.Azioni("frmPagamentoScontrino") = Sub(f) Schermi.Tasto(f, Keys.Escape)
+            Righe(v, negozio & "A;1", negozio & "A;1")
+            Comando(v, "Salva")
+            Assert.Equal(100D, Valore(v, "edTotale"))
+            r.Azioni("frmPagamentoScontrino") = Sub(f) Schermi.Tasto(f, Keys.F1)
+            Comando(v, "Salva")
+            Assert.Empty(r.Messaggi)
+        End Using
+        Dim scontrino As String = "RECEIPT BEGIN\|(ITEM 'Giacca prova'[^|]*\|MESSAGE ''\|){2}SUBTOTAL 100,00\|"
+        Assert.Matches("^" & scontrino & "RECEIPT VOID 'Scontrino annullato'\|" & scontrino & "TOTAL [^|]*'CONTANTE'\|RECEIPT CLOSED #\d+$", Registrato(inizio, "EpsonFP1"))
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+        Assert.Equal(-2D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
+    End Sub
+
+    ' The OPOS register, ChiudiScontrino off: Annulla in the payment window voids the receipt that Stampa left open on
+    ' the printer, and the next Conferma prints and closes it; with ChiudiScontrino on, a receipt is printed and closed
+    ' once paid.
+    <Fact>
+    Public Sub J53_OPOS_receipt_cancelled_in_the_payment_window_is_voided_and_saved_at_the_next_Conferma()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiediDatiPagamento = True
+        Dim inizio As Integer = Giornale.Count
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            r.Azioni("frmPagamentoScontrino") = Sub(f) Schermi.Tasto(f, Keys.Escape)
+            Righe(v, negozio & "A;1")
+            Comando(v, "Salva")
+            Assert.Equal(50D, Valore(v, "edTotale"))
+            r.Azioni("frmPagamentoScontrino") = Sub(f) Schermi.Tasto(f, Keys.F1)
+            Comando(v, "Salva")
+            CFGManager.ChiudiScontrino = True
+            Righe(v, negozio & "A;1")
+            Comando(v, "Salva")
+            Assert.Empty(r.Messaggi)
+        End Using
+        Dim scontrino As String = "RECEIPT BEGIN\|ITEM 'Giacca prova'[^|]*\|SUBTOTAL 50,00\|"
+        Assert.Matches("^" & scontrino & "RECEIPT VOID 'ANNULLO'(\|" & scontrino & "TOTAL [^|]*'CONTANTE'\|RECEIPT CLOSED #\d+\|RECEIPT END){2}$", Registrato(inizio, "- NESSUNA -"))
+        Assert.Equal(-2D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
     ''' <summary>

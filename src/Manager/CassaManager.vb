@@ -54,6 +54,8 @@ Namespace Manager
         End Class
 
         Private Shared mCassaFiscale As CassaManager
+        ' il driver dello scontrino che Stampa ha lasciato aperto sulla cassa
+        Private Shared mCassaAperta As ICassa
 
         Private mTipo As Integer
         Private mCassa As ICassa
@@ -137,17 +139,41 @@ Namespace Manager
             Return Driver.DataCassaFiscale()
         End Function
 
+        ''' <summary>
+        ''' Senza ChiudiScontrino lo scontrino resta aperto sulla cassa dopo il subtotale: il driver che
+        ''' lo tiene aperto passa a FineStampa o AnnullaStampa, anche se chiamati da un altro CassaManager.
+        ''' </summary>
         Public Sub Stampa(ByRef sc As Scontrino, ByVal stampa2oScontrino As Boolean)
+            mCassaAperta = Nothing
             Driver.Stampa(sc, stampa2oScontrino)
+            If Not CFGManager.ChiudiScontrino Then mCassaAperta = mCassa
         End Sub
 
         Public Sub FineStampa(ByRef sc As Scontrino, ByVal stampa2oScontrino As Boolean)
-            Driver.FineStampa(sc, stampa2oScontrino)
+            Try
+                DriverScontrino.FineStampa(sc, stampa2oScontrino)
+            Finally
+                mCassaAperta = Nothing
+            End Try
         End Sub
 
         Public Sub AnnullaStampa(ByRef sc As Scontrino)
-            Driver.AnnullaStampa(sc)
+            Try
+                DriverScontrino.AnnullaStampa(sc)
+            Finally
+                mCassaAperta = Nothing
+            End Try
         End Sub
+
+        ''' <summary>
+        ''' Il driver con lo scontrino aperto sulla cassa, altrimenti il proprio.
+        ''' </summary>
+        Private ReadOnly Property DriverScontrino() As ICassa
+            Get
+                If mCassaAperta IsNot Nothing Then Return mCassaAperta
+                Return Driver
+            End Get
+        End Property
 
         Public Sub AperturaCassetto()
             Driver.AperturaCassetto()

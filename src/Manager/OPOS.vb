@@ -6,8 +6,8 @@ Imports System.Drawing.Printing
 Namespace Manager
     ''' <summary>
     ''' Implements ICassa over POS for .NET. Each device operation runs inizializza (open, claim,
-    ''' enable), does its work, then Rilascia (disable, release, close). AnnullaStampa and
-    ''' StampaScontrinoSupplementare skip this cycle, so the caller must have the printer ready.
+    ''' enable), does its work, then Rilascia (disable, release, close). A receipt that Stampa leaves
+    ''' open keeps the printer: FineStampa or AnnullaStampa ends it there and releases it.
     ''' </summary>
     Public Class OPOS
         Implements ICassa
@@ -232,6 +232,7 @@ Namespace Manager
         Public Sub AnnullaStampa(ByRef sc As Scontrino) Implements ICassa.AnnullaStampa
             Try
                 m_FiscalPrinter.PrintRecVoid("ANNULLO")
+                Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
                 Throw New Exception("ERRORE nel recupero della data della cassa fiscale", ex)
@@ -321,12 +322,12 @@ Namespace Manager
         End Sub
 
         ''' <summary>
-        ''' Closes the receipt that Stampa left open: subtotal discount and deduction, one total per
-        ''' payment (all cash without payments), then the fiscal number of the closed receipt.
+        ''' Closes the receipt that Stampa left open on the printer it still holds: subtotal discount and
+        ''' deduction, one total per payment (all cash without payments), then the fiscal number of the
+        ''' closed receipt.
         ''' </summary>
         Public Sub FineStampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.FineStampa
             Try
-                inizializza()
                 ChiudiScontrino(sc)
                 If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
                 Rilascia()
@@ -387,7 +388,8 @@ Namespace Manager
         ''' <summary>
         ''' Opens a fiscal receipt and prints its lines and subtotal: a sale or gift per line with its
         ''' discount and deduction, a refund per returned line. With ChiudiScontrino the receipt is
-        ''' also closed (FineStampa); otherwise FineStampa closes it after the payment.
+        ''' also closed (FineStampa) and the printer released; otherwise the receipt stays open on the
+        ''' printer until FineStampa closes it after the payment or AnnullaStampa voids it.
         ''' </summary>
         Public Sub Stampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.Stampa
             Try
@@ -414,8 +416,8 @@ Namespace Manager
                 If CFGManager.ChiudiScontrino Then
                     ChiudiScontrino(sc)
                     If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
+                    Rilascia()
                 End If
-                Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nella stampa dello scontrino", ex)
                 Throw New CassaManager.CassaException("ERRORE nella stampa dello scontrino", ex)
