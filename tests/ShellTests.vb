@@ -324,6 +324,32 @@ Public Class ShellTests
         Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
     End Sub
 
+    ' Messaggi: a message logged after the start shows when the panel's tab is clicked (the panel takes the focus and
+    ' reloads its list), and F11 there marks it as seen.
+    <Fact>
+    Public Sub J12_the_messages_tab_clicked_shows_a_message_logged_after_the_start()
+        TestDb.Connetti("SERVER")
+        Dim testo As String = Nuovo("L")
+        Using f As New frmDorvoRio
+            GetType(Form).GetEvent("Shown").RemoveEventHandler(f, [Delegate].CreateDelegate(GetType(EventHandler), f, "frmDorvoRio_Shown"))
+            f.Show()
+            ' the list the start loads, then a message logged
+            f.GridEXLog.DataSource = f.CaricaLog()
+            TestDb.Sql("INSERT INTO LogUtente (Data, Livello, Chiamante, Messaggio, Controllato) VALUES (GETDATE(), 'ERROR', 'T', @p0, 0)", testo)
+            Dim schede As ToolStrip = CType(Membro(f, "uiMainPanel"), Control).Controls.OfType(Of ToolStrip).First
+            schede.Items.Cast(Of ToolStripItem).First(Function(i) i.Text.StartsWith("Messaggi")).PerformClick()
+            Application.DoEvents()
+            Dim riga As Janus.Windows.GridEX.GridEXRow = f.GridEXLog.GetRows.FirstOrDefault(Function(r) CStr(r.Cells("Messaggio").Value) = testo)
+            Assert.NotNull(riga)
+            f.GridEXLog.MoveTo(riga)
+            Rispondendo(Sub()
+                            Accoda(CType(Membro(f, "uiMessaggiPanel"), Control), &H100, Keys.F11, 0)
+                            Application.DoEvents()
+                        End Sub, Clic("btnSi"))
+        End Using
+        Assert.Equal(1, TestDb.Sql("SELECT Controllato FROM LogUtente WHERE Messaggio = @p0", testo))
+    End Sub
+
     ' Aggiornamenti: only the configured update folder is looked at; with nothing newer there the
     ' program says so, a newer version published there is copied in and the main window closes.
     <Fact>

@@ -530,7 +530,11 @@ Namespace Janus.Windows.UI.Dock
                     item.ForeColor = normal.ForeColor
                 End If
                 Dim panel As UIPanelBase = p
-                AddHandler item.Click, Sub() SelectedPanel = panel
+                ' a tab clicked activates its panel: it takes the focus (its GotFocus fires)
+                AddHandler item.Click, Sub()
+                                           SelectedPanel = panel
+                                           panel.Select()
+                                       End Sub
                 mHeader.Items.Add(item)
             Next
         End Sub
