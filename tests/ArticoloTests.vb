@@ -138,6 +138,34 @@ Public Class ArticoloTests
         Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
     End Sub
 
+    ' a cell of the list left in edit: the list the view reloads after OK (a new table) shows the article changed, with no error
+    <Fact>
+    Public Sub J17_modifica_con_una_cella_in_modifica_ricarica_l_elenco()
+        Dim art As String = Codice("M") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Dim griglia As Janus.Windows.GridEX.GridEX = Schermi.Campo(vista, "grdArticoli")
+        Dim celle As System.Windows.Forms.DataGridView = griglia.Controls.OfType(Of System.Windows.Forms.DataGridView).First
+        System.Windows.Forms.Application.DoEvents()
+        celle.CurrentCell = celle(celle.Columns("Anno").Index, celle.CurrentCell.RowIndex)
+        Assert.True(celle.BeginEdit(True))
+        celle.EditingControl.Text = "99"
+        Dim errori As New List(Of String)
+        Dim altre As Action(Of System.Windows.Forms.Form) = Sub(f)
+                                                               If TypeOf f Is frmMsgBox Then Schermi.Premi(f, "btnSi", "btnOK") Else errori.Add(f.Text) : f.Close()
+                                                           End Sub
+        Schermi.Esegui(Sub()
+                           Schermi.Comando(vista, "Modifica")
+                           System.Windows.Forms.Application.DoEvents()
+                       End Sub,
+                       Sub(f)
+                           Schermi.Campo(f, "edPrezzo").Value = 12D
+                           Schermi.Premi(f, "btnOK")
+                       End Sub, altre, altre)
+        Assert.Empty(errori)
+        Assert.Equal(art, griglia.GetValue("Articolo"))
+        Assert.Equal(12D, CDec(griglia.GetValue("Prezzo")))
+    End Sub
+
     <Fact>
     Public Sub J18_cancella_archivia_l_articolo_e_rifiuta_quello_movimentato()
         Dim art As String = Codice("C"), id As String = Salvato(art)

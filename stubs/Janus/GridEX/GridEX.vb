@@ -421,6 +421,7 @@ Namespace Janus.Windows.GridEX
         ''' designer initializes the grid).</summary>
         Private Sub Bind(Optional raise As Boolean = True)
             If mInitializing Then Return
+            EndCellEdit()
             If mBindingList IsNot Nothing Then RemoveHandler mBindingList.ListChanged, AddressOf OnListChanged
             mBindingList = Nothing
             mList = Nothing
@@ -513,6 +514,13 @@ Namespace Janus.Windows.GridEX
             Next
         End Sub
 
+        ''' <summary>The edit of the current cell ends in the row it was made in before the grid takes another list (a new
+        ''' data source or member, or its source's list of another shape): no pending edit is carried over to the new data.</summary>
+        Private Sub EndCellEdit()
+            Dim p As GridPane = ActivePane()
+            If p.IsCurrentCellInEditMode AndAlso Not p.Syncing Then p.EndEdit()
+        End Sub
+
         ''' <summary>Builds the columns again from the bound data, dropping settings made so far.</summary>
         Public Sub RetrieveStructure()
             HasLayout = False
@@ -538,6 +546,7 @@ Namespace Janus.Windows.GridEX
                 Case ListChangedType.ItemChanged
                     InvalidateGrid()
                 Case ListChangedType.PropertyDescriptorAdded, ListChangedType.PropertyDescriptorChanged, ListChangedType.PropertyDescriptorDeleted
+                    EndCellEdit()
                     MergeStructure(mRoot, ListBindingHelper.GetListItemProperties(mList), New PropertyDescriptor() {}, 0)
                     DataViewChanged()
                 Case ListChangedType.Reset
