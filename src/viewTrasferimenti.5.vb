@@ -337,11 +337,12 @@ Partial Class viewTrasferimenti
     End Sub
 
     ''' <summary>
-    ''' A quantity changed in the grid updates the row's stock and the totals, as after
-    ''' ModificaDatiArticolo.
+    ''' A quantity changed in the grid gives the row its amount at the row's price and discount, and updates its
+    ''' stock and the totals, as ModificaDatiArticolo does with a new quantity.
     ''' </summary>
     Private Sub gridArticoli_CellUpdated(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles gridArticoli.CellUpdated
         If e.Column.Key = "Quantita" Then
+            VisualizzaArticoloScelto(New Manager.ArticoliManager.Articolo(CStr(gridArticoli.GetValue("IdArticolo"))), gridArticoli.GetValue("Prezzo"), gridArticoli.GetValue("Quantita"), gridArticoli.GetValue("Sconto"), Nothing, gridArticoli.GetValue("Categoria"), gridArticoli.GetValue("Peso"))
             aggiornaGiacenzaArticolo(gridArticoli.GetValue("IdArticolo"), gridArticoli.GetValue("Articolo"), gridArticoli.GetValue("Taglia"), gridArticoli.GetValue("Colore"), gridArticoli.GetValue("Stagione"))
             CalcolaTotale()
             frmDorvoRio.AbilitazioneMenu(False)

@@ -159,6 +159,21 @@ Public Class TrasferimentiTests
         Assert.Equal(10D, CDec(TestDb.Sql("SELECT D.Sconto FROM TrasferimentoD D INNER JOIN Barcode B ON B.IDArticolo = D.IDArticolo WHERE D.IDTrasferimentoTServer = @p0 AND B.Barcode = @p1", idT, secondo)))
     End Sub
 
+    ' At cost (the reason's default), the quantity of a line typed in the grid gives the line its amount.
+    <Fact>
+    Public Sub J70_quantity_typed_in_the_grid_gives_the_line_its_amount()
+        Dim negozi() As String = Prepara()
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Ctl(v, "cmbNegozioDestinazione").Value = negozi(1)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", Carica(negozi(0), 3D))
+        g.Row = 0
+        Digita(g, "Quantita", "3")
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Assert.Equal(30D, CDec(TestDb.Sql("SELECT Importo FROM TrasferimentoD WHERE Quantita = 3 AND IDTrasferimentoTServer = (SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0)", negozi(0))))
+    End Sub
+
     <Fact>
     Public Sub J72_recipient_typed_by_hand_goes_on_the_note()
         Dim negozi() As String = Prepara()
