@@ -358,6 +358,7 @@ Public Class frmModificaRigaArticolo
         mPrezzoIniziale = mPrezzo
         mScontoIniziale = mSconto
 
+        mArticolo = New Manager.ArticoliManager.Articolo(IDArticolo)
         If bUsaCosto Then
             lblPrezzo.Text = "Costo"
             lblPrezzoAn.Text = "Costo di Anagrafica"
@@ -369,7 +370,6 @@ Public Class frmModificaRigaArticolo
             edDeduzione.ReadOnly = True
             edDeduzioneTotale.ReadOnly = True
         Else
-            mArticolo = New Manager.ArticoliManager.Articolo(IDArticolo)
             mCategoria = Categoria
             ' If the article or its bands cannot be read, the initial price and discount stay as
             ' passed in.

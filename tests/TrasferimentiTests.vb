@@ -159,7 +159,7 @@ Public Class TrasferimentiTests
         Assert.Equal(10D, CDec(TestDb.Sql("SELECT D.Sconto FROM TrasferimentoD D INNER JOIN Barcode B ON B.IDArticolo = D.IDArticolo WHERE D.IDTrasferimentoTServer = @p0 AND B.Barcode = @p1", idT, secondo)))
     End Sub
 
-    ' At cost (the reason's default), the quantity of a line typed in the grid gives the line its amount.
+    ' At cost (the reason's default), the quantity of a line typed in the grid, or changed through 'PREZZO - F7', gives the line its amount.
     <Fact>
     Public Sub J70_quantity_typed_in_the_grid_gives_the_line_its_amount()
         Dim negozi() As String = Prepara()
@@ -172,6 +172,25 @@ Public Class TrasferimentiTests
         Digita(g, "Quantita", "3")
         Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
         Assert.Equal(30D, CDec(TestDb.Sql("SELECT Importo FROM TrasferimentoD WHERE Quantita = 3 AND IDTrasferimentoTServer = (SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0)", negozi(0))))
+    End Sub
+
+    <Fact>
+    Public Sub J71_quantity_changed_through_its_dialog_at_cost()
+        Dim negozi() As String = Prepara()
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", Carica(negozi(0), 3D))
+        g.UpdateData()
+        ' F7: the quantity typed in the dialog, confirmed (a message box is only confirmed)
+        Assert.Empty(Risponde(Sub() Comando(v, "Importo"), Sub(f)
+                                                               For Each q As Object In f.Controls.Find("edQuantita", True)
+                                                                   q.Value = 2D
+                                                               Next
+                                                               Premi(f, "btnOK")
+                                                           End Sub))
+        Dim riga As Janus.Windows.GridEX.GridEXRow = g.GetDataRows.Single
+        Assert.Equal({2D, 20D}, {CDec(riga.Cells("Quantita").Value), CDec(riga.Cells("Importo").Value)})
     End Sub
 
     <Fact>
