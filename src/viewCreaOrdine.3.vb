@@ -272,6 +272,9 @@ Partial Public Class viewCreaOrdine
 
             'Carica le righe
             gridRighe.DataSource = DOCDBindingSource
+            ' New rows take the season and year in the boxes, which were set while the rows were unbound.
+            cmbStagione_SelectedValueChanged(Me, New System.EventArgs)
+            edAnnoStagione_ValueChanged(Me, New System.EventArgs)
 
             ' Totals are recalculated after the rows are bound again, so they reflect the selected
             ' document.
@@ -306,6 +309,8 @@ Partial Public Class viewCreaOrdine
                     If duplica Then
                         ' The new order starts with the row list of IDT 0 bound to the row grid.
                         DOCTBindingSource.AddNew()
+                        ' The new order is the one shown (Mono's BindingSource leaves the position where it was).
+                        DOCTBindingSource.Position = DOCTBindingSource.Count - 1
 
                         'Imposta l'ID selezionato
                         IDTSel = 0
@@ -322,6 +327,9 @@ Partial Public Class viewCreaOrdine
                         CType(DOCTBindingSource.Current, DocumentiT).Stagione = CFGManager.StagioneCorrente.Substring(0, 2)
                         CType(DOCTBindingSource.Current, DocumentiT).Anno = CFGManager.StagioneCorrente.Substring(2, 4)
                         CType(DOCTBindingSource.Current, DocumentiT).TipoDocumento = OrdiniManager.tipoOrigineOrdine.ORD.ToString
+                        ' The bound boxes show the season and year just set (Mono's BindingSource passes on no
+                        ' change of the record itself, as .NET's does).
+                        DOCTBindingSource.ResetBindings(False)
 
                         'SE L'OPZIONE E' ABILITATA, CALCOLO IL PROGRESSIVO
                         If CFGManager.OrdineCreaProgressivoAutomatico Then

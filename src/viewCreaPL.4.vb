@@ -331,6 +331,9 @@ Partial Public Class viewCreaPL
             End If
 
             gridRighe.DataSource = DOCDBindingSource
+            ' New rows take the season and year in the boxes, which were set while the rows were unbound.
+            cmbStagione_SelectedValueChanged(Me, New System.EventArgs)
+            edAnnoStagione_ValueChanged(Me, New System.EventArgs)
             RicalcolaTotaliDocumento()
         Catch ex As Exception
             frmDorvoRio.segnalaErrore(ex.Message)
@@ -347,6 +350,8 @@ Partial Public Class viewCreaPL
             If controllaDatiDaSalvare(blnDaFormPrincipale) AndAlso DOCTBindingSource.DataSource IsNot Nothing Then
                 If DOCTBindingSource.Current Is Nothing OrElse CType(DOCTBindingSource.Current, DocumentiT).ID <> 0 Then
                     DOCTBindingSource.AddNew()
+                    ' The new packing list is the one shown (Mono's BindingSource leaves the position where it was).
+                    DOCTBindingSource.Position = DOCTBindingSource.Count - 1
                     IDTSel = 0
                     DOCDBindingSource.DataSource = (From obj In ctx.DocumentiD Where obj.IDT = IDTSel Select obj).ToList
                     DataDocumentoCalendarCombo.IsNullDate = True
@@ -356,6 +361,9 @@ Partial Public Class viewCreaPL
                     docT.Stagione = CFGManager.StagioneCorrente.Substring(0, 2)
                     docT.Anno = CFGManager.StagioneCorrente.Substring(2, 4)
                     docT.TipoDocumento = PLManager.tipoOriginePL.PL.ToString
+                    ' The bound boxes show the season and year just set (Mono's BindingSource passes on no
+                    ' change of the record itself, as .NET's does).
+                    DOCTBindingSource.ResetBindings(False)
                     RicalcolaTotaliDocumento()
                 End If
             End If

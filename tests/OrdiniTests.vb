@@ -84,13 +84,20 @@ Public Class OrdiniTests
     <Fact>
     Public Sub J96_order_made_by_hand_imported()
         Dim neg As String = PackingListTests.Prepara()
+        ' none pending (as on a new installation): the view opens on a new order
+        TestDb.Sql("UPDATE DocumentiT SET Stato = 'EXP' WHERE Stato IS NULL")
+        Dim cartelle() As String = PackingListTests.Archivi("Ordini")
         CFGManager.FilesDestPath = CFGManager.FilesSrcPath
         Dim numero As String = CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000))
-        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, numero, TrasferimentiTests.Codice(), 4)
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, numero, art, 4)
         ' saved, its order file made and imported as the shop's order
         Dim msg As List(Of String) = Risponde(Sub() Ctl(v, "btnImportaOrdine").PerformClick(), Conferma(), Conferma(), Conferma())
         Assert.Equal("Ordine importato.", msg.Last)
         Assert.Equal(4D, CDec(TestDb.Sql("SELECT SUM(D.Quantita) FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.IDNegozio = @p0 AND T.NumOrd = @p1", neg, numero)))
+        ' of the season's year (the year box's), as are its lines, and archived under that year
+        Assert.Equal({"24", "24A"}, {TestDb.Sql("SELECT Anno FROM OrdineT WHERE NumOrd = @p0", numero), TestDb.Sql("SELECT Anno + Stagione FROM DocumentiD WHERE Articolo = @p0", art)})
+        Assert.Equal({True, False}, cartelle.Select(AddressOf IO.Directory.Exists))
     End Sub
 
     <Fact>
@@ -104,6 +111,8 @@ Public Class OrdiniTests
         ' Crea File (F9), then Ordini > Carica: the line comes back with the register's description, barcode, cost and
         ' price, the order with the document's supplier, and the file is archived
         Risponde(Sub() Scorciatoia(v, "cmdCreaFilePL"))
+        ' the order has left the pending ones: a new one is shown, or Nuovo starts one
+        PackingListTests.DocumentoNuovo(v)
         Dim fornitore As String = CStr(TestDb.Sql("SELECT Fornitore FROM DocumentiT WHERE TipoDocumento = 'ORD' AND NumeroDocumento = @p0", numero))
         Dim o As viewOrdini = Nothing
         Risponde(Sub() o = Vista("ImportaORD"))
@@ -142,6 +151,22 @@ Public Class OrdiniTests
             Dim v As DorvoRio.viewBase = Nothing
             Risponde(Sub() v = Vista(key))
             Assert.StartsWith("Selezionare il NEGOZIO destinatario.", Risponde(Sub() Ctl(v, "btnOK").PerformClick()).Single)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub J96_J90_nuovo_starts_a_document_beside_a_pending_one()
+        Dim neg As String = PackingListTests.Prepara()
+        For Each key As String In {"CreaORD", "CreaPL"}
+            CFGManager.StagioneCorrente = "AI2024"
+            Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano(key, neg, CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000)), TrasferimentiTests.Codice(), 2)
+            Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma(), Conferma())
+            ' the next season's beside it; the saved one, shown again, shows its own year
+            CFGManager.StagioneCorrente = "AI2025"
+            PackingListTests.DocumentoNuovo(v)
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridDocumenti")
+            g.Row -= 1
+            Assert.Equal({"2024", "2024"}, {CType(g.GetRow.DataRow, DocumentiT).Anno, CStr(Ctl(v, "edAnnoStagione").Value)})
         Next
     End Sub
 

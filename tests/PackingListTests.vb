@@ -181,16 +181,44 @@ Public Class PackingListTests
         Return v
     End Function
 
+    ''' <summary>The folders where the program files a document of that kind (PackingList, Ordini) of the season's year
+    ''' and of the designer's 2005, emptied.</summary>
+    Friend Shared Function Archivi(ByVal tipo As String) As String()
+        Dim cartelle() As String = {CFGManager.StagioneCorrente.Substring(2, 4), "2005"}
+        For i As Integer = 0 To 1
+            cartelle(i) = IO.Path.Combine(Application.StartupPath, "Archive", tipo, cartelle(i))
+            If IO.Directory.Exists(cartelle(i)) Then IO.Directory.Delete(cartelle(i), True)
+        Next
+        Return cartelle
+    End Function
+
+    ''' <summary>
+    ''' Nuovo - F1 (nothing to do when the view already shows a new document): the view shows a new document, not
+    ''' yet saved, of the current season's year, as its year box does.
+    ''' </summary>
+    Friend Shared Sub DocumentoNuovo(ByVal v As DorvoRio.viewBase)
+        Risponde(Sub() Scorciatoia(v, "cmdNuovo"))
+        Dim doc As DocumentiT = CType(Ctl(v, "gridDocumenti"), Janus.Windows.GridEX.GridEX).GetRow.DataRow
+        Dim anno As String = CFGManager.StagioneCorrente.Substring(2, 4)
+        Assert.Equal({"0", anno, anno}, {CStr(doc.ID), doc.Anno, CStr(Ctl(v, "edAnnoStagione").Value)})
+    End Sub
+
     <Fact>
     Public Sub J90_packing_list_made_by_hand_imported()
         Dim neg As String = Prepara()
         ContatoreMovimenti()
+        ' none pending (as on a new installation): the view opens on a new packing list
+        TestDb.Sql("UPDATE DocumentiT SET Stato = 'EXP' WHERE Stato IS NULL")
+        Dim cartelle() As String = Archivi("PackingList")
         CFGManager.FilesDestPath = CFGManager.FilesSrcPath
         Dim art As String = TrasferimentiTests.Codice()
         Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, "4711", art, 5)
         ' saved (the missing barcode confirmed), its file made and imported into stock
         Assert.Equal("PackingList importata.", Risponde(Sub() Ctl(v, "btnImporta").PerformClick(), Conferma(), Conferma()).Last)
         Assert.Equal(5D, CDec(TestDb.Sql("SELECT SUM(G.GiacenzaTotale) FROM Giacenza G INNER JOIN Articolo A ON A.IDArticolo = G.IDArticolo WHERE A.Articolo = @p0 AND G.IDNegozio = @p1", art, neg)))
+        ' the new article has the season's year and letter (the boxes'), the list is archived under that year
+        Assert.Equal("24A", TestDb.Sql("SELECT Anno + Stagione FROM Articolo WHERE Articolo = @p0", art))
+        Assert.Equal({True, False}, cartelle.Select(AddressOf IO.Directory.Exists))
     End Sub
 
     <Fact>
@@ -204,6 +232,8 @@ Public Class PackingListTests
         Risponde(Sub() Ctl(v, "btnEsportaTxt").PerformClick())
         Dim riga As PL.RigaPL = New PLManager().CaricaDatiDaFile(IO.Directory.GetFiles(CFGManager.FilesDestPath, "PL*.txt").Single).Single.Righe.Single
         Assert.Equal({"Maglia", art, "5", "25"}, {riga.Descrizione, riga.Barcode, CStr(riga.Costo), CStr(riga.Prezzo)})
+        ' the list has left the pending ones: a new one is shown, or Nuovo starts one
+        DocumentoNuovo(v)
     End Sub
 
     <Fact>

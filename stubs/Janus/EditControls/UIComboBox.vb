@@ -92,6 +92,7 @@ Namespace Janus.Windows.EditControls
         Private mComboStyle As ComboStyle
         Private mReadOnly As Boolean
         Private mSyncing As Boolean
+        Private mNullValue As Object
 
         Public Event SelectedIndexChanged As EventHandler
         Public Event SelectedItemChanged As EventHandler
@@ -200,6 +201,7 @@ Namespace Janus.Windows.EditControls
                 Return mCombo.SelectedIndex
             End Get
             Set(value As Integer)
+                mNullValue = Nothing
                 mCombo.SelectedIndex = value
             End Set
         End Property
@@ -209,17 +211,20 @@ Namespace Janus.Windows.EditControls
                 Return TryCast(mCombo.SelectedItem, UIComboBoxItem)
             End Get
             Set(value As UIComboBoxItem)
+                mNullValue = Nothing
                 mCombo.SelectedIndex = If(value Is Nothing, -1, mItems.IndexOf(value))
             End Set
         End Property
 
-        ''' <summary>The Value of the selected item; setting it selects the first item with that value (none if no item has it).</summary>
+        ''' <summary>The Value of the selected item; setting it selects the first item with that value (none if no item has it).
+        ''' Set to DBNull (a binding's empty field), it selects none and reads DBNull until an item is chosen.</summary>
         Public Property SelectedValue As Object
             Get
                 Dim item As UIComboBoxItem = SelectedItem
-                Return If(item Is Nothing, Nothing, item.Value)
+                Return If(item Is Nothing, mNullValue, item.Value)
             End Get
             Set(value As Object)
+                mNullValue = If(Convert.IsDBNull(value), value, Nothing)
                 Dim index As Integer = -1
                 If value IsNot Nothing AndAlso Not Convert.IsDBNull(value) Then
                     For i As Integer = 0 To mItems.Count - 1

@@ -323,6 +323,19 @@ Namespace Janus.Windows.GridEX.EditControls
 
         Public Property MaxLength As Integer
 
+        ''' <summary>A text set (a binding's) gives the box its Value and ValueChanged: Mono's up-down box keeps the
+        ''' mark of its own last rewrite of the text when that left the text as it was, and then takes the next
+        ''' text set as its own, leaving Value behind.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                ChangingText = False
+                MyBase.Text = value
+            End Set
+        End Property
+
         Public Property TextAlignment As TextAlignment
             Get
                 Return FromHorizontal(TextAlign)
