@@ -467,9 +467,11 @@ Partial Public Class viewCreaOrdine
 
     ''' <summary>
     ''' Checks the row being stored and completes it. The article code is required, without the
-    ''' characters of charNonOK. A known article fills the empty cells and, when size or colour is
-    ''' missing, offers its sizes and colours; with permettiNuovo False an article that isn't
-    ''' known is refused. A missing barcode is built unless the configuration asks for one.
+    ''' characters of charNonOK. A known article fills the empty cells, keeping what the user typed
+    ''' (a price, a discount), or all of them in the new row prepared from another article; when
+    ''' size or colour is missing, it offers its sizes and colours. With permettiNuovo False an
+    ''' article that isn't known is refused. A missing barcode is built unless the configuration
+    ''' asks for one.
     ''' </summary>
     Private Function validaRiga(ByVal permettiNuovo As Boolean) As Boolean
         If Not validaDati OrElse cancellaDati Then Return True
@@ -501,7 +503,8 @@ Partial Public Class viewCreaOrdine
                 trovato = lstArticoli.Find(Function(a) a.codice = articolo AndAlso a.taglia = taglia AndAlso a.colore = colore)
             End If
             If trovato IsNot Nothing Then
-                riempiRigaDaArticolo(trovato)
+                ' the new row prepared from the last article and typed over with another one: this one's values, not that one's
+                riempiRigaDaArticolo(trovato, gridRighe.GetRow.RowType = RowType.NewRecord AndAlso Not chkForzaArticoliEsistenti.Checked AndAlso ultimoArticolo IsNot Nothing AndAlso trovato IsNot ultimoArticolo)
             ElseIf Not permettiNuovo Then
                 Return rigaNonValida("Articolo", "Articolo " & articolo & " " & taglia & " " & colore & " NON PRESENTE: sono ammessi solo articoli già esistenti.")
             End If
@@ -526,8 +529,8 @@ Partial Public Class viewCreaOrdine
         Return False
     End Function
 
-    ''' <summary>Writes the article's values in the empty cells of the current row.</summary>
-    Private Sub riempiRigaDaArticolo(ByVal art As DocumentiManager.Articolo)
+    ''' <summary>Writes the article's values in the empty cells of the current row, or in all of them.</summary>
+    Private Sub riempiRigaDaArticolo(ByVal art As DocumentiManager.Articolo, ByVal tutte As Boolean)
         Dim dataDocumento As Object = If(DataDocumentoCalendarCombo.IsNullDate, Nothing, CObj(DataDocumentoCalendarCombo.Value))
         Dim valori As New Dictionary(Of String, Object) From {
             {"Descrizione", art.descrizione}, {"Barcode", art.barcode}, {"Marchio", art.marchio}, {"Reparto", art.reparto},
@@ -537,7 +540,7 @@ Partial Public Class viewCreaOrdine
             {"Prezzo", art.prezzo(DBNull2STR(cmbIDNegozio.Value), dataDocumento)}, {"PrezzoOriginale", art.prezzoOriginale},
             {"Sconto", If(art.Sconto = 0, CInt(txtScontoOutlet.Value), art.Sconto)}}
         For Each kv As KeyValuePair(Of String, Object) In valori
-            If Trim(DBNull2STR(gridRighe.GetValue(kv.Key))) = "" Then gridRighe.SetValue(kv.Key, kv.Value)
+            If tutte OrElse Trim(DBNull2STR(gridRighe.GetValue(kv.Key))) = "" Then gridRighe.SetValue(kv.Key, kv.Value)
         Next
     End Sub
 

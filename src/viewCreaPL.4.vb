@@ -525,9 +525,11 @@ Partial Public Class viewCreaPL
 
     ''' <summary>
     ''' Checks the row being stored and completes it. The article code is required, without the
-    ''' characters of charNonOK. A known article fills the empty cells and, when size or colour is
-    ''' missing, offers its sizes and colours; with permettiNuovo False an article that isn't
-    ''' known is refused. A missing barcode is built unless the configuration asks for one.
+    ''' characters of charNonOK. A known article fills the empty cells, keeping what the user typed
+    ''' (a price, a discount), or all of them in the new row prepared from another article; when
+    ''' size or colour is missing, it offers its sizes and colours. With permettiNuovo False an
+    ''' article that isn't known is refused. A missing barcode is built unless the configuration
+    ''' asks for one.
     ''' </summary>
     Private Function validaRiga(ByVal permettiNuovo As Boolean) As Boolean
         If Not validaDati OrElse cancellaDati Then Return True
@@ -559,6 +561,8 @@ Partial Public Class viewCreaPL
                 trovato = lstArticoli.Find(Function(a) a.codice = articolo AndAlso a.taglia = taglia AndAlso a.colore = colore)
             End If
             If trovato IsNot Nothing Then
+                ' the new row prepared from the last article and typed over with another one: this one's values, not that one's
+                If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso Not chkForzaArticoliEsistenti.Checked AndAlso ultimoArticolo IsNot Nothing AndAlso trovato IsNot ultimoArticolo Then riempiRigaDaArticolo(trovato, False)
                 riempiRigaDaArticolo(trovato, True)
             ElseIf Not permettiNuovo Then
                 Return rigaNonValida("Articolo", "Articolo " & articolo & " " & taglia & " " & colore & " NON PRESENTE: sono ammessi solo articoli già esistenti.")
@@ -591,7 +595,8 @@ Partial Public Class viewCreaPL
 
     ''' <summary>
     ''' Writes the article's values in the current row: all of them for the row being prepared
-    ''' from the last article (not size, colour or barcode), or only the empty cells.
+    ''' from the last article or typed over with another (not size, colour or barcode), or only
+    ''' the empty cells.
     ''' </summary>
     Private Sub riempiRigaDaArticolo(ByVal art As DocumentiManager.Articolo, ByVal soloVuote As Boolean)
         Dim dataDocumento As Object = If(DataDocumentoCalendarCombo.IsNullDate, Nothing, CObj(DataDocumentoCalendarCombo.Value))

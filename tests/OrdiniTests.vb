@@ -116,6 +116,39 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J96_J92_a_line_typed_after_a_refused_one_takes_its_own_article_s_values()
+        Dim neg As String = PackingListTests.Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim numero As String = CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000))
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 59D)
+        ' an order of a made into its file (F9); 'Esportate' ticked and unticked reads the pending orders again and
+        ' starts a new one, its first line prepared from a: typed over with b's code, size and colour, it is refused
+        ' without a quantity, then given one
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, CStr(CInt(numero) + 1), Nothing, 3, a)
+        Dim fornitore As String = CStr(Ctl(v, "cmbFornitore").Value)
+        Risponde(Sub() Scorciatoia(v, "cmdCreaFilePL"))
+        Ctl(v, "chkCompletate").Checked = True
+        Ctl(v, "chkCompletate").Checked = False
+        PackingListTests.Intestazione(v, neg, fornitore, numero)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        Assert.Equal({"QUANTITA' non inserita."}, Risponde(Sub()
+                                                                PackingListTests.Riga(g, "Articolo", b, "Taglia", "M", "Colore", "BL", "Quantita", "0")
+                                                                PackingListTests.Riga(g, "Quantita", "2")
+                                                            End Sub, Conferma()))
+        ' Crea File (F9), then Ordini > Carica: b's line with b's values, and b's prices as they were
+        Risponde(Sub() Scorciatoia(v, "cmdCreaFilePL"))
+        Dim o As viewOrdini = Nothing
+        Risponde(Sub() o = Vista("ImportaORD"))
+        CType(Ctl(o, "gridTestate"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+        Risponde(Sub() Ctl(o, "btnSalvaToSQL").PerformClick())
+        Dim valori As String = "D.Descrizione + ' ' + D.Gruppo + ' ' + CAST(CAST(D.Costo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(D.Prezzo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(D.Quantita AS int) AS nvarchar(10))"
+        Assert.Equal("Pantalone G2 20 59 2", CStr(TestDb.Sql("SELECT " & valori & " FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.NumOrd = @p0 AND D.Articolo = @p1", numero, b)))
+        Assert.Equal("20 59", CStr(TestDb.Sql("SELECT CAST(CAST(Costo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(Prezzo AS int) AS nvarchar(10)) FROM Articolo WHERE Articolo = @p0", b)))
+    End Sub
+
+    <Fact>
     Public Sub J96_a_line_without_description_is_refused_and_shown()
         Dim neg As String = PackingListTests.Prepara()
         Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000)), TrasferimentiTests.Codice(), 4)

@@ -148,20 +148,7 @@ Public Class PackingListTests
         Dim v As DorvoRio.viewBase = Nothing
         Risponde(Sub() v = Vista(key))
         Risponde(Sub() Comando(v, "cmdNuovo"), Clic("btnNo"))
-        Dim scrivi As Action(Of String, String, Object) = Sub(nome, proprieta, valore)
-                                                              Dim c As Control = Ctl(v, nome)
-                                                              c.Focus()
-                                                              CallByName(c, proprieta, CallType.Let, valore)
-                                                              Ctl(v, "gridRighe").Focus()
-                                                              For Each b As Binding In c.DataBindings
-                                                                  b.WriteValue()
-                                                              Next
-                                                          End Sub
-        scrivi("cmbIDNegozio", "Value", neg)
-        scrivi("cmbFornitore", "Value", codiceFornitore)
-        scrivi("NumeroDocumentoEditBox", "Text", numero)
-        scrivi("DataDocumentoCalendarCombo", "Value", Today)
-        scrivi("cmbStagione", "SelectedValue", "AI")
+        Intestazione(v, neg, codiceFornitore, numero)
         Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
         Dim righe As New List(Of String()())
         If art IsNot Nothing Then righe.Add({({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Descrizione", "Maglia"}), ({"Quantita", CStr(quantita)}), ({"Costo", "10"}), ({"Prezzo", "25"})})
@@ -180,6 +167,24 @@ Public Class PackingListTests
         Assert.Equal(righe.Count, g.GetDataRows.Length)
         Return v
     End Function
+
+    ''' <summary>The document's header typed in, each box written to the document as the user leaves it for the grid.</summary>
+    Friend Shared Sub Intestazione(ByVal v As DorvoRio.viewBase, ByVal neg As String, ByVal fornitore As String, ByVal numero As String)
+        Dim scrivi As Action(Of String, String, Object) = Sub(nome, proprieta, valore)
+                                                              Dim c As Control = Ctl(v, nome)
+                                                              c.Focus()
+                                                              CallByName(c, proprieta, CallType.Let, valore)
+                                                              Ctl(v, "gridRighe").Focus()
+                                                              For Each b As Binding In c.DataBindings
+                                                                  b.WriteValue()
+                                                              Next
+                                                          End Sub
+        scrivi("cmbIDNegozio", "Value", neg)
+        scrivi("cmbFornitore", "Value", fornitore)
+        scrivi("NumeroDocumentoEditBox", "Text", numero)
+        scrivi("DataDocumentoCalendarCombo", "Value", Today)
+        scrivi("cmbStagione", "SelectedValue", "AI")
+    End Sub
 
     <Fact>
     Public Sub J90_packing_list_made_by_hand_imported()
@@ -204,6 +209,41 @@ Public Class PackingListTests
         Risponde(Sub() Ctl(v, "btnEsportaTxt").PerformClick())
         Dim riga As PL.RigaPL = New PLManager().CaricaDatiDaFile(IO.Directory.GetFiles(CFGManager.FilesDestPath, "PL*.txt").Single).Single.Righe.Single
         Assert.Equal({"Maglia", art, "5", "25"}, {riga.Descrizione, riga.Barcode, CStr(riga.Costo), CStr(riga.Prezzo)})
+    End Sub
+
+    ''' <summary>Types a line's cells (column, text, ...) in the grid's row being added and presses Enter in the last one's editor (which hands the key to the grid), as the user does.</summary>
+    Friend Shared Sub Riga(ByVal g As Janus.Windows.GridEX.GridEX, ByVal ParamArray celle() As String)
+        For i As Integer = 0 To celle.Length - 1 Step 2
+            TrasferimentiTests.Digita(g, celle(i), celle(i + 1))
+        Next
+        Dim tabella As DataGridView = TrasferimentiTests.Riquadro(g)
+        tabella.BeginEdit(True)
+        Chiama(tabella, "ProcessDialogKey", Keys.Enter)
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub J90_a_line_typed_over_the_one_prepared_from_another_article_takes_its_own_article_s_values()
+        Dim neg As String = Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 59D)
+        ' a's line, then the next one (prepared from a) typed over with b's code, size, colour and quantity
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, "4713", Nothing, 0)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        Risponde(Sub()
+                     Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "2")
+                     Riga(g, "Articolo", b, "Taglia", "M", "Colore", "BL", "Quantita", "1")
+                 End Sub, Conferma())
+        ' Crea File writes each line with its own article's values; PackingList > Carica leaves the articles' prices as they were
+        Risponde(Sub() Ctl(v, "btnEsportaTxt").PerformClick())
+        Dim righe As List(Of PL.RigaPL) = New PLManager().CaricaDatiDaFile(IO.Directory.GetFiles(CFGManager.FilesDestPath, "PL*.txt").Single).Single.Righe
+        Assert.Equal({"Maglia G1 5 25", "Pantalone G2 20 59"}, righe.Select(Function(r) r.Descrizione & " " & r.Gruppo & " " & CInt(r.Costo) & " " & CInt(r.Prezzo)))
+        Dim c As viewPackingList = Vista("ImportaPL")
+        Risponde(Sub() Ctl(c, "btnLeggi").PerformClick())
+        Risponde(Sub() Ctl(c, "btnImporta").PerformClick())
+        Assert.Equal("20 59", CStr(TestDb.Sql("SELECT CAST(CAST(Costo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(Prezzo AS int) AS nvarchar(10)) FROM Articolo WHERE Articolo = @p0", b)))
     End Sub
 
     <Fact>

@@ -57,9 +57,9 @@ Public Class SyncTests
     End Sub
 
     ''' <summary>An article of the catalogue, coded and barcoded as codice, written as the article screen writes it; its IdArticolo.</summary>
-    Friend Shared Function NuovoArticolo(ByVal codice As String) As String
-        Dim articolo As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(codice), codice, "M", "BL", "Maglia", "G1", "F1", "D", "", "", "", "", "R1", "", "",
-                                                     5D, 25D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "MA", "",
+    Friend Shared Function NuovoArticolo(ByVal codice As String, Optional ByVal descrizione As String = "Maglia", Optional ByVal gruppo As String = "G1", Optional ByVal costo As Decimal = 5D, Optional ByVal prezzo As Decimal = 25D) As String
+        Dim articolo As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(codice), codice, "M", "BL", descrizione, gruppo, "F1", "D", "", "", "", "", "R1", "", "",
+                                                     costo, prezzo, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "MA", "",
                                                      Nothing, Nothing, Nothing, Nothing, Nothing, "P", "", Now, ArticoliManager.Articolo.TipoModifica.Anagrafica)
         Assert.True(articolo.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
         Return articolo.IdArticolo

@@ -43,7 +43,7 @@ Public Class TrasferimentiTests
     End Function
 
     ''' <summary>The grid's table (a DataGridView; the one holding the current cell in a grid split in panes).</summary>
-    Private Shared Function Riquadro(ByVal griglia As Control) As DataGridView
+    Friend Shared Function Riquadro(ByVal griglia As Control) As DataGridView
         Dim tutti As New List(Of DataGridView)
         Dim cerca As Action(Of Control) = Sub(c)
                                               If TypeOf c Is DataGridView Then tutti.Add(c)

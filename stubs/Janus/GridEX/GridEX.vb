@@ -1604,7 +1604,8 @@ Namespace Janus.Windows.GridEX
             End If
             If r.RowType <> RowType.NewRecord Then Return False
             If pane.IsCurrentCellInEditMode AndAlso Not pane.EndEdit() Then Return True
-            If r.IsDirty Then CommitNewRecord(r)
+            ' a row the code refuses stays as the user typed it, not selected again
+            If r.IsDirty AndAlso Not CommitNewRecord(r) Then Return True
             MoveToRow(mNewRow)
             Return True
         End Function
