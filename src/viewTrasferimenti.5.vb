@@ -349,7 +349,15 @@ Partial Class viewTrasferimenti
         End If
     End Sub
 
+    ''' <summary>
+    ''' A line typed, scanned or chosen takes the sender's stock left after it (new lines go at the bottom); lines
+    ''' added in bulk (AggiungiRigheArticoli) get theirs from aggiornaGiacenza once all are in.
+    ''' </summary>
     Private Sub gridArticoli_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArticoli.RecordAdded
+        If Not blnArticolicaricatiAutomaticamenteconRicalcoloFinale Then
+            Dim r As GridEXRow = gridArticoli.GetDataRows().Last
+            aggiornaGiacenzaArticolo(CStr(r.Cells("IdArticolo").Value), CStr(r.Cells("Articolo").Value), CStr(r.Cells("Taglia").Value), CStr(r.Cells("Colore").Value), CStr(r.Cells("Stagione").Value))
+        End If
         CalcolaTotale()
         frmDorvoRio.AbilitazioneMenu(False)
     End Sub

@@ -159,16 +159,19 @@ Public Class TrasferimentiTests
         Assert.Equal(10D, CDec(TestDb.Sql("SELECT D.Sconto FROM TrasferimentoD D INNER JOIN Barcode B ON B.IDArticolo = D.IDArticolo WHERE D.IDTrasferimentoTServer = @p0 AND B.Barcode = @p1", idT, secondo)))
     End Sub
 
-    ' At cost (the reason's default), the quantity of a line typed in the grid, or changed through 'PREZZO - F7', gives the line its amount.
+    ' A line scanned into the note shows the sender's stock left after it; at cost (the reason's default), the quantity of a line
+    ' typed in the grid, or changed through 'PREZZO - F7', gives the line its amount.
     <Fact>
-    Public Sub J70_quantity_typed_in_the_grid_gives_the_line_its_amount()
+    Public Sub J70_line_added_shows_the_senders_stock_and_a_quantity_typed_in_the_grid_gives_its_amount()
         Dim negozi() As String = Prepara()
         Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
         Ctl(v, "cmbNegozioDestinazione").Value = negozi(1)
         Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
         g.MoveToNewRecord()
         Digita(g, "Barcode", Carica(negozi(0), 3D))
+        g.UpdateData()
         g.Row = 0
+        Assert.Equal(2D, CDec(g.GetRow.Cells("Giacenza").Value))
         Digita(g, "Quantita", "3")
         Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
         Assert.Equal(30D, CDec(TestDb.Sql("SELECT Importo FROM TrasferimentoD WHERE Quantita = 3 AND IDTrasferimentoTServer = (SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0)", negozi(0))))
