@@ -17,6 +17,17 @@ Public Class viewBase
         MyBase.OnLoad(e)
     End Sub
 
+    ''' <summary>
+    ''' The view takes the window's binding context, so that its boxes' bindings attach to their sources: Mono's
+    ''' WinForms raises no BindingContextChanged for a view added while not yet created (CurrentView adds it to
+    ''' a hidden panel), and its Control.BindingContext then takes the window's context silently, so the bindings
+    ''' of the boxes that have no context of their own never attach and never follow the current record.
+    ''' </summary>
+    Protected Overrides Sub OnParentChanged(ByVal e As System.EventArgs)
+        MyBase.OnParentChanged(e)
+        If Parent IsNot Nothing Then BindingContext = Parent.BindingContext
+    End Sub
+
     Private Sub uiPanelProvaContainer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiPanelProvaContainer.Click
 
     End Sub

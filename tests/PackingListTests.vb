@@ -181,13 +181,13 @@ Public Class PackingListTests
 
     ''' <summary>
     ''' Nuovo - F1 (nothing to do when the view already shows a new document): the view shows a new document, not
-    ''' yet saved, of the current season's year, as its year box does.
+    ''' yet saved, of the current season's year, as its year box does, its number box empty.
     ''' </summary>
     Friend Shared Sub DocumentoNuovo(ByVal v As DorvoRio.viewBase)
         Risponde(Sub() Scorciatoia(v, "cmdNuovo"))
         Dim doc As DocumentiT = CType(Ctl(v, "gridDocumenti"), Janus.Windows.GridEX.GridEX).GetRow.DataRow
         Dim anno As String = CFGManager.StagioneCorrente.Substring(2, 4)
-        Assert.Equal({"0", anno, anno}, {CStr(doc.ID), doc.Anno, CStr(Ctl(v, "edAnnoStagione").Value)})
+        Assert.Equal({"0", anno, anno, ""}, {CStr(doc.ID), doc.Anno, CStr(Ctl(v, "edAnnoStagione").Value), Ctl(v, "NumeroDocumentoEditBox").Text})
     End Sub
 
     ''' <summary>The document's header typed in, each box written to the document as the user leaves it for the grid.</summary>
