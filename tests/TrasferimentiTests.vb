@@ -399,6 +399,31 @@ Public Class TrasferimentiTests
     End Sub
 
     <Fact>
+    Public Sub J80_new_reason_takes_Prezzo_picked_from_the_Tipo_importo_list()
+        Prepara()
+        Dim causale As String = Codice()
+        ' Bolle > Definizioni: a new reason shows 'Costo'; 'Prezzo' picked from the cell's list, saved
+        Dim msg As List(Of String) = Rispondendo(Sub() Vista("DefinizioniTR"), Sub(f)
+                                                                                  CType(Ctl(f, "cmbGruppi"), Object).SelectedValue = "CAUSALE"
+                                                                                  Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(f, "GridDesVar")
+                                                                                  griglia.MoveToNewRecord()
+                                                                                  Digita(griglia, "Codice", causale)
+                                                                                  griglia.Col = griglia.RootTable.Columns("TipoImporto").Index
+                                                                                  Application.DoEvents()
+                                                                                  Dim tabella As DataGridView = Riquadro(griglia)
+                                                                                  Assert.Equal("Costo", tabella.CurrentCell.FormattedValue)
+                                                                                  tabella.BeginEdit(True)
+                                                                                  Dim lista As ComboBox = tabella.EditingControl
+                                                                                  lista.SelectedIndex = lista.FindStringExact("Prezzo")
+                                                                                  tabella.EndEdit()
+                                                                                  Premi(f, "btnOK")
+                                                                                  Premi(f, "btnAnnulla")
+                                                                              End Sub)
+        Assert.Equal({"Modifiche salvate con successo"}, msg.ToArray)
+        Assert.Equal("P ", TestDb.Sql("SELECT TipoImporto FROM tblCausaleBolle WHERE Codice = @p0", causale))
+    End Sub
+
+    <Fact>
     Public Sub J81_notes_to_a_customer_listed_for_grouping()
         Dim negozi() As String = Prepara()
         Dim cliente As String = "Cliente " & Codice()

@@ -96,6 +96,8 @@ Namespace Janus.Windows.GridEX
     Public Enum EditType
         TextBox = 0
         NoEdit = 1
+        Combo = 2
+        DropDownList = 3
     End Enum
 
     Public Enum EnterKeyBehavior

@@ -186,13 +186,19 @@ Namespace Janus.Windows.GridEX
         Friend Property HasLayout As Boolean
 
         ''' <summary>Reads the columns of a layout (GridEXLayoutData/RootTable/Columns): key, caption, data member,
-        ''' position, visibility, total, check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
+        ''' position, visibility, total, edit type, drop-down (the layout's DropDowns give its value and display members),
+        ''' check box type, and the row selector column (ActAsSelector), which shows the row checks.</summary>
         Private Sub ReadLayout(layoutString As String)
             If String.IsNullOrEmpty(layoutString) Then Return
             Dim doc As New Xml.XmlDocument()
             doc.LoadXml(layoutString)
             Dim columns As Xml.XmlNode = doc.SelectSingleNode("/GridEXLayoutData/RootTable/Columns")
             If columns Is Nothing Then Return
+            For Each n As Xml.XmlNode In doc.SelectNodes("/GridEXLayoutData/DropDowns/*")
+                Dim dd As GridEXDropDown = DropDowns(n.SelectSingleNode("Key").InnerText)
+                dd.ValueMember = n.SelectSingleNode("ValueMember").InnerText
+                dd.DisplayMember = n.SelectSingleNode("DisplayMember").InnerText
+            Next
             For Each n As Xml.XmlNode In columns.ChildNodes
                 Dim key As String = n.SelectSingleNode("Key").InnerText
                 Dim c As GridEXColumn = If(mRoot.Columns.Find(key), mRoot.Columns.AddColumn(key, Nothing))
@@ -206,6 +212,10 @@ Namespace Janus.Windows.GridEX
                 If v IsNot Nothing Then c.Visible = CBool(v.InnerText)
                 v = n.SelectSingleNode("AggregateFunction")
                 If v IsNot Nothing Then c.Aggregate = CType([Enum].Parse(GetType(AggregateFunction), v.InnerText), AggregateFunction)
+                v = n.SelectSingleNode("EditType")
+                If v IsNot Nothing Then c.EditType = CType([Enum].Parse(GetType(EditType), v.InnerText), EditType)
+                v = n.SelectSingleNode("DropDown")
+                If v IsNot Nothing Then c.DropDown = DropDowns(v.InnerText)
                 v = n.SelectSingleNode("ColumnType")
                 If v IsNot Nothing AndAlso v.InnerText = "CheckBox" Then c.ValueType = GetType(Boolean)
                 v = n.SelectSingleNode("ActAsSelector")

@@ -234,6 +234,12 @@ Namespace Janus.Windows.GridEX
             If col Is Nothing Then
                 mGrid.UserCheckRow(row, e.Value IsNot Nothing AndAlso CBool(e.Value))
             Else
+                ' the item picked in a combo cell gives its value, as in .NET (Mono's cell gives the text shown)
+                Dim cb As DataGridViewComboBoxColumn = TryCast(Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+                If cb IsNot Nothing Then
+                    Dim items As List(Of KeyValuePair(Of Object, String)) = cb.DataSource
+                    If Not items.Any(Function(kv) Equals(kv.Key, e.Value)) Then e.Value = If(items.FirstOrDefault(Function(kv) kv.Value = CStr(e.Value)).Key, e.Value)
+                End If
                 mGrid.UserSetCell(row, col, e.Value)
             End If
         End Sub
