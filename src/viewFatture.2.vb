@@ -477,9 +477,8 @@ SaltaCaricamento:
             Else
                 totQta += Numero(rw.Cells("Quantita").Value)
             End If
-            Dim imponibile As Decimal = Numero(rw.Cells("Imponibile").Value)
-            totImponibile += imponibile
-            totIva += Math.Round(imponibile * PercentualeIva(Testo(rw.Cells("IVA").Value)) / 100D, INT_DECIMALI_CALCOLO_IMPONIBILE, MidpointRounding.AwayFromZero)
+            totImponibile += Numero(rw.Cells("Imponibile").Value)
+            totIva += ValoreIva(rw)
         Next
 
         edTotaleImponibile.Value = totImponibile
@@ -487,6 +486,18 @@ SaltaCaricamento:
         edTotale.Value = totImponibile + totIva
         edNrCapi.Value = totQta
     End Sub
+
+    ''' <summary>
+    ''' VAT of a row, whose amount includes it: at the rate its taxable amount was taken out at, the
+    ''' rest of the amount, so that the two add up to it and the invoice to its document's amount;
+    ''' at another rate (the recipient's exemption), the VAT of its taxable amount at that rate.
+    ''' </summary>
+    Private Function ValoreIva(ByVal rw As Janus.Windows.GridEX.GridEXRow) As Decimal
+        Dim imponibile As Decimal = Numero(rw.Cells("Imponibile").Value)
+        Dim aliquota As Decimal = PercentualeIva(Testo(rw.Cells("IVA").Value))
+        If aliquota = PercentualeIva(Testo(rw.Cells("IvaArticolo").Value)) Then Return Numero(rw.Cells("Importo").Value) - imponibile
+        Return Math.Round(imponibile * aliquota / 100D, INT_DECIMALI_CALCOLO_IMPONIBILE, MidpointRounding.AwayFromZero)
+    End Function
 
     ''' <summary>
     ''' Puts the recipient's VAT code (an exemption) on every row, or with Nothing gives each row

@@ -254,7 +254,7 @@ Partial Public Class viewFatture
                             {"@Prezzo", Numero(rw.Cells("Prezzo").Value)}, {"@Sconto", Numero(rw.Cells("Sconto").Value)}, {"@Deduzione", Numero(rw.Cells("Deduzione").Value)},
                             {"@IVA", Testo(rw.Cells("IVA").Value)}, {"@Qta", Numero(rw.Cells("Quantita").Value)}, {"@Importo", Numero(rw.Cells("Importo").Value)},
                             {"@Imponibile", imponibile},
-                            {"@ValoreIva", Math.Round(imponibile * PercentualeIva(Testo(rw.Cells("IVA").Value)) / 100D, INT_DECIMALI_CALCOLO_IMPONIBILE, MidpointRounding.AwayFromZero)},
+                            {"@ValoreIva", ValoreIva(rw)},
                             {"@IDNegozioOrigine", If(origNegozio, CObj(DBNull.Value))}, {"@DocOrigineIDTServer", origIDTServer}, {"@DocOrigineIDTClient", origIDTClient},
                             {"@DocOrigineTipo", If(origTipo, CObj(DBNull.Value))}, {"@Note", Testo(rw.Cells("Note").Value)}, {"@SyncCS", SyncCS},
                             {"@Utente", fendalia.common.CurrentUser.GetInstance.Nome}, {"@Ora", Now}})

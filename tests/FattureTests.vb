@@ -26,13 +26,22 @@ Public Class FattureTests
     ''' hand, and saved (F10); returns the invoice's ID.
     ''' </summary>
     Friend Shared Function Fattura(ByVal negozi() As String, ByVal ragioneSociale As String) As Integer
-        Dim negozio As String = negozi(0)
-        TrasferimentiTests.SalvaBolla(negozio, negozi(1), TrasferimentiTests.Carica(negozio, 2D))
-        CFGManager.AbilitaFatture = True
-        Risponde(Sub() Comando(TrasferimentiTests.Archivio(negozio), "Fattura"))
-        Dim v As viewFatture = Principale.objCurrentView.myView
+        TrasferimentiTests.SalvaBolla(negozi(0), negozi(1), TrasferimentiTests.Carica(negozi(0), 2D))
+        Dim v As viewFatture = DaBolla(negozi(0))
         ' the note has no recipient: refused
         Assert.StartsWith("E' necessario inserire la Ragione Sociale", Risponde(Sub() Ctl(v, "btnConferma").PerformClick()).Single)
+        Return Salvata(v, negozi(0), ragioneSociale)
+    End Function
+
+    ''' <summary>'Crea Fattura' on the shop's note in the transfers' archive: the invoice it opens.</summary>
+    Private Shared Function DaBolla(ByVal negozio As String) As viewFatture
+        CFGManager.AbilitaFatture = True
+        Risponde(Sub() Comando(TrasferimentiTests.Archivio(negozio), "Fattura"))
+        Return Principale.objCurrentView.myView
+    End Function
+
+    ''' <summary>The invoice given a recipient typed by hand and saved (F10); returns its ID.</summary>
+    Private Shared Function Salvata(ByVal v As viewFatture, ByVal negozio As String, ByVal ragioneSociale As String) As Integer
         ' Si to each warning that the VAT number is already a customer's (the runs before this one leave some)
         Risponde(Sub() Comando(v, "DatiClienteMan"),
                  New Action(Of Form)() {Sub(f)
@@ -44,6 +53,14 @@ Public Class FattureTests
         Return CInt(TestDb.Sql("SELECT MAX(IDFatturaTServer) FROM FatturaT WHERE IDNegozio = @p0 AND RagioneSociale = @p1", negozio, ragioneSociale))
     End Function
 
+    ''' <summary>The answer to the discount window: the percentage typed, then its button.</summary>
+    Private Shared Function Sconto(ByVal percentuale As Decimal) As Action(Of Form)
+        Return Sub(f)
+                   Ctl(f, "edSconto3").Value = percentuale
+                   Clic("btnSconto3")(f)
+               End Sub
+    End Function
+
     <Fact>
     Public Sub J115_invoice_made_from_a_note_saved_with_its_lines()
         Dim id As Integer = Fattura(TrasferimentiTests.Prepara(), "Bianchi Spa")
@@ -51,6 +68,30 @@ Public Class FattureTests
         Assert.Equal("12345678903", TestDb.Sql("SELECT PIVA FROM FatturaT WHERE IDFatturaTServer = @p0", id))
         ' the view closes once saved
         Assert.IsNotType(Of viewFatture)(Principale.objCurrentView.myView)
+    End Sub
+
+    ''' <summary>
+    ''' Issue 40 item 3: a note's line of 2 pieces at cost, 25% off, comes to 15,00, whose taxable amount and VAT, each
+    ''' rounded, came to 15,01: its invoice, and the invoice's saved lines, total the note's amount.
+    ''' </summary>
+    <Fact>
+    Public Sub J80_invoice_of_a_note_totals_the_note()
+        Dim negozi() As String = TrasferimentiTests.Prepara()
+        Dim b As viewTrasferimenti = TrasferimentiTests.NuovaBolla(negozi(0))
+        Ctl(b, "cmbNegozioDestinazione").Value = negozi(1)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(b, "gridArticoli")
+        g.MoveToNewRecord()
+        TrasferimentiTests.Digita(g, "Barcode", TrasferimentiTests.Carica(negozi(0), 2D))
+        g.UpdateData()
+        g.Row = 0
+        TrasferimentiTests.Digita(g, "Quantita", "2")
+        Risponde(Sub() Comando(b, "ScontoRighe"), Sconto(25D))
+        Risponde(Sub() Ctl(b, "btnConferma").PerformClick())
+        Assert.Equal(15D, CDec(TestDb.Sql("SELECT SUM(D.Importo) FROM TrasferimentoD D INNER JOIN TrasferimentoT T ON T.IDTrasferimentoTServer = D.IDTrasferimentoTServer WHERE T.IDNegozio = @p0", negozi(0))))
+        Dim id As Integer = Salvata(DaBolla(negozi(0)), negozi(0), "Gialli Srl")
+        Assert.Equal({15D, 15D, 15D}, {CDec(TestDb.Sql("SELECT TotImporto FROM FatturaT WHERE IDFatturaTServer = @p0", id)),
+                                       CDec(TestDb.Sql("SELECT TotImponibile + TotImposta FROM FatturaT WHERE IDFatturaTServer = @p0", id)),
+                                       CDec(TestDb.Sql("SELECT SUM(Imponibile + ValoreIva) FROM FatturaD WHERE IDFatturaTServer = @p0", id))})
     End Sub
 
     <Fact>
