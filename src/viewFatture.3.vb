@@ -161,20 +161,190 @@ Partial Public Class viewFatture
             Case "Conferma"
                 If btnConferma.Enabled AndAlso SalvaFattura() Then Uscita()
             Case "CancellaRiga"
-                If gridArticoli.AllowDelete = Janus.Windows.GridEX.InheritableBoolean.True AndAlso gridArticoli.GetRow IsNot Nothing AndAlso
-                   gridArticoli.GetRow.RowType = Janus.Windows.GridEX.RowType.Record AndAlso
-                   frmMsgBox.MostraMessaggio("Cancello la riga selezionata?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then
-                    gridArticoli.CurrentRow.Delete()
-                    CalcolaTotale()
-                    frmDorvoRio.AbilitazioneMenu(False)
-                End If
-                AttivaRiga(True)
+                CancellaRiga()
+            Case "ScontoRiga"
+                ApplicaSconto(False)
+            Case "ScontoRighe"
+                ApplicaSconto(True)
+            Case "Importo"
+                ModificaDatiArticolo()
+            Case "comSelezionaCodice"
+                ControllaDisponibilita()
+            Case "ImportaLista"
+                If Manager.CFGManager.ImportFileInventarioAutomaticoUsaNelleBolle Then dlgApriFileBarcode.InitialDirectory = Manager.CFGManager.ImportFileInventarioAutomaticoPath
+                If dlgApriFileBarcode.ShowDialog() = DialogResult.OK AndAlso System.IO.File.Exists(dlgApriFileBarcode.FileName) Then CaricaArticoliDaFile(dlgApriFileBarcode.FileName)
             Case "DatiClienteDaAna"
                 selezionaCliente()
             Case "DatiClienteMan"
                 inserisciDatiCliente()
         End Select
     End Sub
+
+    ''' <summary>
+    ''' Delete on a line, as 'Cancella Riga - F5': asked, then the line goes and the totals follow.
+    ''' </summary>
+    Private Sub gridArticoli_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridArticoli.KeyDown
+        If e.KeyCode = Keys.Delete AndAlso gridArticoli.GetRow IsNot Nothing AndAlso gridArticoli.GetRow.RowType = RowType.Record Then
+            e.Handled = True
+            CancellaRiga()
+        End If
+    End Sub
+
+    Private Sub gridArticoli_RowDoubleClick(ByVal sender As Object, ByVal e As RowActionEventArgs) Handles gridArticoli.RowDoubleClick
+        ModificaDatiArticolo()
+    End Sub
+
+    Private Sub gridArticoli_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles gridArticoli.SelectionChanged
+
+    End Sub
+
+    Private Sub CancellaRiga()
+        If gridArticoli.AllowDelete = Janus.Windows.GridEX.InheritableBoolean.True AndAlso gridArticoli.GetRow IsNot Nothing AndAlso
+           gridArticoli.GetRow.RowType = Janus.Windows.GridEX.RowType.Record AndAlso
+           frmMsgBox.MostraMessaggio("Cancello la riga selezionata?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then
+            gridArticoli.CurrentRow.Delete()
+            CalcolaTotale()
+            frmDorvoRio.AbilitazioneMenu(False)
+        End If
+        AttivaRiga(True)
+    End Sub
+
+    ''' <summary>
+    ''' The current line at a price, quantity and discount, written as the transfer's and the
+    ''' receipt's lines are (ValoriRiga from the article's price, a price other than its discounted
+    ''' one as a deduction); CalcolaTotale works out its taxable amount again.
+    ''' </summary>
+    Private Sub ScriviValoriRiga(ByVal Prezzo As Decimal, ByVal Quantita As Decimal, ByVal Sconto As Decimal)
+        Dim prezzoBase As Decimal = Numero(gridArticoli.GetValue("PrezzoArticolo"))
+        If prezzoBase = 0 Then prezzoBase = Prezzo
+        Dim deduzione As Decimal = prezzoBase - Prezzo
+        If Sconto <> 0 AndAlso deduzione <> 0 Then deduzione -= Math.Round(prezzoBase * Sconto / 100, 2, MidpointRounding.AwayFromZero)
+        Dim valRiga As New Manager.ValoriRiga(prezzoBase, Quantita, Sconto, deduzione, TipoVendita.VEN)
+        gridArticoli.SetValue("Prezzo", valRiga.PrezzoScontato)
+        gridArticoli.SetValue("Quantita", valRiga.Quantita)
+        gridArticoli.SetValue("Sconto", valRiga.Sconto)
+        gridArticoli.SetValue("Deduzione", valRiga.DeduzioneImporto)
+        gridArticoli.SetValue("Importo", valRiga.ImportoFinale)
+        gridArticoli.SetValue("Imponibile", Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' 'Cambia Dati - F7' and a double-click: the line's quantity, price and discount changed in
+    ''' frmModificaRigaArticolo (the last line from the new row), as the transfer's
+    ''' ModificaDatiArticolo does.
+    ''' </summary>
+    Private Sub ModificaDatiArticolo()
+        Try
+            gridArticoli.CancelCurrentEdit()
+            If (gridArticoli.GetRow Is Nothing OrElse gridArticoli.GetRow.RowType <> RowType.Record) AndAlso AttivaRiga(False) = -1 Then Exit Sub
+            Dim frmM As New frmModificaRigaArticolo(Testo(gridArticoli.GetValue("IDArticolo")), Testo(gridArticoli.GetValue("Articolo")), Testo(gridArticoli.GetValue("Descrizione")),
+                                                   Numero(gridArticoli.GetValue("PrezzoArticolo")), Numero(gridArticoli.GetValue("Prezzo")), Numero(gridArticoli.GetValue("Quantita")),
+                                                   Numero(gridArticoli.GetValue("Importo")), Numero(gridArticoli.GetValue("Sconto")), Numero(gridArticoli.GetValue("Deduzione")), 0,
+                                                   TipoVendita.SCA.ToString, False, negozioMittente.ma, DataFatturaNegozio, True)
+            If frmM.ShowDialog(frmDorvoRio) = DialogResult.OK Then
+                ScriviValoriRiga(frmM.Prezzo, frmM.Quantita, frmM.Sconto)
+                CalcolaTotale()
+                frmDorvoRio.AbilitazioneMenu(False)
+            End If
+        Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewFatture", "Errore in ModificaDatiArticolo", ex)
+            frmMsgBox.MostraMessaggio("Errore in impostazione dati articolo: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+        Finally
+            AttivaRiga(True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 'Sconta Riga - F2' (the current line, the last one from the new row) and 'Sconta Righe - F3'
+    ''' (every line): the discount picked in frmSelezionaSconto on the article's price, with 'sconto
+    ''' composto' over the line's own, as the transfer's ApplicaSconto does.
+    ''' </summary>
+    Private Sub ApplicaSconto(ByVal Tutte As Boolean)
+        Try
+            gridArticoli.CancelCurrentEdit()
+            If Not Tutte AndAlso (gridArticoli.GetRow Is Nothing OrElse gridArticoli.GetRow.RowType <> RowType.Record) AndAlso AttivaRiga(False) = -1 Then Exit Sub
+            Dim righe() As GridEXRow = If(Tutte, gridArticoli.GetDataRows, {gridArticoli.GetRow})
+            Dim frmSconto As New frmSelezionaSconto(Manager.CFGManager.Sconto1, Manager.CFGManager.Sconto2, Manager.CFGManager.Sconto3)
+            If frmSconto.ShowDialog(frmDorvoRio) = DialogResult.OK Then
+                For Each rw As GridEXRow In righe
+                    gridArticoli.Row = rw.Position
+                    If frmSconto.ScontoComposto Then frmSconto.ScontoBase = Numero(gridArticoli.GetValue("Sconto"))
+                    ScriviValoriRiga(Numero(gridArticoli.GetValue("PrezzoArticolo")), Numero(gridArticoli.GetValue("Quantita")), frmSconto.Sconto)
+                Next
+                CalcolaTotale()
+                frmDorvoRio.AbilitazioneMenu(False)
+            End If
+        Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewFatture", "Errore in ApplicaSconto", ex)
+        Finally
+            AttivaRiga(True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 'Taglia/Colore - F8': an article's code asked, its sizes and colours picked with the shop's
+    ''' stock, the picked ones added, as the transfer's ControllaDisponibilita does.
+    ''' </summary>
+    Private Sub ControllaDisponibilita()
+        Try
+            Dim f As New frmCodiceArticolo(Not Manager.CFGManager.DisabilitaStagione, "", negozioMittente.ma, "Disponibilita Taglia/Colore", stagioneCorrente.Substring(2, 4), stagioneCorrente.Substring(0, 2))
+            If f.ShowDialog(Me) = DialogResult.OK Then
+                If f.CodiceArticolo Is Nothing Then
+                    frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
+                ElseIf f.CodiceArticolo <> "NESSUNA SELEZIONE" And f.CodiceArticolo <> "" Then
+                    Dim frmSG As New SelectTaglieColori(f.CodiceArticolo, negozioMittente.ma, f.Anno, f.Stagione, f.UsaStagioneArticolo, False, False)
+                    frmSG.ShowDialog(Me)
+                    AggiungiRigheArticoli(frmSG.ArticoliSelezionati)
+                End If
+            End If
+            f.Dispose()
+        Catch ex As Exception
+            frmMsgBox.MostraMessaggio("Impossibile visualizzazione i dati di disponibilità.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            fendalia.common.MyLog.SystemError("viewFatture", "Errore nella visualizzazione dei dati di disponibilità.", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 'Importa lista Barcode - F11': the articles of a barcode list file added, those not found
+    ''' reported, as the transfer's CaricaArticoliDaFile does.
+    ''' </summary>
+    Private Sub CaricaArticoliDaFile(ByVal strFileTXT As String)
+        Try
+            Dim lstNonTrovati As New List(Of String)
+            Dim ListaArticoliMancanti As List(Of String) = AggiungiRigheArticoli(New Griglia2File(strFileTXT).AvviaProceduraImport(False, lstNonTrovati))
+            ListaArticoliMancanti.AddRange(lstNonTrovati)
+            If ListaArticoliMancanti.Count > 0 Then
+                fendalia.common.MyLog.UserError("viewFatture", "Carico fattura da file " & strFileTXT & ": articoli non trovati:" & String.Join(";", ListaArticoliMancanti.ToArray), Nothing)
+                frmMsgBox.MostraMessaggio("ATTENZIONE: " & ListaArticoliMancanti.Count & " ARTICOLI NON TROVATI !!!" & vbCrLf & "(vedere la tab Messaggi per i dettagli)", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, "ARTICOLI NON TROVATI NEL CARICO DA FILE", Nothing)
+            End If
+        Catch ex As Exception
+            frmMsgBox.MostraMessaggio("Errore nel caricamento dei dati da file: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            fendalia.common.MyLog.SystemError("viewFatture", "Nel carico di file di Barcode nella fattura.", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The articles picked or read from a file, each a line of its quantity at the shop's price, as
+    ''' a line typed is; returns the codes that are no article.
+    ''' </summary>
+    Private Function AggiungiRigheArticoli(ByVal lstArticolo As List(Of SelectTaglieColori.ArticoloSelezionato)) As List(Of String)
+        Dim mancanti As New List(Of String)
+        Dim dt As DataTable = CType(gridArticoli.DataSource, DataTable)
+        For Each articolo As SelectTaglieColori.ArticoloSelezionato In lstArticolo
+            Dim art As New Manager.ArticoliManager.Articolo(articolo.IdArticolo)
+            If art.IdArticolo = "" Then
+                If Not mancanti.Contains(articolo.IdArticolo) Then mancanti.Add(articolo.IdArticolo)
+            Else
+                Dim prezzo As Decimal = art.Prezzo(negozioMittente.Listino, DataFatturaNegozio)
+                AggiungiRigaDocumento(dt, art.IdArticolo, prezzo, prezzo, 0D, 0D, articolo.Quantita, Scontrino.CalcolaImporto(articolo.Quantita, prezzo, 0D, 0D, "VEN", True), dt.Rows.Count + 1, "")
+            End If
+        Next
+        CalcolaTotale()
+        VisualizzaStatoGiacenza()
+        AttivaRiga(True)
+        frmDorvoRio.AbilitazioneMenu(False)
+        Return mancanti
+    End Function
 
     ''' <summary>
     ''' Saves the invoice (FatturaT and its rows FatturaD) in one transaction: a new one is

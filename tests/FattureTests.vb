@@ -71,6 +71,42 @@ Public Class FattureTests
     End Sub
 
     ''' <summary>
+    ''' Issue 39 item 2: an invoice of a note of two lines at cost (10,00 each; their articles' price, which the invoice
+    ''' prints, 25,00): 'Sconta Riga - F2' gives the first 20% off its article's price, 'Cambia Dati - F7' the second a
+    ''' price of 8,00, Delete on the first asks and takes it away; the total follows each.
+    ''' </summary>
+    <Fact>
+    Public Sub J115_invoice_lines_discounted_changed_and_deleted()
+        Dim negozi() As String = TrasferimentiTests.Prepara()
+        Dim b As viewTrasferimenti = TrasferimentiTests.NuovaBolla(negozi(0))
+        Ctl(b, "cmbNegozioDestinazione").Value = negozi(1)
+        Dim gb As Janus.Windows.GridEX.GridEX = Ctl(b, "gridArticoli")
+        For i As Integer = 1 To 2
+            gb.MoveToNewRecord()
+            TrasferimentiTests.Digita(gb, "Barcode", TrasferimentiTests.Carica(negozi(0), 2D))
+        Next
+        gb.UpdateData()
+        Risponde(Sub() Ctl(b, "btnConferma").PerformClick())
+        Dim v As viewFatture = DaBolla(negozi(0))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        Dim totale As Func(Of Decimal) = Function() CDec(Ctl(v, "edTotale").Value)
+        Assert.Equal(20D, totale())
+        g.Row = 0
+        Risponde(Sub() Comando(v, "ScontoRiga"), Sconto(20D))
+        Assert.Equal(30D, totale())
+        g.Row = 1
+        Risponde(Sub() Comando(v, "Importo"), Sub(f)
+                                                  Ctl(f, "edPrezzo").Value = 8D
+                                                  Premi(f, "btnOK")
+                                              End Sub)
+        Assert.Equal(28D, totale())
+        g.Row = 0
+        Assert.Equal("Cancello la riga selezionata?", Risponde(Sub() Tasto(TrasferimentiTests.Riquadro(g), Keys.Delete), Clic("btnSi")).Single)
+        Assert.Equal(8D, CDec(Assert.Single(g.GetDataRows).Cells("Importo").Value))
+        Assert.Equal(8D, totale())
+    End Sub
+
+    ''' <summary>
     ''' Issue 40 item 3: a note's line of 2 pieces at cost, 25% off, comes to 15,00, whose taxable amount and VAT, each
     ''' rounded, came to 15,01: its invoice, and the invoice's saved lines, total the note's amount.
     ''' </summary>
