@@ -229,4 +229,41 @@ Public Class ScontiPromoTests
         Assert.Equal("Codice errato. caratteri mancanti!", msg.Single)
     End Sub
 
+    ''' <summary>
+    ''' Issue 39 item 4: the price-list view, which no ribbon command shows (loaded here by name, as CurrentView loads a
+    ''' view): Nuovo makes a list, an article checked and 'Aggiungi' add its row, 'Aggiorna' puts 10% on the article's
+    ''' price on the checked row, 'Inserisci' adds beside it a band from 10 pieces at 20,00, Salva stores them, Esci
+    ''' leaves.
+    ''' </summary>
+    <Fact>
+    Public Sub J128_price_list_made_with_its_rows_and_saved()
+        MagazzinoTests.NuovoNegozio("SERVER")
+        Dim id As String = MagazzinoTests.NuovoArticolo("L" & Guid.NewGuid.ToString("N").Substring(0, 8), "M").Single
+        Dim codice As Integer = CInt(TestDb.Sql("SELECT ISNULL(MAX(IDListT), 0) + 1 FROM ListinoT"))
+        Dim v As Control = Carica("DorvoRio.viewListini")
+        Risponde(Sub() Comando(v, "cmdNuovo"), Sub(f)
+                                                    Ctl(f, "edCodice").Text = codice.ToString
+                                                    Ctl(f, "edDescrizione").Text = "Saldi"
+                                                    Clic("OK_Button")(f)
+                                                End Sub)
+        CType(Ctl(v, "grdArticoli"), Janus.Windows.GridEX.GridEX).GetRows.First(Function(r) CStr(r.Cells("IDArticolo").Value) = id).IsChecked = True
+        Ctl(v, "btnAggiungiArticoli").PerformClick()
+        CType(Ctl(v, "grdListino"), Janus.Windows.GridEX.GridEX).GetRows.Single.IsChecked = True
+        Ctl(v, "optMaggPerc").Checked = True
+        Ctl(v, "chkSuPrezzoArticolo").Checked = True
+        Ctl(v, "edMaggiorazione").Value = 10D
+        Ctl(v, "btnAggiorna").PerformClick()
+        ' a price typed clears the markup
+        Ctl(v, "edPrezzo").Value = 20D
+        Assert.Equal(0D, CDec(Ctl(v, "edMaggiorazione").Value))
+        Ctl(v, "edDaQta").Value = 10D
+        Ctl(v, "btnInserisci").PerformClick()
+        Assert.Empty(Risponde(Sub() Comando(v, "cmdSalva")))
+        Assert.Equal("Saldi", TestDb.Sql("SELECT Nome FROM ListinoT WHERE IDListT = @p0", codice))
+        Assert.Equal({27.5D, 20D}, {CDec(TestDb.Sql("SELECT Prezzo FROM ListinoD WHERE IDListT = @p0 AND IDArticolo = @p1 AND DaQta = 1", codice, id)),
+                                    CDec(TestDb.Sql("SELECT Prezzo FROM ListinoD WHERE IDListT = @p0 AND IDArticolo = @p1 AND DaQta = 10", codice, id))})
+        Comando(v, "cmdEsci")
+        Assert.Null(Principale.objCurrentView.myView)
+    End Sub
+
 End Class
