@@ -325,18 +325,20 @@ Partial Public Class viewFatture
 
     ''' <summary>
     ''' The articles picked or read from a file, each a line of its quantity at the shop's price, as
-    ''' a line typed is; returns the codes that are no article.
+    ''' a line typed is, numbered after the last; returns the codes that are no article.
     ''' </summary>
     Private Function AggiungiRigheArticoli(ByVal lstArticolo As List(Of SelectTaglieColori.ArticoloSelezionato)) As List(Of String)
         Dim mancanti As New List(Of String)
         Dim dt As DataTable = CType(gridArticoli.DataSource, DataTable)
+        Dim sequenza As Integer = CInt(Numero(dt.Compute("MAX(Sequenza)", "")))
         For Each articolo As SelectTaglieColori.ArticoloSelezionato In lstArticolo
             Dim art As New Manager.ArticoliManager.Articolo(articolo.IdArticolo)
             If art.IdArticolo = "" Then
                 If Not mancanti.Contains(articolo.IdArticolo) Then mancanti.Add(articolo.IdArticolo)
             Else
                 Dim prezzo As Decimal = art.Prezzo(negozioMittente.Listino, DataFatturaNegozio)
-                AggiungiRigaDocumento(dt, art.IdArticolo, prezzo, prezzo, 0D, 0D, articolo.Quantita, Scontrino.CalcolaImporto(articolo.Quantita, prezzo, 0D, 0D, "VEN", True), dt.Rows.Count + 1, "")
+                AggiungiRigaDocumento(dt, art.IdArticolo, prezzo, prezzo, 0D, 0D, articolo.Quantita, Scontrino.CalcolaImporto(articolo.Quantita, prezzo, 0D, 0D, "VEN", True), sequenza + 1, "")
+                sequenza += 1
             End If
         Next
         CalcolaTotale()
