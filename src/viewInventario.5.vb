@@ -87,9 +87,10 @@ Partial Public Class viewInventario
     End Function
 
     Private Sub cancellaInventario()
+        If Not ControllaUnicoInventario() Then Exit Sub
 
-        ' DataInventario is read as year (4), month (2), day (2). A value shorter than 8
-        ' characters throws here. The dialog defaults to No.
+        ' DataInventario is read as year (4), month (2), day (2): with no shop or no inventory
+        ' open (no date) ControllaUnicoInventario has said so above. The dialog defaults to No.
         If frmMsgBox.MostraMessaggio(String.Format("Sei sicuro di cancellare l'inventario {0} del {1} - note:{2} ?", NumeroInventario, DateSerial(DataInventario.Substring(0, 4), DataInventario.Substring(4, 2), DataInventario.Substring(6, 2)).ToShortDateString(), Note), frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then
             ' The second warning appears only when some row has Quantita > 0.
             If ControllaRigheInventariate() Then

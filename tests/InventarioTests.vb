@@ -67,6 +67,15 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
+    Public Sub J105_cancel_with_no_inventory_open()
+        MagazzinoTests.NuovoNegozio("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        ' at the head office, no shop chosen: no inventory open, the program says so and goes on
+        Dim v As viewInventario = Inventario()
+        Assert.Equal("Scegli un negozio!", Risponde(Sub() Comando(v, "cmdCancellaInventario")).Single)
+    End Sub
+
+    <Fact>
     Public Sub J106_count_moved_to_an_earlier_date()
         Dim neg As String = Nothing, id As String = Nothing
         Dim v As viewInventario = Contato(neg, id)
