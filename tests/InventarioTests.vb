@@ -19,7 +19,10 @@ Public Class InventarioTests
     Public Sub J101_new_inventory_and_count_by_barcode()
         Dim neg As String = Nothing, id As String = Nothing
         Dim v As viewInventario = Contato(neg, id)
-        Assert.Equal(2, CInt(TestDb.Sql("SELECT Quantita FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1", neg, id)))
+        ' the shop is shown and the barcode box open to its reader; the counts go under the new inventory's number
+        Assert.Equal(neg, Ctl(v, "cmbIDNegozio").Value)
+        Assert.True(Ctl(v, "txtBarCode").Enabled)
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT Quantita FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1 AND IDInventario = 1", neg, id)))
         Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM Desvar WHERE Chiave = 'Inventario' AND Codice = @p0", neg)))
     End Sub
 

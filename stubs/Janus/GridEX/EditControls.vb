@@ -577,9 +577,8 @@ Namespace Janus.Windows.GridEX.EditControls
             mText.SelectAll()
         End Sub
 
-        ''' <summary>Clears the choice and the text.</summary>
+        ''' <summary>Clears the choice and the text; a value set before its list came stays for the list to choose.</summary>
         Public Sub Clear()
-            mPendingValue = Nothing
             Choose(Nothing)
             mText.Clear()
         End Sub
@@ -618,11 +617,15 @@ Namespace Janus.Windows.GridEX.EditControls
             If keep IsNot Nothing Then
                 Dim found As GridEXRow = FindByValue(keep)
                 If found IsNot Nothing Then
-                    mPendingValue = Nothing
                     mItem = found
                 End If
             End If
             ShowItem()
+            ' a value set before the list is the combo's value, as with Janus, once the list holds it
+            If mItem IsNot Nothing AndAlso mPendingValue IsNot Nothing Then
+                mPendingValue = Nothing
+                RaiseEvent ValueChanged(Me, EventArgs.Empty)
+            End If
         End Sub
 
         Private Sub Choose(row As GridEXRow)
