@@ -516,4 +516,32 @@ Partial Public Class viewInventario
         End If
     End Sub
 
+    ''' <summary>
+    ''' A code typed by hand with its size and colour takes the season and year of the article's
+    ''' last packing-list load at the shop. Skipped while a barcode read fills the boxes.
+    ''' </summary>
+    Private Sub cmbTaglia_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTaglia.ValueChanged, cmbColore.ValueChanged
+        If Not eseguiControllo OrElse txtCodice.Text = "" OrElse cmbTaglia.Value Is Nothing OrElse cmbColore.Value Is Nothing Then Exit Sub
+        ' Stagione + Anno, e.g. "A24": the year is the last two characters.
+        Dim stagioneAcquisto As String = CalcolaStagioneAcquisto(IDNegozio, txtCodice.Text, cmbTaglia.Value, cmbColore.Value)
+        If stagioneAcquisto Is Nothing Then Exit Sub
+        cmbStagione.Value = stagioneAcquisto.Substring(0, stagioneAcquisto.Length - 2)
+        txtAnno.Text = stagioneAcquisto.Substring(stagioneAcquisto.Length - 2)
+    End Sub
+
+    ''' <summary>
+    ''' With code, size, colour, year and season typed by hand the article is looked up and its
+    ''' description, price and barcode filled in, as a barcode read fills them.
+    ''' </summary>
+    Private Sub cmbStagione_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbStagione.ValueChanged, txtAnno.TextChanged
+        If Not eseguiControllo OrElse txtCodice.Text = "" OrElse cmbTaglia.Value Is Nothing OrElse cmbColore.Value Is Nothing Then Exit Sub
+        Dim strIDArticolo As String = Manager.ArticoliManager.getIDArticolo(txtCodice.Text, cmbTaglia.Value, cmbColore.Value, txtAnno.Text, CStr(cmbStagione.Value), , IDNegozio)
+        If strIDArticolo Is Nothing Then Exit Sub
+        Dim mArticolo As New Manager.ArticoliManager.Articolo(strIDArticolo)
+        txtIdArticolo.Text = strIDArticolo
+        txtDescrizione.Text = mArticolo.Descrizione
+        txtPrezzo.Text = String.Format("{0:#0.00}", mArticolo.Prezzo(IDNegozio, Nothing))
+        txtBarCode.Text = mArticolo.Barcode
+    End Sub
+
 End Class

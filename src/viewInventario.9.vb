@@ -21,6 +21,13 @@ Partial Public Class viewInventario
             DB = New InventariDataContext()
             Dim righe As IQueryable(Of DBMovimentiInventario) = From mov In DB.DBMovimentiInventario Where mov.IDNegozio = IDNegozio AndAlso mov.IDInventario = NumeroInventario
             If CodiceArticolo <> "" Then righe = righe.Where(Function(mov) mov.Codice = CodiceArticolo)
+            If chkEscludiStagione.Checked AndAlso cmbStagioneEsclusa.Value IsNot Nothing Then
+                ' The season left out is named as in the list of seasons (year, then A as I, P as E).
+                Dim annoEscluso As String = CStr(cmbStagioneEsclusa.Value).Substring(0, 2)
+                Dim stagioneEsclusa As String = CStr(cmbStagioneEsclusa.Value).Substring(2)
+                Dim stagioneAnagrafica As String = If(stagioneEsclusa = "I", "A", If(stagioneEsclusa = "E", "P", stagioneEsclusa))
+                righe = righe.Where(Function(mov) Not (mov.Anno = annoEscluso AndAlso (mov.Stagione = stagioneEsclusa OrElse mov.Stagione = stagioneAnagrafica)))
+            End If
             If chkRaggruppo.Checked Then
                 righe = righe.OrderBy(Function(mov) mov.Anno).ThenBy(Function(mov) mov.Stagione).ThenBy(Function(mov) mov.Codice).ThenBy(Function(mov) mov.CL).ThenBy(Function(mov) mov.TG)
             Else
@@ -52,6 +59,10 @@ Partial Public Class viewInventario
                 MyCastDB.NuovoDataAdapter(cmd).Fill(stagioni)
             End Using
             grdStagioni.DataSource = stagioni
+            ' The same seasons for 'Escludi articoli della stagione', shown as they are named.
+            Dim stagioniEscluse As DataTable = stagioni.Copy()
+            stagioniEscluse.Columns.Add("Collezione", GetType(String), "Stagione")
+            cmbStagioneEsclusa.DataSource = stagioniEscluse
         Catch ex As Exception
             MyLog.SystemError("viewInventario", "Errore in caricamento lista stagioni anagrafica", ex)
         End Try

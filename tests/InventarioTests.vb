@@ -26,6 +26,45 @@ Public Class InventarioTests
         Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM Desvar WHERE Chiave = 'Inventario' AND Codice = @p0", neg)))
     End Sub
 
+    <Fact>
+    Public Sub J101_count_typed_by_hand_takes_the_article_loaded()
+        Dim neg As String = MagazzinoTests.NuovoNegozio()
+        Dim id As String = CStr(TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", TrasferimentiTests.Carica(neg, 2D)))
+        Dim v As viewInventario = Inventario()
+        ' code, size and colour typed: the season and year of its load, then its description and price
+        Ctl(v, "txtCodice").Text = CStr(TestDb.Sql("SELECT Articolo FROM Articolo WHERE IDArticolo = @p0", id))
+        Ctl(v, "cmbTaglia").Value = "M"
+        Ctl(v, "cmbColore").Value = "BL"
+        Assert.Equal("24", Ctl(v, "txtAnno").Text)
+        Assert.Equal("A", Ctl(v, "cmbStagione").Value)
+        Assert.Equal("Maglia", Ctl(v, "txtDescrizione").Text)
+        Ctl(v, "txtQuantita").Text = "3"
+        Risponde(Sub() Ctl(v, "btnConf").PerformClick())
+        Assert.Equal(25D, CDec(TestDb.Sql("SELECT Prezzo FROM MovimentiInventario WHERE IDNegozio = @p0 AND IDArticolo = @p1 AND Quantita = 3", neg, id)))
+    End Sub
+
+    <Fact>
+    Public Sub J101_list_without_a_season_or_of_one_article()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        Dim altro As String = MagazzinoTests.NuovoArticolo("I" & Guid.NewGuid.ToString("N").Substring(0, 8), "M")(0)
+        Ctl(v, "txtBarCode").Text = "80" & altro
+        Tasto(Ctl(v, "txtBarCode"), Keys.Return)
+        Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(v, "grdMovInv")
+        Ctl(v, "btnRicaricaTestata").PerformClick()
+        Assert.Equal(2, griglia.GetDataRows.Length)
+        ' the articles' season 24/A, listed as 24I, left out
+        Ctl(v, "chkEscludiStagione").Checked = True
+        Ctl(v, "cmbStagioneEsclusa").Value = "24I"
+        Assert.Empty(griglia.GetDataRows)
+        Ctl(v, "chkEscludiStagione").Checked = False
+        ' a double-click on a count keeps only its article's, another shows all again
+        Chiama(griglia, "RaiseRowDoubleClick", griglia.GetDataRows.First(Function(r) CStr(r.Cells("IDArticolo").Value) = altro))
+        Assert.Equal(altro, CStr(griglia.GetDataRows.Single.Cells("IDArticolo").Value))
+        Chiama(griglia, "RaiseRowDoubleClick", griglia.GetDataRows.Single)
+        Assert.Equal(2, griglia.GetDataRows.Length)
+    End Sub
+
     ''' <summary>A new inventory of a new shop, an article with stock 5 there, counted 2 by barcode.</summary>
     Private Shared Function Contato(ByRef neg As String, ByRef id As String) As viewInventario
         neg = MagazzinoTests.NuovoNegozio()
