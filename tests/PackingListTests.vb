@@ -136,14 +136,14 @@ Public Class PackingListTests
     End Sub
 
     ''' <summary>
-    ''' A new document made by hand in the view of that ribbon command (viewCreaPL, viewCreaOrdine) for a new supplier:
+    ''' A new document made by hand in the view of that ribbon command (viewCreaPL, viewCreaOrdine) for a new supplier (its code of five characters, as the supplier screen takes):
     ''' the header typed in, each box written to the document as the user leaves it for the grid, then one line
     ''' of the new article art (unless Nothing) typed in the grid, and one line of each article of the register in
     ''' esistenti with its code, size, colour and quantity only. Returns the view.
     ''' </summary>
     Friend Shared Function DocumentoAMano(ByVal key As String, ByVal neg As String, ByVal numero As String, ByVal art As String, ByVal quantita As Integer, ByVal ParamArray esistenti() As String) As DorvoRio.viewBase
         Dim fornitore As String = "Fornitore " & TrasferimentiTests.Codice()
-        Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 2)
+        Dim codiceFornitore As String = "F" & fornitore.Substring(fornitore.Length - 4)
         Call New ClientiManager().nuovo(New ClientiManager.Cliente(fornitore, "", "", "", "", "", "", "", "", "", "", codiceFornitore, ClientiManager.TipoCliente.Fornitore, "", "", "", "", "", Nothing, Nothing, "", "", "", ""))
         Dim v As DorvoRio.viewBase = Nothing
         Risponde(Sub() v = Vista(key))
@@ -274,6 +274,23 @@ Public Class PackingListTests
         Risponde(Sub() Ctl(c, "btnLeggi").PerformClick())
         Risponde(Sub() Ctl(c, "btnImporta").PerformClick())
         Assert.Equal("20 59", CStr(TestDb.Sql("SELECT CAST(CAST(Costo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(Prezzo AS int) AS nvarchar(10)) FROM Articolo WHERE Articolo = @p0", b)))
+    End Sub
+
+    <Fact>
+    Public Sub J90_J86_a_five_character_supplier_code_kept_through_the_packing_list_file()
+        Dim neg As String = Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim a As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000)), Nothing, 2, a)
+        Dim fornitore As String = CStr(Ctl(v, "cmbFornitore").Value)
+        ' Crea File, then PackingList > Carica: the file and the packing list archived keep the whole code
+        Risponde(Sub() Ctl(v, "btnEsportaTxt").PerformClick())
+        Assert.Equal(fornitore, New PLManager().CaricaDatiDaFile(IO.Directory.GetFiles(CFGManager.FilesDestPath, "PL*.txt").Single).Single.Fornitore)
+        Dim c As viewPackingList = Vista("ImportaPL")
+        Risponde(Sub() Ctl(c, "btnLeggi").PerformClick())
+        Risponde(Sub() Ctl(c, "btnImporta").PerformClick())
+        Assert.Equal(fornitore, CStr(TestDb.Sql("SELECT Fornitore FROM PLT WHERE IDNegozio = @p0", neg)))
     End Sub
 
     <Fact>

@@ -35,10 +35,10 @@ Namespace Manager
         ''' </summary>
         Friend Const LogUtenteORD As String = "ORD"
 
-        Private Shared ReadOnly CampiOrdine As String() = {"NUMORD=1;10", "DATAORD=11;8", "NEGOZIO=19;10", "FORNITORE=29;3", "ANNO=32;5", "STAGIONE=37;5",
-            "AZIONE=42;10", "MARCHIO=52;5", "COLLEZIONE=57;10", "TIPOCAMPIONARIO=67;5", "SCONTOORDINE=72;5;2", "BARCODE=77;20", "ARTICOLO=97;20",
-            "TAGLIA=117;5", "COLORE=122;5", "DESCRIZIONE=127;50", "REPARTO=177;5", "GRUPPO=182;10", "FAMIGLIA=192;10", "SESSO=202;5", "FASCIA=207;5",
-            "CONTINUATIVO=212;5", "MODELLO=217;5", "COMPOSIZIONE=222;5", "QUANTITA=227;9;2", "COSTO=236;12;4", "PREZZO=248;12;2", "SCONTO=260;5;2"}
+        Private Shared ReadOnly CampiOrdine As String() = {"NUMORD=1;10", "DATAORD=11;8", "NEGOZIO=19;10", "FORNITORE=29;5", "ANNO=34;5", "STAGIONE=39;5",
+            "AZIONE=44;10", "MARCHIO=54;5", "COLLEZIONE=59;10", "TIPOCAMPIONARIO=69;5", "SCONTOORDINE=74;5;2", "BARCODE=79;20", "ARTICOLO=99;20",
+            "TAGLIA=119;5", "COLORE=124;5", "DESCRIZIONE=129;50", "REPARTO=179;5", "GRUPPO=184;10", "FAMIGLIA=194;10", "SESSO=204;5", "FASCIA=209;5",
+            "CONTINUATIVO=214;5", "MODELLO=219;5", "COMPOSIZIONE=224;5", "QUANTITA=229;9;2", "COSTO=238;12;4", "PREZZO=250;12;2", "SCONTO=262;5;2"}
 
         ''' <summary>
         ''' Shop data read from the NEGOZI files: ragione sociale, address, city, CAP, province and
