@@ -570,7 +570,7 @@ Partial Public Class viewCreaPL
             End If
             If trovato IsNot Nothing Then
                 ' the new row prepared from the last article and typed over with another one: this one's values, not that one's
-                If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso Not chkForzaArticoliEsistenti.Checked AndAlso ultimoArticolo IsNot Nothing AndAlso trovato IsNot ultimoArticolo Then riempiRigaDaArticolo(trovato, False)
+                If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso ultimoArticolo IsNot Nothing AndAlso trovato IsNot ultimoArticolo Then riempiRigaDaArticolo(trovato, False)
                 riempiRigaDaArticolo(trovato, True)
             ElseIf Not permettiNuovo Then
                 Return rigaNonValida("Articolo", "Articolo " & articolo & " " & taglia & " " & colore & " NON PRESENTE: sono ammessi solo articoli già esistenti.")

@@ -158,6 +158,32 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J96_J92_with_solo_articoli_ticked_a_line_typed_over_the_prepared_one_takes_its_own_article_s_values()
+        Dim neg As String = PackingListTests.Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim numero As String = CStr(4000000 + CInt(Date.Now.Ticks Mod 5000000))
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 59D)
+        ' a's line, 'solo articoli già esistenti' ticked, the next line (prepared from a) typed over with b
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, numero, Nothing, 0)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        Risponde(Sub()
+                     PackingListTests.Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "2")
+                     Ctl(v, "chkForzaArticoliEsistenti").Checked = True
+                     PackingListTests.Riga(g, "Articolo", b, "Taglia", "M", "Colore", "BL", "Quantita", "1")
+                 End Sub, Conferma())
+        ' Crea File (F9), then Ordini > Carica: b's line with b's cost and price, and b's prices as they were
+        Risponde(Sub() Scorciatoia(v, "cmdCreaFilePL"))
+        Dim o As viewOrdini = Nothing
+        Risponde(Sub() o = Vista("ImportaORD"))
+        CType(Ctl(o, "gridTestate"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
+        Risponde(Sub() Ctl(o, "btnSalvaToSQL").PerformClick())
+        Assert.Equal("20 59", CStr(TestDb.Sql("SELECT CAST(CAST(D.Costo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(D.Prezzo AS int) AS nvarchar(10)) FROM OrdineD D INNER JOIN OrdineT T ON T.IDOrdineT = D.IDOrdineT WHERE T.NumOrd = @p0 AND D.Articolo = @p1", numero, b)))
+        Assert.Equal("20 59", CStr(TestDb.Sql("SELECT CAST(CAST(Costo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(Prezzo AS int) AS nvarchar(10)) FROM Articolo WHERE Articolo = @p0", b)))
+    End Sub
+
+    <Fact>
     Public Sub J96_a_line_without_description_is_refused_and_shown()
         Dim neg As String = PackingListTests.Prepara()
         Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000)), TrasferimentiTests.Codice(), 4)

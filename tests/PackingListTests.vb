@@ -277,6 +277,31 @@ Public Class PackingListTests
     End Sub
 
     <Fact>
+    Public Sub J90_with_solo_articoli_ticked_a_line_typed_over_the_prepared_one_takes_its_own_article_s_values()
+        Dim neg As String = Prepara()
+        CFGManager.FilesDestPath = CFGManager.FilesSrcPath
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 59D)
+        ' a's line, 'solo articoli già esistenti' ticked, the next line (prepared from a) typed over with b
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000)), Nothing, 0)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        Risponde(Sub()
+                     Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "2")
+                     Ctl(v, "chkForzaArticoliEsistenti").Checked = True
+                     Riga(g, "Articolo", b, "Taglia", "M", "Colore", "BL", "Quantita", "1")
+                 End Sub, Conferma())
+        ' Crea File writes b's line with b's cost and price; PackingList > Carica leaves them on b
+        Risponde(Sub() Ctl(v, "btnEsportaTxt").PerformClick())
+        Dim righe As List(Of PL.RigaPL) = New PLManager().CaricaDatiDaFile(IO.Directory.GetFiles(CFGManager.FilesDestPath, "PL*.txt").Single).Single.Righe
+        Assert.Equal("Pantalone 20 59", righe.Where(Function(r) r.Articolo = b).Select(Function(r) r.Descrizione & " " & CInt(r.Costo) & " " & CInt(r.Prezzo)).Single)
+        Dim c As viewPackingList = Vista("ImportaPL")
+        Risponde(Sub() Ctl(c, "btnLeggi").PerformClick())
+        Risponde(Sub() Ctl(c, "btnImporta").PerformClick())
+        Assert.Equal("20 59", CStr(TestDb.Sql("SELECT CAST(CAST(Costo AS int) AS nvarchar(10)) + ' ' + CAST(CAST(Prezzo AS int) AS nvarchar(10)) FROM Articolo WHERE Articolo = @p0", b)))
+    End Sub
+
+    <Fact>
     Public Sub J90_J86_a_five_character_supplier_code_kept_through_the_packing_list_file()
         Dim neg As String = Prepara()
         CFGManager.FilesDestPath = CFGManager.FilesSrcPath
