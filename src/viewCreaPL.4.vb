@@ -208,6 +208,40 @@ Partial Public Class viewCreaPL
         RicalcolaTotaliDocumento()
     End Sub
 
+    ''' <summary>AddingRecord counts the rows before the new one is among them: the totals follow it once added.</summary>
+    Private Sub gridRighe_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridRighe.RecordAdded
+        RicalcolaTotaliDocumento()
+    End Sub
+
+    ''' <summary>
+    ''' The grid keeps the row being typed when it is left (UpdateOnLeave off): a row typed is
+    ''' added, an untouched one dropped, and the totals follow.
+    ''' </summary>
+    Private Sub gridRighe_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridRighe.Leave
+        togliNuovaRiga()
+        RicalcolaTotaliDocumento()
+    End Sub
+
+    ''' <summary>Delete on a row removes it as 'Cancella Riga' does, asking first.</summary>
+    Private Sub gridRighe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridRighe.KeyDown
+        If e.KeyCode = Keys.Delete AndAlso gridRighe.GetRow IsNot Nothing AndAlso gridRighe.GetRow.RowType = RowType.Record Then
+            e.Handled = True
+            cancellaRiga()
+            RicalcolaTotaliDocumento()
+        End If
+    End Sub
+
+    Private Sub gridRighe_CellValueChanged(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles gridRighe.CellValueChanged
+    End Sub
+
+    Private Sub gridRighe_CurrentCellChanging(ByVal sender As Object, ByVal e As CurrentCellChangingEventArgs) Handles gridRighe.CurrentCellChanging
+    End Sub
+
+    ''' <summary>The checks of a save, without saving.</summary>
+    Private Sub btnControlla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnControlla.Click
+        salva(True)
+    End Sub
+
     Private Sub gridDocumenti_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridDocumenti.SelectionChanged
         If DOCTBindingSource.Current IsNot Nothing Then
             IDTSel = CType(DOCTBindingSource.Current, DocumentiT).ID
@@ -297,6 +331,17 @@ Partial Public Class viewCreaPL
                 creaPL(True)
             Case "cmdDuplicaPL"
                 Duplica()
+            Case "cmdTaglieColori"
+                aggiungiRigheTagliaColore()
+                RicalcolaTotaliDocumento()
+            Case "cmdStampaBarcode"
+                StampaBarcodeRighe()
+            Case "cmdImportaLista"
+                importaListaBarcode()
+                RicalcolaTotaliDocumento()
+            Case "cmdImportaListaConAnagrafica"
+                importaListaBarcodeConAnagrafica()
+                RicalcolaTotaliDocumento()
         End Select
     End Sub
 
@@ -376,8 +421,9 @@ Partial Public Class viewCreaPL
     ''' Checks header and rows, then stores the packing list and its rows (new ones inserted,
     ''' existing ones stamped). Missing size, colour, quantity or description block the save;
     ''' unknown articles, missing barcodes and zero cost or price only ask for confirmation.
+    ''' soloControllo runs the checks only (Controlla).
     ''' </summary>
-    Private Function salva() As Boolean
+    Private Function salva(Optional ByVal soloControllo As Boolean = False) As Boolean
         If Not validaTestata() Then Return False
         Try
             If Not togliNuovaRiga() Then Return False
@@ -399,6 +445,7 @@ Partial Public Class viewCreaPL
                 OrElse righeDaCorreggere("Prezzo", filtroPrezzo, "Alcune righe presentano COSTO o PREZZO a 0!", False) Then
                 Return False
             End If
+            If soloControllo Then Return True
 
             Dim docT As DocumentiT
             If DOCTBindingSource.Current Is Nothing Then

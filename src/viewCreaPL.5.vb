@@ -487,6 +487,27 @@ Partial Public Class viewCreaPL
     End Sub
 
     ''' <summary>
+    ''' Ticked, new rows and the article pick-list take the article season and year; unticked, new
+    ''' rows take the document's and every article is offered.
+    ''' </summary>
+    Private Sub chkForzaStagioneArticoli_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkForzaStagioneArticoli.CheckedChanged
+        If chkForzaStagioneArticoli.Checked Then
+            defaultAnno = CStr(edAnnoArticolo.Value).PadLeft(4, "0"c).Substring(2, 2)
+            If cmbStagioneArticolo.SelectedValue IsNot DBNull.Value AndAlso cmbStagioneArticolo.SelectedValue IsNot Nothing Then
+                defaultStagione = CStr(cmbStagioneArticolo.SelectedValue)
+            End If
+            gridRighe.RootTable.Columns("Anno").DefaultValue = defaultAnno
+            gridRighe.RootTable.Columns("Stagione").DefaultValue = defaultStagione
+        Else
+            defaultAnno = Nothing
+            defaultStagione = Nothing
+            gridRighe.RootTable.Columns("Anno").DefaultValue = CStr(edAnnoStagione.Value).PadLeft(4, "0"c).Substring(2, 2)
+            gridRighe.RootTable.Columns("Stagione").DefaultValue = Strings.Left(DBNull2STR(cmbStagione.SelectedValue), 1)
+        End If
+        caricaArticoli()
+    End Sub
+
+    ''' <summary>
     ''' New rows start with the quantity chosen, which is also the quantity that gridRighe_AddingRecord
     ''' takes for an untouched row.
     ''' </summary>

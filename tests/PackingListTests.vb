@@ -277,6 +277,84 @@ Public Class PackingListTests
     End Sub
 
     <Fact>
+    Public Sub J90_totals_follow_each_row_a_row_left_for_the_header_is_added_and_Delete_asks()
+        Dim neg As String = Prepara()
+        Dim a As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, "4714", Nothing, 0)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        Risponde(Sub() Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "2"), Conferma())
+        Assert.Equal("2", Ctl(v, "txtTotQta").Text)
+        ' a row typed, then a click into the header: added and counted
+        Risponde(Sub()
+                     For Each c As String() In {({"Articolo", a}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Quantita", "3"})}
+                         TrasferimentiTests.Digita(g, c(0), c(1))
+                     Next
+                     Ctl(v, "NumeroViaggioEditBox").Focus()
+                 End Sub, Conferma())
+        Assert.Equal({"2", "5"}, {CStr(g.GetDataRows.Length), Ctl(v, "txtTotQta").Text})
+        ' Delete on the first row: asked, then gone from the rows and the totals
+        g.Row = 0
+        Assert.Equal({"Sei proprio sicuro di voler cancellare la riga selezionata?"}, Risponde(Sub() Tasto(g, Keys.Delete), Clic("btnSi")))
+        Assert.Equal({"1", "3"}, {CStr(g.GetDataRows.Length), Ctl(v, "txtTotQta").Text})
+    End Sub
+
+    <Fact>
+    Public Sub J90_Controlla_points_at_a_row_without_a_price_and_saves_nothing()
+        Dim neg As String = Prepara()
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 0D)
+        Dim numero As String = CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000))
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, numero, Nothing, 1, a, b)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        g.Row = 0
+        Assert.Equal({"Alcune righe presentano COSTO o PREZZO a 0!" & vbCrLf & "Sei sicuro di voler salvare i dati inseriti?"},
+                     Risponde(Sub() Ctl(v, "btnControlla").PerformClick(), Clic("btnNo")))
+        Assert.Equal(b, CStr(g.GetValue("Articolo")))
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM DocumentiT WHERE NumeroDocumento = @p0", numero)))
+    End Sub
+
+    <Fact>
+    Public Sub J90_rows_added_from_a_barcode_list_file_and_from_an_article_s_sizes_and_colours()
+        Dim neg As String = Prepara()
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        Dim idA As String = SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 59D)
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000)), Nothing, 0)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        ' Importa lista Barcode - F6: a's line with its quantity
+        Dim elenco As String = IO.Path.GetTempFileName
+        IO.File.WriteAllLines(elenco, {idA & ";2"})
+        Risponde(Sub() Comando(v, "cmdImportaLista"), FileScelto(elenco))
+        ' Taglie/Colori - F11: b chosen by code (any season), 3 of its size M
+        Risponde(Sub() Comando(v, "cmdTaglieColori"), Sub(f)
+                                                           Ctl(f, "chkUsaStagioneArticolo").Checked = False
+                                                           Ctl(f, "txtCodice").Text = b
+                                                           Clic("btnOK")(f)
+                                                       End Sub, ScontiPromoTests.Quantita("M", 3))
+        Assert.Equal({a & " Maglia 2 5 25", b & " Pantalone 3 20 59"}, g.GetDataRows.Select(Function(r) r.Cells("Articolo").Value & " " & r.Cells("Descrizione").Value & " " &
+                                                                                                  CInt(r.Cells("Quantita").Value) & " " & CInt(r.Cells("Costo").Value) & " " & CInt(r.Cells("Prezzo").Value)))
+        Assert.Equal("5", Ctl(v, "txtTotQta").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J90_labels_printed_from_the_packing_list_being_made()
+        Dim neg As String = Prepara()
+        Dim a As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000)), Nothing, 2, a)
+        ' the label printer's mask, the labels written to a file
+        CFGManager.FileEtichettaBarcode = IO.Path.GetTempFileName
+        IO.File.WriteAllText(CFGManager.FileEtichettaBarcode, "^XA^FDTXTCODICEARTICOLO TXTPREZZOINTERO TXTQUANTITA^FS^XZ")
+        CFGManager.StampaDirettamenteEtichette = False
+        Dim etichette As String = IO.Path.GetTempFileName & ".txt"
+        Risponde(Sub() Comando(v, "cmdStampaBarcode"), Clic("btnSi"), FileScelto(etichette))
+        ' the row's label, its price, as many as its pieces
+        Assert.Matches(a & " +25 0002", IO.File.ReadAllText(etichette))
+    End Sub
+
+    <Fact>
     Public Sub J90_with_solo_articoli_ticked_a_line_typed_over_the_prepared_one_takes_its_own_article_s_values()
         Dim neg As String = Prepara()
         CFGManager.FilesDestPath = CFGManager.FilesSrcPath
