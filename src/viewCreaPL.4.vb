@@ -16,6 +16,8 @@ Partial Public Class viewCreaPL
     Dim IDTSel As Integer = 0
     Dim validaDati As Boolean = True
     Dim cancellaDati As Boolean = False
+    ''' <summary>True while the row left with the grid is being closed (gridRighe_Leave).</summary>
+    Dim rigaLasciata As Boolean = False
 
     ' parametri del numerodocumento e numeroviaggio
     Dim startKey As Integer = 0
@@ -215,11 +217,19 @@ Partial Public Class viewCreaPL
 
     ''' <summary>
     ''' The grid keeps the row being typed when it is left (UpdateOnLeave off): a row typed is
-    ''' added, an untouched one dropped, and the totals follow.
+    ''' added, an untouched one dropped, and the totals follow. Mono gives the focus back to the grid
+    ''' after a message about the row and then raises Leave again for the same click, so a Leave that
+    ''' comes before the messages queued meanwhile have run is the same one.
     ''' </summary>
     Private Sub gridRighe_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridRighe.Leave
-        togliNuovaRiga()
-        RicalcolaTotaliDocumento()
+        If rigaLasciata Then Return
+        rigaLasciata = True
+        Try
+            togliNuovaRiga()
+            RicalcolaTotaliDocumento()
+        Finally
+            BeginInvoke(Sub() rigaLasciata = False)
+        End Try
     End Sub
 
     ''' <summary>Delete on a row removes it as 'Cancella Riga' does, asking first.</summary>
