@@ -465,6 +465,20 @@ Public Class CassaTests
         Assert.Equal(-1D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
+    ' F9 is the key of 'Giacenza - F9', shown; 'Sc. Fiscale - F9', hidden, keeps the receipt fiscal.
+    <Fact>
+    Public Sub J45_J54_F9_opens_the_stock_and_the_receipt_stays_fiscal()
+        Dim negozio As String = NuovoNegozio()
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            r.Bottoni("frmGiacenza") = "btnEsci"
+            Righe(v, negozio & "A;1")
+            Scorciatoia(CType(v, DorvoRio.viewBase), "Giacenza")
+            Assert.True(r.Testi.ContainsKey("frmGiacenza"))
+            Comando(v, "Salva")
+        End Using
+        Assert.True(CInt(TestDb.Sql("SELECT NumeroScontrinoCassa FROM ScontrinoT WHERE IDNegozio = @p0", negozio)) > 0)
+    End Sub
+
     ' The payment window (ChiediDatiPagamento): the amount applied typed key by key, 40 of 50, stays as typed and
     ' deducts 10 from the receipt saved.
     <Fact>

@@ -316,11 +316,12 @@ Namespace Janus.Windows.UI.CommandBars
             RaiseEvent CommandClick(Me, e)
         End Sub
 
-        ''' <summary>Runs the enabled command bound to these keys, as clicked on the first bar that shows it.</summary>
+        ''' <summary>Runs the enabled command bound to these keys that is shown (a hidden one's key is free), as clicked
+        ''' on the first bar that shows it.</summary>
         Private Function ProcessShortcut(keys As Keys) As Boolean
             Dim master As UICommand = Nothing
             For Each c As UICommand In mCommands
-                If c.Shortcut <> Shortcut.None AndAlso CType(c.Shortcut, Keys) = keys AndAlso c.CommandType <> CommandType.Separator Then
+                If c.Shortcut <> Shortcut.None AndAlso CType(c.Shortcut, Keys) = keys AndAlso c.CommandType <> CommandType.Separator AndAlso c.IsVisible(Nothing) Then
                     master = c
                     Exit For
                 End If
