@@ -204,6 +204,26 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J96_Escape_in_the_empty_shop_list_lets_the_focus_go_on()
+        PackingListTests.Prepara()
+        Dim v As DorvoRio.viewBase = Nothing
+        Risponde(Sub() v = Vista("CreaORD"))
+        Risponde(Sub() Comando(v, "cmdNuovo"), Clic("btnNo"))
+        ' no shop chosen: the Negozio list opened by its arrow and closed by Escape
+        Dim negozio As Janus.Windows.GridEX.EditControls.MultiColumnCombo = Ctl(v, "cmbIDNegozio")
+        negozio.Focus()
+        negozio.Controls.OfType(Of Button).Single.PerformClick()
+        Dim tasto As Message = Message.Create(negozio.DropDownList.Handle, &H100, CType(Keys.Escape, IntPtr), IntPtr.Zero)
+        negozio.DropDownList.PreProcessMessage(tasto)
+        Application.DoEvents()
+        Assert.True(negozio.ContainsFocus)
+        ' Numero Ordine takes the focus from the empty box
+        Dim numero As Control = Ctl(v, "NumeroDocumentoEditBox")
+        numero.Focus()
+        Assert.True(numero.Focused)
+    End Sub
+
+    <Fact>
     Public Sub J97_order_preferences_saved()
         TrasferimentiTests.Prepara()
         PreferenzaSalvata("PreferenzeORD", "chkRigheParieDispari", Function() CFGManager.PreferenzeOrdiniRigheParieDispari)

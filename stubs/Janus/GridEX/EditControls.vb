@@ -431,6 +431,14 @@ Namespace Janus.Windows.GridEX.EditControls
             AddHandler mText.GotFocus, Sub(s, e) OnGotFocus(e)
             AddHandler mText.LostFocus, AddressOf TextLostFocus
             AddHandler mText.Click, Sub(s, e) OnClick(e)
+            AddHandler DataBindings.CollectionChanged, AddressOf BindingAdded
+        End Sub
+
+        ''' <summary>An empty box (Nothing) gives its binding's field Nothing, or DBNull where the field can't hold
+        ''' Nothing, as .NET's binding does: Mono's gives DBNull, which a String property refuses, and its validation
+        ''' then keeps the focus in the box.</summary>
+        Private Sub BindingAdded(sender As Object, e As CollectionChangeEventArgs)
+            If e.Action = CollectionChangeAction.Add Then CType(e.Element, Binding).DataSourceNullValue = Nothing
         End Sub
 
         Public Property CharacterCasing As CharacterCasing
@@ -696,7 +704,9 @@ Namespace Janus.Windows.GridEX.EditControls
             End If
         End Sub
 
+        ''' <summary>Closed by its keys (Escape), the list gives the focus back to the box, as a picked item does.</summary>
         Private Sub PopupClosed(sender As Object, e As ToolStripDropDownClosedEventArgs)
+            If e.CloseReason = ToolStripDropDownCloseReason.Keyboard Then mText.Focus()
             RaiseEvent CloseUp(Me, EventArgs.Empty)
             RaiseEvent DropDownHide(Me, New ComboDropDownHideEventArgs())
         End Sub
