@@ -362,6 +362,17 @@ Partial Class viewTrasferimenti
         frmDorvoRio.AbilitazioneMenu(False)
     End Sub
 
+    ''' <summary>
+    ''' A row with no article (a code typed in a cell other than Barcode, where alone it is looked up) is not added
+    ''' as a line: its typing is dropped.
+    ''' </summary>
+    Private Sub gridArticoli_AddingRecord(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles gridArticoli.AddingRecord
+        If DBNull2STR(gridArticoli.GetValue("IDArticolo")) = "" OrElse DBNull2STR(gridArticoli.GetValue("Articolo")) = "" Then
+            e.Cancel = True
+            gridArticoli.CancelCurrentEdit()
+        End If
+    End Sub
+
     Private Sub gridArticoli_RowDoubleClick(ByVal sender As Object, ByVal e As RowActionEventArgs) Handles gridArticoli.RowDoubleClick
         ModificaDatiArticolo()
     End Sub

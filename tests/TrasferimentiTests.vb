@@ -177,6 +177,26 @@ Public Class TrasferimentiTests
         Assert.Equal(30D, CDec(TestDb.Sql("SELECT Importo FROM TrasferimentoD WHERE Quantita = 3 AND IDTrasferimentoTServer = (SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0)", negozi(0))))
     End Sub
 
+    ' A barcode typed in the new row's IDArticolo cell, not its Barcode cell, and the row committed: the row has no article and
+    ' is not added as a line; the note is saved with the line scanned after it, and its stock moved for that article only.
+    <Fact>
+    Public Sub J70_row_with_no_article_is_not_added_as_a_line()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 3D)
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Ctl(v, "cmbNegozioDestinazione").Value = negozi(1)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        g.MoveToNewRecord()
+        Digita(g, "IDArticolo", barcode)
+        g.UpdateData()
+        Assert.Empty(g.GetDataRows)
+        Digita(g, "Barcode", barcode)
+        Risponde(Sub() Ctl(v, "btnConferma").PerformClick())
+        Dim id As Integer = CInt(TestDb.Sql("SELECT MAX(IDTrasferimentoTServer) FROM TrasferimentoT WHERE IDNegozio = @p0", negozi(0)))
+        Assert.Equal(TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", barcode), TestDb.Sql("SELECT IDArticolo FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", id))
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM Movimento WHERE TipoDocumento = 'Bolla' AND CodiceDocumento = @p0", id)))
+    End Sub
+
     <Fact>
     Public Sub J71_quantity_changed_through_its_dialog_at_cost()
         Dim negozi() As String = Prepara()
