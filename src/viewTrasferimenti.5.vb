@@ -377,6 +377,9 @@ Partial Class viewTrasferimenti
         ModificaDatiArticolo()
     End Sub
 
+    Private Sub gridArticoli_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArticoli.SelectionChanged
+    End Sub
+
     ''' <summary>
     ''' Delete on a saved row removes it through CancellaRiga, which asks first and updates stock
     ''' and totals, instead of the grid's own delete.
