@@ -438,6 +438,8 @@ Partial Class viewTrasferimenti
     ''' </summary>
     Private Sub CaricaTrasferimento(ByVal tr As Manager.TrasferimentoManager.Trasferimento)
         IDTrasferimentoTServer = tr.IDTrasferimentoTServer
+        ' The stock shown is the sender's with the note as in the grid: without the movements of its stored copy.
+        GCMng.BollaEsclusa = IDTrasferimentoTServer
         IDTrasferimentoTClient = tr.IDTrasferimentoTClient
         SyncCS = If(CFGManager.Modalita.ToUpper = "SERVER", "SERVER", "NEW")
         NumeroTrasferimentoNegozio = tr.NumeroTrasferimentoNegozio

@@ -325,6 +325,22 @@ Public Class TrasferimentiTests
         Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM TrasferimentoT WHERE IDNegozio = @p0 AND SyncCS NOT LIKE '%ELI'", negozi(0))))
     End Sub
 
+    ' J76: a note reopened from the archive shows the sender's stock with the note (its stored lines are in the stock already),
+    ' and a line of the same article added under it what is left after both.
+    <Fact>
+    Public Sub J76_reopened_note_shows_the_senders_stock_with_the_note()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 4D)
+        SalvaBolla(negozi(0), negozi(1), barcode)
+        Scorciatoia(Archivio(negozi(0)), "Modifica")
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(Principale.objCurrentView.myView, "gridArticoli")
+        Assert.Equal(3D, CDec(g.GetDataRows.Single.Cells("Giacenza").Value))
+        g.MoveToNewRecord()
+        Digita(g, "Barcode", barcode)
+        g.UpdateData()
+        Assert.Equal({3D, 2D}, g.GetDataRows.Select(Function(r) CDec(r.Cells("Giacenza").Value)))
+    End Sub
+
     ''' <summary>The article's stock at each shop, as Magazzino > Giacenze shows it.</summary>
     Private Shared Function Giacenze(ByVal barcode As String, ByVal negozi() As String) As Decimal()
         Dim v As viewMagazzino = Vista("SituazioneMG")

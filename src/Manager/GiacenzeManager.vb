@@ -13,6 +13,12 @@ Namespace Manager
         Private Const strChiave_log As String = "GiacenzeManager"
 
         ''' <summary>
+        ''' Bolla (IDTrasferimentoTServer) i cui movimenti la giacenza letta non comprende: la bolla riaperta
+        ''' dall'archivio, che salvata ha già mosso la giacenza e salvata di nuovo sostituisce quei movimenti.
+        ''' </summary>
+        Public BollaEsclusa As Integer
+
+        ''' <summary>
         ''' Data che comprende tutti i movimenti (l'ultimo giorno di un datetime SQL).
         ''' </summary>
         Private Shared ReadOnly FineMovimenti As New Date(9999, 12, 31)
@@ -114,7 +120,15 @@ Namespace Manager
                 AggiungiParametro(comm, "@Taglia", tipiDati.Testo, 5, If(Taglia, ""))
                 AggiungiParametro(comm, "@Colore", tipiDati.Testo, 5, If(Colore, ""))
                 AggiungiParametro(comm, "@Stagione", tipiDati.Testo, 5, If(Stagione, ""))
-                Return CDec(comm.ExecuteScalar())
+                Dim giacenza As Decimal = CDec(comm.ExecuteScalar())
+                If BollaEsclusa <> 0 Then
+                    comm.CommandText = "SELECT ISNULL(SUM(Movimento.Quantita), 0) FROM Movimento INNER JOIN Articolo ON Movimento.IDArticolo = Articolo.IDArticolo " & _
+                        "WHERE Movimento.IDNegozio = @IDNegozio AND Movimento.TipoDocumento = @TipoDocumento AND Movimento.CodiceDocumento = @Bolla AND " & condizione.Replace("Giacenza.", "Movimento.")
+                    AggiungiParametro(comm, "@TipoDocumento", tipiDati.Testo, 50, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla.ToString)
+                    AggiungiParametro(comm, "@Bolla", tipiDati.Intero, 50, BollaEsclusa)
+                    giacenza -= CDec(comm.ExecuteScalar())
+                End If
+                Return giacenza
             End Using
         End Function
 
