@@ -110,7 +110,8 @@ Public Class SyncTests
         Assert.Equal(art, TestDb.Sql("SELECT IDArticolo FROM Barcode WHERE Barcode = @p0", id))
         Assert.Equal("Anna", TestDb.Sql("SELECT Commesso FROM Operatore WHERE IDNegozio = @p0", id))
         Assert.False(CBool(TestDb.Sql("SELECT StampaImporto FROM tblCausaleBolle WHERE Codice = @p0", id)))
-        Assert.Equal(4D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", art, id)))
+        ' the head office's 4 with the shop's sale and note, which it had not counted yet
+        Assert.Equal(1D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", art, id)))
         Assert.Equal("AI20" & Today.ToString("yy"), CFGManager.StagioneCorrente)
         Assert.Equal("SPE", TestDb.Sql("SELECT SyncCS FROM ScontrinoT WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer))
         Assert.Empty(Cartella(id, "IN"))
@@ -133,6 +134,44 @@ Public Class SyncTests
         Assert.Equal({"Sincronizzazione completata con successo!"}, Sincronizza())
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM ScontrinoT WHERE IDScontrinoTServer = @p0", sc.IDScontrinoTServer))
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", tr.IDTrasferimentoTServer))
+    End Sub
+
+    ' J156: after the head office's Invia Dati the shop annuls a sale the head office had counted and takes a return, both sent
+    ' through the web service; its sync, with the stock sent before them, leaves the shop's stock as its own movements give.
+    <Fact>
+    Public Sub J156_sync_keeps_the_shops_movements_the_head_office_had_not_counted()
+        Dim id As String = "K" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        Dim art As String = Nothing
+        CFGManager.UsaServerWebSalvaDocumenti = True
+        CFGManager.ServerWebSalvaDocumenti = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_URL")
+        CFGManager.UsernameWebSalvaDocumenti = ""
+        For Each s As Boolean In {True, False}
+            If s Then Sede() Else Negozio(id)
+            Call New NegoziManager().nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+            art = NuovoArticolo(id)
+        Next
+        ' the head office gives the shop 4 pieces; the shop sells one, which the head office counts
+        Sede()
+        Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(id, art, 4, Now, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla, "1", 25D, 5D, 22D, "P", "24", 0, 1D, 0), MovimentiManager.TipoChiamante.Server)
+        Negozio(id)
+        Dim sc As New ScontrinoManager.Scontrino(id, 25D, lst, 25D, 0D, 0D, 0D, 25D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
+        sc.AggiungiRiga(art, 25D, 1D, 0D, 0D, 25D, ScontrinoManager.TipoVendita.VEN)
+        sc.Salva("CLIENT", Now)
+        lst.ForEach(Sub(t) t.Join())
+        ' Invia Dati: 3 pieces
+        Sede()
+        Dim neg As NegoziManager.Negozio = New NegoziManager().leggiNegozio(id)
+        Assert.True(New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath).putFTPFiles(New SyncManager(lst).esportaDati(neg, False, False, False, Date.MinValue), neg, FilesManager.TipoChiamante.Server))
+        ' the shop annuls the sale and takes one piece back: 5, as the head office now has too
+        Negozio(id)
+        Call New ScontrinoManager(lst).CancellaScontrino(sc.IDScontrinoTServer, True, False)
+        Call New ScontrinoManager.Scontrino(sc.IDScontrinoTServer, lst, False, False).SalvaScontrinoNelWeb()
+        Dim reso As New ScontrinoManager.Scontrino(id, -25D, lst, -25D, Cassa:=1, Data:=Now, Anno:="24", stagione:="P")
+        reso.AggiungiRiga(art, 25D, 1D, 0D, 0D, 25D, ScontrinoManager.TipoVendita.RES)
+        reso.Salva("CLIENT", Now)
+        lst.ForEach(Sub(t) t.Join())
+        Assert.Equal({"Sincronizzazione completata con successo!"}, Sincronizza())
+        Assert.Equal(5D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", art, id)))
     End Sub
 
     <Fact>

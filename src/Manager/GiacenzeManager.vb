@@ -134,7 +134,9 @@ Namespace Manager
 
         ''' <summary>
         ''' Salva la giacenza ricevuta dal server: aggiorna la riga di articolo e negozio o la
-        ''' inserisce se manca.
+        ''' inserisce se manca. Il totale della riga che c'è tiene i movimenti del negozio che il server
+        ''' non aveva ancora contato: gli scontrini come il negozio li ha (colonne Client) al posto di come
+        ''' il server li aveva contati (colonne Server), e le bolle che il server non ha ancora ricevuto (NEW, SPE).
         ''' </summary>
         Public Sub importa(ByVal IDArticolo As String, ByVal IDNegozio As String, ByVal Ordinato As Decimal, ByVal PackingList As Decimal, _
                            ByVal CaricoBolleServer As Decimal, ByVal ScaricoBolleServer As Decimal, ByVal CaricoScontriniServer As Decimal, _
@@ -144,7 +146,10 @@ Namespace Manager
                 Using conn As DbConnection = SQLDatabase.getNewOpenConnection
                     Dim comm As DbCommand = MyCastDB.NuovoCommand("UPDATE Giacenza SET Ordinato = @Ordinato, PackingList = @PackingList, CaricoBolleServer = @CaricoBolleServer, " & _
                         "ScaricoBolleServer = @ScaricoBolleServer, CaricoScontriniServer = @CaricoScontriniServer, ScaricoScontriniServer = @ScaricoScontriniServer, " & _
-                        "CaricoRettifica = @CaricoRettifica, ScaricoRettifica = @ScaricoRettifica, GiacenzaTotale = @GiacenzaTotale, " & _
+                        "CaricoRettifica = @CaricoRettifica, ScaricoRettifica = @ScaricoRettifica, GiacenzaTotale = @GiacenzaTotale - @CaricoScontriniServer - " & _
+                        "@ScaricoScontriniServer + ISNULL(CaricoScontriniClient, 0) + ISNULL(ScaricoScontriniClient, 0) + (SELECT ISNULL(SUM(Movimento.Quantita), 0) " & _
+                        "FROM Movimento INNER JOIN TrasferimentoT ON Movimento.CodiceDocumento = TrasferimentoT.IDTrasferimentoTServer WHERE Movimento.TipoDocumento = 'Bolla' " & _
+                        "AND Movimento.IDArticolo = @IDArticolo AND Movimento.IDNegozio = @IDNegozio AND (TrasferimentoT.SyncCS = 'NEW' OR TrasferimentoT.SyncCS = 'SPE')), " & _
                         "DataAggTotaleGiacenza = @DataAggTotaleGiacenza, UserMod = @UserMod, DataMod = @DataMod WHERE IDArticolo = @IDArticolo AND IDNegozio = @IDNegozio", conn)
                     AggiungiParametro(comm, "@IDArticolo", tipiDati.Testo, 50, IDArticolo)
                     AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, IDNegozio)
