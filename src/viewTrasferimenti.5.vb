@@ -362,8 +362,22 @@ Partial Class viewTrasferimenti
         frmDorvoRio.AbilitazioneMenu(False)
     End Sub
 
+    ''' <summary>
+    ''' A row with no article (a code typed in a cell other than Barcode, where alone it is looked up) is not added
+    ''' as a line: its typing is dropped.
+    ''' </summary>
+    Private Sub gridArticoli_AddingRecord(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles gridArticoli.AddingRecord
+        If DBNull2STR(gridArticoli.GetValue("IDArticolo")) = "" OrElse DBNull2STR(gridArticoli.GetValue("Articolo")) = "" Then
+            e.Cancel = True
+            gridArticoli.CancelCurrentEdit()
+        End If
+    End Sub
+
     Private Sub gridArticoli_RowDoubleClick(ByVal sender As Object, ByVal e As RowActionEventArgs) Handles gridArticoli.RowDoubleClick
         ModificaDatiArticolo()
+    End Sub
+
+    Private Sub gridArticoli_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArticoli.SelectionChanged
     End Sub
 
     ''' <summary>
@@ -424,6 +438,8 @@ Partial Class viewTrasferimenti
     ''' </summary>
     Private Sub CaricaTrasferimento(ByVal tr As Manager.TrasferimentoManager.Trasferimento)
         IDTrasferimentoTServer = tr.IDTrasferimentoTServer
+        ' The stock shown is the sender's with the note as in the grid: without the movements of its stored copy.
+        GCMng.BollaEsclusa = IDTrasferimentoTServer
         IDTrasferimentoTClient = tr.IDTrasferimentoTClient
         SyncCS = If(CFGManager.Modalita.ToUpper = "SERVER", "SERVER", "NEW")
         NumeroTrasferimentoNegozio = tr.NumeroTrasferimentoNegozio

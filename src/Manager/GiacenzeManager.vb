@@ -13,6 +13,12 @@ Namespace Manager
         Private Const strChiave_log As String = "GiacenzeManager"
 
         ''' <summary>
+        ''' Bolla (IDTrasferimentoTServer) i cui movimenti la giacenza letta non comprende: la bolla riaperta
+        ''' dall'archivio, che salvata ha già mosso la giacenza e salvata di nuovo sostituisce quei movimenti.
+        ''' </summary>
+        Public BollaEsclusa As Integer
+
+        ''' <summary>
         ''' Data che comprende tutti i movimenti (l'ultimo giorno di un datetime SQL).
         ''' </summary>
         Private Shared ReadOnly FineMovimenti As New Date(9999, 12, 31)
@@ -114,13 +120,23 @@ Namespace Manager
                 AggiungiParametro(comm, "@Taglia", tipiDati.Testo, 5, If(Taglia, ""))
                 AggiungiParametro(comm, "@Colore", tipiDati.Testo, 5, If(Colore, ""))
                 AggiungiParametro(comm, "@Stagione", tipiDati.Testo, 5, If(Stagione, ""))
-                Return CDec(comm.ExecuteScalar())
+                Dim giacenza As Decimal = CDec(comm.ExecuteScalar())
+                If BollaEsclusa <> 0 Then
+                    comm.CommandText = "SELECT ISNULL(SUM(Movimento.Quantita), 0) FROM Movimento INNER JOIN Articolo ON Movimento.IDArticolo = Articolo.IDArticolo " & _
+                        "WHERE Movimento.IDNegozio = @IDNegozio AND Movimento.TipoDocumento = @TipoDocumento AND Movimento.CodiceDocumento = @Bolla AND " & condizione.Replace("Giacenza.", "Movimento.")
+                    AggiungiParametro(comm, "@TipoDocumento", tipiDati.Testo, 50, MovimentiManager.Movimento.TipoDocumentoEnum.Bolla.ToString)
+                    AggiungiParametro(comm, "@Bolla", tipiDati.Intero, 50, BollaEsclusa)
+                    giacenza -= CDec(comm.ExecuteScalar())
+                End If
+                Return giacenza
             End Using
         End Function
 
         ''' <summary>
         ''' Salva la giacenza ricevuta dal server: aggiorna la riga di articolo e negozio o la
-        ''' inserisce se manca.
+        ''' inserisce se manca. Il totale della riga che c'è tiene i movimenti del negozio che il server
+        ''' non aveva ancora contato: gli scontrini come il negozio li ha (colonne Client) al posto di come
+        ''' il server li aveva contati (colonne Server), e le bolle che il server non ha ancora ricevuto (NEW, SPE).
         ''' </summary>
         Public Sub importa(ByVal IDArticolo As String, ByVal IDNegozio As String, ByVal Ordinato As Decimal, ByVal PackingList As Decimal, _
                            ByVal CaricoBolleServer As Decimal, ByVal ScaricoBolleServer As Decimal, ByVal CaricoScontriniServer As Decimal, _
@@ -130,7 +146,10 @@ Namespace Manager
                 Using conn As DbConnection = SQLDatabase.getNewOpenConnection
                     Dim comm As DbCommand = MyCastDB.NuovoCommand("UPDATE Giacenza SET Ordinato = @Ordinato, PackingList = @PackingList, CaricoBolleServer = @CaricoBolleServer, " & _
                         "ScaricoBolleServer = @ScaricoBolleServer, CaricoScontriniServer = @CaricoScontriniServer, ScaricoScontriniServer = @ScaricoScontriniServer, " & _
-                        "CaricoRettifica = @CaricoRettifica, ScaricoRettifica = @ScaricoRettifica, GiacenzaTotale = @GiacenzaTotale, " & _
+                        "CaricoRettifica = @CaricoRettifica, ScaricoRettifica = @ScaricoRettifica, GiacenzaTotale = @GiacenzaTotale - @CaricoScontriniServer - " & _
+                        "@ScaricoScontriniServer + ISNULL(CaricoScontriniClient, 0) + ISNULL(ScaricoScontriniClient, 0) + (SELECT ISNULL(SUM(Movimento.Quantita), 0) " & _
+                        "FROM Movimento INNER JOIN TrasferimentoT ON Movimento.CodiceDocumento = TrasferimentoT.IDTrasferimentoTServer WHERE Movimento.TipoDocumento = 'Bolla' " & _
+                        "AND Movimento.IDArticolo = @IDArticolo AND Movimento.IDNegozio = @IDNegozio AND (TrasferimentoT.SyncCS = 'NEW' OR TrasferimentoT.SyncCS = 'SPE')), " & _
                         "DataAggTotaleGiacenza = @DataAggTotaleGiacenza, UserMod = @UserMod, DataMod = @DataMod WHERE IDArticolo = @IDArticolo AND IDNegozio = @IDNegozio", conn)
                     AggiungiParametro(comm, "@IDArticolo", tipiDati.Testo, 50, IDArticolo)
                     AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, IDNegozio)
