@@ -243,6 +243,22 @@ Public Class ArticoloTests
     End Sub
 
     <Fact>
+    Public Sub J27_seconda_etichetta_stampa_l_etichetta_outlet_spedita()
+        Dim art As String = Codice("O") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        ' the outlet label the program ships, as the first start names it, printed straight to the queue
+        CFGManager.FileEtichettaOutlet = Path.Combine(System.Windows.Forms.Application.StartupPath, "ConfigurationFiles", "EtichettaOutlet.txt")
+        CFGManager.StampaDirettamenteEtichette = True
+        CFGManager.StampanteEtichette = "DorvoRio"
+        Dim stampa As String = Path.Combine(Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "stampa.prn")
+        Dim prima As Long = If(File.Exists(stampa), New FileInfo(stampa).Length, 0)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaSecondaria"))
+        Assert.Empty(Schermi.Messaggi)
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(stampa) AndAlso New FileInfo(stampa).Length > prima, 10000))
+        Assert.Matches("\^FD 10,00\^FS[\s\S]*\^FD-0%\^FS[\s\S]*\^FD 10,00\^FS[\s\S]*\^PQ0001", File.ReadAllText(stampa).Substring(CInt(prima)))
+    End Sub
+
+    <Fact>
     Public Sub J20_spezzati_dell_articolo_si_salvano()
         Dim art As String = Codice("P"), id As String = Salvato(art)
         Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Figli"),
