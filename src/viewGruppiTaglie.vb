@@ -22,7 +22,13 @@ Public Class viewGruppiTaglie
         End If
         grdGruppi.DataSource = ds.Tables(0)
         grdGruppi.RetrieveStructure()
-        MostraGruppo(selezionato)
+        ' the group shown is the grid's current row: the one just saved, else the first
+        If selezionato IsNot Nothing Then grdGruppi.Find(grdGruppi.RootTable.Columns("NomeGruppo"), Janus.Windows.GridEX.ConditionOperator.Equal, selezionato, -1, 1)
+        If grdGruppi.GetRow IsNot Nothing AndAlso grdGruppi.GetRow.RowType = Janus.Windows.GridEX.RowType.Record Then
+            MostraGruppo(grdGruppi.GetValue("NomeGruppo").ToString)
+        Else
+            MostraGruppo(Nothing)
+        End If
     End Sub
 
     Private Sub MostraGruppo(ByVal nome As String)
@@ -41,11 +47,16 @@ Public Class viewGruppiTaglie
     Private Sub NuovoGruppo()
         Dim f As New frmNomeGruppoTaglie("", "Nuovo gruppo taglie")
         If f.ShowDialog(frmDorvoRio) = DialogResult.OK Then
-            mNomeGruppo = f.NomeGruppo
-            mGruppo = Nothing
-            lblGruppo.Text = "Gruppo: " & mNomeGruppo
-            edTaglie.Text = ""
-            edTaglie.Focus()
+            ' a name the list already holds is refused, as the definitions refuse a code already there
+            If CInt(grdGruppi.GetTotal(grdGruppi.RootTable.Columns("NomeGruppo"), Janus.Windows.GridEX.AggregateFunction.Count, New Janus.Windows.GridEX.GridEXFilterCondition(grdGruppi.RootTable.Columns("NomeGruppo"), Janus.Windows.GridEX.ConditionOperator.Equal, f.NomeGruppo))) > 0 Then
+                frmMsgBox.MostraMessaggio("Gruppo taglie " & f.NomeGruppo & " già presente.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Else
+                mNomeGruppo = f.NomeGruppo
+                mGruppo = Nothing
+                lblGruppo.Text = "Gruppo: " & mNomeGruppo
+                edTaglie.Text = ""
+                edTaglie.Focus()
+            End If
         End If
         f.Dispose()
     End Sub

@@ -353,6 +353,39 @@ Public Class ArticoloTests
     End Sub
 
     <Fact>
+    Public Sub J30_ogni_gruppo_taglie_si_mostra_cambia_ed_elimina_dalla_sua_riga()
+        TestDb.Sql("DELETE FROM GruppiTaglie")
+        Dim primo As String = Codice("A"), secondo As String = Codice("B")
+        Dim vista As viewGruppiTaglie = Schermi.Ospita(New viewGruppiTaglie)
+        Dim griglia As Object = Schermi.Campo(vista, "grdGruppi"), gruppo As Object = Schermi.Campo(vista, "lblGruppo")
+        Dim nuovo = Sub(nome As String, taglie As String)
+                        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnNuovo"),
+                                       Sub(f)
+                                           Schermi.Campo(f, "edCodice").Text = nome
+                                           Schermi.Premi(f, "btnOK")
+                                       End Sub)
+                        If taglie Is Nothing Then Return
+                        Schermi.Campo(vista, "edTaglie").Text = taglie
+                        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
+                    End Sub
+        nuovo(primo, "S" & vbCrLf & "M")
+        nuovo(secondo, "40" & vbCrLf & "42")
+        Assert.Equal(secondo, griglia.GetValue("NomeGruppo"))
+        Assert.Equal("Gruppo: " & secondo, gruppo.Text)
+        ' a new group named like the first is refused and leaves it as it was
+        nuovo(primo, Nothing)
+        Assert.Equal({"Gruppo taglie " & primo & " già presente."}, Schermi.Messaggi.ToArray)
+        Assert.Equal({"S", "M"}, GruppiTaglieManager.caricaGruppoTaglie(primo).taglie.ToArray)
+        ' Elimina takes the group of the grid's row; the only one left is shown and changed
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnElimina"))
+        Assert.Null(GruppiTaglieManager.caricaGruppoTaglie(secondo))
+        Assert.Equal("Gruppo: " & primo, gruppo.Text)
+        Schermi.Campo(vista, "edTaglie").Text = "S" & vbCrLf & "M" & vbCrLf & "L"
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
+        Assert.Equal({"S", "M", "L"}, GruppiTaglieManager.caricaGruppoTaglie(primo).taglie.ToArray)
+    End Sub
+
+    <Fact>
     Public Sub J23_figurini_importati_vanno_nella_cartella_dei_figurini()
         Dim art As String = Codice("F") : Salvato(art)
         Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, Codice("D")) & IO.Path.DirectorySeparatorChar
