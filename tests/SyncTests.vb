@@ -189,6 +189,46 @@ Public Class SyncTests
         End Using
     End Sub
 
+    ' A sale received at the head office through the web service, annulled in the shop's archive (which sends it
+    ' again) and then sent by the forced resend and imported: the head office keeps one copy, annulled.
+    <Fact>
+    Public Sub J157_J64_receipt_annulled_on_the_shop_and_sent_again_stays_once_at_the_head_office()
+        Dim id As String = "A" & Guid.NewGuid.ToString("N").Substring(0, 7), art As String = Nothing
+        For Each inSede As Boolean In {True, False}
+            If inSede Then Sede() Else Negozio(id)
+            Call New NegoziManager().nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+            art = NuovoArticolo(id)
+        Next
+        CFGManager.UsaServerWebSalvaDocumenti = True
+        CFGManager.ServerWebSalvaDocumenti = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_URL")
+        CFGManager.UsernameWebSalvaDocumenti = ""
+        Try
+            Dim sc As New ScontrinoManager.Scontrino(id, 25D, lst, 25D, 0D, 0D, 0D, 25D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
+            sc.AggiungiRiga(art, 25D, 1D, 0D, 0D, 25D, ScontrinoManager.TipoVendita.VEN)
+            sc.Salva("CLIENT", Now)
+            lst.ForEach(Sub(t) t.Join())
+            Dim archivio As Control = Schermi.Carica("DorvoRio.viewArchivioScontrini")
+            Schermi.Esegui(Sub() Schermi.Comando(archivio, "AnnullaScontrino"))
+            CType(Membro(archivio, "SCMng"), ScontrinoManager).myLstOfThread.ForEach(Sub(t) t.Join())
+            Using f As New frmReinvioScontrini
+                CType(f.Controls.Find("dtaDallaData", True)(0), Janus.Windows.CalendarCombo.CalendarCombo).Value = Today
+                CType(f.Controls.Find("dtaAllaData", True)(0), Janus.Windows.CalendarCombo.CalendarCombo).Value = Today
+                Assert.Equal("Operazione completata con successo!", Messaggi(Sub() Clicca(f, "btnOK")).Last)
+            End Using
+            Sede()
+            Using v As New viewImport
+                Dim grd As GridEX = CType(v.Controls.Find("grdNegozi", True)(0), GridEX)
+                grd.DataSource = New NegoziManager().ListaNegozi(True, False)
+                grd.GetRows().First(Function(r) r.Cells(1).Value.ToString = id).CheckState = RowCheckState.Checked
+                Assert.Equal({"Importazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnImportaDati")))
+            End Using
+            Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoT WHERE IDNegozio = @p0", id)))
+            Assert.Equal("AN", TestDb.Sql("SELECT Stato FROM ScontrinoT WHERE IDNegozio = @p0", id))
+        Finally
+            CFGManager.UsaServerWebSalvaDocumenti = False
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J159_web_site_data_gets_the_web_shops_and_groups()
         Dim id As String = "G" & Guid.NewGuid.ToString("N").Substring(0, 7)

@@ -1,7 +1,7 @@
 ' Part of the small replacement of the NegoziWCF web service (see Program.vb): stores the documents a shop
 ' sends in the head-office database, as the program itself stores those it receives from the shops
-' (server keys from the counters, earlier copies of the same shop document replaced, SyncCS NEW/SPE ->
-' RIC, NEWELI/CAN -> ELI), with the head office's stock moved as its import books them (Movimento, Giacenza).
+' (server keys from the counters, earlier copies of the same shop document replaced, SyncCS NEW/SPE/RIC
+' -> RIC, NEWELI/CAN/ELI -> ELI), with the head office's stock moved as its import books them (Movimento, Giacenza).
 Imports System.Data.SqlClient
 Imports DorvoRio.SalvaDocumenti
 
@@ -194,11 +194,13 @@ Namespace WebServices
             Return If(Quantita < 0, "Scarico", "Carico") & If(TipoDocumento = "Bolla", "Bolle", "Scontrini") & "Server"
         End Function
 
-        ''' The state a document sent by a shop takes in the head office.
+        ''' The state a document sent by a shop takes in the head office. One the head office already had comes
+        ''' again with the state the shop then gave it (RIC or ELI), as an annulled receipt does (Scontrino.Salva
+        ''' keeps it): it stays the shop's copy, the one the head office's import of the shop's documents replaces.
         Private Shared Function Ricevuto(ByVal SyncCS As String) As String
             Select Case SyncCS
-                Case "NEW", "SPE" : Return "RIC"
-                Case "NEWELI", "CAN" : Return "ELI"
+                Case "NEW", "SPE", "RIC" : Return "RIC"
+                Case "NEWELI", "CAN", "ELI" : Return "ELI"
                 Case Else : Return "SERVER"
             End Select
         End Function
