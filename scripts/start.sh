@@ -85,7 +85,7 @@ for log in ("SystemLog4Net.config", "UserLog4Net.config"):
 path = dir + "/ConfigurationFiles/Generale.xml"
 doc = minidom.parse(path); app = child(doc.documentElement, "appSettings")
 for key, value in (("Modalita", mode), ("FTPPath", "ftp://127.0.0.1:%s/" % ftp), ("FTPPassword", "dorvorio"),
-                   ("FilesSrcPath", dir + "/IN/"), ("FilesDestPath", dir + "/OUT/"),
+                   ("FilesSrcPath", dir + "/IN/"), ("FilesDestPath", dir + "/OUT/"), ("PathFileFigurini", dir + "/sketch/"),
                    ("SmtpAddress", "127.0.0.1"), ("SmtpPort", smtp), ("SmtpSSLEnable", "False"), ("SmtpUser", "dorvorio@localhost"),
                    ("ServerWebSalvaDocumenti", "http://localhost:%s/Service1.svc" % web), ("UsaServerWebSalvaDocumenti", "True"),
                    ("ServerWebGiacenze", "http://localhost:%s/wcfGiacenze/Service1.svc" % web), ("UsaServerWebGiacenze", "True"),
