@@ -90,7 +90,7 @@ for key, value in (("Modalita", mode), ("FTPPath", "ftp://127.0.0.1:%s/" % ftp),
                    ("ServerWebSalvaDocumenti", "http://localhost:%s/Service1.svc" % web), ("UsaServerWebSalvaDocumenti", "True"),
                    ("ServerWebGiacenze", "http://localhost:%s/wcfGiacenze/Service1.svc" % web), ("UsaServerWebGiacenze", "True"),
                    ("FileEtichettaBarcode", dir + "/ConfigurationFiles/EtichettaBarcode.txt"),
-                   ("FileEtichettaOutlet", dir + "/ConfigurationFiles/EtichettaOutlet.txt"),
+                   ("FileEtichettaOutlet", dir + "/ConfigurationFiles/EtichettaOutlet.txt"), ("AbilitaFileEtichettaOutlet", "True"),
                    ("AbilitaStampeBarcode", "True"), ("StampaDirettamenteEtichette", "True"), ("StampanteEtichette", "DorvoRio")):
     child(app, "add", key=key).setAttribute("value", value)
 save(doc, path)
