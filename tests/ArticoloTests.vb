@@ -243,6 +243,22 @@ Public Class ArticoloTests
     End Sub
 
     <Fact>
+    Public Sub J27_seconda_etichetta_stampa_l_etichetta_outlet_spedita()
+        Dim art As String = Codice("O") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        ' the outlet label the program ships, as the first start names it, printed straight to the queue
+        CFGManager.FileEtichettaOutlet = Path.Combine(System.Windows.Forms.Application.StartupPath, "ConfigurationFiles", "EtichettaOutlet.txt")
+        CFGManager.StampaDirettamenteEtichette = True
+        CFGManager.StampanteEtichette = "DorvoRio"
+        Dim stampa As String = Path.Combine(Path.GetDirectoryName(Environment.GetEnvironmentVariable("CUPS_SERVER")), "out", "stampa.prn")
+        Dim prima As Long = If(File.Exists(stampa), New FileInfo(stampa).Length, 0)
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaSecondaria"))
+        Assert.Empty(Schermi.Messaggi)
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(stampa) AndAlso New FileInfo(stampa).Length > prima, 10000))
+        Assert.Matches("\^FD 10,00\^FS[\s\S]*\^FD-0%\^FS[\s\S]*\^FD 10,00\^FS[\s\S]*\^PQ0001", File.ReadAllText(stampa).Substring(CInt(prima)))
+    End Sub
+
+    <Fact>
     Public Sub J20_spezzati_dell_articolo_si_salvano()
         Dim art As String = Codice("P"), id As String = Salvato(art)
         Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Figli"),
@@ -334,6 +350,39 @@ Public Class ArticoloTests
         Schermi.Campo(vista, "edTaglie").Text = "S" & vbCrLf & "M" & vbCrLf & "L"
         Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
         Assert.Equal(3, GruppiTaglieManager.caricaGruppoTaglie(gruppo).taglie.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J30_ogni_gruppo_taglie_si_mostra_cambia_ed_elimina_dalla_sua_riga()
+        TestDb.Sql("DELETE FROM GruppiTaglie")
+        Dim primo As String = Codice("A"), secondo As String = Codice("B")
+        Dim vista As viewGruppiTaglie = Schermi.Ospita(New viewGruppiTaglie)
+        Dim griglia As Object = Schermi.Campo(vista, "grdGruppi"), gruppo As Object = Schermi.Campo(vista, "lblGruppo")
+        Dim nuovo = Sub(nome As String, taglie As String)
+                        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnNuovo"),
+                                       Sub(f)
+                                           Schermi.Campo(f, "edCodice").Text = nome
+                                           Schermi.Premi(f, "btnOK")
+                                       End Sub)
+                        If taglie Is Nothing Then Return
+                        Schermi.Campo(vista, "edTaglie").Text = taglie
+                        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
+                    End Sub
+        nuovo(primo, "S" & vbCrLf & "M")
+        nuovo(secondo, "40" & vbCrLf & "42")
+        Assert.Equal(secondo, griglia.GetValue("NomeGruppo"))
+        Assert.Equal("Gruppo: " & secondo, gruppo.Text)
+        ' a new group named like the first is refused and leaves it as it was
+        nuovo(primo, Nothing)
+        Assert.Equal({"Gruppo taglie " & primo & " già presente."}, Schermi.Messaggi.ToArray)
+        Assert.Equal({"S", "M"}, GruppiTaglieManager.caricaGruppoTaglie(primo).taglie.ToArray)
+        ' Elimina takes the group of the grid's row; the only one left is shown and changed
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnElimina"))
+        Assert.Null(GruppiTaglieManager.caricaGruppoTaglie(secondo))
+        Assert.Equal("Gruppo: " & primo, gruppo.Text)
+        Schermi.Campo(vista, "edTaglie").Text = "S" & vbCrLf & "M" & vbCrLf & "L"
+        Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
+        Assert.Equal({"S", "M", "L"}, GruppiTaglieManager.caricaGruppoTaglie(primo).taglie.ToArray)
     End Sub
 
     <Fact>
