@@ -148,6 +148,24 @@ Partial Public Class frmPagamentoScontrino
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' A tab chosen, also by a click, gives the focus to its box, as Shown and Alt+A do: payments
+    ''' are taken (F1-F5, Enter) with the amount focused on the payment tab.
+    ''' </summary>
+    Private Sub uiTab_SelectedTabChanged(ByVal sender As Object, ByVal e As Janus.Windows.UI.Tab.TabEventArgs) Handles uiTab.SelectedTabChanged
+        If e.Page Is tabPagamento Then
+            edVersato.Focus()
+            edVersato.SelectAll()
+        ElseIf e.Page Is tabNote Then
+            edNote.Focus()
+            edNote.SelectAll()
+        End If
+    End Sub
+
+    Private Sub gbPagamenti_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles gbPagamenti.Click
+
+    End Sub
 #End Region
 
 #Region " Gestione focus "
@@ -525,6 +543,17 @@ Partial Public Class frmPagamentoScontrino
 
     Private Sub edCodiceLotteria_Leave(sender As System.Object, e As System.EventArgs) Handles edCodiceLotteria.Leave
         boolInserimentoCodiceLotteria = False
+    End Sub
+
+    ''' <summary>
+    ''' The lottery code takes letters and digits only, in upper case.
+    ''' </summary>
+    Private Sub edCodiceLotteria_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles edCodiceLotteria.KeyPress
+        If Char.IsLetterOrDigit(e.KeyChar) Then
+            e.KeyChar = Char.ToUpper(e.KeyChar)
+        ElseIf Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
     End Sub
 
     Private Sub cmdTastiera_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTastiera.Click

@@ -488,6 +488,37 @@ Public Class CassaTests
         Assert.Equal(10D, CDec(TestDb.Sql("SELECT Deduzione FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
     End Sub
 
+    ' The payment window's CARTE / BUONI: two shop vouchers given from the NEGOZIO menu, the first deleted from its grid
+    ' (confirmed); the receipt is saved with the one kept, whose use is registered, and the deleted one is not.
+    <Fact>
+    Public Sub J53_voucher_given_in_the_payment_window_and_one_deleted_saves_the_one_kept()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiediDatiPagamento = True
+        CFGManager.ScontoBuoniNegozio = 0
+        Dim codici As New Queue(Of String)({"B1" & negozio, "B2" & negozio})
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            r.Azioni("frmDatiPromo") = Sub(f) CType(Membro(f, "edCodice"), TextBox).Text = codici.Dequeue
+            ' from the window's own loop, where the code's and the deletion's windows are answered in turn
+            r.Azioni("frmPagamentoScontrino") = Sub(f) f.BeginInvoke(Sub()
+                                                                          Dim cm = CType(Membro(f, "UiCommandManager1"), Janus.Windows.UI.CommandBars.UICommandManager)
+                                                                          For i As Integer = 1 To 2
+                                                                              Chiama(cm, "Execute", cm.Commands.Cast(Of Janus.Windows.UI.CommandBars.UICommand).First(Function(c) c.Key = "BS_NEGOZIO"), Nothing)
+                                                                          Next
+                                                                          Dim buoni = CType(Membro(f, "grdBuoni"), Janus.Windows.GridEX.GridEX)
+                                                                          buoni.MoveFirst()
+                                                                          buoni.Delete()
+                                                                          Schermi.Tasto(f, Keys.F1)
+                                                                      End Sub)
+            Righe(v, negozio & "A;1")
+            Comando(v, "Salva")
+        End Using
+        Const promo As String = " FROM ScontrinoT_Promo AS P INNER JOIN ScontrinoT AS T ON T.IDScontrinoTServer = P.IDScontrinoTServer WHERE T.IDNegozio = @p0"
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*)" & promo, negozio)))
+        Assert.Equal("BS NEGOZIO B2" & negozio, CStr(TestDb.Sql("SELECT P.Tipo + ' ' + P.Circuito + ' ' + P.Codice" & promo, negozio)))
+        Assert.Equal(negozio, CStr(TestDb.Sql("SELECT UtilizzatoA FROM BuonoSconto WHERE CodiceBuono = @p0", "B2" & negozio)))
+        Assert.Null(TestDb.Sql("SELECT UtilizzatoA FROM BuonoSconto WHERE CodiceBuono = @p0", "B1" & negozio))
+    End Sub
+
     ' The Epson register (EPSON_FP), ChiudiScontrino off: the view prints the lines with Stampa and ends the receipt with
     ' AnnullaStampa or FineStampa on CassaManagers of their own, on the device that began it. Annulla in the payment
     ' window voids it and saves nothing; the lines stay, and the next Conferma prints, closes and saves them.
