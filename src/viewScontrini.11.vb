@@ -172,6 +172,33 @@ Partial Public Class viewScontrini
         scontrinoModificato(True)
     End Sub
 
+    ''' <summary>
+    ''' With PARZIALE ticked the lines chosen are kept in listRigheSelezionate, from which
+    ''' SelezionaRigheParziali chooses them again after a line is added or deleted; the new line
+    ''' the grid moves to is no choice. On a touch screen, where no Ctrl can be held, a tap
+    ''' (gridArticoli_MouseDown) adds its line to those chosen or takes it out.
+    ''' </summary>
+    Private Sub gridArticoli_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArticoli.SelectionChanged
+        If Not chkParziale.Checked Then Exit Sub
+        Dim scelte As List(Of Integer) = (From s As GridEXSelectedItem In gridArticoli.SelectedItems Where s.GetRow.RowType = RowType.Record Select s.Position).ToList
+        If scelte.Count = 0 Then Exit Sub
+        If blnToccoRiga AndAlso scelte.Count = 1 Then
+            blnToccoRiga = False
+            If listRigheSelezionate.Contains(scelte(0)) Then listRigheSelezionate.Remove(scelte(0)) Else listRigheSelezionate.Add(scelte(0))
+            SelezionaRigheParziali()
+        Else
+            listRigheSelezionate = scelte
+        End If
+    End Sub
+
+    Private Sub gridArticoli_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles gridArticoli.MouseDown
+        blnToccoRiga = chkParziale.Checked AndAlso CFGManager.InterfacciaTouch
+    End Sub
+
+    Private Sub gridArticoli_FormattingRow(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs) Handles gridArticoli.FormattingRow
+
+    End Sub
+
     Private Function titoloScontrino() As String
         ' Free text from the new-receipt dialog always wins. Otherwise the title is built from
         ' operator, current time, shop (only on a SERVER installation) and receipt date, so it

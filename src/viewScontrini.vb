@@ -148,6 +148,8 @@ Partial Public Class viewScontrini
     ''' check for Nothing.
     ''' </summary>
     Private listRigheSelezionate As List(Of Integer)
+    ''' <summary>A tap on the touch screen's grid, which the selection that follows toggles.</summary>
+    Private blnToccoRiga As Boolean
     Private mPosizione As Point
     Private mTipoconto As String
     Private mNumeroTabScontrino As Integer

@@ -198,6 +198,28 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' A partial receipt (PARZIALE): two of three lines chosen in the grid, a line added after choosing them; the receipt
+    ' saved holds the two lines chosen.
+    <Fact>
+    Public Sub J53_partial_receipt_keeps_the_lines_chosen_when_a_line_is_added()
+        Dim negozio As String = NuovoNegozio()
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            Comando(v, "RipetiArticolo")
+            Comando(v, "RipetiArticolo")
+            CType(Membro(v, "chkParziale"), CheckBox).Checked = True
+            Dim griglia = CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).Controls.OfType(Of DataGridView).First
+            Application.DoEvents()
+            griglia.ClearSelection()
+            griglia.Rows(0).Selected = True
+            griglia.Rows(1).Selected = True
+            Application.DoEvents()
+            Comando(v, "RipetiArticolo")
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD AS D INNER JOIN ScontrinoT AS T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+    End Sub
+
     <Fact>
     Public Sub J45_touch_panel_closed_and_opened_again_restores_each_layout_s_columns()
         Dim negozio As String = NuovoNegozio()
