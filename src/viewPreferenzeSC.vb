@@ -252,7 +252,8 @@ Partial Public Class viewPreferenzeSC
 
     ''' <summary>
     ''' Writes every tab back to the receipt settings in the same order, then closes the view.
-    ''' The two string lengths are kept when their text is no number, as in the settings form.
+    ''' The two string lengths and the voucher code's minimum length are kept when their text is
+    ''' no number, as in the settings form.
     ''' </summary>
     Private Sub SalvaImpostazioniSC()
         Manager.CFGManager.Sconto1 = edSconto1.Value
@@ -282,7 +283,9 @@ Partial Public Class viewPreferenzeSC
         Manager.CFGManager.AbilitaBuoniNegozio = chkBuoniSconto.Checked
         Manager.CFGManager.ScontoBuoniNegozio = txtScontoBS.Text
         Manager.CFGManager.MaxAcquistoBuoniNegozio = txtAcquistoMaxBS.Text
-        Manager.CFGManager.LunghezzaMinimaBuoniNegozio = txtLenMinBS.Text
+        If IsNumeric(txtLenMinBS.Text) Then
+            Manager.CFGManager.LunghezzaMinimaBuoniNegozio = txtLenMinBS.Text
+        End If
         Manager.CFGManager.VisualizzaPunti = chkMostraPunti.Checked
         Manager.CFGManager.EuroPerPunto = edEuroPunto.Value
         Manager.CFGManager.AbilitaPromoArticolo = chkAbilitaPromoArticolo.Checked
@@ -361,6 +364,14 @@ Partial Public Class viewPreferenzeSC
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         SalvaImpostazioniSC()
+    End Sub
+
+    ''' <summary>
+    ''' The voucher discount is a number: other text is refused, and the box shows again the
+    ''' discount in force.
+    ''' </summary>
+    Private Sub txtScontoBS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtScontoBS.LostFocus
+        If Not IsNumeric(txtScontoBS.Text) Then txtScontoBS.Text = Manager.CFGManager.ScontoBuoniNegozio
     End Sub
 
     ''' <summary>

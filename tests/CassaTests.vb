@@ -812,6 +812,20 @@ Public Class CassaTests
         Assert.Contains("key=""Sconto1"" value=""15""", File.ReadAllText(Path.Combine("ConfigurationFiles", "Generale.xml")))
     End Sub
 
+    ' Text in 'Lunghezza Min. codice' of the vouchers is not saved, and the rest of the preferences are (issue 42 item 1).
+    <Fact>
+    Public Sub J60_voucher_code_length_not_a_number_is_kept_and_the_rest_saved()
+        NuovoNegozio()
+        CFGManager.LunghezzaMinimaBuoniNegozio = 6
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewPreferenzeSC)
+            CType(Membro(v, "txtLenMinBS"), TextBox).Text = "abc"
+            CType(Membro(v, "edSconto1"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 12D
+            Comando(v, "Applica")
+        End Using
+        Assert.Equal(6, CFGManager.LunghezzaMinimaBuoniNegozio)
+        Assert.Equal(12D, CDec(CFGManager.Sconto1))
+    End Sub
+
     <Fact>
     Public Sub J61_receipts_read_from_a_file_listed_for_the_shops_of_the_database()
         Dim negozio As String = NuovoNegozio()
