@@ -78,5 +78,17 @@ Partial Public Class frmImpostazioniServer
     End Sub
 #End Region
 
+    Private Sub UiButton4_Click(sender As Object, e As EventArgs) Handles UiButton4.Click
+
+    End Sub
+
+    Private Sub UiTabPage7_Click(sender As Object, e As EventArgs) Handles UiTabPage7.Click
+
+    End Sub
+
+    Private Sub chkEDIPOSNonChiedereTotaliInChiusura_CheckedChanged(sender As Object, e As EventArgs) Handles chkEDIPOSNonChiedereTotaliInChiusura.CheckedChanged
+
+    End Sub
+
 
 End Class

@@ -276,6 +276,10 @@ Partial Public Class ScontrinoManager
             If chkDrawDebug Then MyLog.SystemInfo("ScontriniDEBUG", Count)
         End Sub
 
+        Private Sub Scontrino_SalvataggioCompletato() Handles Me.SalvataggioCompletato
+
+        End Sub
+
         ' Aggiunge una riga al dettaglio dello Scontrino.
         ' Ogni volta che si riceve una riga si gestisce il riavvio in automatico del contatore (di 1 per ogni Scontrino)
         Public Sub AggiungiRiga(ByVal IdArticolo As String, ByVal Prezzo As Decimal, ByVal Quantita As Decimal, Optional ByVal Sconto As Decimal = 0, Optional ByVal Deduzione As Decimal = 0, Optional ByVal Importo As Decimal = 0, Optional ByVal TipoAzione As ScontrinoManager.TipoVendita = ScontrinoManager.TipoVendita.VEN, Optional ByVal Note As String = "", Optional ByVal Stato As StatoScontrino = StatoScontrino.AT, Optional ByVal IDScontrinoDServer As Integer = 0, Optional ByVal Sync As String = "", Optional ByVal Categoria As Int64 = 0, Optional ByVal Peso As Decimal = 1, Optional ByVal FasciaPrezzo As Integer = 0, Optional ByVal PrezzoArt As Decimal = 0, Optional ByVal CostoArt As Decimal = 0, Optional ByVal PrezzoFascia As Decimal = 0, Optional ByVal AnnoArt As String = "", Optional ByVal StagioneArt As String = "", Optional ByVal codiceIva As String = "", Optional ByVal IDOperatore As Integer = 0, Optional ByVal IDNegozio As String = Nothing, Optional ByVal DataScontrino As DateTime = Nothing, Optional ByVal IDNegozioScReso As Object = Nothing, Optional ByVal NumCassaScReso As Object = Nothing, Optional ByVal DataScReso As Object = Nothing, Optional ByVal NumScReso As Object = Nothing, Optional ByVal NumChiusuraScReso As Object = Nothing, Optional ByVal NumMatricolaRT As Object = Nothing)
