@@ -117,6 +117,20 @@ Partial Public Class viewArticoli
         cmdViewMain_CommandClick(sender, New Janus.Windows.UI.CommandBars.CommandEventArgs(Modifica))
     End Sub
 
+    ''' <summary>
+    ''' Enter on an article opens it, as a double click does.
+    ''' </summary>
+    Private Sub grdArticoli_KeyDown(sender As Object, e As KeyEventArgs) Handles grdArticoli.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso grdArticoli.GetRow IsNot Nothing AndAlso grdArticoli.GetRow.RowType = Janus.Windows.GridEX.RowType.Record Then
+            e.Handled = True
+            cmdViewMain_CommandClick(sender, New Janus.Windows.UI.CommandBars.CommandEventArgs(Modifica))
+        End If
+    End Sub
+
+    Private Sub grdArticoli_GetChildList(sender As Object, e As Janus.Windows.GridEX.GetChildListEventArgs) Handles grdArticoli.GetChildList
+
+    End Sub
+
     Private Sub UiButton1_Click(sender As Object, e As EventArgs) Handles UiButton1.Click
         cmdViewMain_CommandClick(sender, New Janus.Windows.UI.CommandBars.CommandEventArgs(cmdEsporta))
     End Sub
@@ -367,6 +381,21 @@ Partial Public Class viewArticoli
     ''' </summary>
     Private Sub edSelezionaArticolo_TextChanged(sender As Object, e As EventArgs) Handles edSelezionaArticolo.TextChanged
         If edSelezionaArticolo.Text <> "" Then grdArticoli.Find(grdArticoli.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.BeginsWith, edSelezionaArticolo.Text, -1, 1)
+    End Sub
+
+    ''' <summary>
+    ''' Enter, with which a scanner ends the code, takes the user to the article found in the
+    ''' list, as the stock window's search box does; a code no article begins with is reported.
+    ''' </summary>
+    Private Sub edSelezionaArticolo_KeyDown(sender As Object, e As KeyEventArgs) Handles edSelezionaArticolo.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso edSelezionaArticolo.Text <> "" Then
+            If grdArticoli.Find(grdArticoli.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.BeginsWith, edSelezionaArticolo.Text, -1, 1) Then
+                grdArticoli.Focus()
+            Else
+                frmMsgBox.MostraMessaggio("Articolo non trovato!")
+                edSelezionaArticolo.SelectAll()
+            End If
+        End If
     End Sub
 
     Private Sub StampaModifichePrezziPerNegozio()

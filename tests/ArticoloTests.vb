@@ -138,6 +138,25 @@ Public Class ArticoloTests
         Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
     End Sub
 
+    ' Enter in the search box (a scanner ends the code with it) reports a code no article begins with; Enter on the
+    ' article in the list opens it, as a double click does
+    <Fact>
+    Public Sub J15_J17_invio_nella_ricerca_e_nell_elenco()
+        Dim art As String = Codice("M"), id As String = Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Dim ricerca As System.Windows.Forms.Control = Schermi.Campo(vista, "edSelezionaArticolo")
+        ricerca.Text = "#" & art
+        Schermi.Esegui(Sub() Schermi.Tasto(ricerca, System.Windows.Forms.Keys.Enter))
+        Assert.Equal({"Articolo non trovato!"}, Schermi.Messaggi)
+        ricerca.Text = art
+        Schermi.Esegui(Sub() Schermi.Tasto(Schermi.Campo(vista, "grdArticoli"), System.Windows.Forms.Keys.Enter),
+                       Sub(f)
+                           Schermi.Campo(f, "edPrezzo").Value = 12D
+                           Schermi.Premi(f, "btnOK")
+                       End Sub)
+        Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
+    End Sub
+
     ' a cell of the list left in edit: the list the view reloads after OK (a new table) shows the article changed, with no error
     <Fact>
     Public Sub J17_modifica_con_una_cella_in_modifica_ricarica_l_elenco()
