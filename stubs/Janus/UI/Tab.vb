@@ -28,6 +28,16 @@ Namespace Janus.Windows.UI.Tab
         Inherits JanusCollection(Of UITabPage)
     End Class
 
+    Public Class TabEventArgs
+        Inherits EventArgs
+
+        Public Sub New(page As UITabPage)
+            Me.Page = page
+        End Sub
+
+        Public ReadOnly Property Page As UITabPage
+    End Class
+
     Public Class UITab
         Inherits TabControl
         Implements ISupportInitialize
@@ -35,9 +45,17 @@ Namespace Janus.Windows.UI.Tab
         Private ReadOnly mPages As New UITabPageCollection
         Private mAlignment As TabStripAlignment
 
+        ''' <summary>Another tab selected, by a click, a key or the code (SelectedTab).</summary>
+        Public Event SelectedTabChanged(sender As Object, e As TabEventArgs)
+
         Public Sub New()
             mPages.Added = Sub(p) MyBase.TabPages.Add(p)
             mPages.Removed = Sub(p) MyBase.TabPages.Remove(p)
+        End Sub
+
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            RaiseEvent SelectedTabChanged(Me, New TabEventArgs(SelectedTab))
         End Sub
 
         Public Shadows ReadOnly Property TabPages As UITabPageCollection
