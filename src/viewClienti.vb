@@ -565,17 +565,25 @@ Public Class viewClienti
     End Sub
 
     ''' <summary>
-    ''' Always creates with the view's tipoCliente. chkCliente and chkFornitore are read only by
-    ''' AggiornaCliente.
+    ''' Creates with the type chkCliente and chkFornitore give, as AggiornaCliente does; with
+    ''' neither checked, the view's tipoCliente.
     ''' </summary>
     Private Sub CreaCliente()
         Dim myCliente As ClientiManager.Cliente
+        Dim tipoClienteSel As ClientiManager.TipoCliente = tipoCliente
+        If chkCliente.Checked AndAlso chkFornitore.Checked Then
+            tipoClienteSel = ClientiManager.TipoCliente.Cliente_Fornitore
+        ElseIf chkFornitore.Checked Then
+            tipoClienteSel = ClientiManager.TipoCliente.Fornitore
+        ElseIf chkCliente.Checked Then
+            tipoClienteSel = ClientiManager.TipoCliente.Cliente
+        End If
         If frmMsgBox.MostraMessaggio("Vuoi veramente creare il " & tipoCliente.ToString.ToLower & " '" & edRagSociale.Text & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
 
             Try
                 ' istanzio nuovo cliente
                 myCliente = New ClientiManager.Cliente(edRagSociale.Text, edPIVA.Text, edCodiceFiscale.Text, edIndirizzo.Text, edCitta.Text, edProvincia.Text, _
-                                     edCAP.Text, edPaese.Text, edTelefono.Text, edFax.Text, edEMail.Text, edCodice.Text, tipoCliente, _
+                                     edCAP.Text, edPaese.Text, edTelefono.Text, edFax.Text, edEMail.Text, edCodice.Text, tipoClienteSel, _
                                      edIndirizzoMerce.Text, edCittaMerce.Text, edProvinciaMerce.Text, edCAPMerce.Text, edPaeseMerce.Text, cmbIva.Value, cmbPagamento.Value, edCapitaleSociale.Text, _
                                      edIscrizioneRegistro.Text, edNote.Text, edNote1.Text)
                 CLMng.nuovo(myCliente)

@@ -9,8 +9,9 @@ Public Class ClientiTests
         TestDb.Connetti("SERVER")
     End Sub
 
-    ''' <summary>A new customer or supplier entered in frmNuovoCliente, then confirmed in the view.</summary>
-    Private Shared Function Nuovo(ByVal vista As Control, ByVal nome As String, ByVal codice As String) As Integer
+    ''' <summary>A new customer or supplier entered in frmNuovoCliente, then confirmed in the view (with
+    ''' fornitore, 'fornitore' ticked there and 'cliente' not).</summary>
+    Private Shared Function Nuovo(ByVal vista As Control, ByVal nome As String, ByVal codice As String, Optional ByVal fornitore As Boolean = False) As Integer
         Schermi.Esegui(Sub() Schermi.Comando(vista, "Nuovo"),
                        Sub(f)
                            Schermi.Campo(f, "edRagSociale").Text = nome
@@ -18,6 +19,7 @@ Public Class ClientiTests
                            Schermi.Premi(f, "btnOK")
                        End Sub)
         Schermi.Campo(vista, "edCodice").Text = codice
+        If fornitore Then Schermi.Campo(vista, "chkCliente").Checked = False : Schermi.Campo(vista, "chkFornitore").Checked = True
         Schermi.Esegui(Sub() Schermi.Premi(vista, "btnSalva"))
         Return CInt(TestDb.Sql("SELECT IDCliente FROM Cliente WHERE RagioneSociale = @p0", nome))
     End Function
@@ -41,6 +43,15 @@ Public Class ClientiTests
         TestDb.Sql("DELETE FROM Negozio WHERE IDNegozio = @p0", negozio)
         Schermi.Esegui(Sub() Schermi.Comando(vista, "Cancella"))
         Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Cliente WHERE IDCliente = @p0", id)))
+    End Sub
+
+    <Fact>
+    Public Sub J31_J32_fornitore_spuntato_in_anagrafica_clienti_si_salva_fornitore()
+        Schermi.Principale().tipoClienteAnagrafica = ClientiManager.TipoCliente.Cliente
+        Dim vista As Control = Schermi.Carica("DorvoRio.viewClienti")
+        Dim nome As String = "Fornitore " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim id As Integer = Nuovo(vista, nome, "Q", True)
+        Assert.Equal("F", TestDb.Sql("SELECT Tipo FROM Cliente WHERE IDCliente = @p0", id))
     End Sub
 
     <Fact>
