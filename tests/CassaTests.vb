@@ -614,6 +614,32 @@ Public Class CassaTests
         CFGManager.TouchAbilitato = False
     End Sub
 
+    ' Issue 40 item 2: a receipt is saved with the closure number the register gives it (the Z report under way), and a
+    ' return typed in as "closure-number" through 'Dati Reso' finds it and is linked to it.
+    <Fact>
+    Public Sub J49_receipt_saved_with_the_register_s_closure_and_a_return_linked_to_it_through_Dati_Reso()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.CassaModalitaRT = True
+        Try
+            Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+                Righe(v, negozio & "A;1")
+                Comando(v, "Salva")
+                Dim vendita As String = CStr(TestDb.Sql("SELECT CAST(Chiusura AS nvarchar(9)) + '-' + CAST(NumeroScontrinoCassa AS nvarchar(9)) FROM ScontrinoT WHERE IDNegozio = @p0", negozio))
+                Dim chiuso As String = Giornale.Last(Function(l) l.Contains("RECEIPT CLOSED #"))
+                Assert.Equal(Giornale.Where(Function(l) l.Contains("[FiscalPrinter/- NESSUNA -] Z REPORT")).Count + 1 & "-" & chiuso.Substring(chiuso.IndexOf("#") + 1), vendita)
+                ' in RT mode the line turned into a return asks at once for the sale it comes from
+                r.Azioni("dlgDatiScontrinoReso") = Sub(f) CType(Membro(f, "edNSCF"), Control).Text = vendita
+                Righe(v, negozio & "A;1")
+                Comando(v, "TipoAzione")
+                Comando(v, "Salva")
+                Assert.Equal(vendita.Replace("-", " "), CStr(TestDb.Sql("SELECT CAST(R.NumChiusuraScOrigine AS nvarchar(9)) + ' ' + CAST(R.NumeroScOrigine AS nvarchar(9)) FROM ScontrinoD_DatiReso R " &
+                    "JOIN ScontrinoD D ON D.IDScontrinoDServer = R.IDScontrinoDServer JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+            End Using
+        Finally
+            CFGManager.CassaModalitaRT = False
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_its_courtesy_copy_printed_and_counts_in_the_takings()
         Dim negozio As String = NuovoNegozio()

@@ -323,8 +323,8 @@ Namespace Manager
 
         ''' <summary>
         ''' Closes the receipt that Stampa left open on the printer it still holds: subtotal discount and
-        ''' deduction, one total per payment (all cash without payments), then the fiscal number of the
-        ''' closed receipt.
+        ''' deduction, one total per payment (all cash without payments), then the fiscal number and the
+        ''' closure number of the closed receipt.
         ''' </summary>
         Public Sub FineStampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.FineStampa
             Try
@@ -364,6 +364,8 @@ Namespace Manager
             m_FiscalPrinter.EndFiscalReceipt(False)
             Dim numero As Integer
             If Integer.TryParse(m_FiscalPrinter.GetData(FiscalData.FiscalDocument, 0).Data, numero) Then sc.Numero = numero
+            Dim chiusura As Integer
+            If Integer.TryParse(m_FiscalPrinter.GetData(FiscalData.ZReport, 0).Data, chiusura) Then sc.Chiusura = chiusura
         End Sub
 
 

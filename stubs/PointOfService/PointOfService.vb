@@ -27,6 +27,7 @@ Namespace Microsoft.PointOfService
 
     Public Enum FiscalData
         FiscalDocument
+        ZReport
     End Enum
 
     Public Enum ReportType
@@ -223,9 +224,20 @@ Namespace Microsoft.PointOfService
             Return Now
         End Function
 
-        ''' <summary>FiscalDocument: the number of the last fiscal receipt this device closed, read from the journal.</summary>
+        ''' <summary>
+        ''' FiscalDocument: the number of the last fiscal receipt this device closed; ZReport: the number of the
+        ''' Z report under way, the one that will close the fiscal day (those printed plus one), which an RT
+        ''' register prints with each receipt's number. Both are read from the journal.
+        ''' </summary>
         Public Function GetData(ByVal data As FiscalData, ByVal optArgs As Integer) As FiscalDataItem
+            If data = FiscalData.ZReport Then Return New FiscalDataItem(CStr(Righe("] Z REPORT").Count + 1))
             Return New FiscalDataItem(CStr(UltimoDocumento()))
+        End Function
+
+        ''' <summary>The journal's lines of this device that hold segno.</summary>
+        Private Function Righe(ByVal segno As String) As IEnumerable(Of String)
+            If Not File.Exists(FileGiornale) Then Return Enumerable.Empty(Of String)()
+            Return File.ReadLines(FileGiornale).Where(Function(l) l.Contains("[FiscalPrinter/" & Nome & segno))
         End Function
 
         Private Function UltimoDocumento() As Integer
