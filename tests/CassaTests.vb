@@ -640,6 +640,45 @@ Public Class CassaTests
         End Try
     End Sub
 
+    ' RT mode on OPOS (issue 40 item 1): a return of one piece with a sale of two, linked through 'Dati Reso' to the sale
+    ' it came from and paid in the payment window, which puts the returned goods against the sale as ALTRO; the
+    ' register gets the items, the refund and the cash that adds up, the receipt and stock are saved, and the next
+    ' receipt prints at once.
+    <Fact>
+    Public Sub J49_RT_sale_with_a_return_is_paid_closed_on_the_register_and_saved()
+        Dim negozio As String = NuovoNegozio()
+        Dim suddividi As Boolean = CFGManager.SuddividiImportoPagamento
+        CFGManager.CassaModalitaRT = True
+        Dim inizio As Integer
+        Try
+            Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+                Righe(v, negozio & "A;1")
+                Comando(v, "Salva")
+                inizio = Giornale.Count
+                CFGManager.ChiediDatiPagamento = True
+                r.Azioni("frmPagamentoScontrino") = Sub(f) Schermi.Tasto(f, Keys.F1)
+                r.Azioni("dlgDatiScontrinoReso") = Sub(f) CType(Membro(f, "edNSCF"), Control).Text = CStr(TestDb.Sql("SELECT CAST(Chiusura AS nvarchar(9)) + '-' + CAST(NumeroScontrinoCassa AS nvarchar(9)) FROM ScontrinoT WHERE IDNegozio = @p0", negozio))
+                Righe(v, negozio & "A;1")
+                Comando(v, "TipoAzione")
+                Righe(v, negozio & "A;2")
+                Assert.Equal(50D, Valore(v, "edTotale"))
+                Comando(v, "Salva")
+                Righe(v, negozio & "A;1")
+                Dim tempo As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew
+                Comando(v, "Salva")
+                Assert.InRange(tempo.ElapsedMilliseconds, 0, 10000)
+                Assert.Empty(r.Messaggi)
+            End Using
+        Finally
+            CFGManager.CassaModalitaRT = False
+            CFGManager.SuddividiImportoPagamento = suddividi
+        End Try
+        Assert.Matches("^RECEIPT BEGIN\|ITEM 'Giacca prova' price=100[^|]*\|REFUND 'Giacca prova' amount=50[^|]*\|SUBTOTAL 50,00\|TOTAL 50[,0]* PAYMENT 50[,0]* 'CONTANTE'\|RECEIPT CLOSED #\d+\|RECEIPT END\|RECEIPT BEGIN\|", Registrato(inizio, "- NESSUNA -"))
+        Assert.Equal(3, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+        ' one sold, two sold and one back, one sold
+        Assert.Equal(-3D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
+    End Sub
+
     <Fact>
     Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_its_courtesy_copy_printed_and_counts_in_the_takings()
         Dim negozio As String = NuovoNegozio()

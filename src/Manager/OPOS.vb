@@ -324,7 +324,7 @@ Namespace Manager
         ''' <summary>
         ''' Closes the receipt that Stampa left open on the printer it still holds: subtotal discount and
         ''' deduction, one total per payment (all cash without payments), then the fiscal number and the
-        ''' closure number of the closed receipt.
+        ''' closure number of the closed receipt. The printer is released, also when the close fails.
         ''' </summary>
         Public Sub FineStampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.FineStampa
             Try
@@ -332,6 +332,7 @@ Namespace Manager
                 If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
                 Rilascia()
             Catch ex As Exception
+                Rilascia()
                 MyLog.SystemError(strStringaCassa, "ERRORE nella chiusura dello scontrino", ex)
                 Throw New CassaManager.CassaException("ERRORE nella chiusura dello scontrino", ex)
             End Try
@@ -344,10 +345,13 @@ Namespace Manager
             If sc.Deduzione <> 0 Then
                 m_FiscalPrinter.PrintRecSubtotalAdjustment(If(sc.Deduzione > 0, FiscalAdjustment.AmountDiscount, FiscalAdjustment.AmountSurcharge), If(sc.Deduzione > 0, "Deduzione", "Maggiorazione"), Math.Abs(sc.Deduzione))
             End If
-            If sc.Pagamenti.Count = 0 Then
+            ' In RT mode the ALTRO entry is the returned goods that the payment window puts against the
+            ' sales: the refund lines already took them off the total, so they are no payment here.
+            Dim pagamenti As List(Of Scontrino.Pagamento) = sc.Pagamenti.FindAll(Function(p) Not (CFGManager.CassaModalitaRT AndAlso p.TipoPagamento = Scontrino.TipoPagamento.Altro))
+            If pagamenti.Count = 0 Then
                 m_FiscalPrinter.PrintRecTotal(sc.TotaleFinale, sc.TotaleFinale, "CONTANTE")
             Else
-                For Each pagamento As Scontrino.Pagamento In sc.Pagamenti
+                For Each pagamento As Scontrino.Pagamento In pagamenti
                     If pagamento.ImportoVersato = 0 Then Continue For
                     Select Case pagamento.TipoPagamento
                         Case Scontrino.TipoPagamento.Assegni
