@@ -679,6 +679,32 @@ Public Class CassaTests
         Assert.Equal(-3D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
+    ' Issue 42 item 2: the courtesy copies ticked on the till are printed as many as the payment window's count.
+    <Fact>
+    Public Sub J54_courtesy_copies_printed_as_many_as_the_payment_window_s_count()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiediDatiPagamento = True
+        CFGManager.StampaScontrinoSupplementare = True
+        Try
+            For Each copie As Integer In {1, 2}
+                Dim inizio As Integer = Giornale.Count
+                Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+                    r.Azioni("frmPagamentoScontrino") = Sub(f)
+                                                             If copie = 2 Then CType(Membro(f, "cmdIncrementaScontrinidiCortesia"), Button).PerformClick()
+                                                             Schermi.Tasto(f, Keys.F1)
+                                                         End Sub
+                    CType(Membro(v, "chkStampaScontrinoSupplementareCortesia"), CheckBox).Checked = True
+                    Righe(v, negozio & "A;1")
+                    Comando(v, "Salva")
+                    Assert.Empty(r.Messaggi)
+                End Using
+                Assert.Equal(copie, Giornale.Skip(inizio).Count(Function(l) l.Contains("NONFISCAL BEGIN")))
+            Next
+        Finally
+            CFGManager.StampaScontrinoSupplementare = False
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J54_J55_receipt_without_fiscal_print_has_no_register_number_its_courtesy_copy_printed_and_counts_in_the_takings()
         Dim negozio As String = NuovoNegozio()

@@ -222,10 +222,11 @@ Namespace Manager
         ''' <summary>
         ''' Scontrino di cortesia stampato dal driver (ogni driver ha StampaScontrinoSupplementare).
         ''' Cassa, chiusura e data sono quelle dello scontrino fiscale appena chiuso e finiscono nel
-        ''' log di debug.
+        ''' log di debug. Ogni copia va a un driver suo, come ogni operazione sulla cassa: il driver OPOS
+        ''' rilascia e lascia il suo dispositivo alla fine di ognuna.
         ''' </summary>
         Public Sub StampaScontrinoSupplementare(ByVal sc As Scontrino, ByVal scegliElementi As Boolean, ByVal numeroCassa As Integer, ByVal chiusura As Integer, ByVal data As Date)
-            Dim cassa As Object = Driver
+            Dim cassa As Object = New CassaManager(mTipo, CFGManager.COMPorta, CFGManager.COMVelocita, CFGManager.GetCOMParita, CFGManager.COMDataBits, CFGManager.GetCOMStop, CFGManager.StampaBarcodeInScontrino).Driver
             If mMessaggiDebug Then
                 MyLog.SystemDebug(strChiave_log, "Scontrino di cortesia cassa " & numeroCassa & " chiusura " & chiusura & " del " & data.ToString & If(scegliElementi, " (elementi scelti)", ""), Nothing)
             End If

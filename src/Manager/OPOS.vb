@@ -324,12 +324,12 @@ Namespace Manager
         ''' <summary>
         ''' Closes the receipt that Stampa left open on the printer it still holds: subtotal discount and
         ''' deduction, one total per payment (all cash without payments), then the fiscal number and the
-        ''' closure number of the closed receipt. The printer is released, also when the close fails.
+        ''' closure number of the closed receipt. The printer is released, also when the close fails. The
+        ''' courtesy copies are the caller's: it prints as many as it was given.
         ''' </summary>
         Public Sub FineStampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.FineStampa
             Try
                 ChiudiScontrino(sc)
-                If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
                 Rilascia()
             Catch ex As Exception
                 Rilascia()
