@@ -1305,15 +1305,32 @@ Namespace SalvaDocumenti
         End Sub
         
         Public Function SalvaScontrino(ByVal sc As DorvoRio.SalvaDocumenti.wcfScontrino) As DorvoRio.SalvaDocumenti.WCFrisultato Implements DorvoRio.SalvaDocumenti.IService1.SalvaScontrino
-            Return MyBase.Channel.SalvaScontrino(sc)
+            Return Chiama(Function() Me.Channel.SalvaScontrino(sc))
         End Function
         
         Public Function SalvaMovimentiFidelity(ByVal fid As DorvoRio.SalvaDocumenti.wcfFidelity, ByVal mov As DorvoRio.SalvaDocumenti.wcfMovimentiFidelity) As DorvoRio.SalvaDocumenti.WCFrisultato Implements DorvoRio.SalvaDocumenti.IService1.SalvaMovimentiFidelity
-            Return MyBase.Channel.SalvaMovimentiFidelity(fid, mov)
+            Return Chiama(Function() Me.Channel.SalvaMovimentiFidelity(fid, mov))
         End Function
         
         Public Function SalvaTrasferimento(ByVal tr As DorvoRio.SalvaDocumenti.wcfTrasferimento) As DorvoRio.SalvaDocumenti.WCFrisultato Implements DorvoRio.SalvaDocumenti.IService1.SalvaTrasferimento
-            Return MyBase.Channel.SalvaTrasferimento(tr)
+            Return Chiama(Function() Me.Channel.SalvaTrasferimento(tr))
+        End Function
+        
+        ''' <summary>
+        ''' Runs a call of the channel without the caller's SynchronizationContext, as a call of .NET's
+        ''' client runs on whatever thread makes it. Mono's HTTP client resumes part of the call on that
+        ''' context: from the main window's thread (tmrTask sending the documents left behind), blocked
+        ''' in the call, the service's reply then waits for a message loop that can't run, and the call
+        ''' ends in its timeout with the document stored at the head office and left NEW at the shop.
+        ''' </summary>
+        Private Function Chiama(Of T)(ByVal chiamata As System.Func(Of T)) As T
+            Dim contesto As System.Threading.SynchronizationContext = System.Threading.SynchronizationContext.Current
+            System.Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
+                Return chiamata()
+            Finally
+                System.Threading.SynchronizationContext.SetSynchronizationContext(contesto)
+            End Try
         End Function
     End Class
 
