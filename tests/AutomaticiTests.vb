@@ -121,6 +121,10 @@ Public Class AutomaticiTests
         Dim sc As New ScontrinoManager.Scontrino(id, 10D, lst, 10D, 0D, 0D, 0D, 10D, 0D, NScontrinoFiscale:=1, Cassa:=1, OrigineNumFiscale:="sf.", Anno:="24", stagione:="P")
         sc.AggiungiRiga("ART1", 10D, 1D, 0D, 0D, 10D, ScontrinoManager.TipoVendita.VEN)
         sc.Salva("CLIENT", Now.AddMinutes(-3))
+        ' the save's own send thread ends before sending is turned on, as the timer's send alone is tried here
+        For Each t As Thread In lst
+            t.Join()
+        Next
         CFGManager.UsaServerWebSalvaDocumenti = True
         ' MinutiAttesaInvioScontriniNoninInviati as shipped: 2
         Call New ScontrinoManager(lst).InviaScontrinoPiuVecchio()
