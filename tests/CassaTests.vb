@@ -220,6 +220,32 @@ Public Class CassaTests
         Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD AS D INNER JOIN ScontrinoT AS T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
     End Sub
 
+    ' On the touch till (InterfacciaTouch) a partial receipt's lines are chosen by taps, each tap adding its line: two of
+    ' three tapped, a line added; the receipt saved holds the two tapped.
+    <Fact>
+    Public Sub J53_touch_partial_receipt_keeps_the_lines_tapped()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.InterfacciaTouch = True
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1")
+            Comando(v, "RipetiArticolo")
+            Comando(v, "RipetiArticolo")
+            CType(Membro(v, "chkParziale"), CheckBox).Checked = True
+            Dim griglia = CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).Controls.OfType(Of DataGridView).First
+            Application.DoEvents()
+            For Each riga As Integer In {0, 1}
+                Dim cella As Drawing.Rectangle = griglia.GetCellDisplayRectangle(1, riga, False)
+                Schermi.Accoda(griglia, &H201, 1, (cella.Y + 2) << 16 Or (cella.X + 2))
+                Schermi.Accoda(griglia, &H202, 0, (cella.Y + 2) << 16 Or (cella.X + 2))
+                Application.DoEvents()
+            Next
+            Comando(v, "RipetiArticolo")
+            Comando(v, "Salva")
+        End Using
+        CFGManager.InterfacciaTouch = False
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD AS D INNER JOIN ScontrinoT AS T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+    End Sub
+
     <Fact>
     Public Sub J45_touch_panel_closed_and_opened_again_restores_each_layout_s_columns()
         Dim negozio As String = NuovoNegozio()

@@ -1495,7 +1495,8 @@ Namespace Janus.Windows.GridEX
                 If target IsNot mCurrent Then
                     mCurrent = target
                     mBound = Nothing
-                    mSelected = If(pane.MultiSelect, pane.SelectedShownRows(), New List(Of GridEXRow))
+                    ' a move without Ctrl or Shift selects the row alone (the inner grid changes its selection after it)
+                    mSelected = If(pane.MultiSelect AndAlso ModifierKeys <> Keys.None, pane.SelectedShownRows(), New List(Of GridEXRow))
                     If Not mSelected.Contains(target) AndAlso target.RowType <> RowType.FilterRow Then mSelected.Add(target)
                     LoadDetail()
                     SyncBindingPosition()
@@ -1677,6 +1678,11 @@ Namespace Janus.Windows.GridEX
 
         Friend Sub RaisePaneClick(e As EventArgs)
             OnClick(e)
+        End Sub
+
+        Friend Sub RaisePaneMouseDown(pane As GridPane, e As MouseEventArgs)
+            Dim p As Point = PointToClient(pane.PointToScreen(e.Location))
+            OnMouseDown(New MouseEventArgs(e.Button, e.Clicks, p.X, p.Y, e.Delta))
         End Sub
 #End Region
 

@@ -342,9 +342,11 @@ Namespace Janus.Windows.GridEX
         End Function
 
         ' A click gives the grid the keyboard, also when its window has not had it back since a modal window closed (Mono
-        ' moves the focus on a click only inside the window that holds it).
+        ' moves the focus on a click only inside the window that holds it), and raises the grid's MouseDown before the
+        ' click selects its row.
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             If Not Focused AndAlso CanFocus Then Focus()
+            mGrid.RaisePaneMouseDown(Me, e)
             MyBase.OnMouseDown(e)
         End Sub
 
