@@ -604,6 +604,35 @@ Public Class CassaTests
         Assert.Equal(-2D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
+    ' The OPOS register, ChiudiScontrino off, payments split: 10 given as ALTRO, then 50 in cash for the 40 left; the
+    ' register gets each payment for its own amount, the cash last with its change, and the receipt is saved with both.
+    <Fact>
+    Public Sub J53_OPOS_receipt_paid_in_two_ways_is_closed_on_the_register_and_saved()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiediDatiPagamento = True
+        CFGManager.SuddividiImportoPagamento = True
+        CFGManager.TipoPagamentoALTRO = True
+        Dim inizio As Integer = Giornale.Count
+        Try
+            Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+                r.Azioni("frmPagamentoScontrino") = Sub(f)
+                                                         CType(Membro(f, "edVersato"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 10D
+                                                         Schermi.Tasto(f, Keys.F5)
+                                                         CType(Membro(f, "edVersato"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 50D
+                                                         Schermi.Tasto(f, Keys.F1)
+                                                     End Sub
+                Righe(v, negozio & "A;1")
+                Comando(v, "Salva")
+                Assert.Empty(r.Messaggi)
+            End Using
+        Finally
+            CFGManager.SuddividiImportoPagamento = False
+            CFGManager.TipoPagamentoALTRO = False
+        End Try
+        Assert.Matches("\|SUBTOTAL 50,00\|TOTAL 50[,0]* PAYMENT 10[,0]* 'ALTRO'\|TOTAL 50[,0]* PAYMENT 50[,0]* 'CONTANTE'\|CHANGE 10[,0]*\|RECEIPT CLOSED #\d+\|RECEIPT END$", Registrato(inizio, "- NESSUNA -"))
+        Assert.Equal(10D, CDec(TestDb.Sql("SELECT VersatoALTRO FROM ScontrinoT WHERE IDNegozio = @p0 AND VersatoCONT = 50", negozio)))
+    End Sub
+
     ''' <summary>
     ''' The head office's article of that code and barcode, in stock at the shop, sent with Invia Dati (as SyncTests
     ''' does) and received by the shop's Sincronizza Dati; its IdArticolo. sede runs at the head office, with the article, before the sending.

@@ -323,7 +323,7 @@ Namespace Manager
 
         ''' <summary>
         ''' Closes the receipt that Stampa left open on the printer it still holds: subtotal discount and
-        ''' deduction, one total per payment (all cash without payments), then the fiscal number and the
+        ''' deduction, one total per payment, cash last (all cash without payments), then the fiscal number and the
         ''' closure number of the closed receipt. The printer is released, also when the close fails. The
         ''' courtesy copies are the caller's: it prints as many as it was given.
         ''' </summary>
@@ -346,8 +346,9 @@ Namespace Manager
                 m_FiscalPrinter.PrintRecSubtotalAdjustment(If(sc.Deduzione > 0, FiscalAdjustment.AmountDiscount, FiscalAdjustment.AmountSurcharge), If(sc.Deduzione > 0, "Deduzione", "Maggiorazione"), Math.Abs(sc.Deduzione))
             End If
             ' In RT mode the ALTRO entry is the returned goods that the payment window puts against the
-            ' sales: the refund lines already took them off the total, so they are no payment here.
-            Dim pagamenti As List(Of Scontrino.Pagamento) = sc.Pagamenti.FindAll(Function(p) Not (CFGManager.CassaModalitaRT AndAlso p.TipoPagamento = Scontrino.TipoPagamento.Altro))
+            ' sales: the refund lines already took them off the total, so they are no payment here. Cash
+            ' goes last: the register closes the receipt on the payment that reaches the total, with the change.
+            Dim pagamenti As List(Of Scontrino.Pagamento) = sc.Pagamenti.FindAll(Function(p) Not (CFGManager.CassaModalitaRT AndAlso p.TipoPagamento = Scontrino.TipoPagamento.Altro)).OrderBy(Function(p) p.TipoPagamento = Scontrino.TipoPagamento.Contante).ToList
             If pagamenti.Count = 0 Then
                 m_FiscalPrinter.PrintRecTotal(sc.TotaleFinale, sc.TotaleFinale, "CONTANTE")
             Else
