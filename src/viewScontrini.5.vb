@@ -367,7 +367,7 @@ Partial Public Class viewScontrini
                 ' returns.
                 frmPagamento.ShowDialog(frmDorvoRio)
                 ' Stampa2oScontrino and NumeroScontriniDiCortesia set here decide the courtesy
-                ' receipts printed after FineStampa.
+                ' receipts printed after FineStampa (with ChiudiScontrino, after Stampa).
                 If frmPagamento.DialogResult = Windows.Forms.DialogResult.OK Then
                     mioSC.Deduzione = frmPagamento.Deduzione
                     mioSC.Totale = frmPagamento.TotaleScontrino
@@ -436,6 +436,13 @@ Partial Public Class viewScontrini
                         CS = New Manager.CassaManager(CFGManager.TipoCassa, CFGManager.COMPorta, CFGManager.COMVelocita, CFGManager.GetCOMParita, CFGManager.COMDataBits, CFGManager.GetCOMStop, CFGManager.StampaBarcodeInScontrino)
                         mioSCFiscale = New Scontrino(mioSC)
                         CS.Stampa(mioSCFiscale, Stampa2oScontrino)
+                        ' The driver printed the first courtesy copy with the receipt; the rest of the
+                        ' count from the payment form as after FineStampa below.
+                        If Stampa2oScontrino Then
+                            For i As Integer = 2 To NumeroScontriniDiCortesia
+                                CS.StampaScontrinoSupplementare(mioSCFiscale, CFGManager.ScegliElementiInScontrinoDiCortesia, mioSC.NumeroCassa, mioSCFiscale.Chiusura, mioSC.Data)
+                            Next
+                        End If
                     Catch ex As Exception
                         MyLog.SystemInfo("viewSC", "Errore in trasmissione scontrino a cassa fiscale.", ex)
                         Throw ex

@@ -775,14 +775,18 @@ Public Class CassaTests
         Assert.Equal(-3D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
-    ' Issue 42 item 2: the courtesy copies ticked on the till are printed as many as the payment window's count.
+    ' Issue 42 item 2: the courtesy copies ticked on the till are printed as many as the payment window's count, the
+    ' receipt closed after the payment or (ChiudiScontrino) with its print.
     <Fact>
     Public Sub J54_courtesy_copies_printed_as_many_as_the_payment_window_s_count()
         Dim negozio As String = NuovoNegozio()
         CFGManager.ChiediDatiPagamento = True
         CFGManager.StampaScontrinoSupplementare = True
         Try
-            For Each copie As Integer In {1, 2}
+            ' 1 and 2 copies, then 2 with ChiudiScontrino
+            For Each prova As Integer In {1, 2, 3}
+                Dim copie As Integer = Math.Min(prova, 2)
+                CFGManager.ChiudiScontrino = prova = 3
                 Dim inizio As Integer = Giornale.Count
                 Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
                     r.Azioni("frmPagamentoScontrino") = Sub(f)
@@ -798,6 +802,7 @@ Public Class CassaTests
             Next
         Finally
             CFGManager.StampaScontrinoSupplementare = False
+            CFGManager.ChiudiScontrino = False
         End Try
     End Sub
 
