@@ -16,7 +16,7 @@ Partial Public Class viewCreaPL
     Dim IDTSel As Integer = 0
     Dim validaDati As Boolean = True
     Dim cancellaDati As Boolean = False
-    ''' <summary>True while the row left with the grid is being closed (gridRighe_Leave).</summary>
+    ''' <summary>True once the row left with the grid has been closed (gridRighe_Leave), until a cell is changed.</summary>
     Dim rigaLasciata As Boolean = False
 
     ' parametri del numerodocumento e numeroviaggio
@@ -207,6 +207,7 @@ Partial Public Class viewCreaPL
     End Sub
 
     Private Sub gridRighe_CellUpdated(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles gridRighe.CellUpdated
+        rigaLasciata = False
         RicalcolaTotaliDocumento()
     End Sub
 
@@ -217,19 +218,15 @@ Partial Public Class viewCreaPL
 
     ''' <summary>
     ''' The grid keeps the row being typed when it is left (UpdateOnLeave off): a row typed is
-    ''' added, an untouched one dropped, and the totals follow. Mono gives the focus back to the grid
-    ''' after a message about the row and then raises Leave again for the same click, so a Leave that
-    ''' comes before the messages queued meanwhile have run is the same one.
+    ''' added, an untouched one dropped, and the totals follow. After a message about the row, Mono
+    ''' raises Leave again for the same click each time the window is activated again, so a row
+    ''' once closed is not closed again on leaving until one of its cells is changed.
     ''' </summary>
     Private Sub gridRighe_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridRighe.Leave
         If rigaLasciata Then Return
         rigaLasciata = True
-        Try
-            togliNuovaRiga()
-            RicalcolaTotaliDocumento()
-        Finally
-            BeginInvoke(Sub() rigaLasciata = False)
-        End Try
+        togliNuovaRiga()
+        RicalcolaTotaliDocumento()
     End Sub
 
     ''' <summary>Delete on a row removes it as 'Cancella Riga' does, asking first.</summary>

@@ -300,6 +300,33 @@ Public Class PackingListTests
     End Sub
 
     <Fact>
+    Public Sub J90_a_row_without_quantity_left_then_Salva_shows_its_message_once_each_time()
+        Dim neg As String = Prepara()
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, "4715", Nothing, 0)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        Dim salva As Button = Ctl(v, "btnOK")
+        ' a row typed without quantity and left for the header: its message, the row kept as typed
+        Assert.Equal({"QUANTITA' non inserita."}, Risponde(Sub()
+                                                               For Each c As String() In {({"Articolo", TrasferimentiTests.Codice()}), ({"Taglia", "M"}), ({"Colore", "BL"})}
+                                                                   TrasferimentiTests.Digita(g, c(0), c(1))
+                                                               Next
+                                                               Ctl(v, "NumeroViaggioEditBox").Focus()
+                                                           End Sub))
+        ' back into the grid, then a click on Salva with the row unchanged: the save's message only
+        Assert.Equal({"QUANTITA' non inserita."}, Risponde(Sub()
+                                                               g.Focus()
+                                                               salva.Focus()
+                                                               salva.PerformClick()
+                                                           End Sub))
+        ' the quantity typed in, a click into the header adds the row
+        Risponde(Sub()
+                     TrasferimentiTests.Digita(g, "Quantita", "2")
+                     Ctl(v, "NumeroViaggioEditBox").Focus()
+                 End Sub, Conferma())
+        Assert.Equal({"1", "2"}, {CStr(g.GetDataRows.Length), Ctl(v, "txtTotQta").Text})
+    End Sub
+
+    <Fact>
     Public Sub J90_Controlla_points_at_a_row_without_a_price_and_saves_nothing()
         Dim neg As String = Prepara()
         Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
