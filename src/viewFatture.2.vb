@@ -782,12 +782,15 @@ SaltaCaricamento:
 
     ''' <summary>
     ''' A row of the source document (a transfer's or a receipt's line) added to the invoice as it was sold;
-    ''' the article's own price when the line kept none.
+    ''' the article's own price when the line kept none. Its deduction is what takes that price, with the
+    ''' line's discount, to its amount, as CaricaRighe reads a saved row (a note at cost discounts its cost).
     ''' </summary>
     Private Sub AggiungiRigaDocumento(ByVal dt As DataTable, ByVal IDArticolo As String, ByVal PrezzoArticolo As Decimal, ByVal Prezzo As Decimal, ByVal Sconto As Decimal,
                                       ByVal Deduzione As Decimal, ByVal Quantita As Decimal, ByVal Importo As Decimal, ByVal NRiga As Integer, ByVal Note As String)
         Dim art As New Manager.ArticoliManager.Articolo(IDArticolo)
-        Dim valori As Dictionary(Of String, Object) = ValoriRiga(art, art.Descrizione, If(PrezzoArticolo = 0, Prezzo, PrezzoArticolo), Prezzo,
+        If PrezzoArticolo = 0 Then PrezzoArticolo = Prezzo
+        Deduzione = Scontrino.CalcolaImporto(Quantita, PrezzoArticolo, Sconto, 0D, "VEN", True) - Importo
+        Dim valori As Dictionary(Of String, Object) = ValoriRiga(art, art.Descrizione, PrezzoArticolo, Prezzo,
                                                                 Sconto, Deduzione, Quantita, Importo, NRiga)
         valori("IDArticolo") = IDArticolo
         valori("Note") = Note

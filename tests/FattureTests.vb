@@ -130,6 +130,31 @@ Public Class FattureTests
                                        CDec(TestDb.Sql("SELECT SUM(Imponibile + ValoreIva) FROM FatturaD WHERE IDFatturaTServer = @p0", id))})
     End Sub
 
+    ''' <summary>
+    ''' The invoice of a note at cost (a piece at 10,00, its article's price 25,00), saved, then opened from the invoice
+    ''' archive (OK on its row): its line's taxable amount and its totals as saved (they were worked out of 25,00).
+    ''' </summary>
+    <Fact>
+    Public Sub J80_invoice_of_a_note_at_cost_reopened_as_saved()
+        Dim negozi() As String = TrasferimentiTests.Prepara()
+        Dim id As Integer = Fattura(negozi, "Neri Sas")
+        Dim a As viewArchivioFatture = Vista("btnStoricoFatture")
+        Ctl(a, "checkNegozio").Checked = True
+        Ctl(a, "cmbIDNegozio").Value = negozi(0)
+        Dim ga As Janus.Windows.GridEX.GridEX = Ctl(a, "gridArchivio")
+        ga.ExpandGroups()
+        ga.Row = 0
+        While ga.GetRow.RowType = Janus.Windows.GridEX.RowType.GroupHeader
+            ga.Row = ga.GetRow.GetChildRecords().First().Position
+        End While
+        Risponde(Sub() Ctl(a, "btnOK").PerformClick())
+        Dim v As viewFatture = Principale.objCurrentView.myView
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        Assert.Equal(CDec(TestDb.Sql("SELECT Imponibile FROM FatturaD WHERE IDFatturaTServer = @p0", id)), CDec(Assert.Single(g.GetDataRows).Cells("Imponibile").Value))
+        Assert.Equal({CDec(TestDb.Sql("SELECT TotImponibile FROM FatturaT WHERE IDFatturaTServer = @p0", id)), CDec(TestDb.Sql("SELECT TotImposta FROM FatturaT WHERE IDFatturaTServer = @p0", id)), 10D},
+                     {CDec(Ctl(v, "edTotaleImponibile").Value), CDec(Ctl(v, "edTotaleIVA").Value), CDec(Ctl(v, "edTotale").Value)})
+    End Sub
+
     <Fact>
     Public Sub J116_J117_invoice_archive_printed_and_deleted()
         Dim negozi() As String = TrasferimentiTests.Prepara()
