@@ -533,7 +533,7 @@ Public Class CassaTests
     Public Sub J53_amount_typed_in_the_payment_window_deducts_from_the_receipt()
         Dim negozio As String = NuovoNegozio()
         CFGManager.ChiediDatiPagamento = True
-        Dim scritto As String = Nothing
+        Dim scritto As String = Nothing, inizio As Integer = Giornale.Count
         Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
             r.Azioni("frmPagamentoScontrino") = Sub(f)
                                                      Dim importo As TextBox = CType(Membro(f, "edImportoDedotto"), TextBox)
@@ -548,6 +548,9 @@ Public Class CassaTests
         End Using
         Assert.Equal("40", scritto)
         Assert.Equal(10D, CDec(TestDb.Sql("SELECT Deduzione FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+        ' the register's receipt adds up: 50 less the deduction of 10 is the total of 40, paid with no change
+        Assert.Equal(40D, CDec(TestDb.Sql("SELECT Totale FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+        Assert.Matches("\|SUBTOTAL 50,00\|SUBTOTAL AmountDiscount 'Deduzione' 10[,0]*\|TOTAL 40[,0]* PAYMENT 40[,0]* 'CONTANTE'\|RECEIPT CLOSED #\d+\|RECEIPT END$", Registrato(inizio, "- NESSUNA -"))
     End Sub
 
     ' The payment window's CARTE / BUONI: two shop vouchers given from the NEGOZIO menu, the first deleted from its grid

@@ -48,7 +48,7 @@ Public Class ScontrinoTrasferimentoTests
         Assert.Equal(sc.IDScontrinoTServer, letto.IDScontrinoTClient)
         Assert.Equal("SERVER", letto.SyncCS)
         Assert.Equal(ScontrinoManager.Scontrino.StatoScontrino.AT, letto.Stato)
-        Assert.Equal(40D, letto.TotaleFinale)
+        Assert.Equal(45D, letto.TotaleFinale)
         Assert.Equal(2, letto.Pagamenti.Count)
         Assert.Equal(ScontrinoManager.Scontrino.TipoPagamento.Bancomat, letto.Pagamenti(1).TipoPagamento)
         Assert.Equal(2, letto.Righe.Count)

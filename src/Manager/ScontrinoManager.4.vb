@@ -538,10 +538,10 @@ Partial Public Class ScontrinoManager
             End Get
         End Property
 
-        ''' Importo da pagare: il totale meno la deduzione sullo scontrino.
+        ''' Importo da pagare: il totale, che la vista salva già al netto della deduzione sullo scontrino.
         Public ReadOnly Property TotaleFinale() As Decimal
             Get
-                Return Totale - Deduzione
+                Return Totale
             End Get
         End Property
 
