@@ -19,10 +19,15 @@ Partial Public Class viewFatture
 
             Select Case e.Column.Key
                 Case "Quantita"
-                    ' During UpdatingCell the cell still holds the old quantity, so the new
-                    ' e.Value is used with the row's Prezzo to recompute Importo before the edit
-                    ' is committed.
-                    gridArticoli.CurrentRow.Cells("Importo").Value = Scontrino.CalcolaImporto(e.Value, gridArticoli.CurrentRow.Cells("Prezzo").Value, 0, 0, "VEN", True)
+                    ' The row's Deduzione over the quantity before the edit (e.InitialValue) is
+                    ' the deduction per piece: the new e.Value takes the row's article price,
+                    ' discount and that deduction to Importo, as ScriviValoriRiga writes a line,
+                    ' before the edit is committed.
+                    Dim qta As Decimal = Numero(e.InitialValue)
+                    Dim valRiga As New Manager.ValoriRiga(Numero(gridArticoli.CurrentRow.Cells("PrezzoArticolo").Value), Numero(e.Value), Numero(gridArticoli.CurrentRow.Cells("Sconto").Value),
+                                                          If(qta = 0, 0D, Numero(gridArticoli.CurrentRow.Cells("Deduzione").Value) / qta), TipoVendita.VEN)
+                    gridArticoli.CurrentRow.Cells("Deduzione").Value = valRiga.DeduzioneImporto
+                    gridArticoli.CurrentRow.Cells("Importo").Value = valRiga.ImportoFinale
 
                     frmDorvoRio.AbilitazioneMenu(False)
 

@@ -107,6 +107,35 @@ Public Class FattureTests
     End Sub
 
     ''' <summary>
+    ''' The invoice of a note of a piece at cost (10,00) given 8,00 with 'Cambia Dati - F7' (a deduction of 2,00): 2 typed
+    ''' as the line's quantity in the invoice's grid gives the line, and the total, two pieces at 8,00 (they were 20,00, the
+    ''' note's price before its deduction).
+    ''' </summary>
+    <Fact>
+    Public Sub J115_invoice_line_quantity_typed_keeps_the_line_price()
+        Dim negozi() As String = TrasferimentiTests.Prepara()
+        Dim b As viewTrasferimenti = TrasferimentiTests.NuovaBolla(negozi(0))
+        Ctl(b, "cmbNegozioDestinazione").Value = negozi(1)
+        Dim gb As Janus.Windows.GridEX.GridEX = Ctl(b, "gridArticoli")
+        gb.MoveToNewRecord()
+        TrasferimentiTests.Digita(gb, "Barcode", TrasferimentiTests.Carica(negozi(0), 2D))
+        gb.UpdateData()
+        Risponde(Sub() Comando(b, "Importo"), Sub(f)
+                                                  Ctl(f, "edPrezzo").Value = 8D
+                                                  Premi(f, "btnOK")
+                                              End Sub)
+        Risponde(Sub() Ctl(b, "btnConferma").PerformClick())
+        Dim v As viewFatture = DaBolla(negozi(0))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+        Assert.Equal(8D, CDec(Ctl(v, "edTotale").Value))
+        g.Row = 0
+        TrasferimentiTests.Digita(g, "Quantita", "2")
+        ' the line's deduction (from its article's price, 25,00) follows the pieces, as a saved line is read again
+        Dim riga As Janus.Windows.GridEX.GridEXRow = Assert.Single(g.GetDataRows)
+        Assert.Equal({16D, 34D, 16D}, {CDec(riga.Cells("Importo").Value), CDec(riga.Cells("Deduzione").Value), CDec(Ctl(v, "edTotale").Value)})
+    End Sub
+
+    ''' <summary>
     ''' Issue 40 item 3: a note's line of 2 pieces at cost, 25% off, comes to 15,00, whose taxable amount and VAT, each
     ''' rounded, came to 15,01: its invoice, and the invoice's saved lines, total the note's amount.
     ''' </summary>
