@@ -565,19 +565,32 @@ Public Class viewClienti
     End Sub
 
     ''' <summary>
-    ''' Creates with the type chkCliente and chkFornitore give, as AggiornaCliente does; with
-    ''' neither checked, the view's tipoCliente.
+    ''' The type chkCliente and chkFornitore give, for CreaCliente and AggiornaCliente.
     ''' </summary>
-    Private Sub CreaCliente()
-        Dim myCliente As ClientiManager.Cliente
-        Dim tipoClienteSel As ClientiManager.TipoCliente = tipoCliente
+    Private Function TipoScelto() As ClientiManager.TipoCliente
+        Dim tipoClienteSel As ClientiManager.TipoCliente
+
+        tipoClienteSel = tipoCliente
+        ' Both boxes checked gives Cliente_Fornitore. With neither checked, the type
+        ' falls back to the view's tipoCliente.
         If chkCliente.Checked AndAlso chkFornitore.Checked Then
             tipoClienteSel = ClientiManager.TipoCliente.Cliente_Fornitore
+
         ElseIf chkFornitore.Checked Then
             tipoClienteSel = ClientiManager.TipoCliente.Fornitore
         ElseIf chkCliente.Checked Then
             tipoClienteSel = ClientiManager.TipoCliente.Cliente
         End If
+        Return tipoClienteSel
+    End Function
+
+    ''' <summary>
+    ''' Creates with the type chkCliente and chkFornitore give, as AggiornaCliente does; with
+    ''' neither checked, the view's tipoCliente.
+    ''' </summary>
+    Private Sub CreaCliente()
+        Dim myCliente As ClientiManager.Cliente
+        Dim tipoClienteSel As ClientiManager.TipoCliente = TipoScelto()
         If frmMsgBox.MostraMessaggio("Vuoi veramente creare il " & tipoCliente.ToString.ToLower & " '" & edRagSociale.Text & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
 
             Try
@@ -616,19 +629,7 @@ Public Class viewClienti
             If frmMsgBox.MostraMessaggio("Vuoi veramente aggiornare i dati del cliente '" & CLMng.leggiCliente(IDCliente.ToString).RagioneSociale & "'?", _
                                          frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
                 Try
-                    Dim tipoClienteSel As ClientiManager.TipoCliente
-
-                    tipoClienteSel = tipoCliente
-                    ' Both boxes checked gives Cliente_Fornitore. With neither checked, the type
-                    ' falls back to the view's tipoCliente.
-                    If chkCliente.Checked AndAlso chkFornitore.Checked Then
-                        tipoClienteSel = ClientiManager.TipoCliente.Cliente_Fornitore
-
-                    ElseIf chkFornitore.Checked Then
-                        tipoClienteSel = ClientiManager.TipoCliente.Fornitore
-                    ElseIf chkCliente.Checked Then
-                        tipoClienteSel = ClientiManager.TipoCliente.Cliente
-                    End If
+                    Dim tipoClienteSel As ClientiManager.TipoCliente = TipoScelto()
 
                     ' A blank or whitespace-only PIVA or CodiceFiscale is stored as Nothing here,
                     ' while CreaCliente passes the box text unchanged.
