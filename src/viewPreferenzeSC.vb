@@ -252,8 +252,8 @@ Partial Public Class viewPreferenzeSC
 
     ''' <summary>
     ''' Writes every tab back to the receipt settings in the same order, then closes the view.
-    ''' The two string lengths and the voucher code's minimum length are kept when their text is
-    ''' no number, as in the settings form.
+    ''' The two string lengths and the voucher's discount, maximum amount and code's minimum length
+    ''' are kept when their text is no number, as in the settings form.
     ''' </summary>
     Private Sub SalvaImpostazioniSC()
         Manager.CFGManager.Sconto1 = edSconto1.Value
@@ -281,8 +281,12 @@ Partial Public Class viewPreferenzeSC
         Manager.CFGManager.ScegliSempreTuttiElementiInScontrinoDiCortesia = chkScegliSempreTuttiElementiInScontrinoDiCortesia.Checked
 
         Manager.CFGManager.AbilitaBuoniNegozio = chkBuoniSconto.Checked
-        Manager.CFGManager.ScontoBuoniNegozio = txtScontoBS.Text
-        Manager.CFGManager.MaxAcquistoBuoniNegozio = txtAcquistoMaxBS.Text
+        If IsNumeric(txtScontoBS.Text) Then
+            Manager.CFGManager.ScontoBuoniNegozio = txtScontoBS.Text
+        End If
+        If IsNumeric(txtAcquistoMaxBS.Text) Then
+            Manager.CFGManager.MaxAcquistoBuoniNegozio = txtAcquistoMaxBS.Text
+        End If
         If IsNumeric(txtLenMinBS.Text) Then
             Manager.CFGManager.LunghezzaMinimaBuoniNegozio = txtLenMinBS.Text
         End If

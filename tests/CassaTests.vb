@@ -994,6 +994,23 @@ Public Class CassaTests
         Assert.Equal(12D, CDec(CFGManager.Sconto1))
     End Sub
 
+    ' 'Sconto x buono' and 'Max importo x buono' emptied, F10 pressed in the box: they are not saved, and the rest of the preferences are (issue 45 item 5).
+    <Fact>
+    Public Sub J60_voucher_discount_emptied_is_kept_and_the_rest_saved()
+        NuovoNegozio()
+        CFGManager.ScontoBuoniNegozio = 10
+        CFGManager.MaxAcquistoBuoniNegozio = 200
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewPreferenzeSC)
+            CType(Membro(v, "txtScontoBS"), TextBox).Text = ""
+            CType(Membro(v, "txtAcquistoMaxBS"), TextBox).Text = ""
+            CType(Membro(v, "edSconto1"), Janus.Windows.GridEX.EditControls.NumericEditBox).Value = 12D
+            Comando(v, "Applica")
+        End Using
+        Assert.Equal(10D, CFGManager.ScontoBuoniNegozio)
+        Assert.Equal(200D, CFGManager.MaxAcquistoBuoniNegozio)
+        Assert.Contains("key=""Sconto1"" value=""12""", File.ReadAllText(Path.Combine("ConfigurationFiles", "Generale.xml")))
+    End Sub
+
     <Fact>
     Public Sub J61_receipts_read_from_a_file_listed_for_the_shops_of_the_database()
         Dim negozio As String = NuovoNegozio()
