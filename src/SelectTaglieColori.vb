@@ -37,7 +37,7 @@ Public Class SelectTaglieColori
             Dim strSql As String = "SELECT Articolo.IDArticolo, Articolo.Taglia, Articolo.Colore, Articolo.Descrizione, tblTaglia.Sequenza AS SeqTaglia, tblColore.Sequenza AS SeqColore, G.Qta " &
                 "FROM Articolo LEFT OUTER JOIN tblTaglia ON Articolo.Taglia = tblTaglia.Codice LEFT OUTER JOIN tblColore ON Articolo.Colore = tblColore.Codice " &
                 "LEFT OUTER JOIN (SELECT IDArticolo, SUM(GiacenzaTotale) AS Qta FROM Giacenza" & If(IdNegozio Is Nothing, "", " WHERE IDNegozio = @IDNegozio") & " GROUP BY IDArticolo) AS G ON Articolo.IDArticolo = G.IDArticolo " &
-                "WHERE Articolo.Articolo = @Articolo" & If(UsaStagioneArticolo, " AND Articolo.Anno = @Anno AND Articolo.Stagione = @Stagione", "")
+                "WHERE Articolo.Articolo = @Articolo" & If(UsaStagioneArticolo, " AND Articolo.Anno = @Anno AND REPLACE(REPLACE(Articolo.Stagione,'I','A'),'E','P') = @Stagione", "")
             Dim righe As New List(Of Object())
             Using cnn As DbConnection = SQLDatabase.getNewOpenConnection
                 Dim cmd As DbCommand = MyCastDB.NuovoCommand(strSql, cnn)
@@ -50,8 +50,9 @@ Public Class SelectTaglieColori
                 If UsaStagioneArticolo Then
                     cmd.Parameters.Add(MyCastDB.NuovoParametro("@Anno", MyCastDB.tipiDati.Testo, 5))
                     cmd.Parameters.Add(MyCastDB.NuovoParametro("@Stagione", MyCastDB.tipiDati.Testo, 5))
-                    cmd.Parameters("@Anno").Value = Anno
-                    cmd.Parameters("@Stagione").Value = Stagione
+                    ' As frmCodiceArticolo: the year's last two digits, the season's first letter.
+                    cmd.Parameters("@Anno").Value = Strings.Right(Anno, 2)
+                    cmd.Parameters("@Stagione").Value = Strings.Left(Stagione, 1)
                 End If
                 Using dr As DbDataReader = cmd.ExecuteReader
                     While dr.Read

@@ -89,7 +89,7 @@ Public Class frmCodiceArticolo
         Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT Articolo.Articolo, Articolo.Descrizione, SUM(ISNULL(G.GiacenzaTotale, 0)) AS Disponibilita " & _
             "FROM Articolo LEFT OUTER JOIN Giacenza AS G ON Articolo.IDArticolo = G.IDArticolo AND G.IDNegozio LIKE @IDNegozio " & _
             "WHERE Articolo.Articolo LIKE @Codice AND Articolo.Stato = @StatoArticolo" & _
-            If(UsaStagioneArticolo, " AND Articolo.Anno = @Anno AND Articolo.Stagione = @Stagione", "") & _
+            If(UsaStagioneArticolo, " AND Articolo.Anno = @Anno AND REPLACE(REPLACE(Articolo.Stagione,'I','A'),'E','P') = @Stagione", "") & _
             " GROUP BY Articolo.Articolo, Articolo.Descrizione ORDER BY Articolo.Articolo")
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@Codice", MyCastDB.tipiDati.Testo, 50))
@@ -100,8 +100,10 @@ Public Class frmCodiceArticolo
         If UsaStagioneArticolo Then
             cmd.Parameters.Add(MyCastDB.NuovoParametro("@Anno", MyCastDB.tipiDati.Testo, 5))
             cmd.Parameters.Add(MyCastDB.NuovoParametro("@Stagione", MyCastDB.tipiDati.Testo, 5))
-            cmd.Parameters("@Anno").Value = Anno
-            cmd.Parameters("@Stagione").Value = Stagione
+            ' The year as stored (its last two digits) and the stored season mapped I->A and E->P
+            ' against the season's first letter, as ArticoliManager.getIDArticolo compares them.
+            cmd.Parameters("@Anno").Value = Strings.Right(Anno, 2)
+            cmd.Parameters("@Stagione").Value = Strings.Left(Stagione, 1)
         End If
         Return cmd
     End Function

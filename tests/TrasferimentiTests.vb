@@ -197,6 +197,34 @@ Public Class TrasferimentiTests
         Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM Movimento WHERE TipoDocumento = 'Bolla' AND CodiceDocumento = @p0", id)))
     End Sub
 
+    ' Taglia/Colore - F8 on a note of season AI2024: the code of an article loaded as 24/A, searched with 'Solo la stagione' left
+    ' ticked as the dialog opens, is found, and its sizes of that season are shown with the sender's stock and one is added as a line.
+    <Fact>
+    Public Sub J70_F8_finds_an_article_of_the_note_s_season_as_the_search_opens()
+        Dim negozi() As String = Prepara()
+        Dim barcode As String = Carica(negozi(0), 3D)
+        Dim articolo As String = CStr(TestDb.Sql("SELECT A.Articolo FROM Articolo A INNER JOIN Barcode B ON B.IDArticolo = A.IDArticolo WHERE B.Barcode = @p0", barcode))
+        Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+        Dim spuntata As Boolean, disponibili As String = Nothing
+        Assert.Empty(Risponde(Sub() Comando(v, "comSelezionaCodice"),
+                              Sub(f)
+                                  spuntata = Ctl(f, "chkUsaStagioneArticolo").Checked
+                                  Ctl(f, "txtCodice").Text = articolo
+                                  Clic("btnOK")(f)
+                              End Sub,
+                              Sub(f)
+                                  ' (a message instead of the sizes, or no sizes, is closed, and the test fails below)
+                                  If TypeOf f Is SelectTaglieColori AndAlso CType(Ctl(f, "grdTagliaColore"), DataGridView).Rows.Count > 0 Then
+                                      disponibili = CStr(CType(Ctl(f, "grdTagliaColore"), DataGridView).Rows(0).Cells("MDisp").Value)
+                                      ScontiPromoTests.Quantita("M", 1)(f)
+                                  Else
+                                      f.Close()
+                                  End If
+                              End Sub))
+        Assert.Equal({"True", "3"}, {CStr(spuntata), disponibili})
+        Assert.Equal(barcode, CStr(CType(Ctl(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).GetDataRows.Single.Cells("Barcode").Value))
+    End Sub
+
     <Fact>
     Public Sub J71_quantity_changed_through_its_dialog_at_cost()
         Dim negozi() As String = Prepara()
