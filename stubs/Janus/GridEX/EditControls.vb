@@ -425,6 +425,8 @@ Namespace Janus.Windows.GridEX.EditControls
             AddHandler mList.KeyDown, AddressOf ListKeyDown
             AddHandler mPopup.Closed, AddressOf PopupClosed
             AddHandler mText.KeyDown, AddressOf TextKeyDown
+            ' Alt+Down opens the list (TextKeyDown): Mono's container would take it as an arrow that moves the focus on
+            AddHandler mText.PreviewKeyDown, Sub(s, e) If e.KeyData = (Keys.Alt Or Keys.Down) Then e.IsInputKey = True
             AddHandler mText.KeyPress, Sub(s, e) OnKeyPress(e)
             AddHandler mText.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler mText.TextChanged, Sub(s, e) OnTextChanged(e)
@@ -760,6 +762,13 @@ Namespace Janus.Windows.GridEX.EditControls
             Friend Sub CloseUp()
                 If Not ProcessDialogKey(Keys.Escape) Then Close()
             End Sub
+
+            ' Up and Down move through the list's rows: the tool strip would take them to move among its items (the
+            ' loop gives it the keys first), which sends the focus on to the list's child rows below.
+            Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
+                If keyData = Keys.Up OrElse keyData = Keys.Down Then Return False
+                Return MyBase.ProcessDialogKey(keyData)
+            End Function
         End Class
     End Class
 
