@@ -374,6 +374,18 @@ Namespace Janus.Windows.UI.Dock
     ''' <summary>The client area of a panel, where its controls go.</summary>
     Public Class UIPanelInnerContainer
         Inherits Panel
+
+        ''' <summary>
+        ''' A control removed with the window's focus in it (a view closed) leaves the focus to the panel, so the window's
+        ''' keys still reach it and its KeyPreview, as on Windows, where they stay with the active window: Mono drops the
+        ''' focus with the control's window and gives it to no other control, and the keys went nowhere (Ctrl+Shift+Alt+I
+        ''' did nothing) until a box was clicked.
+        ''' </summary>
+        Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
+            MyBase.OnControlRemoved(e)
+            Dim f As Form = FindForm()
+            If f IsNot Nothing AndAlso f Is Form.ActiveForm AndAlso Not f.ContainsFocus Then Parent.Focus()
+        End Sub
     End Class
 
     Public Class UIPanel
