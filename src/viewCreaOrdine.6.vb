@@ -348,6 +348,11 @@ Partial Public Class viewCreaOrdine
         RicalcolaTotaliDocumento()
     End Sub
 
+    ''' <summary>AddingRecord counts the rows before the new one is among them: the totals follow it once added.</summary>
+    Private Sub gridRighe_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridRighe.RecordAdded
+        RicalcolaTotaliDocumento()
+    End Sub
+
     ''' <summary>
     ''' A row left as it started (quantity 0 or the default one, no size and colour, or the
     ''' default ones) is dropped; any other is checked, and its article becomes the last one,

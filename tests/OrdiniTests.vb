@@ -184,6 +184,20 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J96_totals_follow_each_row()
+        Dim neg As String = PackingListTests.Prepara()
+        Dim a As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000)), Nothing, 0)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+        ' a's lines at a cost of 5: the pieces and their cost after each one
+        Risponde(Sub() PackingListTests.Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "2"), Conferma())
+        Assert.Equal({"2", 10D.ToString("#,##0.00")}, {Ctl(v, "txtTotQta").Text, Ctl(v, "txtTotPrz").Text})
+        Risponde(Sub() PackingListTests.Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "1"), Conferma())
+        Assert.Equal({"3", 15D.ToString("#,##0.00")}, {Ctl(v, "txtTotQta").Text, Ctl(v, "txtTotPrz").Text})
+    End Sub
+
+    <Fact>
     Public Sub J96_a_line_without_description_is_refused_and_shown()
         Dim neg As String = PackingListTests.Prepara()
         Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000)), TrasferimentiTests.Codice(), 4)
