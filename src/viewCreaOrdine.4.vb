@@ -15,11 +15,13 @@ Partial Public Class viewCreaOrdine
             End If
             If Not gridRighe.GetRow Is Nothing Then
                 If gridRighe.GetRow.RowType = Janus.Windows.GridEX.RowType.NewRecord Then
+                    rigaPreparata = False
                     ' Prefill happens only when the previous row must not be cleared and existing
                     ' articles are not being forced; otherwise the new row stays empty.
                     If Not cancellaDati AndAlso Not chkForzaArticoliEsistenti.Checked Then
                         'INSERISCO L'ULTIMO ARTICOLO
                         If Not Me.ultimoArticolo Is Nothing Then
+                            rigaPreparata = True
                             ' If any value fails to set, the error is ignored and the remaining
                             ' fields stay empty; the cursor still moves to the Articolo column
                             ' below.

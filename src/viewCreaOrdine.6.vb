@@ -393,6 +393,7 @@ Partial Public Class viewCreaOrdine
                     caricaArticoli()
                 End If
                 ultimoArticolo = art
+                rigaPreparata = False
             End If
         Catch ex As Exception
             frmDorvoRio.segnalaErrore(ex.Message)
@@ -509,7 +510,7 @@ Partial Public Class viewCreaOrdine
             End If
             If trovato IsNot Nothing Then
                 ' the new row prepared from the last article and typed over with another one: this one's values, not that one's
-                riempiRigaDaArticolo(trovato, gridRighe.GetRow.RowType = RowType.NewRecord AndAlso ultimoArticolo IsNot Nothing AndAlso trovato IsNot ultimoArticolo)
+                riempiRigaDaArticolo(trovato, gridRighe.GetRow.RowType = RowType.NewRecord AndAlso rigaPreparata AndAlso trovato IsNot ultimoArticolo)
             ElseIf Not permettiNuovo Then
                 Return rigaNonValida("Articolo", "Articolo " & articolo & " " & taglia & " " & colore & " NON PRESENTE: sono ammessi solo articoli già esistenti.")
             End If

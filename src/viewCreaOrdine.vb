@@ -105,6 +105,8 @@ Partial Public Class viewCreaOrdine
     Dim validaDati As Boolean
 
     Dim cancellaDati As Boolean
+    ' True while the new row is the one prepared from the last article (gridRighe_SelectionChanged), until it is added
+    Dim rigaPreparata As Boolean
 
     Private Const ART_NON_ESISTENTE As String = "NN_ESISTE"
 

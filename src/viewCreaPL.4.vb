@@ -18,6 +18,8 @@ Partial Public Class viewCreaPL
     Dim cancellaDati As Boolean = False
     ''' <summary>True once the row left with the grid has been closed (gridRighe_Leave), until a cell is changed.</summary>
     Dim rigaLasciata As Boolean = False
+    ''' <summary>True while the new row is the one prepared from the last article (gridRighe_SelectionChanged), until it is added.</summary>
+    Dim rigaPreparata As Boolean = False
 
     ' parametri del numerodocumento e numeroviaggio
     Dim startKey As Integer = 0
@@ -183,6 +185,7 @@ Partial Public Class viewCreaPL
                         caricaArticoli()
                     End If
                     ultimoArticolo = NuovoArticolo
+                    rigaPreparata = False
                 End If
             Catch ex As Exception
                 ' On error the message is shown and logged, but the add is not cancelled.
@@ -624,7 +627,7 @@ Partial Public Class viewCreaPL
             End If
             If trovato IsNot Nothing Then
                 ' the new row prepared from the last article and typed over with another one: this one's values, not that one's
-                If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso ultimoArticolo IsNot Nothing AndAlso trovato IsNot ultimoArticolo Then riempiRigaDaArticolo(trovato, False)
+                If gridRighe.GetRow.RowType = RowType.NewRecord AndAlso rigaPreparata AndAlso trovato IsNot ultimoArticolo Then riempiRigaDaArticolo(trovato, False)
                 riempiRigaDaArticolo(trovato, True)
             ElseIf Not permettiNuovo Then
                 Return rigaNonValida("Articolo", "Articolo " & articolo & " " & taglia & " " & colore & " NON PRESENTE: sono ammessi solo articoli già esistenti.")
@@ -683,8 +686,10 @@ Partial Public Class viewCreaPL
     ''' </summary>
     Private Sub gridRighe_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridRighe.SelectionChanged
         Try
+            If gridRighe.GetRow IsNot Nothing AndAlso gridRighe.GetRow.RowType = RowType.NewRecord Then rigaPreparata = False
             If gridRighe.GetRow IsNot Nothing AndAlso gridRighe.GetRow.RowType = RowType.NewRecord AndAlso Not cancellaDati AndAlso Not chkForzaArticoliEsistenti.Checked Then
-                If ultimoArticolo IsNot Nothing Then riempiRigaDaArticolo(ultimoArticolo, False)
+                rigaPreparata = ultimoArticolo IsNot Nothing
+                If rigaPreparata Then riempiRigaDaArticolo(ultimoArticolo, False)
                 gridRighe.Col = gridRighe.RootTable.Columns("Articolo").Position
             End If
         Catch ex As Exception

@@ -407,6 +407,27 @@ Public Class PackingListTests
     End Sub
 
     <Fact>
+    Public Sub J90_J96_with_solo_articoli_ticked_a_cost_and_price_typed_for_an_existing_article_are_kept()
+        Dim neg As String = Prepara()
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 59D)
+        For Each key As String In {"CreaPL", "CreaORD"}
+            ' 'solo articoli già esistenti' ticked (no line prepared): a's line, then b's with a cost and a price typed
+            Dim v As DorvoRio.viewBase = DocumentoAMano(key, neg, CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000)), Nothing, 0)
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+            Ctl(v, "chkForzaArticoliEsistenti").Checked = True
+            Risponde(Sub()
+                         Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "2")
+                         Riga(g, "Articolo", b, "Taglia", "M", "Colore", "BL", "Quantita", "1", "Costo", "25", "Prezzo", "65")
+                     End Sub, Conferma())
+            ' the typed values kept, the empty ones filled from b
+            Dim r As Janus.Windows.GridEX.GridEXRow = g.GetDataRows.Last
+            Assert.Equal(key & " Pantalone 25 65", key & " " & CStr(r.Cells("Descrizione").Value) & " " & CInt(r.Cells("Costo").Value) & " " & CInt(r.Cells("Prezzo").Value))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub J90_J86_a_five_character_supplier_code_kept_through_the_packing_list_file()
         Dim neg As String = Prepara()
         CFGManager.FilesDestPath = CFGManager.FilesSrcPath
