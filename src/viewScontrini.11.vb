@@ -170,6 +170,7 @@ Partial Public Class viewScontrini
     Private Sub gridArticoli_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridArticoli.RecordAdded
         CalcolaTotale()
         scontrinoModificato(True)
+        SelezionaRigheParziali()
     End Sub
 
     ''' <summary>

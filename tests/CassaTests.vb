@@ -220,6 +220,39 @@ Public Class CassaTests
         Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD AS D INNER JOIN ScontrinoT AS T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
     End Sub
 
+    ' A partial receipt (PARZIALE): two of three lines chosen, then a barcode typed into the grid's new row + Enter; the
+    ' receipt saved holds the two lines chosen (the line typed, like a line added, is no choice).
+    <Fact>
+    Public Sub J53_partial_receipt_keeps_the_lines_chosen_when_a_barcode_is_typed_in_the_grid()
+        Dim negozio As String = NuovoNegozio()
+        Dim barcode As String = "80" & (Now.Ticks Mod 100000000000L).ToString("00000000000")
+        ArticoloDallaSede(negozio, barcode)
+        Chiama(Principale, "Init")
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, barcode & ";1")
+            Comando(v, "RipetiArticolo")
+            Comando(v, "RipetiArticolo")
+            CType(Membro(v, "chkParziale"), CheckBox).Checked = True
+            Dim griglia = CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX)
+            Dim celle = griglia.Controls.OfType(Of DataGridView).First
+            Application.DoEvents()
+            celle.ClearSelection()
+            celle.Rows(0).Selected = True
+            celle.Rows(1).Selected = True
+            Application.DoEvents()
+            ' the new row clicked, to type into it
+            Dim cella As Drawing.Rectangle = celle.GetCellDisplayRectangle(1, celle.Rows.Count - 1, False)
+            Schermi.Accoda(celle, &H201, 1, (cella.Y + 2) << 16 Or (cella.X + 2))
+            Schermi.Accoda(celle, &H202, 0, (cella.Y + 2) << 16 Or (cella.X + 2))
+            Application.DoEvents()
+            TrasferimentiTests.Digita(griglia, "Barcode", barcode)
+            Chiama(celle, "ProcessDialogKey", Keys.Enter)
+            Application.DoEvents()
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD AS D INNER JOIN ScontrinoT AS T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+    End Sub
+
     ' On the touch till (InterfacciaTouch) a partial receipt's lines are chosen by taps, each tap adding its line: two of
     ' three tapped, a line added; the receipt saved holds the two tapped.
     <Fact>
