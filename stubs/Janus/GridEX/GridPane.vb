@@ -17,6 +17,8 @@ Namespace Janus.Windows.GridEX
         Friend Table As GridEXTable
         Friend Syncing As Boolean
         Private mEditor As Control
+        ' The cell editor's KeyPress, raised as the grid's (EditorKeyPress), for the key the inner grid is processing
+        Private mEditorKeyPress As KeyPressEventArgs
 
         Friend Sub New(grid As GridEX, isDetail As Boolean)
             mGrid = grid
@@ -329,6 +331,7 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Private Sub EditorKeyPress(sender As Object, e As KeyPressEventArgs)
+            mEditorKeyPress = e
             mGrid.RaisePaneKeyPress(e)
         End Sub
 
@@ -363,8 +366,22 @@ Namespace Janus.Windows.GridEX
             If Not e.Handled Then MyBase.OnKeyDown(e)
         End Sub
 
+        ' A key the inner grid gets while a cell is edited (the key that began the edit) Mono's grid passes on to the cell's
+        ' editor, which raises the grid's KeyPress (EditorKeyPress), and then raises on itself as well: the grid's KeyPress
+        ' comes once for a key, and a key it takes begins no edit, as in the real grid.
+        Protected Overrides Function ProcessKeyEventArgs(ByRef m As Message) As Boolean
+            mEditorKeyPress = Nothing
+            Return MyBase.ProcessKeyEventArgs(m)
+        End Function
+
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-            mGrid.RaisePaneKeyPress(e)
+            If mEditorKeyPress Is Nothing Then
+                mGrid.RaisePaneKeyPress(e)
+            ElseIf mEditorKeyPress.Handled AndAlso IsCurrentCellInEditMode Then
+                ' the editor closed, the keyboard stays with the grid
+                CancelEdit()
+                Focus()
+            End If
             If Not e.Handled Then MyBase.OnKeyPress(e)
         End Sub
 
