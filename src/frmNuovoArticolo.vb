@@ -397,8 +397,8 @@ EndSub:
             CaricaDesVar("STAGIONEMETEO", Me.cmbStagione, "")
             CaricaDesVar("STAGIONECOMM", Me.cmbCollezione, "")
 
-            ' A new article starts with the current year as its year text.
-            edAnno.Text = Now.Year.ToString
+            ' A new article starts with the current year as its year text, in the two digits the box and the article take.
+            edAnno.Text = Now.ToString("yy")
 
             ' These defaults are passed to the constructor and setters in Conferma when no article
             ' is loaded.

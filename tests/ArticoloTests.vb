@@ -91,6 +91,8 @@ Public Class ArticoloTests
                            Schermi.Premi(f, "btnOK")
                        End Sub)
         Assert.Equal(100D, CDec(TestDb.Sql("SELECT A.Prezzo FROM Articolo A JOIN Barcode B ON B.IDArticolo = A.IDArticolo WHERE A.Articolo = @p0 AND B.Barcode = @p1", art, barcode)))
+        ' the year the form starts with, stored as two digits (the year's last two)
+        Assert.Equal(Now.ToString("yy"), CStr(TestDb.Sql("SELECT Anno FROM Articolo WHERE Articolo = @p0", art)))
         Assert.Equal(art, Schermi.Campo(vista, "grdArticoli").GetValue("Articolo"))
     End Sub
 
