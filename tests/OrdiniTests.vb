@@ -201,12 +201,12 @@ Public Class OrdiniTests
     Public Sub J96_a_line_without_description_is_refused_and_shown()
         Dim neg As String = PackingListTests.Prepara()
         Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000)), TrasferimentiTests.Codice(), 4)
-        ' a second line, with no description
+        ' a second line, the description prepared from the first line's article cleared
         Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
         Dim art As String = TrasferimentiTests.Codice()
         g.MoveToNewRecord()
         Risponde(Sub()
-                     For Each cella As String() In {({"Articolo", art}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Quantita", "2"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
+                     For Each cella As String() In {({"Articolo", art}), ({"Descrizione", ""}), ({"Taglia", "M"}), ({"Colore", "BL"}), ({"Quantita", "2"}), ({"Costo", "10"}), ({"Prezzo", "25"})}
                          TrasferimentiTests.Digita(g, cella(0), cella(1))
                      Next
                      g.UpdateData()

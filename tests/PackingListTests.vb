@@ -277,6 +277,26 @@ Public Class PackingListTests
     End Sub
 
     <Fact>
+    Public Sub J90_J96_each_new_row_after_an_add_is_prepared_from_the_last_article()
+        Dim neg As String = Prepara()
+        Dim a As String = TrasferimentiTests.Codice(), b As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        SyncTests.NuovoArticolo(b, "Pantalone", "G2", 20D, 59D)
+        For Each key As String In {"CreaPL", "CreaORD"}
+            ' a's line, b's typed over the one prepared from a, then the third (prepared from b) given its size, colour and quantity only
+            Dim v As DorvoRio.viewBase = DocumentoAMano(key, neg, CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000)), Nothing, 0)
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridRighe")
+            Risponde(Sub()
+                         Riga(g, "Articolo", a, "Taglia", "M", "Colore", "BL", "Quantita", "2")
+                         Riga(g, "Articolo", b, "Taglia", "M", "Colore", "BL", "Quantita", "1")
+                         Riga(g, "Taglia", "M", "Colore", "BL", "Quantita", "3")
+                     End Sub, Conferma())
+            Assert.Equal({key & " " & a & " Maglia", key & " " & b & " Pantalone", key & " " & b & " Pantalone"},
+                         g.GetDataRows.Select(Function(r) key & " " & CStr(r.Cells("Articolo").Value) & " " & CStr(r.Cells("Descrizione").Value)))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub J90_totals_follow_each_row_a_row_left_for_the_header_is_added_and_Delete_asks()
         Dim neg As String = Prepara()
         Dim a As String = TrasferimentiTests.Codice()

@@ -1188,7 +1188,8 @@ Namespace Janus.Windows.GridEX
             mDetailActive = False
             If target Is mCurrent Then
                 ' a row made current without events (the first rows added) gets them when the code moves to it; so
-                ' does the row a new data source made current, told of while it bound (MoveFirst after DataSource)
+                ' does the row a new data source made current, told of while it bound (MoveFirst after DataSource),
+                ' and the new-record row a record was just added from
                 If target Is mBound Then mLastRaisedCurrent = Nothing
                 mBound = Nothing
                 RaiseMoveEvents()
@@ -1332,6 +1333,8 @@ Namespace Janus.Windows.GridEX
             row.Values.Clear()
             row.Texts.Clear()
             row.Changed.Clear()
+            ' the new-record row left current is a fresh row now: a move to it tells of it (SelectionChanged)
+            If row Is mCurrent Then mBound = row
             DataViewChanged()
             EnsureRows()
             RaiseEvent RecordAdded(Me, EventArgs.Empty)
