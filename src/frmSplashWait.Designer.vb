@@ -57,7 +57,6 @@ Partial Class frmSplashWait
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.TopMost = True
         Me.Text = "Attendere"
         Me.ResumeLayout(False)
         Me.PerformLayout()
