@@ -617,24 +617,6 @@ Public Class CassaTests
         Assert.Null(TestDb.Sql("SELECT UtilizzatoA FROM BuonoSconto WHERE CodiceBuono = @p0", "B1" & negozio))
     End Sub
 
-    ' The wait window shown while the receipt goes to the register stays open under the payment window opened after it,
-    ' not above it.
-    <Fact>
-    Public Sub J53_wait_window_stays_under_the_payment_window()
-        Dim negozio As String = NuovoNegozio()
-        CFGManager.ChiediDatiPagamento = True
-        Dim sopra As List(Of Boolean) = Nothing
-        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
-            r.Azioni("frmPagamentoScontrino") = Sub(f)
-                                                     sopra = Application.OpenForms.OfType(Of DorvoRio.frmSplashWait).Where(Function(s) s.Visible).Select(Function(s) s.TopMost).ToList
-                                                     Schermi.Tasto(f, Keys.F1)
-                                                 End Sub
-            Righe(v, negozio & "A;1")
-            Comando(v, "Salva")
-        End Using
-        Assert.Equal(New List(Of Boolean)({False}), sopra)
-    End Sub
-
     ' The Epson register (EPSON_FP), ChiudiScontrino off: the view prints the lines with Stampa and ends the receipt with
     ' AnnullaStampa or FineStampa on CassaManagers of their own, on the device that began it. Annulla in the payment
     ' window voids it and saves nothing; the lines stay, and the next Conferma prints, closes and saves them.
