@@ -18,6 +18,7 @@ Public Class CaricaGrigliaDaFile
         Dim aRigaLetta() As String 'Array di informazioni lette da una riga del file
 
         With lstArt
+            Try
             Do Until EOF(nfile)
 
                 'Leggi una riga del file
@@ -45,6 +46,10 @@ Public Class CaricaGrigliaDaFile
                     End Select
                 End If
             Loop
+            Catch
+                ChiudiFile()
+                Throw
+            End Try
         End With
 
         'Chiudi il file
