@@ -92,6 +92,7 @@ Public Class CurrentView
             RaiseEvent LoadedObjectView(currObjView)
             Return True
         Catch ex As Exception
+            myContainer.Visible = True
             wSplash.Close()
             frmDorvoRio.AbilitazioneMenu(True)
             Return False
@@ -150,7 +151,8 @@ Public Class CurrentView
 
     Private Sub CancellaControlli()
         Dim c As Control
-        For Each c In myContainer.Controls
+        For i As Integer = myContainer.Controls.Count - 1 To 0 Step -1
+            c = myContainer.Controls(i)
             c.Dispose()
             Application.DoEvents()
         Next
