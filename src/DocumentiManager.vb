@@ -171,6 +171,9 @@ Public Class DocumentiManager
             End While
         Catch ex As Exception
             MyLog.SystemError("DocumentiManager", "ERRORE nel recupero della lista articoli", ex)
+        Finally
+            dbDr.Close()
+            cmd.Dispose()
         End Try
 
 
@@ -353,8 +356,8 @@ Public Class DocumentiManager
             End Set
         End Property
         ''' <summary>
-        ''' When a list row is found, this returns the same CalcolaImporto value as prezzo for the
-        ''' same arguments. Only the fallbacks return the stored original price.
+        ''' When a list row is found, this returns the list row's price before any discount. Only
+        ''' the fallbacks return the stored original price.
         ''' </summary>
         Public ReadOnly Property prezzoOriginale(ByVal IDNegozio As String, Optional Data As Object = Nothing) As Decimal
             Get
@@ -368,7 +371,7 @@ Public Class DocumentiManager
                     End If
                     Dim rigaListino As RigaListinoPrezzi = ListinoPrezziManager.getRigaListino(IDNegozio, mCodice, mTaglia, mColore, mAnno, mStagione, rQ.Date, 1, False)
                     If rigaListino IsNot Nothing Then
-                        Return Scontrino.CalcolaImporto(1, rigaListino.Prezzo, rigaListino.Sconto, rigaListino.Deduzione, "VEN", False)
+                        Return rigaListino.Prezzo
                     Else
                         If CFGManager.GetPrezzoAnagraficaDaListino Then
                             Return mPrezzoOriginale
