@@ -154,8 +154,8 @@ Module Functions
 
                 Dim bytegrafica_etichetta_barcode As Byte()
                 If Manager.CFGManager.FileSeparatoreEtichettaBarcodeGrafico <> "" Then
-                    If System.IO.File.Exists(Manager.CFGManager.FileEtichettaBarcodeGrafico) Then
-                        bytegrafica_etichetta_barcode = My.Computer.FileSystem.ReadAllBytes(Manager.CFGManager.FileEtichettaBarcodeGrafico)
+                    If System.IO.File.Exists(Manager.CFGManager.FileSeparatoreEtichettaBarcodeGrafico) Then
+                        bytegrafica_etichetta_barcode = My.Computer.FileSystem.ReadAllBytes(Manager.CFGManager.FileSeparatoreEtichettaBarcodeGrafico)
                     Else
                         bytegrafica_etichetta_barcode = System.Text.Encoding.UTF8.GetBytes("")
                     End If
@@ -585,8 +585,8 @@ Module Functions
                     ' aggiungo il codice articolo al testo codentrato
                     listaTesto(intCount) = listaTesto(intCount).Replace("TXTCODICEARTICOLO", StrTestoConSpaziPerCentrarlo & strCodiceArticolo)
 
-                    listaTesto(intCount) = listaTesto(intCount).Replace("TXTBARCODE", strBarcode)
                     listaTesto(intCount) = listaTesto(intCount).Replace("TXTBARCODETESTO", strBarcode)
+                    listaTesto(intCount) = listaTesto(intCount).Replace("TXTBARCODE", strBarcode)
                     listaTesto(intCount) = listaTesto(intCount).Replace("TXTTAGLIA", strTagliaApp)
                     listaTesto(intCount) = listaTesto(intCount).Replace("TXTCOLORE", strColoreApp)
                     listaTesto(intCount) = listaTesto(intCount).Replace("TXTELENCOTAGLIE", strElencoTaglie)
@@ -645,8 +645,8 @@ Module Functions
 
                         strPrezzo = Format(decPrezzoOriginale, "#,##0.00")
                         Select Case strPrezzo.Substring(0, strPrezzo.Length - 3).Length - 1
-                            Case 0 : listaTesto(intCount) = "  " & listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", "  " & strPrezzo.Substring(0, strPrezzo.Length - 3))
-                            Case 1 : listaTesto(intCount) = " " & listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", " " & strPrezzo.Substring(0, strPrezzo.Length - 3))
+                            Case 0 : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", "  " & strPrezzo.Substring(0, strPrezzo.Length - 3))
+                            Case 1 : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", " " & strPrezzo.Substring(0, strPrezzo.Length - 3))
                             Case Else : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", strPrezzo.Substring(0, strPrezzo.Length - 3))
                         End Select
                         ' sistemo il decimale
@@ -717,7 +717,7 @@ Module Functions
     End Function
 
     Public Function GetTestoStampaEtichettaOutlet(ByVal intQta As Integer, ByVal blnAggiungiPercentuale As Boolean, ByVal decPrezzoOriginale As Decimal, ByVal decPrezzoAttuale As Decimal) As Byte()
-        Dim ritorno As Byte()
+        Dim ritorno(-1) As Byte
         Dim percentuale_etichetta As Integer ' servono circa 5 matricole in più ed essendo alla fine arrotondo per eccesso
 
         Dim blocchiTesto(1) As String
@@ -743,8 +743,8 @@ Module Functions
                 ' sistemo l'intero
                 ' se metto le cifre una sull'altra mi trovo a dovere spostare il testo cella in fondo per avere allineamento a sinistra
                 Select Case strPrezzo.Substring(0, strPrezzo.Length - 3).Length - 1
-                    Case 0 : listaTesto(intCount) = "  " & listaTesto(intCount).Replace("TXTPREZZOINTERO", "  " & strPrezzo.Substring(0, strPrezzo.Length - 3))
-                    Case 1 : listaTesto(intCount) = " " & listaTesto(intCount).Replace("TXTPREZZOINTERO", " " & strPrezzo.Substring(0, strPrezzo.Length - 3))
+                    Case 0 : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOINTERO", "  " & strPrezzo.Substring(0, strPrezzo.Length - 3))
+                    Case 1 : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOINTERO", " " & strPrezzo.Substring(0, strPrezzo.Length - 3))
                     Case Else : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOINTERO", strPrezzo.Substring(0, strPrezzo.Length - 3))
                 End Select
                 ' sistemo il decimale
@@ -838,6 +838,11 @@ Module Functions
 
             Catch ex As Exception
                 Throw New Exception("Errore nella stampa diretta alla stampante: '" & nomeStampante & "' ", ex)
+            Finally
+                Try
+                    System.IO.File.Delete(nomefile)
+                Catch
+                End Try
             End Try
 
         End If
@@ -1055,7 +1060,7 @@ Module Functions
                 message.Sender = New AegisImplicitMail.MimeMailAddress(mailFrom)
                 message.Subject = mailObject
                 message.Body = mailBody
-                message.IsBodyHtml = True
+                message.IsBodyHtml = bodyAsHTML
                 message.To.Add(String.Join(",", mailTo.ToArray))
                 AddHandler smMailer.SendCompleted, AddressOf sendCompletedEvent
                 smMailer.SendMailAsync(message)
