@@ -269,7 +269,7 @@ Public Class Griglia2File
 
                 ' Every row uses the empty action key, so all lines collect in a single
                 ' ElementoPerAzione.
-                elencoTipoAzione.aggiungiElemento(CStr(grdRiga.Cells(clmIDArticolo).Value) & ";" & CDec(grdRiga.Cells(clmQt).Value) & CStr(IIf(clmImporto Is Nothing, "", ";" & Math.Abs(CDec(grdRiga.Cells(clmImporto).Value) / CDec(grdRiga.Cells(clmQt).Value)))), "")
+                elencoTipoAzione.aggiungiElemento(CStr(grdRiga.Cells(clmIDArticolo).Value) & ";" & CDec(grdRiga.Cells(clmQt).Value) & CStr(If(clmImporto Is Nothing OrElse CDec(grdRiga.Cells(clmQt).Value) = 0, "", ";" & Math.Abs(CDec(grdRiga.Cells(clmImporto).Value) / CDec(grdRiga.Cells(clmQt).Value)))), "")
             Next
             If elencoTipoAzione.Elenchi.Count > 0 Then
                 For Each elementAzione In elencoTipoAzione.Elenchi
