@@ -16,7 +16,7 @@ Public Class GruppiTaglieManager
     Private Shared _separatore As Char = ","
 
     ''' <summary>
-    ''' Returns Nothing on any error, without logging, rather than an empty DataSet, so callers must
+    ''' Returns Nothing on any error, after logging it, rather than an empty DataSet, so callers must
     ''' check for it.
     ''' </summary>
     Public Shared Function caricalistaGruppiTaglie() As DataSet
@@ -29,6 +29,7 @@ Public Class GruppiTaglieManager
             adaLista.Fill(dtsLista)
             Return dtsLista
         Catch ex As Exception
+            MyLog.SystemError("GruppiTaglieManager", "errore in lettura lista gruppi", ex)
             Return Nothing
         End Try
     End Function
@@ -147,10 +148,15 @@ Public Class GruppiTaglieManager
             ' This is the local time of this machine.
             cmdInserisci.Parameters("@DataIns").Value = Now()
             Using gblnDBScrivi As Common.DbConnection = SQLDatabase.getNewOpenConnection
-                cmdCancella.Connection = gblnDBScrivi
-                cmdCancella.ExecuteNonQuery()
-                cmdInserisci.Connection = gblnDBScrivi
-                cmdInserisci.ExecuteNonQuery()
+                Using trnScrivi As Common.DbTransaction = gblnDBScrivi.BeginTransaction()
+                    cmdCancella.Connection = gblnDBScrivi
+                    cmdCancella.Transaction = trnScrivi
+                    cmdCancella.ExecuteNonQuery()
+                    cmdInserisci.Connection = gblnDBScrivi
+                    cmdInserisci.Transaction = trnScrivi
+                    cmdInserisci.ExecuteNonQuery()
+                    trnScrivi.Commit()
+                End Using
             End Using
             Return True
         Catch ex As Exception
