@@ -227,12 +227,11 @@ Partial Public Class ArticoliManager
                 ' is above zero.
                 If Not ControllaGiacenza Or objGiacMng.RilevaGiacenzaArticolo(EtichettaArticolo.IDArticolo, myIDNegozio) > 0 Then
                     Try
-                        ' This counts entries, not their Qta, and it counts an entry even when
-                        ' building its text fails. The count is compared with the warning
-                        ' threshold.
-                        NumeroEtichette += 1
                         'Concateno stringa mandata a stampante
                         Testo = Testo.Concat(Functions.GetTestoStampaMatricole(EtichettaArticolo.IDArticolo, EtichettaArticolo.Qta, False, 0, EtichettaArticolo.Prezzo, myIDNegozio, DateTime.Now)).ToArray()
+                        ' This counts the labels of the entry (its Qta), only once its text is
+                        ' built. The count is compared with the warning threshold.
+                        NumeroEtichette += CInt(EtichettaArticolo.Qta)
 
                     Catch ex As Exception
                         Errori += 1
