@@ -51,7 +51,7 @@ Partial Public Class ArticoliManager
         ' returns Nothing and the ToString call below cannot fail when no item matches. An empty
         ' string then means no price change, and coalesce maps a null IDArticolo to the same
         ' result.
-        cmRifArticoloUpdatePrezzo = MyCastDB.NuovoCommand("SELECT coalesce(IDArticolo,'') as IDArticolo FROM Articolo WHERE Articolo = @Articolo and Prezzo<>@Prezzo union all Select ''")
+        cmRifArticoloUpdatePrezzo = MyCastDB.NuovoCommand("SELECT coalesce(IDArticolo,'') as IDArticolo FROM Articolo WHERE IDArticolo = @Articolo and Prezzo<>@Prezzo union all Select ''")
         cmRifArticoloUpdatePrezzo.Parameters.Add(MyCastDB.NuovoParametro("@Articolo", MyCastDB.tipiDati.Testo, 50))
         cmRifArticoloUpdatePrezzo.Parameters.Add(MyCastDB.NuovoParametro("@Prezzo", MyCastDB.tipiDati.Decimale, 50))
         ' Spezzato is replaced, not merged: every row is deleted and dtSpezzato is inserted
@@ -340,7 +340,7 @@ Partial Public Class ArticoliManager
                             cmInsertArticolo.Parameters("@UserMod").Value = CStr(line.Item("UserMod"))
                             cmInsertArticolo.Parameters("@DataMod").Value = CDate(line.Item("DataMod"))
                             cmInsertArticolo.Parameters("@StatoPrezzo").Value = CStr(line.Item("StatoPrezzo"))
-                            cmInsertArticolo.Parameters("@LockArticolo").Value = CStr(line.Item("LockArticolo"))
+                            cmInsertArticolo.Parameters("@LockArticolo").Value = Functions.DBNull2STR(line.Item("LockArticolo"))
                             cmInsertArticolo.Parameters("@Categoria").Value = line.Item("Categoria")
                             cmInsertArticolo.Parameters("@StatoPrezzoClient").Value = Articolo.StatoPrezzoArticolo2String(Articolo.StatoPrezzoArticolo.Aperto)
                             If Not strIVA Is Nothing AndAlso strIVA <> "" Then
