@@ -824,6 +824,7 @@ Partial Public Class ArticoliManager
 
                         Try
                             Call comNuovoSpezzato.ExecuteNonQuery()
+                            Me.mIdSpezzato = IdSpezzato
 
                         Catch ex As Exception
                             Throw New Exception("Errore nell'esecuzione della query di inserimento del Figlio '" & Me.mDescrizione & "'", ex)
