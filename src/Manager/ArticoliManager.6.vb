@@ -315,13 +315,13 @@ Partial Public Class ArticoliManager
                     & " Fornitore=@Fornitore," _
                     & " UserMod=@UserMod," _
                     & " DataMod=@DataMod  " _
-                    & " WHERE Articolo=@Articolo and isnull(fornitore,'') <> ISNULL(@fornitore,'')" _
-                            & " and isnull(tipocodice,'') <> (" _
+                    & " WHERE Articolo=@Articolo and (isnull(fornitore,'') <> ISNULL(@fornitore,'')" _
+                            & " or isnull(tipocodice,'') <> (" _
                                                                 & " case ISNULL(@fornitore,'')" _
                                                                     & " when 'B' then (case when isnull(fornitore,'B')='B' and tipocodice='A' then 'A' else 'B' end)" _
                                                                     & " when '' then 'R'" _
                                                                     & " else 'N' " _
-                                                                & " end)")
+                                                                & " end))")
             comSetTipoCodiceDaFornitoreArticolo.Parameters.Add(MyCastDB.NuovoParametro("@Fornitore", tipiDati.Testo, 5))
             comSetTipoCodiceDaFornitoreArticolo.Parameters.Add(MyCastDB.NuovoParametro("@UserMod", tipiDati.Testo, 50))
             comSetTipoCodiceDaFornitoreArticolo.Parameters.Add(MyCastDB.NuovoParametro("@DataMod", tipiDati.Data, 50))
