@@ -19,8 +19,8 @@ Partial Public Class ArticoliManager
         ''' </summary>
         Protected Function idExists(ByVal idArticolo As String) As Boolean
             Try
-                ' Any exception is logged and reported as False, so an error reads the same as a
-                ' code that does not exist.
+                ' Any exception is logged and rethrown, so an error is never read as a code that
+                ' does not exist.
                 Using myConn As DbConnection = SQLDatabase.getNewOpenConnection
                     Dim risultato As Integer
                     comCercaIdArticolo.Parameters("@IdArticolo").Value = idArticolo
@@ -36,7 +36,7 @@ Partial Public Class ArticoliManager
                 End Using
             Catch ex As Exception
                 MyLog.SystemError(strChiave_Log, "Errore nel controllo IdArticolo", ex)
-                Return False
+                Throw New Exception("Errore nel controllo IdArticolo", ex)
             End Try
         End Function
 
@@ -69,6 +69,7 @@ Partial Public Class ArticoliManager
             End Try
 
             Try
+                Using transactionScope As New Transactions.TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
 
                 ' Existing sub-articles are deleted before the new list is written, so artSpezzati
                 ' replaces the stored set rather than adding to it.
@@ -89,6 +90,8 @@ Partial Public Class ArticoliManager
                 Me.mTipoModifica = TipoModifica.Anagrafica
 
                 aggiornaDB(typeGestioneArticoli, False, True, False, -1, False)
+                    transactionScope.Complete()
+                End Using
 
             Catch ex As ArticoloException
                 MyLog.SystemError(strChiave_Log, "Errore nella salvataggio degli articoli figlio", ex)
