@@ -170,9 +170,9 @@ Partial Public Class ArticoliManager
             Return oReturn
 
         Catch ex As Exception
-            ' Any error is reported as Nothing, which the caller cannot tell apart from "no
-            ' matching article".
-            Return Nothing
+            ' Any error is passed on to the caller, so it is not taken as "no matching
+            ' article".
+            Throw
         End Try
     End Function
 
