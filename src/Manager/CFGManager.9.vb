@@ -438,7 +438,7 @@ Partial Public Class CFGManager
         mSqlPerStagioniImportArticolo = xfcGenerale.GetSettingDefault("SqlPerStagioniImportArticolo", "SELECT DISTINCT SEASON, REPLACE(SEASON,'A','Z') AS SEASON1 FROM VMATERIAL WHERE (TIPLIS = '1I') ORDER BY SEASON1 DESC")
         ' This is the default query for brands. Each code comes with its description, and where
         ' the description is null the code itself is used.
-        mSqlPerMarchiImportArticolo = xfcGenerale.GetSettingDefault("SqlPerMarchiImportArticolo", "SELECT DISTINCT VMATERIAL.SETMER, ISNULL(LOV_TVM3T.DESCRIZIONE, VMATERIAL.SETMER) AS DESCRIZIONE FROM VMATERIAL LEFT OUTER JOIN LOV_TVM3T ON VMATERIAL.SETMER = LOV_TVM3T.CODICE WHERE (VMATERIAL.SETMER IS NOT NULL) AND (LOV_TVM3T.SPRAS = 'IT') ORDER BY SETMER,DESCRIZIONE")
+        mSqlPerMarchiImportArticolo = xfcGenerale.GetSettingDefault("SqlPerMarchiImportArticolo", "SELECT DISTINCT VMATERIAL.SETMER, ISNULL(LOV_TVM3T.DESCRIZIONE, VMATERIAL.SETMER) AS DESCRIZIONE FROM VMATERIAL LEFT OUTER JOIN LOV_TVM3T ON VMATERIAL.SETMER = LOV_TVM3T.CODICE AND (LOV_TVM3T.SPRAS = 'IT') WHERE (VMATERIAL.SETMER IS NOT NULL) ORDER BY SETMER,DESCRIZIONE")
 
         mChiediNomeFileImport = xfcGenerale.GetSettingDefault("ChiediNomeFileImport", "False")
         mStringaDaSostituireImportNomeFile = xfcGenerale.GetSettingDefault("StringaDaSostituireImportNomeFile", "")
@@ -616,7 +616,7 @@ Partial Public Class CFGManager
         mControllaServizioDatabaseNomeServizio = xfcGenerale.GetSettingDefault("ControllaServizioDatabaseNomeServizio", "MSSQL$SQLEXPRESS")
         mControllaServizioDatabaseSecondiDiAttesa = xfcGenerale.GetSettingDefault("ControllaServizioDatabaseSecondiDiAttesa", "30")
 
-        mDisplayCassaIntegrato = xfcGenerale.GetSettingDefault("ControllaServizioDatabase", "False")
+        mDisplayCassaIntegrato = xfcGenerale.GetSettingDefault("DisplayCassaIntegrato", "False")
 
         mEdiposChiediENQSoloInizio = xfcGenerale.GetSettingDefault("EdiposChiediENQSoloInizio", "False")
         mEdiposDisattivaENQ = xfcGenerale.GetSettingDefault("EdiposDisattivaENQ", "False")
