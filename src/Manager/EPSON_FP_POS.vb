@@ -119,10 +119,10 @@ Namespace Manager
                 If Not sc.Deduzione.Equals(0) Then
                     If sc.Deduzione > 0 Then
                         fiscalPrinterEpson.PrintRecSubtotalAdjustment(Microsoft.PointOfService.FiscalAdjustment.AmountDiscount, _
-                           "Deduzione", sc.Deduzione)
+                           "Deduzione", ritornaNumero(sc.Deduzione))
                     Else
                         fiscalPrinterEpson.PrintRecSubtotalAdjustment(Microsoft.PointOfService.FiscalAdjustment.AmountSurcharge, _
-                           "Maggiorazione", sc.Deduzione * -1)
+                           "Maggiorazione", ritornaNumero(sc.Deduzione * -1))
                     End If
                 End If
 
@@ -151,6 +151,7 @@ Namespace Manager
                         End Select
                     Next
                 End If
+                fiscalPrinterEpson.EndFiscalReceipt(False)
                 If stampa2oScontrino Then
                     StampaScontrinoSupplementare(sc)
 
@@ -159,6 +160,8 @@ Namespace Manager
                 ' Every failure, including an unknown payment type, reaches the caller wrapped in
                 ' this exception.
                 Throw New Exception("Errore nella chiusura dello scontrino", ex)
+            Finally
+                Rilascia()
             End Try
         End Sub
         ''' <summary>
@@ -227,9 +230,33 @@ Namespace Manager
             Catch ex As System.Exception
 
             End Try
+            Rilascia()
         End Sub
         Public Sub AnnullaStampa()
             AnnullaStampa(Nothing)
+        End Sub
+        ''' <summary>
+        ''' Opens and claims the printer unless this instance holds it already, enables it and
+        ''' resets any pending state.
+        ''' </summary>
+        Private Sub Apri()
+            If fiscalPrinterEpson.State = Microsoft.PointOfService.ControlState.Closed Then
+                fiscalPrinterEpson.Open()
+                fiscalPrinterEpson.PowerNotify = Microsoft.PointOfService.PowerNotification.Enabled
+            End If
+            If Not fiscalPrinterEpson.Claimed Then
+                fiscalPrinterEpson.Claim(CFGManager.TimeoutConnessioneCassa)
+            End If
+            fiscalPrinterEpson.DeviceEnabled = True
+            fiscalPrinterEpson.ResetPrinter()
+        End Sub
+
+        ''' <summary>
+        ''' Closes the printer, which releases the claim, so that the next driver instance (each
+        ''' CassaManager makes its own) can claim it.
+        ''' </summary>
+        Private Sub Rilascia()
+            If fiscalPrinterEpson.State <> Microsoft.PointOfService.ControlState.Closed Then fiscalPrinterEpson.Close()
         End Sub
         Public Sub Stampa(ByRef sc As Scontrino, Optional stampa2oScontrino As Boolean = False) Implements ICassa.Stampa
             'Apre un blocco di stampa dello scontrino
@@ -237,12 +264,9 @@ Namespace Manager
             Dim lstStringa As New List(Of String)()
             Dim lstPagamenti As New List(Of String)()
             Try
-                ' Order matters: open, enable, reset any pending state, then begin the receipt.
+                ' Order matters: open, claim, enable, reset any pending state, then begin the receipt.
                 ' Item and subtotal calls are only accepted inside an open fiscal receipt.
-                fiscalPrinterEpson.Open()
-                fiscalPrinterEpson.PowerNotify = Microsoft.PointOfService.PowerNotification.Enabled
-                fiscalPrinterEpson.DeviceEnabled = True
-                fiscalPrinterEpson.ResetPrinter()
+                Apri()
                 fiscalPrinterEpson.BeginFiscalReceipt(True)
                 For Each lstRiga In sc.Righe
                     ' Each call prints its line on the device as a side effect. The returned list
@@ -261,6 +285,7 @@ Namespace Manager
                 End If
 
             Catch ex As Exception
+                Rilascia()
                 Throw New Exception("Errore nella formulazione dello scontrino", ex)
             End Try
             ' Runs only when no exception was thrown above, since the catch rethrows.
@@ -311,7 +336,7 @@ Namespace Manager
                     ' The sign of the computed difference, not the sign of Sconto, decides
                     ' discount versus surcharge. CInt rounds the percentage to a whole number
                     ' (12.5 becomes 12), while the printed label keeps two decimals.
-                    decSconto = scRiga.Importo - Scontrino.CalcolaImporto(1, scRiga.Importo, CInt(scRiga.Sconto), scRiga.Deduzione * -1, "VEN", True)
+                    decSconto = scRiga.Importo - Scontrino.CalcolaImporto(1, scRiga.Importo, CInt(scRiga.Sconto), 0, "VEN", True)
                     If decSconto > 0 Then
                         fiscalPrinterEpson.PrintRecItemAdjustment( _
                             Microsoft.PointOfService.FiscalAdjustment.PercentageDiscount, "Sconto " + (Format(scRiga.Sconto, "0.00")), _

@@ -14,6 +14,11 @@ Namespace Microsoft.PointOfService
         Enabled
     End Enum
 
+    Public Enum ControlState
+        Closed
+        Idle
+    End Enum
+
     Public Enum FiscalPrinterStations
         Receipt
     End Enum
@@ -128,6 +133,21 @@ Namespace Microsoft.PointOfService
             Release()
             aperto = False
         End Sub
+
+        Public ReadOnly Property State As ControlState
+            Get
+                Return If(aperto, ControlState.Idle, ControlState.Closed)
+            End Get
+        End Property
+
+        Public ReadOnly Property Claimed As Boolean
+            Get
+                SyncLock claims
+                    Dim altro As PosCommon = Nothing
+                    Return claims.TryGetValue(chiave, altro) AndAlso altro Is Me
+                End SyncLock
+            End Get
+        End Property
 
         Public Property DeviceEnabled As Boolean
             Get
