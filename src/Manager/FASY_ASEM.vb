@@ -196,7 +196,7 @@ Namespace Manager
                 strDesc = strDesc.Substring(0, 42)
                 strPrezzo = SistemaPrezzo(sc.Deduzione.ToString("#0.00")) + New String(" ", 10)
                 strPrezzo = strPrezzo.Substring(0, 10)
-                lstStringApp.Add("4 " + strDesc + "1  0  " + strPrezzo)
+                lstStringApp.Add("4 " + strDesc + "1  2  " + strPrezzo)
             End If
             ''"6 00000000 VERSATO                              0  0"
             If sc.Pagamenti.Count = 0 Then
@@ -281,8 +281,8 @@ Namespace Manager
         End Sub
 
         ''' <summary>
-        ''' Writes a non-fiscal copy of the items to the same file name. It does not wait for the
-        ''' register or check any answer, so errors surface only on the next ControllaInvio.
+        ''' Writes a non-fiscal copy of the items to the same file name and waits for the register's
+        ''' answer. A failure is only logged.
         ''' </summary>
         Public Sub StampaScontrinoSupplementare(ByVal sc As Scontrino)
             Dim lstStringApp As New List(Of String)
@@ -313,7 +313,13 @@ Namespace Manager
             lstStringApp.Add("6 0.00      Versato" + New String(" ", 29) + "0  1 ")
             ''Log Dati
             If blnMessaggioDebug Then MyLog.SystemDebug(strStringaCassa, "Dati Da Inviare: " & getScontrinoFormattato(lstStringApp))
+            NomeFileScontrino = "Scontrino.txt"
             CreateFileOutPut(lstStringApp)
+            Try
+                ControllaInvio()
+            Catch ex As Exception
+                MyLog.SystemError(strStringaCassa, "Errore nella stampa dello scontrino supplementare: " & ex.Message)
+            End Try
         End Sub
 
 
@@ -345,6 +351,7 @@ Namespace Manager
                     Throw New Exception("Errore nella stampa dello scontrino." + vbCrLf & Risposta.StatoScontrino)
                 End If
             End If
+            If stampa2oScontrino AndAlso CFGManager.ChiudiScontrino Then StampaScontrinoSupplementare(sc)
         End Sub
 
         ''' <summary>
@@ -430,7 +437,6 @@ Namespace Manager
                 End If
 
 
-                If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
             End If
             Return lstStringApp
         End Function
