@@ -438,15 +438,15 @@ Namespace Manager
                                 End If
 
                                 'verifica se il file esiste già, se si lo cancella
-                                If File.Exists(mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & Path.GetExtension(FileTMP.Name)) Then
-                                    File.Delete(mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & Path.GetExtension(FileTMP.Name))
+                                If File.Exists(mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & stringTime & Path.GetExtension(FileTMP.Name)) Then
+                                    File.Delete(mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & stringTime & Path.GetExtension(FileTMP.Name))
                                     System.Threading.Thread.Sleep(50)
                                 End If
                                 'move file nella giusta directory
-                                File.Copy(FileTMP.FullName, mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & Path.GetExtension(FileTMP.Name))
+                                File.Copy(FileTMP.FullName, mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & stringTime & Path.GetExtension(FileTMP.Name))
                                 System.Threading.Thread.Sleep(50)
 
-                                ListTempFile.Add(mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & Path.GetExtension(FileTMP.Name))
+                                ListTempFile.Add(mFilesDstPath & FolderName & "\" & Path.GetFileNameWithoutExtension(FileTMP.Name) & stringTime & Path.GetExtension(FileTMP.Name))
 
                             End If
                         Next
@@ -653,7 +653,7 @@ Namespace Manager
                     TipoFileMinuto = TipoFile.Negozio
                 ElseIf Path.GetFileNameWithoutExtension(NomeFile).ToLower.StartsWith("ordini") Then 'orini sono validi anche ordini000001.xml
                     TipoFileMinuto = TipoFile.Ordine
-                ElseIf Path.GetFileNameWithoutExtension(NomeFile).Substring(0, 2).ToLower = "pl" Or Path.GetFileNameWithoutExtension(NomeFile).Substring(0, 2).ToLower = "ls" Then
+                ElseIf Path.GetFileNameWithoutExtension(NomeFile).ToLower.StartsWith("pl") Or Path.GetFileNameWithoutExtension(NomeFile).ToLower.StartsWith("ls") Then
                     TipoFileMinuto = TipoFile.PackingList
                 ElseIf Path.GetFileNameWithoutExtension(NomeFile).ToLower = "tabelle" Then
                     TipoFileMinuto = TipoFile.Tabella
@@ -723,8 +723,8 @@ Namespace Manager
                 ' DoEvents lets the form process pending messages, so UI event handlers can run in
                 ' the middle of this loop.
                 System.Windows.Forms.Application.DoEvents()
-                If tmpDirectory.StartsWith(tmpName) Then
-                    Directory.Delete(tmpDirectory)
+                If Path.GetFileName(tmpDirectory).StartsWith(tmpName) Then
+                    Directory.Delete(tmpDirectory, True)
                     System.Threading.Thread.Sleep(50)
                     indexTMP += 1
                     'segnala il completamento del trasferimento di un file
@@ -1055,16 +1055,15 @@ Namespace Manager
                 Dim size As Integer
                 Dim entry As ICSharpCode.SharpZipLib.Zip.ZipEntry
                 Dim oStream As Stream
-                Dim fStreamDST As FileStream
+                Dim fStreamDST As FileStream = Nothing
+                Dim zipFile As ICSharpCode.SharpZipLib.Zip.ZipFile = Nothing
 
                 Try
                     'verifica se la cartella destinazione esiste, se no la crea
-                    If Directory.Exists(destPath) Then
-                        Directory.Delete(destPath)
+                    If Not Directory.Exists(destPath) Then
+                        Directory.CreateDirectory(destPath)
                         System.Threading.Thread.Sleep(50)
                     End If
-                    Directory.CreateDirectory(destPath)
-                    System.Threading.Thread.Sleep(50)
 
                     'istanzia un oggetto di tipo DirectoryInfo sulla cartella da creare
                     Dim directoryDST As DirectoryInfo = New DirectoryInfo(destPath)
@@ -1073,7 +1072,7 @@ Namespace Manager
                     ' the base "C:\tmp\dest\".
                     Dim baseDST As String = Path.GetFullPath(destPath).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
                     'istanzia l'oggetto ZipFile
-                    Dim zipFile As New ICSharpCode.SharpZipLib.Zip.ZipFile(fpath)
+                    zipFile = New ICSharpCode.SharpZipLib.Zip.ZipFile(fpath)
 
                     For Each entry In zipFile
                         'estrae il contenuto del file zip
@@ -1129,6 +1128,9 @@ Namespace Manager
                     'file trasferito, allora lo segnala
                 Catch ex As Exception
                     Throw New Exception("Eccezione nell'estrazione dei files.", ex)
+                Finally
+                    If fStreamDST IsNot Nothing Then fStreamDST.Close()
+                    If zipFile IsNot Nothing Then zipFile.Close()
                 End Try
             End Using
         End Sub
@@ -1143,17 +1145,19 @@ Namespace Manager
             ' name only, so sources with the same name from different folders give entries with
             ' the same name. File.Create replaces an existing ZipFileName.
             Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, objTO)
+                Dim zipOutStream As ICSharpCode.SharpZipLib.Zip.ZipOutputStream = Nothing
+                Dim fin As FileStream = Nothing
                 Try
                     Dim numRead As Integer
                     Dim buffer() As Byte
-                    Dim zipOutStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(File.Create(ZipFileName))
+                    zipOutStream = New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(File.Create(ZipFileName))
                     Dim myCrc As New ICSharpCode.SharpZipLib.Checksum.Crc32()
                     ' SharpZipLib takes 0 (store only) to 9 (smallest).
                     zipOutStream.SetLevel(LivelloCompressione)
 
                     For Each zfile As String In sourceFiles
                         Dim entry As New ICSharpCode.SharpZipLib.Zip.ZipEntry(Path.GetFileName(zfile))
-                        Dim fin As FileStream = File.OpenRead(zfile)
+                        fin = File.OpenRead(zfile)
 
                         ' A fresh 200000-byte buffer per file; each Read copies at most that many
                         ' bytes.
@@ -1179,6 +1183,9 @@ Namespace Manager
                     scope.Complete()
                 Catch ex As Exception
                     Throw New Exception("Eccezione nella creazione dei files.", ex)
+                Finally
+                    If fin IsNot Nothing Then fin.Close()
+                    If zipOutStream IsNot Nothing Then zipOutStream.Close()
                 End Try
             End Using
         End Sub
@@ -1256,8 +1263,8 @@ Namespace Manager
                                 Risposta = False
                             End If
 
-                            If Directory.Exists(outString) Then
-                                Directory.Delete(outString, True)
+                            If Directory.Exists(outString & "\zip") Then
+                                Directory.Delete(outString & "\zip", True)
                             End If
 
                         Else
