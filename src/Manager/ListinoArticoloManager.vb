@@ -305,7 +305,9 @@ Namespace Manager
                     Return _qtaMinVend
                 End Get
                 Set(ByVal value As Decimal)
-                    _modificato = value <> _qtaMinVend
+                    If Not _modificato Then
+                        _modificato = value <> _qtaMinVend
+                    End If
                     _qtaMinVend = value
                 End Set
             End Property
@@ -632,8 +634,8 @@ Namespace Manager
                 If lstTesta Is Nothing Then
                     lstTesta = New ctxLST_ListinoT
                 End If
-                If nome IsNot Nothing AndAlso lstTesta.Nome <> nome Then lstTesta.Nome = nome
-                If note IsNot Nothing AndAlso lstTesta.Note <> note Then lstTesta.Note = note
+                If nome IsNot Nothing AndAlso lstTesta.Nome <> nome Then lstTesta.Nome = nome : flMod = True
+                If note IsNot Nothing AndAlso lstTesta.Note <> note Then lstTesta.Note = note : flMod = True
                 ' Validity dates, shop and insert audit fields are set only when the header is
                 ' created. For an existing header, DaData and AData are left unchanged.
                 If lstTesta.IDListT = 0 Then
@@ -676,6 +678,7 @@ Namespace Manager
                 If righeModificate.Count > 0 Then
                     Dim lstD As ctxLST_ListinoD
                     Dim idLISD As Long
+                    Dim righeInserite As New List(Of KeyValuePair(Of rigaListino, ctxLST_ListinoD))
                     For Each rigaLst As rigaListino In righeModificate
                         idLISD = rigaLst.IDLISD
                         ' An IDLISD of 0 marks a row never saved, so it is inserted. It is linked
@@ -697,6 +700,7 @@ Namespace Manager
                             lstD.MagVal = rigaLst.magVal
                             lstD.PrzOrig = rigaLst.przOrig
                             ctx.ctxLST_ListinoD.InsertOnSubmit(lstD)
+                            righeInserite.Add(New KeyValuePair(Of rigaListino, ctxLST_ListinoD)(rigaLst, lstD))
                             lstD = Nothing
                             ' nuovo and modificato are reset before SubmitChanges runs. If the
                             ' submit throws, salva returns Nothing and the flags stay reset.
@@ -724,6 +728,9 @@ Namespace Manager
                         End If
                     Next
                     ctx.SubmitChanges()
+                    For Each ins As KeyValuePair(Of rigaListino, ctxLST_ListinoD) In righeInserite
+                        ins.Key.IDLISD = ins.Value.IDListD
+                    Next
                 End If
                 If righeCancellate.Count > 0 Then
                     Dim lstD As ctxLST_ListinoD
