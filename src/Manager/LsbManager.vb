@@ -108,14 +108,14 @@ Public Class LsbManager
     Private lstItems As List(Of LSBItem)
 
     ''' <summary>
-    ''' Compares items as "Articolo, Taglia" text. When x has an empty size, only the article codes
+    ''' Compares items as "Articolo, Taglia" text. When either item has an empty size, only the article codes
     ''' are compared.
     ''' </summary>
     Public Class LSBItemComparer
         Implements IComparer(Of LSBItem)
 
         Public Function Compare(x As LsbManager.LSBItem, y As LsbManager.LSBItem) As Integer Implements System.Collections.Generic.IComparer(Of LsbManager.LSBItem).Compare
-            If x.Taglia <> String.Empty AndAlso y.ToString <> String.Empty Then
+            If x.Taglia <> String.Empty AndAlso y.Taglia <> String.Empty Then
                 Return String.Compare(x.ToString, y.ToString)
             Else
                 Return String.Compare(x.Articolo, y.Articolo)
@@ -239,6 +239,7 @@ Public Class LsbManager
             Return True
         Catch ex As Exception
             MyLog.SystemError(strChiave_Log, "Errore in carica file LSB.", ex)
+            lstItems = Nothing
             Return False
         Finally
             ' The reader may never have been opened, so errors on close are ignored.
