@@ -217,7 +217,7 @@ Public Class ModificaPrezziManager
         ' The article is loaded only to read its current price as the updated price.
         appArt = New ArticoliManager.Articolo(IDArticolo)
 
-        cmdAggiungi.Parameters("@Tipologia").Value = "PL"
+        cmdAggiungi.Parameters("@Tipologia").Value = strTipo
         cmdAggiungi.Parameters("@IDT").Value = IDT
         cmdAggiungi.Parameters("@IDD").Value = IDD
         cmdAggiungi.Parameters("@IDArticolo").Value = IDArticolo
