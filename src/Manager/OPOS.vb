@@ -198,21 +198,21 @@ Namespace Manager
             If (m_FiscalPrinter Is Nothing) Then
                 Return
             End If
-            ' Disable and release the printer
-            Try
-                m_FiscalPrinter.DeviceEnabled = False
-                m_FiscalPrinter.Release()
-            Catch ex As PosControlException
-            Finally
-                ' Close the printer
-                m_FiscalPrinter.Close()
-                ' Both fields are cleared after closing, so an instance gets one
-                ' inizializza/Rilascia cycle. A later inizializza finds Nothing, and the calling
-                ' method logs or rethrows.
-                m_FiscalPrinter = Nothing
-            End Try
+            ' Disable and release the printer; one that inizializza could not claim is closed already
+            If m_FiscalPrinter.State <> ControlState.Closed Then
+                Try
+                    m_FiscalPrinter.DeviceEnabled = False
+                    m_FiscalPrinter.Release()
+                Catch ex As PosControlException
+                Finally
+                    ' Close the printer
+                    m_FiscalPrinter.Close()
+                    ' Both fields are kept after closing, so a later inizializza can open, claim and
+                    ' enable the same devices again.
+                End Try
+            End If
             ' Disable and release the casDrawer
-            If (m_CashDrawer Is Nothing) Then
+            If (m_CashDrawer Is Nothing) OrElse m_CashDrawer.State = ControlState.Closed Then
                 Return
             End If
             Try
@@ -222,7 +222,6 @@ Namespace Manager
             Finally
                 ' Close the cash drawer
                 m_CashDrawer.Close()
-                m_CashDrawer = Nothing
             End Try
         End Sub
 
@@ -248,6 +247,11 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
+                Try
+                    Rilascia()
+                Catch ex2 As Exception
+
+                End Try
             End Try
         End Sub
         Public Sub CalcolaImporto(ByRef appValori As ValoriRiga) Implements ICassa.CalcolaImporto
@@ -312,6 +316,11 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
+                Try
+                    Rilascia()
+                Catch ex2 As Exception
+
+                End Try
                 risultato = Now()
             End Try
             Return risultato
@@ -466,11 +475,11 @@ Namespace Manager
                         stampaquantita = centra(r.Descrizione, r.Quantita, intLarghezza, "")
                     End If
                     If stampaquantita <> "" Then
-                        m_FiscalPrinter.PrintNormal(FiscalPrinterStations.Receipt, stampaquantita)
+                        m_FiscalPrinter.PrintNormal(FiscalPrinterStations.Receipt, stampaquantita & vbCrLf)
                     End If
                     ' stampa il barcode se presnte
                     If r.Barcode <> "" Then
-                        m_FiscalPrinter.PrintNormal(FiscalPrinterStations.Receipt, r.Barcode)
+                        m_FiscalPrinter.PrintNormal(FiscalPrinterStations.Receipt, r.Barcode & vbCrLf)
                     End If
                 Next
 
@@ -494,6 +503,8 @@ Namespace Manager
                 inizializza()
                 ' reclamation As Claim the printer
                 m_FiscalPrinter.Claim(1000)
+                ' Power reporting can only be set while the printer is disabled
+                m_FiscalPrinter.DeviceEnabled = False
                 ' Enable power reporting
                 m_FiscalPrinter.PowerNotify = PowerNotification.Enabled
                 ' Abilitate the printer
@@ -528,11 +539,16 @@ Namespace Manager
                     AnnullaStampa(Nothing)
                 End If
 
-                ' In the Else branch Rilascia has already cleared the printer, so this call
+                ' In the Else branch Rilascia has already closed the printer, so this call
                 ' returns at once.
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel tentativo di stampa dello scontrino di test", ex)
+                Try
+                    Rilascia()
+                Catch ex2 As Exception
+
+                End Try
                 Throw New Exception("ERRORE nel tentativo di stampa dello scontrino di test", ex)
             End Try
         End Sub
