@@ -396,9 +396,10 @@ Partial Public Class PromozioniManager
                         ' changes the text written to TipoMov.
                         cmd.Parameters("@TipoMov").Value = Tipo.ToString
                         Dim dataRif As DateTime = Now
-                        ' The movement is dated Now only when Data is Nothing. Otherwise its text
-                        ' is parsed with the current culture.
-                        If Not Data Is Nothing Then DateTime.TryParse(Data.ToString, dataRif)
+                        Dim dataLetta As DateTime
+                        ' The movement is dated Now when Data is Nothing or its text does not
+                        ' parse. Otherwise its text is parsed with the current culture.
+                        If Not Data Is Nothing AndAlso DateTime.TryParse(Data.ToString, dataLetta) Then dataRif = dataLetta
                         cmd.Parameters("@Data").Value = dataRif
                         cmd.Parameters("@Punti").Value = _Punti
                         cmd.Parameters("@Valore").Value = _Valore
