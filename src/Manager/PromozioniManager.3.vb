@@ -233,11 +233,11 @@ Namespace Manager
                         ElseIf promo.ValoreSconto > 0 Then
                             res = promo.ValoreSconto
                         Else
-                            ' This fallback reads the PromoFidelity fields with PuntiPerEuro first
-                            ' and EuroPerPunto only when it is zero. calcolaScontoPromo checks the
-                            ' two in the opposite order.
-                            Dim euroPerPunti As Decimal = promoF.PuntiPerEuro
-                            If euroPerPunti = 0 Then euroPerPunti = promoF.EuroPerPunto
+                            ' This fallback reads the PromoFidelity fields with EuroPerPunto first
+                            ' and PuntiPerEuro only when it is zero, in the same order as
+                            ' calcolaScontoPromo.
+                            Dim euroPerPunti As Decimal = promoF.EuroPerPunto
+                            If euroPerPunti = 0 Then euroPerPunti = promoF.PuntiPerEuro
                             res = promoF.PuntiAccumulati * euroPerPunti
 
                             If promoF.ValoreScontoMassimo > 0 AndAlso res > promoF.ValoreScontoMassimo Then
@@ -255,8 +255,8 @@ Namespace Manager
                     ElseIf promo.ValoreSconto > 0 Then
                         res = promo.ValoreSconto
                     Else
-                        Dim euroPerPunti As Decimal = promoF.PuntiPerEuro
-                        If euroPerPunti = 0 Then euroPerPunti = promoF.EuroPerPunto
+                        Dim euroPerPunti As Decimal = promoF.EuroPerPunto
+                        If euroPerPunti = 0 Then euroPerPunti = promoF.PuntiPerEuro
                         res = promoF.PuntiAccumulati * euroPerPunti
 
                         If promoF.ValoreScontoMassimo > 0 AndAlso res > promoF.ValoreScontoMassimo Then
