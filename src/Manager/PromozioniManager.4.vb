@@ -24,7 +24,7 @@ Partial Public Class PromozioniManager
                     Try
 
                         Dim cmdText As String = "INSERT INTO [BuonoSconto] ([CodiceBuono], [CodiceCircuito], [ScontoPercentuale], [ScontoAValore], [EmessoIl], [EmessoDa]," & _
-                        "[UtilizzatoIl], [UtilizzatoA], [Annullato], [SyncCS], [UserIns], [DataIns]) VALUES (@CodiceBuono, @CodiceCircuito, @ScontoPercentuale, @ScontoAValore, @EmessoIl, @EmessoDa, @UtilizzatoIl, @UtilizzatoA, @Annullato, @SyncCS, @UserIns, @DataIns)"
+                        "[UtilizzatoIl], [UtilizzatoA], [Annullato], [Note], [SyncCS], [UserIns], [DataIns]) VALUES (@CodiceBuono, @CodiceCircuito, @ScontoPercentuale, @ScontoAValore, @EmessoIl, @EmessoDa, @UtilizzatoIl, @UtilizzatoA, @Annullato, @Note, @SyncCS, @UserIns, @DataIns)"
                         Dim comand As DbCommand = MyCastDB.NuovoCommand(cmdText)
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@CodiceBuono", tipiDati.Testo, 50))
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@CodiceCircuito", tipiDati.Testo, 10))
@@ -35,6 +35,7 @@ Partial Public Class PromozioniManager
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@UtilizzatoIl", tipiDati.Data, 50))
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@UtilizzatoA", tipiDati.Testo, 50))
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@Annullato", tipiDati.Intero, 50))
+                        comand.Parameters.Add(MyCastDB.NuovoParametro("@Note", tipiDati.Testo, 250))
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@SyncCS", tipiDati.Testo, 10))
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@UserIns", tipiDati.Testo, 50))
                         comand.Parameters.Add(MyCastDB.NuovoParametro("@DataIns", tipiDati.Data, 50))
@@ -53,6 +54,7 @@ Partial Public Class PromozioniManager
                         ' The Boolean is bound to an integer parameter, so it is stored as a
                         ' numeric value.
                         comand.Parameters("@Annullato").Value = Annullato
+                        comand.Parameters("@Note").Value = Functions.NullString2DBNull(Note)
                         ' A SyncCS passed by the caller is stored as given, including an empty
                         ' string. Only Nothing falls back to the mode rule: Modalita "server" or
                         ' "SERVER" gives "SERVER", any other mode gives "NEW".
