@@ -130,6 +130,7 @@ Namespace Manager
                     Try
                         serviceClient.Close()
                     Catch ex1 As Exception
+                        serviceClient.Abort()
                     End Try
                 End Try
             End Sub
