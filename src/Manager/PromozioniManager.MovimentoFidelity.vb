@@ -243,7 +243,7 @@ Namespace Manager
                 ' A negative voucher value ends up Nothing, while 0 is kept. Decimal.TryParse sets
                 ' its result to 0 when parsing fails, so text that is not a number becomes 0, not
                 ' Nothing.
-                If Not valorebuono Is Nothing Then
+                If Not valorebuono Is Nothing AndAlso Not IsDBNull(valorebuono) Then
                     mValoreBuono = Decimal.MinusOne
                     If Decimal.TryParse(valorebuono, mValoreBuono) Then mValoreBuono = CDec(valorebuono)
                     If mValoreBuono < 0 Then mValoreBuono = Nothing
@@ -301,6 +301,7 @@ Namespace Manager
                         End If
 
                         Dim serviceClient As New DorvoRio.SalvaDocumenti.Service1Client
+                        Try
 
                         ' With no username configured, the client keeps the credentials from its
                         ' configuration.
@@ -332,7 +333,7 @@ Namespace Manager
                         wcfMOV.Valore = mValore
 
                         ' The card goes along only while its state is _NEW or _SPE. If getFidelity
-                        ' returns Nothing, reading SyncCS throws and the outer handler logs it.
+                        ' returns Nothing, reading SyncCS throws and the handler below logs it.
                         ' Nothing is sent in that case, but the movement has already been switched
                         ' to _SPE.
                         Dim fid As PromozioniManager.Fidelity = PromozioniManager.getFidelity(mCard, mCircuito)
@@ -361,7 +362,6 @@ Namespace Manager
                             Case Else
                                 wcfFid = Nothing
                         End Select
-                        Try
                             MyLog.SystemDebug("SalvaMovimentiFidelityNelWeb", "Inizio Salvataggio")
                             Select Case serviceClient.SalvaMovimentiFidelity(wcfFid, wcfMOV)
                                 Case DorvoRio.SalvaDocumenti.WCFrisultato.STRUTTURADATINONCORRETTA
@@ -383,11 +383,12 @@ Namespace Manager
                         Catch ex As Exception
                             MyLog.SystemError("Scontrino", "Errore nel salvataggio della promozione NEL WEB, IDTserver/SyncCS: " & IDServer & "/" & mSyncCS, ex)
                         Finally
-                            ' Close errors are swallowed so they do not replace the error already
-                            ' logged.
+                            ' A failed Close falls back to Abort, so close errors do not replace
+                            ' the error already logged.
                             Try
                                 serviceClient.Close()
                             Catch ex As Exception
+                                serviceClient.Abort()
                             End Try
                         End Try
                     End If
