@@ -163,14 +163,14 @@ Partial Public Class PromozioniManager
 
                             myCMD.Connection = cn
 
+                            ' The zeroing movement is written before the update, which zeroes the
+                            ' balance it reads, and the deactivation movement after it; all are
+                            ' written before Complete, so they commit or roll back together.
+                            creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.AZZERAMENTO_PUNTI_PROMO, codice, circuito, CFGManager.IDNegozio, "Azzeramento punti residui per disattivazione promozione.", IDPromo, 0D, Nothing, Nothing, Nothing, -1L, -1L, Nothing, 0D)
                             ' The number of affected rows is not checked. Both movements are
                             ' written even when no row matched.
                             myCMD.ExecuteNonQuery()
 
-                            ' The zeroing movement is written before the deactivation movement,
-                            ' and both are written before Complete, so they commit or roll back
-                            ' with the update.
-                            creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.AZZERAMENTO_PUNTI_PROMO, codice, circuito, CFGManager.IDNegozio, "Azzeramento punti residui per disattivazione promozione.", IDPromo, 0D, Nothing, Nothing, Nothing, -1L, -1L, Nothing, 0D)
                             creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.DISATTIVAZIONE_PROMO, codice, circuito, CFGManager.IDNegozio, desMovimento, IDPromo, 0D, Nothing, Nothing, Nothing, -1L, -1L, Nothing, 0D)
                         Catch ex As Exception
                             Throw ex
@@ -218,11 +218,10 @@ Partial Public Class PromozioniManager
 
                         myCMD.Connection = cn
 
-                        myCMD.ExecuteNonQuery()
-
                         ' causale becomes the movement description; when omitted, the default text
-                        ' is used.
+                        ' is used. It is written before the update, which zeroes the balance it reads.
                         creaMovimentoFidelity(PromozioniManager.tipoMovimentoPromo.AZZERAMENTO_PUNTI_PROMO, codice, circuito, CFGManager.IDNegozio, causale, IDPromo, 0D, Nothing, Nothing, Nothing, -1L, -1L, Nothing, 0D)
+                        myCMD.ExecuteNonQuery()
                     Catch ex As Exception
                         Throw ex
                     Finally
