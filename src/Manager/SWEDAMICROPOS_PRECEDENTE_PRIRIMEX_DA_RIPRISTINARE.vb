@@ -129,6 +129,7 @@ Public Class SWEDAMICROPOS_PRECEDENTE_PRIRIMEX_DA_RIPRISTINARE
             Next
         End If
 
+        NumeroScontrinoCassa = Nothing
         InviaSeriale(listaSeriale)
 
         If stampa2oScontrino Then StampaScontrinoSupplementare(sc)
@@ -302,9 +303,12 @@ Public Class SWEDAMICROPOS_PRECEDENTE_PRIRIMEX_DA_RIPRISTINARE
                 listaSeriale.Add("KXCL" & Chr(13))
                 listaSeriale.Add("KXST" & Chr(13))
 
-                listaSeriale.Add("KX-" & Chr(13))
-
-                listaSeriale.Add("KX" & Convert.ToInt32(Decimal.Round(sc.Deduzione)) / 100 & "PR" & Chr(13))
+                If sc.Deduzione > Decimal.Zero Then
+                    listaSeriale.Add("KX-" & Chr(13))
+                    listaSeriale.Add("KX" & ritornaNumero(sc.Deduzione) & "GE" & Chr(13))
+                Else
+                    listaSeriale.Add("KX" & ritornaNumero(sc.Deduzione * -1) & "GE" & Chr(13))
+                End If
 
                 listaSeriale.Add("KXST" & Chr(13))
 
@@ -430,6 +434,7 @@ Public Class SWEDAMICROPOS_PRECEDENTE_PRIRIMEX_DA_RIPRISTINARE
                                 DatiRicevuti = True
                             Case "C"
                                 tempoDiAttesa = 0
+                                DatiRicevuti = False
                             Case Else
                                 Dim temp As String
 
@@ -446,8 +451,8 @@ Public Class SWEDAMICROPOS_PRECEDENTE_PRIRIMEX_DA_RIPRISTINARE
 
                                     ' The receipt number is the trimmed text after "SCONTR " on an
                                     ' "XN" line. For example, "XN ... SCONTR 0042" gives "0042".
-                                    ' The field keeps its value across calls until another such
-                                    ' line arrives.
+                                    ' FineStampa clears the field before sending; otherwise it
+                                    ' keeps its value until another such line arrives.
                                     If temp = "XN" AndAlso strSeriale.IndexOf("SCONTR ") > 0 Then
                                         NumeroScontrinoCassa = strSeriale.Substring(strSeriale.IndexOf("SCONTR ") + 7, strSeriale.Length - (strSeriale.IndexOf("SCONTR ") + 7)).Trim()
                                     End If
@@ -569,12 +574,12 @@ Public Class SWEDAMICROPOS_PRECEDENTE_PRIRIMEX_DA_RIPRISTINARE
 
 
     ''' <summary>
-    ''' SerialPort raises this event on a secondary thread. DatiRicevuti is the only state it shares
-    ''' with the polling loop in InviaSeriale.
+    ''' SerialPort raises this event on a secondary thread. DatiRicevuti is the only field it sets
+    ''' for the polling loop in InviaSeriale.
     ''' </summary>
     Private Sub DatiInviatiCorrettamente(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles portaSeriale.DataReceived
         Try
-            DatiRicevuti = True
+            If portaSeriale.IsOpen AndAlso portaSeriale.BytesToRead > 0 Then DatiRicevuti = True
         Catch ex As Exception
             Throw New CassaManager.CassaException("Errore nella chiusura della connessione", ex)
         End Try
