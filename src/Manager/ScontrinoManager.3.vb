@@ -29,6 +29,7 @@ Partial Public Class ScontrinoManager
 
                 Using cn As DbConnection = fendalia.common.SQLDatabase.getNewOpenConnection()
                     Dim baseCommandText As String = cmdAggiornaSyncCS.CommandText
+                    Try
                     For Each dr As DataRow In DT.Rows
                         ope = dr.Item("SyncCS").ToString
                         ' The shared command text is reset on every row, so a filter added for an
@@ -60,8 +61,10 @@ Partial Public Class ScontrinoManager
                         End If
 
                     Next
+                    Finally
                     ' The base text is restored so later calls start from the unfiltered update.
                     cmdAggiornaSyncCS.CommandText = baseCommandText
+                    End Try
 
                 End Using
 
