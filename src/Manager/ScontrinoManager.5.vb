@@ -304,9 +304,10 @@ Partial Public Class ScontrinoManager
                     rdr.Close()
                 End Using
             Catch myEx As Exception
-                ' Errors are only logged. The totals and ID list keep whatever rows were read
-                ' before the failure, and the caller is not told.
+                ' Errors are logged and then passed on to the caller, so partial totals and IDs
+                ' are not used as if complete.
                 MyLog.SystemError("Tirella", "Errore in CalcolaTotaleGiornata" & mIDNegozio & "_" & mData, myEx)
+                Throw
             Finally
                 If rdr IsNot Nothing Then
                     If rdr.IsClosed = False Then rdr.Close()
@@ -353,6 +354,7 @@ Partial Public Class ScontrinoManager
                 End Using
             Catch myEx As Exception
                 MyLog.SystemError("frmTotaliSC", "Errore in CalcolaCapiGiornata " & IDNegozio & "_" & mData.Date, myEx)
+                Throw
             End Try
 
         End Sub
@@ -488,7 +490,7 @@ Partial Public Class ScontrinoManager
                 End Using
             Catch myEx As Exception
                 MyLog.SystemError("Tirella", "Errore in registrazione Chiusura giornata.", myEx)
-                ' Unlike the two Calcola methods, a failure here reaches the caller after being
+                ' As in the two Calcola methods, a failure here reaches the caller after being
                 ' logged.
                 Throw New Exception("Errore in registrazione Chiusura giornata.", myEx)
             End Try
