@@ -200,6 +200,10 @@ Partial Public Class ScontrinoManager
             mAttivo = 1
             mApplicazione = New List(Of Applicasconti)
             mFiltro = New List(Of Filtrosconti)
+            mUserIns = CurrentUser.GetInstance.Nome
+            mDataIns = Now
+            mUserMod = mUserIns
+            mDataMod = mDataIns
 
 
         End Sub
@@ -379,6 +383,12 @@ Partial Public Class ScontrinoManager
                 dbsconto.DataMod = DataMod
                 dbsconto.UserMod = UserMod
                 dbsconto.Descrizione = Descrizione
+                If ApplicazioneSconto(0).IDApplicazione = -1 Then
+                    ApplicazioneSconto(0).IDApplicazione = ContatoreManager.getInstance.getLngContatore(SQLDatabase.getNewOpenConnection, "ApplicaSconti")
+                End If
+                If FiltroSconto(0).IDFiltro = -1 Then
+                    FiltroSconto(0).IDFiltro = ContatoreManager.getInstance.getLngContatore(SQLDatabase.getNewOpenConnection, "FiltroSconti")
+                End If
                 dbsconto.IDApplicazione = ApplicazioneSconto(0).IDApplicazione
                 dbsconto.IDFiltro = FiltroSconto(0).IDFiltro
                 dbsconto.IDSconto = IDSconto
@@ -411,14 +421,14 @@ Partial Public Class ScontrinoManager
                     Sconto.DataMod = Now
                     Sconto.Descrizione = Descrizione
 
+                    ' The filter and application are saved before the final SubmitChanges, which
+                    ' writes the Sconto changes.
+                    SalvaFiltro(dbsconti)
+                    SalvaApplicazione(dbsconti)
+
                     Sconto.IDApplicazione = ApplicazioneSconto(0).IDApplicazione
                     Sconto.IDFiltro = FiltroSconto(0).IDFiltro
 
-
-                    ' The filter and application are saved before the final SubmitChanges, which
-                    ' writes the Sconto changes above.
-                    SalvaFiltro(dbsconti)
-                    SalvaApplicazione(dbsconti)
                     dbsconti.SubmitChanges()
 
                 Else
