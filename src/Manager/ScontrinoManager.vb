@@ -183,15 +183,15 @@ Partial Public Class ScontrinoManager
     ''' Ritorna l'ultimo scontrino fiscale emesso dalla cassa indicata del negozio indicato nella data indicata.
     ''' </summary>
     Public Shared Function UltimoScontrinoFiscale(ByVal IDNegozio As String, ByVal Cassa As Integer, ByVal Data As Date) As Integer
-        Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT MAX(NumeroScontrinoCassa) FROM ScontrinoT WHERE IDNegozio=@IDNegozio AND NumeroCassa=@NumeroCassa and Data>=@DataDa and Data<=@DataA ")
+        Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT MAX(NumeroScontrinoCassa) FROM ScontrinoT WHERE IDNegozio=@IDNegozio AND NumeroCassa=@NumeroCassa and Data>=@DataDa and Data<@DataA ")
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@NumeroCassa", MyCastDB.tipiDati.Intero, 50))
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@DataDa", MyCastDB.tipiDati.Data, 50))
         cmd.Parameters.Add(MyCastDB.NuovoParametro("@DataA", MyCastDB.tipiDati.Data, 50))
         Dim DataDa As Date = Data.Date
-        ' This window ends at 23:59:00, one minute before midnight, not one second as in
-        ' getIDScontrinoDaNumeroCassa.
-        Dim DataA As Date = Data.Date.AddDays(1).AddMinutes(-1)
+        ' This window ends just before midnight of the following day, which is excluded, unlike
+        ' the 23:59:59 bound in getIDScontrinoDaNumeroCassa.
+        Dim DataA As Date = Data.Date.AddDays(1)
         Dim numeroUltimoScontrino As Integer = 0
 
         Dim rs As DbDataReader = Nothing
