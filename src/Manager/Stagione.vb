@@ -354,7 +354,7 @@ Namespace Manager
                 Return retVal
             Catch ex As System.Exception
                 MyLog.SystemError("Stagione", "Errore nel recupero della stagione alla data", ex)
-                Return Nothing
+                Throw (New Exception("Errore nel recupero della stagione alla data", ex))
             End Try
         End Function
     End Class
