@@ -258,10 +258,10 @@ Partial Public Class SyncManager
             fendalia.common.MyLog.SystemError("ExportMicro", appNeg.ma & ": File XML non inizializzato", Nothing)
             Throw New Exception("Errore. File XML non inizializzato")
         End If
-        ' The first child must be either missing or the storeCollection element. A document that
-        ' already went through this method starts with the XML declaration, whose name is "xml",
-        ' so the check below rejects it.
-        Dim xmlRoot As XmlNode = fileXML.FirstChild
+        ' The document element must be either missing or the storeCollection element. A document
+        ' that already went through this method keeps its XML declaration, which is not added
+        ' again.
+        Dim xmlRoot As XmlNode = fileXML.DocumentElement
         If xmlRoot Is Nothing Then
             xmlRoot = fileXML.CreateElement("storeCollection")
         End If
@@ -278,11 +278,13 @@ Partial Public Class SyncManager
             ' When the document is empty, DocumentElement is Nothing and the declaration is
             ' appended at the end. The root created above is only appended after it, so the
             ' declaration still comes first.
-            fileXML.InsertBefore(declarationNode, fileXML.DocumentElement)
+            If Not TypeOf fileXML.FirstChild Is XmlDeclaration Then
+                fileXML.InsertBefore(declarationNode, fileXML.DocumentElement)
+            End If
 
             ' se il nodo negozio è NULL, non è mai stato creato (al giro precedente non erano presenti movimenti o giacenze). Crea il nodo
             ' cerco il nodo associato a quel negozio
-            Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[id='" & appNeg.ma & "']")
+            Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[@id='" & appNeg.ma & "']")
             'non c'è, perciò devo crearla 
             If xmlNegozio Is Nothing Then
                 xmlNegozio = fileXML.CreateElement("store")
@@ -379,7 +381,7 @@ Partial Public Class SyncManager
 
                 ' se il nodo negozio è NULL, non è mai stato creato (al giro precedente non erano presenti movimenti o giacenze). Crea il nodo
                 ' cerco il nodo associato a quel negozio
-                Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[id='" & appNeg.ma & "']")
+                Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[@id='" & appNeg.ma & "']")
                 'non c'è, perciò devo crearla 
                 If xmlNegozio Is Nothing Then
                     xmlNegozio = fileXML.CreateElement("store")
@@ -517,7 +519,7 @@ Partial Public Class SyncManager
                     ' Otherwise the new rows are appended beside its current content.
                     xmlGis = xmlDate.SelectSingleNode("./onHand")
                     If Not xmlGis Is Nothing Then
-                        xmlDate.RemoveAll()
+                        CType(xmlDate, XmlElement).IsEmpty = True
                     End If
 
                 End If
