@@ -41,9 +41,10 @@ Partial Public Class SyncManager
         cmdMCTL.Parameters("@DataMAx").Value = maxData
         cmdMCTL.Parameters("@IDNegozio").Value = strIDNegozio
         cmdMCTL.Connection = cnMCTL
-        ' If no movement matches, SUM returns NULL, the conversion throws, and the caller gets the
-        ' wrapped exception rather than 0.
-        Return CDec(cmdMCTL.ExecuteScalar)
+        ' If no movement matches, SUM returns NULL and the total is 0.
+        Dim objTotale As Object = cmdMCTL.ExecuteScalar
+        If objTotale Is Nothing OrElse IsDBNull(objTotale) Then Return 0D
+        Return CDec(objTotale)
       Else
         cmdMCTL = NuovoCommand()
         sqlSelect = "SELECT SUM(rptVendutoPrezzoIvato) AS TotaleGiornaliero " &
@@ -58,7 +59,9 @@ Partial Public Class SyncManager
         cmdMCTL.Parameters("@Data").Value = dtaData
         cmdMCTL.Parameters("@IDNegozio").Value = strIDNegozio
         cmdMCTL.Connection = cnMCTL
-        Return CDec(cmdMCTL.ExecuteScalar)
+        Dim objTotale As Object = cmdMCTL.ExecuteScalar
+        If objTotale Is Nothing OrElse IsDBNull(objTotale) Then Return 0D
+        Return CDec(objTotale)
       End If
     Catch ex As Exception
       Throw New Exception("Errore nel recupero dei totali Scontrino per data", ex)
@@ -217,7 +220,9 @@ Partial Public Class SyncManager
       Next
 
       ' This attaches the final ticket, which the change-of-ticket branch never reaches.
-      xmlSales.AppendChild(xmlSales_Table)
+      If xmlSales_Table IsNot Nothing Then
+        xmlSales.AppendChild(xmlSales_Table)
+      End If
 
     Catch ex As Exception
       Throw ex
@@ -312,7 +317,9 @@ Partial Public Class SyncManager
         xmlExtMov_Table.AppendChild(xmlRiga)
       Next
 
-      xmlExtMov.AppendChild(xmlExtMov_Table)
+      If xmlExtMov_Table IsNot Nothing Then
+        xmlExtMov.AppendChild(xmlExtMov_Table)
+      End If
 
     Catch ex As Exception
       Throw ex
@@ -402,7 +409,9 @@ Partial Public Class SyncManager
         xmlExtMov_Table.AppendChild(xmlRiga)
       Next
 
-      xmlExtMov.AppendChild(xmlExtMov_Table)
+      If xmlExtMov_Table IsNot Nothing Then
+        xmlExtMov.AppendChild(xmlExtMov_Table)
+      End If
 
     Catch ex As Exception
       Throw ex
