@@ -112,7 +112,9 @@ Partial Public Class SyncManager
             Next
 
             ' The last supplier is never closed inside the loop, so it is appended here.
-            xmlExtMov.AppendChild(nodoInt)
+            If nodoInt IsNot Nothing Then
+                xmlExtMov.AppendChild(nodoInt)
+            End If
 
 
         Catch ex As Exception
