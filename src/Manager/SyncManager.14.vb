@@ -35,9 +35,9 @@ Namespace Manager
             'Imposto la data
             If daData.HasValue AndAlso daData > Date.MinValue AndAlso daData < Date.MaxValue AndAlso aData.HasValue AndAlso aData > Date.MinValue AndAlso aData < Date.MaxValue Then
                 dataIniziale = daData.Value.Date
-                ' 1439 minutes is 23:59:00, so an earlier end day is covered up to its last
-                ' minute. When the end day is today, the given time is kept as the upper bound.
-                If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddMinutes(1439)
+                ' An earlier end day is covered up to 23:59:59.997, the last instant a SQL datetime
+                ' holds on that day. When the end day is today, the given time is kept as the upper bound.
+                If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddDays(1).AddMilliseconds(-3)
                 whereScontrinoTData = "AND (ScontrinoT.Data >= @DataIni) AND (ScontrinoT.Data <= @DataFine) "
                 whereScontrinoTData2 = "AND (ScontrinoT.Data >= @DataIni) AND (ScontrinoT.Data <= @DataFine) "
             Else
@@ -49,7 +49,7 @@ Namespace Manager
                     dataIniziale = Now.Date.AddDays(-CFGManager.GiorniDiSincronizzazione)
                 End If
                 If (aData.HasValue AndAlso aData > Date.MinValue AndAlso aData < Date.MaxValue) Then
-                    If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddMinutes(1439)
+                    If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddDays(1).AddMilliseconds(-3)
                 Else
                     dataFinale = Now
                 End If
@@ -95,7 +95,7 @@ Namespace Manager
                             "0.00 AS Shipping, " & _
                             "0.00 AS Fees, " & _
                             "Promo.Codice AS Card, " & _
-                            "CASE WHEN ScontrinoD.ImportoReso>0 AND ScontrinoD.ImportoVenduto=0 THEN 'RETURN' ELSE 'SALE' END AS Tipo, " & _
+                            "CASE WHEN ScontrinoD.ImportoReso<0 AND ScontrinoD.ImportoVenduto=0 THEN 'RETURN' ELSE 'SALE' END AS Tipo, " & _
                             "CASE REPLACE(ScontrinoT.Stato,'CH_','') WHEN 'EL' THEN 'D' WHEN 'AN' THEN 'D' ELSE 'P' END AS Stato, " & _
                             "CONVERT(nvarchar(10),ScontrinoT.DataIns,112) + REPLACE(CONVERT(nvarchar(8),ScontrinoT.DataIns,8),':','') AS DataIns " & _
                             "FROM ScontrinoT " & _
@@ -137,7 +137,7 @@ Namespace Manager
                             "0.00 AS Shipping, " & _
                             "0.00 AS Fees, " & _
                             "Promo.Codice AS Card, " & _
-                            "CASE WHEN ScontrinoD.ImportoReso>0 AND ScontrinoD.ImportoVenduto=0 THEN 'RETURN' ELSE 'SALE' END AS Tipo, " & _
+                            "CASE WHEN ScontrinoD.ImportoReso<0 AND ScontrinoD.ImportoVenduto=0 THEN 'RETURN' ELSE 'SALE' END AS Tipo, " & _
                             "CASE REPLACE(ScontrinoT.Stato,'CH_','') WHEN 'EL' THEN 'D' WHEN 'AN' THEN 'V' ELSE 'P' END AS Stato, " & _
                             "CONVERT(nvarchar(10),ScontrinoT.DataIns,112) + REPLACE(CONVERT(nvarchar(8),ScontrinoT.DataIns,8),':','') AS DataIns " & _
                             "FROM ScontrinoT " & _
@@ -178,6 +178,7 @@ Namespace Manager
                         'Preparo i dati per l'esportazione
                         Dim sbH As New StringBuilder()
                         Dim sbT As New StringBuilder()
+                        Dim ultimoTender As String = Nothing
                         ' CStr on a DBNull column throws InvalidCastException, so a NULL in any
                         ' selected column stops the whole export before either file is written.
                         ' The comma-to-dot replace turns a decimal comma from the current culture
@@ -190,7 +191,8 @@ Namespace Manager
                             sbH.AppendLine()
 
                             'Righe Tender
-                            If CStr(row(16)) = "P" Then
+                            If CStr(row(16)) = "P" AndAlso CStr(row(1)) <> ultimoTender Then
+                                ultimoTender = CStr(row(1))
                                 ' Tender layout is
                                 ' TicketDate|ticket|1|DWH|IDNegozio|CASH|0|Totale|Currency|
                                 ' followed by seven empty fields.
@@ -236,9 +238,9 @@ Namespace Manager
             'Imposto la data
             If daData.HasValue AndAlso daData > Date.MinValue AndAlso daData < Date.MaxValue AndAlso aData.HasValue AndAlso aData > Date.MinValue AndAlso aData < Date.MaxValue Then
                 dataIniziale = daData.Value.Date
-                ' The end-of-day rule is the same as in the header export: 1439 minutes gives
-                ' 23:59:00 for a past day, and today keeps the given time.
-                If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddMinutes(1439)
+                ' The end-of-day rule is the same as in the header export: a past day runs to
+                ' 23:59:59.997, and today keeps the given time.
+                If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddDays(1).AddMilliseconds(-3)
                 whereScontrinoTData = "AND (ScontrinoT.Data >= @DataIni) AND (ScontrinoT.Data <= @DataFine) "
             Else
                 If negozio.SyncFidelityDradetix > Date.MinValue AndAlso negozio.SyncFidelityDradetix < Date.MaxValue Then
@@ -249,7 +251,7 @@ Namespace Manager
                     dataIniziale = Now.Date.AddDays(-CFGManager.GiorniDiSincronizzazione)
                 End If
                 If (aData.HasValue AndAlso aData > Date.MinValue AndAlso aData < Date.MaxValue) Then
-                    If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddMinutes(1439)
+                    If (aData.Value.Date = Now.Date) Then dataFinale = aData.Value Else dataFinale = aData.Value.Date.AddDays(1).AddMilliseconds(-3)
                 Else
                     dataFinale = Now
                 End If
