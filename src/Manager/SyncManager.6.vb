@@ -70,9 +70,12 @@ Partial Public Class SyncManager
                         ' File.Copy without overwrite throws if the target exists, so the export
                         ' folder must not already hold this file. The exception skips Complete and
                         ' keeps the path out of lstExpFiles.
-                        File.Copy(tmpDir & tmpFileName, tmpDir & tmpDirName & "\PromoArticoliT.xml")
-                        Thread.Sleep(50)
-                        File.Delete(tmpDir & tmpFileName)
+                        Try
+                            File.Copy(tmpDir & tmpFileName, tmpDir & tmpDirName & "\PromoArticoliT.xml")
+                            Thread.Sleep(50)
+                        Finally
+                            File.Delete(tmpDir & tmpFileName)
+                        End Try
                         Thread.Sleep(50)
 
                         lstExpFiles.Add(tmpDir & tmpDirName & "\PromoArticoliT.xml")
@@ -392,7 +395,9 @@ Partial Public Class SyncManager
                     tmpFileName = IO.Path.GetRandomFileName
                     System.IO.Directory.CreateDirectory(tmpDir & tmpDirName)
                     If CFGManager.Modalita.ToUpper = "SERVER" Then
-
+                        ' No movements command exists for SERVER mode, so nothing is exported.
+                        tx.Complete()
+                        Exit Sub
                     Else
                         cmdModMovimentiFidelityPerServer.Connection = cn
                         ' Runs in the same transaction as the select that follows, so its changes
