@@ -93,7 +93,7 @@ Partial Public Class SyncManager
             MAM = New ArticoliManager(CFGManager.TipoGestioneArticolo)
 
             Dim ris As List(Of List(Of ArticoliManager.Articolo)) = MAM.importaDTArticoliClient(DTArticoli, DTBarCode, DTSpezzato, DTBarcodeEliminati)
-            If ris(0).Count > 1 Then
+            If ris(0).Count > 0 Then
                 'ci sono articoli variati nelle condizioni solite, 
                 frmMsgBox.MostraMessaggio("ATTENZIONE: Alcuni articoli hanno i campi bloccati nell'anagrafica." & vbNewLine & _
                      "Controllare i prezzi e scegliere gli eventuali articoli che si vorrà aggiornare", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
