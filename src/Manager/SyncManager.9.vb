@@ -55,8 +55,8 @@ Namespace Manager
 
                     ' Without year or season, the article is matched by code, size, colour and
                     ' barcode, and year and season are then taken from that article.
-                    If myStoricoMovInv.Anno Is Nothing OrElse myStoricoMovInv.Anno Is String.Empty OrElse _
-                        myStoricoMovInv.Stagione Is Nothing OrElse myStoricoMovInv.Stagione Is String.Empty Then
+                    If String.IsNullOrEmpty(myStoricoMovInv.Anno) OrElse _
+                        String.IsNullOrEmpty(myStoricoMovInv.Stagione) Then
 
                         Dim listArt = (From art In mycontext.DBArticolo
                                       Join bar In mycontext.DBArticoloBarcode On art.IDArticolo Equals bar.IDArticolo
@@ -148,6 +148,7 @@ Namespace Manager
                         Try
                             mycontext.SubmitChanges()
                         Catch ex As Exception
+                            mycontext.DBMovimentiInventario.DeleteOnSubmit(myStoricoMovInv)
                             DorvoRio.frmMsgBox.MostraMessaggio("Errore nell'inserimento movimento. " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                         End Try
 
@@ -193,7 +194,7 @@ Namespace Manager
                 Catch ex As Exception
                     ' A counter failure is logged and not rethrown, so the import itself still
                     ' counts as completed.
-                    MyLog.SystemError("ImportDTMOVInv", "ATTENZIONE! l'aggiornamento del contatore in DES VAR per l'inventario del negozio '" & lastIDNegozio & "' NON e' riuscito!!!!", Nothing)
+                    MyLog.SystemError("ImportDTMOVInv", "ATTENZIONE! l'aggiornamento del contatore in DES VAR per l'inventario del negozio '" & lastIDNegozio & "' NON e' riuscito!!!!", ex)
                 End Try
 
             Catch ex As Exception
