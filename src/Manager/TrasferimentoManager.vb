@@ -49,7 +49,7 @@ Namespace Manager
                     ' The sync marker of the first row decides which side to search for earlier
                     ' copies: any marker containing "SER" searches as server, any other non-empty
                     ' marker as client, and an empty one keeps Modalita.
-                    If Me.Righe(0) IsNot Nothing AndAlso Me.Righe(0).SyncCS <> "" Then
+                    If Me.Righe.Count > 0 AndAlso Me.Righe(0) IsNot Nothing AndAlso Me.Righe(0).SyncCS <> "" Then
                         If Me.Righe(0).SyncCS.Contains("SER") Then
                             ModWrk = "SERVER"
                         Else
