@@ -440,7 +440,7 @@ Partial Public Class ArticoliManager
                     ' to the price list.
                     Dim dataToUse As Date = Now
                     If Data IsNot Nothing Then
-                        Date.TryParse(CStr(Data), dataToUse)
+                        If Not Date.TryParse(CStr(Data), dataToUse) Then dataToUse = Now
                     End If
 
                     Dim prz As Decimal = ListinoPrezziManager.getPrezzo(IDNegozio, mIdArticolo, dataToUse.Date, 1, False, 0)
@@ -805,7 +805,7 @@ Partial Public Class ArticoliManager
         ReadOnly Property ScontoOutlet(Optional ByVal blnRicarica As Boolean = False) As Integer
             Get
                 If CFGManager.ImportPLComeOutlet Then
-                    If mPrezzoOriginale.HasValue Or blnRicarica = True Then
+                    If Not mSconto.HasValue Or blnRicarica = True Then
                         'Leggiamo l'ultima modifica saldi applicata
                         Dim mpm As New ModificaPrezziManager
                         Dim sconto As Integer
@@ -816,8 +816,8 @@ Partial Public Class ArticoliManager
                             sconto = mpm.GetUltimoSconto(IdArticolo, prenotaCanc)
                             If prenotaCanc = True Then
                                 sconto = 0
-                                mPrezzoOriginale = sconto
                             End If
+                            mSconto = sconto
                         Catch ex As Exception
                             sconto = 0
                         End Try
