@@ -191,6 +191,7 @@ Public Class SelectArticolo
         Try
             Dim i, j As Integer
 
+            lstArticolo.Clear()
             For i = 0 To grdTagliaColore.Rows.Count - 1
                 For j = 0 To grdTagliaColore.Columns.Count - 1
                     ' Only Sel columns are examined. Empty, "-" and "0" mean no quantity and add
