@@ -233,14 +233,25 @@ Partial Public Class SelectArticolo1
 
                         While reader.Read
                             id = CDec(reader("IDArticolo"))
-                            ' A null total still fills a triplet with "-", but does not advance m.
+                            ' A null total fills its size's triplet with "-" and advances m like a
+                            ' matched size.
                             If reader("Qta") Is Convert.DBNull Then
-                                c += 1
-                                row(c) = CDec(reader("IDArticolo"))
-                                c += 1
-                                row(c) = "-"
-                                c += 1
-                                row(c) = "-"
+                                For mm As Integer = m To conLight - 1
+                                    c += 1
+                                    If reader("Taglia").ToString = lst(mm) Then
+                                        row(c) = CDec(reader("IDArticolo"))
+                                    Else
+                                        row(c) = Nothing
+                                    End If
+                                    c += 1
+                                    row(c) = "-"
+                                    c += 1
+                                    row(c) = "-"
+                                    If reader("Taglia").ToString = lst(mm) Then
+                                        m = mm + 1
+                                        Exit For
+                                    End If
+                                Next
                             Else
                                 ' Walks forward from the last matched size. Every size skipped
                                 ' gets a "-" triplet, and the matching size gets its stock and a
@@ -259,7 +270,7 @@ Partial Public Class SelectArticolo1
                                         Exit For
                                     Else
                                         c += 1
-                                        row(c) = CDec(reader("IDArticolo"))
+                                        row(c) = Nothing
                                         c += 1
                                         row(c) = "-"
                                         c += 1
@@ -275,10 +286,10 @@ Partial Public Class SelectArticolo1
                         'completo gli altri valori nella riga
                         For mm1 As Integer = m To conLight - 1
 
-                            ' Sizes after the last match are padded with the last IdArticolo read
+                            ' Sizes after the last match are padded with an empty IdArticolo
                             ' and "-" marks, so every row has a full set of triplets.
                             c += 1
-                            row(c) = id
+                            row(c) = Nothing
                             c += 1
                             row(c) = "-"
                             c += 1
@@ -329,6 +340,7 @@ Partial Public Class SelectArticolo1
 
         Try
 
+            lstArticolo.Clear()
             For r As Integer = 0 To grdTagliaColore.GetRows.Count - 1
                 ' Quantity columns sit at 3, 6, 9 and so on. The hidden IdArticolo is two columns
                 ' to the left and the stock one column to the left.
