@@ -291,7 +291,7 @@ Public Class SelectDialog
         ' This stays True even if the return search is abandoned. It only shows that the search
         ' was opened.
         mCercaResi = True
-        Dim frm As New frmResoSC(GridEX.GetValue("Articolo").ToString, mNegozio, False)
+        Dim frm As New frmResoSC(Convert.ToString(GridEX.GetValue("Articolo")), mNegozio, False)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             If Not (frm.Articolo Is Nothing) Then
                 mSuona = False
