@@ -392,7 +392,7 @@ Public Class ctrStatisticaScontrino
                 Case TipologiaTotale.StatisticaScontriniSingoli
                     lblTitolo.Text = "Scontrini singoli"
                     lblValore.Text = CaricaStatisticaScontriniSingoli(mioNegozio, miaData, miaCassa)
-                Case TipologiaTotale.UPT
+                Case TipologiaTotale.UPT, TipologiaTotale.MediaPezziPerScontrino
                     lblTitolo.Text = "UPT"
                     lblValore.Text = UPT(mioNegozio, miaData, miaCassa)
                 Case TipologiaTotale.TotalePezzi
