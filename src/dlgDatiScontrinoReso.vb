@@ -9,6 +9,8 @@ Public Class dlgDatiScontrinoReso
     Private mArticolo As ArticoliManager.Articolo
     Private mCodiceArticolo, mTagliaArticolo, mColoreArticolo, mIDArticolo As String
     Private mCassa, mScontrino, mChiusura As Integer
+    Private mNegozioLocale As String
+    Private mCassaLocale As Integer
     Private mMatricolaRT As String
     Private mNuovoImportoReso As Decimal
     Private mImportoRiga As Decimal
@@ -28,6 +30,10 @@ Public Class dlgDatiScontrinoReso
             mMatricolaRT = edMatricolaRT.Text
             mNegozio = Nothing
             mCassa = Nothing
+        Else
+            mMatricolaRT = edMatricolaRT.Text
+            mNegozio = mNegozioLocale
+            mCassa = mCassaLocale
         End If
 
 
@@ -59,9 +65,9 @@ Public Class dlgDatiScontrinoReso
                 If tmpBCDaAnalizzare.Length >= 8 Then
                     If Int32.TryParse(tmpBCDaAnalizzare.Substring(0, 4), WChiusuraScontrino) And Int32.TryParse(tmpBCDaAnalizzare.Substring(4, 4), WNumeroScontrino) Then
                         dtaScontrino = getDataDaScCh(WNumeroScontrino, WChiusuraScontrino)
+                        edNSCF.Text = WNumeroScontrino.ToString
+                        edChiusura.Text = WChiusuraScontrino.ToString
                         If dtaScontrino.HasValue Then
-                            edNSCF.Text = WNumeroScontrino.ToString
-                            edChiusura.Text = WChiusuraScontrino.ToString
                             ccData.Value = dtaScontrino.Value : ccData.IsNullDate = False
                             btnOK.Focus()
                         End If
@@ -456,6 +462,8 @@ Public Class dlgDatiScontrinoReso
         mNuovoImportoReso = Nothing
         mNegozio = negozio
         mCassa = cassa
+        mNegozioLocale = negozio
+        mCassaLocale = cassa
         mScontrino = -1
         mChiusura = -1
         mMatricolaRT = CFGManager.CassaMatricolaFiscale
