@@ -29,10 +29,10 @@ Public Class dlgModificaPrezzi
         InitializeComponent()
 
 
+        ' Aggiunge le informazioni di inizializzazione dopo la chiamata a InitializeComponent().
+        lstElementi = Elementi
         If blnCaricaPrezziAggiornati Then
             Dim myDB As New ModificaPrezziManager
-            ' Aggiunge le informazioni di inizializzazione dopo la chiamata a InitializeComponent().
-            lstElementi = Elementi
             Dim myCount As Integer
             For myCount = 0 To lstElementi.Count - 1
                 Dim ID As String = lstElementi.Item(myCount).IDArticolo
