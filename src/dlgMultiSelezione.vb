@@ -111,7 +111,7 @@ Public Class dlgMultiSelezione
         grdElementi.AutoSizeColumns()
 
         For Each clmSelezionato In grdElementi.GetRows
-            clmSelezionato.CheckState = Janus.Windows.GridEX.RowCheckState.Unchecked
+            clmSelezionato.CheckState = If(blnSelezionaTutti, Janus.Windows.GridEX.RowCheckState.Checked, Janus.Windows.GridEX.RowCheckState.Unchecked)
         Next
 
     End Sub
