@@ -11,14 +11,23 @@ Public Class dlgReport
     ''' </summary>
     Public Sub precaricamento()
         Visible = False
-        CrystalReportViewer1.ReportSource = Nothing
+        rilasciaReport()
         CrystalReportViewer1.RefreshReport()
+    End Sub
+
+    Private Sub rilasciaReport()
+        Dim old As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        CrystalReportViewer1.ReportSource = Nothing
+        If old IsNot Nothing Then
+            old.Close()
+            old.Dispose()
+        End If
     End Sub
     ''' <summary>
     ''' Builds the text of the "listaIVA" parameter: one line per distinct exempt or plafond VAT
     ''' code used by the invoice header or its detail lines, each ending in CRLF. Returns an empty
-    ''' string when nothing matches, and on any error returns what was read so far, because the
-    ''' exception is swallowed.
+    ''' string when nothing matches, and on any error shows the error message and returns what was
+    ''' read so far.
     ''' </summary>
     Private Function getDescrizioneIva(ByVal IdFattura As Integer) As String
         Dim listaIVA As String = ""
@@ -52,7 +61,7 @@ Public Class dlgReport
                 End If
             End Using
         Catch ex As Exception
-
+            frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         Finally
             If Not rs Is Nothing Then
                 If Not rs.IsClosed Then rs.Close()
@@ -169,6 +178,7 @@ Public Class dlgReport
                         rpt.SetParameterValue("listaIVA", getDescrizioneIva(IdFattura))
                         rpt.SetParameterValue("IVAOmaggi", CFGManager.CodiceIVAOmaggi)
                         rpt.SetParameterValue("Privacy", CFGManager.DicituraPrivacy)
+                        rilasciaReport()
                         CrystalReportViewer1.ReportSource = rpt
                     End Using
                 End Using
@@ -221,6 +231,7 @@ Public Class dlgReport
                             'iserisce l'intestazione del cliente
                             viewReports.FormattaIntestazioneBolla(rpt)
 
+                            rilasciaReport()
                             Me.CrystalReportViewer1.ReportSource = rpt
                         End Using
                     End Using

@@ -32,6 +32,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dati = dataSet.Copy()
         End Sub
 
+        ''' <summary>Releases the report's data.</summary>
+        Public Sub Close()
+            Dati = Nothing
+        End Sub
+
         ''' <summary>Fails when the report has no data to print.</summary>
         Public Sub VerifyDatabase()
             If Dati Is Nothing Then Throw New InvalidOperationException("The report '" & Titolo & "' has no data source.")
