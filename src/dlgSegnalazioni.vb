@@ -55,13 +55,16 @@ Public Class dlgSegnalazioni
                     Me.GridEXExporter1.IncludeHeaders = False
 
                     Me.GridEXExporter1.Export(s)
-                    s.Dispose()
 
                 Catch ex As Exception
 
                     ' Passes the failure to the outer handler, which shows it in the error
                     ' message.
                     Throw ex
+
+                Finally
+
+                    s.Dispose()
 
                 End Try
 
