@@ -59,6 +59,15 @@ Public Class dlgSelezionaListino
                 Exit Sub
             End If
 
+            Try
+                Dim codice As Long = CLng(edCodice.Text)
+            Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+                frmMsgBox.MostraMessaggio("Il codice listino deve essere un numero valido.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                edCodice.Focus()
+                edCodice.SelectAll()
+                Exit Sub
+            End Try
+
             ' The typed code becomes the list's IDListT, so an existing row with that ID rejects
             ' the entry.
             Dim esistente = (From obj In ctx.ctxLST_ListinoT Where obj.IDListT = CLng(edCodice.Text) Select obj).FirstOrDefault
