@@ -68,6 +68,10 @@ Public Class dlgVisualizzaTavoli
             Dim titolo As String = InputBox("Inserire il titolo del " & prefisso & ":", "Titolo", prefisso & " delle " & Date.Now.ToString("HH:mm:ss"))
             Dim tavolo As ctrTavolo
             Dim primoTavoloLibero As Integer = getPrimoTavoloIDLibero()
+            If primoTavoloLibero < 0 Then
+                frmMsgBox.MostraMessaggio("ERRORE! non ci sono tavoli liberi!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+                Exit Sub
+            End If
             tavolo = New ctrTavolo(Me.ImageList1.Images(iTipoConto), titolo, primoTavoloLibero)
             tavolo.Left = posizione.X
             tavolo.Top = posizione.Y
@@ -172,10 +176,10 @@ Public Class dlgVisualizzaTavoli
 
     ''' <summary>
     ''' Slots run from 00 to 20, one TestataNN.csv file each; setting i to 21 ends the loop at the
-    ''' first missing file. If all 21 files exist, this returns 0.
+    ''' first missing file. If all 21 files exist, this returns -1.
     ''' </summary>
     Private Function getPrimoTavoloIDLibero() As Integer
-        Dim primoLibero As Integer = 0
+        Dim primoLibero As Integer = -1
         For i As Integer = 0 To 20
             Dim pathTestata As String = IO.Path.Combine(Manager.CFGManager.ScontriniPathTavoli, "Testata" + i.ToString("00") + ".csv")
             If Not System.IO.File.Exists(pathTestata) Then
@@ -213,8 +217,8 @@ Public Class dlgVisualizzaTavoli
     ''' Left becomes 220. Only a position saved inside the usable grid survives this step.
     ''' </summary>
     Private Sub PosizionaTavolo(ByRef tavolo As ctrTavolo)
-        tavolo.Left = tavolo.Left \ tavolo.Width * tavolo.Width
-        tavolo.Top = tavolo.Top \ tavolo.Height * tavolo.Height
+        tavolo.Left = (tavolo.Left \ tavolo.Width) * tavolo.Width
+        tavolo.Top = (tavolo.Top \ tavolo.Height) * tavolo.Height
         'cerco una posizione libera
         Dim sogliaOrizonzaleMax As Integer = 6
         Dim sogliaVerticaleMax As Integer = 4
