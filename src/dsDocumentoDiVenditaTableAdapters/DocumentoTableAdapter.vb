@@ -446,7 +446,7 @@ Namespace dsDocumentoDiVenditaTableAdapters
 			' The WHERE clause matches on the ID as it was read. The SourceColumn "ID" resolves to
 			' IDT through the mapping.
 			Me._adapter.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ID", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
-			Me._adapter.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_DataModifica", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
+			Me._adapter.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_DataModifica", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "DataModifica", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
 			' The WHERE clause compares the original DataModifica, while the SET writes the
 			' current one. A caller that stamps a new DataModifica before saving therefore moves
 			' the check forward for the next writer.
