@@ -93,9 +93,9 @@ Public Class CodiceFiscale
             If (cValore <> -1) Then
                 c = "ABCDEFGHIJKLMNOPQRSTUVWXYZ".Substring(cValore, 1).ToCharArray()(0)
             End If
-            ' A character outside A-Z and 0-9 yields -1 here, and the table lookup below then
-            ' throws instead of returning False.
+            ' A character outside A-Z and 0-9 yields -1 here, and the code then returns False.
             cValore = "ABCDEFGHIJKLMNOPQRSTUVWXYZ".IndexOf(c)
+            If (cValore = -1) Then Return False
             ' Index 0 is the first character, so even indexes are the odd positions counted from
             ' one.
             If (i Mod 2 = 0) Then
