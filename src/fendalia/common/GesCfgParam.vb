@@ -97,7 +97,11 @@ Namespace fendalia.common
                     End If
                     nbefo = Left(testo, Len(testo) - ndec)
                     If IsNumeric(nbefo) And IsNumeric(nafte) Then
-                        deci = CDec(nbefo) + CDec(nafte) / (10 ^ ndec)
+                        If nbefo.StartsWith("-") Then
+                            deci = CDec(nbefo) - CDec(nafte) / (10 ^ ndec)
+                        Else
+                            deci = CDec(nbefo) + CDec(nafte) / (10 ^ ndec)
+                        End If
                     Else
                         deci = 0
                     End If
