@@ -14,7 +14,7 @@ Public Class UTCTime
     End Function
 
     Public Shared Function GetStartUnixTimestampDays(ByVal StartUnixTimestampDays As Long) As Long
-        Dim StartUnixTimestampDaysDate As DateTime = UnixBirth.AddTicks(StartUnixTimestampDays)
+        Dim StartUnixTimestampDaysDate As DateTime = UnixBirth.AddDays(StartUnixTimestampDays)
         Dim UnixTimeStamp As TimeSpan = Date.UtcNow - StartUnixTimestampDaysDate
         Return CLng(UnixTimeStamp.Days)
 
