@@ -71,9 +71,13 @@ Public Class ValidaFormato
                 c = "ABCDEFGHIJKLMNOPQRSTUVWXYZ".Substring(ix, 1).ToCharArray()(0)
             End If
 
-            ' Only letters and digits are expected here. Any other character yields -1, and the
-            ' table lookup throws IndexOutOfRangeException.
+            ' Only letters and digits are expected here. Any other character yields -1 and is
+            ' reported as an error before the table lookup.
             ix = "ABCDEFGHIJKLMNOPQRSTUVWXYZ".IndexOf(c)
+            If ix = -1 Then
+                Errors.Add("Il Codice Fiscale contiene dei caratteri non ammessi:" & vbCrLf & "il Codice Fiscale dovrebbe contenere solo lettere e cifre.")
+                Return Errors
+            End If
             If j Mod 2 = 0 Then
                 ix = Even(ix)
             Else
@@ -181,7 +185,7 @@ Public Class ValidaFormato
         End If
 
         ' Only a five-character string reaches this check.
-        If Not IsNumeric(cap) Then
+        If Not Regex.IsMatch(cap, "^[0-9]+\z") Then
             Errors.Add("Il CAP contiene dei caratteri non ammessi:" & vbCrLf & "il CAP dovrebbe contenere solo cifre.")
         End If
 
