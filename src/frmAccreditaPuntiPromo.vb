@@ -67,7 +67,7 @@ Public Class frmAccreditaPuntiPromo
         Tasto = Asc(e.KeyChar)
 
         ' Verifica che il tasto premuto sia un numero da 0 a 9 oppure o "Backspace" o "Invio"
-        If Tasto < 48 And Tasto <> 24 And Tasto <> 8 And e.KeyChar <> "." And e.KeyChar <> "," Then Tasto = 0 Else If Tasto > 57 Then Tasto = 0
+        If Tasto < 48 And Tasto <> 13 And Tasto <> 24 And Tasto <> 8 And e.KeyChar <> "." And e.KeyChar <> "," Then Tasto = 0 Else If Tasto > 57 Then Tasto = 0
 
         ' Se è stato premuto il punto come separatore decimale, lo sostituisce con la virgola
         If e.KeyChar = "." Then Tasto = 44
