@@ -80,7 +80,7 @@ Public Class frmAggiornaBloccati
                 If (Elem.Children > 0) Then
                     Conferma(Elem.GetChildRecords())
                 Else
-                    If Elem.CheckState = Janus.Windows.GridEX.RowCheckState.Unchecked Then
+                    If Elem.CheckState = Janus.Windows.GridEX.RowCheckState.Checked Then
                         'recupero i dati dell'articolo
                         Dim IDArticolo As String = Elem.Cells("IDArticolo").Value
 
