@@ -268,7 +268,7 @@ Public Class frmAliquoteIva
                     Exit Sub
                 End If
 
-                If e.Value IsNot e.InitialValue AndAlso CInt(gridIva.GetTotal(gridIva.RootTable.Columns("cod_iva"), AggregateFunction.Count, New GridEXFilterCondition(gridIva.RootTable.Columns("cod_iva"), ConditionOperator.Equal, CStr(e.Value)))) > 0 Then
+                If Not Object.Equals(e.Value, e.InitialValue) AndAlso CInt(gridIva.GetTotal(gridIva.RootTable.Columns("cod_iva"), AggregateFunction.Count, New GridEXFilterCondition(gridIva.RootTable.Columns("cod_iva"), ConditionOperator.Equal, CStr(e.Value)))) > 0 Then
 
                     e.Cancel = True
                     Me.gridIva.GetRow.Cells("cod_iva").DataChanged = False
