@@ -145,9 +145,9 @@ Partial Public Class frmArticolo
         ' Flags a pending price-state change when the box disagrees with a stored state. Otherwise
         ' the flag is cleared, so checking and unchecking again cancels it.
         If (CFGManager.Modalita.ToUpper = "SERVER" AndAlso mStatoPrezzo = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Aperto AndAlso chkBloccoPrezzo.Checked = True) _
-             OrElse (mStatoPrezzo = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso AndAlso chkBloccoPrezzo.Checked = False) _
+             OrElse (CFGManager.Modalita.ToUpper = "SERVER" AndAlso mStatoPrezzo = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso AndAlso chkBloccoPrezzo.Checked = False) _
              OrElse (CFGManager.Modalita.ToUpper = "CLIENT" AndAlso mStatoPrezzoClient = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Aperto AndAlso chkBloccoPrezzo.Checked = True) _
-             OrElse (mStatoPrezzoClient = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso AndAlso chkBloccoPrezzo.Checked = False) Then
+             OrElse (CFGManager.Modalita.ToUpper = "CLIENT" AndAlso mStatoPrezzoClient = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso AndAlso chkBloccoPrezzo.Checked = False) Then
 
             cambioStatoPrezzo = True
         Else
