@@ -35,9 +35,9 @@ Public Class frmCardCliente
 #Region "Bottoni: OK, CANCEL"
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If Not rowSel Is Nothing Then
-            mCliente = grdClienti.GetRow().Cells("RagioneSociale").Value
-            mIDCliente = grdClienti.GetRow().Cells("IDCliente").Value
-            mCodiceCarta = grdClienti.GetRow().Cells("Codice").Value
+            mCliente = rowSel.Cells("RagioneSociale").Value
+            mIDCliente = rowSel.Cells("IDCliente").Value
+            mCodiceCarta = rowSel.Cells("Codice").Value
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Else
@@ -118,7 +118,7 @@ Public Class frmCardCliente
             myCommand = MyCastDB.NuovoCommand("SELECT [IDCliente],[RagioneSociale],[Indirizzo],[Citta],[Provincia],[Codice] FROM [Cliente] WHERE ([Codice] LIKE @CodiceCard) AND [Codice]<>'' AND [Tipo]='C'", fendalia.common.SQLDatabase.getDefaultOpenConnection)
             myCommand.Parameters.Add(MyCastDB.NuovoParametro("@CodiceCard", MyCastDB.tipiDati.Testo, 50))
             ' Prefix match on the trimmed code, e.g. " 123 " becomes "123%". An empty code lists
-            ' every type C customer with a nonempty code. Any error leaves the grid unchanged.
+            ' every type C customer with a nonempty code. Any error empties the grid.
             myCommand.Parameters("@CodiceCard").Value = CodiceCard.Trim + "%"
             Dim myAdapter As System.Data.Common.DbDataAdapter
             myAdapter = MyCastDB.NuovoDataAdapter(myCommand)
@@ -126,7 +126,8 @@ Public Class frmCardCliente
             myAdapter.Fill(myD)
             grdClienti.DataSource = myD
         Catch ex As Exception
-
+            grdClienti.DataSource = Nothing
+            frmMsgBox.MostraMessaggio("Errore nella ricerca dei clienti.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
 
@@ -176,6 +177,14 @@ Public Class frmCardCliente
 
     Private Sub edCodiceCarta_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edCodiceCarta.TextChanged
         CaricaClientiConCodice(edCodiceCarta.Text.Trim)
+        Dim mNome As String = ""
+        If grdClienti.GetRows().Count = 1 AndAlso edCodiceCarta.Text = CStr(grdClienti.GetRows()(0).Cells("Codice").Value) Then
+            mNome = grdClienti.GetRows()(0).Cells("RagioneSociale").Value.ToString
+        End If
+        If mNome <> edNomeCliente.Text Then
+            edNomeCliente.Text = mNome
+            CaricaClientiConCodice(edCodiceCarta.Text.Trim)
+        End If
     End Sub
 
     Private Sub edNomeCliente_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edNomeCliente.TextChanged
