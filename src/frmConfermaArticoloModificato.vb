@@ -35,11 +35,11 @@ Public Class frmConfermaArticoloModificato
             Case Keys.F2
                 btnBloccaArticolo_Click(Me, New EventArgs)
             Case Keys.F3
-                btnBloccaPrezzo_Click(Me, New EventArgs)
+                If btnBloccaPrezzo.Enabled AndAlso btnBloccaPrezzo.Visible Then btnBloccaPrezzo_Click(Me, New EventArgs)
             Case Keys.F4
-                btnBloccaContinuativo_Click(Me, New EventArgs)
+                If btnBloccaContinuativo.Enabled AndAlso btnBloccaContinuativo.Visible Then btnBloccaContinuativo_Click(Me, New EventArgs)
             Case Keys.F5
-                btnContinuativo_Click(Me, New EventArgs)
+                If btnContinuativo.Enabled AndAlso btnContinuativo.Visible Then btnContinuativo_Click(Me, New EventArgs)
             Case Keys.F6
                 btnAccetta_Click(Me, New EventArgs)
 
@@ -186,11 +186,12 @@ Public Class frmConfermaArticoloModificato
             End If
             mRicordaScelta = checkShift()
             mTipoModifica = 0
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.Close()
         Catch ex As Exception
+            frmMsgBox.MostraMessaggio("Errore in Accetta Nuovi Dati: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             fendalia.common.MyLog.SystemError("frmConfermaArticoloModificato", "Errore in Accetta Nuovi Dati", ex)
         End Try
-        Me.DialogResult = Windows.Forms.DialogResult.OK
-        Me.Close()
     End Sub
 
     Private Sub btnBloccaArticolo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBloccaArticolo.Click
