@@ -95,6 +95,7 @@ Public Class frmDefinizioni
             If frmMsgBox.MostraMessaggio("Hai effettuato delle modifiche!" & Chr(13) & Chr(10) & "Le confermo?", _
                 frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si) Then
                 ConfermaModifiche()
+                If Not DesVarDS.Desvar.GetChanges Is Nothing Then Exit Sub
             End If
         End If
         Me.Close()
@@ -607,14 +608,13 @@ Public Class frmDefinizioni
                     GridEXExporter1.IncludeFormatStyle = True
                     GridEXExporter1.IncludeHeaders = True
                     GridEXExporter1.Export(filestream)
-                    filestream.Dispose()
 
                 Catch ex As Exception
                     ' Passes the error to the outer handler, which shows the export error message.
                     Throw ex
 
                 Finally
-
+                    filestream.Dispose()
                 End Try
 
                 Cursor.Current = Cursors.Default
