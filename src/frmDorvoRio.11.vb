@@ -79,7 +79,7 @@ Partial Public Class frmDorvoRio
         Dim parti() As String
         Dim formato As String
         Try
-            separatore = CChar(My.Application.UICulture.NumberFormat.NumberDecimalSeparator)
+            separatore = CChar(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
             If Tronca Then
                 ' This truncates and never rounds. For example, 12.3456 with 2 decimals gives
                 ' 12.34, and -1.239 gives -1.23, so the value moves toward zero.
