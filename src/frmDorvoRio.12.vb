@@ -97,7 +97,7 @@ Partial Public Class frmDorvoRio
                     "SELECT Articolo.Articolo, Articolo.Descrizione, tblTaglia.Descrizione AS Taglia, tblColore.Descrizione AS Colore, " & _
                     "Articolo.Anno + Articolo.Stagione AS Stagione, Articolo.Prezzo, Articolo.IDArticolo, " & _
                     "(SUM(ISNULL(Giacenza.GiacenzaTotale,0))-sum(coalesce(QtaDoc,0))) AS Giacenza " & _
-                    " FROM (SELECT Giacenza.IDArticolo, Giacenza.GiacenzaTotale FROM Giacenza WHERE Giacenza.IDNegozio LIKE @IDNegozio) AS Giacenza " & _
+                    " FROM (SELECT Giacenza.IDArticolo, SUM(Giacenza.GiacenzaTotale) AS GiacenzaTotale FROM Giacenza WHERE Giacenza.IDNegozio LIKE @IDNegozio GROUP BY Giacenza.IDArticolo) AS Giacenza " & _
                     "RIGHT OUTER JOIN Articolo ON Giacenza.IDArticolo = Articolo.IDArticolo " & _
                             "LEFT OUTER JOIN tblTaglia  ON tblTaglia.Codice = Articolo.Taglia" & _
                     " LEFT OUTER JOIN tblColore ON Articolo.Colore = tblColore.Codice  LEFT JOIN (SELECT IDArticolo, SUM(Qta) as QtaDoc FROM " & CFGManager.Tabella_QtaDoc & " GROUP BY IDArticolo ) as Doc on Articolo.IDArticolo=Doc.IDArticolo " & _
@@ -129,7 +129,7 @@ Partial Public Class frmDorvoRio
                     cmdSelezioneArticoloTagliaColore.CommandText = _
                     "SELECT Articolo.Articolo, Articolo.Descrizione, tblTaglia.Descrizione AS Taglia, tblColore.Descrizione AS Colore, " & _
                     "(SUM(ISNULL(Giacenza.GiacenzaTotale,0))-sum(coalesce(QtaDoc,0)))  AS Giacenza" & _
-                    " FROM (SELECT Giacenza.IDArticolo, Giacenza.GiacenzaTotale FROM Giacenza WHERE Giacenza.IDNegozio LIKE @IDNegozio) AS Giacenza " & _
+                    " FROM (SELECT Giacenza.IDArticolo, SUM(Giacenza.GiacenzaTotale) AS GiacenzaTotale FROM Giacenza WHERE Giacenza.IDNegozio LIKE @IDNegozio GROUP BY Giacenza.IDArticolo) AS Giacenza " & _
                     "RIGHT OUTER JOIN Articolo ON Giacenza.IDArticolo = Articolo.IDArticolo " & _
                             "LEFT OUTER JOIN tblTaglia ON tblTaglia.Codice = Articolo.Taglia" & _
                     " LEFT OUTER JOIN tblColore ON Articolo.Colore = tblColore.Codice  LEFT JOIN (SELECT IDArticolo, SUM(Qta) as QtaDoc FROM " & CFGManager.Tabella_QtaDoc & " GROUP BY IDArticolo ) as Doc on Articolo.IDArticolo=Doc.IDArticolo " & _
@@ -593,6 +593,7 @@ Partial Public Class frmDorvoRio
                 End If
             Catch ex As Exception
                 ' An error here looks the same to callers as "no article found".
+                MyLog.SystemError("frmDorvoRio", "Errore in " & "getIDArticolo", ex)
                 IDArticolo = Nothing
                 Exit Try
             End Try
