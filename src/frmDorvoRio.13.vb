@@ -58,7 +58,8 @@ Partial Public Class frmDorvoRio
             End If
          End If
       Catch ex As Exception
-         getIDArticolo = Nothing
+         MyLog.SystemError("frmDorvoRio", "Errore nella ricerca dell'articolo.", ex)
+         Throw
       Finally
       End Try
    End Function
@@ -79,6 +80,7 @@ Partial Public Class frmDorvoRio
             check.ExecuteNonQuery()
          End If
       Catch ex As Exception
+         MyLog.SystemError("frmDorvoRio", "Errore nella creazione della tabella temporanea.", ex)
       End Try
    End Sub
 
