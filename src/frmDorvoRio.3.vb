@@ -40,10 +40,10 @@ Partial Public Class frmDorvoRio
         cmdSelezioneArticolo = MyCastDB.NuovoCommand("SELECT " & _
                                                      "Articolo.Articolo, Articolo.Descrizione, " & _
                                                      "(SUM(ISNULL(Giacenza.GiacenzaTotale,0))-sum(coalesce(QtaDoc,0))) AS Giacenza " & _
-                                                      "FROM (SELECT Giacenza.IDArticolo, Giacenza.GiacenzaTotale FROM Giacenza " & _
+                                                      "FROM (SELECT Giacenza.IDArticolo, SUM(Giacenza.GiacenzaTotale) AS GiacenzaTotale FROM Giacenza " & _
                                                       "INNER JOIN Negozio ON Negozio.IDNegozio=Giacenza.IDNegozio " & _
                                                       "WHERE Giacenza.IDNegozio LIKE @IDNegozio " & _
-                                                            "AND (ISNULL(Negozio.Disabilitato,0)=0)) AS Giacenza " & _
+                                                            "AND (ISNULL(Negozio.Disabilitato,0)=0) GROUP BY Giacenza.IDArticolo) AS Giacenza " & _
                                                       "RIGHT OUTER JOIN Articolo ON Giacenza.IDArticolo = Articolo.IDArticolo " & _
                                                       " LEFT JOIN (SELECT IDArticolo, SUM(Qta) as QtaDoc FROM " & _
                                                                 Manager.CFGManager.Tabella_QtaDoc & _
@@ -110,9 +110,9 @@ Partial Public Class frmDorvoRio
                                                                          "tblColore.Descrizione AS descColore," & _
                                                                          If(DorvoRio.Manager.CFGManager.ChiediDettaglioStagioneArticoli, " Articolo.Anno + Articolo.Stagione AS Stagione, ", "Articolo.Anno + REPLACE(REPLACE(Articolo.Stagione,'I','A'),'E','P')AS Stagione,") & _
                                                                          " Articolo.Prezzo, Articolo.IDArticolo, (SUM(ISNULL(Giacenza.GiacenzaTotale,0))-sum(coalesce(QtaDoc,0))) AS Giacenza " & _
-                                                                         " FROM (SELECT Giacenza.IDArticolo, Giacenza.GiacenzaTotale FROM Giacenza  " & _
+                                                                         " FROM (SELECT Giacenza.IDArticolo, SUM(Giacenza.GiacenzaTotale) AS GiacenzaTotale FROM Giacenza  " & _
                                                                          "INNER JOIN Negozio ON Negozio.IDNegozio=Giacenza.IDNegozio " & _
-                                                                         "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0)) AS Giacenza " & _
+                                                                         "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0) GROUP BY Giacenza.IDArticolo) AS Giacenza " & _
                                                                          "RIGHT OUTER JOIN Articolo " & _
                                                                          "ON Giacenza.IDArticolo = Articolo.IDArticolo LEFT OUTER JOIN tblTaglia " & _
                                                                          " ON tblTaglia.Codice = Articolo.Taglia LEFT OUTER JOIN tblColore " & _
@@ -252,21 +252,23 @@ Partial Public Class frmDorvoRio
                     'poi posso inserire il negozio locale
                     If (CFGManager.IDNegozio.ToUpper = "SERVER") Then
                         If (DorvoRio.fendalia.common.CurrentUser.GetInstance.Tipo = DorvoRio.fendalia.common.CurrentUser.TipoUtente.amministratore) Then
-                            CFGManager.IDNegozio = GeneraNegozio("", 0, "", "", "", "", "", "")
+                            Dim nuovoNegozio As String = GeneraNegozio("", 0, "", "", "", "", "", "")
                             ' Comparing a string to Nothing is also true for an empty string, so a
-                            ' blank ID counts as cancelled. The setting has already been
-                            ' overwritten with that value at this point.
-                            If CFGManager.IDNegozio = Nothing Then
+                            ' blank ID counts as cancelled. The setting is overwritten only with a
+                            ' non-blank ID.
+                            If nuovoNegozio = Nothing Then
                                 Return False
                             End If
+                            CFGManager.IDNegozio = nuovoNegozio
                         Else
                             Return False
                         End If
                     Else
-                        CFGManager.IDNegozio = GeneraNegozio(CFGManager.IDNegozio, 0, "", "", "", "", "", "")
-                        If CFGManager.IDNegozio = Nothing Then
+                        Dim nuovoNegozio As String = GeneraNegozio(CFGManager.IDNegozio, 0, "", "", "", "", "", "")
+                        If nuovoNegozio = Nothing Then
                             Return False
                         End If
+                        CFGManager.IDNegozio = nuovoNegozio
                     End If
 
                 End If
@@ -309,6 +311,7 @@ Partial Public Class frmDorvoRio
             End If
             Return True
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmDorvoRio.VerificaImpostazioniGenerali", "Errore nella verifica delle impostazioni generali", ex)
             Return False
         End Try
     End Function
@@ -401,12 +404,13 @@ Partial Public Class frmDorvoRio
         Dim gst As New DorvoRio.Manager.ClientiManager
         Try
 
-            Dim frmNuovoNeg As New frmNuovoNegozio(IDNegozio, Nothing, Descrizione, Indirizzo, Citta, CAP, Provincia, Paese)
+            Using frmNuovoNeg As New frmNuovoNegozio(IDNegozio, Nothing, Descrizione, Indirizzo, Citta, CAP, Provincia, Paese)
 
-            frmNuovoNeg.ShowDialog(Me)
-            If frmNuovoNeg.DialogResult = Windows.Forms.DialogResult.OK Then
-                Return frmNuovoNeg.Negozio.ma
-            End If
+                frmNuovoNeg.ShowDialog(Me)
+                If frmNuovoNeg.DialogResult = Windows.Forms.DialogResult.OK Then
+                    Return frmNuovoNeg.Negozio.ma
+                End If
+            End Using
 
             Return Nothing
 
