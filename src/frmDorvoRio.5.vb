@@ -556,6 +556,7 @@ Partial Public Class frmDorvoRio
                     ' LayoutOrizzontale is added as a sixth part.
                     CType(objCurrentView.myView, viewReports).avvia("StagioneNelPeriodo", f.IDNegozio, f.Anno, f.Stagione, Functions.DataToString(f.DaData, False), Functions.DataToString(f.AData, False), f.TipoCosto & ";" & "0" & ";" & "False" & ";" & "False" & ";" & f.TipoRiepilogo & ";" & f.LayoutOrizzontale, f.conTagliaColore, f.usaFiltriGenerali, f.DettaglioFinoA, f.StampaStagionale, Functions.DataToString(f.PeriodoDaData, False), Functions.DataToString(f.PeriodoAData, False), 0, True, f.RaggruppaPer, f.OrdinaPer, f.NascondiImportoInVendutoNelPeriodo, f.NascondiValoreInVendutoNelPeriodo, f.StampaSoloArticoliVendutiNelPeriodo, f.VisualizzaDisponibilitaInVendutoNelPeriodo)
                 End If
+                f.Dispose()
 
 
             Case "rptStatisticaStagione"
@@ -566,6 +567,7 @@ Partial Public Class frmDorvoRio
                     objCurrentView.LoadObjectView("DorvoRio.viewReports")
                     CType(objCurrentView.myView, viewReports).avvia("StatisticaStagione", f.IDNegozio, f.Anno, f.Stagione, Functions.DataToString(f.dtaDaData.Value, False), Functions.DataToString(f.dtaAData.Value, False), f.TipoCosto & ";" & f.ScortaMinima & ";" & f.StampaConIva & ";" & f.StampaConPrezzoDiVendita & ";" & f.TipoRiepilogo, f.conTagliaColore, f.usaFiltriGenerali, f.DettaglioFinoA, f.StampaStagionale, "", "", 0, f.TipoPercentuale, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)
                 End If
+                f.Dispose()
 
             Case "rptSvendite"
                 Dim f As New frmStampaSvendite
@@ -575,6 +577,7 @@ Partial Public Class frmDorvoRio
                     objCurrentView.LoadObjectView("DorvoRio.viewReports")
                     CType(objCurrentView.myView, viewReports).avvia("Svendite", f.IDNegozio, "", "", f.dataDa, f.dataA, "", f.conTagliaColore, f.usaFiltriGenerali, f.DettaglioFinoA, False, "", "", 0, True, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)
                 End If
+                f.Dispose()
 
             Case "rptArticoliScontati"
                 Dim f As New frmStampaArticoliScontati
@@ -586,6 +589,7 @@ Partial Public Class frmDorvoRio
                     ' part after it.
                     CType(objCurrentView.myView, viewReports).avvia("ArticoliScontati", f.IDNegozio, "", "", f.dataDa, f.dataA, f.raggruppaPerOperatore.ToString & ";" & f.EscludiDeduzioneTotale.ToString & ";" & f.QuantitaPerCompleto.ToString & ";" & f.ConsideraSoloArticoliScontati.ToString & ";" & f.ScontoMinimo.ToString & ";" & f.MostraSconto.ToString & ";" & f.raggruppaPerSconto.ToString & ";" & f.TipoCosto & ";" & f.escludiResiDaOperatore.ToString & ";" & f.ConsideraSoloPromozioni.ToString & ";" & f.StampaOrizzontale.ToString, f.conTagliaColore, f.usaFiltriGenerali, f.DettaglioFinoA, False, "", "", 0, True, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)
                 End If
+                f.Dispose()
 
             Case "rptOrdinatoCaricatoVenduto"
                 Dim f As New frmStampaOrdinatoCaricatoVenduto
@@ -649,10 +653,12 @@ Partial Public Class frmDorvoRio
             Case "btnAggiornaWeb"
                 Dim aggiornaNegoziOnline As New frmAggiornaNegoziWeb
                 aggiornaNegoziOnline.ShowDialog()
+                aggiornaNegoziOnline.Dispose()
 
             Case "btnAbilitaSconti"
                 Dim abilitaSconti As New frmSbloccoSconti
                 abilitaSconti.ShowDialog()
+                abilitaSconti.Dispose()
 
             Case "PromoArticoli"
                 System.Windows.Forms.Application.DoEvents()
@@ -668,6 +674,7 @@ Partial Public Class frmDorvoRio
                     ' sent as text.
                     CType(objCurrentView.myView, viewReports).avvia("FiguriniArticoli", Nothing, "", "", "", "", CStr(f.SoloConFigurini), False, f.usaFiltriGenerali, "Articolo", False, "", "", 0, True, f.RaggruppaPer, Nothing, False, False, False, False)
                 End If
+                f.Dispose()
 
             Case "rptStatisticaArticolo"
                 Dim f As New frmStampaStatisticaArticolo
@@ -677,6 +684,7 @@ Partial Public Class frmDorvoRio
                     objCurrentView.LoadObjectView("DorvoRio.viewReports")
                     CType(objCurrentView.myView, viewReports).avvia("StatisticaArticolo", f.IDNegozio, f.Anno, f.Stagione, Functions.DataToString(f.dtaDaData.Value, False), Functions.DataToString(f.dtaAData.Value, False), f.StampaSoloFigurini & ";" & f.StampaOrdinato & ";" & f.TipoRiepilogo & ";" & f.ordinamentoDati & ";" & f.decrescente.ToString, False, f.usaFiltriGenerali, "Articolo", f.StampaStagionale, "", "", 0, True, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)
                 End If
+                f.Dispose()
 
             Case "PreferenzeORD"
                 objCurrentView.LoadObjectView("DorvoRio.viewPreferenzeORD")
@@ -687,6 +695,7 @@ Partial Public Class frmDorvoRio
             Case "ModalitaRT"
                 Dim f As New dlgDatiCassaRT
                 f.ShowDialog()
+                f.Dispose()
 
                 ' The RT button is re-evaluated after the dialog closes. Once CassaModalitaRT is
                 ' on, the button is disabled.
