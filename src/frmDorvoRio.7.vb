@@ -139,9 +139,10 @@ Partial Public Class frmDorvoRio
                     Try
                         Dim versionefilepath As String = Application.StartupPath & "\" & Application.ProductName & ".exe.version"
                         If My.Computer.FileSystem.FileExists(versionefilepath) Then
-                            Dim sr As New StreamReader(versionefilepath, System.Text.Encoding.Default)
-                            versioneAttuale = New Version(sr.ReadLine())
-                            sr.Close()
+                            Using sr As New StreamReader(versionefilepath, System.Text.Encoding.Default)
+                                versioneAttuale = New Version(sr.ReadLine())
+                                sr.Close()
+                            End Using
                         End If
                     Catch ex As Exception
                     End Try
@@ -236,7 +237,7 @@ Partial Public Class frmDorvoRio
                     Else
                         Dim man As New Manager.NegoziManager
                         Dim listan As List(Of Manager.NegoziManager.Negozio) = man.ListaNegozi(False, False)
-                        If Not listan Is Nothing And listan.Count > 1 Then
+                        If Not listan Is Nothing AndAlso listan.Count > 1 Then
                             If UtenteCorrente.Tipo = fendalia.common.CurrentUser.TipoUtente.operatore Then
                                 Dim sceltanegozio As New frmSceltaNegozio(Manager.CFGManager.IDNegozio, Nothing, True)
                                 sceltanegozio.ShowDialog(Me)
