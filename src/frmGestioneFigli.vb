@@ -233,7 +233,7 @@ Public Class frmGestioneFigli
         Try
             ' This counts the article's movements with Categoria above zero, matched by article
             ' code and not by IDArticolo.
-            Dim cmd As DbCommand = MyCastDB.NuovoCommand("SELECT COUNT(Movimento.IDArticolo) AS Expr1 FROM Articolo INNER JOIN Movimento ON Articolo.IDArticolo = Movimento.IDArticolo WHERE (Movimento.Categoria > 0) AND (Articolo.Articolo = @Articolo)")
+            Using cmd As DbCommand = MyCastDB.NuovoCommand("SELECT COUNT(Movimento.IDArticolo) AS Expr1 FROM Articolo INNER JOIN Movimento ON Articolo.IDArticolo = Movimento.IDArticolo WHERE (Movimento.Categoria > 0) AND (Articolo.Articolo = @Articolo)")
             cmd.Parameters.Add(MyCastDB.NuovoParametro("@Articolo", MyCastDB.tipiDati.Testo, 50))
             Using cn As DbConnection = fendalia.common.SQLDatabase.getNewOpenConnection
                 cmd.Connection = cn
@@ -242,6 +242,7 @@ Public Class frmGestioneFigli
                 ' connection, returns False, which locks the pieces rather than leaving them
                 ' editable.
                 Return (CInt(cmd.ExecuteScalar) = 0)
+            End Using
             End Using
         Catch ex As Exception
             Return False
