@@ -35,9 +35,9 @@ Public Class frmGiacenza
             cmd.CommandText = "SELECT  " & _
                         "Articolo.Articolo, Articolo.Taglia , Articolo.Colore, Articolo.Descrizione ,Articolo.Fascia, Articolo.Prezzo, Articolo.Anno, REPLACE(REPLACE(Articolo.Stagione,'I','A'),'E','P') AS Stagione, SUM(ISNULL(Giacenza.GiacenzaTotale,0)) AS GiacenzaTotale " & _
                         ",tblTaglia.Sequenza as SeqTaglia, tblColore.Sequenza as SeqColore " & _
-                        "FROM ((Giacenza RIGHT OUTER JOIN Articolo ON Giacenza.IDArticolo = Articolo.IDArticolo) " & _
+                        "FROM ((Giacenza RIGHT OUTER JOIN Articolo ON Giacenza.IDArticolo = Articolo.IDArticolo AND Giacenza.IDNegozio = @IDNegozio) " & _
                         "LEFT OUTER JOIN tblColore ON Articolo.Colore = tblColore.Codice) LEFT OUTER JOIN tblTaglia ON Articolo.Taglia = tblTaglia.Codice " & _
-                        "WHERE ((((Articolo.Tipo)<>'[Spezzato]') AND ((Articolo.Articolo)=@Articolo)) AND ((Articolo.Stato)=@StatoArticolo)) AND Giacenza.IDNegozio = @IDNegozio  " & _
+                        "WHERE ((((Articolo.Tipo)<>'[Spezzato]') AND ((Articolo.Articolo)=@Articolo)) AND ((Articolo.Stato)=@StatoArticolo))  " & _
                         "GROUP BY  Articolo.Articolo, Articolo.Taglia, Articolo.Colore, Articolo.Descrizione, Articolo.Fascia, Articolo.Prezzo, Articolo.Anno, REPLACE(REPLACE(Articolo.Stagione,'I','A'),'E','P'),  tblTaglia.Sequenza, tblColore.Sequenza " & _
                         "ORDER BY tblTaglia.Sequenza, Articolo.Taglia, tblColore.Sequenza, Articolo.Colore, Articolo.Anno, Stagione DESC"
 
@@ -73,7 +73,7 @@ Public Class frmGiacenza
     End Sub
 
     ''' <summary>
-    ''' Exact barcode match, first row only. Any exception is swallowed and gives Nothing.
+    ''' Exact barcode match, first row only. Any exception is logged and gives Nothing.
     ''' </summary>
     Private Function ArticoloDaBarcode(ByVal Barcode As String) As String
         Dim CodiceRitorno As String = Nothing
@@ -84,7 +84,7 @@ Public Class frmGiacenza
         Try
             Using x As DbConnection = SQLDatabase.getNewOpenConnection()
                 cmd.Connection = x
-                cmd.Parameters.Add(NuovoParametro("@Barcode", tipiDati.Testo, 13))
+                cmd.Parameters.Add(NuovoParametro("@Barcode", tipiDati.Testo, Math.Max(13, CFGManager.LunghezzaMaxBarcode)))
                 cmd.Parameters("@Barcode").Value = Barcode
                 Dr = cmd.ExecuteReader
                 If Dr.Read Then
@@ -97,6 +97,7 @@ Public Class frmGiacenza
             Return CodiceRitorno
 
         Catch ex As Exception
+            MyLog.SystemError("frmGiacenza", "Errore in ArticoloDaBarcode", ex)
             Return Nothing
         Finally
             If Dr IsNot Nothing Then
@@ -272,13 +273,14 @@ Public Class frmGiacenza
                 RitornoFunc = Respo(0)
             Else
                 cmdSelezionaBarcode.Parameters("@Codice").Value = Barcode & "%"
-                Dim frmBarcode As New SelectDialog(cmdSelezionaBarcode, VisibleColsBarcode)
-                frmBarcode.ShowDialog(frmDorvoRio)
-                If frmBarcode.DialogResult = System.Windows.Forms.DialogResult.OK Then
-                    RitornoFunc = frmBarcode.ArticoloSelezionato
-                Else
-                    RitornoFunc = "NESSUNA SELEZIONE"
-                End If
+                Using frmBarcode As New SelectDialog(cmdSelezionaBarcode, VisibleColsBarcode)
+                    frmBarcode.ShowDialog(frmDorvoRio)
+                    If frmBarcode.DialogResult = System.Windows.Forms.DialogResult.OK Then
+                        RitornoFunc = frmBarcode.ArticoloSelezionato
+                    Else
+                        RitornoFunc = "NESSUNA SELEZIONE"
+                    End If
+                End Using
             End If
 
             Return RitornoFunc
