@@ -116,6 +116,9 @@ Public Class frmGruppiNegozi
             End Using
 
         Catch ex As Exception
+            Me.grdNegozi.DataSource = Nothing
+            MyLog.SystemError("frmGrpNegozi", "Errore in caricamento Negozi", ex)
+            frmMsgBox.MostraMessaggio("Errore nel caricamento dei negozi.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
 
     End Sub
@@ -148,6 +151,9 @@ Public Class frmGruppiNegozi
             End Using
 
         Catch ex As Exception
+            Me.grdMarchi.DataSource = Nothing
+            MyLog.SystemError("frmGrpNegozi", "Errore in caricamento Marchi", ex)
+            frmMsgBox.MostraMessaggio("Errore nel caricamento dei marchi.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
 
     End Sub
@@ -163,7 +169,7 @@ Public Class frmGruppiNegozi
 
         ' modificato is a 0 or 1 flag per group row. It is set by edits in all three grids and
         ' cleared by salvaGruppi.
-        If (CInt(Me.grdGruppo.GetTotal(Me.grdGruppo.RootTable.Columns("modificato"), AggregateFunction.Sum)) = 1) Then
+        If (CInt(Me.grdGruppo.GetTotal(Me.grdGruppo.RootTable.Columns("modificato"), AggregateFunction.Sum)) > 0) Then
             If frmMsgBox.MostraMessaggio("Alcuni dati sono stati modificati/inseriti." + ControlChars.NewLine + _
                                "Vuoi salvare i nuovi dati?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then
 
@@ -248,7 +254,7 @@ Public Class frmGruppiNegozi
                     If CInt(Me.grdNegozi.GetValue("Sequenza")) = 99 Then
                         ' Only a shop still at 99 gets a new position. A shop that already has a
                         ' position keeps it.
-                        Me.grdNegozi.SetValue("Sequenza", CInt(Me.grdNegozi.GetTotal(Me.grdNegozi.RootTable.Columns("Sequenza"), AggregateFunction.Sum, fcSequenza)) + 1)
+                        Me.grdNegozi.SetValue("Sequenza", CInt(Me.grdNegozi.GetTotal(Me.grdNegozi.RootTable.Columns("Sequenza"), AggregateFunction.Max, fcSequenza)) + 1)
                     End If
                 End If
 
@@ -334,11 +340,6 @@ Public Class frmGruppiNegozi
                                 End If
                             End If
 
-                            ' Cleared so the next save skips this row unless it is edited again.
-                            row.BeginEdit()
-                            row.Cells("modificato").Value = 0
-                            row.EndEdit()
-
                         End If
                     Next
                     
@@ -347,6 +348,16 @@ Public Class frmGruppiNegozi
                 scope.Complete()
 
             End Using
+
+            ' Cleared only after the commit, so the next save skips these rows unless they are
+            ' edited again.
+            For Each rowG As Janus.Windows.GridEX.GridEXRow In Me.grdGruppo.GetDataRows()
+                If CInt(rowG.Cells("modificato").Value) = 1 Then
+                    rowG.BeginEdit()
+                    rowG.Cells("modificato").Value = 0
+                    rowG.EndEdit()
+                End If
+            Next
 
             Return True
         Catch ex As Exception

@@ -6,6 +6,7 @@ Namespace Janus.Windows.GridEX
     Public Enum AggregateFunction
         Count = 1
         Sum = 2
+        Max = 3
     End Enum
 
     Public Enum AlphaMode

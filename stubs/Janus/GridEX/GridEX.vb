@@ -1036,20 +1036,24 @@ Namespace Janus.Windows.GridEX
             Return mTotalRow
         End Function
 
-        ''' <summary>Sum or count of a column over the filtered records, limited to those meeting the condition.</summary>
+        ''' <summary>Sum, count or highest value of a column over the filtered records, limited to those meeting the condition.</summary>
         Public Function GetTotal(column As GridEXColumn, aggregateFunction As AggregateFunction, Optional filter As GridEXFilterCondition = Nothing) As Object
             EnsureRows()
             Dim rows As List(Of GridEXRow) = If(column IsNot Nothing AndAlso column.Table IsNot mRoot AndAlso column.Table IsNot Nothing, ChildRowsOf(mCurrent), mRecords)
             Dim count As Integer = 0
-            Dim sum As Decimal = 0
+            Dim sum As Decimal = 0, max As Decimal? = Nothing
             For Each r As GridEXRow In rows
                 If filter IsNot Nothing AndAlso Not filter.Evaluate(r) Then Continue For
                 count += 1
-                If aggregateFunction = AggregateFunction.Sum Then
+                If aggregateFunction = AggregateFunction.Sum OrElse aggregateFunction = AggregateFunction.Max Then
                     Dim v As Object = r.GetCellValue(column)
-                    If Not GridEXData.IsEmpty(v) AndAlso IsNumeric(v) Then sum += Convert.ToDecimal(v)
+                    If Not GridEXData.IsEmpty(v) AndAlso IsNumeric(v) Then
+                        sum += Convert.ToDecimal(v)
+                        If Not max.HasValue OrElse Convert.ToDecimal(v) > max.Value Then max = Convert.ToDecimal(v)
+                    End If
                 End If
             Next
+            If aggregateFunction = AggregateFunction.Max Then Return If(max, 0D)
             If aggregateFunction = AggregateFunction.Count Then Return count
             Return sum
         End Function
