@@ -83,6 +83,7 @@ Public Class frmImportArticoliEsterni
                 cmbStagione.ValueMember = "SEASON"
             End Using
         Catch ex As Exception
+            frmMsgBox.MostraMessaggio("Errore nel caricamento delle stagioni:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         Finally
             ' Only the local reference is cleared; the combo keeps the DataSet as its DataSource.
             dataSet = Nothing
@@ -92,7 +93,7 @@ Public Class frmImportArticoliEsterni
 
     Private Sub caricaMarchi()
         ' PRELEVO IL BRAND DISPONIBILE
-        Dim sql As New SqlCommand("SELECT DISTINCT VMATERIAL.SETMER, ISNULL(LOV_TVM3T.DESCRIZIONE, VMATERIAL.SETMER) AS DESCRIZIONE FROM VMATERIAL LEFT OUTER JOIN LOV_TVM3T ON VMATERIAL.SETMER = LOV_TVM3T.CODICE WHERE (VMATERIAL.SETMER IS NOT NULL) AND (LOV_TVM3T.SPRAS = 'IT') ORDER BY SETMER,DESCRIZIONE")
+        Dim sql As New SqlCommand("SELECT DISTINCT VMATERIAL.SETMER, ISNULL(LOV_TVM3T.DESCRIZIONE, VMATERIAL.SETMER) AS DESCRIZIONE FROM VMATERIAL LEFT OUTER JOIN LOV_TVM3T ON VMATERIAL.SETMER = LOV_TVM3T.CODICE AND LOV_TVM3T.SPRAS = 'IT' WHERE (VMATERIAL.SETMER IS NOT NULL) ORDER BY SETMER,DESCRIZIONE")
         Dim dataAdapter As SqlDataAdapter = New SqlDataAdapter(sql)
         Dim dataSet As New DataSet
         Try
@@ -106,6 +107,7 @@ Public Class frmImportArticoliEsterni
                 cmbMarchio.ValueMember = "SETMER"
             End Using
         Catch ex As Exception
+            frmMsgBox.MostraMessaggio("Errore nel caricamento dei marchi:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         Finally
             dataSet = Nothing
             dataAdapter.Dispose()
