@@ -201,7 +201,7 @@ Partial Class frmImpostazioniCSTV
         Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(110, 21)
         Me.txtPassword.TabIndex = 3
-        Me.txtPassword.Text = "sa"
+        Me.txtPassword.Text = ""
         '
         'txtUsername
         '
