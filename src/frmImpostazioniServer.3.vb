@@ -433,7 +433,7 @@ Partial Public Class frmImpostazioniServer
             If CFGManager.CodiceIVAOmaggi <> Me.txtIVAOmaggi.Text Then
                 Try
                     Dim iva As New Manager.IvaManager
-                    iva.creaIVAOmaggio(Manager.CFGManager.CodiceIVAOmaggi)
+                    iva.creaIVAOmaggio(Me.txtIVAOmaggi.Text)
                     iva = Nothing
                 Catch ex As Exception
                 End Try
