@@ -34,9 +34,9 @@ Public Class frmModificaArticolo
   Private Sub frmAnagraficaArticolo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
     Select Case e.KeyCode
       Case Keys.F1
-        CambiaStatoPrezzo()
+        If btnBloccaPrezzo.Enabled Then CambiaStatoPrezzo()
       Case Keys.F10
-        Conferma()
+        If btnOK.Enabled Then Conferma()
       Case Keys.F4
         Annulla()
     End Select
@@ -276,14 +276,14 @@ Public Class frmModificaArticolo
 
     If mStatoPrezzo = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso Then
       If frmMsgBox.MostraMessaggio("Vuoi sbloccare il prezzo per  TUTTE le TAGLIE?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
-        Taglia = mArticolo.Taglia
-      Else
         Taglia = ""
+      Else
+        Taglia = mArticolo.Taglia
       End If
       If frmMsgBox.MostraMessaggio("Vuoi sbloccare il prezzo per  TUTTI i COLORI?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
-        Colore = mArticolo.Colore
-      Else
         Colore = ""
+      Else
+        Colore = mArticolo.Colore
       End If
 
       Dim Testo As String = ""
@@ -310,14 +310,14 @@ Public Class frmModificaArticolo
     Else
 
       If frmMsgBox.MostraMessaggio("Vuoi bloccare il prezzo per  TUTTE le TAGLIE?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
-        Taglia = mArticolo.Taglia
-      Else
         Taglia = ""
+      Else
+        Taglia = mArticolo.Taglia
       End If
       If frmMsgBox.MostraMessaggio("Vuoi bloccare il prezzo per  TUTTI i COLORI?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
-        Colore = mArticolo.Colore
-      Else
         Colore = ""
+      Else
+        Colore = mArticolo.Colore
       End If
 
       Dim Testo As String = ""
@@ -490,7 +490,7 @@ Public Class frmModificaArticolo
                 Stagione = "C"
                 Anno = "CC"
             Else
-                Stagione = cmbStagione.SelectedValue.ToString()
+                If cmbStagione.SelectedValue IsNot Nothing Then Stagione = cmbStagione.SelectedValue.ToString()
                 If cmbCollezione.SelectedValue Is Nothing OrElse cmbCollezione.SelectedValue.ToString.Length < 1 Then
                     If Stagione = "P" Or Stagione = "E" Then
                         Collezione = "P"
@@ -524,7 +524,7 @@ Public Class frmModificaArticolo
                   IIf(cmbReparto.SelectedValue Is Nothing, "", cmbReparto.SelectedValue), _
                   IIf(cmbTema.SelectedValue Is Nothing, "", cmbTema.SelectedValue), _
                   IIf(cmbOccasione.SelectedValue Is Nothing, "", cmbOccasione.SelectedValue), _
-                  CDec(edCosto.Value), _
+                  CDec(IIf(Manager.CFGManager.Modalita.ToUpper() = "SERVER", edCosto.Value, mArticolo.Costo)), _
                   CDec(edPrezzo.Value), _
                   mStatoArticolo, _
                   mTipoArticolo, _
@@ -543,7 +543,7 @@ Public Class frmModificaArticolo
             Dim ModificaGlobale As Boolean
             ' This stays False when neither price nor cost changed, so aggiornaDB then applies no
             ' global price change.
-            If CDec(edPrezzo.Value) <> mArticolo.Prezzo Or CDec(edCosto.Value) <> mArticolo.Costo Then
+            If CDec(edPrezzo.Value) <> mArticolo.Prezzo Or ArtMod.Costo <> mArticolo.Costo Then
                 If frmMsgBox.MostraMessaggio("Vuoi applicare le modifiche dei prezzi a tutte le fascie età dell'articolo " & lblArticolo.Text & " ?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
                     ModificaGlobale = True
                 Else
@@ -597,6 +597,7 @@ Public Class frmModificaArticolo
             If mStatoArticolo = Manager.ArticoliManager.Articolo.StatoArticolo.Invisibile Then
                 mLockArticolo = Manager.ArticoliManager.Articolo.StatoLockArticolo.Bloccato
                 mStatoPrezzo = Manager.ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso
+                ArtMod.SetStatoPrezzoArticolo(mStatoPrezzo, ArtMod.Taglia, ArtMod.Colore)
             End If
 
             ArtMod.SetLockArticolo(mLockArticolo)
