@@ -110,8 +110,8 @@ Public Class frmNuovaPromoArticoli
                 Else
                     qtaPromo = CInt(Fix((przImportoVendita - przApiceTotRawEd) / przApiceRawEd))
                 End If
-                ' In this branch the value is the discount spread over qtaPromo units, not a unit
-                ' price.
+                ' In this branch the value is first the discount spread over qtaPromo units; the
+                ' unit price is taken from it after the loop.
                 przApiceTotMod = Math.Round(((przImportoVendita - przApiceTotRawEd) / qtaPromo), 2, MidpointRounding.AwayFromZero)
                 Do While Not (((przApiceTotMod * qtaPromo) = (przImportoVendita - przApiceTotRawEd))) And qtaPromo < qta
                     qtaPromo = qtaPromo + 1
@@ -132,6 +132,7 @@ Public Class frmNuovaPromoArticoli
                     edImportoPromo.Value = przApiceTotRawEd
                     edImportoPromo.BackColor = Drawing.Color.Red
                 End If
+                przApiceTotMod = przApiceRawEd - przApiceTotMod
             Else
                 przApiceTotMod = przApiceRawEd - (przImportoVendita - przApiceTotRawEd)
                 If (przApiceTotMod < 0) Then
