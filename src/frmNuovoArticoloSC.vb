@@ -13,7 +13,7 @@ Public Class frmNuovoArticoloSC
     '--- Properties ---
     Public ReadOnly Property NuovoArticolo As Manager.ArticoliManager.Articolo
         Get
-            ' This is Nothing unless Conferma built the article without an exception. After a
+            ' This is Nothing unless Conferma saved a new article. After a
             ' cancel it is always Nothing.
             Return mArticolo
         End Get
@@ -168,7 +168,7 @@ Public Class frmNuovoArticoloSC
             edBarcode.BackColor = Color.Yellow
             edBarcode.Focus()
             Exit Sub
-        ElseIf CInt(edBarcode.Text.Substring(0, 3)) < 800 Or CInt(edBarcode.Text.Substring(0, 3)) > 839 Then
+        ElseIf Not Integer.TryParse(edBarcode.Text.Substring(0, 3), Nothing) OrElse CInt(edBarcode.Text.Substring(0, 3)) < 800 OrElse CInt(edBarcode.Text.Substring(0, 3)) > 839 Then
             frmMsgBox.MostraMessaggio("Il codice BARCODE deve INIZIARE con 3 CIFRE tra 800 e 839.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             edBarcode.BackColor = Color.Yellow
             edBarcode.Focus()
@@ -296,6 +296,9 @@ Public Class frmNuovoArticoloSC
             ' A count above zero means the article already exists, and it is not passed to Nuovo.
             If mArticolo.CountArticolo() > 0 Then
                 frmMsgBox.MostraMessaggio("Attenzione: L'articolo esiste già. Provare ad inserire l'articolo tramite il codice Articolo", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                mArticolo = Nothing
+                Cursor.Current = Cursors.Default
+                Exit Sub
             Else
                 ' The manager is created with the configured TipoGestioneArticolo on every save.
                 With New Manager.ArticoliManager(Manager.CFGManager.TipoGestioneArticolo)
