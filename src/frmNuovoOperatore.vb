@@ -13,8 +13,9 @@ Public Class frmNuovoOperatore
             lstOP = NGMng.ListaOperatoriNegozio(IDNegozio)
 
         Catch ex As Exception
-            ' Errors are logged and swallowed, so lstOP keeps its previous value.
+            ' Errors are logged and swallowed, and lstOP is left as an empty list.
             MyLog.SystemError("frmNuovoOperatore", "Errore in CaricaOperatori", ex)
+            lstOP = New List(Of Manager.NegoziManager.Operatore)
         End Try
     End Sub
     Private Sub Uscita()
