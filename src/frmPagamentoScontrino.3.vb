@@ -257,6 +257,7 @@ Partial Public Class frmPagamentoScontrino
                 ' registers on the second call.
                 If Not CFGManager.SuddividiImportoPagamento OrElse (mTotaleVersato = 0 Or mTotaleVersato >= CDec(edTotaleScontato.Value)) Then RegistraPagamento()
             Catch ex As Exception
+                frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, "Errore pagamento")
             End Try
         End If
     End Sub
@@ -394,6 +395,7 @@ Partial Public Class frmPagamentoScontrino
             ' A refused deduction stops the registration here, before the RT adjustment and
             ' the amount checks.
             If CaricaDeduzioneSuRiga() Then
+                Dim TotaleScontrinoPrimaDelReso As Decimal = mTotaleScontrino
                 If CFGManager.CassaModalitaRT Then
                     ' In RT mode the returned amount is subtracted from every total and from
                     ' the amount paid, clamped at 0, e.g. total 30, returned 10, paid 30 gives
@@ -409,6 +411,7 @@ Partial Public Class frmPagamentoScontrino
                 ' amount check.
                 If mTotaleVersato = 0 AndAlso mTotaleScontrino <> 0 Then
                     If CFGManager.ChiediImporto AndAlso Not frmMsgBox.MostraMessaggio("L'Importo Versato è 0. Proseguire?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
+                        mTotaleScontrino = TotaleScontrinoPrimaDelReso
                         Exit Sub
                     End If
                     mTotaleVersato = mTotaleScontrino
@@ -432,11 +435,13 @@ Partial Public Class frmPagamentoScontrino
                     ' The limit uses >=, so paying exactly the maximum is also rejected.
                     If mTotaleVersato >= CFGManager.ScontriniImportoMassimo Then
                         frmMsgBox.MostraMessaggio("L'Importo totale versato è superiore all'importo massimo. Controllare i totali", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, "Importo non corretto")
+                        mTotaleScontrino = TotaleScontrinoPrimaDelReso
                         Exit Sub
                     End If
                     If mTotaleVersato < ImportoScontratto Then
                         ' Gestione chiusura scontrino > al versato
                         If Not frmMsgBox.MostraMessaggio("L'Importo Versato è inferiore all'importo dello scontrino. Proseguire?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
+                            mTotaleScontrino = TotaleScontrinoPrimaDelReso
                             Return
                         Else
                             mNote = edNote.Text
@@ -445,6 +450,7 @@ Partial Public Class frmPagamentoScontrino
                     ElseIf ImportoScontratto > ImportoScontrino Then
                         ' Gestione chiusura scontrino < al versato
                         If Not frmMsgBox.MostraMessaggio("L'importo digitato è maggior di quello dello scontrino. Proseguire?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
+                            mTotaleScontrino = TotaleScontrinoPrimaDelReso
                             Return
                         Else
                             mNote = edNote.Text
@@ -453,6 +459,7 @@ Partial Public Class frmPagamentoScontrino
                     ElseIf ImportoScontratto = 0 AndAlso ImportoScontrino > 0 Then
                         ' Gestione chiusura scontrino = 0 ma importo di partenza <> 0
                         If Not frmMsgBox.MostraMessaggio("E' stato dedotto l'intero importo dello scontrino. Proseguire?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) Then
+                            mTotaleScontrino = TotaleScontrinoPrimaDelReso
                             Return
                         Else
                             mNote = edNote.Text
