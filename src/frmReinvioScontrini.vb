@@ -168,10 +168,10 @@ Public Class frmReinvioScontrini
 
                 End If
             Else
+                frmMsgBox.MostraMessaggio("Operazione completata con successo!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                DialogResult = Windows.Forms.DialogResult.OK
+                Me.Close()
             End If
-            frmMsgBox.MostraMessaggio("Operazione completata con successo!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            DialogResult = Windows.Forms.DialogResult.OK
-            Me.Close()
 
         Catch ex As Exception
             frmMsgBox.MostraMessaggio("Esportazione fallita!" & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
