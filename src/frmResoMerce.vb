@@ -139,7 +139,7 @@ Public Class frmResoMerce
                 FasciaPrezzo = -1
                 PrezzoFascia = 0
                 Sconto = 0
-                PrezzoArticolo = PrezzoFornitura
+                PrezzoArticolo = Costo
                 CostoArticolo = Costo
 
             Else
@@ -233,6 +233,8 @@ Public Class frmResoMerce
 
     Private Sub Chiudi()
         Try
+
+            mArticoliResi.Clear()
 
             For Each Riga As Janus.Windows.GridEX.GridEXRow In Me.gridArticoli.GetRows
 
