@@ -113,7 +113,8 @@ Public Class frmRichiediNegozioData
                 cmbData.Select()
                 Exit Sub
             End If
-        ElseIf Not validaOperatore() Then
+        End If
+        If Not validaOperatore() Then
             frmMsgBox.MostraMessaggio("Codice operatore non riconosciuto!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             cmbIDOperatore.Select()
             Exit Sub
@@ -221,7 +222,7 @@ Public Class frmRichiediNegozioData
 
         Try
             Dim IDOper As Integer = 0
-            Dim cmd As Common.DbCommand = MyCastDB.NuovoCommand("SELECT [IDOperatore] FROM [Operatore] " + _
+            Using cmd As Common.DbCommand = MyCastDB.NuovoCommand("SELECT [IDOperatore] FROM [Operatore] " + _
                                                                 "WHERE (Codice = @Codice AND IDNegozio = @IDNegozio)", fendalia.common.SQLDatabase.getDefaultOpenConnection)
             cmd.Parameters.Add(MyCastDB.NuovoParametro("@Codice", MyCastDB.tipiDati.Testo, 50))
             cmd.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
@@ -232,6 +233,7 @@ Public Class frmRichiediNegozioData
             ' throw, and the catch returns Nothing.
             If IDOper = 0 Then Return Nothing
             Return IDOper
+            End Using
         Catch ex As Exception
             Return Nothing
         End Try
@@ -272,7 +274,9 @@ Public Class frmRichiediNegozioData
             ' to Now.
             If Not ChiediAutorizzazione("Sblocca Cambio Data Scontrino") Then
                 frmMsgBox.MostraMessaggio("Chiave errata. Verrà reimpostata la data attuale.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                blnVerificaData = False
                 cmbData.Value = Now
+                blnVerificaData = True
             End If
         End If
     End Sub
