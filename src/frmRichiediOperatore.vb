@@ -76,7 +76,7 @@ Public Class frmRichiediOperatore
             End If
 
         Catch ex As Exception
-
+            frmMsgBox.MostraMessaggio("Impossibile caricare gli operatori del negozio: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
 
@@ -110,10 +110,10 @@ Public Class frmRichiediOperatore
         If mAmmettiNessunOperatore AndAlso cmbIDOperatore.SelectedItem Is Nothing AndAlso cmbIDOperatore.Text Is String.Empty Then
             Return True
         End If
-        ' A failed load in CaricaOperatoriNegozio is swallowed and leaves DataSource unset, so any
-        ' input is accepted.
+        ' A failed load in CaricaOperatoriNegozio leaves DataSource unset, so no operator can be
+        ' verified and the input is rejected.
         If cmbIDOperatore.DataSource Is Nothing Then
-            Return True
+            Return False
         End If
         ' Text equal to the selected operator's name, ignoring case, is accepted as is; any other
         ' text is looked up as an operator code.
@@ -147,8 +147,8 @@ Public Class frmRichiediOperatore
         mIDNegozio = IDNegozio
 
         mIDOperatore = IDOperatore
-        CaricaOperatoriNegozio(mIDNegozio, mIDOperatore)
         mAmmettiNessunOperatore = ammettinessunoperatore
+        CaricaOperatoriNegozio(mIDNegozio, mIDOperatore)
 
     End Sub
 
