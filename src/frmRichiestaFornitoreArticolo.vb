@@ -45,7 +45,7 @@ Public Class frmRichiestaFornitoreArticolo
             ' (Count = 2) it is preselected; with none (Count = 1) the "no supplier" entry is.
             If fornitori.Count <= 2 Then cmbFornitore.SelectedValue = fornitori(0).Codice
         Catch ex As Exception
-
+            frmMsgBox.MostraMessaggio("Errore nella lettura dei fornitori: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
     Public Sub New()
