@@ -80,7 +80,7 @@ Public Class frmSceltaMarchioStagione
         Dim da As New SqlDataAdapter(cmd)
         Dim ds As New DataSet
 
-        ' If loading fails, the exception is dropped and the season list stays empty, so OK keeps
+        ' If loading fails, the error is shown and the season list stays empty, so OK keeps
         ' asking for a season.
         Try
             Using cnn As New SqlConnection(Manager.CFGManager.CnnImportAnagrafica)
@@ -95,7 +95,7 @@ Public Class frmSceltaMarchioStagione
                 cmbStagione.ValueMember = "SEASON"
             End Using
         Catch ex As Exception
-
+            frmMsgBox.MostraMessaggio("Errore nel caricamento delle stagioni:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         Finally
             ds = Nothing
             da.Dispose()
@@ -122,7 +122,7 @@ Public Class frmSceltaMarchioStagione
                 cmbMarchio.ValueMember = "SETMER"
             End Using
         Catch ex As Exception
-
+            frmMsgBox.MostraMessaggio("Errore nel caricamento dei marchi:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         Finally
             ds = Nothing
             da.Dispose()
