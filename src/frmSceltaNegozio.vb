@@ -108,7 +108,7 @@ Public Class frmSceltaNegozio
         For i As Integer = 0 To rows.Length - 1
             Dim row As Janus.Windows.GridEX.GridEXRow = rows(i)
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 ' Lets the grid process the row change before returning to the caller.
                 Application.DoEvents()
                 Exit For
