@@ -93,7 +93,9 @@ Public Class frmStampa
             Select Case tipo
                 Case "PLViaggio", "PLArticolo", "PLTaglia"
 
-                    cmdRptPLSP = MyCastDB.NuovoCommand(RitornaStringaSqlPL(strFiltri), SQLDatabase.getDefaultOpenConnection)
+                    Dim strSqlRpt As String = RitornaStringaSqlPL(strFiltri)
+                    If strSqlRpt = "" Then Exit Sub
+                    cmdRptPLSP = MyCastDB.NuovoCommand(strSqlRpt, SQLDatabase.getDefaultOpenConnection)
                     ' An unset date is Nothing, which is DateTime.MinValue, and means "no bound".
                     ' RitornaStringaSqlPL runs the same test to decide whether @DaData and @AData
                     ' appear in the query text. Both places must agree: a placeholder with no
@@ -200,7 +202,9 @@ Public Class frmStampa
 
                 Case "OrdiniNumero", "OrdiniArticolo", "OrdiniTaglia"
 
-                    cmdRptPLSP = MyCastDB.NuovoCommand(RitornaStringaSqlOrdini(strFiltri), SQLDatabase.getDefaultOpenConnection)
+                    Dim strSqlRpt As String = RitornaStringaSqlOrdini(strFiltri)
+                    If strSqlRpt = "" Then Exit Sub
+                    cmdRptPLSP = MyCastDB.NuovoCommand(strSqlRpt, SQLDatabase.getDefaultOpenConnection)
                     Using Da As Data.Common.DbDataAdapter = MyCastDB.NuovoDataAdapter(cmdRptPLSP)
                         Using ds As New DataSet
                             Da.Fill(ds, "comando")
@@ -281,7 +285,9 @@ Public Class frmStampa
 
                 Case "OrdiniPLFascia", "OrdiniPLArticolo", "OrdiniPLTaglia"
 
-                    cmdRptPLSP = MyCastDB.NuovoCommand(RitornaStringaSqlOrdinatoCaricato(strFiltri), SQLDatabase.getDefaultOpenConnection)
+                    Dim strSqlRpt As String = RitornaStringaSqlOrdinatoCaricato(strFiltri)
+                    If strSqlRpt = "" Then Exit Sub
+                    cmdRptPLSP = MyCastDB.NuovoCommand(strSqlRpt, SQLDatabase.getDefaultOpenConnection)
                     Using Da As Data.Common.DbDataAdapter = MyCastDB.NuovoDataAdapter(cmdRptPLSP)
                         Using ds As New DataSet
                             Da.Fill(ds, "comando")
@@ -319,7 +325,9 @@ Public Class frmStampa
 
                 Case "PLVendutoFascia", "PLVendutoArticolo", "PLVendutoTaglia"
 
-                    cmdRptPLSP = MyCastDB.NuovoCommand(RitornaStringaSqlCaricatoVenduto(strFiltri), SQLDatabase.getDefaultOpenConnection)
+                    Dim strSqlRpt As String = RitornaStringaSqlCaricatoVenduto(strFiltri)
+                    If strSqlRpt = "" Then Exit Sub
+                    cmdRptPLSP = MyCastDB.NuovoCommand(strSqlRpt, SQLDatabase.getDefaultOpenConnection)
                     ' The same date goes under two names because the query has one placeholder in
                     ' the orders subquery and one in the movements subquery. Both are added only
                     ' when DTa is set, matching the test in RitornaStringaSqlCaricatoVenduto.
@@ -365,7 +373,9 @@ Public Class frmStampa
 
                 Case "ScontriniData", "ScontriniID", "ScontriniRiga"
 
-                    cmdRptPLSP = MyCastDB.NuovoCommand(RitornaStringaSqlVenduto(strFiltri), SQLDatabase.getDefaultOpenConnection)
+                    Dim strSqlRpt As String = RitornaStringaSqlVenduto(strFiltri)
+                    If strSqlRpt = "" Then Exit Sub
+                    cmdRptPLSP = MyCastDB.NuovoCommand(strSqlRpt, SQLDatabase.getDefaultOpenConnection)
                     ' These must be paired with the date tests in RitornaStringaSqlVenduto, which
                     ' add @AData and @DAData to the text under the same conditions.
                     If DTa <> DataInizio Then
@@ -804,11 +814,11 @@ Public Class frmStampa
                         For Each strID As String In Negozi
                             strWHERE += "Movimento.IDNegozio = '" & Replace(strID, "'", "''") & "' OR "
                         Next
-                        strWHERE = "WHERE " & strWHERE.Substring(0, strWHERE.Length - 4)
+                        strWHERE = "WHERE (" & strWHERE.Substring(0, strWHERE.Length - 4) & ")"
 
                         ' @Data is an exclusive upper bound: only movements strictly before DTa
-                        ' are counted. The parameter is always added, so DTa is always used here.
-                        strWHERE &= " And Movimento.Data<@Data "
+                        ' are counted. The bound and its parameter are added only when DTa is set.
+                        If DTa <> DataInizio Then strWHERE &= " And Movimento.Data<@Data "
 
                         If vendutoDa > 0 Then
                             ' The HAVING clause uses @venduto. The parameter is added only under
@@ -877,9 +887,11 @@ Public Class frmStampa
                                                         "Articolo.Descrizione, Articolo.Articolo + " & _
                                                         "' ' + Articolo.Descrizione, " & _
                                                         "Articolo.Famiglia + tblFamiglia.Descrizione " & IIf(bTgColore, ",Articolo.Colore, Articolo.Taglia", "") & strHaving & strOrder, SQLDatabase.getDefaultOpenConnection)
-                    ' Always added because the WHERE clause above always refers to @Data.
-                    cmdRptStatisticheVenduto.Parameters.Add(MyCastDB.NuovoParametro("@Data", MyCastDB.tipiDati.Data, 50))
-                    cmdRptStatisticheVenduto.Parameters("@data").Value = DTa
+                    ' Added under the same DTa test that adds @Data to the WHERE clause above.
+                    If DTa <> DataInizio Then
+                        cmdRptStatisticheVenduto.Parameters.Add(MyCastDB.NuovoParametro("@Data", MyCastDB.tipiDati.Data, 50))
+                        cmdRptStatisticheVenduto.Parameters("@data").Value = DTa
+                    End If
                     ' This must match the vendutoDa > 0 test that adds the HAVING clause.
                     If vendutoDa > 0 Then
                         cmdRptStatisticheVenduto.Parameters.Add(MyCastDB.NuovoParametro("@venduto", MyCastDB.tipiDati.Intero, 50))
@@ -1220,7 +1232,7 @@ Public Class frmStampa
                     Case "Venduto"
                         strSelectCar = ", SUM(TB.Venduto) "
                     Case "Percentuale"
-                        strSelectCar = ", case SUM(TB.Disponibilita) when 0 THEN 0 else SUM(TB.Venduto)/SUM(TB.Disponibilita)*100 "
+                        strSelectCar = ", case SUM(TB.Disponibilita) when 0 THEN 0 else SUM(TB.Venduto)/SUM(TB.Disponibilita)*100 END "
                     Case Else
                         strSelectCar = ", SUM(TB.Disponibilita) "
                         frmMsgBox.MostraMessaggio("Errore nella selezione della stampa", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
