@@ -325,8 +325,8 @@ Public Class frmStampaBolla
                                 "FROM TrasferimentoT " & _
                                 "WHERE ((TrasferimentoT.SyncCS NOT LIKE '%ELI') AND (TrasferimentoT.SyncCS <> 'CAN')) " & _
                                 "AND (IDNegozio = @IDNegozio) " & _
-                                 IIf(strDestinatario <> "", " AND RagSocialeDestinatario = @RagSocialeDestinatario", "") & _
-                                 IIf(strIDNegozioDestinazione <> "", " AND IDNegozioDestinazione = @IDNegozioDestinazione", "") & _
+                                 IIf(strDestinatario <> "", " AND RagSocialeDestinatario = @RagSocialeDestinatario ", "") & _
+                                 IIf(strIDNegozioDestinazione <> "", " AND IDNegozioDestinazione = @IDNegozioDestinazione ", "") & _
                                 "GROUP BY TrasferimentoT.IDTrasferimentoTServer, NumeroTrasferimentoNegozio, DataTrasferimentoNegozio, RagSocialeDestinatario, IDNegozioDestinazione, " & _
                                     "DescrizioneDestinazione, CittaDestinazione, IndirizzoDestinazione " & _
                                 "ORDER BY DataTrasferimentoNegozio DESC, NumeroTrasferimentoNegozio DESC"
