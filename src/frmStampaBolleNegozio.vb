@@ -399,6 +399,11 @@ Public Class frmStampaBolleNegozio
             Me.cmbCausale.DisplayMember = "Descrizione"
             Me.cmbCausale.ValueMember = "Codice"
             Me.cmbCausale.DataSource = listaC
+            Try
+                cmbCausale.SelectedValue = sCausale
+            Catch ex As Exception
+                cmbCausale.SelectedValue = ""
+            End Try
             DM = Nothing
 
         Finally
