@@ -124,6 +124,11 @@ Public Class frmStampaCaricatoVenduto
         Dim tmp As String = Nothing
         Application.DoEvents()
 
+        If Me.cmbStagioneCorrente.SelectedItem Is Nothing Then
+            frmMsgBox.MostraMessaggio("Selezionare prima una stagione", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Exit Sub
+        End If
+
         Dim listanegozi As List(Of String) = Me.RitornaListaNegozi()
         ' With no shop checked the dialog stays open.
         If listanegozi.Count > 0 Then
