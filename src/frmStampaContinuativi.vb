@@ -142,6 +142,7 @@ Public Class frmStampaContinuativi
             chkDettaglio.Checked = mDettaglio
             chkUsaFiltriGenerali.Checked = bUsaFiltriGenerali
         Catch ex As Exception
+            MyLog.SystemError("frmstampaContinuativi", "Errore nel caricamento dei dati della maschera ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
