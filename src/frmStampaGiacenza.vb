@@ -129,7 +129,7 @@ Public Class frmStampaGiacenza
                 End Select
             End With
         Catch ex As Exception
-
+            fendalia.common.MyLog.SystemError("frmstampaGiacenza", "Errore nel caricamento della finestra di stampa giacenza ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
