@@ -123,17 +123,17 @@ Public Class frmStampaGiacenzaClient
                 optStampaFascia.Visible = False
                 ' The saved type may point to a button that is now hidden, so fall back to brand.
                 ' This keeps a hidden option from being checked.
-                If TipoStampa = optStampaFascia.Name Then TipoStampa = optStampaArticolo.Name
+                If TipoStampa = "Fascia" Then TipoStampa = "Articolo"
             ElseIf CFGManager.DisabilitaReparto Then
                 optStampaReparto.Visible = False
-                If TipoStampa = optStampaReparto.Name Then TipoStampa = optStampaArticolo.Name
+                If TipoStampa = "Reparto" Then TipoStampa = "Articolo"
             End If
 
             chkTagliaColore.Checked = bTagliaColore
             Select Case TipoStampa
-                Case optStampaReparto.Name
+                Case "Reparto"
                     optStampaReparto.Checked = True
-                Case optStampaFascia.Name
+                Case "Fascia"
                     optStampaFascia.Checked = True
                 Case Else
                     optStampaArticolo.Checked = True
