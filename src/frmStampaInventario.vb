@@ -298,6 +298,7 @@ Public Class frmStampaInventario
                 Me.Close()
 
             Catch ex As Exception
+                Me.Visible = True
                 frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 fendalia.common.MyLog.SystemError("frmStampaInventario", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
             Finally
