@@ -291,6 +291,7 @@ Public Class frmStampaInventarioStagione
 
 
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmstampaInventarioStagione", "Errore nel caricamento della finestra di stampa inventario stagione ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
