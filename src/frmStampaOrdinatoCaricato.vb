@@ -172,6 +172,9 @@ Public Class frmStampaOrdinatoCaricato
             dtaAData.Checked = bAData
 
             cmbOrdinaPer.SelectedValue = mOrdine
+            If cmbOrdinaPer.SelectedItem Is Nothing Then
+                cmbOrdinaPer.SelectedIndex = 0
+            End If
 
 
             optDescrescente.Checked = bOrdDescrescente
