@@ -202,6 +202,7 @@ Public Class frmStampaOrdinatoCaricatoVenduto
         If IsNothing(cmbValorizzaPer.SelectedValue) Then
             frmMsgBox.MostraMessaggio("Seleziona il tipo di valorizzazione.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             cmbValorizzaPer.Select()
+            Exit Sub
         End If
 
         ' The dialog is hidden and pending messages processed, so it disappears before the
@@ -404,6 +405,7 @@ Public Class frmStampaOrdinatoCaricatoVenduto
             End If
 
         Catch ex As Exception
+            MyLog.SystemError("frmStampaOrdinatoVendutoStagione", "Errore nel caricamento della maschera ", ex)
         Finally
             Cursor.Current = System.Windows.Forms.Cursors.Default
         End Try
