@@ -133,6 +133,7 @@ Public Class frmStampaOrdinatoVendutoStagione
         negoziMng = Nothing
 
         mContinuativi = chkContinuativi.Checked
+        bTagliaColore = chkDettaglio.Checked
 
         mAnno = cmbAnno.SelectedValue
         mStagione = cmbStagione.SelectedValue
@@ -240,6 +241,7 @@ Public Class frmStampaOrdinatoVendutoStagione
             dtaAData.Value = mAData
 
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmStampaOrdinatoVendutoStagione", "Errore nel caricamento della finestra ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
