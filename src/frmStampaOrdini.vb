@@ -106,7 +106,7 @@ Public Class frmStampaOrdini
     End Sub
 
     Private Sub frmStampaOrdini_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Any error while loading is swallowed. The form still opens, with whatever state was
+        ' Any error while loading is logged. The form still opens, with whatever state was
         ' reached.
         Try
             ' imposta il cursore di attesa
@@ -178,7 +178,7 @@ Public Class frmStampaOrdini
             chkDividiPerFornitore.Checked = bStampaDivisaPerFornitore
 
         Catch ex As Exception
-
+            fendalia.common.MyLog.SystemError("frmstampaOrdini", "Errore nel caricamento della finestra di stampa", ex)
         Finally
             Cursor.Current = Cursors.Default
             Me.Cursor = Cursors.Default
