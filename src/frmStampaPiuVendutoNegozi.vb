@@ -268,8 +268,8 @@ Public Class frmStampaPiuVendutoNegozi
         bDecrescente = optDescrescente.Checked
         ' numeroRighe is not written to Stampe.xml, so it starts from the designer value 0 in each
         ' session.
-        intNumeroRecord = CInt(txtNumeroRecordPerNegozio.Text)
-        iVenduto = CInt(txtVenduto.Text)
+        Integer.TryParse(txtNumeroRecordPerNegozio.Text, intNumeroRecord)
+        Integer.TryParse(txtVenduto.Text, iVenduto)
 
         ' Salvo settings su file
         SalvaImpostazioniInXml()
@@ -353,6 +353,7 @@ Public Class frmStampaPiuVendutoNegozi
             optCrescente.Checked = Not bDecrescente
 
         Catch ex As Exception
+            MyLog.SystemError("frmStampaPiuVendutoNegozi", "Errore nel caricamento della maschera ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
