@@ -351,6 +351,7 @@ Public Class frmStampaRiepilogoNegozi
 
 
         Catch ex As Exception
+            MyLog.SystemError("frmStampaRiepilogoNegozi", "Errore nel caricamento del form ", ex)
         Finally
             Cursor.Current = Cursors.Default
 
