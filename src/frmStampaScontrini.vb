@@ -182,6 +182,7 @@ Public Class frmStampaScontrini
             End Select
 
         Catch ex As Exception
+            MyLog.SystemError("frmstampaScontrini", "Errore nel caricamento della finestra ", ex)
         Finally
             ' The cursor is restored even if loading fails.
             Me.Cursor = Cursors.Default
