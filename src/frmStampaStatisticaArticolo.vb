@@ -165,7 +165,7 @@ Public Class frmStampaStatisticaArticolo
         Dim NM As DorvoRio.Manager.NegoziManager
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
+            Return
         Else
 
             If optStampaStagione.Checked Then
@@ -360,6 +360,7 @@ Public Class frmStampaStatisticaArticolo
             bStampaOrdinato = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "chkStampaOrdinato", "False")
             mOrdinamentoDati = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "OrdineDati", "pvenduto")
             bDecrescente = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "optDescrescente", "True")
+            bUsaFiltriGenerali = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "chkUsaFiltri", "False")
 
             mTipoRiepilogo = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "TipoRiepilogo", "Nessuno")
 
