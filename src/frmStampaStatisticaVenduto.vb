@@ -195,7 +195,7 @@ Public Class frmStampaStatisticaVenduto
             cmbStagione.ValueMember = "Stagione"
             cmbStagione.SelectedValue = mStagione
 
-            ' Any exception in this block is swallowed, so the controls set after the failing line
+            ' Any exception in this block is logged, and the controls set after the failing line
             ' keep their designer defaults.
             cmbDettaglioFinoA.SelectedItem = cmbDettaglioFinoA.Items(mDettaglioFinoA)
 
@@ -205,6 +205,7 @@ Public Class frmStampaStatisticaVenduto
             chkIncludiFiltri.Checked = bUsaFiltriGenerali
 
         Catch ex As Exception
+            common.MyLog.SystemError("frmStampaStatisticaVenduto", "Errore nel caricamento della finestra ", ex)
         Finally
             Cursor.Current = System.Windows.Forms.Cursors.Default
         End Try
