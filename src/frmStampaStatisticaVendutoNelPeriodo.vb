@@ -88,13 +88,16 @@ Public Class frmStampaStatisticaVendutoNelPeriodo
             Me.Visible = False 'Nascondo il form cosi non è più visibile all'utente
             Application.DoEvents() 'Fondamentale per fare il refresh a video e togliere il Form
             Try
-                ' The dates are written before the selection is read. Any database error is
-                ' swallowed, so the dialog still closes with OK.
+                ' The dates are written before the selection is read. On a database error the
+                ' form is shown again and the dialog stays open.
                 cmdScriviDate.Parameters("@DataInf").Value = dtaPeriodoDa.Value
                 cmdScriviDate.Parameters("@DataSup").Value = dtaPeriodoA.Value
                 cmdScriviDate.ExecuteNonQuery()
             Catch ex As Exception
-
+                fendalia.common.MyLog.SystemError("frmStampaStatisticaVendutoPeriodo", "Errore nel salvataggio delle date del periodo ", ex)
+                Call frmMsgBox.MostraMessaggio("Errore nel salvataggio delle date del periodo!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+                Me.Visible = True
+                Exit Sub
             End Try
 
             mIDNegozi = New List(Of String)
@@ -180,11 +183,14 @@ Public Class frmStampaStatisticaVendutoNelPeriodo
             cmdScriviDate.Parameters.Add(MyCastDB.NuovoParametro("@DataSup", MyCastDB.tipiDati.Data, 50))
 
             Dim drd As DbDataReader = cmdLeggiDate.ExecuteReader
-            While drd.Read
-                If Not Date.TryParse(drd("DataSup").ToString, dtaPeriodoA.Value) Then dtaPeriodoA.Value = mADataPeriodo
-                If Not Date.TryParse(drd("DataInf").ToString, dtaPeriodoDa.Value) Then dtaPeriodoDa.Value = mDaDataPeriodo
-            End While
-            drd.Close()
+            Try
+                While drd.Read
+                    If Not Date.TryParse(drd("DataSup").ToString, dtaPeriodoA.Value) Then dtaPeriodoA.Value = mADataPeriodo
+                    If Not Date.TryParse(drd("DataInf").ToString, dtaPeriodoDa.Value) Then dtaPeriodoDa.Value = mDaDataPeriodo
+                End While
+            Finally
+                drd.Close()
+            End Try
             ' TryParse leaves mAData at year 1 when the saved date is missing or unreadable. In
             ' that case, or when the end date is off, the date falls back to today.
             If bAData = False Or mAData.Year = 1 Then   '19-01-2011 mAData.Year = 1 per utenti che non hanno ancora il file aggiornato'
@@ -210,6 +216,7 @@ Public Class frmStampaStatisticaVendutoNelPeriodo
 
             chkIncludiFiltri.Checked = bUsaFiltriGenerali
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmStampaStatisticaVendutoPeriodo", "Errore nel caricamento del form ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
@@ -230,10 +237,12 @@ Public Class frmStampaStatisticaVendutoNelPeriodo
 
     Private Sub edSogliaReportVenduto_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edSogliaReportVenduto.TextChanged
         ' Clamps the percentage to 0..100, for example 150 becomes 100.
-        If CDec(edSogliaReportVenduto.Text) > 100 Then
+        Dim valore As Decimal
+        If Not Decimal.TryParse(edSogliaReportVenduto.Text, valore) Then Exit Sub
+        If valore > 100 Then
             edSogliaReportVenduto.Text = "100"
         End If
-        If CDec(edSogliaReportVenduto.Text) < 0 Then
+        If valore < 0 Then
             edSogliaReportVenduto.Text = "0"
         End If
     End Sub
