@@ -123,7 +123,7 @@ Public Class frmStampaStoricoArticoli
 
 
     Private Sub frmStampaStoricoArticoli_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Any error during loading is swallowed, and the Finally block still restores the cursor.
+        ' Any error during loading is logged, and the Finally block still restores the cursor.
         Try
 
             Cursor.Current = Cursors.WaitCursor
@@ -143,6 +143,7 @@ Public Class frmStampaStoricoArticoli
             Call CaricaImpostazioniDaXml()
 
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmStampaStoricoArticoli", "Errore nel caricamento della finestra ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
@@ -220,7 +221,6 @@ Public Class frmStampaStoricoArticoli
         ' With no shop checked, the dialog stays open and no property is updated.
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         Else
             bVendita = chkVendita.Checked
