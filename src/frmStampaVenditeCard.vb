@@ -65,7 +65,7 @@ Public Class frmStampaVenditeCard
 
     Private Sub CaricaClientiFidelity(Optional ByVal Circuito As String = "NEGOZIO")
         Try
-            ' Any failure here is swallowed and leaves the grid without data. Cardholder details
+            ' Any failure here is logged and leaves the grid without data. Cardholder details
             ' come from the linked customer when there is one, otherwise from the card itself.
             Dim mCommand As Common.DbCommand = MyCastDB.NuovoCommand("SELECT Fidelity.CodiceCard AS Codice,Fidelity.CodiceCircuito AS Circuito, Fidelity.Stato, Fidelity.IDCliente, ISNULL(Cliente.RagioneSociale, Fidelity.RagioneSociale) AS RagioneSociale, ISNULL(Cliente.Indirizzo, Fidelity.Indirizzo) AS Indirizzo, ISNULL(Cliente.Citta, Fidelity.Citta) AS Citta, ISNULL(Cliente.Provincia, Fidelity.Provincia) AS Provincia, ISNULL(Cliente.Paese, Fidelity.Paese) AS Paese  FROM Fidelity LEFT OUTER JOIN Cliente ON Fidelity.IDCliente = Cliente.IDCliente WHERE Fidelity.CodiceCircuito=@Circuito ", _
             fendalia.common.SQLDatabase.getDefaultOpenConnection)
@@ -76,6 +76,8 @@ Public Class frmStampaVenditeCard
             da.Fill(dst)
             grdClienti.DataSource = dst
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmStampaVenditeCard", "Errore nel caricamento delle card.", ex)
+            frmMsgBox.MostraMessaggio("Errore nel caricamento delle card.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
  
@@ -204,10 +206,10 @@ Public Class frmStampaVenditeCard
                 Me.bUsaFiltriGenerali = chkIncludiFiltri.Checked
                 mDettaglioFinoA = CStr(cmbDettaglioFinoA.SelectedValue)
                 bTgCl = chkDettaglio.Checked
-                Me.Visible = False
-                Application.DoEvents()
                 ' With no sort item selected, this throws and the general error message is shown.
                 mOrdinamento = cmbOrdinamento.SelectedItem.Value.ToString
+                Me.Visible = False
+                Application.DoEvents()
                 mRaggruppaPer = viewReports.leggiComboRaggruppamenti(chkCmbGruppi, mRaggruppaPer)
                 viewReports.salvaImpostazioniGenerali(mOrdinamento)
                 ' This runs before SalvaImpostazioniInXml, so whatever it leaves in the grouping
