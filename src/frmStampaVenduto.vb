@@ -124,11 +124,14 @@ Public Class frmStampaVenduto
         cmdLeggiStagioni = MyCastDB.NuovoCommand("SELECT Stagione FROM Movimento GROUP BY Stagione", fendalia.common.SQLDatabase.getDefaultOpenConnection())
 
         Dim lettore As System.Data.Common.DbDataReader = cmdLeggiDate.ExecuteReader()
-        Do While lettore.Read()
-            dtaDaData.Value = lettore("DataInf")
-            dtaAData.Value = lettore("DataSup")
-        Loop
-        lettore.Close()
+        Try
+            Do While lettore.Read()
+                dtaDaData.Value = lettore("DataInf")
+                dtaAData.Value = lettore("DataSup")
+            Loop
+        Finally
+            lettore.Close()
+        End Try
 
 
         Dim oDaAnni As System.Data.Common.DataAdapter = MyCastDB.NuovoDataAdapter(cmdLeggiAnni)
@@ -170,6 +173,7 @@ Public Class frmStampaVenduto
 
     Private Sub edSogliaReportVenduto_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edSogliaReportVenduto.TextChanged
         'Non fa entrare in edSogliaReportVenduto valori maggiori di 100% o minori di 0
+        If Not IsNumeric(edSogliaReportVenduto.Text) Then Exit Sub
         If CDec(edSogliaReportVenduto.Text) > 100 Then edSogliaReportVenduto.Text = "100"
         If CDec(edSogliaReportVenduto.Text) < 0 Then edSogliaReportVenduto.Text = "0"
     End Sub
