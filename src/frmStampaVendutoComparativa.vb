@@ -311,6 +311,7 @@ Public Class frmStampaVendutoComparativa
 
 
         Catch ex As Exception
+            Me.Visible = True
             frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             fendalia.common.MyLog.SystemError("frmStampaStatisticaStagione", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
         Finally
