@@ -76,11 +76,14 @@ Public Class frmStampaVendutoPeriodo
 
         Dim rd As Data.Common.DbDataReader = cmdLeggiDate.ExecuteReader
         ' Only the row with Chiave = 0 is read; if it is absent, the pickers keep their defaults.
-        While rd.Read
-            dtaDaData.Value = CDate(rd.Item("DataInf"))
-            dtaAData.Value = CDate(rd.Item("DataSup"))
-        End While
-        rd.Close()
+        Try
+            While rd.Read
+                dtaDaData.Value = CDate(rd.Item("DataInf"))
+                dtaAData.Value = CDate(rd.Item("DataSup"))
+            End While
+        Finally
+            rd.Close()
+        End Try
     End Sub
 
     Private Sub btnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
