@@ -155,7 +155,7 @@ Public Class frmStampaStatisticaPiuVenduto
                 Me.Visible = False
                 Application.DoEvents()
                 sOrdinamento = cmbOrdinamento.SelectedValue.ToString
-                iVenduto = CInt(txtVenduto.Text)
+                Integer.TryParse(txtVenduto.Text, iVenduto)
                 If dtaDaData.Checked = True Then
                     ' Dates are kept as yyyyMMdd, the form the report reads back. An unchecked
                     ' date gives "", and its checked state is kept separately in bdtaDA/bdtaA.
@@ -364,7 +364,7 @@ Public Class frmStampaStatisticaPiuVenduto
             ' earlier ones.
             Dim SDATA As String = o.GetNodeDefault("stampaStatisticaPiuVenduto", "dtAData", Now.ToShortDateString)
             Dim tmp As Date
-            Date.TryParse(SDATA, tmp)
+            If Date.TryParseExact(SDATA, "yyyyMMdd", Nothing, Globalization.DateTimeStyles.None, tmp) Then dtaA = tmp.ToShortDateString
             Integer.TryParse(o.GetNodeDefault("stampaStatisticaPiuVenduto", "QtaMinima", "0"), iVenduto)
             sOrdinamento = o.GetNodeDefault("stampaStatisticaPiuVenduto", "Ordine", "pvenduto")
             bDecrescente = CBool(o.GetNodeDefault("stampaStatisticaPiuVenduto", "optDescrescente", "True"))
