@@ -138,8 +138,8 @@ Public Class frmStoricizzaStagioneArticoli
     ''' negative rettifica and loaded onto the newest version. The old rows then become Invisibile
     ''' with Anno '00', and the newest is set back to Visibile. With anno 23 and stagione 'A', every
     ''' article of year 23 or earlier is taken. With 'P', only earlier years plus the P/E articles
-    ''' of 23 are taken. A runtime error inside the batch is rolled back by its CATCH block and not
-    ''' raised again, so ExecuteNonQuery returns normally in that case too.
+    ''' of 23 are taken. A runtime error inside the batch is rolled back by its CATCH block and
+    ''' raised again, so ExecuteNonQuery throws in that case.
     ''' </summary>
     Private Sub storicizzaArticoli_con_MOMA(ByVal anno As Integer, ByVal stagione As String, ByVal annoCorrente As Integer, ByVal stagioneCorrente As String)
         Dim strSql As String
@@ -211,7 +211,7 @@ Public Class frmStoricizzaStagioneArticoli
         "       INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Data, TipoMovimento, CodiceDocumento, TipoDocumento, Prezzo, Costo, Stagione, Anno, rptPackingList, rptCarico, rptScarico, rptDisponibilita, rptDisponibilitaCostoImponibile, rptDisponibilitaCostoIvato, rptVenduto, rptVendutoPrezzoIvato, rptVendutoPrezzoImponibile, rptVendutoCostoImponibile, rptVendutoCostoIvato, UserIns, DataIns, UserMod, DataMod, FasciaPrezzo, Categoria, Peso, RigaDocumento, Causale, PercIva)" & _
                 "        SELECT ROW_NUMBER() OVER(ORDER BY Articolo.IdArticolo) + @grpContMov AS IDMovimento, @idNegozio AS IDNegozio, #tmpCambioArticolo.IDArticoloNew, #tmpCambioArticolo.GiacenzaTotale AS Quantita, GETDATE() AS Data, 'Carico' AS TipoMovimento, @grpContMomaT AS CodiceDocumento, 'Rettifica' AS TipoDocumento, Articolo.Prezzo AS Prezzo, Articolo.Costo, @pStagioneCorrente AS Stagione, '" & Format(annoCorrente, "00") & "' AS Anno, 0 AS rptPackingList,  #tmpCambioArticolo.GiacenzaTotale AS rptCarico, 0 AS rptScarico, " & _
                 "       #tmpCambioArticolo.GiacenzaTotale AS rptDisponibilita, #tmpCambioArticolo.GiacenzaTotale * Articolo.Costo AS rptDisponibilitaCostoImponibile, #tmpCambioArticolo.GiacenzaTotale * Articolo.Costo * ( 100  + ISNULL(tblIva.prc_iva,@pIva)) / 100 AS rptDisponibilitaCostoIvato, 0 AS rptVenduto, 0 AS rptVendutoPrezzoIvato, 0 AS rptVendutoPrezzoImponibile, 0 AS rptVendutoCostoImponibile, 0 AS rptVendutoCostoIvato, 'ARCH_ART' AS UserIns, GETDATE() AS DataIns, 'ARCH_ART' AS UserMod, GETDATE() AS DataMod, 0 AS FasciaPrezzo, 0 AS Categoria, 1 AS Peso,ROW_NUMBER() OVER(ORDER BY Articolo.IdArticolo) + @grpContMomaD AS RigaDocumento, 'MoMaC' AS Causale, ISNULL(tblIva.prc_iva,@pIva) AS PercIva " & _
-                "      FROM Articolo INNER JOIN  #tmpCambioArticolo ON Articolo.IDArticolo = #tmpCambioArticolo.IDArticolo LEFT OUTER JOIN tblIva ON Articolo.Iva = tblIva.cod_iva WHERE #tmpCambioArticolo.IDNegozio = @idNegozio" & vbCrLf & _
+                "      FROM Articolo INNER JOIN  #tmpCambioArticolo ON Articolo.IDArticolo = #tmpCambioArticolo.IDArticoloNew LEFT OUTER JOIN tblIva ON Articolo.Iva = tblIva.cod_iva WHERE #tmpCambioArticolo.IDNegozio = @idNegozio" & vbCrLf & _
         "       --  ****   passo al negozio successivo   ****" & vbCrLf & _
         "       FETCH NEXT FROM Negozi INTO @idNegozio" & vbCrLf & _
         "    END" & vbCrLf & _
@@ -228,7 +228,9 @@ Public Class frmStoricizzaStagioneArticoli
         " END TRY" & vbCrLf & _
         " BEGIN  CATCH " & vbCrLf & _
         "   print 'effettuo rollback ed esco'" & vbCrLf & _
+        "   DECLARE @errMsg nvarchar(4000) SET @errMsg = ERROR_MESSAGE()" & vbCrLf & _
         "   ROLLBACK" & vbCrLf & _
+        "   RAISERROR('%s', 16, 1, @errMsg)" & vbCrLf & _
         "   RETURN" & vbCrLf & _
         " END CATCH" & vbCrLf & vbCrLf & _
         " print 'effettuo il commit'" & vbCrLf & _

@@ -478,6 +478,7 @@ Public Class Session
                 Dim s = DirectCast(st, RaiseErrorStatement)
                 Dim sev = CInt(CLng(Eval(s.SecondParameter)))
                 Dim msg = Conv.ToText(Eval(s.FirstParameter))
+                For Each a In s.OptionalParameters : msg = New Text.RegularExpressions.Regex("%[sdi]").Replace(msg, Conv.ToText(Eval(a)).Replace("$", "$$"), 1) : Next
                 If sev > 10 Then Throw New SqlError(50000, msg, sev)
                 If _silent = 0 Then Out.ErrorToken(50000, sev, msg, &HAB)
             Case TypeOf st Is ReturnStatement
