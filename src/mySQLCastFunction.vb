@@ -85,7 +85,7 @@ Public Class MyCastDB
                     Return New OleDbParameter(Nome, OleDbType.Date)
                 Case tipiDati.Decimale
                     Dim pd As OleDbParameter
-                    pd = New OleDbParameter(Nome, OleDbType.VarWChar)
+                    pd = New OleDbParameter(Nome, OleDbType.Decimal)
                     pd.Precision = 18
                     pd.Scale = 4
                     Return pd
@@ -182,7 +182,7 @@ Module MSDTC
     Private Sub RestartMSDTCService()
         ''you can now restart the service 
         Try
-            Dim mySC As New ServiceProcess.ServiceController("MSDTC")
+            Using mySC As New ServiceProcess.ServiceController("MSDTC")
             If mySC.Status = ServiceProcess.ServiceControllerStatus.Running Then
                 If mySC.CanStop Then
                     mySC.Stop()
@@ -196,6 +196,7 @@ Module MSDTC
                     mySC.WaitForStatus(ServiceProcess.ServiceControllerStatus.Running, TimeSpan.FromSeconds(3))
                 End If
             End If
+            End Using
         Catch ex As Exception
             MyLog.SystemError("MSDTC ", "Error Restarting MSDTC Service", ex)
         End Try
@@ -203,12 +204,13 @@ Module MSDTC
 
     Private Sub RunMSDTCService()
         Try
-            Dim mySC As New ServiceProcess.ServiceController("MSDTC")
+            Using mySC As New ServiceProcess.ServiceController("MSDTC")
             If Not (mySC.Status = ServiceProcess.ServiceControllerStatus.Running) Then
 
                 mySC.Start()
                 mySC.WaitForStatus(ServiceProcess.ServiceControllerStatus.Running, TimeSpan.FromSeconds(3))
             End If
+            End Using
         Catch ex As Exception
             MyLog.SystemError("MSDTC ", "Errore nell'avvio MSDTC Service", ex)
         End Try
@@ -251,7 +253,7 @@ Namespace fendalia.common
                 Try
                     InitgConn()
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             End If
