@@ -68,18 +68,17 @@ Namespace Manager
         End Sub
 
         ''' <summary>
-        ''' Runs a printer command outside a receipt, the printer opened, enabled and its pending
-        ''' state reset as Stampa does.
+        ''' Runs a printer command outside a receipt, the printer opened, claimed, enabled and its
+        ''' pending state reset as Stampa does, then closed.
         ''' </summary>
         Private Sub Esegui(ByVal operazione As String, ByVal comando As Action)
             Try
-                fiscalPrinterEpson.Open()
-                fiscalPrinterEpson.PowerNotify = Microsoft.PointOfService.PowerNotification.Enabled
-                fiscalPrinterEpson.DeviceEnabled = True
-                fiscalPrinterEpson.ResetPrinter()
+                Apri()
                 comando()
             Catch ex As Exception
                 Throw New Exception("Errore nella " & operazione, ex)
+            Finally
+                Rilascia()
             End Try
         End Sub
 
