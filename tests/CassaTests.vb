@@ -636,7 +636,7 @@ Public Class CassaTests
             Assert.Empty(r.Messaggi)
         End Using
         Dim scontrino As String = "RECEIPT BEGIN\|(ITEM 'Giacca prova'[^|]*\|MESSAGE ''\|){2}SUBTOTAL 100,00\|"
-        Assert.Matches("^" & scontrino & "RECEIPT VOID 'Scontrino annullato'\|" & scontrino & "TOTAL [^|]*'CONTANTE'\|RECEIPT CLOSED #\d+$", Registrato(inizio, "EpsonFP1"))
+        Assert.Matches("^" & scontrino & "RECEIPT VOID 'Scontrino annullato'\|" & scontrino & "TOTAL [^|]*'CONTANTE'\|RECEIPT CLOSED #\d+\|RECEIPT END$", Registrato(inizio, "EpsonFP1"))
         Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
         Assert.Equal(-2D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
@@ -1126,7 +1126,8 @@ Public Class CassaTests
         epson.Stampa(sc, False)
         Dim ultime As List(Of String) = Giornale.Skip(Giornale.Count - 5).ToList
         Assert.Contains(ultime, Function(l) l.Contains("[FiscalPrinter/EpsonFP1] ITEM 'Giacca prova'"))
-        Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime.Last)
+        Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime(ultime.Count - 2))
+        Assert.EndsWith("[FiscalPrinter/EpsonFP1] RECEIPT END", ultime.Last)
         epson.ChiusuraGiornata()
         Assert.EndsWith("[FiscalPrinter/EpsonFP1] Z REPORT", Giornale.Last)
         ' the FASY/ASEM register takes its commands as files (stubs/CassaFasy answers them)
