@@ -1117,6 +1117,41 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' A receipt the register numbers in the day's last minute counts for the next number the PC gives on that day.
+    <Fact>
+    Public Sub J53_receipt_of_the_day_s_last_minute_counts_for_the_next_fiscal_number()
+        Dim negozio As String = NuovoNegozio()
+        Dim fili As New List(Of Threading.Thread)
+        Dim sc As New ScontrinoManager.Scontrino(negozio, 50D, fili, 50D, 0D, 0D, 0D, 50D, NScontrinoFiscale:=7, Cassa:=1, Data:=Today.AddSeconds(86370), Anno:="24", stagione:="P")
+        sc.AggiungiRiga(negozio & "A", 50D, 1D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.VEN)
+        sc.Salva("CLIENT", Now)
+        fili.ForEach(Sub(t) t.Join())
+        Assert.Equal(7, ScontrinoManager.UltimoScontrinoFiscale(negozio, 1, Today))
+    End Sub
+
+    ' The FASY/ASEM register, ChiudiScontrino on, a courtesy copy asked with the receipt: the register takes the
+    ' receipt's file, then the copy's.
+    <Fact>
+    Public Sub J54_FASY_courtesy_copy_printed_after_its_receipt()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiudiScontrino = True
+        Dim sc As New ScontrinoManager.Scontrino(Salvato(negozio).IDScontrinoTServer, New List(Of Threading.Thread), False, False)
+        Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
+        Directory.CreateDirectory(cartella)
+        CFGManager.CartellaInputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        CFGManager.CartellaOutputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        Dim registratore As New CassaFasy.Registratore(cartella, cartella)
+        registratore.Avvia()
+        Dim fasy As New CassaManager(CassaManager.TipoCassa.FASY_VOLA, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
+        fasy.Stampa(sc, True)
+        registratore.Ferma()
+        Dim comandi As List(Of String) = File.ReadAllLines(registratore.Giornale).ToList
+        Dim scontrino As Integer = comandi.FindIndex(Function(l) l.Contains("[Scontrino.txt] 0 0 0"))
+        Assert.True(scontrino >= 0)
+        Assert.True(comandi.FindIndex(Function(l) l.Contains("[Scontrino.txt] 0 0 1")) > scontrino)
+        Directory.Delete(cartella, True)
+    End Sub
+
     <Fact>
     Public Sub Register_driver_follows_TipoCassa()
         Dim negozio As String = NuovoNegozio()
