@@ -234,6 +234,11 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
+                Try
+                    Rilascia()
+                Catch ex2 As Exception
+
+                End Try
                 Throw New Exception("ERRORE nel recupero della data della cassa fiscale", ex)
             End Try
         End Sub
@@ -300,6 +305,11 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nella " & operazione, ex)
+                Try
+                    Rilascia()
+                Catch ex2 As Exception
+
+                End Try
                 Throw New CassaManager.CassaException("ERRORE nella " & operazione, ex)
             End Try
         End Sub
@@ -436,6 +446,11 @@ Namespace Manager
                 End If
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nella stampa dello scontrino", ex)
+                Try
+                    Rilascia()
+                Catch ex2 As Exception
+
+                End Try
                 Throw New CassaManager.CassaException("ERRORE nella stampa dello scontrino", ex)
             End Try
         End Sub
@@ -489,6 +504,12 @@ Namespace Manager
                 MyLog.SystemError(strStringaCassa, "ERRORE nella stampa dello scontrino supplementare.", ex)
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE generico nella stampa dello scontrino supplementare.", ex)
+            Finally
+                Try
+                    Rilascia()
+                Catch ex2 As Exception
+
+                End Try
             End Try
 
         End Sub
