@@ -164,11 +164,9 @@ Public Class frmStampaInventario
     End Sub
 
     Private Sub AvviaStampa()
-        ' Unlike the later checks, this one also unloads the current object view before returning.
         If Me.grdNegozi.GetCheckedRows.Count = 0 Then
 
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
 
         Else
