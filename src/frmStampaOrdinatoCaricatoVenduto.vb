@@ -156,7 +156,6 @@ Public Class frmStampaOrdinatoCaricatoVenduto
         'controllo : devo selezionare almeno un negozio 
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         End If
 
