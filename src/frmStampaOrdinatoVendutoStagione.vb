@@ -103,7 +103,6 @@ Public Class frmStampaOrdinatoVendutoStagione
 
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         Else
             If Not frmMsgBox.MostraMessaggio("Hai selezionato la STAGIONE " & cmbAnno.SelectedValue.ToString & cmbStagione.SelectedValue.ToString & " dal " & dtaDaData.Value.ToShortDateString & " al " & dtaAData.Value.ToShortDateString & "." & vbCrLf & _
