@@ -95,7 +95,6 @@ Public Class frmStampaStatisticaVenduto
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
 
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         End If
 
