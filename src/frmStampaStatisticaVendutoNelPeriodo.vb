@@ -81,7 +81,6 @@ Public Class frmStampaStatisticaVendutoNelPeriodo
         ' With no shop checked, the dialog stays open because DialogResult is not set.
         If grdNegozi.GetCheckedRows.Count = 0 Then
             Call frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
         Else
             ' The form is hidden before the database write so it leaves the screen while the
             ' update runs.
