@@ -194,7 +194,6 @@ Public Class frmStampaVendutoComparativa
 
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         End If
 
