@@ -203,8 +203,8 @@ Public Class frmStampaStatisticaArticolo
             End If
 
             Try
-                ' The dialog is hidden before the work starts. On an exception it stays hidden,
-                ' and only the error message is shown.
+                ' The dialog is hidden before the work starts. On an exception it is shown again
+                ' with the error message.
                 Me.Visible = False
                 Application.DoEvents()
                 Cursor.Current = Cursors.WaitCursor
@@ -267,6 +267,7 @@ Public Class frmStampaStatisticaArticolo
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
             Catch ex As Exception
+                Me.Visible = True
                 frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 fendalia.common.MyLog.SystemError("frmStampaStatisticaFigurini", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
             Finally
