@@ -233,6 +233,7 @@ Public Class frmStampaGiacenzaClient
                 frmMsgBox.MostraMessaggio("Selezionare prima almeno un negozio", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             End If
         Catch ex As Exception
+            Me.Visible = True
             frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             MyLog.SystemError("frmStampaGiacenzeClient", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
         Finally
