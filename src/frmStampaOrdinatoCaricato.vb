@@ -298,6 +298,7 @@ Public Class frmStampaOrdinatoCaricato
 
             End If
         Catch ex As Exception
+            Me.Visible = True
             frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             MyLog.SystemError("frmStampaBOrdinatoCaricato", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
         Finally
