@@ -309,6 +309,7 @@ Public Class frmStampaGiacenzeNegozi
             Me.Close()
 
         Catch ex As Exception
+            Me.Visible = True
             frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             MyLog.SystemError("frmStampaGiacenzeNegozi", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
         Finally
