@@ -174,7 +174,7 @@ Public Class frmStampaStatisticaPiuVenduto
                 bTgColore = chkTgColore.Checked
                 bUsaFiltriGenerali = chkIncludiFiltri.Checked
                 bStampaStagionale = optStampaStagione.Checked
-                iNumeroRighe = CInt(txtNumeroRighe.Text)
+                Integer.TryParse(txtNumeroRighe.Text, iNumeroRighe)
                 If bStampaStagionale Then
                     dtaDA = DataToString(dtaDaData.Value)
                     dtaA = DataToString(dtaAData.Value)
