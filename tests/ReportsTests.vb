@@ -508,6 +508,46 @@ Public Class ReportsTests
         rifiuta(New frmStampaStatisticaGruppiTaglie, "Selezionare un gruppo taglie.")
     End Sub
 
+    ' A report dialog's OK with no shop checked only says so: the view open in the main window stays loaded.
+    <Fact>
+    Public Sub Report_dialogs_without_a_shop_leave_the_main_windows_view_open()
+        Call New NegoziManager().setSelezionati(New List(Of String))
+        Dim forms As Object = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim principale As frmDorvoRio = CType(forms.GetType().GetProperty("frmDorvoRio").GetValue(forms), frmDorvoRio)
+        Using contenitore As New Form
+            Dim vista As New Janus.Windows.UI.Dock.UIPanelInnerContainer With {.Dock = DockStyle.Fill}
+            contenitore.Controls.Add(vista)
+            contenitore.Show()
+            principale.objCurrentView = New CurrentView(vista, "DorvoRio.exe", New Janus.Windows.Common.VisualStyleManager)
+            Assert.True(principale.objCurrentView.LoadObjectView("DorvoRio.viewAnalisiGriglia"))
+            For Each f As Form In {New frmStampaStatisticaArticolo, New frmStampaInventario}
+                Dim esito As DialogResult
+                Assert.Equal({"Nessun negozio selezionato!"}, Messaggi(Sub() esito = f.ShowDialog(), f))
+                Assert.NotEqual(DialogResult.OK, esito)
+                Assert.NotNull(principale.objCurrentView.myView)
+            Next
+        End Using
+    End Sub
+
+    ' Stampe > Bolla: choosing a recipient leaves in the list the sender's notes to that recipient.
+    <Fact>
+    Public Sub Delivery_note_dialog_lists_the_notes_of_the_recipient_chosen()
+        Dim d As String = Codice()
+        Sql("INSERT INTO Negozio (IDNegozio, Descrizione) VALUES (@p0, 'Destinazione')", d)
+        Dim tr As New TrasferimentoManager.Trasferimento(New List(Of Threading.Thread), n, 8, Today.Year.ToString, Today, "Negozio", RagSocialeDestinatario:="Rossi", IDNegozioDestinazione:=d,
+                                                         DescrizioneDestinazione:="Destinazione", CittaDestinazione:="Roma", Causale:="TRA", AnnoStagione:="24", Stagione:="A")
+        tr.InserisciRiga(id, 100D, 2D, 0D, 0D, 200D, AnnoArticolo:="24", StagioneArticolo:="A")
+        tr.Salva("SERVER", Now)
+        Using f As New frmStampaBolla
+            f.Show()
+            Dim destinatario = Ctl(Of Janus.Windows.GridEX.EditControls.MultiColumnCombo)(f, "cmbNegozioDestinazione")
+            Dim riga As DataRow = CType(destinatario.DataSource, DataTable).Rows.Cast(Of DataRow).Single(Function(r) CStr(r("IDNegozioDestinazione")).EndsWith(";" & d))
+            Assert.Empty(Messaggi(Sub() destinatario.Value = riga("IDNegozioDestinazione")))
+            Dim bolle As DataTable = CType(Ctl(Of Janus.Windows.GridEX.EditControls.MultiColumnCombo)(f, "cmbNumero").DataSource, DataTable)
+            Assert.Equal(d, CStr(bolle.Rows.Cast(Of DataRow).Single()("IDNegozioDestinazione")))
+        End Using
+    End Sub
+
     ' The delivery note printed from the transfers (dlgReport): its lines, at the detail the settings ask for.
     <Fact>
     Public Sub Delivery_note_print_shows_the_notes_lines()
