@@ -104,6 +104,14 @@ Partial Public Class viewReports
         CrystalReportViewer1.ReportSource = Nothing
     End Sub
 
+    ''' <summary>The report shown is closed with the view, so the report engine does not keep its job.</summary>
+    Private Sub viewReports_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If myRpt IsNot Nothing Then
+            myRpt.Close()
+            myRpt.Dispose()
+        End If
+    End Sub
+
     ''' <summary>Paging keys forwarded by the main window.</summary>
     Public Sub viewReports_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Select Case e.KeyCode
