@@ -208,6 +208,7 @@ Public Class frmStampaBolleNegozio
             End Try
 
         Catch ex As Exception
+            MyLog.SystemError("frmStampaBolleNegozio", "Errore nell'apertura della finestra di richiesta stampa.", ex)
         Finally
             Cursor.Current = Cursors.Default
             Me.Cursor = Cursors.Default
