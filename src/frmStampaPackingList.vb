@@ -189,7 +189,7 @@ Public Class frmStampaPackingList
             chkIncludiFiltri.Checked = bUsaFiltriGenerali
             chkRaggruppaFornitori.Checked = bRaggruppaPerOperatore
         Catch ex As Exception
-
+            fendalia.common.MyLog.SystemError("frmstampaPackingList", "Errore nell'apertura della finestra di richiesta stampa.", ex)
         Finally
             System.Windows.Forms.Cursor.Current = Cursors.Default
             Me.Cursor = Cursors.Default
