@@ -331,6 +331,7 @@ Public Class frmStampaStatisticaPiuVenduto
             Me.chkTgColore.Checked = Me.bTgColore
             Me.chkIncludiFiltri.Checked = Me.bUsaFiltriGenerali
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmstampaStatisticaPiuVenduto", "Errore nell'apertura della finestra di richiesta stampa.", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
