@@ -330,7 +330,7 @@ Public Class DocumentiManager
                     If Data IsNot Nothing Then
                         ' Data may be a Date or a string. Both go through CStr, so Date.TryParse
                         ' reads them in the current culture.
-                        Date.TryParse(CStr(Data), rQ)
+                        If Not Date.TryParse(CStr(Data), rQ) Then rQ = Now
                     End If
                     Dim rigaListino As RigaListinoPrezzi = ListinoPrezziManager.getRigaListino(IDNegozio, mCodice, mTaglia, mColore, mAnno, mStagione, rQ.Date, 1, False)
                     If rigaListino IsNot Nothing Then
@@ -367,7 +367,7 @@ Public Class DocumentiManager
                 Else
                     Dim rQ As Date = Now
                     If Data IsNot Nothing Then
-                        Date.TryParse(CStr(Data), rQ)
+                        If Not Date.TryParse(CStr(Data), rQ) Then rQ = Now
                     End If
                     Dim rigaListino As RigaListinoPrezzi = ListinoPrezziManager.getRigaListino(IDNegozio, mCodice, mTaglia, mColore, mAnno, mStagione, rQ.Date, 1, False)
                     If rigaListino IsNot Nothing Then
