@@ -425,9 +425,9 @@ Partial Public Class ArticoliManager
                 Else
                     Dim dataPrezzo As Date = Now.Date
                     If Data IsNot Nothing Then
-                        ' If Data does not parse, TryParse leaves dataPrezzo at Date.MinValue, not
-                        ' today, and that date is passed to the price list.
-                        Date.TryParse(Data, dataPrezzo)
+                        ' If Data does not parse, TryParse leaves dataPrezzo at Date.MinValue, so
+                        ' today is used instead.
+                        If Not Date.TryParse(Data, dataPrezzo) Then dataPrezzo = Now.Date
                     End If
                     Return ListinoPrezziManager.getPrezzo(IDNegozio, mIdArticolo, dataPrezzo, Decimal.One, False, 0)
                 End If
