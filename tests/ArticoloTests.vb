@@ -280,6 +280,33 @@ Public Class ArticoloTests
     End Sub
 
     <Fact>
+    Public Sub Fornitore_nuovo_con_lo_stesso_tipo_codice_si_salva()
+        Dim art As String = Codice("F")
+        Dim conFornitore = Function(fornitore As String) New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(art), art, "48", "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
+                                            5D, 10D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "M1", "",
+                                            0D, 0D, 0D, 0D, 0D, "P", "", Now, CFGManager.IVA, fornitore,
+                                            ArticoliManager.setTipoOrigineDaFornitore(fornitore, ArticoliManager.Articolo.TipoModifica.Anagrafica), ArticoliManager.Articolo.TipoModifica.Anagrafica)
+        Dim primo As ArticoliManager.Articolo = conFornitore("FA")
+        Assert.True(primo.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
+        ' another supplier whose articles have the same code type (N) as the first one's
+        Assert.True(conFornitore("FB").aggiornaDB(ArticoliManager.TipoGestione.Semplice, True, False))
+        Assert.Equal("FB", TestDb.Sql("SELECT Fornitore FROM Articolo WHERE IDArticolo = @p0", primo.IdArticolo))
+    End Sub
+
+    <Fact>
+    Public Sub Sconto_outlet_si_legge_per_primo_su_un_articolo_appena_letto()
+        Dim id As String = Salvato(Codice("U"))
+        Dim outlet As Boolean = CFGManager.ImportPLComeOutlet
+        CFGManager.ImportPLComeOutlet = True
+        Try
+            ' as an order row asks it, before the original price; no change of price recorded, no discount
+            Assert.Equal(0, New ArticoliManager.Articolo(id).ScontoOutlet)
+        Finally
+            CFGManager.ImportPLComeOutlet = outlet
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J20_spezzati_dell_articolo_si_salvano()
         Dim art As String = Codice("P"), id As String = Salvato(art)
         Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Figli"),
