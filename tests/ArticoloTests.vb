@@ -44,8 +44,8 @@ Public Class ArticoloTests
 
     ''' <summary>An article with the codes of the lookup tables above, as the article screens need them.</summary>
     Private Shared Function Articolo(ByVal codice As String, ByVal prezzo As Decimal, ByVal tipo As ArticoliManager.Articolo.TipoModifica,
-                                     Optional ByVal barcode As String = Nothing, Optional ByVal costo As Decimal = 5D) As ArticoliManager.Articolo
-        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(If(barcode, codice)), codice, "48", "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
+                                     Optional ByVal barcode As String = Nothing, Optional ByVal costo As Decimal = 5D, Optional ByVal taglia As String = "48") As ArticoliManager.Articolo
+        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(If(barcode, codice)), codice, taglia, "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
                                             costo, prezzo, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "M1", "",
                                             0D, 0D, 0D, 0D, 0D, "P", "", Now, tipo)
     End Function
@@ -185,6 +185,32 @@ Public Class ArticoloTests
         Assert.Empty(errori)
         Assert.Equal(art, griglia.GetValue("Articolo"))
         Assert.Equal(12D, CDec(griglia.GetValue("Prezzo")))
+    End Sub
+
+    ' Blocca Prezzo in the article's window, answered Si for all the sizes and all the colours, closes the price of each size
+    <Fact>
+    Public Sub J17_blocca_prezzo_per_tutte_le_taglie_chiude_ogni_taglia()
+        Dim art As String = Codice("B"), id As String = Salvato(art)
+        Dim altra As ArticoliManager.Articolo = Articolo(art, 10D, ArticoliManager.Articolo.TipoModifica.Anagrafica, NuovoBarcode(), taglia:="50")
+        altra.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False)
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Modifica"),
+                       Sub(f)
+                           Schermi.Premi(f, "btnBloccaPrezzo")
+                           Schermi.Premi(f, "btnAnnulla")
+                       End Sub)
+        Assert.Equal("Chiuso", TestDb.Sql("SELECT StatoPrezzo FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.Equal("Chiuso", TestDb.Sql("SELECT StatoPrezzo FROM Articolo WHERE IDArticolo = @p0", altra.IdArticolo))
+    End Sub
+
+    ' the shop's articles with closed prices that the head office changed: OK takes the new price of the rows left ticked
+    <Fact>
+    Public Sub J17_aggiorna_bloccati_aggiorna_le_righe_spuntate()
+        Dim art As String = Codice("K"), id As String = Salvato(art)
+        Dim locali As New List(Of ArticoliManager.Articolo) From {New ArticoliManager.Articolo(id)}
+        Dim sede As New List(Of ArticoliManager.Articolo) From {Articolo(art, 12D, ArticoliManager.Articolo.TipoModifica.Anagrafica)}
+        Schermi.Esegui(Sub() Call New frmAggiornaBloccati(New List(Of List(Of ArticoliManager.Articolo)) From {locali, sede}).ShowDialog(),
+                       Sub(f) Schermi.Premi(f, "btnOK"))
+        Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
     End Sub
 
     <Fact>

@@ -13,6 +13,11 @@ Public Class ValidaFormatoTests
     End Sub
 
     <Fact>
+    Public Sub CodiceFiscale_with_a_space_gets_a_message()
+        Assert.Single(ValidaFormato.CheckCodiceFiscale("RSSMRA80 01H501U"))
+    End Sub
+
+    <Fact>
     Public Sub PartitaIVA_checks_digits_and_Luhn()
         Assert.Empty(ValidaFormato.CheckPIVA("01234567897"))
         Assert.Single(ValidaFormato.CheckPIVA("01234567890"))
