@@ -207,6 +207,39 @@ Public Class ScontiPromoTests
         Assert.NotEqual(attiva, TestDb.Sql("SELECT Stato FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo))
     End Sub
 
+    ' J124: a promotion deactivated while the card still holds points: the zeroing movement takes them off, so the
+    ' movements add up to the card's balance, 0
+    <Fact>
+    Public Sub J124_promotion_deactivated_with_points_left_records_their_removal()
+        Dim v As viewFidelity = Fidelity()
+        Dim card As String = NuovaCard(v)
+        Dim promo As String = "Promo " & card
+        Risponde(Sub() Comando(v, "cmdNuovaPromo"),
+                 Sub(f)
+                     Ctl(f, "edDescrizione").Text = promo
+                     Ctl(f, "edPuntiPerEuro").Value = 1
+                     Ctl(f, "edEuroPerPunto").Value = 0.1
+                     Ctl(f, "edPuntiRichiesti").Value = 100
+                     Clic("btnOK")(f)
+                 End Sub)
+        Dim idPromo As Long = CLng(TestDb.Sql("SELECT IDPromo FROM Promozione WHERE Descrizione = @p0", promo))
+        Risponde(Sub() Comando(v, "cmdAttivaPromoFide"),
+                 Sub(f)
+                     Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "GridEX")
+                     g.MoveTo(g.GetRows.First(Function(r) CStr(r.Cells("Descrizione").Value) = promo))
+                     Clic("btnOK")(f)
+                 End Sub)
+        Risponde(Sub() Ctl(v, "btnAggiungiPunti").PerformClick(),
+                 Sub(f)
+                     Ctl(f, "edPunti").Value = 30
+                     Clic("btnOK")(f)
+                 End Sub)
+        Risponde(Sub() Comando(v, "cmdDisattivaPromoFide"), Clic("btnSi"))
+        Assert.Equal(-30D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1 AND TipoMov = 'AZZERAMENTO_PUNTI_PROMO'", card, idPromo)))
+        Assert.Equal(0D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))
+        Assert.Equal(0D, CDec(TestDb.Sql("SELECT Punti FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))
+    End Sub
+
     <Fact>
     Public Sub J127_discount_unlock_code_for_a_shop()
         MagazzinoTests.NuovoNegozio("SERVER")
