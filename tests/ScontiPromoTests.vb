@@ -107,6 +107,27 @@ Public Class ScontiPromoTests
         Assert.Equal(1, CInt(TestDb.Sql("SELECT Stato FROM ArticoliPromoT WHERE ID = @p0", id)))
     End Sub
 
+    ' J122: three pieces at 10.00 for 5.00 in all: no piece count splits the 25.00 discount exactly, so the amount
+    ' becomes 5.01 and each of the three pieces is priced 10.00 - 8.33 = 1.67
+    <Fact>
+    Public Sub J122_article_promotion_whose_discount_does_not_split_exactly_gets_the_unit_price()
+        MagazzinoTests.NuovoNegozio("SERVER")
+        Dim promo As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim v As viewArticoliPromo = Ribbon("PromoArticoli")
+        Risponde(Sub() Comando(v, "cmdNuovo"),
+                 Sub(f)
+                     Ctl(f, "edCodice").Text = promo
+                     Ctl(f, "edDescrizione").Text = "Tre a 5 euro"
+                     Ctl(f, "edQtaVendita").Value = 3
+                     Ctl(f, "edPrzVendita").Value = 10
+                     Ctl(f, "edImportoPromoRichiesto").Value = 5
+                     Assert.Equal(5.01D, CDec(Ctl(f, "edImportoPromo").Value))
+                     Clic("btnOK")(f)
+                 End Sub)
+        Assert.Equal(3, CInt(TestDb.Sql("SELECT QtaPromo FROM ArticoliPromoT WHERE Codice = @p0", promo)))
+        Assert.Equal(1.67D, CDec(TestDb.Sql("SELECT PrzPromo FROM ArticoliPromoT WHERE Codice = @p0", promo)))
+    End Sub
+
     ''' <summary>The fidelity view at the head office, with the shop circuit its cards take.</summary>
     Private Shared Function Fidelity() As viewFidelity
         MagazzinoTests.NuovoNegozio("SERVER")
