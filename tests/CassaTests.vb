@@ -837,6 +837,41 @@ Public Class CassaTests
         Assert.Equal(-3D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
 
+    ' RT mode: a sale of two with a return of one, whose first payment the window refuses (over the maximum amount);
+    ' paid again, the receipt is saved with its total of 50, the returned goods taken off once.
+    <Fact>
+    Public Sub J49_RT_sale_with_a_return_paid_again_after_a_refused_payment_keeps_its_total()
+        Dim negozio As String = NuovoNegozio()
+        Dim suddividi As Boolean = CFGManager.SuddividiImportoPagamento, massimo As Decimal = CFGManager.ScontriniImportoMassimo
+        CFGManager.CassaModalitaRT = True
+        Try
+            Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+                Righe(v, negozio & "A;1")
+                Comando(v, "Salva")
+                CFGManager.ChiediDatiPagamento = True
+                ' from the window's own loop, where the refusal's message is answered
+                r.Azioni("frmPagamentoScontrino") = Sub(f) f.BeginInvoke(Sub()
+                                                                          CFGManager.ScontriniImportoMassimo = 50D
+                                                                          Schermi.Tasto(f, Keys.F1)
+                                                                          CFGManager.ScontriniImportoMassimo = massimo
+                                                                          Schermi.Tasto(f, Keys.F1)
+                                                                      End Sub)
+                r.Azioni("dlgDatiScontrinoReso") = Sub(f) CType(Membro(f, "edNSCF"), Control).Text = CStr(TestDb.Sql("SELECT CAST(Chiusura AS nvarchar(9)) + '-' + CAST(NumeroScontrinoCassa AS nvarchar(9)) FROM ScontrinoT WHERE IDNegozio = @p0", negozio))
+                Righe(v, negozio & "A;1")
+                Comando(v, "TipoAzione")
+                Righe(v, negozio & "A;2")
+                Comando(v, "Salva")
+                Assert.Equal("L'Importo totale versato è superiore all'importo massimo. Controllare i totali", r.Messaggi.Single)
+            End Using
+        Finally
+            CFGManager.CassaModalitaRT = False
+            CFGManager.SuddividiImportoPagamento = suddividi
+            CFGManager.ScontriniImportoMassimo = massimo
+        End Try
+        ' the first sale's 50 and this one's 50
+        Assert.Equal(100D, CDec(TestDb.Sql("SELECT SUM(Totale) FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
+    End Sub
+
     ' Issue 42 item 2: the courtesy copies ticked on the till are printed as many as the payment window's count, the
     ' receipt closed after the payment or (ChiudiScontrino) with its print.
     <Fact>
