@@ -797,6 +797,7 @@ Partial Public Class ScontrinoManager
                     Try
                         serviceClient.Close()
                     Catch ex As Exception
+                        serviceClient.Abort()
                     End Try
                 End Try
             Catch ex As Exception
