@@ -49,8 +49,8 @@ Public Class ctrTavolo
         Top = mTavolo.Posizione.Y
         ' Integer division snaps the tile to its own size grid. For example, Left 310 with Width
         ' 148 gives 296, and Top 300 with Height 144 gives 288.
-        Left = Left \ Width * Width
-        Top = Top \ Height * Height
+        Left = (Left \ Width) * Width
+        Top = (Top \ Height) * Height
     End Sub
     Private Sub immagine_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles immagine.Click
     End Sub
