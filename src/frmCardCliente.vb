@@ -145,7 +145,8 @@ Public Class frmCardCliente
             myAdapter.Fill(myD)
             grdClienti.DataSource = myD
         Catch ex As Exception
-
+            grdClienti.DataSource = Nothing
+            frmMsgBox.MostraMessaggio("Errore nella ricerca dei clienti.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
 
