@@ -620,6 +620,7 @@ Namespace Manager
                         Try
                             serviceClient.Close()
                         Catch ex As Exception
+                            serviceClient.Abort()
                         End Try
                     End Try
                 Catch ex As Exception
