@@ -62,9 +62,9 @@ Partial Public Class frmDorvoRio
                                                             "Articolo.Articolo,Articolo.Descrizione,Articolo.Taglia," & _
                                                             "tblTaglia.Descrizione AS descTaglia , " & _
                                                             "(SUM(ISNULL(Giacenza.GiacenzaTotale,0))-sum(coalesce(QtaDoc,0))) AS Giacenza " & _
-                                                            "FROM (SELECT Giacenza.IDArticolo, Giacenza.GiacenzaTotale FROM Giacenza  " & _
+                                                            "FROM (SELECT Giacenza.IDArticolo, SUM(Giacenza.GiacenzaTotale) AS GiacenzaTotale FROM Giacenza  " & _
                                                             "INNER JOIN Negozio ON Negozio.IDNegozio=Giacenza.IDNegozio " & _
-                                                            "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0)) AS Giacenza " & _
+                                                            "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0) GROUP BY Giacenza.IDArticolo) AS Giacenza " & _
                                                             "RIGHT OUTER JOIN Articolo ON Giacenza.IDArticolo = Articolo.IDArticolo " & _
                                                             "LEFT JOIN tblTaglia ON Articolo.Taglia = tblTaglia.Codice " & _
                                                             " LEFT JOIN (SELECT IDArticolo, SUM(Qta) as QtaDoc FROM " & _
@@ -85,9 +85,9 @@ Partial Public Class frmDorvoRio
         cmdSelezioneArticoloTagliaColore = MyCastDB.NuovoCommand("SELECT Articolo.Articolo, Articolo.Descrizione, tblTaglia.Descrizione AS Taglia, Articolo.Colore, " & _
                                                                  "tblColore.Descrizione AS descColore, " & _
                                                                  "(SUM(ISNULL(Giacenza.GiacenzaTotale,0))-sum(coalesce(QtaDoc,0))) AS Giacenza " & _
-                                                                 "FROM (SELECT Giacenza.IDArticolo, Giacenza.GiacenzaTotale FROM Giacenza  " & _
+                                                                 "FROM (SELECT Giacenza.IDArticolo, SUM(Giacenza.GiacenzaTotale) AS GiacenzaTotale FROM Giacenza  " & _
                                                                  "INNER JOIN Negozio ON Negozio.IDNegozio=Giacenza.IDNegozio " & _
-                                                                 "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0)) AS Giacenza " & _
+                                                                 "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0) GROUP BY Giacenza.IDArticolo) AS Giacenza " & _
                                                                  "RIGHT OUTER JOIN Articolo " & _
                                                                  "ON Giacenza.IDArticolo = Articolo.IDArticolo LEFT OUTER JOIN tblTaglia " & _
                                                                  "ON tblTaglia.Codice = Articolo.Taglia LEFT OUTER JOIN tblColore " & _
@@ -138,9 +138,9 @@ Partial Public Class frmDorvoRio
                                                                        "Articolo.Descrizione, tblTaglia.Descrizione AS Taglia, Articolo.Colore, " & _
                                                                        "tblColore.Descrizione AS descColore, Articolo.Prezzo, " & _
                                                                        " (SUM(ISNULL(Giacenza.GiacenzaTotale,0))-sum(coalesce(QtaDoc,0))) AS Giacenza " & _
-                                                                       " FROM (SELECT Giacenza.IDArticolo, Giacenza.GiacenzaTotale FROM Giacenza  " & _
+                                                                       " FROM (SELECT Giacenza.IDArticolo, SUM(Giacenza.GiacenzaTotale) AS GiacenzaTotale FROM Giacenza  " & _
                                                                        "INNER JOIN Negozio ON Negozio.IDNegozio=Giacenza.IDNegozio " & _
-                                                                       "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0)) AS Giacenza " & _
+                                                                       "WHERE (Giacenza.IDNegozio LIKE @IDNegozio) AND (ISNULL(Negozio.Disabilitato,0)=0) GROUP BY Giacenza.IDArticolo) AS Giacenza " & _
                                                                        "RIGHT OUTER JOIN Articolo " & _
                                                                        "ON Giacenza.IDArticolo = Articolo.IDArticolo LEFT OUTER JOIN tblTaglia " & _
                                                                        " ON tblTaglia.Codice = Articolo.Taglia LEFT OUTER JOIN tblColore " & _
