@@ -224,6 +224,29 @@ Public Class ShellTests
         Tasto(f, Keys.F2)
     End Sub
 
+    ' Multi-receipt mode: a panel keeps its view while other views are open, so it may host two; unloading it
+    ' releases every view it hosts (CurrentView.CancellaControlli).
+    <Fact>
+    Public Sub Unloaded_panel_releases_every_view_it_hosts()
+        TestDb.Connetti("SERVER")
+        Schermi.Principale().tipoClienteAnagrafica = ClientiManager.TipoCliente.Cliente
+        Dim pannello As Janus.Windows.UI.Dock.UIPanel = Ospita(New Janus.Windows.UI.Dock.UIPanel)
+        Dim vista As New CurrentView(pannello.InnerContainer, "DorvoRio.exe", Nothing)
+        Dim multiscontrini As Boolean = CFGManager.Multiscontrini, aperte As Integer = frmDorvoRio.objTabViewOpened
+        Try
+            CFGManager.Multiscontrini = True
+            frmDorvoRio.objTabViewOpened = 1
+            Assert.True(vista.LoadObjectView("DorvoRio.viewClienti"))
+            Assert.True(vista.LoadObjectView("DorvoRio.viewClienti"))
+            Assert.Equal(2, pannello.InnerContainer.Controls.Count)
+        Finally
+            CFGManager.Multiscontrini = multiscontrini
+            frmDorvoRio.objTabViewOpened = aperte
+        End Try
+        vista.UnloadObjectView()
+        Assert.Equal(0, pannello.InnerContainer.Controls.Count)
+    End Sub
+
     ' Informazioni: owner, where the program is used, its register, and DEMO while not activated.
     <Fact>
     Public Sub J09_program_information_shows_installation_and_DEMO()
