@@ -51,6 +51,7 @@ Public Class frmMsgBox
         ' ret starts False and only the OK and Si handlers set it True, so No or any other way of
         ' closing the form returns False.
         MostraMessaggio = frmMsgBox.ret
+        frmMsgBox.Dispose()
     End Function
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
