@@ -757,9 +757,7 @@ Namespace Manager
                             Return False
                         End If
                     Case TipoFile.PackingList
-                        ' A base name shorter than two characters makes Substring throw, which
-                        ' reaches the caller wrapped by the Catch below.
-                        If Path.GetFileNameWithoutExtension(NomeFile).Substring(0, 2).ToLower = "pl" Or Path.GetFileNameWithoutExtension(NomeFile).Substring(0, 2).ToLower = "ls" Then
+                        If Path.GetFileNameWithoutExtension(NomeFile).ToLower.StartsWith("pl") Or Path.GetFileNameWithoutExtension(NomeFile).ToLower.StartsWith("ls") Then
                             Return True
                         Else
                             Return False
