@@ -122,7 +122,7 @@ Namespace Manager
 
                     If isFound IsNot Nothing Then
 
-                        If myStoricoMovInv.IDArticolo IsNot String.Empty Then
+                        If Not String.IsNullOrEmpty(myStoricoMovInv.IDArticolo) Then
                             isFound.IDArticolo = myStoricoMovInv.IDArticolo
                         End If
 
