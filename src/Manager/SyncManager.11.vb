@@ -363,7 +363,7 @@ Partial Public Class SyncManager
                 fendalia.common.MyLog.SystemError("ExportMicro", appNeg.ma & ": File XML non inizializzato", Nothing)
                 Throw New Exception("Errore. File XML non inizializzato")
             End If
-            Dim xmlRoot As XmlNode = fileXML.FirstChild
+            Dim xmlRoot As XmlNode = fileXML.DocumentElement
             If xmlRoot Is Nothing Then
                 xmlRoot = fileXML.CreateElement("storeCollection")
             End If
@@ -377,7 +377,9 @@ Partial Public Class SyncManager
                 '1.2.4 
                 ' Crea il tag <?xml version="1.0" encoding="utf-8" standalone="yes" ?>
                 Dim declarationNode As XmlDeclaration = fileXML.CreateXmlDeclaration("1.0", "utf-8", "yes")
-                fileXML.InsertBefore(declarationNode, fileXML.DocumentElement)
+                If Not TypeOf fileXML.FirstChild Is XmlDeclaration Then
+                    fileXML.InsertBefore(declarationNode, fileXML.DocumentElement)
+                End If
 
                 ' se il nodo negozio è NULL, non è mai stato creato (al giro precedente non erano presenti movimenti o giacenze). Crea il nodo
                 ' cerco il nodo associato a quel negozio
