@@ -75,6 +75,29 @@ Public Class PackingListTests
         Assert.DoesNotContain(letti.Rows.Cast(Of DataRow), Function(r) CStr(r("NumeroDDT")) = ddt)
     End Sub
 
+    <Fact>
+    Public Sub J86_a_packing_list_received_in_a_package_inside_a_package_is_read()
+        Dim neg As String = Prepara()
+        Dim art As String = TrasferimentiTests.Codice()
+        Dim ddt As String = FileRicevuto(neg, art, 2)
+        ' the received files packed as the program packs them, and that package packed again
+        Dim fm As New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath)
+        Dim interno As String = IO.Path.Combine(IO.Path.GetTempPath, TrasferimentiTests.Codice() & ".zip")
+        Dim ricevuti() As String = IO.Directory.GetFiles(CFGManager.FilesSrcPath)
+        fm.creaZipFile(interno, ricevuti.ToList)
+        For Each f As String In ricevuti
+            IO.File.Delete(f)
+        Next
+        fm.creaZipFile(IO.Path.Combine(CFGManager.FilesSrcPath, "Pacco.zip"), New List(Of String) From {interno})
+        IO.File.Delete(interno)
+        Dim v As viewPackingList = Vista("ImportaPL")
+        Risponde(Sub() Ctl(v, "btnLeggi").PerformClick())
+        Dim letti As DataTable = Ctl(v, "grdPL").DataSource
+        Assert.Contains(letti.Rows.Cast(Of DataRow), Function(r) CStr(r("NumeroDDT")) = ddt)
+        ' the folders the packages were unpacked in are gone
+        Assert.Empty(IO.Directory.GetDirectories(IO.Path.GetTempPath, "SPCX56G01*"))
+    End Sub
+
     ''' <summary>PackingList > Storico on the shop's packing lists, the first one selected.</summary>
     Private Shared Function Storico(ByVal negozio As String) As viewArchivioPackingList
         Dim a As viewArchivioPackingList = Vista("StoricoPL")
