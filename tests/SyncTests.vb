@@ -174,6 +174,55 @@ Public Class SyncTests
         Assert.Equal(5D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", art, id)))
     End Sub
 
+    ' J156: the shop locked the price of one article; the next package from the head office brings it again, and the sync
+    ' warns and offers it to the shop's choice
+    <Fact>
+    Public Sub J156_the_only_article_with_a_locked_price_is_offered_to_the_shop()
+        Dim id As String = "B" & Guid.NewGuid.ToString("N").Substring(0, 7)
+        Sede()
+        Dim nm As New NegoziManager
+        nm.nuovo(New NegoziManager.Negozio(id, 0, "Negozio " & id, "", "", "", "", "", "", "", "", ""))
+        Dim neg As NegoziManager.Negozio = nm.leggiNegozio(id)
+        Call New Stagione(Stagione.TipoStagione.AI, Today.AddDays(-10), Nothing, Today.ToString("yy")).Salva(neg)
+        Dim art As String = NuovoArticolo(id)
+        Dim sm As New SyncManager(lst)
+        Dim fm As New FilesManager(CFGManager.FilesSrcPath, CFGManager.FTPPath)
+        Assert.True(fm.putFTPFiles(sm.esportaDati(neg, True, False, False, Date.MinValue), neg, FilesManager.TipoChiamante.Server))
+        Negozio(id)
+        nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+        Assert.Equal({"Sincronizzazione completata con successo!"}, Sincronizza())
+        ' the shop locks the price as the article screen does
+        Dim locale As New ArticoliManager.Articolo(art)
+        locale.SetStatoPrezzoArticoloClient(ArticoliManager.Articolo.StatoPrezzoArticolo.Chiuso, locale.Prezzo, locale.Costo, "", locale.Prezzo, "Prezzo", "")
+
+        ' the head office forces the send of every article (J158)
+        Sede()
+        Dim tutto As Janus.Windows.Ribbon.ButtonCommand = CType(Membro(Principale, "btnSincronizzaTutto"), Janus.Windows.Ribbon.ButtonCommand)
+        tutto.Checked = True
+        Try
+            Dim v As Control = Carica("DorvoRio.viewExport")
+            CType(Ctl(v, "grdNegozi"), GridEX).GetRows().First(Function(r) r.Cells("IDNegozio").Value.ToString = id).Cells("Invia").Value = True
+            Assert.Equal({"Esportazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnEsporta")))
+        Finally
+            tutto.Checked = False
+        End Try
+        Negozio(id)
+        Dim offerti As Integer = 0
+        Dim testi As List(Of String)
+        Using t As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As frmAggiornaBloccati In Application.OpenForms.OfType(Of frmAggiornaBloccati)().ToList
+                                       offerti += 1
+                                       f.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            testi = Sincronizza()
+        End Using
+        Assert.Contains(testi, Function(m) m.StartsWith("ATTENZIONE: Alcuni articoli hanno i campi bloccati"))
+        Assert.Equal(1, offerti)
+    End Sub
+
     <Fact>
     Public Sub J158_forced_send_gives_the_shop_every_article()
         Dim id As String = "T" & Guid.NewGuid.ToString("N").Substring(0, 7)
