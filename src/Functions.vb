@@ -227,8 +227,8 @@ Module Functions
 
                 Dim bytegrafica_etichetta_barcode As Byte()
                 If Manager.CFGManager.FileSeparatoreEtichettaBarcodeGrafico <> "" Then
-                    If System.IO.File.Exists(Manager.CFGManager.FileEtichettaBarcodeGrafico) Then
-                        bytegrafica_etichetta_barcode = My.Computer.FileSystem.ReadAllBytes(Manager.CFGManager.FileEtichettaBarcodeGrafico)
+                    If System.IO.File.Exists(Manager.CFGManager.FileSeparatoreEtichettaBarcodeGrafico) Then
+                        bytegrafica_etichetta_barcode = My.Computer.FileSystem.ReadAllBytes(Manager.CFGManager.FileSeparatoreEtichettaBarcodeGrafico)
                     Else
                         bytegrafica_etichetta_barcode = System.Text.Encoding.UTF8.GetBytes("")
                     End If
@@ -756,8 +756,8 @@ Module Functions
 
                     strPrezzo = Format(decPrezzoOriginale, "#,##0.00")
                     Select Case strPrezzo.Substring(0, strPrezzo.Length - 3).Length - 1
-                        Case 0 : listaTesto(intCount) = "  " & listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", "  " & strPrezzo.Substring(0, strPrezzo.Length - 3))
-                        Case 1 : listaTesto(intCount) = " " & listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", " " & strPrezzo.Substring(0, strPrezzo.Length - 3))
+                        Case 0 : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", "  " & strPrezzo.Substring(0, strPrezzo.Length - 3))
+                        Case 1 : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", " " & strPrezzo.Substring(0, strPrezzo.Length - 3))
                         Case Else : listaTesto(intCount) = listaTesto(intCount).Replace("TXTPREZZOORIGINALEINTERO", strPrezzo.Substring(0, strPrezzo.Length - 3))
                     End Select
                     ' sistemo il decimale
