@@ -347,6 +347,7 @@ Public Class frmGiacenza
                 Else
                     DaRestituire = "NESSUNA SELEZIONE"
                 End If
+                frmSelezionaDati.Dispose()
             End If
 
 
