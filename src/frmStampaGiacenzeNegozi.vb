@@ -113,7 +113,7 @@ Public Class frmStampaGiacenzeNegozi
             Dim r = rows(i)
             ' Column 1 holds the shop ID. AvviaStampa reads the same cell.
             If r.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = r.RowIndex
+                grdNegozi.Row = r.Position
                 Application.DoEvents()
 
                 Exit For

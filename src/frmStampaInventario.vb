@@ -333,7 +333,7 @@ Public Class frmStampaInventario
     Public Sub settaCurrentRow(ByVal IDNegozio As String)
         For Each r As Janus.Windows.GridEX.GridEXRow In Me.grdNegozi.GetRows
             If r.Cells(1).Value.ToString = IDNegozio Then
-                Me.grdNegozi.Row = r.RowIndex
+                Me.grdNegozi.Row = r.Position
                 Application.DoEvents()
                 Exit Sub
             End If

@@ -208,7 +208,7 @@ Public Class frmStampaInventarioStagione
         Dim myRow As GridEXRow
         For Each myRow In Me.grdNegozi.GetRows
             If myRow.Cells.Item(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = myRow.RowIndex
+                grdNegozi.Row = myRow.Position
                 Application.DoEvents()
                 Exit For
             End If

@@ -300,7 +300,7 @@ Public Class frmStampaOrdinatoCaricatoVenduto
     Public Sub settaCurrentRow(ByVal IDNegozio As String)
         For Each row As Janus.Windows.GridEX.GridEXRow In grdNegozi.GetRows
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 Application.DoEvents()
                 Exit Sub
             End If

@@ -171,7 +171,7 @@ Public Class frmStampaOrdinatoVendutoStagione
         For Each x In grdNegozi.GetRows
             If x.Cells(1).Value.ToString = IDNegozio Then
                 ' Only the first row with a matching id becomes current.
-                grdNegozi.Row = x.RowIndex
+                grdNegozi.Row = x.Position
                 Application.DoEvents()
                 Exit For
             End If

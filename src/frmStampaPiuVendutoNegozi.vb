@@ -192,7 +192,7 @@ Public Class frmStampaPiuVendutoNegozi
             ' Column index 1 is read as the shop ID, as it is in AvviaStampa. Reordering the grid
             ' layout columns affects both.
             If RigaTemp.Cells.Item(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = RigaTemp.RowIndex
+                grdNegozi.Row = RigaTemp.Position
                 Application.DoEvents()
                 Exit For
             End If

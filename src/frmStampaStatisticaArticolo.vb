@@ -154,7 +154,7 @@ Public Class frmStampaStatisticaArticolo
             ' Column index 1 must hold the shop ID. AvviaStampa reads the same column to build
             ' mIDNegozi.
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 Application.DoEvents()
                 Return
             End If

@@ -146,7 +146,7 @@ Public Class frmStampaStatisticaVenduto
     Public Sub settaCurrentRow(ByVal IDNegozio As String)
         For Each row As Janus.Windows.GridEX.GridEXRow In grdNegozi.GetRows
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 Application.DoEvents()
                 Exit Sub
             End If

@@ -152,7 +152,7 @@ Public Class frmStampaStatisticaVendutoNelPeriodo
         Dim row As Janus.Windows.GridEX.GridEXRow
         For Each row In grdNegozi.GetRows
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 System.Windows.Forms.Application.DoEvents()
                 Exit For
             End If

@@ -99,7 +99,7 @@ Public Class frmStampaVenduto
         Dim row As Janus.Windows.GridEX.GridEXRow
         For Each row In grdNegozi.GetRows()
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 Application.DoEvents()
                 Exit For
             End If

@@ -179,7 +179,7 @@ Public Class frmStampaVendutoComparativa
             riga = righe(i)
 
             If riga.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = riga.RowIndex
+                grdNegozi.Row = riga.Position
                 System.Windows.Forms.Application.DoEvents()
                 Return
             End If

@@ -56,7 +56,7 @@ Public Class frmStampaVendutoPeriodo
     Public Sub settaCurrentRow(ByVal IDNegozio As String)
         For Each r As Janus.Windows.GridEX.GridEXRow In grdNegozi.GetRows
             If r.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = r.RowIndex
+                grdNegozi.Row = r.Position
                 Application.DoEvents()
                 Exit For
             End If
