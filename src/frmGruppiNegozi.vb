@@ -201,10 +201,10 @@ Public Class frmGruppiNegozi
             e.Cancel = True
         Else
             ' A value of 99 (the constructor default) or 0 means no position was typed. The new
-            ' group then gets one more than the sum of all Sequenza values. Any other typed value
+            ' group then gets one more than the highest Sequenza value. Any other typed value
             ' is kept.
             If Not ((CInt(Me.grdGruppo.GetValue("Sequenza")) <> 99 AndAlso CInt(Me.grdGruppo.GetValue("Sequenza")) <> 0)) Then
-                Me.grdGruppo.SetValue(Me.grdGruppo.RootTable.Columns("Sequenza"), CInt(Me.grdGruppo.GetTotal(Me.grdGruppo.RootTable.Columns("Sequenza"), AggregateFunction.Sum)) + 1)
+                Me.grdGruppo.SetValue(Me.grdGruppo.RootTable.Columns("Sequenza"), CInt(Me.grdGruppo.GetTotal(Me.grdGruppo.RootTable.Columns("Sequenza"), AggregateFunction.Max)) + 1)
             End If
         End If
 
