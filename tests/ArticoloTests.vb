@@ -333,6 +333,32 @@ Public Class ArticoloTests
     End Sub
 
     <Fact>
+    Public Sub J27_seconda_etichetta_con_la_grafica_si_stampa()
+        Dim art As String = Codice("O") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        ' an outlet label whose text is split by the graphic marker, saved to a file
+        Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
+        IO.File.WriteAllText(maschera, "^XA<GRAFICA>^FDTXTPREZZOINTERO,TXTPREZZODECIMALE^FS^XZ")
+        CFGManager.FileEtichettaOutlet = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaSecondaria"), Schermi.NomeFile(etichette))
+        Assert.Empty(Schermi.Messaggi)
+        Assert.Equal("^XA^FD 10,00^FS^XZ", IO.File.ReadAllText(etichette))
+    End Sub
+
+    <Fact>
+    Public Sub J22_etichetta_con_il_testo_del_barcode()
+        Dim art As String = Codice("E") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
+        IO.File.WriteAllText(maschera, "TXTBARCODETESTO|")
+        CFGManager.FileEtichettaBarcode = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaEtichette"), Schermi.NomeFile(etichette))
+        Assert.Matches("^80\d+\|", IO.File.ReadAllText(etichette))
+    End Sub
+
+    <Fact>
     Public Sub J20_spezzati_dell_articolo_si_salvano()
         Dim art As String = Codice("P"), id As String = Salvato(art)
         Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Figli"),
