@@ -223,6 +223,40 @@ Public Class NegoziTests
                     End Sub)
     End Sub
 
+    ' Gruppi Web: three stores ticked one after the other take the positions 1, 2 and 3.
+    <Fact>
+    Public Sub J39_web_group_stores_ticked_take_the_next_positions()
+        Dim negozi As NegoziManager.Negozio() = {NuovoNegozio(), NuovoNegozio(), NuovoNegozio()}
+        For Each n As NegoziManager.Negozio In negozi
+            TestDb.Sql("UPDATE Negozio SET ExportWeb = 1 WHERE IDNegozio = @p0", n.ma)
+        Next
+        Dim marchio As String = Nuovo("W").Substring(0, 5)
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('MAR', @p0, 'Marchio web')", marchio)
+        Dim cliente As String = Nuovo("C"), gruppo As String = Nuovo("G")
+        CFGManager.CodiceClienteWeb = cliente
+        Rispondendo(Sub() Call New frmGruppiNegozi().ShowDialog(),
+                    Sub(f)
+                        Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "grdGruppo")
+                        g.MoveToNewRecord()
+                        g.SetValue("Gruppo", gruppo)
+                        g.SetValue("Descrizione", "Gruppo di prova")
+                        g.UpdateData()
+                        Dim elenco As Janus.Windows.GridEX.GridEX = Ctl(f, "grdNegozi")
+                        For Each n As NegoziManager.Negozio In negozi
+                            Dim r As Janus.Windows.GridEX.GridEXRow = elenco.GetRows.First(Function(x) CStr(x.Cells("Negozio").Value) = n.ma)
+                            elenco.MoveTo(r)
+                            Chiama(elenco, "UserSetCell", r, elenco.RootTable.Columns("Scelto"), 1)
+                        Next
+                        Dim m As Janus.Windows.GridEX.GridEX = Ctl(f, "grdMarchi")
+                        Dim rm As Janus.Windows.GridEX.GridEXRow = m.GetRows.First(Function(x) CStr(x.Cells("Codice").Value) = marchio)
+                        m.MoveTo(rm)
+                        Chiama(m, "UserSetCell", rm, m.RootTable.Columns("Scelto"), 1)
+                        Clic("btnOK")(f)
+                        f.Close()
+                    End Sub)
+        Assert.Equal({1, 2, 3}, negozi.Select(Function(n) CInt(TestDb.Sql("SELECT Sequenza FROM GruppoWebNegozio WHERE Gruppo = @p0 AND Cliente = @p1 AND Negozio = @p2", gruppo, cliente, n.ma))).ToArray)
+    End Sub
+
     ''' <summary>Clicks the button beside a date, types the date and confirms it with Enter, as the user does.</summary>
     Private Shared Sub CambiaData(ByVal v As viewNegozi, ByVal pulsante As String, ByVal casella As String, ByVal data As String)
         Dim bottone As Button = Ctl(v, pulsante)
