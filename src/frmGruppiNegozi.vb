@@ -96,7 +96,7 @@ Public Class frmGruppiNegozi
             ' group. Unlinked shops get Sequenza 99, which sorts them after the placed ones.
             cmd.CommandText = "SELECT  Cliente.RagioneSociale, Negozio.IDNegozio AS Negozio, Negozio.Descrizione, Negozio.Citta, Negozio.Telefono, " + _
                               "Negozio.Referente, ISNULL(NegoziGruppi.Sequenza, 99) AS Sequenza, " + _
-                              "CASE ISNULL(NegoziGruppi.Negozio,0) WHEN 0 THEN 0 ELSE 1 END AS Scelto  " + _
+                              "CASE ISNULL(NegoziGruppi.Negozio,'0') WHEN '0' THEN 0 ELSE 1 END AS Scelto  " + _
                               "FROM Negozio INNER JOIN Cliente ON Negozio.IDCliente = Cliente.IDCliente " + _
                               "LEFT OUTER JOIN (SELECT Negozio, Sequenza FROM GruppoWebNegozio " + _
                                                "WHERE (Gruppo = @Gruppo) " + _
