@@ -169,6 +169,13 @@ Public Class MagazzinoTests
         Dim dt As DataTable = Ctl(v, "grdGiacenze").DataSource
         Assert.Equal(altri(0), dt.Rows.Cast(Of DataRow).Single()("IDNegozio"))
         Assert.Equal(2D, CDec(dt.Rows(0)("Giacenza")))
+        ' the bare article row is the web service's data only: a full send of the head office's articles (J158) can't read it
+        Using cn As New SqlClient.SqlConnection(Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN"))
+            cn.Open()
+            Dim cmd As New SqlClient.SqlCommand("DELETE FROM Giacenza WHERE IDArticolo = @a; DELETE FROM Articolo WHERE IDArticolo = @a", cn)
+            cmd.Parameters.AddWithValue("@a", art & "M")
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     <Fact>
