@@ -208,6 +208,7 @@ Public Class frmStampaBolleNegozio
             End Try
 
         Catch ex As Exception
+            MyLog.SystemError("frmStampaBolleNegozio", "Errore nell'apertura della finestra di richiesta stampa.", ex)
         Finally
             Cursor.Current = Cursors.Default
             Me.Cursor = Cursors.Default
@@ -399,6 +400,11 @@ Public Class frmStampaBolleNegozio
             Me.cmbCausale.DisplayMember = "Descrizione"
             Me.cmbCausale.ValueMember = "Codice"
             Me.cmbCausale.DataSource = listaC
+            Try
+                cmbCausale.SelectedValue = sCausale
+            Catch ex As Exception
+                cmbCausale.SelectedValue = ""
+            End Try
             DM = Nothing
 
         Finally

@@ -113,7 +113,7 @@ Public Class frmStampaGiacenzeNegozi
             Dim r = rows(i)
             ' Column 1 holds the shop ID. AvviaStampa reads the same cell.
             If r.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = r.RowIndex
+                grdNegozi.Row = r.Position
                 Application.DoEvents()
 
                 Exit For
@@ -309,6 +309,7 @@ Public Class frmStampaGiacenzeNegozi
             Me.Close()
 
         Catch ex As Exception
+            Me.Visible = True
             frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             MyLog.SystemError("frmStampaGiacenzeNegozi", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
         Finally

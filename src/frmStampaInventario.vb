@@ -164,11 +164,9 @@ Public Class frmStampaInventario
     End Sub
 
     Private Sub AvviaStampa()
-        ' Unlike the later checks, this one also unloads the current object view before returning.
         If Me.grdNegozi.GetCheckedRows.Count = 0 Then
 
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
 
         Else
@@ -298,6 +296,7 @@ Public Class frmStampaInventario
                 Me.Close()
 
             Catch ex As Exception
+                Me.Visible = True
                 frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 fendalia.common.MyLog.SystemError("frmStampaInventario", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
             Finally
@@ -334,7 +333,7 @@ Public Class frmStampaInventario
     Public Sub settaCurrentRow(ByVal IDNegozio As String)
         For Each r As Janus.Windows.GridEX.GridEXRow In Me.grdNegozi.GetRows
             If r.Cells(1).Value.ToString = IDNegozio Then
-                Me.grdNegozi.Row = r.RowIndex
+                Me.grdNegozi.Row = r.Position
                 Application.DoEvents()
                 Exit Sub
             End If

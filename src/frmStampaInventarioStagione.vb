@@ -130,7 +130,6 @@ Public Class frmStampaInventarioStagione
 
         If (grdNegozi.GetCheckedRows.Count = 0) Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         End If
 
@@ -209,7 +208,7 @@ Public Class frmStampaInventarioStagione
         Dim myRow As GridEXRow
         For Each myRow In Me.grdNegozi.GetRows
             If myRow.Cells.Item(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = myRow.RowIndex
+                grdNegozi.Row = myRow.Position
                 Application.DoEvents()
                 Exit For
             End If
@@ -291,6 +290,7 @@ Public Class frmStampaInventarioStagione
 
 
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmstampaInventarioStagione", "Errore nel caricamento della finestra di stampa inventario stagione ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try

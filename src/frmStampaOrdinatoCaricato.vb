@@ -172,6 +172,9 @@ Public Class frmStampaOrdinatoCaricato
             dtaAData.Checked = bAData
 
             cmbOrdinaPer.SelectedValue = mOrdine
+            If cmbOrdinaPer.SelectedItem Is Nothing Then
+                cmbOrdinaPer.SelectedIndex = 0
+            End If
 
 
             optDescrescente.Checked = bOrdDescrescente
@@ -295,6 +298,7 @@ Public Class frmStampaOrdinatoCaricato
 
             End If
         Catch ex As Exception
+            Me.Visible = True
             frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             MyLog.SystemError("frmStampaBOrdinatoCaricato", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
         Finally

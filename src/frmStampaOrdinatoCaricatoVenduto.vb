@@ -156,7 +156,6 @@ Public Class frmStampaOrdinatoCaricatoVenduto
         'controllo : devo selezionare almeno un negozio 
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         End If
 
@@ -202,6 +201,7 @@ Public Class frmStampaOrdinatoCaricatoVenduto
         If IsNothing(cmbValorizzaPer.SelectedValue) Then
             frmMsgBox.MostraMessaggio("Seleziona il tipo di valorizzazione.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             cmbValorizzaPer.Select()
+            Exit Sub
         End If
 
         ' The dialog is hidden and pending messages processed, so it disappears before the
@@ -300,7 +300,7 @@ Public Class frmStampaOrdinatoCaricatoVenduto
     Public Sub settaCurrentRow(ByVal IDNegozio As String)
         For Each row As Janus.Windows.GridEX.GridEXRow In grdNegozi.GetRows
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 Application.DoEvents()
                 Exit Sub
             End If
@@ -404,6 +404,7 @@ Public Class frmStampaOrdinatoCaricatoVenduto
             End If
 
         Catch ex As Exception
+            MyLog.SystemError("frmStampaOrdinatoVendutoStagione", "Errore nel caricamento della maschera ", ex)
         Finally
             Cursor.Current = System.Windows.Forms.Cursors.Default
         End Try

@@ -103,7 +103,6 @@ Public Class frmStampaOrdinatoVendutoStagione
 
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         Else
             If Not frmMsgBox.MostraMessaggio("Hai selezionato la STAGIONE " & cmbAnno.SelectedValue.ToString & cmbStagione.SelectedValue.ToString & " dal " & dtaDaData.Value.ToShortDateString & " al " & dtaAData.Value.ToShortDateString & "." & vbCrLf & _
@@ -133,6 +132,7 @@ Public Class frmStampaOrdinatoVendutoStagione
         negoziMng = Nothing
 
         mContinuativi = chkContinuativi.Checked
+        bTagliaColore = chkDettaglio.Checked
 
         mAnno = cmbAnno.SelectedValue
         mStagione = cmbStagione.SelectedValue
@@ -171,7 +171,7 @@ Public Class frmStampaOrdinatoVendutoStagione
         For Each x In grdNegozi.GetRows
             If x.Cells(1).Value.ToString = IDNegozio Then
                 ' Only the first row with a matching id becomes current.
-                grdNegozi.Row = x.RowIndex
+                grdNegozi.Row = x.Position
                 Application.DoEvents()
                 Exit For
             End If
@@ -240,6 +240,7 @@ Public Class frmStampaOrdinatoVendutoStagione
             dtaAData.Value = mAData
 
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmStampaOrdinatoVendutoStagione", "Errore nel caricamento della finestra ", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try

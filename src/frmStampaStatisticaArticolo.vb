@@ -154,7 +154,7 @@ Public Class frmStampaStatisticaArticolo
             ' Column index 1 must hold the shop ID. AvviaStampa reads the same column to build
             ' mIDNegozi.
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 Application.DoEvents()
                 Return
             End If
@@ -165,7 +165,7 @@ Public Class frmStampaStatisticaArticolo
         Dim NM As DorvoRio.Manager.NegoziManager
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
+            Return
         Else
 
             If optStampaStagione.Checked Then
@@ -203,8 +203,8 @@ Public Class frmStampaStatisticaArticolo
             End If
 
             Try
-                ' The dialog is hidden before the work starts. On an exception it stays hidden,
-                ' and only the error message is shown.
+                ' The dialog is hidden before the work starts. On an exception it is shown again
+                ' with the error message.
                 Me.Visible = False
                 Application.DoEvents()
                 Cursor.Current = Cursors.WaitCursor
@@ -267,6 +267,7 @@ Public Class frmStampaStatisticaArticolo
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
             Catch ex As Exception
+                Me.Visible = True
                 frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 fendalia.common.MyLog.SystemError("frmStampaStatisticaFigurini", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
             Finally
@@ -360,6 +361,7 @@ Public Class frmStampaStatisticaArticolo
             bStampaOrdinato = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "chkStampaOrdinato", "False")
             mOrdinamentoDati = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "OrdineDati", "pvenduto")
             bDecrescente = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "optDescrescente", "True")
+            bUsaFiltriGenerali = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "chkUsaFiltri", "False")
 
             mTipoRiepilogo = FileXml.GetNodeDefault("frmStampaStatisticaFigurini", "TipoRiepilogo", "Nessuno")
 

@@ -155,7 +155,7 @@ Public Class frmStampaStatisticaPiuVenduto
                 Me.Visible = False
                 Application.DoEvents()
                 sOrdinamento = cmbOrdinamento.SelectedValue.ToString
-                iVenduto = CInt(txtVenduto.Text)
+                Integer.TryParse(txtVenduto.Text, iVenduto)
                 If dtaDaData.Checked = True Then
                     ' Dates are kept as yyyyMMdd, the form the report reads back. An unchecked
                     ' date gives "", and its checked state is kept separately in bdtaDA/bdtaA.
@@ -174,7 +174,7 @@ Public Class frmStampaStatisticaPiuVenduto
                 bTgColore = chkTgColore.Checked
                 bUsaFiltriGenerali = chkIncludiFiltri.Checked
                 bStampaStagionale = optStampaStagione.Checked
-                iNumeroRighe = CInt(txtNumeroRighe.Text)
+                Integer.TryParse(txtNumeroRighe.Text, iNumeroRighe)
                 If bStampaStagionale Then
                     dtaDA = DataToString(dtaDaData.Value)
                     dtaA = DataToString(dtaAData.Value)
@@ -331,6 +331,7 @@ Public Class frmStampaStatisticaPiuVenduto
             Me.chkTgColore.Checked = Me.bTgColore
             Me.chkIncludiFiltri.Checked = Me.bUsaFiltriGenerali
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("frmstampaStatisticaPiuVenduto", "Errore nell'apertura della finestra di richiesta stampa.", ex)
         Finally
             Cursor.Current = Cursors.Default
         End Try
@@ -364,7 +365,7 @@ Public Class frmStampaStatisticaPiuVenduto
             ' earlier ones.
             Dim SDATA As String = o.GetNodeDefault("stampaStatisticaPiuVenduto", "dtAData", Now.ToShortDateString)
             Dim tmp As Date
-            Date.TryParse(SDATA, tmp)
+            If Date.TryParseExact(SDATA, "yyyyMMdd", Nothing, Globalization.DateTimeStyles.None, tmp) Then dtaA = tmp.ToShortDateString
             Integer.TryParse(o.GetNodeDefault("stampaStatisticaPiuVenduto", "QtaMinima", "0"), iVenduto)
             sOrdinamento = o.GetNodeDefault("stampaStatisticaPiuVenduto", "Ordine", "pvenduto")
             bDecrescente = CBool(o.GetNodeDefault("stampaStatisticaPiuVenduto", "optDescrescente", "True"))

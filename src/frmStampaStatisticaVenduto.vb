@@ -95,7 +95,6 @@ Public Class frmStampaStatisticaVenduto
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
 
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         End If
 
@@ -147,7 +146,7 @@ Public Class frmStampaStatisticaVenduto
     Public Sub settaCurrentRow(ByVal IDNegozio As String)
         For Each row As Janus.Windows.GridEX.GridEXRow In grdNegozi.GetRows
             If row.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = row.RowIndex
+                grdNegozi.Row = row.Position
                 Application.DoEvents()
                 Exit Sub
             End If
@@ -195,7 +194,7 @@ Public Class frmStampaStatisticaVenduto
             cmbStagione.ValueMember = "Stagione"
             cmbStagione.SelectedValue = mStagione
 
-            ' Any exception in this block is swallowed, so the controls set after the failing line
+            ' Any exception in this block is logged, and the controls set after the failing line
             ' keep their designer defaults.
             cmbDettaglioFinoA.SelectedItem = cmbDettaglioFinoA.Items(mDettaglioFinoA)
 
@@ -205,6 +204,7 @@ Public Class frmStampaStatisticaVenduto
             chkIncludiFiltri.Checked = bUsaFiltriGenerali
 
         Catch ex As Exception
+            common.MyLog.SystemError("frmStampaStatisticaVenduto", "Errore nel caricamento della finestra ", ex)
         Finally
             Cursor.Current = System.Windows.Forms.Cursors.Default
         End Try

@@ -179,7 +179,7 @@ Public Class frmStampaVendutoComparativa
             riga = righe(i)
 
             If riga.Cells(1).Value.ToString = IDNegozio Then
-                grdNegozi.Row = riga.RowIndex
+                grdNegozi.Row = riga.Position
                 System.Windows.Forms.Application.DoEvents()
                 Return
             End If
@@ -194,7 +194,6 @@ Public Class frmStampaVendutoComparativa
 
         If grdNegozi.GetCheckedRows.Count = 0 Then
             frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            frmDorvoRio.objCurrentView.UnloadObjectView()
             Exit Sub
         End If
 
@@ -311,6 +310,7 @@ Public Class frmStampaVendutoComparativa
 
 
         Catch ex As Exception
+            Me.Visible = True
             frmMsgBox.MostraMessaggio("Errore nell'impostazione dei dati di richiesta stampa.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             fendalia.common.MyLog.SystemError("frmStampaStatisticaStagione", "Errore nell'impostazione dei dati di richiesta stampa.", ex)
         Finally

@@ -44,8 +44,8 @@ Public Class ArticoloTests
 
     ''' <summary>An article with the codes of the lookup tables above, as the article screens need them.</summary>
     Private Shared Function Articolo(ByVal codice As String, ByVal prezzo As Decimal, ByVal tipo As ArticoliManager.Articolo.TipoModifica,
-                                     Optional ByVal barcode As String = Nothing, Optional ByVal costo As Decimal = 5D) As ArticoliManager.Articolo
-        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(If(barcode, codice)), codice, "48", "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
+                                     Optional ByVal barcode As String = Nothing, Optional ByVal costo As Decimal = 5D, Optional ByVal taglia As String = "48") As ArticoliManager.Articolo
+        Return New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(If(barcode, codice)), codice, taglia, "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
                                             costo, prezzo, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "M1", "",
                                             0D, 0D, 0D, 0D, 0D, "P", "", Now, tipo)
     End Function
@@ -187,6 +187,32 @@ Public Class ArticoloTests
         Assert.Equal(12D, CDec(griglia.GetValue("Prezzo")))
     End Sub
 
+    ' Blocca Prezzo in the article's window, answered Si for all the sizes and all the colours, closes the price of each size
+    <Fact>
+    Public Sub J17_blocca_prezzo_per_tutte_le_taglie_chiude_ogni_taglia()
+        Dim art As String = Codice("B"), id As String = Salvato(art)
+        Dim altra As ArticoliManager.Articolo = Articolo(art, 10D, ArticoliManager.Articolo.TipoModifica.Anagrafica, NuovoBarcode(), taglia:="50")
+        altra.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False)
+        Schermi.Esegui(Sub() Schermi.Comando(VistaSu(art), "Modifica"),
+                       Sub(f)
+                           Schermi.Premi(f, "btnBloccaPrezzo")
+                           Schermi.Premi(f, "btnAnnulla")
+                       End Sub)
+        Assert.Equal("Chiuso", TestDb.Sql("SELECT StatoPrezzo FROM Articolo WHERE IDArticolo = @p0", id))
+        Assert.Equal("Chiuso", TestDb.Sql("SELECT StatoPrezzo FROM Articolo WHERE IDArticolo = @p0", altra.IdArticolo))
+    End Sub
+
+    ' the shop's articles with closed prices that the head office changed: OK takes the new price of the rows left ticked
+    <Fact>
+    Public Sub J17_aggiorna_bloccati_aggiorna_le_righe_spuntate()
+        Dim art As String = Codice("K"), id As String = Salvato(art)
+        Dim locali As New List(Of ArticoliManager.Articolo) From {New ArticoliManager.Articolo(id)}
+        Dim sede As New List(Of ArticoliManager.Articolo) From {Articolo(art, 12D, ArticoliManager.Articolo.TipoModifica.Anagrafica)}
+        Schermi.Esegui(Sub() Call New frmAggiornaBloccati(New List(Of List(Of ArticoliManager.Articolo)) From {locali, sede}).ShowDialog(),
+                       Sub(f) Schermi.Premi(f, "btnOK"))
+        Assert.Equal(12D, CDec(TestDb.Sql("SELECT Prezzo FROM Articolo WHERE IDArticolo = @p0", id)))
+    End Sub
+
     <Fact>
     Public Sub J18_cancella_archivia_l_articolo_e_rifiuta_quello_movimentato()
         Dim art As String = Codice("C"), id As String = Salvato(art)
@@ -277,6 +303,59 @@ Public Class ArticoloTests
         Assert.Empty(Schermi.Messaggi)
         Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(stampa) AndAlso New FileInfo(stampa).Length > prima, 10000))
         Assert.Matches("\^FD 10,00\^FS[\s\S]*\^FD-0%\^FS[\s\S]*\^FD 10,00\^FS[\s\S]*\^PQ0001", File.ReadAllText(stampa).Substring(CInt(prima)))
+    End Sub
+
+    <Fact>
+    Public Sub Fornitore_nuovo_con_lo_stesso_tipo_codice_si_salva()
+        Dim art As String = Codice("F")
+        Dim conFornitore = Function(fornitore As String) New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(art), art, "48", "NE", "Maglia", "G1", "F1", "D", "", "", "", "A", "R1", "", "",
+                                            5D, 10D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "P", "M1", "",
+                                            0D, 0D, 0D, 0D, 0D, "P", "", Now, CFGManager.IVA, fornitore,
+                                            ArticoliManager.setTipoOrigineDaFornitore(fornitore, ArticoliManager.Articolo.TipoModifica.Anagrafica), ArticoliManager.Articolo.TipoModifica.Anagrafica)
+        Dim primo As ArticoliManager.Articolo = conFornitore("FA")
+        Assert.True(primo.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
+        ' another supplier whose articles have the same code type (N) as the first one's
+        Assert.True(conFornitore("FB").aggiornaDB(ArticoliManager.TipoGestione.Semplice, True, False))
+        Assert.Equal("FB", TestDb.Sql("SELECT Fornitore FROM Articolo WHERE IDArticolo = @p0", primo.IdArticolo))
+    End Sub
+
+    <Fact>
+    Public Sub Sconto_outlet_si_legge_per_primo_su_un_articolo_appena_letto()
+        Dim id As String = Salvato(Codice("U"))
+        Dim outlet As Boolean = CFGManager.ImportPLComeOutlet
+        CFGManager.ImportPLComeOutlet = True
+        Try
+            ' as an order row asks it, before the original price; no change of price recorded, no discount
+            Assert.Equal(0, New ArticoliManager.Articolo(id).ScontoOutlet)
+        Finally
+            CFGManager.ImportPLComeOutlet = outlet
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J27_seconda_etichetta_con_la_grafica_si_stampa()
+        Dim art As String = Codice("O") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        ' an outlet label whose text is split by the graphic marker, saved to a file
+        Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
+        IO.File.WriteAllText(maschera, "^XA<GRAFICA>^FDTXTPREZZOINTERO,TXTPREZZODECIMALE^FS^XZ")
+        CFGManager.FileEtichettaOutlet = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaSecondaria"), Schermi.NomeFile(etichette))
+        Assert.Empty(Schermi.Messaggi)
+        Assert.Equal("^XA^FD 10,00^FS^XZ", IO.File.ReadAllText(etichette))
+    End Sub
+
+    <Fact>
+    Public Sub J22_etichetta_con_il_testo_del_barcode()
+        Dim art As String = Codice("E") : Salvato(art)
+        Dim vista As viewArticoli = VistaSu(art)
+        Dim maschera As String = IO.Path.GetTempFileName, etichette As String = IO.Path.GetTempFileName & ".txt"
+        IO.File.WriteAllText(maschera, "TXTBARCODETESTO|")
+        CFGManager.FileEtichettaBarcode = maschera
+        CFGManager.StampaDirettamenteEtichette = False
+        Schermi.Esegui(Sub() Schermi.Comando(vista, "cmdStampaEtichette"), Schermi.NomeFile(etichette))
+        Assert.Matches("^80\d+\|", IO.File.ReadAllText(etichette))
     End Sub
 
     <Fact>

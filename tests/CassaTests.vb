@@ -636,7 +636,7 @@ Public Class CassaTests
             Assert.Empty(r.Messaggi)
         End Using
         Dim scontrino As String = "RECEIPT BEGIN\|(ITEM 'Giacca prova'[^|]*\|MESSAGE ''\|){2}SUBTOTAL 100,00\|"
-        Assert.Matches("^" & scontrino & "RECEIPT VOID 'Scontrino annullato'\|" & scontrino & "TOTAL [^|]*'CONTANTE'\|RECEIPT CLOSED #\d+$", Registrato(inizio, "EpsonFP1"))
+        Assert.Matches("^" & scontrino & "RECEIPT VOID 'Scontrino annullato'\|" & scontrino & "TOTAL [^|]*'CONTANTE'\|RECEIPT CLOSED #\d+\|RECEIPT END$", Registrato(inizio, "EpsonFP1"))
         Assert.Equal(2, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
         Assert.Equal(-2D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
     End Sub
@@ -835,6 +835,41 @@ Public Class CassaTests
         Assert.Equal(3, CInt(TestDb.Sql("SELECT COUNT(*) FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
         ' one sold, two sold and one back, one sold
         Assert.Equal(-3D, CDec(TestDb.Sql("SELECT GiacenzaTotale FROM Giacenza WHERE IDArticolo = @p0 AND IDNegozio = @p1", negozio & "A", negozio)))
+    End Sub
+
+    ' RT mode: a sale of two with a return of one, whose first payment the window refuses (over the maximum amount);
+    ' paid again, the receipt is saved with its total of 50, the returned goods taken off once.
+    <Fact>
+    Public Sub J49_RT_sale_with_a_return_paid_again_after_a_refused_payment_keeps_its_total()
+        Dim negozio As String = NuovoNegozio()
+        Dim suddividi As Boolean = CFGManager.SuddividiImportoPagamento, massimo As Decimal = CFGManager.ScontriniImportoMassimo
+        CFGManager.CassaModalitaRT = True
+        Try
+            Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+                Righe(v, negozio & "A;1")
+                Comando(v, "Salva")
+                CFGManager.ChiediDatiPagamento = True
+                ' from the window's own loop, where the refusal's message is answered
+                r.Azioni("frmPagamentoScontrino") = Sub(f) f.BeginInvoke(Sub()
+                                                                          CFGManager.ScontriniImportoMassimo = 50D
+                                                                          Schermi.Tasto(f, Keys.F1)
+                                                                          CFGManager.ScontriniImportoMassimo = massimo
+                                                                          Schermi.Tasto(f, Keys.F1)
+                                                                      End Sub)
+                r.Azioni("dlgDatiScontrinoReso") = Sub(f) CType(Membro(f, "edNSCF"), Control).Text = CStr(TestDb.Sql("SELECT CAST(Chiusura AS nvarchar(9)) + '-' + CAST(NumeroScontrinoCassa AS nvarchar(9)) FROM ScontrinoT WHERE IDNegozio = @p0", negozio))
+                Righe(v, negozio & "A;1")
+                Comando(v, "TipoAzione")
+                Righe(v, negozio & "A;2")
+                Comando(v, "Salva")
+                Assert.Equal("L'Importo totale versato è superiore all'importo massimo. Controllare i totali", r.Messaggi.Single)
+            End Using
+        Finally
+            CFGManager.CassaModalitaRT = False
+            CFGManager.SuddividiImportoPagamento = suddividi
+            CFGManager.ScontriniImportoMassimo = massimo
+        End Try
+        ' the first sale's 50 and this one's 50
+        Assert.Equal(100D, CDec(TestDb.Sql("SELECT SUM(Totale) FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
     End Sub
 
     ' Issue 42 item 2: the courtesy copies ticked on the till are printed as many as the payment window's count, the
@@ -1117,6 +1152,41 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' A receipt the register numbers in the day's last minute counts for the next number the PC gives on that day.
+    <Fact>
+    Public Sub J53_receipt_of_the_day_s_last_minute_counts_for_the_next_fiscal_number()
+        Dim negozio As String = NuovoNegozio()
+        Dim fili As New List(Of Threading.Thread)
+        Dim sc As New ScontrinoManager.Scontrino(negozio, 50D, fili, 50D, 0D, 0D, 0D, 50D, NScontrinoFiscale:=7, Cassa:=1, Data:=Today.AddSeconds(86370), Anno:="24", stagione:="P")
+        sc.AggiungiRiga(negozio & "A", 50D, 1D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.VEN)
+        sc.Salva("CLIENT", Now)
+        fili.ForEach(Sub(t) t.Join())
+        Assert.Equal(7, ScontrinoManager.UltimoScontrinoFiscale(negozio, 1, Today))
+    End Sub
+
+    ' The FASY/ASEM register, ChiudiScontrino on, a courtesy copy asked with the receipt: the register takes the
+    ' receipt's file, then the copy's.
+    <Fact>
+    Public Sub J54_FASY_courtesy_copy_printed_after_its_receipt()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.ChiudiScontrino = True
+        Dim sc As New ScontrinoManager.Scontrino(Salvato(negozio).IDScontrinoTServer, New List(Of Threading.Thread), False, False)
+        Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
+        Directory.CreateDirectory(cartella)
+        CFGManager.CartellaInputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        CFGManager.CartellaOutputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        Dim registratore As New CassaFasy.Registratore(cartella, cartella)
+        registratore.Avvia()
+        Dim fasy As New CassaManager(CassaManager.TipoCassa.FASY_VOLA, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
+        fasy.Stampa(sc, True)
+        registratore.Ferma()
+        Dim comandi As List(Of String) = File.ReadAllLines(registratore.Giornale).ToList
+        Dim scontrino As Integer = comandi.FindIndex(Function(l) l.Contains("[Scontrino.txt] 0 0 0"))
+        Assert.True(scontrino >= 0)
+        Assert.True(comandi.FindIndex(Function(l) l.Contains("[Scontrino.txt] 0 0 1")) > scontrino)
+        Directory.Delete(cartella, True)
+    End Sub
+
     <Fact>
     Public Sub Register_driver_follows_TipoCassa()
         Dim negozio As String = NuovoNegozio()
@@ -1126,7 +1196,8 @@ Public Class CassaTests
         epson.Stampa(sc, False)
         Dim ultime As List(Of String) = Giornale.Skip(Giornale.Count - 5).ToList
         Assert.Contains(ultime, Function(l) l.Contains("[FiscalPrinter/EpsonFP1] ITEM 'Giacca prova'"))
-        Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime.Last)
+        Assert.Contains("[FiscalPrinter/EpsonFP1] RECEIPT CLOSED", ultime(ultime.Count - 2))
+        Assert.EndsWith("[FiscalPrinter/EpsonFP1] RECEIPT END", ultime.Last)
         epson.ChiusuraGiornata()
         Assert.EndsWith("[FiscalPrinter/EpsonFP1] Z REPORT", Giornale.Last)
         ' the FASY/ASEM register takes its commands as files (stubs/CassaFasy answers them)

@@ -107,6 +107,27 @@ Public Class ScontiPromoTests
         Assert.Equal(1, CInt(TestDb.Sql("SELECT Stato FROM ArticoliPromoT WHERE ID = @p0", id)))
     End Sub
 
+    ' J122: three pieces at 10.00 for 5.00 in all: no piece count splits the 25.00 discount exactly, so the amount
+    ' becomes 5.01 and each of the three pieces is priced 10.00 - 8.33 = 1.67
+    <Fact>
+    Public Sub J122_article_promotion_whose_discount_does_not_split_exactly_gets_the_unit_price()
+        MagazzinoTests.NuovoNegozio("SERVER")
+        Dim promo As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim v As viewArticoliPromo = Ribbon("PromoArticoli")
+        Risponde(Sub() Comando(v, "cmdNuovo"),
+                 Sub(f)
+                     Ctl(f, "edCodice").Text = promo
+                     Ctl(f, "edDescrizione").Text = "Tre a 5 euro"
+                     Ctl(f, "edQtaVendita").Value = 3
+                     Ctl(f, "edPrzVendita").Value = 10
+                     Ctl(f, "edImportoPromoRichiesto").Value = 5
+                     Assert.Equal(5.01D, CDec(Ctl(f, "edImportoPromo").Value))
+                     Clic("btnOK")(f)
+                 End Sub)
+        Assert.Equal(3, CInt(TestDb.Sql("SELECT QtaPromo FROM ArticoliPromoT WHERE Codice = @p0", promo)))
+        Assert.Equal(1.67D, CDec(TestDb.Sql("SELECT PrzPromo FROM ArticoliPromoT WHERE Codice = @p0", promo)))
+    End Sub
+
     ''' <summary>The fidelity view at the head office, with the shop circuit its cards take.</summary>
     Private Shared Function Fidelity() As viewFidelity
         MagazzinoTests.NuovoNegozio("SERVER")
@@ -205,6 +226,39 @@ Public Class ScontiPromoTests
         ' J124: the promotion deactivated once confirmed
         Risponde(Sub() Comando(v, "cmdDisattivaPromoFide"), Clic("btnSi"))
         Assert.NotEqual(attiva, TestDb.Sql("SELECT Stato FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo))
+    End Sub
+
+    ' J124: a promotion deactivated while the card still holds points: the zeroing movement takes them off, so the
+    ' movements add up to the card's balance, 0
+    <Fact>
+    Public Sub J124_promotion_deactivated_with_points_left_records_their_removal()
+        Dim v As viewFidelity = Fidelity()
+        Dim card As String = NuovaCard(v)
+        Dim promo As String = "Promo " & card
+        Risponde(Sub() Comando(v, "cmdNuovaPromo"),
+                 Sub(f)
+                     Ctl(f, "edDescrizione").Text = promo
+                     Ctl(f, "edPuntiPerEuro").Value = 1
+                     Ctl(f, "edEuroPerPunto").Value = 0.1
+                     Ctl(f, "edPuntiRichiesti").Value = 100
+                     Clic("btnOK")(f)
+                 End Sub)
+        Dim idPromo As Long = CLng(TestDb.Sql("SELECT IDPromo FROM Promozione WHERE Descrizione = @p0", promo))
+        Risponde(Sub() Comando(v, "cmdAttivaPromoFide"),
+                 Sub(f)
+                     Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "GridEX")
+                     g.MoveTo(g.GetRows.First(Function(r) CStr(r.Cells("Descrizione").Value) = promo))
+                     Clic("btnOK")(f)
+                 End Sub)
+        Risponde(Sub() Ctl(v, "btnAggiungiPunti").PerformClick(),
+                 Sub(f)
+                     Ctl(f, "edPunti").Value = 30
+                     Clic("btnOK")(f)
+                 End Sub)
+        Risponde(Sub() Comando(v, "cmdDisattivaPromoFide"), Clic("btnSi"))
+        Assert.Equal(-30D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1 AND TipoMov = 'AZZERAMENTO_PUNTI_PROMO'", card, idPromo)))
+        Assert.Equal(0D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))
+        Assert.Equal(0D, CDec(TestDb.Sql("SELECT Punti FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))
     End Sub
 
     <Fact>
