@@ -154,6 +154,22 @@ Public Class CassaTests
     End Function
 
     ''' <summary>A receipt of 50.00 in cash saved as the till saves it (Scontrino.Salva).</summary>
+    ''' <summary>The receipt printed on the FASY/ASEM register, which takes its commands as files in a folder of the
+    ''' shop's (stubs/CassaFasy answers them); the lines of the register's journal.</summary>
+    Private Shared Function StampaFasy(sc As ScontrinoManager.Scontrino, negozio As String, secondaCopia As Boolean) As List(Of String)
+        Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
+        Directory.CreateDirectory(cartella)
+        CFGManager.CartellaInputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        CFGManager.CartellaOutputCassaFiscale = cartella & Path.DirectorySeparatorChar
+        Dim registratore As New CassaFasy.Registratore(cartella, cartella)
+        registratore.Avvia()
+        Dim fasy As New CassaManager(CassaManager.TipoCassa.FASY_VOLA, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
+        fasy.Stampa(sc, secondaCopia)
+        registratore.Ferma()
+        StampaFasy = File.ReadAllLines(registratore.Giornale).ToList
+        Directory.Delete(cartella, True)
+    End Function
+
     Private Shared Function Salvato(negozio As String) As ScontrinoManager.Scontrino
         Dim fili As New List(Of Threading.Thread)
         Dim sc As New ScontrinoManager.Scontrino(negozio, 50D, fili, 50D, 0D, 0D, 0D, 50D, Cassa:=1, Data:=Now, Anno:="24", stagione:="P")
@@ -1171,20 +1187,10 @@ Public Class CassaTests
         Dim negozio As String = NuovoNegozio()
         CFGManager.ChiudiScontrino = True
         Dim sc As New ScontrinoManager.Scontrino(Salvato(negozio).IDScontrinoTServer, New List(Of Threading.Thread), False, False)
-        Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
-        Directory.CreateDirectory(cartella)
-        CFGManager.CartellaInputCassaFiscale = cartella & Path.DirectorySeparatorChar
-        CFGManager.CartellaOutputCassaFiscale = cartella & Path.DirectorySeparatorChar
-        Dim registratore As New CassaFasy.Registratore(cartella, cartella)
-        registratore.Avvia()
-        Dim fasy As New CassaManager(CassaManager.TipoCassa.FASY_VOLA, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
-        fasy.Stampa(sc, True)
-        registratore.Ferma()
-        Dim comandi As List(Of String) = File.ReadAllLines(registratore.Giornale).ToList
+        Dim comandi As List(Of String) = StampaFasy(sc, negozio, True)
         Dim scontrino As Integer = comandi.FindIndex(Function(l) l.Contains("[Scontrino.txt] 0 0 0"))
         Assert.True(scontrino >= 0)
         Assert.True(comandi.FindIndex(Function(l) l.Contains("[Scontrino.txt] 0 0 1")) > scontrino)
-        Directory.Delete(cartella, True)
     End Sub
 
     <Fact>
@@ -1200,21 +1206,11 @@ Public Class CassaTests
         Assert.EndsWith("[FiscalPrinter/EpsonFP1] RECEIPT END", ultime.Last)
         epson.ChiusuraGiornata()
         Assert.EndsWith("[FiscalPrinter/EpsonFP1] Z REPORT", Giornale.Last)
-        ' the FASY/ASEM register takes its commands as files (stubs/CassaFasy answers them)
-        Dim cartella As String = Path.Combine(Path.GetTempPath, negozio)
-        Directory.CreateDirectory(cartella)
-        CFGManager.CartellaInputCassaFiscale = cartella & Path.DirectorySeparatorChar
-        CFGManager.CartellaOutputCassaFiscale = cartella & Path.DirectorySeparatorChar
-        Dim registratore As New CassaFasy.Registratore(cartella, cartella)
-        registratore.Avvia()
-        Dim fasy As New CassaManager(CassaManager.TipoCassa.FASY_VOLA, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
-        fasy.Stampa(sc, False)
-        registratore.Ferma()
-        Dim comandi As String = File.ReadAllText(registratore.Giornale)
+        ' the FASY/ASEM register
+        Dim comandi As String = String.Join(vbLf, StampaFasy(sc, negozio, False))
         Assert.Contains("[Scontrino.txt] 1 ", comandi)
         Assert.Contains("Giacca prova", comandi)
         Assert.Contains("[Scontrino.txt] 6 50.00", comandi)
-        Directory.Delete(cartella, True)
         Dim senzaDriver As New CassaManager(CassaManager.TipoCassa.RCH2000, 1, 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, False)
         Assert.Throws(Of CassaManager.CassaException)(Sub() senzaDriver.Stampa(sc, False))
     End Sub

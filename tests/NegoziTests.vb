@@ -185,21 +185,12 @@ Public Class NegoziTests
         Dim gruppo As String = Nuovo("G")
         CFGManager.CodiceClienteWeb = cliente
         CFGManager.cnnWeb = Environment.GetEnvironmentVariable("DORVORIO_TEST_WEB_CNN")
-        Dim spunta = Sub(g As Janus.Windows.GridEX.GridEX, colonna As String, valore As String)
-                         Dim r As Janus.Windows.GridEX.GridEXRow = g.GetRows.First(Function(x) CStr(x.Cells(colonna).Value) = valore)
-                         g.MoveTo(r)
-                         Chiama(g, "UserSetCell", r, g.RootTable.Columns("Scelto"), 1)
-                     End Sub
         ' the window the Gruppi Web command of the stores' view opens
         Dim msg As List(Of String) = Rispondendo(Sub() Call New frmGruppiNegozi().ShowDialog(),
                     Sub(f)
-                        Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "grdGruppo")
-                        g.MoveToNewRecord()
-                        g.SetValue("Gruppo", gruppo)
-                        g.SetValue("Descrizione", "Gruppo di prova")
-                        g.UpdateData()
-                        spunta(Ctl(f, "grdNegozi"), "Negozio", negozio.ma)
-                        spunta(Ctl(f, "grdMarchi"), "Codice", marchio)
+                        NuovoGruppo(f, gruppo)
+                        Spunta(Ctl(f, "grdNegozi"), "Negozio", negozio.ma)
+                        Spunta(Ctl(f, "grdMarchi"), "Codice", marchio)
                         Clic("btnOK")(f)
                         Clic("btnEsporta")(f)
                         f.Close()
@@ -236,25 +227,31 @@ Public Class NegoziTests
         CFGManager.CodiceClienteWeb = cliente
         Rispondendo(Sub() Call New frmGruppiNegozi().ShowDialog(),
                     Sub(f)
-                        Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "grdGruppo")
-                        g.MoveToNewRecord()
-                        g.SetValue("Gruppo", gruppo)
-                        g.SetValue("Descrizione", "Gruppo di prova")
-                        g.UpdateData()
-                        Dim elenco As Janus.Windows.GridEX.GridEX = Ctl(f, "grdNegozi")
+                        NuovoGruppo(f, gruppo)
                         For Each n As NegoziManager.Negozio In negozi
-                            Dim r As Janus.Windows.GridEX.GridEXRow = elenco.GetRows.First(Function(x) CStr(x.Cells("Negozio").Value) = n.ma)
-                            elenco.MoveTo(r)
-                            Chiama(elenco, "UserSetCell", r, elenco.RootTable.Columns("Scelto"), 1)
+                            Spunta(Ctl(f, "grdNegozi"), "Negozio", n.ma)
                         Next
-                        Dim m As Janus.Windows.GridEX.GridEX = Ctl(f, "grdMarchi")
-                        Dim rm As Janus.Windows.GridEX.GridEXRow = m.GetRows.First(Function(x) CStr(x.Cells("Codice").Value) = marchio)
-                        m.MoveTo(rm)
-                        Chiama(m, "UserSetCell", rm, m.RootTable.Columns("Scelto"), 1)
+                        Spunta(Ctl(f, "grdMarchi"), "Codice", marchio)
                         Clic("btnOK")(f)
                         f.Close()
                     End Sub)
         Assert.Equal({1, 2, 3}, negozi.Select(Function(n) CInt(TestDb.Sql("SELECT Sequenza FROM GruppoWebNegozio WHERE Gruppo = @p0 AND Cliente = @p1 AND Negozio = @p2", gruppo, cliente, n.ma))).ToArray)
+    End Sub
+
+    ''' <summary>Gruppi Web: a new group of that code begun in the groups' new row.</summary>
+    Private Shared Sub NuovoGruppo(ByVal f As Form, ByVal gruppo As String)
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "grdGruppo")
+        g.MoveToNewRecord()
+        g.SetValue("Gruppo", gruppo)
+        g.SetValue("Descrizione", "Gruppo di prova")
+        g.UpdateData()
+    End Sub
+
+    ''' <summary>Gruppi Web: the row whose column holds the value ticked, as the user ticks it.</summary>
+    Private Shared Sub Spunta(ByVal g As Janus.Windows.GridEX.GridEX, ByVal colonna As String, ByVal valore As String)
+        Dim r As Janus.Windows.GridEX.GridEXRow = g.GetRows.First(Function(x) CStr(x.Cells(colonna).Value) = valore)
+        g.MoveTo(r)
+        Chiama(g, "UserSetCell", r, g.RootTable.Columns("Scelto"), 1)
     End Sub
 
     ''' <summary>Clicks the button beside a date, types the date and confirms it with Enter, as the user does.</summary>

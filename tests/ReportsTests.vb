@@ -134,6 +134,17 @@ Public Class ReportsTests
         Return testi
     End Function
 
+    ''' <summary>The main window, with viewAnalisiGriglia loaded as its current view in a panel of the window given.</summary>
+    Private Shared Function ConVistaAnalisi(ByVal contenitore As Form) As frmDorvoRio
+        Dim principale As frmDorvoRio = Schermi.Principale()
+        Dim vista As New Janus.Windows.UI.Dock.UIPanelInnerContainer With {.Dock = DockStyle.Fill}
+        contenitore.Controls.Add(vista)
+        contenitore.Show()
+        principale.objCurrentView = New CurrentView(vista, "DorvoRio.exe", New Janus.Windows.Common.VisualStyleManager)
+        Assert.True(principale.objCurrentView.LoadObjectView("DorvoRio.viewAnalisiGriglia"))
+        Return principale
+    End Function
+
     ''' <summary>The rows of the report the view shows after avvio, with no message on the way.</summary>
     Private Shared Function Report(ByVal avvio As Action(Of viewReports)) As DataRow()
         Dim v As New viewReports
@@ -476,14 +487,8 @@ Public Class ReportsTests
         Dim q As String = Codice()
         Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione, Note) VALUES ('QryAnalisi', @p0, 'Analisi ' + @p0, 'SELECT Articolo, Descrizione FROM Articolo WHERE Articolo = @Art')", q)
         Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione, Note) VALUES ('QryParametri', @p0, 'Parametro', 'TESTO|Articolo|@Art')", q)
-        Dim forms As Object = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim principale As frmDorvoRio = CType(forms.GetType().GetProperty("frmDorvoRio").GetValue(forms), frmDorvoRio)
         Using contenitore As New Form
-            Dim vista As New Janus.Windows.UI.Dock.UIPanelInnerContainer With {.Dock = DockStyle.Fill}
-            contenitore.Controls.Add(vista)
-            contenitore.Show()
-            principale.objCurrentView = New CurrentView(vista, "DorvoRio.exe", New Janus.Windows.Common.VisualStyleManager)
-            Assert.True(principale.objCurrentView.LoadObjectView("DorvoRio.viewAnalisiGriglia"))
+            Dim principale As frmDorvoRio = ConVistaAnalisi(contenitore)
             Dim v As viewBase = principale.objCurrentView.myView
             Dim scelta = Ctl(Of Janus.Windows.EditControls.UIComboBox)(v, "cmbScelta")
             scelta.SelectedIndex = Enumerable.Range(0, scelta.Items.Count).Single(Function(i) scelta.Items(i).Text = "Analisi " & q)
@@ -512,14 +517,8 @@ Public Class ReportsTests
     <Fact>
     Public Sub Report_dialogs_without_a_shop_leave_the_main_windows_view_open()
         Call New NegoziManager().setSelezionati(New List(Of String))
-        Dim forms As Object = GetType(frmDorvoRio).Assembly.GetType("DorvoRio.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim principale As frmDorvoRio = CType(forms.GetType().GetProperty("frmDorvoRio").GetValue(forms), frmDorvoRio)
         Using contenitore As New Form
-            Dim vista As New Janus.Windows.UI.Dock.UIPanelInnerContainer With {.Dock = DockStyle.Fill}
-            contenitore.Controls.Add(vista)
-            contenitore.Show()
-            principale.objCurrentView = New CurrentView(vista, "DorvoRio.exe", New Janus.Windows.Common.VisualStyleManager)
-            Assert.True(principale.objCurrentView.LoadObjectView("DorvoRio.viewAnalisiGriglia"))
+            Dim principale As frmDorvoRio = ConVistaAnalisi(contenitore)
             For Each f As Form In {New frmStampaStatisticaArticolo, New frmStampaInventario}
                 Dim esito As DialogResult
                 Assert.Equal({"Nessun negozio selezionato!"}, Messaggi(Sub() esito = f.ShowDialog(), f))

@@ -147,6 +147,36 @@ Public Class ScontiPromoTests
         Return card
     End Function
 
+    ''' <summary>A promotion of 1 point a euro, 0.10 euro a point, a voucher at 100 points, made and activated on the
+    ''' card through the view; its ID.</summary>
+    Private Shared Function PromoAttivata(ByVal v As viewFidelity, ByVal card As String) As Long
+        Dim promo As String = "Promo " & card
+        Risponde(Sub() Comando(v, "cmdNuovaPromo"),
+                 Sub(f)
+                     Ctl(f, "edDescrizione").Text = promo
+                     Ctl(f, "edPuntiPerEuro").Value = 1
+                     Ctl(f, "edEuroPerPunto").Value = 0.1
+                     Ctl(f, "edPuntiRichiesti").Value = 100
+                     Clic("btnOK")(f)
+                 End Sub)
+        PromoAttivata = CLng(TestDb.Sql("SELECT IDPromo FROM Promozione WHERE Descrizione = @p0", promo))
+        Risponde(Sub() Comando(v, "cmdAttivaPromoFide"),
+                 Sub(f)
+                     Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "GridEX")
+                     g.MoveTo(g.GetRows.First(Function(r) CStr(r.Cells("Descrizione").Value) = promo))
+                     Clic("btnOK")(f)
+                 End Sub)
+    End Function
+
+    ''' <summary>Points credited (btnAggiungiPunti) or reversed (btnStornaPunti) on the card's promotion.</summary>
+    Private Shared Sub Punti(ByVal v As viewFidelity, ByVal pulsante As String, ByVal punti As Integer)
+        Risponde(Sub() Ctl(v, pulsante).PerformClick(),
+                 Sub(f)
+                     Ctl(f, "edPunti").Value = punti
+                     Clic("btnOK")(f)
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub J123_J126_fidelity_card_created_exported_and_disabled()
         Dim v As viewFidelity = Fidelity()
@@ -178,37 +208,14 @@ Public Class ScontiPromoTests
     Public Sub J124_J125_fidelity_promotion_activated_points_credited_reversed_voucher_issued()
         Dim v As viewFidelity = Fidelity()
         Dim card As String = NuovaCard(v)
-        Dim promo As String = "Promo " & card
         ' J124: a promotion of 1 point a euro, 0.10 euro a point, activated on the card
-        Risponde(Sub() Comando(v, "cmdNuovaPromo"),
-                 Sub(f)
-                     Ctl(f, "edDescrizione").Text = promo
-                     Ctl(f, "edPuntiPerEuro").Value = 1
-                     Ctl(f, "edEuroPerPunto").Value = 0.1
-                     Ctl(f, "edPuntiRichiesti").Value = 100
-                     Clic("btnOK")(f)
-                 End Sub)
-        Dim idPromo As Long = CLng(TestDb.Sql("SELECT IDPromo FROM Promozione WHERE Descrizione = @p0", promo))
-        Risponde(Sub() Comando(v, "cmdAttivaPromoFide"),
-                 Sub(f)
-                     Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "GridEX")
-                     g.MoveTo(g.GetRows.First(Function(r) CStr(r.Cells("Descrizione").Value) = promo))
-                     Clic("btnOK")(f)
-                 End Sub)
+        Dim idPromo As Long = PromoAttivata(v, card)
         Dim attiva As Object = TestDb.Sql("SELECT Stato FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)
         Assert.NotNull(attiva)
 
         ' J125: 30 points credited, 10 reversed, then all reset
-        Risponde(Sub() Ctl(v, "btnAggiungiPunti").PerformClick(),
-                 Sub(f)
-                     Ctl(f, "edPunti").Value = 30
-                     Clic("btnOK")(f)
-                 End Sub)
-        Risponde(Sub() Ctl(v, "btnStornaPunti").PerformClick(),
-                 Sub(f)
-                     Ctl(f, "edPunti").Value = 10
-                     Clic("btnOK")(f)
-                 End Sub)
+        Punti(v, "btnAggiungiPunti", 30)
+        Punti(v, "btnStornaPunti", 10)
         Assert.Equal(20D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))
         Assert.Equal(20D, CDec(Ctl(v, "edPunti").Value))
         ' a voucher of 5 euro issued on the promotion
@@ -234,27 +241,8 @@ Public Class ScontiPromoTests
     Public Sub J124_promotion_deactivated_with_points_left_records_their_removal()
         Dim v As viewFidelity = Fidelity()
         Dim card As String = NuovaCard(v)
-        Dim promo As String = "Promo " & card
-        Risponde(Sub() Comando(v, "cmdNuovaPromo"),
-                 Sub(f)
-                     Ctl(f, "edDescrizione").Text = promo
-                     Ctl(f, "edPuntiPerEuro").Value = 1
-                     Ctl(f, "edEuroPerPunto").Value = 0.1
-                     Ctl(f, "edPuntiRichiesti").Value = 100
-                     Clic("btnOK")(f)
-                 End Sub)
-        Dim idPromo As Long = CLng(TestDb.Sql("SELECT IDPromo FROM Promozione WHERE Descrizione = @p0", promo))
-        Risponde(Sub() Comando(v, "cmdAttivaPromoFide"),
-                 Sub(f)
-                     Dim g As Janus.Windows.GridEX.GridEX = Ctl(f, "GridEX")
-                     g.MoveTo(g.GetRows.First(Function(r) CStr(r.Cells("Descrizione").Value) = promo))
-                     Clic("btnOK")(f)
-                 End Sub)
-        Risponde(Sub() Ctl(v, "btnAggiungiPunti").PerformClick(),
-                 Sub(f)
-                     Ctl(f, "edPunti").Value = 30
-                     Clic("btnOK")(f)
-                 End Sub)
+        Dim idPromo As Long = PromoAttivata(v, card)
+        Punti(v, "btnAggiungiPunti", 30)
         Risponde(Sub() Comando(v, "cmdDisattivaPromoFide"), Clic("btnSi"))
         Assert.Equal(-30D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1 AND TipoMov = 'AZZERAMENTO_PUNTI_PROMO'", card, idPromo)))
         Assert.Equal(0D, CDec(TestDb.Sql("SELECT SUM(Punti) FROM MovimentiFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))

@@ -24,6 +24,19 @@ Public Class SyncTests
         CFGManager.IDNegozio = idNegozio
     End Sub
 
+    ''' <summary>J158: the head office's export with 'Sincronizza tutto' ticked, for the shop given.</summary>
+    Private Shared Sub InvioForzato(ByVal id As String)
+        Dim tutto As Janus.Windows.Ribbon.ButtonCommand = CType(Membro(Principale, "btnSincronizzaTutto"), Janus.Windows.Ribbon.ButtonCommand)
+        tutto.Checked = True
+        Try
+            Dim v As Control = Carica("DorvoRio.viewExport")
+            CType(Ctl(v, "grdNegozi"), GridEX).GetRows().First(Function(r) r.Cells("IDNegozio").Value.ToString = id).Cells("Invia").Value = True
+            Assert.Equal({"Esportazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnEsporta")))
+        Finally
+            tutto.Checked = False
+        End Try
+    End Sub
+
     Private Shared Function Cartella(ByVal negozio As String, ByVal sotto As String) As String()
         Return Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP_DIR"), negozio, sotto))
     End Function
@@ -197,15 +210,7 @@ Public Class SyncTests
 
         ' the head office forces the send of every article (J158)
         Sede()
-        Dim tutto As Janus.Windows.Ribbon.ButtonCommand = CType(Membro(Principale, "btnSincronizzaTutto"), Janus.Windows.Ribbon.ButtonCommand)
-        tutto.Checked = True
-        Try
-            Dim v As Control = Carica("DorvoRio.viewExport")
-            CType(Ctl(v, "grdNegozi"), GridEX).GetRows().First(Function(r) r.Cells("IDNegozio").Value.ToString = id).Cells("Invia").Value = True
-            Assert.Equal({"Esportazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnEsporta")))
-        Finally
-            tutto.Checked = False
-        End Try
+        InvioForzato(id)
         Negozio(id)
         Dim offerti As Integer = 0
         Dim testi As List(Of String)
@@ -231,15 +236,7 @@ Public Class SyncTests
         nm.nuovo(New NegoziManager.Negozio(id, 0, "Negozio " & id, "", "", "", "", "", "", "", "", ""))
         ' an article the shop has never stocked
         Dim art As String = NuovoArticolo(id)
-        Dim tutto As Janus.Windows.Ribbon.ButtonCommand = CType(Membro(Principale, "btnSincronizzaTutto"), Janus.Windows.Ribbon.ButtonCommand)
-        tutto.Checked = True
-        Try
-            Dim v As Control = Carica("DorvoRio.viewExport")
-            CType(Ctl(v, "grdNegozi"), GridEX).GetRows().First(Function(r) r.Cells("IDNegozio").Value.ToString = id).Cells("Invia").Value = True
-            Assert.Equal({"Esportazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnEsporta")))
-        Finally
-            tutto.Checked = False
-        End Try
+        InvioForzato(id)
         Using zip As New ICSharpCode.SharpZipLib.Zip.ZipFile(Cartella(id, "IN").Single)
             Using sr As New StreamReader(zip.GetInputStream(zip.GetEntry("Articoli.xml")))
                 Assert.Contains("<IDArticolo>" & art & "</IDArticolo>", sr.ReadToEnd)
