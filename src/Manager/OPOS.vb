@@ -193,6 +193,15 @@ Namespace Manager
 
         End Sub
 
+        ''' <summary>Rilascia after a failed device call; a failure of its own is dropped, so the caller reports the
+        ''' first error.</summary>
+        Private Sub RilasciaDopoErrore()
+            Try
+                Rilascia()
+            Catch ex As Exception
+            End Try
+        End Sub
+
         Private Sub Rilascia()
             'Nulla da rilasciare
             If (m_FiscalPrinter Is Nothing) Then
@@ -234,11 +243,7 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
-                Try
-                    Rilascia()
-                Catch ex2 As Exception
-
-                End Try
+                RilasciaDopoErrore()
                 Throw New Exception("ERRORE nel recupero della data della cassa fiscale", ex)
             End Try
         End Sub
@@ -252,11 +257,7 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
-                Try
-                    Rilascia()
-                Catch ex2 As Exception
-
-                End Try
+                RilasciaDopoErrore()
             End Try
         End Sub
         Public Sub CalcolaImporto(ByRef appValori As ValoriRiga) Implements ICassa.CalcolaImporto
@@ -305,11 +306,7 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nella " & operazione, ex)
-                Try
-                    Rilascia()
-                Catch ex2 As Exception
-
-                End Try
+                RilasciaDopoErrore()
                 Throw New CassaManager.CassaException("ERRORE nella " & operazione, ex)
             End Try
         End Sub
@@ -326,11 +323,7 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel recupero della data della cassa fiscale", ex)
-                Try
-                    Rilascia()
-                Catch ex2 As Exception
-
-                End Try
+                RilasciaDopoErrore()
                 risultato = Now()
             End Try
             Return risultato
@@ -446,11 +439,7 @@ Namespace Manager
                 End If
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nella stampa dello scontrino", ex)
-                Try
-                    Rilascia()
-                Catch ex2 As Exception
-
-                End Try
+                RilasciaDopoErrore()
                 Throw New CassaManager.CassaException("ERRORE nella stampa dello scontrino", ex)
             End Try
         End Sub
@@ -505,11 +494,7 @@ Namespace Manager
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE generico nella stampa dello scontrino supplementare.", ex)
             Finally
-                Try
-                    Rilascia()
-                Catch ex2 As Exception
-
-                End Try
+                RilasciaDopoErrore()
             End Try
 
         End Sub
@@ -565,11 +550,7 @@ Namespace Manager
                 Rilascia()
             Catch ex As Exception
                 MyLog.SystemError(strStringaCassa, "ERRORE nel tentativo di stampa dello scontrino di test", ex)
-                Try
-                    Rilascia()
-                Catch ex2 As Exception
-
-                End Try
+                RilasciaDopoErrore()
                 Throw New Exception("ERRORE nel tentativo di stampa dello scontrino di test", ex)
             End Try
         End Sub

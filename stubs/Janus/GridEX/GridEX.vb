@@ -1048,8 +1048,9 @@ Namespace Janus.Windows.GridEX
                 If aggregateFunction = AggregateFunction.Sum OrElse aggregateFunction = AggregateFunction.Max Then
                     Dim v As Object = r.GetCellValue(column)
                     If Not GridEXData.IsEmpty(v) AndAlso IsNumeric(v) Then
-                        sum += Convert.ToDecimal(v)
-                        If Not max.HasValue OrElse Convert.ToDecimal(v) > max.Value Then max = Convert.ToDecimal(v)
+                        Dim d As Decimal = Convert.ToDecimal(v)
+                        sum += d
+                        If Not max.HasValue OrElse d > max.Value Then max = d
                     End If
                 End If
             Next
