@@ -116,9 +116,10 @@ Public Class viewAnalisiGriglia
 
             End Using
         Catch ex As Exception
-            ' Any failure, whether connection, SQL or parameters, only empties the grid and shows
-            ' no message.
+            ' Any failure, whether connection, SQL or parameters, empties the grid and shows
+            ' the error message.
             grdDati.DataSource = Nothing
+            frmMsgBox.MostraMessaggio("Errore: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
 
@@ -158,15 +159,15 @@ Public Class viewAnalisiGriglia
                 Dim percorso As String = WD.FileName
                 If percorso <> "" Then
                     ' FileMode.Create overwrites an existing file with the same name.
-                    Dim myfile As New FileStream(percorso, FileMode.Create)
-                    GridEXExporter1.SheetName = "Dati_" & cmbScelta.Text
-                    GridEXExporter1.GridEX = grdDati
-                    GridEXExporter1.ExportMode = Janus.Windows.GridEX.ExportMode.AllRows
-                    GridEXExporter1.IncludeCollapsedRows = True
-                    GridEXExporter1.IncludeHeaders = True
-                    GridEXExporter1.IncludeFormatStyle = False
-                    GridEXExporter1.Export(myfile)
-                    myfile.Dispose()
+                    Using myfile As New FileStream(percorso, FileMode.Create)
+                        GridEXExporter1.SheetName = "Dati_" & cmbScelta.Text
+                        GridEXExporter1.GridEX = grdDati
+                        GridEXExporter1.ExportMode = Janus.Windows.GridEX.ExportMode.AllRows
+                        GridEXExporter1.IncludeCollapsedRows = True
+                        GridEXExporter1.IncludeHeaders = True
+                        GridEXExporter1.IncludeFormatStyle = False
+                        GridEXExporter1.Export(myfile)
+                    End Using
 
                     frmMsgBox.MostraMessaggio("Esportazione avvenuta.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 Else
