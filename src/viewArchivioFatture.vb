@@ -586,7 +586,8 @@ Public Class viewArchivioFatture
                 End If
             Catch exSQL0 As Exception
                 MyLog.SystemError("viewArchivioFat", "Errore in seleziona fattura", exSQL0)
-                frmDorvoRio.SCSel = Nothing
+                frmDorvoRio.FATSel = Nothing
+                frmMsgBox.MostraMessaggio("Errore nel caricamento della fattura:" & vbCrLf & exSQL0.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             End Try
         End If
     End Sub
@@ -777,6 +778,7 @@ Public Class viewArchivioFatture
                     GridEXExporter1.Export(fs)
                     fs.Dispose()
                 Catch ex As Exception
+                    fs.Dispose()
                     Throw ex
                 Finally
                     ' All attribute columns are hidden again whatever the export outcome, so the
