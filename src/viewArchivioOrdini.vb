@@ -675,10 +675,10 @@ Public Class viewArchivioOrdini
                     GridEXExporter1.IncludeFormatStyle = True
                     GridEXExporter1.IncludeHeaders = True
                     GridEXExporter1.Export(myStream)
-                    myStream.Dispose()
                 Catch ex As Exception
                     Throw ex
                 Finally
+                    myStream.Dispose()
                 End Try
                 System.Windows.Forms.Cursor.Current = Cursors.Default
                 frmMsgBox.MostraMessaggio("Esportazione completata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
