@@ -900,11 +900,11 @@ Public Class viewArchivioPackingList
                     Me.GridEXExporter1.IncludeFormatStyle = True
                     Me.GridEXExporter1.IncludeHeaders = True
                     Me.GridEXExporter1.Export(stream)
-                    stream.Dispose()
                 Catch exEx As Exception
                     ' Rethrown to the outer Catch, which shows the message.
                     Throw exEx
                 Finally
+                    stream.Dispose()
                 End Try
                 System.Windows.Forms.Cursor.Current = Cursors.Default
                 frmMsgBox.MostraMessaggio("Esportazione completata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
