@@ -73,12 +73,11 @@ Partial Public Class viewArchivioScontrini
                     GridEXExporter1.IncludeHeaders = True
                     GridEXExporter1.Export(fStream)
 
-                    fStream.Dispose()
-
 
                 Catch ex As Exception
                     Throw ex
                 Finally
+                    fStream.Dispose()
                     ' This always runs, so the on-screen grid is hidden again even if the export
                     ' fails. It must target the same table as the block above.
                     If chkSoloRighe.Checked Then
