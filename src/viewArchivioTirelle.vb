@@ -555,7 +555,7 @@ Public Class viewArchivioTirelle
                     ' The exception is passed to the outer handler, which shows it to the user.
                     Throw ex
                 Finally
-
+                    streamDaEsportare.Dispose()
                 End Try
                 Cursor.Current = Cursors.Default
                 frmMsgBox.MostraMessaggio("Esportazione completata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
