@@ -93,8 +93,8 @@ Public Class viewArchivioTrasferimenti
             TrasferimentoID = CInt(DataRow.Cells("IDTrasferimentoTServer").Value)
             Dim trasfSyncCS As String = DataRow.Cells("SyncCS").Value.ToString
             ' In SERVER mode only notes whose SyncCS starts with "SER" can be edited. Substring
-            ' throws when SyncCS is shorter than three characters, and that ends in the silent
-            ' Catch below.
+            ' throws when SyncCS is shorter than three characters, and that ends in the Catch
+            ' below.
             If Manager.CFGManager.Modalita.ToUpper = "SERVER" AndAlso trasfSyncCS.Substring(0, 3) <> "SER" Then
 
                 frmMsgBox.MostraMessaggio("Trasferimento EMESSO DAL CLIENT: Impossibile modificarlo!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
@@ -130,8 +130,10 @@ Public Class viewArchivioTrasferimenti
                 frmDorvoRio.objCurrentView.LoadObjectView("DorvoRio.viewTrasferimenti")
             End If
         Catch ex As Exception
-            ' Any failure here clears the selection and shows no message.
+            ' Any failure here clears the selection, logs the error and shows a message.
             frmDorvoRio.TRSel = Nothing
+            MyLog.SystemError("viewArchTR", "Errore in SelezionaTrasferimento", ex)
+            frmMsgBox.MostraMessaggio("Errore nel caricamento del traferimento:" & vbCrLf & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -192,14 +194,15 @@ Public Class viewArchivioTrasferimenti
                 BolleT_BindingSource.DataSource = Nothing
                 BolleD_BindingSource.DataSource = Nothing
 
-                ' The header query sums Importo and Quantita per note. The INNER JOIN on
+                ' The header query sums Importo and Quantita per note, over the lines the line query
+                ' lists (SyncCS not ending in ELI, not CAN). The INNER JOIN on
                 ' TrasferimentoD means a note with no lines never appears. Notes whose SyncCS ends
                 ' in ELI or equals CAN are excluded. Fattura is the two-digit year, a dot and the
                 ' number of a non-annulled invoice created from a BOLLA; for example, Anno 2024
                 ' with Numero 37 gives "24.37". Causale falls back to the raw code when
                 ' tblCausaleBolle has no match, and AbilitaFattura and StampaImporto default to 0.
                 DbCommandBollaT.CommandText = "SELECT TrasferimentoT.IDTrasferimentoTServer,  TrasferimentoT.IDTrasferimentoTClient, TrasferimentoT.IDNegozio, TrasferimentoT.DescrizioneMittente, TrasferimentoT.RagSocialeDestinatario, TrasferimentoT.IDNegozioDestinazione, " & _
-                    "TrasferimentoT.DescrizioneDestinazione, TrasferimentoT.DataTrasferimentoNegozio,TrasferimentoT.NumeroTrasferimentoNegozio, TrasferimentoT.Note, TrasferimentoT.SyncCS, SUM(TrasferimentoD.Importo) AS Importo, SUM(TrasferimentoD.Quantita) AS Capi, " & _
+                    "TrasferimentoT.DescrizioneDestinazione, TrasferimentoT.DataTrasferimentoNegozio,TrasferimentoT.NumeroTrasferimentoNegozio, TrasferimentoT.Note, TrasferimentoT.SyncCS, SUM(CASE WHEN (NOT (TrasferimentoD.SyncCS LIKE N'%ELI')) AND (TrasferimentoD.SyncCS <> N'CAN') THEN TrasferimentoD.Importo ELSE 0 END) AS Importo, SUM(CASE WHEN (NOT (TrasferimentoD.SyncCS LIKE N'%ELI')) AND (TrasferimentoD.SyncCS <> N'CAN') THEN TrasferimentoD.Quantita ELSE 0 END) AS Capi, " & _
                     "TrasferimentoT.CittaMittente, TrasferimentoT.CittaDestinazione, TrasferimentoT.DataMailDestinatario, Fatture.Fattura,ISNULL(tblCausaleBolle.Descrizione,TrasferimentoT.Causale) AS Causale, ISNULL(tblCausaleBolle.Fattura,0) AS AbilitaFattura, ISNULL(tblCausaleBolle.StampaImporto,0) AS StampaImporto  " & _
                     " FROM TrasferimentoT INNER JOIN TrasferimentoD ON TrasferimentoT.IDTrasferimentoTServer = TrasferimentoD.IDTrasferimentoTServer  LEFT OUTER JOIN " & _
                             "(SELECT RIGHT(CAST(Anno AS nvarchar(4)), 2) + '.' +  Numero AS Fattura, DocOrigineIDDocServer FROM FatturaT WHERE (DocOrigineTipo = 'BOLLA') AND (Annullata = 0)) AS Fatture ON  TrasferimentoT.IDTrasferimentoTServer = Fatture.DocOrigineIDDocServer " & _
@@ -330,7 +333,7 @@ Public Class viewArchivioTrasferimenti
                     End If
                 Next
                 If Not bolChiaveTrovata Then
-                    gridArchivio.RootTable.Groups.Add(New GridEXGroup(gridArchivio.RootTable.Columns("Negozio")))
+                    gridArchivio.RootTable.Groups.Add(New GridEXGroup(gridArchivio.RootTable.Columns("NegozioMittente")))
                 End If
             Else
                 For Each g As GridEXGroup In gridArchivio.RootTable.Groups
@@ -908,6 +911,7 @@ Public Class viewArchivioTrasferimenti
                     ' block still restores the columns.
                     Throw ex
                 Finally
+                    fs.Dispose()
                     gridArchivio.RootTable.ChildTables(0).Columns("Marchio").Visible = False
                     gridArchivio.RootTable.ChildTables(0).Columns("Reparto").Visible = False
                     gridArchivio.RootTable.ChildTables(0).Columns("Gruppo").Visible = False
@@ -945,6 +949,10 @@ Public Class viewArchivioTrasferimenti
             Dim Trasf As Global.DorvoRio.Manager.TrasferimentoManager.Trasferimento
 
             Trasf = TRMng.CaricaTrasferimento(CInt(dwRow.Cells("IDTrasferimentoTServer").Value), frmDorvoRio.lstofThread, False)
+            If Trasf Is Nothing Then
+                frmMsgBox.MostraMessaggio("Errore nel caricamento del traferimento.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                Exit Sub
+            End If
 
             ' The note is loaded before Esci unloads this view. The invoice view is loaded before
             ' CaricaFatturaDaTrasferimento fills it.
