@@ -69,7 +69,8 @@ Partial Public Class viewArticoli
 
                 grdArticoli.Refresh()
             Catch ex As Exception
-
+                grdArticoli.FilterRowUpdateMode = Janus.Windows.GridEX.FilterRowUpdateMode.OnExit
+                MyLog.SystemError("viewArticoli", "Errore nel filtro stagione", ex)
             End Try
         End If
     End Sub
@@ -422,17 +423,20 @@ Partial Public Class viewArticoli
 
                 Dim ListArt As New List(Of Manager.ArticoliManager.EtichettaArticolo)
 
-                While dr.Read
-                    ' Each change gives one label.
-                    ListArt.Add(New ArticoliManager.EtichettaArticolo(dr.GetString(dr.GetOrdinal("IDArticolo")),
-                                                                      dr.GetDecimal(dr.GetOrdinal("NuovoPrezzo")),
-                                                                      1,
-                                                                      dr.GetString(dr.GetOrdinal("Descrizione"))
-                                                                    )
-                    )
-                End While
-                ' The reader must be closed before the same command runs again for the next store.
-                dr.Close()
+                Try
+                    While dr.Read
+                        ' Each change gives one label.
+                        ListArt.Add(New ArticoliManager.EtichettaArticolo(dr.GetString(dr.GetOrdinal("IDArticolo")),
+                                                                          dr.GetDecimal(dr.GetOrdinal("NuovoPrezzo")),
+                                                                          1,
+                                                                          If(dr.IsDBNull(dr.GetOrdinal("Descrizione")), "", dr.GetString(dr.GetOrdinal("Descrizione")))
+                                                                        )
+                        )
+                    End While
+                Finally
+                    ' The reader must be closed before the same command runs again for the next store.
+                    dr.Close()
+                End Try
 
                 If ListArt.Count > 0 Then
                     Dim frmprint As frmConfermaStampaEtichette = New frmConfermaStampaEtichette("Etichette per negozio: " & Negozio.Descrizione, ListArt)
@@ -442,6 +446,11 @@ Partial Public Class viewArticoli
                                          frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then
 
                             Dim desvar As fendalia.common.DesvarManager.DesVar = dvm.leggi("StampaEtic", Negozio.ma).FirstOrDefault
+                            If desvar Is Nothing Then
+                                frmMsgBox.MostraMessaggio("Impostazione etichette mancante per il negozio " & Negozio.Descrizione & ".",
+                                             frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                                Continue For
+                            End If
                             am.StampaEtichetta(ListArt, Negozio.ma, False, desvar.Descrizione)
 
                             ' This marks every price change of the store as printed, not only the
