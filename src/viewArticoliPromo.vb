@@ -89,6 +89,7 @@ Public Class viewArticoliPromo
                 If (Manager.CFGManager.Modalita.ToUpper = "CLIENT" OrElse Manager.CFGManager.Modalita.ToUpper = "SERVER" AndAlso fendalia.common.CurrentUser.GetInstance.Tipo = fendalia.common.CurrentUser.TipoUtente.operatore) Then
                     cmdNuovo.Enabled = Janus.Windows.UI.InheritableBoolean.[False]
                     cmdCancella.Enabled = Janus.Windows.UI.InheritableBoolean.[False]
+                    cmdViewManager.Commands("cmdSalva").Enabled = Janus.Windows.UI.InheritableBoolean.[False]
                     btnOK.Enabled = False
                     btnAggiungiArticolo.Enabled = False
                     btnRimuoviArticolo.Enabled = False
@@ -133,12 +134,13 @@ Public Class viewArticoliPromo
     End Sub
     Private Sub nuovo(blnDaFormPrincipale As Boolean)
         Try
-            Dim nuovaPromoPL As New frmNuovaPromoArticoli
-            If nuovaPromoPL.ShowDialog(Me) = DialogResult.OK Then
-                'Carico nuovamente l'elenco delle promo presenti
-                Me.ArticoliPromoTTableAdapter.Fill(Me.PromoArticoli.ArticoliPromoT)
-                ArticoliPromoTBindingSource.MoveLast()
-            End If
+            Using nuovaPromoPL As New frmNuovaPromoArticoli
+                If nuovaPromoPL.ShowDialog(Me) = DialogResult.OK Then
+                    'Carico nuovamente l'elenco delle promo presenti
+                    caricaPromozioni(chkAttive.Checked)
+                    ArticoliPromoTBindingSource.MoveLast()
+                End If
+            End Using
         Catch ex As Exception
             fendalia.common.MyLog.SystemError("viewCreaPromo", "Errore in creazione nuova Promo", ex)
         End Try
@@ -209,7 +211,7 @@ Public Class viewArticoliPromo
     End Sub
 
     Private Function controllaDatiDaSalvare() As Boolean
-        Dim filtro As New Janus.Windows.GridEX.GridEXFilterCondition(gridRighe.RootTable.Columns("ID"), Janus.Windows.GridEX.ConditionOperator.GreaterThan, 0)
+        Dim filtro As New Janus.Windows.GridEX.GridEXFilterCondition(gridRighe.RootTable.Columns("ID"), Janus.Windows.GridEX.ConditionOperator.LessThan, 0)
         Dim nuovi As Integer = CInt(gridRighe.GetTotal(gridRighe.RootTable.Columns("ID"), Janus.Windows.GridEX.AggregateFunction.Count, filtro))
 
         Dim filtroElim As New Janus.Windows.GridEX.GridEXFilterCondition(gridRighe.RootTable.Columns("eliminato"), Janus.Windows.GridEX.ConditionOperator.Equal, True)
@@ -569,6 +571,7 @@ Public Class viewArticoliPromo
                         Dim selezioneTC As New SelectTaglieColori(CodiceArticoloSelezionato, Nothing, seleziona.Anno, seleziona.Stagione, seleziona.UsaStagioneArticolo, False, False)
                         selezioneTC.ShowDialog(Me)
                         articoliSelezionabile = selezioneTC.ArticoliSelezionati
+                        selezioneTC.Dispose()
                     End If
                 End If
 

@@ -75,6 +75,7 @@ Namespace Janus.Windows.GridEX
         Equal = 1
         NotEqual = 2
         GreaterThan = 3
+        LessThan = 5
         LessThanOrEqualTo = 6
         Contains = 7
         Between = 9

@@ -492,6 +492,7 @@ Namespace Janus.Windows.GridEX
                 Case ConditionOperator.Between : Return CompareValues(value, v1) >= 0 AndAlso CompareValues(value, v2) <= 0
                 Case ConditionOperator.NotEqual : Return CompareValues(value, v1) <> 0
                 Case ConditionOperator.GreaterThan : Return CompareValues(value, v1) > 0
+                Case ConditionOperator.LessThan : Return CompareValues(value, v1) < 0
                 Case ConditionOperator.LessThanOrEqualTo : Return CompareValues(value, v1) <= 0
                 Case Else : Return CompareValues(value, v1) = 0
             End Select
