@@ -63,11 +63,11 @@ Public Class viewAssociaTrasferimenti
     End Sub
 
     Private Sub init()
-        ' A transfer whose detail rows carry different SyncCS values comes back once per value,
-        ' each with its own partial sum: details of 10 and 5 under two SyncCS values give rows 10
-        ' and 5, under one value a single row 15. Headers with no detail rows never appear,
-        ' because the SyncCS test in the WHERE fails on NULL.
-        cmdSelect = MyCastDB.NuovoCommand("SELECT TrasferimentoT.IDTrasferimentoTServer, TrasferimentoT.IDNegozio, TrasferimentoT.RagSocialeDestinatario, TrasferimentoT.NumeroTrasferimentoNegozio,TrasferimentoT.DataTrasferimentoNegozio, SUM(TrasferimentoD.Importo) AS Importo, TrasferimentoD.SyncCS FROM TrasferimentoD RIGHT JOIN TrasferimentoT ON TrasferimentoD.IDTrasferimentoTServer = TrasferimentoT.IDTrasferimentoTServer WHERE ((TrasferimentoD.SyncCS <> 'ELI' AND TrasferimentoD.SyncCS <> 'CAN')) AND (TrasferimentoT.IDNegozio = @IDNegozioMittente) AND (TrasferimentoT.RagSocialeDestinatario = @RagSocialeDestinatario) GROUP BY  TrasferimentoT.IDTrasferimentoTServer, TrasferimentoT.IDNegozio, TrasferimentoT.RagSocialeDestinatario, TrasferimentoT.NumeroTrasferimentoNegozio,TrasferimentoT.DataTrasferimentoNegozio, TrasferimentoD.SyncCS ORDER BY TrasferimentoT.NumeroTrasferimentoNegozio DESC ,TrasferimentoT.DataTrasferimentoNegozio DESC")
+        ' Each transfer comes back once, with the sum of its detail rows not marked ELI or CAN,
+        ' whatever their other SyncCS values: details of 10 and 5 give a single row 15. Headers with
+        ' no detail rows still appear, because the lines' SyncCS test sits in the join condition;
+        ' a transfer cancelled (header and lines ELI or CAN) does not.
+        cmdSelect = MyCastDB.NuovoCommand("SELECT TrasferimentoT.IDTrasferimentoTServer, TrasferimentoT.IDNegozio, TrasferimentoT.RagSocialeDestinatario, TrasferimentoT.NumeroTrasferimentoNegozio,TrasferimentoT.DataTrasferimentoNegozio, SUM(TrasferimentoD.Importo) AS Importo, MAX(TrasferimentoD.SyncCS) AS SyncCS FROM TrasferimentoD RIGHT JOIN TrasferimentoT ON (TrasferimentoD.IDTrasferimentoTServer = TrasferimentoT.IDTrasferimentoTServer AND TrasferimentoD.SyncCS <> 'ELI' AND TrasferimentoD.SyncCS <> 'CAN') WHERE (TrasferimentoT.SyncCS <> 'ELI' AND TrasferimentoT.SyncCS <> 'CAN') AND (TrasferimentoT.IDNegozio = @IDNegozioMittente) AND (TrasferimentoT.RagSocialeDestinatario = @RagSocialeDestinatario) GROUP BY  TrasferimentoT.IDTrasferimentoTServer, TrasferimentoT.IDNegozio, TrasferimentoT.RagSocialeDestinatario, TrasferimentoT.NumeroTrasferimentoNegozio,TrasferimentoT.DataTrasferimentoNegozio ORDER BY TrasferimentoT.NumeroTrasferimentoNegozio DESC ,TrasferimentoT.DataTrasferimentoNegozio DESC")
 
         cmdSelect.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozioMittente", MyCastDB.tipiDati.Testo, 50))
         cmdSelect.Parameters.Add(MyCastDB.NuovoParametro("@RagSocialeDestinatario", MyCastDB.tipiDati.Testo, 50))
