@@ -196,6 +196,7 @@ Public Class viewBollaToPL
                                     "TrasferimentoT ON TrasferimentoD.IDTrasferimentoTServer = TrasferimentoT.IDTrasferimentoTServer " & _
                              "WHERE (NOT (TrasferimentoD.SyncCS LIKE N'%ELI')) " & _
                                     "AND (TrasferimentoD.SyncCS <> N'CAN') " & _
+                                    "AND (NOT (TrasferimentoT.SyncCS LIKE N'%ELI')) AND (TrasferimentoT.SyncCS <> N'CAN') " & _
                                     "AND (TrasferimentoT.DataTrasferimentoNegozio >= @DataIni) " & _
                                     "AND (TrasferimentoT.DataTrasferimentoNegozio <= @DataFine) " & _
                                     "AND (TrasferimentoT.IDNegozio LIKE @IDNegozioMittente) " & _
@@ -270,7 +271,7 @@ Public Class viewBollaToPL
             If CFGManager.IDNegozio.ToUpper() = "SERVER" Then
                 trovato = False
                 For Each gruppo In Me.gridArchivio.RootTable.Groups
-                    If gruppo.Column.Key = "NegozioMittente" Then
+                    If gruppo.Column.Key = "Negozio" Then
                         trovato = True
                         Exit For
                     End If
@@ -281,7 +282,7 @@ Public Class viewBollaToPL
                 End If
             Else 'Se non è server toglie gruppo mittente se c'è
                 For Each gruppo In Me.gridArchivio.RootTable.Groups
-                    If gruppo.Column.Key = "NegozioMittente" Then
+                    If gruppo.Column.Key = "Negozio" Then
                         ' Exit For right after Remove stops the loop from continuing over a
                         ' collection that has just changed.
                         Me.gridArchivio.RootTable.Groups.Remove(gruppo)
