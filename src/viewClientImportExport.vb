@@ -54,6 +54,7 @@ Public Class viewClientImportExport
 #Region " Funzioni Esportazione / Importazione "
 
     Private Sub btnEsporta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsporta.Click
+        If Me.blnAggiornamentoAvviato Then Exit Sub
         Try
             If Not Me.blnAggiornamentoAvviato Then
                 Me.blnAggiornamentoAvviato = True
@@ -340,7 +341,7 @@ Public Class viewClientImportExport
                 ' Column 1 holds the server's send date, parsed with the current culture. If it
                 ' cannot be parsed, dataRicezioneDaServer stays at Date.MinValue, and both later
                 ' writes of the receipt date are then skipped.
-                If dt.Rows(0)(1) IsNot Nothing AndAlso Not CStr(dt.Rows(0)(1)) = String.Empty Then Date.TryParse(CStr(dt.Rows(0)(1)), dataRicezioneDaServer)
+                If dt.Rows(0)(1) IsNot Nothing AndAlso Not IsDBNull(dt.Rows(0)(1)) AndAlso Not CStr(dt.Rows(0)(1)) = String.Empty Then Date.TryParse(CStr(dt.Rows(0)(1)), dataRicezioneDaServer)
                 errore &= vbCrLf & "Options --> OK"
             Else
                 errore &= vbCrLf & "Options --> PASS"
