@@ -402,11 +402,10 @@ Public Class viewClienti
                     GridEXExporter1.IncludeHeaders = True
                     GridEXExporter1.Export(fileStream)
 
-                    fileStream.Dispose()
-
                 Catch ex As Exception
                     Throw ex
                 Finally
+                    fileStream.Dispose()
                     Windows.Forms.Cursor.Current = Cursors.Default
                 End Try
 
@@ -647,6 +646,7 @@ Public Class viewClienti
                         ' Codice is the old code. ClienteSel is replaced only after this
                         ' comparison. CLMng.modifica has already run before this update.
                         If Not AggiornaCodiceFidelity(myCliente.Codice, ClienteSel.Codice) Then
+                            CLMng.modifica(ClienteSel)
                             Throw New Exception("Errore nell'aggiornamento delle vendite associate al codice corrente.")
                         End If
                     End If
@@ -797,12 +797,12 @@ Public Class viewClienti
     ''' <summary>
     ''' Returns True when the code is unused, when the query fails (the error is swallowed and
     ''' treated as no match), or when the match has the same RagioneSociale as the selected record.
-    ''' Only a different name asks the user.
+    ''' Only a different name, or any match while creating (ClienteSel is Nothing), asks the user.
     ''' </summary>
     Private Function AssociaCodice(ByVal Codice As String) As Boolean
         Dim oValue As Object = Nothing
         Try
-            Dim sqlCom As Common.DbCommand = MyCastDB.NuovoCommand("SELECT RagioneSociale FROM Cliente WHERE Codice=@Codice AND Tipo=" & ClientiManager.TipoCliente.Fornitore.ToString.Substring(0, 1), SQLDatabase.getDefaultOpenConnection)
+            Dim sqlCom As Common.DbCommand = MyCastDB.NuovoCommand("SELECT RagioneSociale FROM Cliente WHERE Codice=@Codice AND Tipo='" & ClientiManager.TipoCliente.Fornitore.ToString.Substring(0, 1) & "'", SQLDatabase.getDefaultOpenConnection)
             sqlCom.Parameters.Add(MyCastDB.NuovoParametro("@Codice", MyCastDB.tipiDati.Testo, 50))
             sqlCom.Parameters("@Codice").Value = Codice
             oValue = sqlCom.ExecuteScalar
@@ -810,7 +810,7 @@ Public Class viewClienti
             oValue = Nothing
         End Try
 
-        If Not oValue Is Nothing AndAlso oValue.ToString <> ClienteSel.RagioneSociale Then
+        If Not oValue Is Nothing AndAlso (ClienteSel Is Nothing OrElse oValue.ToString <> ClienteSel.RagioneSociale) Then
             Return frmMsgBox.MostraMessaggio("Il codice cliente inserito è già associato al cliente '" & oValue.ToString & "'." & vbCr & _
                                              "Vuoi utilizzare lo stesso il codice inserito?.", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No)
         Else
