@@ -151,9 +151,8 @@ Partial Public Class viewCreaOrdine
 
                     'Aggiunge il nuovo ordine
                     ctx.DocumentiT.InsertOnSubmit(newOrdineT)
-                    ' The header is submitted on its own before the rows are queued, so a failure
-                    ' in the final SubmitChanges leaves this header stored without its rows.
-                    ctx.SubmitChanges()
+                    ' The header is submitted together with its rows; if that submit fails, the
+                    ' pending header is withdrawn so that a later save does not send it again.
 
                     'Salva le righe inserite per IDT aggiornato
                     For Each dato As DocumentiD In DOCDBindingSource.List
@@ -164,6 +163,12 @@ Partial Public Class viewCreaOrdine
                         dato.DataIns = Now()
                         ctx.DocumentiD.InsertOnSubmit(dato)
                     Next
+                    Try
+                        ctx.SubmitChanges()
+                    Catch
+                        ctx.DocumentiT.DeleteOnSubmit(newOrdineT)
+                        Throw
+                    End Try
                 Else    'Se è un'ordine gia esistente
 
                     'Recupera oggetto
