@@ -317,7 +317,7 @@ Partial Public Class viewCreaOrdine
                         CType(gridDocumenti.GetRow.DataRow, DocumentiT).Stato = If(importa = False, Manager.OrdiniManager.statoExportOrdine.EXP.ToString, Manager.OrdiniManager.statoExportOrdine.IMP.ToString)
                         ctx.SubmitChanges()
                     Catch ex As Exception
-
+                        Throw
                     End Try
 
                     ' When only pending documents are shown, the processed one leaves the list. If
