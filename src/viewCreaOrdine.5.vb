@@ -93,10 +93,11 @@ Partial Public Class viewCreaOrdine
                         frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
                     ElseIf Articolo <> "NESSUNA SELEZIONE" And Articolo <> "" Then
                         ' The force-existing checkbox is passed inverted as the last argument.
-                        Dim dlgSTC As New SelectTaglieColori(Articolo, Nothing, dlgTC.Anno, dlgTC.Stagione, False, False, Not chkForzaArticoliEsistenti.Checked)
-                        dlgSTC.ShowDialog(Me)
+                        Using dlgSTC As New SelectTaglieColori(Articolo, Nothing, dlgTC.Anno, dlgTC.Stagione, False, False, Not chkForzaArticoliEsistenti.Checked)
+                            dlgSTC.ShowDialog(Me)
 
-                        ArticoloScelto = dlgSTC.ArticoliSelezionati
+                            ArticoloScelto = dlgSTC.ArticoliSelezionati
+                        End Using
                     End If
                 End If
                 dlgTC.Dispose()
@@ -118,6 +119,8 @@ Partial Public Class viewCreaOrdine
             Catch ex As Exception
                 frmDorvoRio.segnalaErrore("Impossibile visualizzazione i dati di disponibilità Taglia/Colore.")
                 MyLog.SystemError("viewMoMa", "Errore nella visualizzazione dei dati di disponibilità.", ex)
+            Finally
+                If dlgTC IsNot Nothing Then dlgTC.Dispose()
             End Try
         Finally
             ' This resets validaDati to True even when a dialog or a row write throws.
@@ -392,6 +395,7 @@ Partial Public Class viewCreaOrdine
     ''' </summary>
     Private Sub AggiungiRigheArticoli(ByRef lstArticolo As List(Of SelectTaglieColori.ArticoloSelezionato), Optional ByVal nonEsistente As Boolean = False)
         Dim frmSW As New frmSplashWait()
+        Dim bindingSospeso As Boolean = False
         If DOCDBindingSource.Count > 0 Then
             If frmMsgBox.MostraMessaggio("Sovrascrivo i dati inseriti?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then
                 DOCDBindingSource.Clear()
@@ -418,6 +422,7 @@ Partial Public Class viewCreaOrdine
                 ' Binding is suspended and validaDati is cleared so the grid does not refresh or
                 ' check data for each added record. Both are restored after the loop.
                 gridRighe.SuspendBinding()
+                bindingSospeso = True
                 For Each itemart As SelectTaglieColori.ArticoloSelezionato In lstArticolo
                     Dim num As New DocumentiD
                     Dim articolo As New Manager.ArticoliManager.Articolo(itemart.IdArticolo)
@@ -502,6 +507,7 @@ Partial Public Class viewCreaOrdine
                 Next
                 validaDati = True
                 gridRighe.ResumeBinding()
+                bindingSospeso = False
                 ' After the rows are bound again, this moves to the first placeholder line so
                 ' unmatched codes are shown to the user.
                 gridRighe.Find(gridRighe.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.Equal, ART_NON_ESISTENTE, -1, 1)
@@ -511,6 +517,10 @@ Partial Public Class viewCreaOrdine
             ' and restores the cursor.
             Throw New Exception("Errore nel carico del file di testo nei trasferimenti", exImp)
         Finally
+            If bindingSospeso Then
+                validaDati = True
+                gridRighe.ResumeBinding()
+            End If
             frmSW.Close()
             frmSW.Dispose()
             frmSW = Nothing
