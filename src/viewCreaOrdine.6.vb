@@ -73,15 +73,16 @@ Partial Public Class viewCreaOrdine
         ' Only articles whose Stato is "Visibile" are offered.
         cmdSelezioneArticoloTaglia.Parameters("@StatoArticolo").Value = "Visibile"
 
-        Dim frmSelezione As New SelectDialog(cmdSelezioneArticoloTaglia, VisibleColsArticoloTaglia, False, Nothing, CFGManager.BeepSuRichiestaTagliaColore, False, True)
-        frmSelezione.ShowDialog(Me)
+        Using frmSelezione As New SelectDialog(cmdSelezioneArticoloTaglia, VisibleColsArticoloTaglia, False, Nothing, CFGManager.BeepSuRichiestaTagliaColore, False, True)
+            frmSelezione.ShowDialog(Me)
 
-        If frmSelezione.DialogResult = System.Windows.Forms.DialogResult.OK Then
-            Return frmSelezione.TagliaArticoloSelezionato
-        Else
-            ' A cancelled dialog returns Nothing, which callers must handle.
-            Return Nothing
-        End If
+            If frmSelezione.DialogResult = System.Windows.Forms.DialogResult.OK Then
+                Return frmSelezione.TagliaArticoloSelezionato
+            Else
+                ' A cancelled dialog returns Nothing, which callers must handle.
+                Return Nothing
+            End If
+        End Using
     End Function
 
     ''' <summary>
@@ -106,14 +107,15 @@ Partial Public Class viewCreaOrdine
         Me.cmdSelezioneArticoloTagliaColore.Parameters("@Taglia").Value = taglia
         Me.cmdSelezioneArticoloTagliaColore.Parameters("@StatoArticolo").Value = "Visibile"
 
-        Dim frmSelezione As New SelectDialog(cmdSelezioneArticoloTagliaColore, VisibleColsArticoloTagliaColore, False, Nothing, CFGManager.BeepSuRichiestaTagliaColore, False, True)
-        frmSelezione.ShowDialog(Me)
+        Using frmSelezione As New SelectDialog(cmdSelezioneArticoloTagliaColore, VisibleColsArticoloTagliaColore, False, Nothing, CFGManager.BeepSuRichiestaTagliaColore, False, True)
+            frmSelezione.ShowDialog(Me)
 
-        If frmSelezione.DialogResult = System.Windows.Forms.DialogResult.OK Then
-            Return frmSelezione.ColoreArticoloSelezionato
-        Else
-            Return Nothing
-        End If
+            If frmSelezione.DialogResult = System.Windows.Forms.DialogResult.OK Then
+                Return frmSelezione.ColoreArticoloSelezionato
+            Else
+                Return Nothing
+            End If
+        End Using
     End Function
 
     ''' <summary>
