@@ -113,7 +113,7 @@ Partial Public Class viewCreaOrdine
                     ' to the new record and the bound controls change. They are then written back
                     ' to both the controls and the new record.
                     Dim fornIDX As Integer = cmbFornitore.SelectedIndex
-                    Dim anno As Integer = Me.edAnnoArticolo.Value
+                    Dim anno As Integer = Me.edAnnoStagione.Value
                     Dim stagioneIDX As Integer = Me.cmbStagione.SelectedIndex
                     Dim dataDocumento As DateTime = Me.DataDocumentoCalendarCombo.Value
                     Dim numeroDocumento As String = Me.NumeroDocumentoEditBox.Text

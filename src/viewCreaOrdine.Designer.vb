@@ -556,7 +556,7 @@ Partial Class viewCreaOrdine
     '
     'edAnnoArticolo
     '
-    Me.edAnnoArticolo.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.DOCTBindingSource, "Anno", True))
+    Me.edAnnoArticolo.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.DOCTBindingSource, "Anno", True, System.Windows.Forms.DataSourceUpdateMode.Never))
     Me.edAnnoArticolo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.edAnnoArticolo.Location = New System.Drawing.Point(726, 14)
     Me.edAnnoArticolo.Maximum = 2099
