@@ -77,7 +77,7 @@ Partial Public Class viewCreaPL
             ' same choices.
             CType(Me.gridDocumenti.DropDowns("Negozio"), GridEXDropDown).SetDataBinding(lstNegLst, "Negozio")
         Catch ex As Exception
-
+            MyLog.SystemError("viewCreaPL", "Errore nel caricamento dei negozi", ex)
         Finally
             ' Clearing the locals does not unbind the list from the controls.
             lstNegLst = Nothing
@@ -94,7 +94,7 @@ Partial Public Class viewCreaPL
             Me.cmbFornitore.DataSource = lstClientiLst
             CType(Me.gridDocumenti.DropDowns("Fornitore"), GridEXDropDown).SetDataBinding(lstClientiLst, "Fornitore")
         Catch ex As Exception
-
+            MyLog.SystemError("viewCreaPL", "Errore nel caricamento dei fornitori", ex)
         Finally
             lstClientiLst = Nothing
             lstFornitori = Nothing
@@ -112,8 +112,8 @@ Partial Public Class viewCreaPL
                      True, False)
         ' With size and colour disabled, an untouched row whose size and colour still hold the
         ' configured defaults is treated as empty.
-        Dim tagliaDefault As Boolean = If(rigaNonValida AndAlso Manager.CFGManager.DisabilitaTagliaColore = True AndAlso gridRighe.GetValue("Taglia").ToString() = Manager.CFGManager.TagliaDefault AndAlso
-                    gridRighe.GetValue("Colore").ToString = Manager.CFGManager.ColoreDefault,
+        Dim tagliaDefault As Boolean = If(rigaNonValida AndAlso Manager.CFGManager.DisabilitaTagliaColore = True AndAlso Convert.ToString(gridRighe.GetValue("Taglia")) = Manager.CFGManager.TagliaDefault AndAlso
+                    Convert.ToString(gridRighe.GetValue("Colore")) = Manager.CFGManager.ColoreDefault,
                      True, False)
 
         ' Empty rows are dropped instead of validated, so leaving a blank new row does not raise
