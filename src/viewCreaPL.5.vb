@@ -393,7 +393,7 @@ Partial Public Class viewCreaPL
                             ctx.SubmitChanges()
 
                         Catch ex As Exception
-
+                            Throw
                         End Try
 
                         ' While only pending documents are listed, the processed one is removed
@@ -409,7 +409,7 @@ Partial Public Class viewCreaPL
                         If importa Then
                             frmMsgBox.MostraMessaggio("PackingList importata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                         Else
-                            frmMsgBox.MostraMessaggio("PackingList esportata nel file " & filenamePL, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                            frmMsgBox.MostraMessaggio("PackingList esportata nel file " & filename(0), frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                         End If
                     Else
                         frmMsgBox.MostraMessaggio("Errore nella creazione/importazione dell PackingList: controlla la vista Log per i dettagli.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
