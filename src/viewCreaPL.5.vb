@@ -40,7 +40,7 @@ Partial Public Class viewCreaPL
                     ' Captured before AddNew, after which the controls are set again and the
                     ' values written straight to the new entity.
                     fornitoreOriginele = cmbFornitore.SelectedIndex
-                    indiceAnno = edAnnoArticolo.Value
+                    indiceAnno = edAnnoStagione.Value
                     indiceStagione = cmbStagione.SelectedIndex
                     dataPL = DataDocumentoCalendarCombo.Value
                     nrDDT = (NumeroDocumentoEditBox.Text)
@@ -55,7 +55,7 @@ Partial Public Class viewCreaPL
                     cmbFornitore.SelectedIndex = fornitoreOriginele
                     CType(DOCTBindingSource.Current, DocumentiT).Fornitore = CType(cmbFornitore.Value, String)
 
-                    edAnnoArticolo.Value = indiceAnno
+                    edAnnoStagione.Value = indiceAnno
                     CType(DOCTBindingSource.Current, DocumentiT).Anno = CStr(indiceAnno)
 
                     cmbStagione.SelectedIndex = indiceStagione

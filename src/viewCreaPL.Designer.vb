@@ -558,7 +558,6 @@ Partial Class viewCreaPL
         '
         'edAnnoArticolo
         '
-        Me.edAnnoArticolo.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.DOCTBindingSource, "Anno", True))
         Me.edAnnoArticolo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.edAnnoArticolo.Location = New System.Drawing.Point(640, 15)
         Me.edAnnoArticolo.Maximum = 2099
