@@ -14,9 +14,9 @@ Partial Public Class viewFatture
                 Return CType(cmd.ExecuteScalar(), Integer)
             End Using
         Catch ex As Exception
-            ' Any failure (connection or query) returns 0, which looks the same as having no saved
-            ' invoices.
-            Return 0
+            ' Any failure (connection or query) is logged and passed on to the caller.
+            MyLog.SystemError("viewFatture", "Errore in SalvataggiEffettuati", ex)
+            Throw
         End Try
 
     End Function
