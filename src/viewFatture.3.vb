@@ -40,7 +40,7 @@ Partial Public Class viewFatture
                         ' Nothing means the article is not in the catalogue, "NESSUNA SELEZIONE"
                         ' means the user closed the search without choosing, and anything else is
                         ' the chosen article code.
-                        Dim art As String = frmDorvoRio.RicercaArticolo(gridArticoli.GetValue("Barcode").ToString, gridArticoli, False, negozioMittente.ma, "", Nothing)
+                        Dim art As String = frmDorvoRio.RicercaArticolo(e.Value.ToString, gridArticoli, False, negozioMittente.ma, "", Nothing)
                         If art Is Nothing Then
                             frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
                             gridArticoli.CancelCurrentEdit()
@@ -95,7 +95,7 @@ Partial Public Class viewFatture
 
                                 Else
                                     'non è spezzato, visualizzo il det,qta e importo
-                                    If VisualizzaArticoloScelto(ArticoloScelto, 1, 1) Then
+                                    If VisualizzaArticoloScelto(ArticoloScelto, 1, gridArticoli.CurrentRow.AbsolutePosition) Then
                                         If e.Value.ToString.Length < Manager.CFGManager.LunghezzaMinBarcode Then
                                             'scelto un articolo ma ancora senza taglia 
                                             If Not ArticoloScelto.Barcode Is Nothing AndAlso ArticoloScelto.Barcode <> "" Then
