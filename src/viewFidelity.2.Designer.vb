@@ -1109,8 +1109,8 @@ Partial Public Class viewFidelity
         '
         Me.cmdDisattivaPromoFide.Key = "cmdDisattivaPromoFide"
         Me.cmdDisattivaPromoFide.Name = "cmdDisattivaPromoFide"
-        Me.cmdDisattivaPromoFide.Shortcut = System.Windows.Forms.Shortcut.F7
-        Me.cmdDisattivaPromoFide.Text = "Disattiva Promo - F7"
+        Me.cmdDisattivaPromoFide.Shortcut = System.Windows.Forms.Shortcut.F6
+        Me.cmdDisattivaPromoFide.Text = "Disattiva Promo - F6"
         '
         'cmdEditaPromo
         '
