@@ -350,14 +350,16 @@ Public Class viewFornitori
             Dim SQL As DbCommand
 
             ' Tipo is compared with the first letter of the enum name: Fornitore gives F.
-            SQL = MyCastDB.NuovoCommand("SELECT RagioneSociale FROM Cliente WHERE Codice=@Codice AND Tipo=" & TipoCliente.Fornitore.ToString.Substring(0, 1), common.SQLDatabase.getDefaultOpenConnection)
+            SQL = MyCastDB.NuovoCommand("SELECT RagioneSociale FROM Cliente WHERE Codice=@Codice AND Tipo='" & TipoCliente.Fornitore.ToString.Substring(0, 1) & "'", common.SQLDatabase.getDefaultOpenConnection)
             SQL.Parameters.Add(MyCastDB.NuovoParametro("@Codice", MyCastDB.tipiDati.Testo, 50))
             SQL.Parameters("@Codice").Value = Codice
 
             Ragione = SQL.ExecuteScalar
 
         Catch ex As Exception
-            Ragione = Nothing
+            common.MyLog.SystemError("viewFornitori", "Errore in AssociaCodice", ex)
+            frmMsgBox.MostraMessaggio("Impossibile verificare il codice fornitore.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Return False
         End Try
 
         ' A match is ignored when its name equals the selected supplier's name, because the code
@@ -396,7 +398,7 @@ Public Class viewFornitori
 
         If Me.edEMail.Text <> "" Then
 
-            If Me.edEMail.Text.IndexOf("@") <= 0 OrElse Me.edEMail.Text.Substring(Me.edEMail.Text.IndexOf("@")).IndexOf(".") < Me.edEMail.Text.IndexOf("@") OrElse Me.edEMail.Text.Substring(Me.edEMail.Text.LastIndexOf(".") + 1).Length < 2 Then
+            If Me.edEMail.Text.IndexOf("@") <= 0 OrElse Me.edEMail.Text.Substring(Me.edEMail.Text.IndexOf("@")).IndexOf(".") < 0 OrElse Me.edEMail.Text.Substring(Me.edEMail.Text.LastIndexOf(".") + 1).Length < 2 Then
 
                 frmMsgBox.MostraMessaggio("Indirizzo mail non corretto.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
                 ' Focus returns to the field so the address can be corrected.
