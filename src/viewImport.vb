@@ -297,14 +297,16 @@ Public Class viewImport : Inherits viewBase
                                 MyLog.UserError("viewImport", "Il negozio """ & negozio.Descrizione & """ non ha la stessa versione del server !(versione negozio " & VersioneFiglio.ToString() & ", versione server " & VersionePadre.ToString() & ")", Nothing)
                                 setError = True
                             Else
-                                If DataTable.Rows(0).Item(1) Is Nothing OrElse CStr(DataTable.Rows(0).Item(1)) = String.Empty Then
+                                If DataTable.Rows(0).Item(1) Is Nothing OrElse IsDBNull(DataTable.Rows(0).Item(1)) OrElse CStr(DataTable.Rows(0).Item(1)) = String.Empty Then
+                                    dtMin = Date.MinValue
 
                                 Else
                                     ' When TryParse fails the date is Date.MinValue, which the
                                     ' checks before saving treat as no date.
                                     DateTime.TryParse(DataTable.Rows(0).Item(1), dtMin)
                                 End If
-                                If DataTable.Rows(0).Item(2) Is Nothing OrElse CStr(DataTable.Rows(0).Item(2)) = String.Empty Then
+                                If DataTable.Rows(0).Item(2) Is Nothing OrElse IsDBNull(DataTable.Rows(0).Item(2)) OrElse CStr(DataTable.Rows(0).Item(2)) = String.Empty Then
+                                    dtMax = Date.MinValue
 
                                 Else
                                     DateTime.TryParse(DataTable.Rows(0).Item(2), dtMax)
