@@ -26,6 +26,9 @@ Partial Public Class viewInventario
                 frmMsgBox.MostraMessaggio("Inserire tutti i campi Codice Taglia Colore Anno Stagione ", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 Exit Sub
             End If
+            ' A numeric year is compared as stored, padded: "5" finds "05".
+            Dim annoPad As String = txtAnno.Text
+            If IsNumeric(txtAnno.Text) Then annoPad = String.Format("{0:00}", CInt(txtAnno.Text))
             Dim movTrovato As DBMovimentiInventario
             ' A new data context for each entry makes the lookup read current rows and drops any
             ' insert left pending by an earlier failed save.
@@ -45,12 +48,20 @@ Partial Public Class viewInventario
                         Select mov).FirstOrDefault
                 Else
                     movTrovato = (From mov In DB.DBMovimentiInventario
-                        Where mov.Codice = txtCodice.Text And mov.TG = CStr(cmbTaglia.Value) And mov.CL = CStr(cmbColore.Value) And mov.Anno = txtAnno.Text And mov.Stagione = CStr(cmbStagione.Value) And mov.IDNegozio = IDNegozio
+                        Where mov.Codice = txtCodice.Text And mov.TG = CStr(cmbTaglia.Value) And mov.CL = CStr(cmbColore.Value) And mov.Anno = annoPad And mov.Stagione = CStr(cmbStagione.Value) And mov.IDNegozio = IDNegozio
                         Select mov).FirstOrDefault
                 End If
             End If
 
             If movTrovato Is Nothing Then
+                If IsNumeric(txtAnno.Text) = False Then
+                    frmMsgBox.MostraMessaggio("Immettere un valore valido per l'anno.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                    Exit Sub
+                End If
+                If IsNumeric(txtPrezzo.Text) = False Then
+                    frmMsgBox.MostraMessaggio("Immettere un valore valido per il prezzo.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                    Exit Sub
+                End If
                 Dim movtmp As New DBMovimentiInventario
                 movtmp.IDNegozio = IDNegozio
                 movtmp.IDInventario = NumeroInventario
@@ -104,7 +115,7 @@ Partial Public Class viewInventario
             cmbStagione.Value = Nothing
             txtDescrizione.Text = ""
             txtPrezzo.Text = "0.00"
-            txtViewQta.Text = txtQuantita.Text
+            txtViewQta.Text = CStr(tmpQta)
             ' Quantity returns to 1 so the next scan counts a single piece by default.
             txtQuantita.Text = "1"
             txtIdArticolo.Text = ""
