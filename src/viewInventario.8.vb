@@ -64,7 +64,7 @@ Partial Public Class viewInventario
                 oldGiacenzaInData = oldGiacenzaInData.AddHours(23 - oldGiacenzaInData.Hour)
 
                 Dim appQuery = From app In DB.DBMovimentiInventario _
-                                Where app.IDNegozio = IDNegozio
+                                Where app.IDNegozio = IDNegozio And app.IDInventario = NumeroInventario
 
                 Dim FileStampaInventario As String
                 Dim FileBackupInventario As String
@@ -81,80 +81,83 @@ Partial Public Class viewInventario
                 FileStampaInventario = IO.Path.Combine(FileBackupInventario, NumeroInventario.ToString & "_" & Replace(DataInventario, "/", "-") & "_LOG_" & IDNegozio & Now.ToString("yyyyMMdd-hhmmss") & ".INV")
 
                 wr = System.IO.File.CreateText(FileStampaInventario)
-                wr.WriteLine("IDArticolo" & vbTab & "Codice" & vbTab & "Taglia" & vbTab & "Colore" & vbTab & "Anno" & vbTab & "Stagione" & vbTab & "GiacenzaInData" & vbTab & "Quantita" & vbTab & "Carico in Periodo" & vbTab & "Vendita In Periodo" & vbTab & "Modifica" & vbTab & "Forza A 0" & vbTab & "Aggiunto")
-                For Each dr In appQuery
-                    CMD.Parameters("@IdArticolo").Value = dr.IDArticolo
-                    cmdSelectMov = CMD.ExecuteReader
-                    resultMsgBox = cmdSelectMov.Read
-                    If resultMsgBox Then
+                Try
+                    wr.WriteLine("IDArticolo" & vbTab & "Codice" & vbTab & "Taglia" & vbTab & "Colore" & vbTab & "Anno" & vbTab & "Stagione" & vbTab & "GiacenzaInData" & vbTab & "Quantita" & vbTab & "Carico in Periodo" & vbTab & "Vendita In Periodo" & vbTab & "Modifica" & vbTab & "Forza A 0" & vbTab & "Aggiunto")
+                    For Each dr In appQuery
+                        CMD.Parameters("@IdArticolo").Value = dr.IDArticolo
+                        cmdSelectMov = CMD.ExecuteReader
+                        resultMsgBox = cmdSelectMov.Read
+                        If resultMsgBox Then
 
-                        income = cmdSelectMov.Item(0)
-                        outcome = cmdSelectMov.Item(1)
+                            income = cmdSelectMov.Item(0)
+                            outcome = cmdSelectMov.Item(1)
 
-                        Dim datoDaAggiungere As Integer
-                        Dim forzaA0 As String
+                            Dim datoDaAggiungere As Integer
+                            Dim forzaA0 As String
 
-                        Dim inPositivo As Nullable(Of Boolean)
+                            Dim inPositivo As Nullable(Of Boolean)
 
-                        ' True when stock in date is not negative but would drop below zero once
-                        ' the net movement is taken out. For example, giacenza 2, income 5,
-                        ' outcome 1 gives 2 - 4 = -2, so the item is forced to 0 and marked "*".
-                        inPositivo = dr.GiacenzaInData >= 0 And dr.GiacenzaInData - (income - outcome) < 0
-                        If inPositivo Then
-
-
-                            datoDaAggiungere = 0
-                            forzaA0 = "*"
-                        Else
-                            ' Logged adjustment is the negated net movement, e.g. income 5,
-                            ' outcome 1 gives -4.
-                            datoDaAggiungere = -(income - outcome)
-                            forzaA0 = ""
-
-                        End If
-
-
-                        ' The header has one more column than this row, so Aggiunto stays empty.
-                        wr.WriteLine(dr.IDArticolo.ToString & vbTab & dr.Codice.ToString & vbTab & dr.TG.ToString & vbTab & dr.CL.ToString & vbTab & dr.Anno.ToString & vbTab & dr.Stagione.ToString & vbTab & dr.GiacenzaInData.ToString & vbTab & dr.Quantita.ToString & vbTab & income.ToString & vbTab & outcome.ToString & vbTab & datoDaAggiungere & vbTab & forzaA0 & vbTab)
-
-                        ' Items with no loads and no sales in the period keep their quantity
-                        ' unchanged.
-                        If income <> 0 Or outcome <> 0 Then
-
-                            ' Same test as above, repeated so the quantity change matches what the
-                            ' log row just recorded.
+                            ' True when stock in date is not negative but would drop below zero once
+                            ' the net movement is taken out. For example, giacenza 2, income 5,
+                            ' outcome 1 gives 2 - 4 = -2, so the item is forced to 0 and marked "*".
                             inPositivo = dr.GiacenzaInData >= 0 And dr.GiacenzaInData - (income - outcome) < 0
-
-
-                            'segnalazione futuro inventario
                             If inPositivo Then
 
 
-                                ' Written before Quantita is zeroed, so the FUTURE file keeps the
-                                ' quantity as it was counted, under the old date.
-                                SegnalaFuturoInventario(dr, dataInventarioSlash, NumeroInventario)
-                                dr.Quantita = 0
-
+                                datoDaAggiungere = 0
+                                forzaA0 = "*"
                             Else
-                                ' Net movement is taken off the counted quantity, e.g. Quantita
-                                ' 10, income 5, outcome 1 gives 6.
-                                dr.Quantita = dr.Quantita - (income - outcome)
-                            End If
-                        End If
-                        ' Runs for every item the reader returned, even with no movement. The old
-                        ' yyyyMMdd text in DescInv is swapped for the new one.
-                        dr.DescInv = dr.DescInv.Replace(datePartAppoggio, DataInventario)
-                    End If
-                    ' The same command is reused for every item, so the reader must be closed
-                    ' before the next ExecuteReader on this connection.
-                    cmdSelectMov.Close()
-                Next
-                wr.Close()
-                ' With no rows cmdSelectMov is still Nothing. The Try absorbs the failed Close.
-                Try
-                    cmdSelectMov.Close()
-                Catch ex As Exception
+                                ' Logged adjustment is the negated net movement, e.g. income 5,
+                                ' outcome 1 gives -4.
+                                datoDaAggiungere = -(income - outcome)
+                                forzaA0 = ""
 
+                            End If
+
+
+                            ' The header has one more column than this row, so Aggiunto stays empty.
+                            wr.WriteLine(dr.IDArticolo.ToString & vbTab & dr.Codice.ToString & vbTab & dr.TG.ToString & vbTab & dr.CL.ToString & vbTab & dr.Anno.ToString & vbTab & dr.Stagione.ToString & vbTab & dr.GiacenzaInData.ToString & vbTab & dr.Quantita.ToString & vbTab & income.ToString & vbTab & outcome.ToString & vbTab & datoDaAggiungere & vbTab & forzaA0 & vbTab)
+
+                            ' Items with no loads and no sales in the period keep their quantity
+                            ' unchanged.
+                            If income <> 0 Or outcome <> 0 Then
+
+                                ' Same test as above, repeated so the quantity change matches what the
+                                ' log row just recorded.
+                                inPositivo = dr.GiacenzaInData >= 0 And dr.GiacenzaInData - (income - outcome) < 0
+
+
+                                'segnalazione futuro inventario
+                                If inPositivo Then
+
+
+                                    ' Written before Quantita is zeroed, so the FUTURE file keeps the
+                                    ' quantity as it was counted, under the old date.
+                                    SegnalaFuturoInventario(dr, dataInventarioSlash, NumeroInventario)
+                                    dr.Quantita = 0
+
+                                Else
+                                    ' Net movement is taken off the counted quantity, e.g. Quantita
+                                    ' 10, income 5, outcome 1 gives 6.
+                                    dr.Quantita = dr.Quantita - (income - outcome)
+                                End If
+                            End If
+                            ' Runs for every item the reader returned, even with no movement. The old
+                            ' yyyyMMdd text in DescInv is swapped for the new one.
+                            dr.DescInv = dr.DescInv.Replace(datePartAppoggio, DataInventario)
+                        End If
+                        ' The same command is reused for every item, so the reader must be closed
+                        ' before the next ExecuteReader on this connection.
+                        cmdSelectMov.Close()
+                    Next
+                Finally
+                    wr.Close()
+                    ' With no rows cmdSelectMov is still Nothing. The Try absorbs the failed Close.
+                    Try
+                        cmdSelectMov.Close()
+                    Catch ex As Exception
+
+                    End Try
                 End Try
 
                 Try
@@ -222,14 +225,17 @@ Partial Public Class viewInventario
         Dim percorso As String = IO.Path.GetDirectoryName(Application.ExecutablePath)
         Dim archiveB As String = IO.Path.Combine(percorso, "Archive")
         archiveB = IO.Path.Combine(percorso, "Inventari")
-        FileBackupInventario = IO.Path.Combine(archiveB, idNegozioFile.ToString & "_" & Replace(DataInventario, "/", "-") & "_BACKUP_" & IDNegozio & ".INV")
+        FileBackupInventario = IO.Path.Combine(archiveB, intIDInventario.ToString & "_" & Replace(DataInventario, "/", "-") & "_BACKUP_" & IDNegozio & ".INV")
         wr = System.IO.File.CreateText(FileBackupInventario)
-        lists = From appRiga In DB.DBMovimentiInventario Where appRiga.IDInventario = intIDInventario
+        Try
+            lists = From appRiga In DB.DBMovimentiInventario Where appRiga.IDInventario = intIDInventario
 
-        For Each dr In lists
-            SalvaRigaInventarioSuFile(dr, wr)
-        Next
-        wr.Close()
+            For Each dr In lists
+                SalvaRigaInventarioSuFile(dr, wr)
+            Next
+        Finally
+            wr.Close()
+        End Try
     End Sub
 
     ''' <summary>
