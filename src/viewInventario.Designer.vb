@@ -1025,8 +1025,8 @@ Partial Class viewInventario
         '
         Me.cmdImportaFileInventario.Key = "cmdImportaFileInventario"
         Me.cmdImportaFileInventario.Name = "cmdImportaFileInventario"
-        Me.cmdImportaFileInventario.Shortcut = System.Windows.Forms.Shortcut.F4
-        Me.cmdImportaFileInventario.Text = "Importa File Inv. - F4"
+        Me.cmdImportaFileInventario.Shortcut = System.Windows.Forms.Shortcut.F6
+        Me.cmdImportaFileInventario.Text = "Importa File Inv. - F6"
         '
         'cmdNuovoInventario
         '
@@ -1248,6 +1248,7 @@ Partial Class viewInventario
         Me.BindingNavigator1.CountItem = Me.BindingNavigatorCountItem
         Me.BindingNavigator1.DeleteItem = Nothing
         Me.BindingNavigator1.Dock = System.Windows.Forms.DockStyle.None
+        Me.BindingNavigator1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2})
         Me.BindingNavigator1.Location = New System.Drawing.Point(55, 381)
         Me.BindingNavigator1.MoveFirstItem = Me.BindingNavigatorMoveFirstItem
         Me.BindingNavigator1.MoveLastItem = Me.BindingNavigatorMoveLastItem
