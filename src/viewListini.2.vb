@@ -7,6 +7,7 @@ Partial Public Class viewListini
 #Region "Supporto"
 
     Private Sub aggiungiArticoli()
+        Dim bindingSospeso As Boolean = False
         Try
             If ListinoDBindingSource.DataSource IsNot Nothing AndAlso listinosel IsNot Nothing Then
                 Cursor.Current = Cursors.WaitCursor
@@ -15,6 +16,7 @@ Partial Public Class viewListini
                     ' Paired with ResumeBinding below, so the grid does not redraw while rows are
                     ' being built.
                     grdListino.SuspendBinding()
+                    bindingSospeso = True
 
                     'Accodo i nuovi articoli
                     Dim imp As New List(Of ctxLST_Articolo)
@@ -51,6 +53,7 @@ Partial Public Class viewListini
                     ListinoDBindingSource.DataSource = listinosel.righe
                     grdListino.DataSource = ListinoDBindingSource
                     grdListino.ResumeBinding()
+                    bindingSospeso = False
                     grdListino.Refresh()
                     grdArticoli.UnCheckAllRecords()
                 End If
@@ -59,6 +62,8 @@ Partial Public Class viewListini
                 Exit Sub
             End If
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewListini", "Errore in aggiungiArticoli", ex)
+            If bindingSospeso Then grdListino.ResumeBinding()
             Exit Sub
         Finally
             ' Runs on every exit, including Exit Sub and exceptions, so the wait cursor never
