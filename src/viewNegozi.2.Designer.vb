@@ -781,7 +781,7 @@ Partial Class viewNegozi
     '
     Me.ModificaStagione.Key = "ModificaStagione"
     Me.ModificaStagione.Name = "ModificaStagione"
-    Me.ModificaStagione.Shortcut = System.Windows.Forms.Shortcut.ShiftF9
+    Me.ModificaStagione.Shortcut = System.Windows.Forms.Shortcut.F9
     Me.ModificaStagione.Text = "Modifica St. - F9 |"
     '
     'ModificaStagione1
