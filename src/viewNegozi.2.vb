@@ -41,11 +41,11 @@ Partial Public Class viewNegozi
             Exit Sub
         End If
 
-        ' A code already stored under a different shop blocks the save only while editing, since
-        ' the check also requires mNegozio to be set. Re-saving the shop's own code passes because
+        ' A code already stored blocks the save when creating, and when editing if it belongs to a
+        ' different shop. Re-saving the shop's own code passes because
         ' the two ma values match.
         nuovoNeg = ns.leggiNegozio(edCodice.Text)
-        If Not nuovoNeg Is Nothing AndAlso Not mNegozio Is Nothing AndAlso nuovoNeg.ma <> mNegozio.ma Then
+        If Not nuovoNeg Is Nothing AndAlso (mNegozio Is Nothing OrElse nuovoNeg.ma <> mNegozio.ma) Then
             'solo se è un'altro negozio diverso da quello in edit
             frmMsgBox.MostraMessaggio("Codice Negozio già presente. Impossibile salvare i dati.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             Exit Sub
@@ -65,7 +65,7 @@ Partial Public Class viewNegozi
         ' returns False, the save is abandoned and focus returns to the VAT combo.
         If codIva IsNot Nothing AndAlso codIva <> CFGManager.IVA Then
             If frmMsgBox.MostraMessaggio("Hai selezionato un codice iva diverso da " & CFGManager.IVA & vbCrLf _
-                                         & "Vuoi applicare l'iva " & codIva & " per il negozio?", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si) = False Then
+                                         & "Vuoi applicare l'iva " & codIva & " per il negozio?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si) = False Then
 
                 cmbIva.Focus()
                 Exit Sub
@@ -412,12 +412,17 @@ Partial Public Class viewNegozi
     ''' when the dialog returns OK.
     ''' </summary>
     Private Sub AggiungiOperatore()
+        If mNegozio Is Nothing Then
+            frmMsgBox.MostraMessaggio("Nessun Negozio selezionato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Exit Sub
+        End If
         Dim FrmO As New frmNuovoOperatore(mNegozio.ma, Nothing)
 
         FrmO.ShowDialog(frmDorvoRio)
         If FrmO.DialogResult = Windows.Forms.DialogResult.OK Then
             CaricaOperatori()
         End If
+        FrmO.Dispose()
     End Sub
 
     Private Sub RimuoviOperatore()
@@ -439,6 +444,7 @@ Partial Public Class viewNegozi
                 If FrmO.DialogResult = Windows.Forms.DialogResult.OK Then
                     CaricaOperatori()
                 End If
+                FrmO.Dispose()
             Else
                 frmMsgBox.MostraMessaggio("Nessun operatore selezionato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
 
@@ -468,6 +474,7 @@ Partial Public Class viewNegozi
                 If FrmO.DialogResult = Windows.Forms.DialogResult.OK Then
                     CaricaOperatori()
                 End If
+                FrmO.Dispose()
             Else
                 frmMsgBox.MostraMessaggio("Nessun operatore selezionato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
 
@@ -493,6 +500,7 @@ Partial Public Class viewNegozi
                 If FrmS.DialogResult = Windows.Forms.DialogResult.OK Then
                     CaricaStagioni()
                 End If
+                FrmS.Dispose()
             End If
         Catch ex As Exception
             frmMsgBox.MostraMessaggio("Errore nella creazione della nuova stagione.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
@@ -538,6 +546,7 @@ Partial Public Class viewNegozi
                     If FrmS.DialogResult = Windows.Forms.DialogResult.OK Then
                         CaricaStagioni()
                     End If
+                    FrmS.Dispose()
                 Else
                     frmMsgBox.MostraMessaggio("Nessuna stagione selezionata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
 
