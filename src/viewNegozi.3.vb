@@ -214,13 +214,15 @@ dataerrata:
     End Sub
 
     ''' <summary>
-    ''' Only the two boxes are set to show DateTime.MinValue. mNegozio.SyncDradetix and
-    ''' mNegozio.DataStartUP keep their values, and a later refused edit restores the box from them.
+    ''' The two boxes are set to show DateTime.MinValue, and mNegozio.SyncDradetix and
+    ''' mNegozio.DataStartUP take the same value, so a later refused edit restores the box from them.
     ''' </summary>
     Private Sub resettaSyncDradetix()
         If frmMsgBox.MostraMessaggio("Sei sicuro di voler annullare l'invio dati a Elverix?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = True Then
             Try
                 NGMng.ResettaSyncStrategi(mNegozio)
+                mNegozio.SyncDradetix = DateTime.MinValue
+                mNegozio.DataStartUP = DateTime.MinValue
                 dtaStartUP.Text = DateTime.MinValue.ToString
                 dtaSyncDradetix.Text = DateTime.MinValue.ToString
             Catch ex As Exception
@@ -300,7 +302,7 @@ dataerrata:
 
     ''' <summary>
     ''' Only Enter validates this box; no LostFocus handler calls it. The startup file is exported
-    ''' first, and the date is saved only if the export returned True. mNegozio.DataStartUP is not
+    ''' first, and the date is saved only if the export returned True. mNegozio.DataStartUP is
     ''' updated here on success.
     ''' </summary>
     Private Sub validaDtaStartUP()
@@ -320,6 +322,7 @@ dataerrata:
                         Dim ris As Boolean = ExportStartUPStrategy(dtaAppoggio)
                         If ris = True Then
                             NGMng.ImpostaDataStartUP(mNegozio, dtaAppoggio)
+                            mNegozio.DataStartUP = dtaAppoggio
                             resp = False
                         Else
                             ' Throwing routes an export failure to the same catch and message as a

@@ -242,10 +242,13 @@ Namespace Manager
                 End Get
             End Property
 
-            Public ReadOnly Property DataStartUP() As Nullable(Of Date)
+            Public Property DataStartUP() As Nullable(Of Date)
                 Get
                     Return mDataStartUP
                 End Get
+                Set(ByVal value As Nullable(Of Date))
+                    mDataStartUP = value
+                End Set
             End Property
 
             ''' <summary>
