@@ -83,7 +83,7 @@ Partial Public Class viewNegozi
                 ' A season with no end date is drawn up to 31/12/2222 but does not widen MaxDate,
                 ' which only follows seasons that have an end date.
                 If Not S.DataFine.HasValue Then
-                    itm.EndTime = "31/12/2222"
+                    itm.EndTime = New DateTime(2222, 12, 31)
                 Else
                     itm.EndTime = S.DataFine
                     If S.DataFine > localStatED Then
