@@ -30,12 +30,13 @@ Public Class viewOperatori
     End Sub
 
     Private Sub AggiungiOperatore()
-        Dim frm As New frmNuovoOperatore(IDNegozio)
-        frm.ShowDialog(frmDorvoRio)
-        ' The list is reloaded only when the dialog is confirmed with OK.
-        If frm.DialogResult = Windows.Forms.DialogResult.OK Then
-            CaricaOperatori()
-        End If
+        Using frm As New frmNuovoOperatore(IDNegozio)
+            frm.ShowDialog(frmDorvoRio)
+            ' The list is reloaded only when the dialog is confirmed with OK.
+            If frm.DialogResult = Windows.Forms.DialogResult.OK Then
+                CaricaOperatori()
+            End If
+        End Using
     End Sub
 
     Private Sub CancellaOperatore()
