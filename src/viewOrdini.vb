@@ -166,7 +166,7 @@ Public Class viewOrdini
             ' files" message.
             If listaFinale Is Nothing OrElse listaFinale.Count = 0 Then
                 frmMsgBox.MostraMessaggio("Nessun files ordine presente e da caricare", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-            ElseIf InErrore And Not frmDorvoRio.VisualizzaLogUtente(TempoFiltroLog, "ERRORI IN LETTURA FILE ORDINI", "ORD") Then
+            ElseIf InErrore AndAlso Not frmDorvoRio.VisualizzaLogUtente(TempoFiltroLog, "ERRORI IN LETTURA FILE ORDINI", "ORD") Then
                 frmMsgBox.MostraMessaggio("Errori in lettura file ORDINI", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             End If
             Application.DoEvents()
@@ -215,7 +215,7 @@ Public Class viewOrdini
         Catch ex As Exception
             terminatoConErrori = True
         Finally
-            If terminatoConErrori And Not frmDorvoRio.VisualizzaLogUtente(TempoFiltroLog, "ERRORI IN LETTURA FILE TABELLE ORDINI", Nothing) Then
+            If terminatoConErrori AndAlso Not frmDorvoRio.VisualizzaLogUtente(TempoFiltroLog, "ERRORI IN LETTURA FILE TABELLE ORDINI", Nothing) Then
                 frmMsgBox.MostraMessaggio("Errori caricamento TABELLE", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             End If
             Me.btnSalvaToSQL.Enabled = True
@@ -440,13 +440,14 @@ Public Class viewOrdini
                     stagione = Nothing
                     listaStagioni.Clear()
                     stagioni = Nothing
-                    ' Every row in the grid, not only the rows of fileOrd, must be OK for
-                    ' tuttiSalvati to stay True. The first non-OK row ends the scan.
+                    ' Every row of fileOrd must be OK for tuttiSalvati to stay True. The
+                    ' first non-OK row of fileOrd ends the scan.
                     For Each rigaOrdine As GridEXRow In gridTestate.GetRows
+                        If rigaOrdine.Cells("NomeFile").Value.ToString <> fileOrd Then Continue For
                         If rigaOrdine.Cells("StatoSalvataggio").Value.ToString = "OK" Then
                             ' A Nothing string equals "" in a Visual Basic comparison. So stagioni
-                            ' is taken from the first OK row met and then kept for every later row
-                            ' and file of the sweep.
+                            ' is taken from the first OK row of fileOrd and then kept for its
+                            ' later rows.
                             If stagioni = "" Then stagioni = rigaOrdine.Cells("Stagioni").Value.ToString
                             ' Reads two characters every three, starting at index 1. For a
                             ' six-character string that is characters 1-2 and 4-5.
@@ -662,7 +663,7 @@ Public Class viewOrdini
             gridTestate.MoveLast()
             Me.LblNrOrdini.Text = "N. Ordini: " & Me.gridTestate.GetCheckedRows.Length.ToString & " / " & Me.gridTestate.GetRows.Length.ToString
             riga = Nothing
-            Return Not esito
+            Return esito
         Catch ex As Exception
             fendalia.common.MyLog.SystemError("viewORD", "Errore in VisualizzaORD ", ex)
             fendalia.common.MyLog.UserError("viewORD", "Errore in visualizzazione dati Ordine: " & ex.Message & If(ex.InnerException IsNot Nothing, " (" & ex.InnerException.Message & ")", ""), Nothing)
@@ -952,6 +953,7 @@ Public Class viewOrdini
 
             End If
         Catch ex As Exception
+            Ord = Nothing
             Exit Sub
         End Try
 
