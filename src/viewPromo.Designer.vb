@@ -799,7 +799,7 @@ Partial Class viewPromo
         Me.ccNascita.IsNullDate = True
         Me.ccNascita.Location = New System.Drawing.Point(134, 406)
         Me.ccNascita.MaxDate = New Date(2049, 12, 31, 0, 0, 0, 0)
-        Me.ccNascita.MinDate = New Date(2010, 1, 1, 0, 0, 0, 0)
+        Me.ccNascita.MinDate = New Date(1900, 1, 1, 0, 0, 0, 0)
         Me.ccNascita.Name = "ccNascita"
         Me.ccNascita.Nullable = True
         Me.ccNascita.NullButtonText = "Nessuna"
@@ -1116,8 +1116,8 @@ Partial Class viewPromo
         '
         Me.cmdDisattivaPromoFide.Key = "cmdDisattivaPromoFide"
         Me.cmdDisattivaPromoFide.Name = "cmdDisattivaPromoFide"
-        Me.cmdDisattivaPromoFide.Shortcut = System.Windows.Forms.Shortcut.F7
-        Me.cmdDisattivaPromoFide.Text = "Disattiva Promo - F7"
+        Me.cmdDisattivaPromoFide.Shortcut = System.Windows.Forms.Shortcut.F6
+        Me.cmdDisattivaPromoFide.Text = "Disattiva Promo - F6"
         '
         'cmdEditaPromo
         '
