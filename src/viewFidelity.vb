@@ -88,7 +88,7 @@ Partial Public Class viewFidelity
         Me.gridFidelity.SetValue("Abilitata", True)
 
         Me.gridPromo.FilterRow.Cells("Attiva").Column.FilterRowComparison = Janus.Windows.GridEX.ConditionOperator.Equal
-        Me.gridPromo.Row = Me.gridFidelity.FilterRow.Position
+        Me.gridPromo.Row = Me.gridPromo.FilterRow.Position
         Me.gridPromo.SetValue("Attiva", True)
 
     End Sub
@@ -162,6 +162,7 @@ Partial Public Class viewFidelity
                 ' With no promo on the card, the panel is cleared and all card movements are
                 ' listed before the empty list is bound.
                 If elencoPromo Is Nothing OrElse elencoPromo.Count = 0 Then
+                    Me.PromoCardSelezionata = Nothing
                     VisualizzaPromoFidelity(Nothing)
                 End If
                 Me.gridPromo.SetDataBinding(elencoPromo, "Promo")
@@ -488,7 +489,7 @@ Partial Public Class viewFidelity
                     frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
 
                 End Try
-            Else
+            ElseIf Not PromoCardSelezionata.Attiva Then
                 frmMsgBox.MostraMessaggio("La promozione selezionata è già disattiva.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             End If
 
@@ -626,12 +627,11 @@ Partial Public Class viewFidelity
                 ' The new customer's id is read from the object passed to nuovo and linked to the
                 ' held card.
                 CardSelezionata.IDCliente = Cliente.IDCliente
+                Me.edIDCliente.Text = CardSelezionata.IDCliente
 
                 Cliente = Nothing
                 frmMsgBox.MostraMessaggio("Nuovo cliente '" & Me.edRagSociale.Text & "' creato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 aggiornaDatiFidelity()
-
-                Me.edIDCliente.Text = CardSelezionata.IDCliente
             Catch ex As Exception
                 fendalia.common.MyLog.SystemError("viewPromo", "Errore in CreaCliente", ex)
                 frmMsgBox.MostraMessaggio("Creazione cliente non riuscita.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
