@@ -116,8 +116,8 @@ Partial Public Class viewReports
                 "FETCH NEXT FROM db_cursor INTO @name, @path  " & vbCrLf & _
                 "WHILE @@FETCH_STATUS = 0  " & vbCrLf & _
                 "BEGIN  " & vbCrLf & _
-                "       SET @sql_string = N'UPDATE #tmpLoghi SET logo  = (SELECT loghi.* FROM OPENROWSET(BULK ''' + @path + ''', SINGLE_BLOB) loghi(logo)) WHERE Articolo = '''+ @name + '''' " & vbCrLf & _
-                vbTab & vbTab & "EXECUTE sp_executesql @sql_string " & vbCrLf & _
+                "       SET @sql_string = N'UPDATE #tmpLoghi SET logo  = (SELECT loghi.* FROM OPENROWSET(BULK ''' + REPLACE(@path, '''', '''''') + ''', SINGLE_BLOB) loghi(logo)) WHERE Articolo = @articolo' " & vbCrLf & _
+                vbTab & vbTab & "EXECUTE sp_executesql @sql_string, N'@articolo NVARCHAR(max)', @articolo = @name " & vbCrLf & _
                 "       FETCH NEXT FROM db_cursor INTO @name, @path    " & vbCrLf & _
                 "END  " & vbCrLf & _
                 "CLOSE db_cursor  " & vbCrLf & _
