@@ -158,7 +158,7 @@ Partial Public Class viewReports
             Else
                 If COP.Opzioni <> "" Then COP.Opzioni = vbNewLine
                 COP.Opzioni = "Stampa alla data " & DateSerial(CInt(DTa.Substring(0, 4)), CInt(DTa.Substring(4, 2)), CInt(DTa.Substring(6, 2))).ToShortDateString & " "
-                where &= " AND (OrdineT.DataOrd <= '" & Replace(DTa, "'", "''") & "')"
+                where &= " AND (OrdineT.DataOrd <= '" & Replace(DTa, "'", "''") & " 23:59:59')"
             End If
 
             ' In this method TipoCosto only sets the cover note. Values other than CM, CA and CMP
