@@ -52,7 +52,7 @@ Partial Public Class viewReports
                 Dim arrTaglie() As String = strTaglie.Split(GruppiTaglieManager.separatore)
                 strTaglie = ""
 
-                If arrTaglie.Length = 0 Then
+                If arrTaglie.Length = 0 OrElse (arrTaglie.Length = 1 AndAlso arrTaglie(0) = "") Then
                     frmMsgBox.MostraMessaggio("Nessuna taglia definita nel gruppo taglie selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
                     frmDorvoRio.objCurrentView.UnloadObjectView()
                     Return ""
