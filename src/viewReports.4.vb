@@ -25,6 +25,8 @@ Partial Public Class viewReports
                     strCondizioneNegozio &= "IDNegozio = '" & NegoziClienti(i) & "' OR "
                 Next
                 strCondizioneNegozio = " (" & strCondizioneNegozio.Substring(0, (strCondizioneNegozio.Length() - 4)) + " ) "
+            Else
+                strCondizioneNegozio = " (1 = 1) "
             End If
 
             Dim cnMgr = New ServerConnection(fendalia.common.SQLDatabase.getDefaultOpenConnection)
