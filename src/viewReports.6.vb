@@ -43,6 +43,8 @@ Partial Public Class viewReports
                     strSqlF = strSqlF & "Negozio.IDNegozio = '" & Replace(strID, "'", "''") & "' OR "
                 Next
                 strSqlF = " (" & strSqlF.Substring(0, strSqlF.Length - 4) & " ) "
+            Else
+                strSqlF = " (1=1) "
             End If
 
             If DTda <> "" Then
@@ -156,13 +158,13 @@ Partial Public Class viewReports
                         ' the row passes. CStr follows the current culture, so 2,5 is turned into
                         ' the SQL literal 2.5. The fragment ends in "AND " because it is placed
                         ' directly before the shop and date filters.
-                        strFiltroSconto = " (ABS(ScontrinoD.PrezzoFascia - " & strCampoPrezzoAttesoScontrino & ")/ScontrinoD.PrezzoFascia >= " & CStr(iValoreSconto).Replace(",", ".") & "/100.00) AND  "
+                        strFiltroSconto = " (ABS(ScontrinoD.PrezzoFascia - " & strCampoPrezzoAttesoScontrino & ")/NULLIF(ScontrinoD.PrezzoFascia, 0) >= " & CStr(iValoreSconto).Replace(",", ".") & "/100.00) AND  "
                     Else
                         strFiltroSconto = " (ABS(ScontrinoD.PrezzoFascia - " & strCampoPrezzoAttesoScontrino & ") >= " & CStr(iValoreSconto).Replace(",", ".") & ") AND  "
                     End If
                 Else
                     If bPercentuale Then
-                        strFiltroSconto = " (ABS(ScontrinoD.PrezzoAn - " & strCampoPrezzoAttesoScontrino & ")/ScontrinoD.PrezzoAn >= " & CStr(iValoreSconto).Replace(",", ".") & "/100.00) AND  "
+                        strFiltroSconto = " (ABS(ScontrinoD.PrezzoAn - " & strCampoPrezzoAttesoScontrino & ")/NULLIF(ScontrinoD.PrezzoAn, 0) >= " & CStr(iValoreSconto).Replace(",", ".") & "/100.00) AND  "
                     Else
                         strFiltroSconto = " (ABS(ScontrinoD.PrezzoAn- " & strCampoPrezzoAttesoScontrino & ") >= " & CStr(iValoreSconto).Replace(",", ".") & ") AND  "
                     End If
