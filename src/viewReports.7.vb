@@ -22,6 +22,10 @@ Partial Public Class viewReports
                 ' Cuts the last four characters, the trailing " OR ". For shops A and B this gives
                 ' " (IDNegozio = 'A' OR IDNegozio = 'B' ) ".
                 strNegozi = " (" & strNegozi.Substring(0, strNegozi.Length - 4) & " ) "
+            Else
+                frmMsgBox.MostraMessaggio("Nessun negozio selezionato!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                My.Forms.frmDorvoRio.objCurrentView.UnloadObjectView()
+                Return ""
             End If
             If DTda <> "" Then
                 strDate = strDate & " AND (Data>='" & Replace(DTda, "'", "''") & "')"
