@@ -261,7 +261,7 @@ Partial Public Class viewReports
             strJoinScontriniSingoli = " (SELECT IDScontrinoTServer AS CodiceDocumentoSingolo FROM ScontrinoD AS ScontrinoD_1 " & _
                                        "GROUP BY IDScontrinoTServer  HAVING (SUM(CASE WHEN ScontrinoD_1.TipoAzione = 'RES' THEN  " & _
                                        If(blnSoloRitiroOriginale, "0", "-1") & " * ScontrinoD_1.Quantita ELSE ScontrinoD_1.Quantita END) = 1) " & _
-                                       If(blnUsaSoloScontriniConIDOperatore, " AND (COUNT(ISNULL(IDOperatore,0)) = COUNT(IDScontrinoTServer)) ", "") & _
+                                       If(blnUsaSoloScontriniConIDOperatore, " AND (COUNT(IDOperatore) = COUNT(IDScontrinoTServer)) ", "") & _
                                        ") AS ScontriniVenditaSingola ON ScontrinoT.IDScontrinoTServer = ScontriniVenditaSingola.CodiceDocumentoSingolo INNER JOIN "
             'Aggiunge la copertinina nel caso avessi bisogno di spiegare qualcosa all'utente
             If COP.Opzioni <> "" Then COP.Opzioni = vbNewLine
@@ -350,7 +350,7 @@ Partial Public Class viewReports
             StrQueryFinale = " SELECT ScontrinoT.IDNegozio, Negozio.Descrizione, Negozio.Citta," & If(blnFiltraCassa, " ScontrinoT.NumeroCassa,", "-1 AS NumeroCassa,") & " ScontrinoT.Data,ScontrinoT.IDScontrinoTServer, ScontrinoT.IDScontrinoTClient, " & _
                 If(blnUsaSoloScontriniConIDOperatore, If(blnSoloRitiroOriginale, " CASE WHEN ScontrinoD.TipoAzione='RES' THEN 0 ELSE ScontrinoD.IDOperatore END AS IDOperatore, CASE WHEN ScontrinoD.TipoAzione='RES' THEN '[no op.]' ELSE ISNULL(Operatore.Commesso,'[no op.]') END  AS NomeOperatore, ", "ScontrinoD.IDOperatore, ISNULL(Operatore.Commesso,'[no op.]') as NomeOperatore, "), "0 AS IDOperatore, '' AS NomeOperatore, ") & _
                 " CASE WHEN ScontrinoD.TipoAzione='RES' THEN -1 * ScontrinoD.Quantita " & strPESO & " ELSE ScontrinoD.Quantita " & strPESO & " END AS Qta, " & _
-                "CASE WHEN ScontrinoD.TipoAzione='RES' THEN ScontrinoD.Importo * -1 ELSE ScontrinoD.Importo END AS QtaXPrezzo, ScontrinoD.CostoAn * ScontrinoD.Quantita AS QtaXCosto, ScontrinoT.Deduzione, " & _
+                "CASE WHEN ScontrinoD.TipoAzione='RES' THEN ScontrinoD.Importo * -1 ELSE ScontrinoD.Importo END AS QtaXPrezzo, CASE WHEN ScontrinoD.TipoAzione='RES' THEN ScontrinoD.CostoAn * ScontrinoD.Quantita * -1 ELSE ScontrinoD.CostoAn * ScontrinoD.Quantita END AS QtaXCosto, ScontrinoT.Deduzione, " & _
                 "((ScontrinoD.PrezzoAn * ScontrinoD.Quantita - ScontrinoD.Importo) * (CASE TipoAzione WHEN 'RES' THEN - 1 ELSE 1 END)) AS DeduzioneRiga, " & _
                 " Articolo.Articolo, Articolo.Taglia, Articolo.Colore, Articolo.Descrizione AS DescArticolo, ScontrinoD.AnnoAn + ScontrinoD.StagioneAn AS Stagione, " & _
                 "Articolo.Prezzo as PrezzoAnagraficaArticolo  " & _
