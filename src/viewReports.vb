@@ -986,7 +986,7 @@ Partial Public Class viewReports
                                 Case "MoMaArticolo"
                                     If Not Opzioni = "" Then Opzioni = vbCrLf
                                     Opzioni = "Stampa per numero Rettifica e Articolo"
-                                    cr.ReportDefinition.ReportObjects.Item("txtCL").ObjectFormat.EnableSuppress = True
+                                    cr.ReportDefinition.ReportObjects.Item("txtTG").ObjectFormat.EnableSuppress = True
                                     cr.ReportDefinition.ReportObjects.Item("txtCL").ObjectFormat.EnableSuppress = True
                                     cr.ReportDefinition.ReportObjects.Item("txtST").ObjectFormat.EnableSuppress = True
                                 Case "MoMaTaglia"
@@ -2384,7 +2384,7 @@ Partial Public Class viewReports
                 CrystalReportViewer1.Visible = True
             End If
             CrystalReportViewer1.Cursor = Cursors.Default
-            Windows.Forms.Cursor.Current = Cursors.WaitCursor
+            Windows.Forms.Cursor.Current = Cursors.Default
         End Try
 
     End Sub
