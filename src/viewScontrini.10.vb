@@ -164,6 +164,7 @@ Partial Public Class viewScontrini
         Cursor.Current = Cursors.WaitCursor
         Dim fTotali As New frmTotaliSC(IDNegozio, CFGManager.CassaPredefinita, Data)
         fTotali.ShowDialog(frmDorvoRio)
+        fTotali.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -281,6 +282,8 @@ Partial Public Class viewScontrini
             End If
 
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewSC", "Errore in CambiaTipoVendita", ex)
+            frmMsgBox.MostraMessaggio("Errore in cambio tipo vendita: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
         Finally
             AttivaRiga(True)
         End Try
@@ -355,6 +358,8 @@ Partial Public Class viewScontrini
             End If
 
         Catch ex As Exception
+            fendalia.common.MyLog.SystemError("viewSC", "Errore in CambiaOmaggioVendita", ex)
+            frmMsgBox.MostraMessaggio("Errore in cambio omaggio/vendita: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
         Finally
             AttivaRiga(True)
         End Try
@@ -397,6 +402,7 @@ Partial Public Class viewScontrini
                 End If
             Next
 
+            righeSelezionate.Sort(Function(a, b) b.Position.CompareTo(a.Position))
             For Each riga As GridEXRow In righeSelezionate
                 gridArticoli.Row = riga.Position
                 If gridArticoli.GetRow.RowType = RowType.Record Then
