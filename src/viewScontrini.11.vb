@@ -368,11 +368,11 @@ Partial Public Class viewScontrini
                                 e.Value = e.InitialValue
                                 gridArticoli.CancelCurrentEdit()
                             Else
+                                CodiceArticoloNonRiconosciuto = gridArticoli.GetValue("Barcode").ToString
                                 e.Value = e.InitialValue
                                 gridArticoli.CancelCurrentEdit()
 
                                 IDUltimoArticolo = Nothing
-                                CodiceArticoloNonRiconosciuto = gridArticoli.GetValue("Barcode").ToString
                                 ArticoloNonRiconosciuto = 1
                                 frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
                             End If
