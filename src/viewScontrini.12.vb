@@ -215,7 +215,7 @@ Partial Public Class viewScontrini
                 End If
             End If
         Catch ex As Exception
-            ex = ex
+            MsgBox("err applicaPromo:" + ex.Message)
         End Try
     End Sub
 
@@ -234,8 +234,8 @@ Partial Public Class viewScontrini
                 Dim qtaVenPromo As Integer = CInt(lstRow.Item(0).Cells("qtaVenPromo").Value)
 
                 Dim qtaScoPromo As Integer = CInt(lstRow.Item(0).Cells("qtaScoPromo").Value)
-                ' qtaCounter counts the discounted units still to hand out. A line is discounted
-                ' in full whenever the counter is still positive, so it can go below zero.
+                ' qtaCounter counts the discounted units still to hand out. A line longer than the
+                ' counter gets a price averaged over its units, and the counter can go below zero.
                 ' Example: qtaScoPromo 1 and a first line of 2 leave -1.
                 Dim qtaCounter As Integer = qtaScoPromo
                 Dim qtaIn As Integer = 0
@@ -262,8 +262,8 @@ Partial Public Class viewScontrini
                                 '
                                 If CDec(row.Cells("prezzoPromo").Value) > 0 Then
                                     '
-                                    prezzoPromo = CDec(row.Cells("prezzoPromo").Value)
                                     prezzo = CDec(row.Cells("PrezzoArticolo").Value)
+                                    prezzoPromo = ((CDec(row.Cells("prezzoPromo").Value) * Math.Min(qtaCounter, qtaIn)) + ((qtaIn - Math.Min(qtaCounter, qtaIn)) * prezzo)) / qtaIn
                                     deduzione = prezzo - prezzoPromo
                                     tipoAzioneRiga = CStr(row.Cells("TipoAzione").Value)
                                     '--
