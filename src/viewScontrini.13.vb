@@ -206,6 +206,9 @@ Partial Public Class viewScontrini
         Me.pnlTouch.Closed = True
         ' Only the columns recorded on opening are made visible again.
         If strElencoColonneVisibili Is Nothing = False Then
+            For intCol As Integer = 0 To Me.gridArticoli.RootTable.Columns.Count - 1
+                Me.gridArticoli.RootTable.Columns(intCol).Visible = False
+            Next intCol
             Dim oListElencoCol As List(Of String) = strElencoColonneVisibili.Split(";"c).ToList
             For intIndice As Integer = 0 To oListElencoCol.Count - 1
                 If oListElencoCol(intIndice) <> "" Then
