@@ -137,6 +137,7 @@ Partial Public Class viewScontrini
             ' Runs even when the dialog is cancelled or an error occurs, so the row is always
             ' re-enabled.
             AttivaRiga(True)
+            frmSconto.Dispose()
         End Try
 
     End Sub
