@@ -32,6 +32,7 @@ Partial Public Class viewScontrini
                     If frmSelCircuito.DialogResult = Windows.Forms.DialogResult.OK Then
                         circuito = frmSelCircuito.circuito
                     End If
+                    frmSelCircuito.Dispose()
                 ElseIf Manager.CFGManager.AbilitaCardNegozio Then
                     circuito = Manager.PromozioniManager.circuitoPromo.NEGOZIO
                 ElseIf Manager.CFGManager.AbilitaSyncFCDradetix Then
@@ -148,6 +149,7 @@ Partial Public Class viewScontrini
                                         If risp Then
                                             Dim frmEmettiBuono As New frmEmettiPromo(promoFedelity, sc.IDNegozio)
                                             frmEmettiBuono.ShowDialog()
+                                            frmEmettiBuono.Dispose()
                                         End If
                                     Else
                                         frmMsgBox.MostraMessaggio("ATTENZIONE: raggiunto il n. di " & promoFedelity.PuntiRichiesti.ToString("f0") & " punti richiesti per la promozione " & prm.DesPromo & vbCrLf & "(Punti card: " & PuntiResidui.ToString("f0") & ")",
