@@ -335,7 +335,7 @@ Partial Public Class viewScontrini
             lst = Nothing
 
         Catch ex As Exception
-
+            common.MyLog.SystemError("viewSC", "Errore in CaricaOperatoriNegozio", ex)
         End Try
     End Sub
     Private Sub VistaCaricata(ByVal Vista As String)
