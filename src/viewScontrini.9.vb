@@ -324,7 +324,7 @@ Partial Public Class viewScontrini
             dcmd.Parameters.Add(MyCastDB.NuovoParametro("@NumeroCassa", MyCastDB.tipiDati.Intero, 50))
             dcmd.Parameters.Item("@DaData").Value = DaData
             dcmd.Parameters.Item("@AData").Value = AData
-            dcmd.Parameters.Item("@IDNegozio").Value = IDNegozio
+            dcmd.Parameters.Item("@IDNegozio").Value = negozio
             dcmd.Parameters.Item("@NumeroCassa").Value = numerocassa
             Decimal.TryParse(dcmd.ExecuteScalar.ToString, risultato)
 
