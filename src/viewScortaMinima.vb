@@ -45,6 +45,9 @@ Public Class viewScortaMinima
             End Using
         Catch ex As Exception
             grdDati.DataSource = Nothing
+            If cmbScelta.SelectedValue IsNot Nothing Then
+                frmMsgBox.MostraMessaggio("Errore in fase di caricamento delle scorte minime.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            End If
         End Try
     End Sub
     Private Sub btnEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsci.Click
@@ -78,17 +81,17 @@ Public Class viewScortaMinima
                 Dim fileName As String = file.FileName
                 If (fileName <> "") Then
                     ' FileMode.Create overwrites an existing file with the same name.
-                    Dim fileStream As FileStream = New FileStream(fileName, FileMode.Create)
-                    GridEXExporter1.SheetName = "Dati_" & cmbScelta.Text
-                    GridEXExporter1.GridEX = grdDati
-                    ' Exports every row, including collapsed ones, with headers and without grid
-                    ' styles.
-                    GridEXExporter1.ExportMode = Janus.Windows.GridEX.ExportMode.AllRows
-                    GridEXExporter1.IncludeCollapsedRows = True
-                    GridEXExporter1.IncludeHeaders = True
-                    GridEXExporter1.IncludeFormatStyle = False
-                    GridEXExporter1.Export(fileStream)
-                    fileStream.Dispose()
+                    Using fileStream As FileStream = New FileStream(fileName, FileMode.Create)
+                        GridEXExporter1.SheetName = "Dati_" & cmbScelta.Text
+                        GridEXExporter1.GridEX = grdDati
+                        ' Exports every row, including collapsed ones, with headers and without grid
+                        ' styles.
+                        GridEXExporter1.ExportMode = Janus.Windows.GridEX.ExportMode.AllRows
+                        GridEXExporter1.IncludeCollapsedRows = True
+                        GridEXExporter1.IncludeHeaders = True
+                        GridEXExporter1.IncludeFormatStyle = False
+                        GridEXExporter1.Export(fileStream)
+                    End Using
                     frmMsgBox.MostraMessaggio("Esportazione avvenuta.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 Else
                     frmMsgBox.MostraMessaggio("Nessun nome inserito.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
