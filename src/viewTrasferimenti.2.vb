@@ -18,9 +18,9 @@ Partial Public Class viewTrasferimenti
                 Return cmdConta.ExecuteScalar()
             End Using
         Catch ex As Exception
-            ' Any failure, including an unreachable database, returns 0, so callers cannot tell an
-            ' error from a store with no counted transfers.
-            Return 0
+            ' Any failure, including an unreachable database, is passed on to the caller, so an
+            ' error is never mistaken for a store with no counted transfers.
+            Throw
         End Try
     End Function
 
