@@ -15,6 +15,8 @@ Imports DorvoRio.Manager.NegoziManager
 Partial Public Class viewTrasferimenti
     Inherits viewBase
 
+    Private mGrigliaArticoliAllungata As Boolean = False
+
 #Region "METODI DA PARTIAL 2"
     Private Sub CaricaNegozi()
 
@@ -279,6 +281,7 @@ Partial Public Class viewTrasferimenti
                     CambiaStagione1.Visible = Janus.Windows.UI.InheritableBoolean.False
                     lblNonInStagione.Visible = False
                     gridArticoli.Height = gridArticoli.Height + 20
+                    mGrigliaArticoliAllungata = True
                     gridArticoli.RootTable.Columns("Prezzo").Caption = "Prezzo"
                 End If
 
@@ -304,6 +307,7 @@ Partial Public Class viewTrasferimenti
                     If CreaNuovoTR(True) = False Then
                         frmDorvoRio.DatiModificati = False
                         Uscita()
+                        Exit Sub
                     End If
 
                     ' CaricaNegozi reads negozioMittente, so it must run after CreaNuovoTR has
@@ -475,6 +479,7 @@ Partial Public Class viewTrasferimenti
                     negozioMittente = NGMng.leggiNegozio(fNegozioData.IDNegozio)
                     CaricaMarchiNegozio(negozioMittente.ma)
                     DataTrasferimentoNegozio = fNegozioData.Data
+                    fNegozioData.Dispose()
                     ccDataTrasf.Value = DataTrasferimentoNegozio
 
                     If Not (ChiediStagioneArticoli OrElse DisabilitaStagione) Then
@@ -514,11 +519,15 @@ Partial Public Class viewTrasferimenti
                         CambiaStagione.Enabled = Janus.Windows.UI.InheritableBoolean.False
                         lblNonInStagione.Visible = False
 
-                        gridArticoli.Height = gridArticoli.Height + 20
+                        If Not mGrigliaArticoliAllungata Then
+                            gridArticoli.Height = gridArticoli.Height + 20
+                            mGrigliaArticoliAllungata = True
+                        End If
 
                     End If
 
                 Else
+                    fNegozioData.Dispose()
                     fNegozioData = Nothing
                     Return False
                 End If
@@ -540,6 +549,7 @@ Partial Public Class viewTrasferimenti
             If oFormSearch.DialogResult = DialogResult.OK Then
 
                 mCausale = oFormSearch.codiceCausale
+                oFormSearch.Dispose()
 
                 ' If the combo rejects the code as a value, it is shown as plain text instead.
                 Try
@@ -551,6 +561,7 @@ Partial Public Class viewTrasferimenti
                 CaricaImpostazioniTR(mCausale)
 
             Else
+                oFormSearch.Dispose()
                 oFormSearch = Nothing
                 Return False
             End If
