@@ -91,7 +91,8 @@ Partial Public Class viewTrasferimenti
                             VisualizzaArticoloScelto(New Articolo(varidArticolo), Nothing, 1D, Nothing, Nothing, 0, 1D)
                             gridArticoli.MoveNext()
                         Catch ex As Exception
-
+                            frmMsgBox.MostraMessaggio("Impossibile aggiungere l'articolo selezionato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                            MyLog.SystemError("viewTrasferimenti", "Impossibile aggiungere l'articolo selezionato per categoria.", ex)
                         End Try
 
                     End If
@@ -185,6 +186,7 @@ Partial Public Class viewTrasferimenti
             ' saving.
             frmDorvoRio.DatiModificati = True
         End If
+        f.Dispose()
     End Sub
     Private Sub selezionaCliente()
         Dim idcliente As Long = 0
@@ -196,6 +198,7 @@ Partial Public Class viewTrasferimenti
             VisualizzaDatiDestinatario(destinatario)
             frmDorvoRio.DatiModificati = True
         End If
+        f.Dispose()
     End Sub
 
     Private Sub SalvaElencoInFile(ByVal strFile As String)
@@ -284,6 +287,7 @@ Partial Public Class viewTrasferimenti
                         If ListaArticoliSelezionati.Count > 0 Then
                             Me.AggiungiRigheArticoli(ListaArticoliSelezionati)
                         End If
+                        frmSG.Dispose()
                     End If
                 End If
             End If
@@ -383,20 +387,7 @@ Partial Public Class viewTrasferimenti
                 'Se leggo solo 1 riga cancello il vettore
 
                 If (frmMsgBox.MostraMessaggio("Cancello la riga selezionata?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing)) Then
-                    ' The row's identifying values are read before Delete, because the current row
-                    ' no longer holds them afterwards.
-                    Dim varIdArticolo, varArticolo, varTaglia, varColore, varStagione As String
-                    varIdArticolo = CStr(gridArticoli.CurrentRow.Cells("IdArticolo").Value)
-                    varArticolo = CStr(gridArticoli.CurrentRow.Cells("Articolo").Value)
-                    varTaglia = CStr(gridArticoli.CurrentRow.Cells("Taglia").Value)
-                    varColore = CStr(gridArticoli.CurrentRow.Cells("Colore").Value)
-                    varStagione = CStr(gridArticoli.CurrentRow.Cells("Stagione").Value)
-
-                    gridArticoli.CurrentRow.Delete()
-
-                    aggiornaGiacenzaArticolo(varIdArticolo, varArticolo, varTaglia, varColore, varStagione)
-                    CalcolaTotale()
-                    frmDorvoRio.AbilitazioneMenu(False)
+                    CancellaRigaCorrente()
                 End If
             ElseIf gridArticoli.GetRow.RowType = Janus.Windows.GridEX.RowType.NewRecord Then
                 ' On the new-record row, a typed barcode is cleared without asking. No saved line
@@ -407,13 +398,28 @@ Partial Public Class viewTrasferimenti
 
                 ElseIf Me.AttivaRiga(False) >= 0 Then
                     If frmMsgBox.MostraMessaggio("Cancello la riga selezionata?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then
-                        gridArticoli.CurrentRow.Delete()
-                        CalcolaTotale()
-                        frmDorvoRio.AbilitazioneMenu(False)
+                        CancellaRigaCorrente()
                     End If
                 End If
             End If
         End If
+    End Sub
+
+    Private Sub CancellaRigaCorrente()
+        ' The row's identifying values are read before Delete, because the current row
+        ' no longer holds them afterwards.
+        Dim varIdArticolo, varArticolo, varTaglia, varColore, varStagione As String
+        varIdArticolo = CStr(gridArticoli.CurrentRow.Cells("IdArticolo").Value)
+        varArticolo = CStr(gridArticoli.CurrentRow.Cells("Articolo").Value)
+        varTaglia = CStr(gridArticoli.CurrentRow.Cells("Taglia").Value)
+        varColore = CStr(gridArticoli.CurrentRow.Cells("Colore").Value)
+        varStagione = CStr(gridArticoli.CurrentRow.Cells("Stagione").Value)
+
+        gridArticoli.CurrentRow.Delete()
+
+        aggiornaGiacenzaArticolo(varIdArticolo, varArticolo, varTaglia, varColore, varStagione)
+        CalcolaTotale()
+        frmDorvoRio.AbilitazioneMenu(False)
     End Sub
 
     Private Sub Uscita()
@@ -532,6 +538,7 @@ Partial Public Class viewTrasferimenti
             Finally
                 ' Focus returns to the grid whether the dialog was confirmed, cancelled or failed.
                 AttivaRiga(True)
+                frmSconto.Dispose()
             End Try
         End If
     End Sub
