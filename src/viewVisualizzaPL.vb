@@ -213,7 +213,6 @@ Public Class viewVisualizzaPL
 
         Dim err As Boolean = False
         Dim numFileCaricati As Integer
-        Dim num As Integer = 0
         Dim retList As Generic.List(Of Manager.PL) = Nothing
         Dim retlistComplete As New Generic.List(Of Manager.PL)
         Dim file As String = String.Empty
@@ -243,18 +242,9 @@ Public Class viewVisualizzaPL
 
                         retList = PLmng.CaricaDatiDaFile(file)
                         My.Application.DoEvents()
-                        ' numFileCaricati grows by one per file plus one per PL read from it, so
-                        ' it can pass numFiles. With 4 files and 3 PLs in the first, it is 4 after
-                        ' one file and perc is 100. Math.Min keeps the bar within Maximum.
+                        ' numFileCaricati grows by one per file read. Math.Min keeps the bar within
+                        ' Maximum.
                         numFileCaricati += 1
-
-                        If Not retList Is Nothing Then
-                            num = retList.Count - 1
-                            For i As Integer = 0 To num Step 1
-                                If AnnullaImport Then Exit For
-                                numFileCaricati += 1
-                            Next
-                        End If
                         ' A Nothing retList makes AddRange throw; the inner Catch sets err and the
                         ' loop goes on with the next file.
                         retlistComplete.AddRange(retList)
