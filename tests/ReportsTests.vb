@@ -41,9 +41,9 @@ Public Class ReportsTests
         Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(n, id, qta, Now.AddDays(-1), tipo, documento, prezzo, 40, 22, "A", "24", 0, 1, 0, "", riga), MovimentiManager.TipoChiamante.Server)
     End Sub
 
-    Private Sub Ordine(ByVal qta As Integer)
+    Private Sub Ordine(ByVal qta As Integer, Optional ByVal giorni As Integer = -1)
         Sql("IF NOT EXISTS (SELECT * FROM Desvar WHERE Chiave = 'RAV' AND Codice = 'C') INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('RAV', 'C', 'Campionario')")
-        Sql("INSERT INTO OrdineT (NumOrd, DataOrd, IDNegozio, Anno, Stagione, TipoCampionario) VALUES ('O1', DATEADD(day, -1, GETDATE()), @p0, '24', 'A', 'C')", n)
+        Sql("INSERT INTO OrdineT (NumOrd, DataOrd, IDNegozio, Anno, Stagione, TipoCampionario) VALUES ('O1', DATEADD(day, @p1, GETDATE()), @p0, '24', 'A', 'C')", n, giorni)
         Sql("INSERT INTO OrdineD (IDOrdineT, IDArticolo, Articolo, Taglia, Colore, Descrizione, Quantita, Costo, Prezzo) " &
             "SELECT MAX(IDOrdineT), @p0, @p1, 'M', '01', 'Art', @p2, 40, 122 FROM OrdineT WHERE IDNegozio = @p3", id, a, qta, n)
     End Sub
@@ -56,16 +56,16 @@ Public Class ReportsTests
         Movimento(qta, MovimentiManager.Movimento.TipoDocumentoEnum.PackingList, "1", CStr(riga))
     End Sub
 
-    ' A receipt of qta pieces at prezzo (list price 100) and its unload.
-    Private Function Vendita(ByVal qta As Integer, Optional ByVal prezzo As Decimal = 100, Optional ByVal card As String = Nothing) As Object
+    ' A receipt of qta pieces at prezzo (list price 100) and its unload (azione RES: a return, and its load).
+    Private Function Vendita(ByVal qta As Integer, Optional ByVal prezzo As Decimal = 100, Optional ByVal card As String = Nothing, Optional ByVal azione As String = "VEN") As Object
         Dim sc As Object = MagazzinoTests.Contatore("ScontrinoT")
         Sql("INSERT INTO ScontrinoT (IDScontrinoTServer, IDNegozio, Data, Totale, SyncCS, NumeroCassa, NumeroScontrinoCassa, Anno, Stagione, CodiceCard, Sconto, Deduzione) " &
             "VALUES (@p3, @p0, DATEADD(day, -1, GETDATE()), @p1, 'OK', 1, 1, '24', 'A', @p2, 0, 0)", n, qta * prezzo, card, sc)
         Dim riga As Object = MagazzinoTests.Contatore("ScontrinoD")
         Sql("INSERT INTO ScontrinoD (IDScontrinoDServer, IDScontrinoTServer, IDArticolo, Prezzo, Quantita, Sconto, Deduzione, Importo, TipoAzione, SyncCS, Peso, CostoAn, PrezzoAn, AnnoAn, StagioneAn, IVA, Categoria) " &
-            "VALUES (@p4, @p0, @p1, @p2, @p3, 100 - @p2, 0, @p2 * @p3, 'VEN', 'OK', 1, 40, 100, '24', 'A', 22, 0)", sc, id, prezzo, qta, riga)
+            "VALUES (@p4, @p0, @p1, @p2, @p3, 100 - @p2, 0, @p2 * @p3, @p5, 'OK', 1, 40, 100, '24', 'A', 22, 0)", sc, id, prezzo, qta, riga, azione)
         If card IsNot Nothing Then Sql("INSERT INTO ScontrinoT_Promo (IDScontrinoTServer, Tipo, Circuito, Codice) VALUES (@p0, 'FC', 'NEGOZIO', @p1)", sc, card)
-        Movimento(-qta, MovimentiManager.Movimento.TipoDocumentoEnum.Scontrino, CStr(sc), CStr(riga), prezzo)
+        Movimento(If(azione = "RES", qta, -qta), MovimentiManager.Movimento.TipoDocumentoEnum.Scontrino, CStr(sc), CStr(riga), prezzo)
         Return sc
     End Function
 
@@ -193,6 +193,18 @@ Public Class ReportsTests
         Assert.Equal(2D, CDec(r("Qta")))
         Assert.Equal(160D, CDec(r("QtaXPrezzo")))
         Assert.Equal(40D, CDec(r("DeduzioneRiga")))
+    End Sub
+
+    ' A returned piece takes its cost off, as it takes its quantity and amount off.
+    <Fact>
+    Public Sub J131_receipts_report_takes_a_returns_cost_off()
+        Dim sc As Object = Vendita(1, azione:="RES")
+        Dim f As New frmStampaScontrini
+        Conferma(f)
+        Dim r As DataRow = Report(Sub(v) v.avvia(f.NomeStampa, f.IDNegozio, "", "", f.dataDa, f.dataA, f.FiltroAggiuntivo, False, f.usaFiltriGenerali, "Articolo", False, "", "", 0, True, Nothing, Nothing, False, False, False, False)).Single(Function(x) CInt(x("IDScontrinoTServer")) = CInt(sc))
+        Assert.Equal(-1D, CDec(r("Qta")))
+        Assert.Equal(-100D, CDec(r("QtaXPrezzo")))
+        Assert.Equal(-40D, CDec(r("QtaXCosto")))
     End Sub
 
     <Fact>
@@ -399,6 +411,20 @@ Public Class ReportsTests
         Assert.Equal(7D, CDec(r("Ordinato")))
         Assert.Equal(2D, CDec(r("Venduto")))
         Assert.Equal(163.9344D, CDec(r("VendutoPrezzoImponibile")))
+    End Sub
+
+    ' Printed at a date (not by season), the report counts the orders placed during that day.
+    <Fact>
+    Public Sub J148_ordered_loaded_sold_report_counts_the_orders_of_its_last_day()
+        Ordine(7, 0)
+        Dim f As New frmStampaOrdinatoCaricatoVenduto
+        Conferma(f, Sub()
+                        Ctl(Of Janus.Windows.EditControls.UIRadioButton)(f, "optStampaCompleta").Checked = True
+                        Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "dtaAData").Value = Today
+                    End Sub)
+        Assert.False(f.StampaStagionale)
+        Dim r As DataRow = Riga(Report(Sub(v) v.avvia("OrdinatoCaricatoVenduto", f.IDNegozio, f.Anno, f.Stagione, Giorno(f, "dtaDaData"), Giorno(f, "dtaAData"), f.valorizzaPer & ";" & f.TipoCosto & ";" & f.StampaSoloOrdinato & ";" & Ctl(Of CheckBox)(f, "chkStampaImportoIvaInclusa").Checked, Ctl(Of CheckBox)(f, "chkDettaglio").Checked, f.usaFiltriGenerali, f.DettaglioFinoA, f.StampaStagionale, "", "", 0, f.TipoPercentuale, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)))
+        Assert.Equal(7D, CDec(r("Ordinato")))
     End Sub
 
     <Fact>
