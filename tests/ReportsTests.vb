@@ -86,11 +86,11 @@ Public Class ReportsTests
         v.FindForm.Close()
         Return articolo
     End Function
-    ' The article's sketch, in the folder the settings name.
-    Private Sub Figurino()
+    ' The article's sketch (or that of the article coded articolo), in the folder the settings name.
+    Private Sub Figurino(Optional ByVal articolo As String = Nothing)
         Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath, "DorvoRioFigurini") & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(cartella)
-        IO.File.WriteAllBytes(cartella & a & ".tif", {1, 2, 3})
+        IO.File.WriteAllBytes(cartella & If(articolo, a) & ".tif", {1, 2, 3})
         CFGManager.PathFileFigurini = cartella
         CFGManager.EstensioneFileFigurini = ".tif"
     End Sub
@@ -460,6 +460,19 @@ Public Class ReportsTests
         Conferma(f)
         Dim r As DataRow = Riga(Report(Sub(v) v.avvia("StatisticaArticolo", f.IDNegozio, f.Anno, f.Stagione, Giorno(f, "dtaDaData"), Giorno(f, "dtaAData"), f.StampaSoloFigurini & ";" & f.StampaOrdinato & ";" & f.TipoRiepilogo & ";" & f.ordinamentoDati & ";" & f.decrescente.ToString, False, f.usaFiltriGenerali, "Articolo", f.StampaStagionale, "", "", 0, True, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)))
         Assert.Equal(2D, CDec(r("Venduto")))
+    End Sub
+
+    ' An article whose code holds an apostrophe gets its sketch too.
+    <Fact>
+    Public Sub J151_article_situation_report_shows_the_sketch_of_a_code_with_an_apostrophe()
+        Dim b As String = "D'" & Codice()
+        Sql("INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Descrizione, Marchio, Gruppo, Famiglia, Fascia, Reparto, Anno, Stagione, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, Stato) VALUES (@p0 + 'M01', @p0, 'M', '01', 'Art ' + @p0, 'MR', '', '', '', '', '24', 'A', 40, 100, 100, 100, 100, 100, 100, 'Visibile')", b)
+        Call New MovimentiManager().nuovo(New MovimentiManager.Movimento(n, b & "M01", 4, Now.AddDays(-1), MovimentiManager.Movimento.TipoDocumentoEnum.PackingList, "1", 100, 40, 22, "A", "24", 0, 1, 0), MovimentiManager.TipoChiamante.Server)
+        Figurino(b)
+        Dim f As New frmStampaStatisticaArticolo
+        Conferma(f)
+        Dim r As DataRow = Report(Sub(v) v.avvia("StatisticaArticolo", f.IDNegozio, f.Anno, f.Stagione, Giorno(f, "dtaDaData"), Giorno(f, "dtaAData"), f.StampaSoloFigurini & ";" & f.StampaOrdinato & ";" & f.TipoRiepilogo & ";" & f.ordinamentoDati & ";" & f.decrescente.ToString, False, f.usaFiltriGenerali, "Articolo", f.StampaStagionale, "", "", 0, True, f.RaggruppaPer, f.OrdinaPer, False, False, False, False)).Single(Function(x) CStr(x("Articolo")) = b)
+        Assert.Equal(New Byte() {1, 2, 3}, CType(r("Logo"), Byte()))
     End Sub
 
     <Fact>
