@@ -441,6 +441,24 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' A promotion of three for the price of two over two lines of the same article, one piece and then two, applied:
+    ' one piece only is sold at the promotion's price, the line of two at the price averaged over its pieces.
+    <Fact>
+    Public Sub J52_promotion_over_two_lines_discounts_only_its_pieces()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaPromoArticolo = True
+        Dim promo As Integer = New Random().Next(100000, 999999)
+        TestDb.Sql("INSERT INTO ArticoliPromoT (ID, Codice, QtaVendita, QtaPromo, PrzPromo, Stato) VALUES (@p0, 'P3', 3, 1, 20, 0)", promo)
+        TestDb.Sql("INSERT INTO ArticoliPromoD (ID, IDT, Articolo, Stato) VALUES (@p0, @p0, @p1, 0)", promo, negozio & "A")
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;1", negozio & "A;2")
+            Assert.Equal(150D, Valore(v, "edTotale"))
+            Comando(v, "cmdApplicaPromo")
+            Assert.Equal(120D, Valore(v, "edTotale"))
+            Assert.Empty(r.Messaggi)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J52_head_office_promotion_applied_and_reversed_on_the_shop_till_and_saved()
         Dim negozio As String = NuovoNegozio()
