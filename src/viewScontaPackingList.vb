@@ -717,12 +717,12 @@ Public Class viewScontaPackingList
                     Me.GridEXExporter1.IncludeHeaders = True
 
                     Me.GridEXExporter1.Export(FileOut)
-                    ' Chiudo il filestream
-                    FileOut.Dispose()
 
                 Catch ex As Exception
                     Throw ex
                 Finally
+                    ' Chiudo il filestream
+                    FileOut.Dispose()
                 End Try
 
                 ' Ripristino il cursore
