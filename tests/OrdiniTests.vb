@@ -37,6 +37,26 @@ Public Class OrdiniTests
     End Sub
 
     <Fact>
+    Public Sub J92_a_file_whose_orders_are_all_saved_is_archived_beside_one_left_unticked()
+        Dim neg As String = PackingListTests.Prepara()
+        ' two order files, each received and read by Ordini > Carica before the next one comes: both wait in the
+        ' working folder
+        Dim salvato As String = FileOrdine(neg, TrasferimentiTests.Codice(), 2)
+        Dim v As viewOrdini = Nothing
+        Risponde(Sub() v = Vista("ImportaORD"))
+        Dim lasciato As String = FileOrdine(neg, TrasferimentiTests.Codice(), 5)
+        Risponde(Sub() v = Vista("ImportaORD"))
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridTestate")
+        ' only the first order ticked and saved: its file is archived, the other one's stays in the working folder to be read
+        For Each r As Janus.Windows.GridEX.GridEXRow In g.GetDataRows
+            r.CheckState = If(CStr(r.Cells("Ordine").Value) = salvato, Janus.Windows.GridEX.RowCheckState.Checked, Janus.Windows.GridEX.RowCheckState.Unchecked)
+        Next
+        Assert.Equal("Salvataggio Ordini Selezionati Completato", Risponde(Sub() Ctl(v, "btnSalvaToSQL").PerformClick()).Last)
+        Assert.Equal({lasciato}, g.GetDataRows.Select(Function(r) CStr(r.Cells("Ordine").Value)))
+        Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "WorkingDir", "Ordini")))
+    End Sub
+
+    <Fact>
     Public Sub J93_tables_loaded_from_the_order_programs_file()
         PackingListTests.Prepara()
         Dim codice As String = TrasferimentiTests.Codice().Substring(0, 6)
@@ -241,6 +261,23 @@ Public Class OrdiniTests
             g.Row -= 1
             Assert.Equal({"2024", "2024"}, {CType(g.GetRow.DataRow, DocumentiT).Anno, CStr(Ctl(v, "edAnnoStagione").Value)})
         Next
+    End Sub
+
+    <Fact>
+    Public Sub J96_the_article_year_box_leaves_the_order_s_year()
+        Dim neg As String = PackingListTests.Prepara()
+        CFGManager.StagioneCorrente = "AI2024"
+        Dim numero As String = CStr(3000000 + CInt(Date.Now.Ticks Mod 7000000))
+        Dim v As DorvoRio.viewBase = PackingListTests.DocumentoAMano("CreaORD", neg, numero, TrasferimentiTests.Codice(), 2)
+        ' the year of 'Impostazioni di inserimento/ricerca articolo' typed as 2023, and the box validated as on leaving it
+        Dim annoArticolo As Control = Ctl(v, "edAnnoArticolo")
+        annoArticolo.Focus()
+        CallByName(annoArticolo, "Value", CallType.Let, 2023)
+        Ctl(v, "gridRighe").Focus()
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(annoArticolo, {New System.ComponentModel.CancelEventArgs})
+        Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma(), Conferma())
+        ' the order keeps the season's year, as its year box shows
+        Assert.Equal({"2024", "2024"}, {CStr(TestDb.Sql("SELECT Anno FROM DocumentiT WHERE TipoDocumento = 'ORD' AND NumeroDocumento = @p0", numero)), CStr(Ctl(v, "edAnnoStagione").Value)})
     End Sub
 
     <Fact>
