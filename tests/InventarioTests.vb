@@ -4,6 +4,15 @@ Imports Xunit
 
 ' The physical inventory of a shop (JOBS.md J101-J110) through viewInventario, as the user drives it.
 Public Class InventarioTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' The view is unloaded after each case, as the program unloads (disposes) it: one left to Mono's
+    ''' finalizers at exit takes the process down, as its navigator's position box lays out a disposed toolbar.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Principale.objCurrentView.UnloadObjectView()
+    End Sub
 
     ''' <summary>The inventory view of a new shop, with the article searches the start prepares (frmDorvoRio.Init).</summary>
     Private Shared Function Inventario() As viewInventario
