@@ -106,6 +106,23 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
+    Public Sub J104_a_count_above_the_book_stock_loads_on_the_line_of_its_document()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        ' four more reads: 6 counted against 5 in stock, one piece to load
+        For i As Integer = 1 To 4
+            Ctl(v, "txtBarCode").Text = "80" & id
+            Tasto(Ctl(v, "txtBarCode"), Keys.Return)
+        Next
+        Risponde(Sub() Comando(v, "cmdConfrontaGiacenza"), Conferma, Conferma, Conferma, Conferma)
+        Risponde(Sub() Comando(v, "cmdCompletaInventario"), Conferma, Conferma, Conferma, Conferma, Conferma)
+        Assert.Equal(6D, MagazzinoTests.Giacenza(id, neg))
+        ' the load's movement points at the document line (MomaD) that loads the piece
+        Dim riga As Object = TestDb.Sql("SELECT IDMomaD FROM MomaD WHERE IDArticolo = @p0 AND TipoAzione = 'Carico' AND IDMomaT = (SELECT MAX(IDMomaT) FROM MomaT WHERE IDNegozio = @p1)", id, neg)
+        Assert.Equal(CLng(riga), CLng(TestDb.Sql("SELECT RigaDocumento FROM Movimento WHERE IDNegozio = @p0 AND IDArticolo = @p1 AND Causale = 'MoMaC'", neg, id)))
+    End Sub
+
+    <Fact>
     Public Sub J105_inventory_cancelled_only_when_confirmed()
         Dim neg As String = Nothing, id As String = Nothing
         Dim v As viewInventario = Contato(neg, id)
