@@ -50,7 +50,7 @@ Public Class viewArchivioPackingList
     End Sub
 
     ''' <summary>
-    ''' A load failure is swallowed and leaves the Fornitore drop-down without data.
+    ''' A load failure is logged and leaves the Fornitore drop-down without data.
     ''' </summary>
     Private Sub CaricaFornitori()
         Dim mngr As New Manager.ClientiManager
@@ -59,7 +59,7 @@ Public Class viewArchivioPackingList
             listaF = mngr.leggiClienti(Manager.ClientiManager.TipoCliente.Fornitore)
             Me.gridArchivio.DropDowns("Fornitore").SetDataBinding(listaF, "Fornitore")
         Catch ex As Exception
-            'Terrore in caricamento
+            fendalia.common.MyLog.SystemError("viewArchPL", "Errore nel caricamento dei fornitori", ex)
         Finally
             listaF = Nothing
             mngr = Nothing
