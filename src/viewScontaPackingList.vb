@@ -60,7 +60,7 @@ Public Class viewScontaPackingList
             Me.gridArchivio.DropDowns("Fornitore").SetDataBinding(elenco, "Fornitore")
 
         Catch ex As Exception
-
+            fendalia.common.MyLog.SystemError("viewArchPL", "Errore nel caricamento dei fornitori", ex)
         Finally
             elenco = Nothing
             mng = Nothing
