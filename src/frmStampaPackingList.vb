@@ -113,7 +113,7 @@ Public Class frmStampaPackingList
             lblFornitore.Visible = mMostraFornitori
             chkRaggruppaFornitori.Visible = mMostraFornitori
         Catch ex As Exception
-
+            fendalia.common.MyLog.SystemError("frmstampaPackingList", "Errore nel caricamento dei fornitori", ex)
         Finally
             ListaFornitori = Nothing
             clientiMgr = Nothing
