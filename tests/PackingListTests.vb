@@ -488,6 +488,26 @@ Public Class PackingListTests
     End Sub
 
     <Fact>
+    Public Sub J90_the_articles_default_year_changed_leaves_the_packing_list_s_year()
+        Dim neg As String = Prepara()
+        Dim a As String = TrasferimentiTests.Codice()
+        SyncTests.NuovoArticolo(a)
+        Dim numero As String = CStr(2000000 + CInt(Date.Now.Ticks Mod 7000000))
+        Dim v As DorvoRio.viewBase = DocumentoAMano("CreaPL", neg, numero, Nothing, 2, a)
+        ' the year of the articles' defaults set to the one before and left for the grid, then Salva
+        Dim anno As Control = Ctl(v, "edAnnoArticolo")
+        anno.Focus()
+        CType(anno, Janus.Windows.GridEX.EditControls.IntegerUpDown).Value = 2023
+        Ctl(v, "gridRighe").Focus()
+        For Each b As Binding In anno.DataBindings
+            b.WriteValue()
+        Next
+        Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma(), Conferma())
+        Assert.Equal("2024", CStr(TestDb.Sql("SELECT Anno FROM DocumentiT WHERE NumeroDocumento = @p0", numero)))
+        Assert.Equal(2024, CInt(Ctl(v, "edAnnoStagione").Value))
+    End Sub
+
+    <Fact>
     Public Sub J91_packing_list_preferences_saved()
         Prepara()
         PreferenzaSalvata("PreferenzePL", "chkRigheParieDispari", Function() CFGManager.PreferenzePLRigheParieDispari)

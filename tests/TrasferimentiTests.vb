@@ -544,6 +544,21 @@ Public Class TrasferimentiTests
     End Sub
 
     <Fact>
+    Public Sub J82_notes_grouped_once_by_sending_shop_however_often_they_are_shown_again()
+        Dim negozi() As String = Prepara()
+        SalvaBolla(negozi(0), negozi(1), Carica(negozi(0), 2D))
+        Dim v As viewBollaToPL = Vista("EsportaTR")
+        Ctl(v, "cmbIDNegozioDest").Value = negozi(1)
+        ' the period widened and shown again, twice
+        For i As Integer = 1 To 2
+            Ctl(v, "cmbDataIni").Value = CDate(Ctl(v, "cmbDataIni").Value).AddDays(-1)
+            Ctl(v, "btnVisualizza").PerformClick()
+        Next
+        Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArchivio")
+        Assert.Equal(1, g.RootTable.Groups.Cast(Of Janus.Windows.GridEX.GridEXGroup).Count(Function(gr) gr.Column.Key = "Negozio"))
+    End Sub
+
+    <Fact>
     Public Sub J83_transfer_preferences_saved()
         Prepara()
         Dim v As viewPreferenzeTR = Vista("PreferenzeTR")
