@@ -67,6 +67,22 @@ Public Class NegoziTests
         Assert.Equal("Negozio " & codice, creato.Descrizione)
     End Sub
 
+    ' Nuovo with the code of a store already stored: the save is refused and the stored store stays
+    ' as it was.
+    <Fact>
+    Public Sub J35_new_store_with_a_stored_code_refused()
+        Dim esistente As NegoziManager.Negozio = NuovoNegozio()
+        Dim v As viewNegozi = Negozi(esistente)
+        Comando(v, "NuovoNegozio")
+        CType(Ctl(v, "edCodice"), Control).Text = esistente.ma
+        CType(Ctl(v, "cmbIDCliente"), Object).Value = esistente.Cliente
+        Dim msg As List(Of String) = Rispondendo(Sub() CType(Ctl(v, "btnSalva"), Button).PerformClick(), Schermi.Conferma())
+        Assert.Equal({"Codice Negozio già presente. Impossibile salvare i dati."}, msg.ToArray)
+        Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(esistente.ma)
+        Assert.Equal("Negozio di prova", letto.Descrizione)
+        Assert.Equal("Via Roma 1", letto.Indirizzo)
+    End Sub
+
     ' Disabilita marks the store disabled; Cancella deletes a store without movements and refuses one
     ' with movements.
     <Fact>

@@ -149,6 +149,37 @@ Public Class SyncTests
         Assert.Equal("RIC", TestDb.Sql("SELECT SyncCS FROM TrasferimentoD WHERE IDTrasferimentoTServer = @p0", tr.IDTrasferimentoTServer))
     End Sub
 
+    ' J154 Ricevi Dati for two shops in one run: the first has received the head office's data, the second never has, so
+    ' its package brings no receipt date and the head office keeps none for it.
+    <Fact>
+    Public Sub J154_shop_with_no_receipt_date_imported_after_one_with_it_keeps_none()
+        Dim ids As String() = {"C" & Guid.NewGuid.ToString("N").Substring(0, 7), "D" & Guid.NewGuid.ToString("N").Substring(0, 7)}
+        Dim ricevuto As Date = Today.AddDays(-2).AddHours(9)
+        Dim nm As New NegoziManager
+        Sede()
+        For Each id As String In ids
+            nm.nuovo(New NegoziManager.Negozio(id, 0, "Negozio " & id, "", "", "", "", "", "", "", "", ""))
+        Next
+        ' each shop sends its package; the first had received the head office's data on that date
+        For Each id As String In ids
+            Negozio(id)
+            nm.nuovo(New NegoziManager.Negozio(id, 0, id, "", "", "", "", "", "", "", "", ""))
+            If id = ids(0) Then nm.ImpostaDataRicezioneDaServer(nm.leggiNegozio(id), ricevuto, True)
+            Assert.Equal({"Sincronizzazione completata con successo!"}, Sincronizza())
+        Next
+        Sede()
+        Using v As New viewImport
+            Dim grd As GridEX = CType(v.Controls.Find("grdNegozi", True)(0), GridEX)
+            grd.DataSource = nm.ListaNegozi(True, False)
+            For Each r As GridEXRow In grd.GetRows().Where(Function(x) ids.Contains(x.Cells(1).Value.ToString))
+                r.CheckState = RowCheckState.Checked
+            Next
+            Assert.Equal({"Importazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnImportaDati")))
+        End Using
+        Assert.Equal(ricevuto, CDate(TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", ids(0))))
+        Assert.Equal(DBNull.Value, TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", ids(1)))
+    End Sub
+
     ' J156: after the head office's Invia Dati the shop annuls a sale the head office had counted and takes a return, both sent
     ' through the web service; its sync, with the stock sent before them, leaves the shop's stock as its own movements give.
     <Fact>
