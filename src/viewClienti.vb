@@ -795,8 +795,8 @@ Public Class viewClienti
         End If
     End Function
     ''' <summary>
-    ''' Returns True when the code is unused, when the query fails (the error is swallowed and
-    ''' treated as no match), or when the match has the same RagioneSociale as the selected record.
+    ''' Returns True when the code is unused or the match has the same RagioneSociale as the
+    ''' selected record, and False when the query fails (logged and reported).
     ''' Only a different name, or any match while creating (ClienteSel is Nothing), asks the user.
     ''' </summary>
     Private Function AssociaCodice(ByVal Codice As String) As Boolean
@@ -807,7 +807,9 @@ Public Class viewClienti
             sqlCom.Parameters("@Codice").Value = Codice
             oValue = sqlCom.ExecuteScalar
         Catch ex As Exception
-            oValue = Nothing
+            MyLog.SystemError("viewAnagraficaCliente", "Errore in AssociaCodice", ex)
+            frmMsgBox.MostraMessaggio("Impossibile verificare il codice cliente.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Return False
         End Try
 
         If Not oValue Is Nothing AndAlso (ClienteSel Is Nothing OrElse oValue.ToString <> ClienteSel.RagioneSociale) Then
