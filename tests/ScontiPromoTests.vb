@@ -249,6 +249,18 @@ Public Class ScontiPromoTests
         Assert.Equal(0D, CDec(TestDb.Sql("SELECT Punti FROM PromozioneFidelity WHERE CodiceCard = @p0 AND IDPromo = @p1", card, idPromo)))
     End Sub
 
+    ' J123: the customer made from a card with none (Crea Cliente) is linked to the card
+    <Fact>
+    Public Sub J123_customer_created_from_a_card_is_linked_to_it()
+        Dim v As viewFidelity = Fidelity()
+        Dim card As String = NuovaCard(v)
+        ' on the card's Anagrafica tab
+        Ctl(v, "uitPromo").SelectedTab = Ctl(v, "uitDatiPromo")
+        Application.DoEvents()
+        Risponde(Sub() Ctl(v, "btnCreaCliente").PerformClick(), Conferma(), Conferma(), Conferma(), Conferma())
+        Assert.Equal("Bianchi Luisa", TestDb.Sql("SELECT C.RagioneSociale FROM Fidelity F JOIN Cliente C ON C.IDCliente = F.IDCliente WHERE F.CodiceCard = @p0", card))
+    End Sub
+
     <Fact>
     Public Sub J127_discount_unlock_code_for_a_shop()
         MagazzinoTests.NuovoNegozio("SERVER")
