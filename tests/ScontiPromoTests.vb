@@ -48,44 +48,58 @@ Public Class ScontiPromoTests
                End Sub
     End Function
 
-    <Fact>
-    Public Sub J122_article_promotion_created_with_its_articles_and_shops_then_cancelled()
-        Dim neg As String = MagazzinoTests.NuovoNegozio("SERVER")
-        CFGManager.IDNegozio = "SERVER"
-        CFGManager.StagioneCorrente = "AI2024"
-        Dim art As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 8)
-        ' the variants with stock in some shop are the ones a promotion can take: written as the article screen writes
-        ' them, group and family codes as long as the register takes
-        For Each taglia As String In {"M", "L"}
-            Dim a As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(art & taglia), art, taglia, "BL", "Giacca", "CAPISPALLA", "GIACCHE123", "D", "", "", "", "", "R1", "", "",
-                                                  10D, 25D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "A", "MA", "",
-                                                  Nothing, Nothing, Nothing, Nothing, Nothing, "A", "", Now, ArticoliManager.Articolo.TipoModifica.Anagrafica)
-            Assert.True(a.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
-            Call New GiacenzeManager().importa(a.IdArticolo, neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
-        Next
-        Dim promo As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
-        Dim v As viewArticoliPromo = Ribbon("PromoArticoli")
+    ''' <summary>A variant of a jacket, written as the article screen writes it (group and family codes as long as the
+    ''' register takes), with its stock row in the shop: the variants a promotion can take.</summary>
+    Private Shared Sub Giacca(ByVal art As String, ByVal taglia As String, ByVal neg As String)
+        Dim a As New ArticoliManager.Articolo(New ArticoliManager.BarcodeManager.Barcode(art & taglia), art, taglia, "BL", "Giacca", "CAPISPALLA", "GIACCHE123", "D", "", "", "", "", "R1", "", "",
+                                              10D, 25D, ArticoliManager.Articolo.StatoArticolo.Visibile, ArticoliManager.Articolo.TipoArticolo.Intero, "24", "", "A", "MA", "",
+                                              Nothing, Nothing, Nothing, Nothing, Nothing, "A", "", Now, ArticoliManager.Articolo.TipoModifica.Anagrafica)
+        Assert.True(a.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
+        Call New GiacenzeManager().importa(a.IdArticolo, neg, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+    End Sub
 
-        ' a new promotion: two pieces for the price of one
+    ''' <summary>A new promotion in the promotions view: two pieces for the price of one, at 25.00.</summary>
+    Private Shared Sub PrendiDuePagaUno(ByVal v As viewArticoliPromo, ByVal codice As String)
         Risponde(Sub() Comando(v, "cmdNuovo"),
                  Sub(f)
-                     Ctl(f, "edCodice").Text = promo
+                     Ctl(f, "edCodice").Text = codice
                      Ctl(f, "edDescrizione").Text = "Prendi 2 paghi 1"
                      Ctl(f, "edQtaVendita").Value = 2
                      Ctl(f, "edQtaPromo").Value = 1
                      Ctl(f, "edPrzVendita").Value = 25
                      Clic("btnOK")(f)
                  End Sub)
-        Dim id As Integer = CInt(TestDb.Sql("SELECT ID FROM ArticoliPromoT WHERE Codice = @p0", promo))
-        Assert.Equal(id.ToString, Ctl(v, "edID").Text)
+    End Sub
 
-        ' its articles, size L chosen, and the shops, all of them, saved
+    ''' <summary>The article added to the current promotion, size L only, its season not taken from the article.</summary>
+    Private Shared Sub AggiungiTagliaL(ByVal v As viewArticoliPromo, ByVal art As String)
         Risponde(Sub() Ctl(v, "btnAggiungiArticolo").PerformClick(),
                  Sub(f)
                      Ctl(f, "txtCodice").Text = art
                      Ctl(f, "chkUsaStagioneArticolo").Checked = False
                      Clic("btnOK")(f)
                  End Sub, Quantita("L", 1))
+    End Sub
+
+    <Fact>
+    Public Sub J122_article_promotion_created_with_its_articles_and_shops_then_cancelled()
+        Dim neg As String = MagazzinoTests.NuovoNegozio("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        CFGManager.StagioneCorrente = "AI2024"
+        Dim art As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        ' the variants with stock in some shop are the ones a promotion can take
+        Giacca(art, "M", neg)
+        Giacca(art, "L", neg)
+        Dim promo As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim v As viewArticoliPromo = Ribbon("PromoArticoli")
+
+        ' a new promotion: two pieces for the price of one
+        PrendiDuePagaUno(v, promo)
+        Dim id As Integer = CInt(TestDb.Sql("SELECT ID FROM ArticoliPromoT WHERE Codice = @p0", promo))
+        Assert.Equal(id.ToString, Ctl(v, "edID").Text)
+
+        ' its articles, size L chosen, and the shops, all of them, saved
+        AggiungiTagliaL(v, art)
         Assert.Equal("Dati correttamente salvati.", Risponde(Sub() Ctl(v, "btnOK").PerformClick(), Conferma).Single)
         Assert.Equal("L", TestDb.Sql("SELECT Taglia FROM ArticoliPromoD WHERE IDT = @p0 AND Articolo = @p1", id, art))
         ' the new line's defaults make no line of their own
@@ -105,6 +119,28 @@ Public Class ScontiPromoTests
         Assert.Equal(0, CInt(If(TestDb.Sql("SELECT Stato FROM ArticoliPromoT WHERE ID = @p0", id), 0)))
         Risponde(Sub() Comando(v, "cmdCancella"), Clic("btnSi"))
         Assert.Equal(1, CInt(TestDb.Sql("SELECT Stato FROM ArticoliPromoT WHERE ID = @p0", id)))
+    End Sub
+
+    ' J122: articles added to a promotion and not yet saved are asked about when another promotion is chosen
+    <Fact>
+    Public Sub J122_articles_not_saved_are_asked_about_when_another_promotion_is_chosen()
+        Dim neg As String = MagazzinoTests.NuovoNegozio("SERVER")
+        CFGManager.IDNegozio = "SERVER"
+        CFGManager.StagioneCorrente = "AI2024"
+        Dim art As String = "Q" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Giacca(art, "L", neg)
+        Dim v As viewArticoliPromo = Ribbon("PromoArticoli")
+        Dim promo() As String = {"P" & Guid.NewGuid.ToString("N").Substring(0, 8), "P" & Guid.NewGuid.ToString("N").Substring(0, 8)}
+        For Each codice As String In promo
+            PrendiDuePagaUno(v, codice)
+        Next
+        Dim elenco As Janus.Windows.GridEX.GridEX = Ctl(v, "gridPromo")
+        Dim riga As Func(Of String, Janus.Windows.GridEX.GridEXRow) = Function(codice) elenco.GetRows.First(Function(r) CStr(r.Cells("Codice").Value) = codice)
+        ' the first promotion, with nothing changed, is left without a question
+        Assert.Empty(Risponde(Sub() elenco.MoveTo(riga(promo(0)))))
+        AggiungiTagliaL(v, art)
+        ' with its new article not saved, choosing the second one asks first
+        Assert.Contains("I dati correnti sono stati modificati.", Risponde(Sub() elenco.MoveTo(riga(promo(1))), Clic("btnNo")).Single)
     End Sub
 
     ' J122: three pieces at 10.00 for 5.00 in all: no piece count splits the 25.00 discount exactly, so the amount
