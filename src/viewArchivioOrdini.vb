@@ -42,7 +42,7 @@ Public Class viewArchivioOrdini
     End Sub
 
     ''' <summary>
-    ''' Any error while reading suppliers is ignored. The Fornitore dropdown is then left without
+    ''' Any error while reading suppliers is logged. The Fornitore dropdown is then left without
     ''' data, and the screen still opens.
     ''' </summary>
     Private Sub CaricaFornitori()
@@ -53,7 +53,7 @@ Public Class viewArchivioOrdini
             CType(gridArchivio.DropDowns("Fornitore"), GridEXDropDown).SetDataBinding(lista, "Fornitore")
 
         Catch ex As Exception
-
+            MyLog.SystemError("viewArchORD", "Errore nel caricamento dei fornitori", ex)
         Finally
             lista = Nothing
             obj = Nothing
