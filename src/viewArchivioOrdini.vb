@@ -42,7 +42,7 @@ Public Class viewArchivioOrdini
     End Sub
 
     ''' <summary>
-    ''' Any error while reading suppliers is ignored. The Fornitore dropdown is then left without
+    ''' Any error while reading suppliers is logged. The Fornitore dropdown is then left without
     ''' data, and the screen still opens.
     ''' </summary>
     Private Sub CaricaFornitori()
@@ -53,7 +53,7 @@ Public Class viewArchivioOrdini
             CType(gridArchivio.DropDowns("Fornitore"), GridEXDropDown).SetDataBinding(lista, "Fornitore")
 
         Catch ex As Exception
-
+            MyLog.SystemError("viewArchORD", "Errore nel caricamento dei fornitori", ex)
         Finally
             lista = Nothing
             obj = Nothing
@@ -675,10 +675,10 @@ Public Class viewArchivioOrdini
                     GridEXExporter1.IncludeFormatStyle = True
                     GridEXExporter1.IncludeHeaders = True
                     GridEXExporter1.Export(myStream)
-                    myStream.Dispose()
                 Catch ex As Exception
                     Throw ex
                 Finally
+                    myStream.Dispose()
                 End Try
                 System.Windows.Forms.Cursor.Current = Cursors.Default
                 frmMsgBox.MostraMessaggio("Esportazione completata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)

@@ -50,7 +50,7 @@ Public Class viewArchivioPackingList
     End Sub
 
     ''' <summary>
-    ''' A load failure is swallowed and leaves the Fornitore drop-down without data.
+    ''' A load failure is logged and leaves the Fornitore drop-down without data.
     ''' </summary>
     Private Sub CaricaFornitori()
         Dim mngr As New Manager.ClientiManager
@@ -59,7 +59,7 @@ Public Class viewArchivioPackingList
             listaF = mngr.leggiClienti(Manager.ClientiManager.TipoCliente.Fornitore)
             Me.gridArchivio.DropDowns("Fornitore").SetDataBinding(listaF, "Fornitore")
         Catch ex As Exception
-            'Terrore in caricamento
+            fendalia.common.MyLog.SystemError("viewArchPL", "Errore nel caricamento dei fornitori", ex)
         Finally
             listaF = Nothing
             mngr = Nothing
@@ -900,11 +900,11 @@ Public Class viewArchivioPackingList
                     Me.GridEXExporter1.IncludeFormatStyle = True
                     Me.GridEXExporter1.IncludeHeaders = True
                     Me.GridEXExporter1.Export(stream)
-                    stream.Dispose()
                 Catch exEx As Exception
                     ' Rethrown to the outer Catch, which shows the message.
                     Throw exEx
                 Finally
+                    stream.Dispose()
                 End Try
                 System.Windows.Forms.Cursor.Current = Cursors.Default
                 frmMsgBox.MostraMessaggio("Esportazione completata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)

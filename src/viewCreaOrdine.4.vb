@@ -113,7 +113,7 @@ Partial Public Class viewCreaOrdine
                     ' to the new record and the bound controls change. They are then written back
                     ' to both the controls and the new record.
                     Dim fornIDX As Integer = cmbFornitore.SelectedIndex
-                    Dim anno As Integer = Me.edAnnoArticolo.Value
+                    Dim anno As Integer = Me.edAnnoStagione.Value
                     Dim stagioneIDX As Integer = Me.cmbStagione.SelectedIndex
                     Dim dataDocumento As DateTime = Me.DataDocumentoCalendarCombo.Value
                     Dim numeroDocumento As String = Me.NumeroDocumentoEditBox.Text
@@ -317,7 +317,7 @@ Partial Public Class viewCreaOrdine
                         CType(gridDocumenti.GetRow.DataRow, DocumentiT).Stato = If(importa = False, Manager.OrdiniManager.statoExportOrdine.EXP.ToString, Manager.OrdiniManager.statoExportOrdine.IMP.ToString)
                         ctx.SubmitChanges()
                     Catch ex As Exception
-
+                        Throw
                     End Try
 
                     ' When only pending documents are shown, the processed one leaves the list. If

@@ -40,7 +40,7 @@ Partial Public Class viewCreaPL
                     ' Captured before AddNew, after which the controls are set again and the
                     ' values written straight to the new entity.
                     fornitoreOriginele = cmbFornitore.SelectedIndex
-                    indiceAnno = edAnnoArticolo.Value
+                    indiceAnno = edAnnoStagione.Value
                     indiceStagione = cmbStagione.SelectedIndex
                     dataPL = DataDocumentoCalendarCombo.Value
                     nrDDT = (NumeroDocumentoEditBox.Text)
@@ -55,7 +55,7 @@ Partial Public Class viewCreaPL
                     cmbFornitore.SelectedIndex = fornitoreOriginele
                     CType(DOCTBindingSource.Current, DocumentiT).Fornitore = CType(cmbFornitore.Value, String)
 
-                    edAnnoArticolo.Value = indiceAnno
+                    edAnnoStagione.Value = indiceAnno
                     CType(DOCTBindingSource.Current, DocumentiT).Anno = CStr(indiceAnno)
 
                     cmbStagione.SelectedIndex = indiceStagione
@@ -393,7 +393,7 @@ Partial Public Class viewCreaPL
                             ctx.SubmitChanges()
 
                         Catch ex As Exception
-
+                            Throw
                         End Try
 
                         ' While only pending documents are listed, the processed one is removed
@@ -409,7 +409,7 @@ Partial Public Class viewCreaPL
                         If importa Then
                             frmMsgBox.MostraMessaggio("PackingList importata.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                         Else
-                            frmMsgBox.MostraMessaggio("PackingList esportata nel file " & filenamePL, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                            frmMsgBox.MostraMessaggio("PackingList esportata nel file " & filename(0), frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                         End If
                     Else
                         frmMsgBox.MostraMessaggio("Errore nella creazione/importazione dell PackingList: controlla la vista Log per i dettagli.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)

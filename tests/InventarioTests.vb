@@ -4,6 +4,15 @@ Imports Xunit
 
 ' The physical inventory of a shop (JOBS.md J101-J110) through viewInventario, as the user drives it.
 Public Class InventarioTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' The view is unloaded after each case, as the program unloads (disposes) it: one left to Mono's
+    ''' finalizers at exit takes the process down, as its navigator's position box lays out a disposed toolbar.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Principale.objCurrentView.UnloadObjectView()
+    End Sub
 
     ''' <summary>The inventory view of a new shop, with the article searches the start prepares (frmDorvoRio.Init).</summary>
     Private Shared Function Inventario() As viewInventario
@@ -94,6 +103,23 @@ Public Class InventarioTests
         msg = Risponde(Sub() Comando(v, "cmdCompletaInventario"), Conferma, Conferma, Conferma, Conferma, Conferma)
         Assert.Equal(2D, MagazzinoTests.Giacenza(id, neg))
         Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM MovimentiInventario WHERE IDNegozio = @p0", neg)))
+    End Sub
+
+    <Fact>
+    Public Sub J104_a_count_above_the_book_stock_loads_on_the_line_of_its_document()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        ' four more reads: 6 counted against 5 in stock, one piece to load
+        For i As Integer = 1 To 4
+            Ctl(v, "txtBarCode").Text = "80" & id
+            Tasto(Ctl(v, "txtBarCode"), Keys.Return)
+        Next
+        Risponde(Sub() Comando(v, "cmdConfrontaGiacenza"), Conferma, Conferma, Conferma, Conferma)
+        Risponde(Sub() Comando(v, "cmdCompletaInventario"), Conferma, Conferma, Conferma, Conferma, Conferma)
+        Assert.Equal(6D, MagazzinoTests.Giacenza(id, neg))
+        ' the load's movement points at the document line (MomaD) that loads the piece
+        Dim riga As Object = TestDb.Sql("SELECT IDMomaD FROM MomaD WHERE IDArticolo = @p0 AND TipoAzione = 'Carico' AND IDMomaT = (SELECT MAX(IDMomaT) FROM MomaT WHERE IDNegozio = @p1)", id, neg)
+        Assert.Equal(CLng(riga), CLng(TestDb.Sql("SELECT RigaDocumento FROM Movimento WHERE IDNegozio = @p0 AND IDArticolo = @p1 AND Causale = 'MoMaC'", neg, id)))
     End Sub
 
     <Fact>
