@@ -78,6 +78,19 @@ Public Class SyncTests
         Return articolo.IdArticolo
     End Function
 
+    ''' <summary>Ricevi Dati at the head office: the shops given checked in its list, then their documents imported.</summary>
+    Private Shared Sub RiceviDati(ByVal ParamArray ids() As String)
+        Sede()
+        Using v As New viewImport
+            Dim grd As GridEX = CType(v.Controls.Find("grdNegozi", True)(0), GridEX)
+            grd.DataSource = New NegoziManager().ListaNegozi(True, False)
+            For Each r As GridEXRow In grd.GetRows().Where(Function(x) ids.Contains(x.Cells(1).Value.ToString))
+                r.CheckState = RowCheckState.Checked
+            Next
+            Assert.Equal({"Importazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnImportaDati")))
+        End Using
+    End Sub
+
     ''' <summary>The shop's Sincronizza Dati: its screen's button, answering the messages it shows.</summary>
     Friend Shared Function Sincronizza() As List(Of String)
         Using v As New viewClientImportExport
@@ -130,13 +143,7 @@ Public Class SyncTests
         Assert.Empty(Cartella(id, "IN"))
 
         ' J154 Ricevi Dati: the head office imports the documents of the shop checked in the list and sends their state back
-        Sede()
-        Using v As New viewImport
-            Dim grd As GridEX = CType(v.Controls.Find("grdNegozi", True)(0), GridEX)
-            grd.DataSource = nm.ListaNegozi(True, False)
-            grd.GetRows().First(Function(r) r.Cells(1).Value.ToString = id).CheckState = RowCheckState.Checked
-            Assert.Equal({"Importazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnImportaDati")))
-        End Using
+        RiceviDati(id)
         Assert.Equal(25D, CDec(TestDb.Sql("SELECT SUM(d.Importo) FROM ScontrinoT t JOIN ScontrinoD d ON d.IDScontrinoTServer = t.IDScontrinoTServer WHERE t.IDNegozio = @p0 AND t.IDScontrinoTClient = @p1", id, sc.IDScontrinoTClient)))
         Assert.Equal(2D, CDec(TestDb.Sql("SELECT SUM(d.Quantita) FROM TrasferimentoT t JOIN TrasferimentoD d ON d.IDTrasferimentoTServer = t.IDTrasferimentoTServer WHERE t.IDNegozio = @p0", id)))
         Assert.Empty(Cartella(id, "OUT"))
@@ -167,15 +174,7 @@ Public Class SyncTests
             If id = ids(0) Then nm.ImpostaDataRicezioneDaServer(nm.leggiNegozio(id), ricevuto, True)
             Assert.Equal({"Sincronizzazione completata con successo!"}, Sincronizza())
         Next
-        Sede()
-        Using v As New viewImport
-            Dim grd As GridEX = CType(v.Controls.Find("grdNegozi", True)(0), GridEX)
-            grd.DataSource = nm.ListaNegozi(True, False)
-            For Each r As GridEXRow In grd.GetRows().Where(Function(x) ids.Contains(x.Cells(1).Value.ToString))
-                r.CheckState = RowCheckState.Checked
-            Next
-            Assert.Equal({"Importazione completata con successo!"}, Messaggi(Sub() Clicca(v, "btnImportaDati")))
-        End Using
+        RiceviDati(ids)
         Assert.Equal(ricevuto, CDate(TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", ids(0))))
         Assert.Equal(DBNull.Value, TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", ids(1)))
     End Sub
