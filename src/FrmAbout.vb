@@ -56,7 +56,7 @@ Public NotInheritable Class frmAbout
                     manNeg.leggiNegozio(CFGManager.IDNegozio)
 
                 datiInUtilizzo = "In utilizzo presso:" & vbCrLf & _
-                    neg.ma & "-" & neg.Descrizione & vbCrLf & " " & _
+                    neg.IDNegozio & "-" & neg.Descrizione & vbCrLf & " " & _
                     neg.Indirizzo & vbCrLf & " " & _
                     neg.CAP & " " & _
                     neg.Citta & _

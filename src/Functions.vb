@@ -144,7 +144,7 @@ Module Functions
             Try
 
                 Dim blocchiTesto(1) As String
-                Dim CodiceArticoloPerDivisore As String = objArticolo.lx
+                Dim CodiceArticoloPerDivisore As String = objArticolo.Articolo
                 Dim intCount As Integer
                 blocchiTesto(0) = "<GRAFICA>"
 
@@ -217,7 +217,7 @@ Module Functions
             Try
 
                 Dim blocchiTesto(1) As String
-                Dim CodiceArticoloPerDivisore As String = objArticolo.lx
+                Dim CodiceArticoloPerDivisore As String = objArticolo.Articolo
                 Dim intCount As Integer
                 blocchiTesto(0) = "<GRAFICA>"
 
@@ -342,9 +342,9 @@ Module Functions
             End If
 
             If decPrezzoForzato = 0 Then
-                Return GetTestoStampaMatricole(objArticolo.IdArticolo, objArticolo.lx, objArticolo.Barcode, objArticolo.Taglia, objArticolo.Colore, objArticolo.Descrizione, intQta, objArticolo.Costo, objArticolo.Prezzo(IDNegozio, DataDoc), strMarchio, strSesso, strModello, strComposizione, "", "", If(objArticolo.Prezzo5.HasValue, (objArticolo.Prezzo5.Value).ToString("#,##0.00"), ""), blnAggiungiPercentuale, decPrezzoOriginale, IDNegozio)
+                Return GetTestoStampaMatricole(objArticolo.IdArticolo, objArticolo.Articolo, objArticolo.Barcode, objArticolo.Taglia, objArticolo.Colore, objArticolo.Descrizione, intQta, objArticolo.Costo, objArticolo.Prezzo(IDNegozio, DataDoc), strMarchio, strSesso, strModello, strComposizione, "", "", If(objArticolo.Prezzo5.HasValue, (objArticolo.Prezzo5.Value).ToString("#,##0.00"), ""), blnAggiungiPercentuale, decPrezzoOriginale, IDNegozio)
             Else
-                Return GetTestoStampaMatricole(objArticolo.IdArticolo, objArticolo.lx, objArticolo.Barcode, objArticolo.Taglia, objArticolo.Colore, objArticolo.Descrizione, intQta, objArticolo.Costo, decPrezzoForzato, strMarchio, strSesso, strModello, strComposizione, "", "", If(objArticolo.Prezzo5.HasValue, (objArticolo.Prezzo5.Value).ToString("#,##0.00"), ""), blnAggiungiPercentuale, decPrezzoOriginale, IDNegozio)
+                Return GetTestoStampaMatricole(objArticolo.IdArticolo, objArticolo.Articolo, objArticolo.Barcode, objArticolo.Taglia, objArticolo.Colore, objArticolo.Descrizione, intQta, objArticolo.Costo, decPrezzoForzato, strMarchio, strSesso, strModello, strComposizione, "", "", If(objArticolo.Prezzo5.HasValue, (objArticolo.Prezzo5.Value).ToString("#,##0.00"), ""), blnAggiungiPercentuale, decPrezzoOriginale, IDNegozio)
             End If
 
         Else

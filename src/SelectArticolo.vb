@@ -156,7 +156,7 @@ Public Class SelectArticolo
         Try
             Dim articolo As New Manager.ArticoliManager.Articolo(strIdArticolo)
             If articolo.IdArticolo <> "" Then
-                txtArticolo.Text = articolo.cl
+                txtArticolo.Text = articolo.Articolo
                 txtDescrizione.Text = articolo.Descrizione
             Else
                 Dim strSqlArticolo As String

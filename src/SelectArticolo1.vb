@@ -58,7 +58,7 @@ Partial Public Class SelectArticolo1
             Dim oDati As ArticoliManager.Articolo = New ArticoliManager.Articolo(strIdArticolo)
             Dim Descrizione As String = ""
             If oDati.IdArticolo <> "" Then
-                txtArticolo.Text = oDati.cl
+                txtArticolo.Text = oDati.Articolo
                 txtDescrizione.Text = oDati.Descrizione
             Else
                 ' When the variants of the code carry different descriptions, ExecuteScalar keeps

@@ -445,7 +445,7 @@ Public Class dlgDatiScontrinoReso
         mImportoRiga = Importo
         mArticolo = New ArticoliManager.Articolo(perIDArticolo)
         If mArticolo IsNot Nothing Then
-            mCodiceArticolo = mArticolo.lx
+            mCodiceArticolo = mArticolo.Articolo
             mTagliaArticolo = mArticolo.Taglia
             mColoreArticolo = mArticolo.Colore
             mIDArticolo = mArticolo.IdArticolo

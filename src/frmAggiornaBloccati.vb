@@ -47,11 +47,11 @@ Public Class frmAggiornaBloccati
             ' A row starts ticked when cost or price differs. Rows that match on both start
             ' unticked.
             If lstSpezzati(0)(i).Prezzo = lstSpezzati(1)(i).Prezzo And lstSpezzati(0)(i).Costo = lstSpezzati(1)(i).Costo Then
-                Red = grdSpezzati.AddItem(Janus.Windows.GridEX.RowCheckState.Unchecked, lstSpezzati(0)(i).IdArticolo, lstSpezzati(0)(i).lx, lstSpezzati(0)(i).Taglia, lstSpezzati(0)(i).Colore, _
+                Red = grdSpezzati.AddItem(Janus.Windows.GridEX.RowCheckState.Unchecked, lstSpezzati(0)(i).IdArticolo, lstSpezzati(0)(i).Articolo, lstSpezzati(0)(i).Taglia, lstSpezzati(0)(i).Colore, _
                         lstSpezzati(0)(i).Descrizione, lstSpezzati(0)(i).Costo, lstSpezzati(1)(i).Costo, lstSpezzati(0)(i).Prezzo, lstSpezzati(1)(i).Prezzo)
                 Red.CheckState = Janus.Windows.GridEX.RowCheckState.Unchecked
             Else
-                Red = grdSpezzati.AddItem(Janus.Windows.GridEX.RowCheckState.Checked, lstSpezzati(0)(i).IdArticolo, lstSpezzati(0)(i).lx, lstSpezzati(0)(i).Taglia, lstSpezzati(0)(i).Colore, _
+                Red = grdSpezzati.AddItem(Janus.Windows.GridEX.RowCheckState.Checked, lstSpezzati(0)(i).IdArticolo, lstSpezzati(0)(i).Articolo, lstSpezzati(0)(i).Taglia, lstSpezzati(0)(i).Colore, _
                         lstSpezzati(0)(i).Descrizione, lstSpezzati(0)(i).Costo, lstSpezzati(1)(i).Costo, lstSpezzati(0)(i).Prezzo, lstSpezzati(1)(i).Prezzo)
                 Red.CheckState = Janus.Windows.GridEX.RowCheckState.Checked
             End If

@@ -93,7 +93,7 @@ Public Class frmConfermaArticoloModificato
         ' Passing the same object as both items means there is no separate current item. Only the
         ' key fields are filled, with raw size and colour codes instead of their descriptions.
         If Not Object.ReferenceEquals(mArtEsistente, mArtNuovo) Then
-            edArticolo.Text = mArtEsistente.lx
+            edArticolo.Text = mArtEsistente.Articolo
             edColore.Text = descrizioneColore(mArtEsistente.Colore)
             edTaglia.Text = descrizioneTaglia(mArtEsistente.Taglia)
             edBarcode.Text = mArtEsistente.Barcode
@@ -104,7 +104,7 @@ Public Class frmConfermaArticoloModificato
             edAnno.Text = mArtEsistente.Anno
             edStagione.Text = mArtEsistente.Stagione
         Else
-            edArticolo.Text = mArtNuovo.lx
+            edArticolo.Text = mArtNuovo.Articolo
             edColore.Text = mArtNuovo.Colore
             edTaglia.Text = mArtNuovo.Taglia
         End If

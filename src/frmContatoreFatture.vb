@@ -133,7 +133,7 @@ Public Class frmContatoreFatture
             ' A client of 0 lists every shop in the drop-down.
             If mIDCliente = 0 OrElse item.Cliente = mIDCliente Then
                 Dim Cliente As ClientiManager.Cliente = mmc.leggiCliente(CStr(item.Cliente))
-                grdContatoreFatture.DropDowns("Negozi").AddItem(item.Cliente, Cliente.RagioneSociale, item.ma, item.Descrizione)
+                grdContatoreFatture.DropDowns("Negozi").AddItem(item.Cliente, Cliente.RagioneSociale, item.IDNegozio, item.Descrizione)
             End If
         Next
         mmg = Nothing

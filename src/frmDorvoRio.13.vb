@@ -138,7 +138,7 @@ Partial Public Class frmDorvoRio
    Private Sub visualizzaContatoriFatture()
       Dim FrmContFAt As frmContatoreFatture
       If negozio IsNot Nothing Then
-         FrmContFAt = New frmContatoreFatture(negozio.Cliente, negozio.ma)
+         FrmContFAt = New frmContatoreFatture(negozio.Cliente, negozio.IDNegozio)
       Else
          FrmContFAt = New frmContatoreFatture(0, "")
       End If
@@ -215,7 +215,7 @@ Partial Public Class frmDorvoRio
                For Each RowROS As Manager.NegoziManager.Negozio In LstR
                   rosXMLElem = xmlDoc.CreateElement("Negozio")
                   RuleXMLElem = xmlDoc.CreateElement("Codice")
-                  RuleXMLElem.AppendChild(xmlDoc.CreateTextNode(RowROS.ma))
+                  RuleXMLElem.AppendChild(xmlDoc.CreateTextNode(RowROS.IDNegozio))
                   rosXMLElem.AppendChild(RuleXMLElem)
                   RuleXMLElem = xmlDoc.CreateElement("DescrizioneNegozio")
                   If RowROS.Descrizione Is Nothing Then
@@ -273,10 +273,10 @@ Partial Public Class frmDorvoRio
 
 
          RuleXMLElem = xmlDoc.CreateElement("Codice")
-         If NegozioObj.ma Is Nothing Then
+         If NegozioObj.IDNegozio Is Nothing Then
             RuleXMLElem.AppendChild(xmlDoc.CreateTextNode(""))
          Else
-            RuleXMLElem.AppendChild(xmlDoc.CreateTextNode(NegozioObj.ma))
+            RuleXMLElem.AppendChild(xmlDoc.CreateTextNode(NegozioObj.IDNegozio))
          End If
          rosXMLElem.AppendChild(RuleXMLElem)
 

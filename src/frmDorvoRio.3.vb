@@ -390,7 +390,7 @@ Partial Public Class frmDorvoRio
     End Function
 
     ''' <summary>
-    ''' Returns Negozio.ma from the dialog when it is confirmed, and Nothing on cancel or on any
+    ''' Returns Negozio.IDNegozio from the dialog when it is confirmed, and Nothing on cancel or on any
     ''' error, which is logged.
     ''' </summary>
     Public Function GeneraNegozio(ByVal IDNegozio As String, _
@@ -408,7 +408,7 @@ Partial Public Class frmDorvoRio
 
                 frmNuovoNeg.ShowDialog(Me)
                 If frmNuovoNeg.DialogResult = Windows.Forms.DialogResult.OK Then
-                    Return frmNuovoNeg.Negozio.ma
+                    Return frmNuovoNeg.Negozio.IDNegozio
                 End If
             End Using
 

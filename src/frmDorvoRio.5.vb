@@ -105,7 +105,7 @@ Partial Public Class frmDorvoRio
                             ' Replace drops every "C" in the season, not only a leading one. For
                             ' example, "C12" is shown as "12".
                             Me.Text = "DorvoRio - " & CFGManager.Modalita & " (" & CFGManager.TipoDB & ") - ( Vers.: " & My.Application.Info.Version.ToString & " ) - " & _
-                                       negozio.ma & " " & negozio.Descrizione & " - Stagione di Vendita " & CFGManager.StagioneCorrente.Replace("C", "")
+                                       negozio.IDNegozio & " " & negozio.Descrizione & " - Stagione di Vendita " & CFGManager.StagioneCorrente.Replace("C", "")
                         End If
 
                         gestore = Nothing
@@ -117,7 +117,7 @@ Partial Public Class frmDorvoRio
                 Else
                     If CFGManager.IDNegozio.ToUpper <> "SERVER" AndAlso negozio IsNot Nothing Then
                         Me.Text = "DorvoRio - " & CFGManager.Modalita & " (" & CFGManager.TipoDB & ") - ( Vers.: " & My.Application.Info.Version.ToString & " ) - " & _
-                                    negozio.ma & " " & negozio.Descrizione & " - Stagione di Vendita " & CFGManager.StagioneCorrente.Replace("C", "")
+                                    negozio.IDNegozio & " " & negozio.Descrizione & " - Stagione di Vendita " & CFGManager.StagioneCorrente.Replace("C", "")
                     Else
                         ' The SERVER title has no shop code or description.
                         Me.Text = "DorvoRio - " & CFGManager.Modalita & " (" & CFGManager.TipoDB & ") - ( Vers.: " & My.Application.Info.Version.ToString & " ) - Stagione di Vendita " & CFGManager.StagioneCorrente.Replace("C", "")

@@ -265,7 +265,7 @@ Partial Public Class frmDorvoRio
                         negozio = negozioman.leggiNegozio(Manager.CFGManager.IDNegozio)
 
                         If Not negozio Is Nothing Then
-                            Me.Text += " - " & negozio.ma & "-" & negozio.Descrizione
+                            Me.Text += " - " & negozio.IDNegozio & "-" & negozio.Descrizione
                             CaricaStagioneDaDB(negozio, True)
                         End If
                         negozioman = Nothing

@@ -173,7 +173,7 @@ Public Class frmGestioneFigli
         frmDorvoRio.VisualStyleManager1.AddControl(Me, True)
 
         If mArticoloPadre IsNot Nothing Then
-            edArticolo.Text = mArticoloPadre.lx
+            edArticolo.Text = mArticoloPadre.Articolo
             edColore.Text = descrizioneColore(mArticoloPadre.Colore)
             edTaglia.Text = descrizioneTaglia(mArticoloPadre.Taglia)
             edDescrizione.Text = mArticoloPadre.Descrizione
@@ -204,7 +204,7 @@ Public Class frmGestioneFigli
                 ' The buttons stay enabled only when the article code has no movement with
                 ' Categoria above zero. A failed query also returns False, so existing pieces then
                 ' become read-only.
-                AbilitaPulsanti = ArticoloMovimentato(mArticoloPadre.lx)
+                AbilitaPulsanti = ArticoloMovimentato(mArticoloPadre.Articolo)
                 btnAggiungiFiglio.Enabled = AbilitaPulsanti
                 btnCancella.Enabled = AbilitaPulsanti
 

@@ -25,7 +25,7 @@ Public Class frmImpostazioni
             Dim negozi As List(Of NegoziManager.Negozio) = New NegoziManager().ListaNegozi(False, False)
             If negozi IsNot Nothing Then
                 For Each n As NegoziManager.Negozio In negozi
-                    cmbIDNegozio.Items.Add(n.ToString, n.ma)
+                    cmbIDNegozio.Items.Add(n.ToString, n.IDNegozio)
                 Next
             End If
             cmbIDNegozio.SelectedValue = CFGManager.IDNegozio

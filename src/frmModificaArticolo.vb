@@ -67,7 +67,7 @@ Public Class frmModificaArticolo
     End If
     CaricaDesVar("STAGIONECOMM", cmbCollezione, Coll)
 
-    lblArticolo.Text = mArticolo.cl
+    lblArticolo.Text = mArticolo.Articolo
     edDescrizione.Text = mArticolo.Descrizione
     lblTaglia.Text = mArticolo.Taglia
     lblColore.Text = mArticolo.Colore

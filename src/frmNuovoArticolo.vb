@@ -343,7 +343,7 @@ EndSub:
     Private Sub CaricaDatiArticolo()
         Dim x As String
         If mArticolo IsNot Nothing Then
-            edArticolo.Text = mArticolo.cl
+            edArticolo.Text = mArticolo.Articolo
             edDescrizione.Text = mArticolo.Descrizione
 
 

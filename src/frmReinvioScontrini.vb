@@ -151,7 +151,7 @@ Public Class frmReinvioScontrini
             ' A failed FTP upload does not throw. It only clears exResults and writes to the log.
             If Not FM.putFTPFiles(lstTabellePerTemp, Negozio, Manager.FilesManager.TipoChiamante.Client) Then
                 exResults = False
-                MyLog.SystemError("viewExport", "Impossibile esportare i dati in FTP per il negozio " & Negozio.ma & ".", Nothing)
+                MyLog.SystemError("viewExport", "Impossibile esportare i dati in FTP per il negozio " & Negozio.IDNegozio & ".", Nothing)
             End If
 
             ' dtaFineSpedizione is taken after esportaDati, so this entry times only the FTP

@@ -182,7 +182,7 @@ Public Class frmResoMerce
             End If
 
             Me.gridArticoli.SetValue("IDArticolo", Articolo.IdArticolo)
-            Me.gridArticoli.SetValue("Articolo", Articolo.lx)
+            Me.gridArticoli.SetValue("Articolo", Articolo.Articolo)
             Me.gridArticoli.SetValue("Taglia", Articolo.Taglia)
             Me.gridArticoli.SetValue("Colore", Articolo.Colore)
             Me.gridArticoli.SetValue("Descrizione", Descrizione)

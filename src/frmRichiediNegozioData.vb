@@ -123,7 +123,7 @@ Public Class frmRichiediNegozioData
         Dim rec As Manager.NegoziManager.Negozio
         Dim gestore As New Manager.NegoziManager
         rec = gestore.leggiNegozio(cmbIDNegozio.Value.ToString)
-        Me.mIDNegozio = rec.ma
+        Me.mIDNegozio = rec.IDNegozio
         Me.mDescrizione = rec.Descrizione
         Me.mCitta = rec.Citta
         Me.mIndirizzo = rec.Indirizzo

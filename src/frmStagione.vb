@@ -27,7 +27,7 @@ Public Class frmStagione
 
         cmbTipo.Items.Add("Autunno/Inverno", Stagione.TipoStagione.AI.ToString)
         cmbTipo.Items.Add("Primavera/Estate", Stagione.TipoStagione.PE.ToString)
-        lblNegozio.Text = mNegozio.ma & " - " & mNegozio.Descrizione
+        lblNegozio.Text = mNegozio.IDNegozio & " - " & mNegozio.Descrizione
         If mStagione Is Nothing Then
             cmbTipo.SelectedValue = Stagione.TipoStagione.AI.ToString
             edAnno.Text = Today.ToString("yy")

@@ -110,7 +110,7 @@ Public Class viewArchivioFatture
         ' margin of 20 or more. A margin of 15 gives 7, and the page has no header.
         If GridEXPrintDocument1.HeaderDistance >= 10 Then
             If Me.checkNegozio.Checked AndAlso Not Me.cmbIDNegozio.SelectedItem Is Nothing Then
-                GridEXPrintDocument1.PageHeaderCenter = "Stampa Fatture negozio " & DirectCast(Me.cmbIDNegozio.SelectedItem, Negozio).ma & " - " & DirectCast(Me.cmbIDNegozio.SelectedItem, Negozio).Descrizione
+                GridEXPrintDocument1.PageHeaderCenter = "Stampa Fatture negozio " & DirectCast(Me.cmbIDNegozio.SelectedItem, Negozio).IDNegozio & " - " & DirectCast(Me.cmbIDNegozio.SelectedItem, Negozio).Descrizione
             Else
                 GridEXPrintDocument1.PageHeaderCenter = "Stampa Fatture"
             End If

@@ -16,7 +16,7 @@ Public Class viewArchivioMoMa
         If CFGManager.Modalita.ToUpper = "SERVER" Then
             cmbNegozio.Items.Add("Tutti i negozi", TUTTI)
             For Each n As NegoziManager.Negozio In nm.ListaNegozi(False, True)
-                cmbNegozio.Items.Add(n.ToString, n.ma)
+                cmbNegozio.Items.Add(n.ToString, n.IDNegozio)
             Next
         Else
             cmbNegozio.Items.Add(nm.leggiNegozio(CFGManager.IDNegozio).ToString, CFGManager.IDNegozio)

@@ -84,7 +84,7 @@ Public Class viewArchivioOrdini
         'testa della stampa
         If GridEXPrintDocument1.HeaderDistance >= 10 Then
             If checkNegozio.Checked = True AndAlso cmbIDNegozio.SelectedItem IsNot Nothing Then
-                GridEXPrintDocument1.PageHeaderCenter = "Stampa Ordini negozio " & CType(cmbIDNegozio.SelectedItem, NegoziManager.Negozio).ma & " - " & CType(cmbIDNegozio.SelectedItem, NegoziManager.Negozio).Descrizione
+                GridEXPrintDocument1.PageHeaderCenter = "Stampa Ordini negozio " & CType(cmbIDNegozio.SelectedItem, NegoziManager.Negozio).IDNegozio & " - " & CType(cmbIDNegozio.SelectedItem, NegoziManager.Negozio).Descrizione
             Else
                 GridEXPrintDocument1.PageHeaderCenter = "Stampa Ordini"
             End If

@@ -95,7 +95,7 @@ Public Class viewArchivioPackingList
         If Me.GridEXPrintDocument1.HeaderDistance >= 10 Then
             If Me.checkNegozio.Checked AndAlso Not Me.cmbIDNegozio.SelectedItem Is Nothing Then
                 Me.GridEXPrintDocument1.PageHeaderCenter = "Stampa Packing List negozio " _
-                    & CType(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).ma _
+                    & CType(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).IDNegozio _
                     & " - " & CType(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).Descrizione
             Else
                 Me.GridEXPrintDocument1.PageHeaderCenter = "Stampa Packing List"

@@ -15,7 +15,7 @@ Partial Public Class viewArchivioScontrini
         If GridEXPrintDocument1.HeaderDistance >= 10 Then
             If Me.checkNegozio.Checked AndAlso Not Me.cmbIDNegozio.SelectedItem Is Nothing Then
                 Dim n As NegoziManager.Negozio = DirectCast(Me.cmbIDNegozio.SelectedItem, NegoziManager.Negozio)
-                GridEXPrintDocument1.PageHeaderCenter = "Stampa Scontrini negozio " & n.ma & " - " & n.Descrizione
+                GridEXPrintDocument1.PageHeaderCenter = "Stampa Scontrini negozio " & n.IDNegozio & " - " & n.Descrizione
             Else
                 GridEXPrintDocument1.PageHeaderCenter = "Stampa Scontrini"
             End If

@@ -57,7 +57,7 @@ Public Class viewArchivioTirelle
             ' The shop code and name appear in the title only when the shop filter is on and a
             ' shop is selected.
             If Me.checkNegozio.Checked AndAlso Not Me.cmbIDNegozio.SelectedItem Is Nothing Then
-                GridEXPrintDocument1.PageHeaderCenter = "Stampa Tirelle negozio " & DirectCast(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).ma & " - " & DirectCast(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).Descrizione
+                GridEXPrintDocument1.PageHeaderCenter = "Stampa Tirelle negozio " & DirectCast(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).IDNegozio & " - " & DirectCast(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).Descrizione
             Else
                 GridEXPrintDocument1.PageHeaderCenter = "Stampa Tirelle"
             End If

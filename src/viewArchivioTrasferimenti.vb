@@ -610,7 +610,7 @@ Public Class viewArchivioTrasferimenti
 
         If GridEXPrintDocument1.HeaderDistance >= 10 Then
             If checkNegozio.Checked AndAlso Not cmbIDNegozio.SelectedItem Is Nothing Then
-                GridEXPrintDocument1.PageHeaderCenter = "Stampa Trasferimenti negozio " & CType(cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).ma & " - " & CType(cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).Descrizione
+                GridEXPrintDocument1.PageHeaderCenter = "Stampa Trasferimenti negozio " & CType(cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).IDNegozio & " - " & CType(cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).Descrizione
             Else
                 GridEXPrintDocument1.PageHeaderCenter = "Stampa Trasferimenti"
             End If

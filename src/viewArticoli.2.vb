@@ -255,7 +255,7 @@ Partial Public Class viewArticoli
     ''' </summary>
     Private Sub CancellaArticolo()
         If Not ArticoloSelezionato() Then Exit Sub
-        If frmMsgBox.MostraMessaggio("Cancellare definitivamente l'articolo " & mArticolo.lx & " " & mArticolo.Taglia & " " & mArticolo.Colore & " ?",
+        If frmMsgBox.MostraMessaggio("Cancellare definitivamente l'articolo " & mArticolo.Articolo & " " & mArticolo.Taglia & " " & mArticolo.Colore & " ?",
                                      frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, Nothing, Nothing) Then
             ArticoliManager.cancellaArticolo(mArticolo.IdArticolo)
             VisualizzaDati(Nothing, Nothing)
@@ -277,7 +277,7 @@ Partial Public Class viewArticoli
             Case Else
                 domanda = If(mArticolo.StatoPrezzo = ArticoliManager.Articolo.StatoPrezzoArticolo.Aperto, "Bloccare", "Sbloccare") & " il prezzo dell'articolo "
         End Select
-        If Not frmMsgBox.MostraMessaggio(domanda & mArticolo.lx & " " & mArticolo.Taglia & " " & mArticolo.Colore & " ?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then Exit Sub
+        If Not frmMsgBox.MostraMessaggio(domanda & mArticolo.Articolo & " " & mArticolo.Taglia & " " & mArticolo.Colore & " ?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then Exit Sub
         Select Case comando
             Case "LockArticolo"
                 mArticolo.SetLockArticolo(If(mArticolo.LockArticolo = ArticoliManager.Articolo.StatoLockArticolo.Editabile, ArticoliManager.Articolo.StatoLockArticolo.Bloccato, ArticoliManager.Articolo.StatoLockArticolo.Editabile))
@@ -418,7 +418,7 @@ Partial Public Class viewArticoli
 
             ' One command is reused for all stores, and only the store parameter changes.
             For Each Negozio As Manager.NegoziManager.Negozio In np.ListaNegozi(False, False)
-                cmd.Parameters("@IDNegozio").Value = Negozio.ma
+                cmd.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                 dr = cmd.ExecuteReader
 
                 Dim ListArt As New List(Of Manager.ArticoliManager.EtichettaArticolo)
@@ -445,25 +445,25 @@ Partial Public Class viewArticoli
                         If frmMsgBox.MostraMessaggio("Si vuole stampare le " & ListArt.Count.ToString & " etichette per il negozio " & Negozio.Descrizione & " ?",
                                          frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then
 
-                            Dim desvar As fendalia.common.DesvarManager.DesVar = dvm.leggi("StampaEtic", Negozio.ma).FirstOrDefault
+                            Dim desvar As fendalia.common.DesvarManager.DesVar = dvm.leggi("StampaEtic", Negozio.IDNegozio).FirstOrDefault
                             If desvar Is Nothing Then
                                 frmMsgBox.MostraMessaggio("Impostazione etichette mancante per il negozio " & Negozio.Descrizione & ".",
                                              frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                                 Continue For
                             End If
-                            am.StampaEtichetta(ListArt, Negozio.ma, False, desvar.Descrizione)
+                            am.StampaEtichetta(ListArt, Negozio.IDNegozio, False, desvar.Descrizione)
 
                             ' This marks every price change of the store as printed, not only the
                             ' labels the user kept, and it stamps DataMod with the server time.
                             Dim cmdAgg As DbCommand = MyCastDB.NuovoCommand("Update ModifichePrezzi SET UltimoPrezzo=NuovoPrezzo, DataMod=getdate() WHERE IDNegozio=@IDNegozio ", SQLDatabase.getDefaultOpenConnection)
                             cmdAgg.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 50))
-                            cmdAgg.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdAgg.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             cmdAgg.ExecuteNonQuery()
                         End If
                     Else
                         ' Nothing is updated on cancel, so these changes are selected again next
                         ' time, as long as the check date is not moved past them.
-                        MyLog.SystemInfo("viewArticoli", "Annullata la stampa di " & ListArt.Count.ToString & " etichette per il negozio " & Negozio.ma, Nothing)
+                        MyLog.SystemInfo("viewArticoli", "Annullata la stampa di " & ListArt.Count.ToString & " etichette per il negozio " & Negozio.IDNegozio, Nothing)
                     End If
                 End If
             Next

@@ -417,7 +417,7 @@ Public Class viewArticoliPromo
             If ordine.IdArticolo IsNot Nothing AndAlso Not ordine.IdArticolo = "" Then
 
 
-                Dim filtro As New Janus.Windows.GridEX.GridEXFilterCondition(gridRighe.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.Equal, ordine.lx)
+                Dim filtro As New Janus.Windows.GridEX.GridEXFilterCondition(gridRighe.RootTable.Columns("Articolo"), Janus.Windows.GridEX.ConditionOperator.Equal, ordine.Articolo)
                 filtro.AddCondition(New Janus.Windows.GridEX.GridEXFilterCondition(gridRighe.RootTable.Columns("Taglia"), Janus.Windows.GridEX.ConditionOperator.Equal, ordine.Taglia))
                 filtro.AddCondition(New Janus.Windows.GridEX.GridEXFilterCondition(gridRighe.RootTable.Columns("Colore"), Janus.Windows.GridEX.ConditionOperator.Equal, ordine.Colore))
                 ' An article with the same Articolo, Taglia and Colore already in the grid is not
@@ -428,7 +428,7 @@ Public Class viewArticoliPromo
                     ' The temporary ID is the negated row count plus one, so with 3 rows the new
                     ' row gets -4. The sign is what salva uses to recognise new rows.
                     gridRighe.SetValue("ID", -1 * id)
-                    gridRighe.SetValue("Articolo", ordine.lx)
+                    gridRighe.SetValue("Articolo", ordine.Articolo)
                     gridRighe.SetValue("Taglia", ordine.Taglia)
                     gridRighe.SetValue("Colore", ordine.Colore)
                     gridRighe.SetValue("Descrizione", ordine.Descrizione)

@@ -204,7 +204,7 @@ Public Class viewClientImportExport
             ' unless an exception occurs later.
             If Not FM.putFTPFiles(ll, Negozio, Manager.FilesManager.TipoChiamante.Client) Then
                 i = False
-                fendalia.common.MyLog.SystemError("viewExport", "Impossibile esportare i dati in FTP per il negozio " & Negozio.ma & ".", Nothing)
+                fendalia.common.MyLog.SystemError("viewExport", "Impossibile esportare i dati in FTP per il negozio " & Negozio.IDNegozio & ".", Nothing)
             End If
             If Manager.CFGManager.TempiEsecuzione Then
                 frmDorvoRio.tm.add(t, Now(), "Scrittura file zip su FTP Server")
@@ -218,7 +218,7 @@ Public Class viewClientImportExport
                 ' The generic message appears only when the log view for entries since
                 ' dataEsportazione returns False.
                 If Not frmDorvoRio.VisualizzaLogUtente(dataEsportazione, "ESPORTAZIONE DATI", "Exp") Then
-                    frmMsgBox.MostraMessaggio("Errore nell'esportazione dei dati in FTP per il negozio " & Negozio.ma & "-" & Negozio.Descrizione & "!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                    frmMsgBox.MostraMessaggio("Errore nell'esportazione dei dati in FTP per il negozio " & Negozio.IDNegozio & "-" & Negozio.Descrizione & "!", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
                 End If
             Else
                 ' The send date is stored back only after a successful upload. dataInvioAServer is
@@ -1059,7 +1059,7 @@ Public Class viewClientImportExport
                     If ultimeEtichette IsNot Nothing Then
                         If ultimeEtichette.Count > 0 Then
                             Dim articoliManager As New Manager.ArticoliManager(Manager.CFGManager.TipoGestioneArticolo)
-                            articoliManager.StampaEtichetta(ultimeEtichette, Negozio.ma, True, Manager.CFGManager.StampanteEtichette)
+                            articoliManager.StampaEtichetta(ultimeEtichette, Negozio.IDNegozio, True, Manager.CFGManager.StampanteEtichette)
                         End If
                     End If
                 End If

@@ -160,7 +160,7 @@ Partial Public Class viewCreaOrdine
                 AndAlso articolo.IdArticolo <> "" Then
 
 
-                gridRighe.SetValue("Articolo", articolo.lx)
+                gridRighe.SetValue("Articolo", articolo.Articolo)
                 gridRighe.SetValue("Taglia", articolo.Taglia)
                 gridRighe.SetValue("Colore", articolo.Colore)
                 gridRighe.SetValue("Descrizione", articolo.Descrizione)
@@ -186,7 +186,7 @@ Partial Public Class viewCreaOrdine
                     ' does not require one to be entered. The season part is the last two digits
                     ' of the year followed by the season code. Anno "2024" gives "002024", then
                     ' "24PE"; Anno "5" gives "005", then "05PE"; an empty year gives "00".
-                    Barcode = DocumentiManager.getBarcode(articolo.lx, articolo.Taglia, articolo.Colore, ("00" & articolo.Anno).Substring(Len("00" & articolo.Anno) - 2, 2) & articolo.Stagione)
+                    Barcode = DocumentiManager.getBarcode(articolo.Articolo, articolo.Taglia, articolo.Colore, ("00" & articolo.Anno).Substring(Len("00" & articolo.Anno) - 2, 2) & articolo.Stagione)
                 End If
                 gridRighe.SetValue("Barcode", Barcode)
                 gridRighe.SetValue("Continuativo", Continuativo)
@@ -302,7 +302,7 @@ Partial Public Class viewCreaOrdine
                             If Not articolo Is Nothing Then
                                 prezzoOutletCorrente = 0
                                 If Manager.CFGManager.StampaEtichettaSeparatore Then
-                                    If inseritoDivisore <> articolo.lx Then
+                                    If inseritoDivisore <> articolo.Articolo Then
 
 
                                         Dim TestoStampaOrdine As Byte() = Functions.GetTestoDivisoreStampaMatricole(CStr(articoloRiga.Cells("IDArticolo").Value))
@@ -310,7 +310,7 @@ Partial Public Class viewCreaOrdine
                                         System.Array.Resize(stampa, stampa.Length + TestoStampaOrdine.Length)
                                         System.Array.Copy(TestoStampaOrdine, 0, stampa, Index, TestoStampaOrdine.Length)
 
-                                        inseritoDivisore = articolo.lx
+                                        inseritoDivisore = articolo.Articolo
                                     End If
                                 End If
 
@@ -428,7 +428,7 @@ Partial Public Class viewCreaOrdine
                     Dim articolo As New Manager.ArticoliManager.Articolo(itemart.IdArticolo)
                     If Not articolo.IdArticolo Is Nothing AndAlso articolo.IdArticolo <> "" Then
 
-                        num.Articolo = articolo.lx
+                        num.Articolo = articolo.Articolo
                         num.Taglia = articolo.Taglia
                         num.Colore = articolo.Colore
                         num.Descrizione = articolo.Descrizione
@@ -453,7 +453,7 @@ Partial Public Class viewCreaOrdine
                             ' This uses num.Anno and num.Stagione rather than the article's own
                             ' values, so a screen default for year or season also goes into the
                             ' generated barcode.
-                            Barcode = DocumentiManager.getBarcode(articolo.lx, articolo.Taglia, articolo.Colore, ("00" & num.Anno).Substring(Len("00" & num.Anno) - 2, 2) & num.Stagione)
+                            Barcode = DocumentiManager.getBarcode(articolo.Articolo, articolo.Taglia, articolo.Colore, ("00" & num.Anno).Substring(Len("00" & num.Anno) - 2, 2) & num.Stagione)
                         End If
 
                         num.BarCode = Barcode

@@ -67,7 +67,7 @@ Partial Public Class viewCreaPL
                 Dim num As New DocumentiD
                 Dim articolo As New ArticoliManager.Articolo(itemart.IdArticolo)
                 If articolo.IdArticolo IsNot Nothing AndAlso articolo.IdArticolo <> "" Then
-                    num.Articolo = articolo.lx
+                    num.Articolo = articolo.Articolo
                     num.Taglia = articolo.Taglia
                     num.Colore = articolo.Colore
                     num.Descrizione = articolo.Descrizione
@@ -84,7 +84,7 @@ Partial Public Class viewCreaPL
                     num.Anno = If(String.IsNullOrEmpty(defaultAnno), articolo.Anno, defaultAnno)
                     num.BarCode = articolo.Barcode
                     If num.BarCode Is Nothing AndAlso Not CFGManager.RichiediBarcode Then
-                        num.BarCode = DocumentiManager.getBarcode(articolo.lx, articolo.Taglia, articolo.Colore, ("00" & num.Anno).Substring(Len("00" & num.Anno) - 2, 2) & num.Stagione)
+                        num.BarCode = DocumentiManager.getBarcode(articolo.Articolo, articolo.Taglia, articolo.Colore, ("00" & num.Anno).Substring(Len("00" & num.Anno) - 2, 2) & num.Stagione)
                     End If
                     num.Continuativo = If(articolo.Continuativo = "Y" OrElse articolo.Stagione = "C", "Y", "")
                     If CFGManager.ImportPLComeOutlet Then

@@ -37,7 +37,7 @@ Public Class viewExport
             mScelta.Columns.Add(c, GetType(String)).ReadOnly = True
         Next
         For Each n As NegoziManager.Negozio In mNegozi
-            mScelta.Rows.Add(False, n.ma, n.Descrizione, If(n.dataInvioAServer.HasValue, n.dataInvioAServer.Value.ToString("g"), ""))
+            mScelta.Rows.Add(False, n.IDNegozio, n.Descrizione, If(n.dataInvioAServer.HasValue, n.dataInvioAServer.Value.ToString("g"), ""))
         Next
         grdNegozi.DataSource = mScelta
         grdNegozi.RetrieveStructure()
@@ -72,7 +72,7 @@ Public Class viewExport
         Try
             Me.Cursor = Cursors.WaitCursor
             btnEsporta.Enabled = False
-            For Each negozio As NegoziManager.Negozio In mNegozi.Where(Function(n) scelti.Contains(n.ma))
+            For Each negozio As NegoziManager.Negozio In mNegozi.Where(Function(n) scelti.Contains(n.IDNegozio))
                 lblEsportazione.Text = "Esportazione " & negozio.ToString
                 Application.DoEvents()
                 Try
@@ -86,11 +86,11 @@ Public Class viewExport
                             nm.ImpostaDataInvioAServer(negozio, negozio.dataInvioAServer.Value, False)
                         End If
                     Else
-                        errori.Add(negozio.ma & ": invio FTP non riuscito")
+                        errori.Add(negozio.IDNegozio & ": invio FTP non riuscito")
                     End If
                 Catch ex As Exception
-                    MyLog.SystemError("viewExport", "Esportazione fallita per il negozio " & negozio.ma, ex)
-                    errori.Add(negozio.ma & ": " & If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
+                    MyLog.SystemError("viewExport", "Esportazione fallita per il negozio " & negozio.IDNegozio, ex)
+                    errori.Add(negozio.IDNegozio & ": " & If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.Message))
                 End Try
             Next
         Finally

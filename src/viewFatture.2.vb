@@ -45,7 +45,7 @@ Partial Public Class viewFatture
 
         ' The counter depends on the shop's customer, the year of the chosen date and ma. Changing
         ' the date to another year needs a new counter.
-        cntFatt = manager.Fattura.FatturaManager.contatoreFatture.getContatore(negozioMittente.Cliente, Year(ccDataFatt.Value), negozioMittente.ma)
+        cntFatt = manager.Fattura.FatturaManager.contatoreFatture.getContatore(negozioMittente.Cliente, Year(ccDataFatt.Value), negozioMittente.IDNegozio)
 
         edNumFatt.Value = cntFatt.Progressivo
         ' The format is PadLen copies of PadChar. With PadLen 5 and PadChar "0" it is "00000", so
@@ -85,7 +85,7 @@ Partial Public Class viewFatture
             cliente = Nothing
             clienteMng = Nothing
 
-            cntFatt = manager.Fattura.FatturaManager.contatoreFatture.getContatore(NegozioMitt.Cliente, Year(Me.DataFatturaNegozio), negozioMittente.ma)
+            cntFatt = manager.Fattura.FatturaManager.contatoreFatture.getContatore(NegozioMitt.Cliente, Year(Me.DataFatturaNegozio), negozioMittente.IDNegozio)
 
             ' Only a new invoice gets the next number and today's date. Invoices opened from the
             ' archive keep their own.
@@ -108,7 +108,7 @@ Partial Public Class viewFatture
         Catch ex As Exception
             ' Every exception lands here, including a NullReferenceException when leggiCliente
             ' returns Nothing.
-            frmMsgBox.MostraMessaggio("Negozio " & NegozioMitt.ma & " non codificato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            frmMsgBox.MostraMessaggio("Negozio " & NegozioMitt.IDNegozio & " non codificato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
 
     End Sub
@@ -538,7 +538,7 @@ SaltaCaricamento:
         Dim GCMng As New GiacenzeManager
         For Each rw As Janus.Windows.GridEX.GridEXRow In gridArticoli.GetDataRows()
             Dim id As String = Testo(rw.Cells("IdArticolo").Value)
-            If id <> "" AndAlso id <> "SCONTO" Then rw.Cells("Giacenza").Value = GCMng.RilevaGiacenzaArticolo(id, negozioMittente.ma)
+            If id <> "" AndAlso id <> "SCONTO" Then rw.Cells("Giacenza").Value = GCMng.RilevaGiacenzaArticolo(id, negozioMittente.IDNegozio)
         Next
     End Sub
 
@@ -707,7 +707,7 @@ SaltaCaricamento:
     Public Sub CaricaFatturaDaTrasferimento(ByVal Trasf As Manager.TrasferimentoManager.Trasferimento)
         Try
             appBolla = Trasf
-            If negozioMittente Is Nothing OrElse negozioMittente.ma <> Trasf.IDNegozioMittente Then
+            If negozioMittente Is Nothing OrElse negozioMittente.IDNegozio <> Trasf.IDNegozioMittente Then
                 negozioMittente = NGMng.leggiNegozio(Trasf.IDNegozioMittente)
                 VisualizzaDatiMittente(negozioMittente)
             End If
@@ -755,7 +755,7 @@ SaltaCaricamento:
     Public Sub CaricaFatturaDaScontrino(ByVal Sc As ScontrinoManager.Scontrino)
         Try
             appSc = Sc
-            If negozioMittente Is Nothing OrElse negozioMittente.ma <> Sc.IDNegozio Then
+            If negozioMittente Is Nothing OrElse negozioMittente.IDNegozio <> Sc.IDNegozio Then
                 negozioMittente = NGMng.leggiNegozio(Sc.IDNegozio)
                 VisualizzaDatiMittente(negozioMittente)
             End If
@@ -875,7 +875,7 @@ SaltaCaricamento:
         For Each kv As KeyValuePair(Of String, Object) In valori
             gridArticoli.SetValue(kv.Key, kv.Value)
         Next
-        gridArticoli.SetValue("Giacenza", New GiacenzeManager().RilevaGiacenzaArticolo(Testo(valori("IDArticolo")), negozioMittente.ma))
+        gridArticoli.SetValue("Giacenza", New GiacenzeManager().RilevaGiacenzaArticolo(Testo(valori("IDArticolo")), negozioMittente.IDNegozio))
     End Sub
 
     ''' <summary>

@@ -40,7 +40,7 @@ Partial Public Class viewFatture
                         ' Nothing means the article is not in the catalogue, "NESSUNA SELEZIONE"
                         ' means the user closed the search without choosing, and anything else is
                         ' the chosen article code.
-                        Dim art As String = frmDorvoRio.RicercaArticolo(e.Value.ToString, gridArticoli, False, negozioMittente.ma, "", Nothing)
+                        Dim art As String = frmDorvoRio.RicercaArticolo(e.Value.ToString, gridArticoli, False, negozioMittente.IDNegozio, "", Nothing)
                         If art Is Nothing Then
                             frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
                             gridArticoli.CancelCurrentEdit()
@@ -245,7 +245,7 @@ Partial Public Class viewFatture
             Dim frmM As New frmModificaRigaArticolo(Testo(gridArticoli.GetValue("IDArticolo")), Testo(gridArticoli.GetValue("Articolo")), Testo(gridArticoli.GetValue("Descrizione")),
                                                    Numero(gridArticoli.GetValue("PrezzoArticolo")), Numero(gridArticoli.GetValue("Prezzo")), Numero(gridArticoli.GetValue("Quantita")),
                                                    Numero(gridArticoli.GetValue("Importo")), Numero(gridArticoli.GetValue("Sconto")), Numero(gridArticoli.GetValue("Deduzione")), 0,
-                                                   TipoVendita.SCA.ToString, False, negozioMittente.ma, DataFatturaNegozio, True)
+                                                   TipoVendita.SCA.ToString, False, negozioMittente.IDNegozio, DataFatturaNegozio, True)
             If frmM.ShowDialog(frmDorvoRio) = DialogResult.OK Then
                 ScriviValoriRiga(frmM.Prezzo, frmM.Quantita, frmM.Sconto)
                 CalcolaTotale()
@@ -292,12 +292,12 @@ Partial Public Class viewFatture
     ''' </summary>
     Private Sub ControllaDisponibilita()
         Try
-            Dim f As New frmCodiceArticolo(Not Manager.CFGManager.DisabilitaStagione, "", negozioMittente.ma, "Disponibilita Taglia/Colore", stagioneCorrente.Substring(2, 4), stagioneCorrente.Substring(0, 2))
+            Dim f As New frmCodiceArticolo(Not Manager.CFGManager.DisabilitaStagione, "", negozioMittente.IDNegozio, "Disponibilita Taglia/Colore", stagioneCorrente.Substring(2, 4), stagioneCorrente.Substring(0, 2))
             If f.ShowDialog(Me) = DialogResult.OK Then
                 If f.CodiceArticolo Is Nothing Then
                     frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
                 ElseIf f.CodiceArticolo <> "NESSUNA SELEZIONE" And f.CodiceArticolo <> "" Then
-                    Dim frmSG As New SelectTaglieColori(f.CodiceArticolo, negozioMittente.ma, f.Anno, f.Stagione, f.UsaStagioneArticolo, False, False)
+                    Dim frmSG As New SelectTaglieColori(f.CodiceArticolo, negozioMittente.IDNegozio, f.Anno, f.Stagione, f.UsaStagioneArticolo, False, False)
                     frmSG.ShowDialog(Me)
                     AggiungiRigheArticoli(frmSG.ArticoliSelezionati)
                 End If
@@ -382,7 +382,7 @@ Partial Public Class viewFatture
             Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, fendalia.common.SQLDatabase.objTO)
                 Using conn As Common.DbConnection = fendalia.common.SQLDatabase.getNewOpenConnection
                     Dim cerca As Common.DbCommand = MyCastDB.NuovoCommand("SELECT COUNT(*) FROM FatturaT WHERE IDNegozio = @IDNegozio AND Anno = @Anno AND Numero = @Numero AND IDFatturaTServer <> @ID", conn)
-                    Manager.AggiungiParametro(cerca, "@IDNegozio", MyCastDB.tipiDati.Testo, 10, negozioMittente.ma)
+                    Manager.AggiungiParametro(cerca, "@IDNegozio", MyCastDB.tipiDati.Testo, 10, negozioMittente.IDNegozio)
                     Manager.AggiungiParametro(cerca, "@Anno", MyCastDB.tipiDati.Intero, 50, anno)
                     Manager.AggiungiParametro(cerca, "@Numero", MyCastDB.tipiDati.Testo, 20, numFattura)
                     Manager.AggiungiParametro(cerca, "@ID", MyCastDB.tipiDati.Intero, 50, IDFatturaTServer)
@@ -406,7 +406,7 @@ Partial Public Class viewFatture
                         Manager.AggiungiParametro(testata, "@ID", MyCastDB.tipiDati.Intero, 50, IDFatturaTServer)
                     End If
                     Dim valoriT As New Dictionary(Of String, Object) From {
-                        {"@IDFatturaTClient", IDFatturaTClient}, {"@IDCliente", negozioMittente.Cliente}, {"@IDNegozio", negozioMittente.ma}, {"@Anno", anno},
+                        {"@IDFatturaTClient", IDFatturaTClient}, {"@IDCliente", negozioMittente.Cliente}, {"@IDNegozio", negozioMittente.IDNegozio}, {"@Anno", anno},
                         {"@Numero", numFattura}, {"@Data", DataFatturaNegozio}, {"@IDClienteFatt", If(cliente Is Nothing, CObj(DBNull.Value), cliente.IDCliente)},
                         {"@RagioneSociale", edRagSocDestinatario.Text}, {"@Indirizzo", edIndirizzoDestinatario.Text}, {"@Citta", edCittaDestinatario.Text},
                         {"@CAP", edCAPDestinatario.Text}, {"@Provincia", edProvinciaDestinatario.Text}, {"@Paese", edPaeseDestinatario.Text},

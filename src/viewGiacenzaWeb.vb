@@ -34,7 +34,7 @@ Public Class viewGiacenzaWeb
 
             Dim negozi As New Dictionary(Of String, String)
             For Each n As NegoziManager.Negozio In New NegoziManager().ListaNegozi(False, True)
-                negozi(n.ma) = n.Descrizione
+                negozi(n.IDNegozio) = n.Descrizione
             Next
             Dim dt As New DataTable("GiacenzaWeb")
             dt.Columns.Add("IDNegozio", GetType(String))

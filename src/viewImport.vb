@@ -704,7 +704,7 @@ Public Class viewImport : Inherits viewBase
                             StartStep = Now()
                             If Not FM.putFTPFiles(Files, negozio, Manager.FilesManager.TipoChiamante.Server) Then
                                 ' Non sono riuscito a creare il file ZIP
-                                MyLog.SystemError("viewImport", "Invio file via ftp fallito per il negozio " & negozio.ma, Nothing)
+                                MyLog.SystemError("viewImport", "Invio file via ftp fallito per il negozio " & negozio.IDNegozio, Nothing)
                             Else
                                 ' dataInvioAServer is set only from dtMax at the Options step, and
                                 ' it is persisted only after the upload succeeded.

@@ -14,7 +14,7 @@ Public Class viewMagazzino
         Dim nm As New NegoziManager
         If CFGManager.Modalita.ToUpper = "SERVER" Then
             For Each n As NegoziManager.Negozio In nm.ListaNegozi(False, False)
-                cmbNegozio.Items.Add(n.ToString, n.ma)
+                cmbNegozio.Items.Add(n.ToString, n.IDNegozio)
             Next
         Else
             cmbNegozio.Items.Add(nm.leggiNegozio(CFGManager.IDNegozio).ToString, CFGManager.IDNegozio)

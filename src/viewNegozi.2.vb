@@ -45,7 +45,7 @@ Partial Public Class viewNegozi
         ' different shop. Re-saving the shop's own code passes because
         ' the two ma values match.
         nuovoNeg = ns.leggiNegozio(edCodice.Text)
-        If Not nuovoNeg Is Nothing AndAlso (mNegozio Is Nothing OrElse nuovoNeg.ma <> mNegozio.ma) Then
+        If Not nuovoNeg Is Nothing AndAlso (mNegozio Is Nothing OrElse nuovoNeg.IDNegozio <> mNegozio.IDNegozio) Then
             'solo se è un'altro negozio diverso da quello in edit
             frmMsgBox.MostraMessaggio("Codice Negozio già presente. Impossibile salvare i dati.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             Exit Sub
@@ -91,7 +91,7 @@ Partial Public Class viewNegozi
 
             If Not mNegozio Is Nothing Then   'update negozio
 
-                If frmMsgBox.MostraMessaggio("Vuoi veramente aggiornare i dati del negozio '" & mNegozio.ma & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = True Then
+                If frmMsgBox.MostraMessaggio("Vuoi veramente aggiornare i dati del negozio '" & mNegozio.IDNegozio & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = True Then
 
                     ' In VB, True converts to -1, so Math.Abs turns each checkbox into 1 or 0. The
                     ' disabled flag is taken from chkDisabilitato here.
@@ -358,7 +358,7 @@ Partial Public Class viewNegozi
                 frmMsgBox.MostraMessaggio("Nessun Negozio selezionato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
 
             Else
-                If frmMsgBox.MostraMessaggio("Sei veramente sicuro di voler disabilitare il negozio '" & mNegozio.ma & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = True Then
+                If frmMsgBox.MostraMessaggio("Sei veramente sicuro di voler disabilitare il negozio '" & mNegozio.IDNegozio & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = True Then
                     NGMng.disabilita(mNegozio)
                     chkDisabilitato.Checked = True
                 End If
@@ -384,7 +384,7 @@ Partial Public Class viewNegozi
 
                 frmMsgBox.MostraMessaggio("Nessun Negozio selezionato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             Else
-                If frmMsgBox.MostraMessaggio("Sei veramente sicuro di voler cancellare il negozio '" & mNegozio.ma & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = True Then
+                If frmMsgBox.MostraMessaggio("Sei veramente sicuro di voler cancellare il negozio '" & mNegozio.IDNegozio & "'?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = True Then
                     NGMng.cancella(mNegozio)
                     CreaNuovoNegozio()
 
@@ -416,7 +416,7 @@ Partial Public Class viewNegozi
             frmMsgBox.MostraMessaggio("Nessun Negozio selezionato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             Exit Sub
         End If
-        Dim FrmO As New frmNuovoOperatore(mNegozio.ma, Nothing)
+        Dim FrmO As New frmNuovoOperatore(mNegozio.IDNegozio, Nothing)
 
         FrmO.ShowDialog(frmDorvoRio)
         If FrmO.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -433,13 +433,13 @@ Partial Public Class viewNegozi
                 ' dialog.
                 Dim nuovoOperatore = New DorvoRio.Manager.NegoziManager.Operatore( _
                                         CInt(grdOperatori.GetValue("ID")) _
-                                        , mNegozio.ma _
+                                        , mNegozio.IDNegozio _
                                         , grdOperatori.GetValue("Nome").ToString _
                                         , "" _
                                         , "" _
                                         , False)
 
-                Dim FrmO As New frmCancellaOperatore(mNegozio.ma, nuovoOperatore)
+                Dim FrmO As New frmCancellaOperatore(mNegozio.IDNegozio, nuovoOperatore)
                 FrmO.ShowDialog(frmDorvoRio)
                 If FrmO.DialogResult = Windows.Forms.DialogResult.OK Then
                     CaricaOperatori()
@@ -463,13 +463,13 @@ Partial Public Class viewNegozi
                 ' it.
                 Dim nuovoOperatore = New DorvoRio.Manager.NegoziManager.Operatore( _
                                         CInt(grdOperatori.GetValue("ID")) _
-                                        , mNegozio.ma _
+                                        , mNegozio.IDNegozio _
                                         , grdOperatori.GetValue("Nome").ToString _
                                         , grdOperatori.GetValue("Codice").ToString _
                                         , "" _
                                         , False)
 
-                Dim FrmO As New frmNuovoOperatore(mNegozio.ma, nuovoOperatore)
+                Dim FrmO As New frmNuovoOperatore(mNegozio.IDNegozio, nuovoOperatore)
                 FrmO.ShowDialog(frmDorvoRio)
                 If FrmO.DialogResult = Windows.Forms.DialogResult.OK Then
                     CaricaOperatori()

@@ -364,15 +364,15 @@ dataerrata:
             ' The name is the prefix, then the shop code, then a timestamp to the second, then
             ' ".xml". Two exports for the same shop within one second get the same name, and
             ' doc.Save overwrites the first.
-            nomeFile = CFGManager.SyncDradetixFTPPrefisso & mNegozio.ma & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".xml"
+            nomeFile = CFGManager.SyncDradetixFTPPrefisso & mNegozio.IDNegozio & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".xml"
             nomeFile = IO.Path.Combine(percorso, nomeFile)
             doc.Save(nomeFile)
             esito = True
         Catch ex As Exception
             esito = False
             ' Each failure is written both to the user log and to the system log.
-            fendalia.common.MyLog.UserError("ExportMicro", "Errore nell'esportazione STARTUP MicroStategy per il negozio " & mNegozio.ma & ": " & ex.Message & If(ex.InnerException Is Nothing, "", " (" & ex.InnerException.Message & ")"), ex)
-            fendalia.common.MyLog.SystemError("ExportMicro", "Errore nell'esportazione STARTUP MicroStategy per il negozio " & mNegozio.ma & ": " & ex.Message & If(ex.InnerException Is Nothing, "", " (" & ex.InnerException.Message & ")"), ex)
+            fendalia.common.MyLog.UserError("ExportMicro", "Errore nell'esportazione STARTUP MicroStategy per il negozio " & mNegozio.IDNegozio & ": " & ex.Message & If(ex.InnerException Is Nothing, "", " (" & ex.InnerException.Message & ")"), ex)
+            fendalia.common.MyLog.SystemError("ExportMicro", "Errore nell'esportazione STARTUP MicroStategy per il negozio " & mNegozio.IDNegozio & ": " & ex.Message & If(ex.InnerException Is Nothing, "", " (" & ex.InnerException.Message & ")"), ex)
         End Try
         If esito = True Then
             Dim listaFile As New List(Of String)

@@ -32,7 +32,7 @@ Partial Public Class viewNegozi
             If Not mNegozio Is Nothing Then
                 ' Keeps the shop already on screen selected after a reload; otherwise the first
                 ' shop is chosen.
-                Me.cmbIDNegozio.Value = mNegozio.ma
+                Me.cmbIDNegozio.Value = mNegozio.IDNegozio
             Else
                 Me.cmbIDNegozio.SelectedIndex = 0
             End If
@@ -124,7 +124,7 @@ Partial Public Class viewNegozi
     Private Sub CaricaOperatori()
 
         Try
-            Dim lstOp As List(Of Operatore) = NGMng.ListaOperatoriNegozio(mNegozio.ma)
+            Dim lstOp As List(Of Operatore) = NGMng.ListaOperatoriNegozio(mNegozio.IDNegozio)
 
             Me.grdOperatori.DataSource = lstOp
             lstOp = Nothing
@@ -145,7 +145,7 @@ Partial Public Class viewNegozi
             ' brands.
             Me.grdMarchi.UnCheckAllRecords()
 
-            lstM = NGMng.ListaMarchiNegozio(mNegozio.ma)
+            lstM = NGMng.ListaMarchiNegozio(mNegozio.IDNegozio)
             ' With no list, every brand stays unchecked.
             If Not lstM Is Nothing Then
 
@@ -238,7 +238,7 @@ Partial Public Class viewNegozi
     ''' mNegozio must not be Nothing; its fields are read without a check.
     ''' </summary>
     Private Sub VisualizzaDatiNegozio()
-        Me.edCodice.Text = mNegozio.ma
+        Me.edCodice.Text = mNegozio.IDNegozio
         Me.edDescrizione.Text = mNegozio.Descrizione
         Me.edCitta.Text = mNegozio.Citta
         Me.edCAP.Text = mNegozio.CAP

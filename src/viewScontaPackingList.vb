@@ -90,7 +90,7 @@ Public Class viewScontaPackingList
         If Me.GridEXPrintDocument1.HeaderDistance >= 10 Then
             If Me.checkNegozio.Checked AndAlso Me.cmbIDNegozio.SelectedItem IsNot Nothing Then
                 Me.GridEXPrintDocument1.PageHeaderCenter = "Stampa Packing List negozio " & _
-                                                           CType(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).ma & " - " & _
+                                                           CType(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).IDNegozio & " - " & _
                                                            CType(Me.cmbIDNegozio.SelectedItem, Manager.NegoziManager.Negozio).Descrizione
             Else
                 Me.GridEXPrintDocument1.PageHeaderCenter = "Stampa Packing List"

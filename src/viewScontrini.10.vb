@@ -122,9 +122,9 @@ Partial Public Class viewScontrini
                     ' the step above but carries the list price, e.g. Prezzo=0 gives OMG with the
                     ' list price.
                     If item.Prezzo Is Nothing Then
-                        PrezzoFiglioArticolo = oArticolo.Prezzo(appNegozio.ma, Data)
+                        PrezzoFiglioArticolo = oArticolo.Prezzo(appNegozio.IDNegozio, Data)
                     ElseIf item.Prezzo = 0 Then
-                        PrezzoFiglioArticolo = oArticolo.Prezzo(appNegozio.ma, Data)
+                        PrezzoFiglioArticolo = oArticolo.Prezzo(appNegozio.IDNegozio, Data)
                     Else
                         PrezzoFiglioArticolo = item.Prezzo
                     End If

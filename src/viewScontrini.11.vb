@@ -480,7 +480,7 @@ Partial Public Class viewScontrini
 
             Dim filtro As New Janus.Windows.GridEX.GridEXFilterCondition( _
                 gridArticoli.RootTable.Columns("Articolo"), _
-                ConditionOperator.Equal, articolo.lx)
+                ConditionOperator.Equal, articolo.Articolo)
             ' Asks only when no row with this Articolo is on the receipt yet. Once one
             ' out-of-season copy has been accepted, later scans of the same article pass without a
             ' question.
@@ -671,7 +671,7 @@ Partial Public Class viewScontrini
 
 
     Private Function getPromoRiga(Articolo As Articolo, TipoAzione As String, prezzoUnitario As Decimal, decAppQuantita As Decimal, dataScontrino As Date) As PromoArticolo.ArticoloPromo
-        Dim prezzoVenditaArticolo As Decimal = Articolo.Prezzo(appNegozio.ma, Data)
+        Dim prezzoVenditaArticolo As Decimal = Articolo.Prezzo(appNegozio.IDNegozio, Data)
 
         ' No promo for the OMG sale type, a zero quantity, or a unit price that differs from the
         ' list price. A list price of 0 lets any unit price through.
@@ -681,7 +681,7 @@ Partial Public Class viewScontrini
 
         Dim promo As PromoArticolo.ArticoloPromo = Nothing
         Try
-            promo = PromoArticolo.getArticoloPromo(Articolo.lx, Articolo.Taglia, Articolo.Colore, Articolo.Anno, Articolo.Collezione, prezzoUnitario, dataScontrino, IDNegozio)
+            promo = PromoArticolo.getArticoloPromo(Articolo.Articolo, Articolo.Taglia, Articolo.Colore, Articolo.Anno, Articolo.Collezione, prezzoUnitario, dataScontrino, IDNegozio)
             ' The promo is kept when the line's quantity fits it as applicaPromo takes it: no more
             ' than quantitaVenduta (APPL. Prom. groups such lines) or an exact multiple of it.
             ' Example with quantitaVenduta 2: quantity 1, 2, 4 or -4 keeps it, while 3 drops it.

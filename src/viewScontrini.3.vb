@@ -401,7 +401,7 @@ Partial Public Class viewScontrini
                                                             CType(gridArticoli.GetValue("Descrizione"), String), _
                                                             oldPrezzoArt, vecPrezzo, vecQ, vecTot, vecSc, vecDeduz, _
                                                             CType(gridArticoli.GetValue("Categoria"), Integer), opz, False, _
-                                                            appNegozio.ma, Data, True)
+                                                            appNegozio.IDNegozio, Data, True)
                     'Opzione True: Concede Promo Strappo
                     'Opzione False: Non Concede
 

@@ -169,7 +169,7 @@ Partial Public Class viewScontrini
 
             '------- SE L'ARTICOLO NON è LO STESSO GLI "ASSEGNO" LA PROMO -----------
             IDUltimoArticolo = Articolo.IdArticolo
-            UltimoArticolo = Articolo.lx
+            UltimoArticolo = Articolo.Articolo
 
             'DATO CHE NEL GRID C'è LA FORMATTAZIONE DEL BARCODE NON RETTIFICARE
             If gridArticoli.GetValue("Barcode") Is Nothing Then gridArticoli.SetValue("Barcode", "")
@@ -177,7 +177,7 @@ Partial Public Class viewScontrini
             ' empty values get the article barcode.
             If gridArticoli.GetValue("Barcode").ToString.Length < Manager.CFGManager.LunghezzaMinBarcode Then gridArticoli.SetValue("Barcode", IIf(Articolo.Barcode IsNot Nothing, Articolo.Barcode, ""))
             gridArticoli.SetValue("IDArticolo", Articolo.IdArticolo)
-            gridArticoli.SetValue("Articolo", Articolo.lx)
+            gridArticoli.SetValue("Articolo", Articolo.Articolo)
             gridArticoli.SetValue("Taglia", Articolo.Taglia)
             gridArticoli.SetValue("Colore", Articolo.Colore)
             gridArticoli.SetValue("Descrizione", strDescrizione)
@@ -289,7 +289,7 @@ Partial Public Class viewScontrini
 
             '-------------- NOTE ARTICOLO LEGATE ALLA LETTERA --------------
 
-            If Manager.CFGManager.ChiediNoteArticoli.Contains(Articolo.lx) Then
+            If Manager.CFGManager.ChiediNoteArticoli.Contains(Articolo.Articolo) Then
                 'CHIEDE INFO SUPPLEMENTARI SE SI TRATTA DI SCONTRINO PARLANTE
                 Dim messaggio As String = "Inserisci la descrizione o il codice dell'articolo:"
                 Dim frmNote As New dlgNote(messaggio)

@@ -21,7 +21,7 @@ Public Class viewScortaMinima
             ' The description is the text shown in the list, and ma is stored as the item value.
             ' SelectedValue returns that ma value when loading stock and when naming the order
             ' file.
-            cmbScelta.Items.Add(Negozio.Descrizione, Negozio.ma)
+            cmbScelta.Items.Add(Negozio.Descrizione, Negozio.IDNegozio)
         Next
     End Sub
     Private Sub cmbScelta_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbScelta.SelectedIndexChanged

@@ -32,7 +32,7 @@ Partial Public Class viewTrasferimenti
             lstNegozi = myNG.ListaNegozi(False, False)
             For I = 0 To lstNegozi.Count - 1
                 ' The index of the last shop whose ma equals the sender's is kept.
-                If lstNegozi(I).ma = negozioMittente.ma Then
+                If lstNegozi(I).IDNegozio = negozioMittente.IDNegozio Then
                     IMitt = I
                 End If
             Next
@@ -81,7 +81,7 @@ Partial Public Class viewTrasferimenti
             End If
         Catch ex As Exception
             ' Any error while filling the fields is reported as a shop that is not coded.
-            Call frmMsgBox.MostraMessaggio("Negozio " & NegozioMitt.ma & " non codificato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Call frmMsgBox.MostraMessaggio("Negozio " & NegozioMitt.IDNegozio & " non codificato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
 
     End Sub
@@ -89,7 +89,7 @@ Partial Public Class viewTrasferimenti
     Private Sub aggiornaNumeroTrasferimento(ByVal NegozioMitt As Manager.NegoziManager.Negozio, ByVal DataTrasferimento As DateTime)
         ' Numbers run per sending shop and per calendar year of the transfer date. If the last
         ' number stored for that shop and year is 41, the new note gets 42.
-        NumeroTrasferimentoNegozio = TRMng.getUltimoNumeroTrasferimentoNegozio(NegozioMitt.ma, Year(DataTrasferimento)) + 1
+        NumeroTrasferimentoNegozio = TRMng.getUltimoNumeroTrasferimentoNegozio(NegozioMitt.IDNegozio, Year(DataTrasferimento)) + 1
 
         edNumTrasf.Text = NumeroTrasferimentoNegozio
 
@@ -181,7 +181,7 @@ Partial Public Class viewTrasferimenti
             End If
 
         Catch ex As Exception
-            Call frmMsgBox.MostraMessaggio("Negozio " & NegozioDest.ma & " non codificato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+            Call frmMsgBox.MostraMessaggio("Negozio " & NegozioDest.IDNegozio & " non codificato.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
 
     End Sub
@@ -477,7 +477,7 @@ Partial Public Class viewTrasferimenti
                     StatoBolla = Nothing
 
                     negozioMittente = NGMng.leggiNegozio(fNegozioData.IDNegozio)
-                    CaricaMarchiNegozio(negozioMittente.ma)
+                    CaricaMarchiNegozio(negozioMittente.IDNegozio)
                     DataTrasferimentoNegozio = fNegozioData.Data
                     fNegozioData.Dispose()
                     ccDataTrasf.Value = DataTrasferimentoNegozio

@@ -80,7 +80,7 @@ Partial Public Class viewTrasferimenti
                 If gridArticoli.GetRow.RowType <> Janus.Windows.GridEX.RowType.NewRecord Then
                     gridArticoli.MoveToNewRecord()
                 End If
-                Dim varidArticolo As String = frmDorvoRio.ricercaArticoloPerCategoria(False, negozioMittente.ma, "", Nothing)
+                Dim varidArticolo As String = frmDorvoRio.ricercaArticoloPerCategoria(False, negozioMittente.IDNegozio, "", Nothing)
                 ' Nothing means no article matched. "NESSUNA SELEZIONE" means the search was left
                 ' without a choice.
                 If varidArticolo Is Nothing Then
@@ -271,7 +271,7 @@ Partial Public Class viewTrasferimenti
             ' index 2 and the four-character slice from index 0 are passed separately. A shorter
             ' value throws ArgumentOutOfRangeException, which the Catch below reports as a display
             ' error.
-            Dim f As New frmCodiceArticolo(Not CFGManager.DisabilitaStagione, "", negozioMittente.ma, "Disponibilita Taglia/Colore", stagioneCorrente.Substring(2, 4), stagioneCorrente.Substring(0, 2))
+            Dim f As New frmCodiceArticolo(Not CFGManager.DisabilitaStagione, "", negozioMittente.IDNegozio, "Disponibilita Taglia/Colore", stagioneCorrente.Substring(2, 4), stagioneCorrente.Substring(0, 2))
             f.ShowDialog(Me)
             If f.DialogResult = DialogResult.OK Then
                 Dim varidArticolo As String = f.CodiceArticolo
@@ -281,7 +281,7 @@ Partial Public Class viewTrasferimenti
                     ' Both an empty code and "NESSUNA SELEZIONE" mean nothing was chosen, so no
                     ' line is added.
                     If varidArticolo <> "NESSUNA SELEZIONE" And varidArticolo <> "" Then
-                        Dim frmSG As New SelectTaglieColori(varidArticolo, negozioMittente.ma, f.Anno, f.Stagione, f.UsaStagioneArticolo, False, False)
+                        Dim frmSG As New SelectTaglieColori(varidArticolo, negozioMittente.IDNegozio, f.Anno, f.Stagione, f.UsaStagioneArticolo, False, False)
                         frmSG.ShowDialog(Me)
                         Dim ListaArticoliSelezionati As List(Of ArticoloSelezionato) = frmSG.ArticoliSelezionati
                         If ListaArticoliSelezionati.Count > 0 Then

@@ -63,7 +63,7 @@ Partial Class viewTrasferimenti
                     Categoria = gridArticoli.GetValue("Categoria")
                     Peso = gridArticoli.GetValue("Peso")
 
-                    Dim frmM As New frmModificaRigaArticolo(gridArticoli.GetValue("IDArticolo").ToString, gridArticoli.GetValue("Articolo").ToString, gridArticoli.GetValue("Descrizione").ToString, Costo, Prezzo, VecchiaQta, gridArticoli.GetValue("Importo"), gridArticoli.GetValue("Sconto"), gridArticoli.GetValue("Deduzione"), gridArticoli.GetValue("Categoria"), Manager.ScontrinoManager.TipoVendita.SCA.ToString(), mScaricaBollaAlCosto, negozioMittente.ma, DataTrasferimentoNegozio.Date, True)
+                    Dim frmM As New frmModificaRigaArticolo(gridArticoli.GetValue("IDArticolo").ToString, gridArticoli.GetValue("Articolo").ToString, gridArticoli.GetValue("Descrizione").ToString, Costo, Prezzo, VecchiaQta, gridArticoli.GetValue("Importo"), gridArticoli.GetValue("Sconto"), gridArticoli.GetValue("Deduzione"), gridArticoli.GetValue("Categoria"), Manager.ScontrinoManager.TipoVendita.SCA.ToString(), mScaricaBollaAlCosto, negozioMittente.IDNegozio, DataTrasferimentoNegozio.Date, True)
 
                     frmM.ShowDialog(frmDorvoRio)
 
@@ -127,7 +127,7 @@ Partial Class viewTrasferimenti
                         'Per poi togliere le RIGHE superiori presenti in GridArticoli
                         '----------------------------------------
                         'Elenco in GridArticoli ha sempre il fondo aggiornato
-                        NuovaGiacenza = GCMng.RilevaGiacenzaArticolo(id, negozioMittente.ma)
+                        NuovaGiacenza = GCMng.RilevaGiacenzaArticolo(id, negozioMittente.IDNegozio)
                         For Each el As GridEXRow In gridArticoli.GetDataRows()
                             ' Running stock for this row is the stored stock minus the quantity of
                             ' every row with the same article id from the top down to this row,
@@ -159,7 +159,7 @@ Partial Class viewTrasferimenti
                         'Per poi togliere le RIGHE superiori presenti in GridArticoli
                         '----------------------------------------
                         'Elenco in GridArticoli ha sempre il fondo aggiornato
-                        NuovaGiacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, stg, negozioMittente.ma)
+                        NuovaGiacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, stg, negozioMittente.IDNegozio)
                         For Each el As GridEXRow In gridArticoli.GetDataRows()
                             If el.Position <= p.Position Then
                                 If art = CStr(el.Cells("Articolo").Value) AndAlso tg = CStr(el.Cells("Taglia").Value) AndAlso cl = CStr(el.Cells("Colore").Value) AndAlso stg = CStr(el.Cells("Stagione").Value).Replace("I", "A").Replace("E", "P") Then
@@ -182,7 +182,7 @@ Partial Class viewTrasferimenti
                     'Per poi togliere le RIGHE superiori presenti in GridArticoli
                     '----------------------------------------
                     'Elenco in GridArticoli ha sempre il fondo aggiornato
-                    NuovaGiacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, negozioMittente.ma)
+                    NuovaGiacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, negozioMittente.IDNegozio)
                     For Each el As GridEXRow In gridArticoli.GetDataRows()
                         If el.Position <= p.Position Then
                             If art = CStr(el.Cells("Articolo").Value) AndAlso tg = CStr(el.Cells("Taglia").Value) AndAlso cl = CStr(el.Cells("Colore").Value) Then
@@ -217,7 +217,7 @@ Partial Class viewTrasferimenti
             If DorvoRio.Manager.CFGManager.ChiediStagioneArticoli Then
                 If DorvoRio.Manager.CFGManager.ChiediDettaglioStagioneArticoli Then
                     id = CStr(r.Cells("IdArticolo").Value)
-                    Giacenza = GCMng.RilevaGiacenzaArticolo(id, negozioMittente.ma)
+                    Giacenza = GCMng.RilevaGiacenzaArticolo(id, negozioMittente.IDNegozio)
                     ' Same running subtraction as in aggiornaGiacenzaArticolo. Each row's value
                     ' depends on the rows above it, so rows must not be reordered after this runs.
                     For Each el As GridEXRow In gridArticoli.GetDataRows()
@@ -239,7 +239,7 @@ Partial Class viewTrasferimenti
                     cl = CStr(r.Cells("Colore").Value)
                     st = CStr(r.Cells("Stagione").Value).Replace("I", "A").Replace("E", "P")
 
-                    Giacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, st, negozioMittente.ma)
+                    Giacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, st, negozioMittente.IDNegozio)
                     For Each el As GridEXRow In gridArticoli.GetDataRows()
                         If el.Position <= r.Position Then
                             If art = CStr(el.Cells("Articolo").Value) AndAlso tg = CStr(el.Cells("Taglia").Value) AndAlso cl = CStr(el.Cells("Colore").Value) AndAlso st = CStr(el.Cells("Stagione").Value).Replace("I", "A").Replace("E", "P") Then
@@ -258,7 +258,7 @@ Partial Class viewTrasferimenti
                 tg = CStr(r.Cells("Taglia").Value)
                 cl = CStr(r.Cells("Colore").Value)
 
-                Giacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, negozioMittente.ma)
+                Giacenza = GCMng.RilevaGiacenzaArticolo(art, tg, cl, negozioMittente.IDNegozio)
                 For Each el As GridEXRow In gridArticoli.GetDataRows()
                     If el.Position <= r.Position Then
                         If art = CStr(el.Cells("Articolo").Value) AndAlso tg = CStr(el.Cells("Taglia").Value) AndAlso cl = CStr(el.Cells("Colore").Value) Then
@@ -317,7 +317,7 @@ Partial Class viewTrasferimenti
             If e.Column.Key = "Barcode" Then
                 ' Nothing means the article is not in the catalogue, "NESSUNA SELEZIONE" that the
                 ' search was left without a choice.
-                Dim art As String = frmDorvoRio.RicercaArticolo(gridArticoli.GetValue("Barcode").ToString, gridArticoli, False, negozioMittente.ma, "", Nothing)
+                Dim art As String = frmDorvoRio.RicercaArticolo(gridArticoli.GetValue("Barcode").ToString, gridArticoli, False, negozioMittente.IDNegozio, "", Nothing)
                 If art Is Nothing Then
                     frmDorvoRio.segnalaErrore("Articolo NON PRESENTE in anagrafica!")
                     gridArticoli.CancelCurrentEdit()
@@ -560,7 +560,7 @@ Partial Class viewTrasferimenti
     Private Sub VisualizzaStatoGiacenza()
         Dim col As GridEXColumn = gridArticoli.RootTable.Columns("Giacenza")
         col.Visible = negozioMittente IsNot Nothing
-        If negozioMittente IsNot Nothing Then col.Caption = "Giac. " & negozioMittente.ma
+        If negozioMittente IsNot Nothing Then col.Caption = "Giac. " & negozioMittente.IDNegozio
     End Sub
 
     ''' <summary>
@@ -709,7 +709,7 @@ Partial Class viewTrasferimenti
                 gridArticoli.SetValue("Barcode", If(String.IsNullOrEmpty(Articolo.Barcode), Articolo.IdArticolo, Articolo.Barcode))
             End If
             gridArticoli.SetValue("IDArticolo", Articolo.IdArticolo)
-            gridArticoli.SetValue("Articolo", Articolo.lx)
+            gridArticoli.SetValue("Articolo", Articolo.Articolo)
             gridArticoli.SetValue("Taglia", Articolo.Taglia)
             gridArticoli.SetValue("Colore", Articolo.Colore)
             gridArticoli.SetValue("Descrizione", descrizione)
@@ -762,11 +762,11 @@ Partial Class viewTrasferimenti
 
             Dim idCliente As Long = 0
             Long.TryParse(edIDClienteDestinatario.Text, idCliente)
-            mioTR = New Manager.TrasferimentoManager.Trasferimento(frmDorvoRio.lstofThread, negozioMittente.ma, CInt(edNumTrasf.Value), Year(DataTrasferimentoNegozio).ToString,
+            mioTR = New Manager.TrasferimentoManager.Trasferimento(frmDorvoRio.lstofThread, negozioMittente.IDNegozio, CInt(edNumTrasf.Value), Year(DataTrasferimentoNegozio).ToString,
                 DataTrasferimentoNegozio, edNegozioMittente.Text, edIndirizzoMittente.Text, edCittaMittente.Text, edCapMittente.Text, edProvinciaMittente.Text, edPaeseMittente.Text,
                 edRagSocDestinatario.Text, edPIVADestinatario.Text, edCFDestinatario.Text, edIndirizzoDestinatario.Text, edCittaDestinatario.Text, edCAPDestinatario.Text,
                 edProvinciaDestinatario.Text, edPaeseDestinatario.Text, If(destinatario Is Nothing, "", destinatario.Telefono), If(destinatario Is Nothing, "", destinatario.Fax),
-                If(negozioDestinazione Is Nothing, "", negozioDestinazione.ma), If(negozioDestinazione Is Nothing, "", negozioDestinazione.Descrizione),
+                If(negozioDestinazione Is Nothing, "", negozioDestinazione.IDNegozio), If(negozioDestinazione Is Nothing, "", negozioDestinazione.Descrizione),
                 edIndirizzoDestinazione.Text, edCittaDestinazione.Text, edCAPDestinazione.Text, edProvinciaDestinazione.Text, edPaeseDestinazione.Text,
                 cmbMezzo.Text, mCausale, cmbAspetto.Text, CInt(edNrColli.Value), edNote.Text, cmbPorto.Text, CDec(edPeso.Value),
                 If(NumBolla, 0), If(DataBolla, Date.MinValue), StatoBolla, IDTrasferimentoTServer, IDTrasferimentoTClient, AnnoStagione, Stagione, SyncCS, idCliente,

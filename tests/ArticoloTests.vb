@@ -102,7 +102,7 @@ Public Class ArticoloTests
         Dim nuovo As ArticoliManager.Articolo = Articolo(codice, 10D, ArticoliManager.Articolo.TipoModifica.Anagrafica)
         Assert.True(nuovo.scriviDB(ArticoliManager.TipoGestione.Semplice, False, False, False))
         Dim letto As New ArticoliManager.Articolo(nuovo.IdArticolo)
-        Assert.Equal(codice, letto.lx)
+        Assert.Equal(codice, letto.Articolo)
         Assert.Equal(10D, letto.Prezzo)
         Assert.Equal(codice, letto.Barcode)
         ' written again, it is not doubled: the same article is updated (nothing changed)

@@ -148,7 +148,7 @@ Public Class AvvioTests
         TestDb.Connetti("SERVER")
         Dim negozio As New NegoziManager.Negozio(Nuovo("N"), 0, "Negozio di prova", "", "", "", "", "", "", "", "", "")
         TestDb.Sql("INSERT INTO Stagione (IDStagione, IDNegozio, DataInizio, DataFine, Anno, Stagione) VALUES (@p0, @p1, @p2, @p3, '31', 'PE')",
-                   New Random().Next(1000000, Integer.MaxValue), negozio.ma, Today.AddDays(-10), Today.AddDays(10))
+                   New Random().Next(1000000, Integer.MaxValue), negozio.IDNegozio, Today.AddDays(-10), Today.AddDays(10))
         Dim f As frmDorvoRio = Schermi.Principale()
         Dim stagione As String = CFGManager.StagioneCorrente
         Try

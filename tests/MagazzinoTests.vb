@@ -11,7 +11,7 @@ Public Class MagazzinoTests
         TestDb.Connetti(modalita)
         Dim neg As New NegoziManager.Negozio("T" & Guid.NewGuid.ToString("N").Substring(0, 8), 0, "Negozio di prova", "Via Roma 1", "Milano", "20100", "MI", "IT", "", "", "", "")
         Call New NegoziManager().nuovo(neg)
-        CFGManager.IDNegozio = neg.ma
+        CFGManager.IDNegozio = neg.IDNegozio
         CFGManager.IVA = "22"
         CurrentUser.GetInstance.Login("admin", "admin")
         ' other tests insert rows by MAX + 1: the program's counters start past them
@@ -20,7 +20,7 @@ Public Class MagazzinoTests
             TestDb.Sql("IF NOT EXISTS (SELECT * FROM Contatore WHERE IDContatore = @p0) INSERT INTO Contatore (IDContatore, Valore) SELECT @p0, " & massimo &
                        " ELSE UPDATE Contatore SET Valore = " & massimo & " WHERE IDContatore = @p0 AND Valore < " & massimo, c(0))
         Next
-        Return neg.ma
+        Return neg.IDNegozio
     End Function
 
     ''' <summary>An item in the given sizes (colour BL), each variant with a numeric code as the tills read them and its barcode (80 and the code); returns the codes.</summary>

@@ -35,13 +35,13 @@ Public Class ManagersTests
         Using conn As DbConnection = Connetti()
             Dim mgr As New NegoziManager
             Dim conMovimenti As NegoziManager.Negozio = NuovoNegozio(mgr, 0)
-            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica'", conMovimenti.ma, MagazzinoTests.Contatore("Movimento"))
+            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica'", conMovimenti.IDNegozio, MagazzinoTests.Contatore("Movimento"))
             Assert.Throws(Of NegozioConMovimenti_Exception)(Sub() mgr.cancella(conMovimenti))
-            Assert.NotNull(mgr.leggiNegozio(conMovimenti.ma))
+            Assert.NotNull(mgr.leggiNegozio(conMovimenti.IDNegozio))
 
             Dim senzaMovimenti As NegoziManager.Negozio = NuovoNegozio(mgr, 0)
             mgr.cancella(senzaMovimenti)
-            Assert.Null(mgr.leggiNegozio(senzaMovimenti.ma))
+            Assert.Null(mgr.leggiNegozio(senzaMovimenti.IDNegozio))
         End Using
     End Sub
 
@@ -68,15 +68,15 @@ Public Class ManagersTests
             Dim neg As NegoziManager.Negozio = NuovoNegozio(New NegoziManager, 0)
             Dim gm As New GiacenzeManager
             Esegui(conn, "INSERT INTO Articolo (IDArticolo, Articolo, Taglia, Colore, Stagione, Descrizione, Gruppo, Famiglia, Fascia, Reparto, Costo, Prezzo, Prezzo1, Prezzo2, Prezzo3, Prezzo4, Prezzo5, Anno, Marchio) VALUES ('ARTG', 'ARTG', 'M', 'BL', 'A', '', '', '', '', '', 0, 0, 0, 0, 0, 0, 0, '', '')")
-            gm.importa("ARTG", neg.ma, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
-            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ARTG', 3, 1, GETDATE(), 'Carico', 'Rettifica'", neg.ma, MagazzinoTests.Contatore("Movimento"))
-            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ARTG', -1, 1, GETDATE(), 'Scarico', 'Scontrino'", neg.ma, MagazzinoTests.Contatore("Movimento"))
+            gm.importa("ARTG", neg.IDNegozio, 0, 0, 0, 0, 0, 0, 0, 0, 0, DBNull.Value, DBNull.Value, DBNull.Value)
+            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ARTG', 3, 1, GETDATE(), 'Carico', 'Rettifica'", neg.IDNegozio, MagazzinoTests.Contatore("Movimento"))
+            Esegui(conn, "INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT @p1, @p0, 'ARTG', -1, 1, GETDATE(), 'Scarico', 'Scontrino'", neg.IDNegozio, MagazzinoTests.Contatore("Movimento"))
 
-            Assert.False(gm.VerificaGiacenzaCorretta(neg.ma))
-            gm.RicalcoloTotaleGiacenze(neg.ma)
-            Assert.True(gm.VerificaGiacenzaCorretta(neg.ma))
-            Assert.Equal(2D, gm.RilevaGiacenzaArticolo("ARTG", neg.ma))
-            Assert.Equal(2D, gm.RilevaGiacenzaArticolo("ARTG", "M", "BL", "A", neg.ma))
+            Assert.False(gm.VerificaGiacenzaCorretta(neg.IDNegozio))
+            gm.RicalcoloTotaleGiacenze(neg.IDNegozio)
+            Assert.True(gm.VerificaGiacenzaCorretta(neg.IDNegozio))
+            Assert.Equal(2D, gm.RilevaGiacenzaArticolo("ARTG", neg.IDNegozio))
+            Assert.Equal(2D, gm.RilevaGiacenzaArticolo("ARTG", "M", "BL", "A", neg.IDNegozio))
         End Using
     End Sub
 

@@ -25,7 +25,7 @@ Public Class NegoziTests
     ''' <summary>Anagrafiche > Negozi with that store chosen in its list.</summary>
     Private Shared Function Negozi(ByVal negozio As NegoziManager.Negozio) As viewNegozi
         Dim v As viewNegozi = VistaDa("AnagraficaNegozi")
-        CType(Ctl(v, "cmbIDNegozio"), Object).Value = negozio.ma
+        CType(Ctl(v, "cmbIDNegozio"), Object).Value = negozio.IDNegozio
         Application.DoEvents()
         Return v
     End Function
@@ -39,8 +39,8 @@ Public Class NegoziTests
         CType(Ctl(v, "edIndirizzo"), Control).Text = "Corso Italia 5"
         CType(Ctl(v, "edTelefono"), Control).Text = "0212345"
         Dim msg As List(Of String) = Rispondendo(Sub() CType(Ctl(v, "btnSalva"), Button).PerformClick(), Clic("btnSi"))
-        Assert.Equal({"Vuoi veramente aggiornare i dati del negozio '" & negozio.ma & "'?", "Modifiche negozio registrate"}, msg.ToArray)
-        Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(negozio.ma)
+        Assert.Equal({"Vuoi veramente aggiornare i dati del negozio '" & negozio.IDNegozio & "'?", "Modifiche negozio registrate"}, msg.ToArray)
+        Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(negozio.IDNegozio)
         Assert.Equal("Corso Italia 5", letto.Indirizzo)
         Assert.Equal("0212345", letto.Telefono)
     End Sub
@@ -74,11 +74,11 @@ Public Class NegoziTests
         Dim esistente As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(esistente)
         Comando(v, "NuovoNegozio")
-        CType(Ctl(v, "edCodice"), Control).Text = esistente.ma
+        CType(Ctl(v, "edCodice"), Control).Text = esistente.IDNegozio
         CType(Ctl(v, "cmbIDCliente"), Object).Value = esistente.Cliente
         Dim msg As List(Of String) = Rispondendo(Sub() CType(Ctl(v, "btnSalva"), Button).PerformClick(), Schermi.Conferma())
         Assert.Equal({"Codice Negozio già presente. Impossibile salvare i dati."}, msg.ToArray)
-        Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(esistente.ma)
+        Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(esistente.IDNegozio)
         Assert.Equal("Negozio di prova", letto.Descrizione)
         Assert.Equal("Via Roma 1", letto.Indirizzo)
     End Sub
@@ -90,18 +90,18 @@ Public Class NegoziTests
         Dim negozio As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(negozio)
         Rispondendo(Sub() Comando(v, "DisabilitaNegozio"), Clic("btnSi"))
-        Assert.Equal(1, New NegoziManager().leggiNegozio(negozio.ma).disabilitato)
+        Assert.Equal(1, New NegoziManager().leggiNegozio(negozio.IDNegozio).disabilitato)
         Assert.True(CType(Ctl(v, "chkDisabilitato"), CheckBox).Checked)
 
-        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", negozio.ma)
+        TestDb.Sql("INSERT INTO Movimento (IDMovimento, IDNegozio, IDArticolo, Quantita, Peso, Data, TipoMovimento, TipoDocumento) SELECT ISNULL(MAX(IDMovimento), 0) + 1, @p0, 'ART1', 1, 1, GETDATE(), 'Carico', 'Rettifica' FROM Movimento", negozio.IDNegozio)
         Dim msg As List(Of String) = Rispondendo(Sub() Comando(v, "CancellaNegozio"), Clic("btnSi"))
         Assert.Equal("Il negozio ha dei movimenti di carico/scarico associati: IMPOSSIBILE CANCELLARLO", msg.Last)
-        Assert.NotNull(New NegoziManager().leggiNegozio(negozio.ma))
+        Assert.NotNull(New NegoziManager().leggiNegozio(negozio.IDNegozio))
 
         Dim senza As NegoziManager.Negozio = NuovoNegozio()
         v = Negozi(senza)
         Rispondendo(Sub() Comando(v, "CancellaNegozio"), Clic("btnSi"))
-        Assert.Null(New NegoziManager().leggiNegozio(senza.ma))
+        Assert.Null(New NegoziManager().leggiNegozio(senza.IDNegozio))
     End Sub
 
     ''' <summary>The operator window's answer: name and code typed, OK clicked.</summary>
@@ -124,17 +124,17 @@ Public Class NegoziTests
                                                      Operatore("Mario", "M1")(f)
                                                  End Sub)
         Assert.Equal({"Nessun nome Operatore inserito"}, msg.ToArray)
-        Assert.Equal("M1", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Mario'", negozio.ma))
+        Assert.Equal("M1", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Mario'", negozio.IDNegozio))
 
         Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(v, "grdOperatori")
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Mario"))
         Rispondendo(Sub() Comando(v, "ModificaOperatore"), Operatore("Maria", "M2"))
-        Assert.Equal("M2", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Maria'", negozio.ma))
-        Assert.Equal(1, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.ma))
+        Assert.Equal("M2", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Maria'", negozio.IDNegozio))
+        Assert.Equal(1, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.IDNegozio))
 
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Maria"))
         Rispondendo(Sub() Comando(v, "CancellaOperatore"), Clic("btnOK"))
-        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.ma))
+        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.IDNegozio))
         Assert.Empty(griglia.GetRows)
     End Sub
 
@@ -158,9 +158,9 @@ Public Class NegoziTests
                         Clic("btnOK")(f)
                     End Sub)
         Assert.Equal({"Errore nell'aggiornamento della stagione, intervallo date errato"}, msg.ToArray)
-        Assert.Equal("PE31", Stagione.StagioneCorrente(New NegoziManager().leggiNegozio(negozio.ma), Today))
+        Assert.Equal("PE31", Stagione.StagioneCorrente(New NegoziManager().leggiNegozio(negozio.IDNegozio), Today))
         ' the start's season of the store, from its calendar
-        Assert.Equal("PE2031", Schermi.Principale().CaricaStagioneDaDB(New NegoziManager().leggiNegozio(negozio.ma), False))
+        Assert.Equal("PE2031", Schermi.Principale().CaricaStagioneDaDB(New NegoziManager().leggiNegozio(negozio.IDNegozio), False))
 
         Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(v, "grdStagioni")
         Assert.Equal({"31P"}, griglia.GetRows.Select(Function(r) CStr(r.Cells("AnnoStagione").Value)).ToArray)
@@ -168,10 +168,10 @@ Public Class NegoziTests
                                                                    date_(f, Today.AddDays(-30), Today.AddDays(-20))
                                                                    Clic("btnOK")(f)
                                                                End Sub)
-        Assert.Equal(Today.AddDays(-20), CDate(TestDb.Sql("SELECT DataFine FROM Stagione WHERE IDNegozio = @p0", negozio.ma)).Date)
+        Assert.Equal(Today.AddDays(-20), CDate(TestDb.Sql("SELECT DataFine FROM Stagione WHERE IDNegozio = @p0", negozio.IDNegozio)).Date)
 
         Rispondendo(Sub() Comando(v, "CancellaStagione"), Clic("btnSi"))
-        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Stagione WHERE IDNegozio = @p0", negozio.ma))
+        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM Stagione WHERE IDNegozio = @p0", negozio.IDNegozio))
     End Sub
 
     ' A new season's end typed in its empty box, as the user types a date, is saved with the season.
@@ -186,7 +186,7 @@ Public Class NegoziTests
                         Scrivi(CType(Ctl(f, "ccFine"), Control).Controls(0), "31/12/2032")
                         Clic("btnOK")(f)
                     End Sub)
-        Assert.Equal(New Date(2032, 12, 31), CDate(TestDb.Sql("SELECT DataFine FROM Stagione WHERE IDNegozio = @p0", negozio.ma)).Date)
+        Assert.Equal(New Date(2032, 12, 31), CDate(TestDb.Sql("SELECT DataFine FROM Stagione WHERE IDNegozio = @p0", negozio.IDNegozio)).Date)
     End Sub
 
     ' Gruppi Web: a group of the site's customer with a store and a brand ticked, saved, then published
@@ -196,7 +196,7 @@ Public Class NegoziTests
         Dim negozio As NegoziManager.Negozio = NuovoNegozio()
         Dim marchio As String = Nuovo("W").Substring(0, 5)
         TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('MAR', @p0, 'Marchio web')", marchio)
-        TestDb.Sql("UPDATE Negozio SET ExportWeb = 1 WHERE IDNegozio = @p0", negozio.ma)
+        TestDb.Sql("UPDATE Negozio SET ExportWeb = 1 WHERE IDNegozio = @p0", negozio.IDNegozio)
         Dim cliente As String = Nuovo("C")
         Dim gruppo As String = Nuovo("G")
         CFGManager.CodiceClienteWeb = cliente
@@ -205,14 +205,14 @@ Public Class NegoziTests
         Dim msg As List(Of String) = Rispondendo(Sub() Call New frmGruppiNegozi().ShowDialog(),
                     Sub(f)
                         NuovoGruppo(f, gruppo)
-                        Spunta(Ctl(f, "grdNegozi"), "Negozio", negozio.ma)
+                        Spunta(Ctl(f, "grdNegozi"), "Negozio", negozio.IDNegozio)
                         Spunta(Ctl(f, "grdMarchi"), "Codice", marchio)
                         Clic("btnOK")(f)
                         Clic("btnEsporta")(f)
                         f.Close()
                     End Sub)
         Assert.Equal({"Aggiornamento Gruppi Negozi EFFETTUATO."}, msg.ToArray)
-        Assert.Equal(negozio.ma, TestDb.Sql("SELECT Negozio FROM GruppoWebNegozio WHERE Gruppo = @p0 AND Cliente = @p1", gruppo, cliente))
+        Assert.Equal(negozio.IDNegozio, TestDb.Sql("SELECT Negozio FROM GruppoWebNegozio WHERE Gruppo = @p0 AND Cliente = @p1", gruppo, cliente))
         Assert.Equal(marchio, TestDb.Sql("SELECT Marchio FROM GruppoWebMarchio WHERE Gruppo = @p0 AND Cliente = @p1", gruppo, cliente))
         Using web As New Data.SqlClient.SqlConnection(CFGManager.cnnWeb)
             web.Open()
@@ -225,7 +225,7 @@ Public Class NegoziTests
         Rispondendo(Sub() Call New frmGruppiNegozi().ShowDialog(),
                     Sub(f)
                         CType(Ctl(f, "grdGruppo"), Janus.Windows.GridEX.GridEX).MoveToNewRecord()
-                        Assert.Contains(CType(Ctl(f, "grdNegozi"), Janus.Windows.GridEX.GridEX).GetRows, Function(r) CStr(r.Cells("Negozio").Value) = negozio.ma)
+                        Assert.Contains(CType(Ctl(f, "grdNegozi"), Janus.Windows.GridEX.GridEX).GetRows, Function(r) CStr(r.Cells("Negozio").Value) = negozio.IDNegozio)
                         f.Close()
                     End Sub)
     End Sub
@@ -235,7 +235,7 @@ Public Class NegoziTests
     Public Sub J39_web_group_stores_ticked_take_the_next_positions()
         Dim negozi As NegoziManager.Negozio() = {NuovoNegozio(), NuovoNegozio(), NuovoNegozio()}
         For Each n As NegoziManager.Negozio In negozi
-            TestDb.Sql("UPDATE Negozio SET ExportWeb = 1 WHERE IDNegozio = @p0", n.ma)
+            TestDb.Sql("UPDATE Negozio SET ExportWeb = 1 WHERE IDNegozio = @p0", n.IDNegozio)
         Next
         Dim marchio As String = Nuovo("W").Substring(0, 5)
         TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('MAR', @p0, 'Marchio web')", marchio)
@@ -245,13 +245,13 @@ Public Class NegoziTests
                     Sub(f)
                         NuovoGruppo(f, gruppo)
                         For Each n As NegoziManager.Negozio In negozi
-                            Spunta(Ctl(f, "grdNegozi"), "Negozio", n.ma)
+                            Spunta(Ctl(f, "grdNegozi"), "Negozio", n.IDNegozio)
                         Next
                         Spunta(Ctl(f, "grdMarchi"), "Codice", marchio)
                         Clic("btnOK")(f)
                         f.Close()
                     End Sub)
-        Assert.Equal({1, 2, 3}, negozi.Select(Function(n) CInt(TestDb.Sql("SELECT Sequenza FROM GruppoWebNegozio WHERE Gruppo = @p0 AND Cliente = @p1 AND Negozio = @p2", gruppo, cliente, n.ma))).ToArray)
+        Assert.Equal({1, 2, 3}, negozi.Select(Function(n) CInt(TestDb.Sql("SELECT Sequenza FROM GruppoWebNegozio WHERE Gruppo = @p0 AND Cliente = @p1 AND Negozio = @p2", gruppo, cliente, n.IDNegozio))).ToArray)
     End Sub
 
     ''' <summary>Gruppi Web: a new group of that code begun in the groups' new row.</summary>
@@ -298,8 +298,8 @@ Public Class NegoziTests
                                                  End Sub, Clic("btnSi"), Sub(m) m.Close(), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
         Assert.Equal("Non è possibile inserire una data futura!", msg(1))
         Assert.Equal("Confermi la data " & data.ToString & "?", msg(3))
-        Assert.Equal(data, CDate(TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
-        Assert.Equal(data.AddHours(1), CDate(TestDb.Sql("SELECT DataInvioAServer FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+        Assert.Equal(data, CDate(TestDb.Sql("SELECT DataRicezioneDaServer FROM Negozio WHERE IDNegozio = @p0", negozio.IDNegozio)))
+        Assert.Equal(data.AddHours(1), CDate(TestDb.Sql("SELECT DataInvioAServer FROM Negozio WHERE IDNegozio = @p0", negozio.IDNegozio)))
     End Sub
 
     ' The sell-out and fidelity send dates (shown when those exchanges are enabled), and the
@@ -316,13 +316,13 @@ Public Class NegoziTests
                             CambiaData(v, "btnSyncDradetix", "dtaSyncDradetix", data.ToString)
                             CambiaData(v, "btnSyncFCDradetix", "dtaSyncFCDradetix", data.AddDays(1).ToString)
                         End Sub, Clic("btnSi"), Clic("btnSi"), Clic("btnSi"), Clic("btnSi"))
-            Assert.Equal(data, CDate(TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
-            Assert.Equal(data.AddDays(1), CDate(TestDb.Sql("SELECT SyncFCDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+            Assert.Equal(data, CDate(TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.IDNegozio)))
+            Assert.Equal(data.AddDays(1), CDate(TestDb.Sql("SELECT SyncFCDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.IDNegozio)))
 
-            TestDb.Sql("UPDATE Negozio SET DataStartUP = GETDATE() WHERE IDNegozio = @p0", negozio.ma)
+            TestDb.Sql("UPDATE Negozio SET DataStartUP = GETDATE() WHERE IDNegozio = @p0", negozio.IDNegozio)
             Rispondendo(Sub() CType(Ctl(v, "btnResetSellout"), Button).PerformClick(), Clic("btnSi"))
-            Assert.Equal(DBNull.Value, TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.ma))
-            Assert.Equal(DBNull.Value, TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.ma))
+            Assert.Equal(DBNull.Value, TestDb.Sql("SELECT SyncDradetix FROM Negozio WHERE IDNegozio = @p0", negozio.IDNegozio))
+            Assert.Equal(DBNull.Value, TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.IDNegozio))
         Finally
             CFGManager.AbilitaSyncDradetix = False
             CFGManager.AbilitaSyncFCDradetix = False
@@ -344,9 +344,9 @@ Public Class NegoziTests
             Dim data As Date = Today.AddDays(-1)
             Dim msg As List(Of String) = Rispondendo(Sub() CambiaData(v, "btnStartUP", "dtaStartUP", data.ToString), Clic("btnSi"), Clic("btnSi"))
             Assert.Equal(2, msg.Count)
-            Assert.Equal(data, CDate(TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.ma)))
+            Assert.Equal(data, CDate(TestDb.Sql("SELECT DataStartUP FROM Negozio WHERE IDNegozio = @p0", negozio.IDNegozio)))
             Dim file As String = IO.Directory.GetFiles(cartella).Single
-            Assert.Contains(negozio.ma, IO.Path.GetFileName(file))
+            Assert.Contains(negozio.IDNegozio, IO.Path.GetFileName(file))
             Dim doc As New Xml.XmlDocument
             doc.Load(file)
         Finally
@@ -372,11 +372,11 @@ Public Class NegoziTests
         testo("edPassword", "pw1")
         testo("edConfermaPsw", "pw1")
         CType(Ctl(v, "comboTipo"), Janus.Windows.EditControls.UIComboBox).SelectedValue = "operatore"
-        CType(Ctl(v, "cmbIDNegozio"), Object).Value = negozio.ma
+        CType(Ctl(v, "cmbIDNegozio"), Object).Value = negozio.IDNegozio
         Rispondendo(salva, Clic("btnSi"))
         Assert.True(CurrentUser.GetInstance.Login(nome, "pw1"))
         Assert.Equal(CurrentUser.TipoUtente.operatore, CurrentUser.GetInstance.Tipo)
-        Assert.Equal(negozio.ma, CurrentUser.GetInstance.NegozioAssociato)
+        Assert.Equal(negozio.IDNegozio, CurrentUser.GetInstance.NegozioAssociato)
         CurrentUser.GetInstance.Login("admin", "admin")
 
         Dim griglia As Janus.Windows.GridEX.GridEX = Ctl(v, "gridUtenti")

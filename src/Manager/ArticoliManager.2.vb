@@ -13,7 +13,7 @@ Partial Public Class ArticoliManager
         ' "05".
         Prefissoprezzo = Prefissoprezzo.Substring(Prefissoprezzo.Length - 2)
 
-        NuovoArticolo = New Articolo(Padre.lx, codTaglia, codColore, strAnno, strStagione)
+        NuovoArticolo = New Articolo(Padre.Articolo, codTaglia, codColore, strAnno, strStagione)
 
         ' If the variant already exists, the article built above is returned as it is, without
         ' being written.
@@ -30,11 +30,11 @@ Partial Public Class ArticoliManager
             ' not be empty, or Substring throws.
             annoStagione = annoStagione.Substring(annoStagione.Length - 2) & strStagione.Substring(0, 1)
 
-            strBarcode = DocumentiManager.getBarcode(Padre.lx, codTaglia, codColore, annoStagione)
+            strBarcode = DocumentiManager.getBarcode(Padre.Articolo, codTaglia, codColore, annoStagione)
 
             With NuovoArticolo
                 NuovoArticolo = New Articolo(New BarcodeManager.Barcode(strBarcode), _
-                                             Padre.lx, codTaglia, codColore, _
+                                             Padre.Articolo, codTaglia, codColore, _
                                              Padre.Descrizione, Padre.Gruppo, _
                                              Padre.Famiglia, Padre.Sesso, _
                                              Padre.Linea, Padre.Tipologia, _
@@ -108,7 +108,7 @@ Partial Public Class ArticoliManager
                 cmdCercaSpezzati.Parameters.Add(MyCastDB.NuovoParametro("@LockArticolo", MyCastDB.tipiDati.Testo, 10))
 
                 cmdCercaSpezzati.Parameters("@TipoDiverso").Value = Articolo.TipoArticolo2String(Articolo.TipoArticolo.Spezzato)
-                cmdCercaSpezzati.Parameters("@Articolo").Value = artCompleto.lx
+                cmdCercaSpezzati.Parameters("@Articolo").Value = artCompleto.Articolo
                 cmdCercaSpezzati.Parameters("@Categoria").Value = artCompleto.Categoria
                 cmdCercaSpezzati.Parameters("@LockArticolo").Value = Articolo.StatoLockArticolo2String(Articolo.StatoLockArticolo.Editabile)
 

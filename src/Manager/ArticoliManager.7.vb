@@ -214,7 +214,7 @@ Partial Public Class ArticoliManager
             Dim Dr As DbDataReader = Nothing
             Dim app As Boolean
             Try
-                comGetArticoloFromArtTgCol.Parameters("@Articolo").Value = lx
+                comGetArticoloFromArtTgCol.Parameters("@Articolo").Value = Articolo
                 comGetArticoloFromArtTgCol.Parameters("@Taglia").Value = Taglia
                 comGetArticoloFromArtTgCol.Parameters("@Colore").Value = Colore
                 ' Year and season are part of the search key only under seasonal management.
@@ -367,7 +367,7 @@ Partial Public Class ArticoliManager
                         Com.Parameters("@DataMod").Value = Now
                     End If
 
-                    Com.Parameters("@Articolo").Value = lx
+                    Com.Parameters("@Articolo").Value = Articolo
                     If Not blnAggiornaPerCodice Then Com.Parameters("@Taglia").Value = Taglia
                     Com.Parameters("@Categoria").Value = Categoria
                     If appGestioneConStagione Then
@@ -487,9 +487,9 @@ Partial Public Class ArticoliManager
                         Return strPrefisso
                     End If
                 Else
-                    ' For example, lx "A100", Taglia "42" and Colore "01" give the key
+                    ' For example, Articolo "A100", Taglia "42" and Colore "01" give the key
                     ' "A100-42-01".
-                    strPrefisso = lx & "-" & Taglia & "-" & Colore
+                    strPrefisso = Articolo & "-" & Taglia & "-" & Colore
                     ' If that key is taken, a warning is logged and a counter value built from the
                     ' same prefix is used instead.
                     If idExists(strPrefisso) Then
@@ -537,7 +537,7 @@ Partial Public Class ArticoliManager
                 ' CaricaRecord non accetta NULL in queste colonne.
                 With comInsertArticolo
                     .Parameters("@IDArticolo").Value = mIdArticolo
-                    .Parameters("@Articolo").Value = lx
+                    .Parameters("@Articolo").Value = Articolo
                     .Parameters("@Taglia").Value = Taglia
                     .Parameters("@Colore").Value = Colore
                     .Parameters("@Descrizione").Value = Descrizione
@@ -603,7 +603,7 @@ Partial Public Class ArticoliManager
                     End If
                 Next
 
-                strLog = "Nuovo articolo " & lx & " " & Taglia & " " & Colore & " " & Anno & Stagione & " " & Barcode
+                strLog = "Nuovo articolo " & Articolo & " " & Taglia & " " & Colore & " " & Anno & Stagione & " " & Barcode
                 If AggiornaEsistenti OrElse typeGestioneArticoli <> TipoGestione.Semplice Then
                     tmpArticolo = Me
                     strLog &= vbCrLf & aggiornaPrezzi(blnForzaAggiornamento, typeGestioneArticoli <> TipoGestione.Semplice, blnAggiornaAltreStagioni)
@@ -613,7 +613,7 @@ Partial Public Class ArticoliManager
             Catch ex As ArticoloException
                 Throw
             Catch ex As Exception
-                MyLog.SystemError(strChiave_Log, "Errore nella scrittura dell'articolo " & lx & " " & Taglia & " " & Colore, ex)
+                MyLog.SystemError(strChiave_Log, "Errore nella scrittura dell'articolo " & Articolo & " " & Taglia & " " & Colore, ex)
                 Throw New Exception("Errore nella scrittura dell'articolo", ex)
             End Try
         End Function
@@ -645,7 +645,7 @@ Partial Public Class ArticoliManager
                 ' chi lo ascolta.
                 tmpArticolo = CType(Clone(), Articolo)
                 If Not isLoad OrElse Not rilevaDB(StatoArticolo.Visibile) Then
-                    Throw New ArticoloException("Articolo " & lx & " " & Taglia & " " & Colore & " inesistente")
+                    Throw New ArticoloException("Articolo " & Articolo & " " & Taglia & " " & Colore & " inesistente")
                 End If
                 ' Come un articolo letto dall'archivio: la modifica che l'ha scritto non è nota.
                 mTipoModifica = Nothing
@@ -713,7 +713,7 @@ Partial Public Class ArticoliManager
                             comSetTipoCodiceDaFornitoreArticolo.Parameters("@Fornitore").Value = tmpArticolo.Fornitore
                             comSetTipoCodiceDaFornitoreArticolo.Parameters("@UserMod").Value = CurrentUser.GetInstance.Nome
                             comSetTipoCodiceDaFornitoreArticolo.Parameters("@DataMod").Value = Now
-                            comSetTipoCodiceDaFornitoreArticolo.Parameters("@Articolo").Value = lx
+                            comSetTipoCodiceDaFornitoreArticolo.Parameters("@Articolo").Value = Articolo
                             comSetTipoCodiceDaFornitoreArticolo.Connection = dbConn
                             comSetTipoCodiceDaFornitoreArticolo.ExecuteNonQuery()
                         End If

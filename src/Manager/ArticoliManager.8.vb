@@ -243,16 +243,6 @@ Partial Public Class ArticoliManager
         End Sub
 
         ''' Codice articolo (Articolo), col nome usato dalle maschere.
-        Public ReadOnly Property lx() As String
-            Get
-                Return Articolo
-            End Get
-        End Property
-        Public ReadOnly Property cl() As String
-            Get
-                Return Articolo
-            End Get
-        End Property
         Public ReadOnly Property codArticolo() As String
             Get
                 Return Articolo

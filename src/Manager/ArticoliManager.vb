@@ -429,19 +429,19 @@ Partial Public Class ArticoliManager
                 If oldart.Esiste(Articolo.StatoArticolo.Visibile) Then
                     ' An existing visible article with the same lx, size and colour is skipped.
                     ' One that differs is only logged, not overwritten, and the loop continues.
-                    If oldart.lx = drart.lx And oldart.Taglia = drart.Taglia And _
+                    If oldart.Articolo = drart.Articolo And oldart.Taglia = drart.Taglia And _
                         oldart.Colore = drart.Colore Then
                         Continue For
                     Else
                         fendalia.common.MyLog.SystemError("Articolo", "Errore nella Creazione Articolo Client a Server: articolo" & _
-                            " già presente nel server e differente: articolo client:" & drart.lx & " taglia:" & drart.Taglia & _
-                            " colore:" & drart.Colore & " ID:" & drart.IdArticolo & "; articolo server:" & oldart.lx & _
+                            " già presente nel server e differente: articolo client:" & drart.Articolo & " taglia:" & drart.Taglia & _
+                            " colore:" & drart.Colore & " ID:" & drart.IdArticolo & "; articolo server:" & oldart.Articolo & _
                             " taglia:" & oldart.Taglia & " colore:" & oldart.Colore & " ID:" & oldart.IdArticolo & " ")
                     End If
                 Else
                     'creo l'articolo 
                     Dim artNuovoArticolo As New Articolo(New BarcodeManager.Barcode(drart.IdArticolo), _
-                                                  drart.lx, _
+                                                  drart.Articolo, _
                                                   drart.Taglia, _
                                                   drart.Colore, _
                                                   drart.Descrizione, _

@@ -793,7 +793,7 @@ Namespace Manager
                     Dim FilePath As String
 
                     'istanzia l'oggetto FTP client
-                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, Negozio.ma, Negozio.FTPPassword)
+                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, Negozio.IDNegozio, Negozio.FTPPassword)
 
                     'deve andare nella directory giusta
                     If chiamante = TipoChiamante.Server Then
@@ -853,7 +853,7 @@ Namespace Manager
                     ' Level 7 on SharpZipLib's scale from 0 (store only) to 9 (smallest).
                     creaZipFile(workingDir & "IN_Negozi\" & FileZip, LSTfiles, 7)
                     'istanzia l'oggetto FTP client
-                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, Negozio.ma, Negozio.FTPPassword)
+                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, Negozio.IDNegozio, Negozio.FTPPassword)
 
                     'deve andare nella directory giusta
                     If chiamante = TipoChiamante.Server Then
@@ -922,7 +922,7 @@ Namespace Manager
             'apro transazione per il DB
             Using scope As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, objTO)
                 ' Downloads every file in the shop's FTP folder into WorkingDir\IN_Negozi\ plus
-                ' the Negozio.ma folder, unpacks .zip packages there and returns the local paths.
+                ' the Negozio.IDNegozio folder, unpacks .zip packages there and returns the local paths.
                 ' Server callers read /OUT/ and clients /IN/, the reverse of the folders
                 ' putFTPFiles writes to, so each side receives what the other sent. Server copies
                 ' are not removed here; delFTPFiles does that.
@@ -937,16 +937,16 @@ Namespace Manager
 
                     RaiseEvent OperazioneInCorso(1, 6)
                     'istanzia l'oggetto FTP client
-                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, Negozio.ma, Negozio.FTPPassword)
+                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, Negozio.IDNegozio, Negozio.FTPPassword)
 
                     'crea la cartella di ricezione dei files direttamente nel server
-                    If Directory.Exists(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.ma) Then
+                    If Directory.Exists(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.IDNegozio) Then
                         ' The shop's receive folder is wiped on every call, so files from an
                         ' earlier receive are gone once this runs.
-                        Directory.Delete(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.ma, True)
+                        Directory.Delete(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.IDNegozio, True)
                         System.Threading.Thread.Sleep(50)
                     End If
-                    Directory.CreateDirectory(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.ma)
+                    Directory.CreateDirectory(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.IDNegozio)
                     System.Threading.Thread.Sleep(50)
 
                     'effettua il controllo sulla struttura base delle cartelle
@@ -970,7 +970,7 @@ Namespace Manager
                     'ora tratta la lista dei file
                     For Each FTPfile As fendalia.common.FTPfileInfo In FTPDirSrc
                         'effettua lo spostamento della directory direttamente sul sito del server FTP
-                        If Not ftp.Download(FTPfile.FullName, mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.ma & "\" & Path.GetFileName(FTPfile.Filename), True) Then
+                        If Not ftp.Download(FTPfile.FullName, mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.IDNegozio & "\" & Path.GetFileName(FTPfile.Filename), True) Then
                             ' The first failed download ends the call with Nothing and without
                             ' scope.Complete; files already downloaded stay in the folder.
                             Return Nothing
@@ -980,7 +980,7 @@ Namespace Manager
                         ' value goes back and forth instead of rising.
                         RaiseEvent OperazioneInCorso(3, 6)
                         'file spostato quindi può processarlo
-                        outString = mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.ma & "\" & Path.GetFileName(FTPfile.Filename)
+                        outString = mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.IDNegozio & "\" & Path.GetFileName(FTPfile.Filename)
 
                         If Path.GetExtension(outString).ToLower = ".zip" Then
                             'controlla se cartella temporanea esiste, se no la crea
@@ -1003,9 +1003,9 @@ Namespace Manager
                                 ' File.Copy does not overwrite here, so a name already present in
                                 ' the shop folder, for example from an earlier zip in the same
                                 ' listing, makes it throw.
-                                File.Copy(FileUnZIP.FullName, mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.ma & "\" & Path.GetFileNameWithoutExtension(FileUnZIP.Name) & Path.GetExtension(FileUnZIP.Name))
+                                File.Copy(FileUnZIP.FullName, mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.IDNegozio & "\" & Path.GetFileNameWithoutExtension(FileUnZIP.Name) & Path.GetExtension(FileUnZIP.Name))
                                 System.Threading.Thread.Sleep(50)
-                                response.Add(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.ma & "\" & Path.GetFileNameWithoutExtension(FileUnZIP.Name) & Path.GetExtension(FileUnZIP.Name))
+                                response.Add(mFilesDstPath & IN_NegoziNameFolder & "\" & Negozio.IDNegozio & "\" & Path.GetFileNameWithoutExtension(FileUnZIP.Name) & Path.GetExtension(FileUnZIP.Name))
                             Next
 
                             RaiseEvent OperazioneInCorso(5, 6)
@@ -1210,7 +1210,7 @@ Namespace Manager
                     listaNomiFiles = New List(Of String)
 
                     'istanzia l'oggetto FTP client
-                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, negozio.ma, negozio.FTPPassword)
+                    ftp = New fendalia.common.FTPclient(mFilesFtpPath, negozio.IDNegozio, negozio.FTPPassword)
 
                     Dim outString As String
                     Dim fileScaricato As String
@@ -1290,117 +1290,117 @@ Namespace Manager
         '             Datatable Object
         '********************************************************************************************
         Public Function caricaDataTable(ByVal tipo As TipoDataTable, ByVal Negozio As Manager.NegoziManager.Negozio) As DataTable
-            ' Reads one XML file from WorkingDir\IN_Negozi\ plus the Negozio.ma folder. Returns
+            ' Reads one XML file from WorkingDir\IN_Negozi\ plus the Negozio.IDNegozio folder. Returns
             ' Nothing when an optional file is absent, when the file yields no table, or on any
             ' error; errors are logged as warnings and never rethrown, so callers must check for
             ' Nothing.
             Dim MyData As New DataSet
             Try
-                MyLog.SystemWarnig("Import dati", "Path file: " & mFilesDstPath & "\IN_Negozi\" & Negozio.ma, Nothing)
+                MyLog.SystemWarnig("Import dati", "Path file: " & mFilesDstPath & "\IN_Negozi\" & Negozio.IDNegozio, Nothing)
                 MyData.Clear()
 
                 Select Case tipo
                     Case TipoDataTable.MarchiNegozio
                         ' With ReadSchema the tables come from the schema stored inside the file.
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\MarchiNegozio.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\MarchiNegozio.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Articoli
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Articoli.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Articoli.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.BarCode
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarCode.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\BarCode.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.DesVar
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\DesVar.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\DesVar.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Giacenze
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Giacenze.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Giacenze.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Negozi
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Negozi.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Negozi.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.OperatoriNegozio
                         ' The file name differs from the enum name here.
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Operatori.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Operatori.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.StagioniNegozio
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Stagioni.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Stagioni.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.PossessoriNegozi
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PossessoriNegozi.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PossessoriNegozi.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Scontrini
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Scontrini.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Scontrini.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.ScontriniPromo
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\ScontriniPromo.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\ScontriniPromo.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\ScontriniPromo.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\ScontriniPromo.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.Tirella
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Tirella.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Tirella.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Trasferimenti
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Trasferimenti.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Trasferimenti.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Options
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Options.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Options.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Spezzato
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Spezzato.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Spezzato.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.MovimentiInventario
                         ' The file name differs from the enum name here.
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\MovInv.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\MovInv.xml", XmlReadMode.ReadSchema)
                     ' Fatture and FattureT both read Fatture.xml.
                     Case TipoDataTable.Fatture, TipoDataTable.FattureT
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Fatture.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Fatture.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Fatture.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Fatture.xml", XmlReadMode.ReadSchema)
                         Else
-                            MyLog.SystemWarnig("FilesManager", "File delle Fatture non presente per il negozio " & Negozio.ma, Nothing)
+                            MyLog.SystemWarnig("FilesManager", "File delle Fatture non presente per il negozio " & Negozio.IDNegozio, Nothing)
                         End If
                     Case TipoDataTable.Iva
-                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Iva.xml", XmlReadMode.ReadSchema)
+                        MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Iva.xml", XmlReadMode.ReadSchema)
                     Case TipoDataTable.Promozione
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Promozioni.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Promozioni.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Promozioni.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Promozioni.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.BuonoSconto
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BuoniSconto.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BuoniSconto.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\BuoniSconto.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\BuoniSconto.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.Fidelity
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Fidelity.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Fidelity.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Fidelity.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Fidelity.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.MovimentiFidelity
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\MovimentiFidelity.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\MovimentiFidelity.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\MovimentiFidelity.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\MovimentiFidelity.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.PromozioniFidelity
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PromozioniFidelity.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PromozioniFidelity.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PromozioniFidelity.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PromozioniFidelity.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.PromoArticoliT
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PromoArticoliT.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PromoArticoliT.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PromoArticoliT.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PromoArticoliT.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.PromoArticoliD
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PromoArticoliD.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PromoArticoliD.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PromoArticoliD.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PromoArticoliD.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.BarCodeEliminati
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarCodeEliminati.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarCodeEliminati.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\BarCodeEliminati.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\BarCodeEliminati.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.KitArticolo
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\KitArticolo.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\KitArticolo.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\KitArticolo.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\KitArticolo.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.TouchCategoria
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\TouchCategoria.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\TouchCategoria.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\TouchCategoria.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\TouchCategoria.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.TouchStile
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\TouchStile.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\TouchStile.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\TouchStile.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\TouchStile.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.TouchPulsante
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\TouchPulsante.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\TouchPulsante.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\TouchPulsante.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\TouchPulsante.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.ListiniPrezziT
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\ListiniPrezziT.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\ListiniPrezziT.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\ListiniPrezziT.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\ListiniPrezziT.xml", XmlReadMode.ReadSchema)
                         End If
                     Case TipoDataTable.ListiniPrezziD
-                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\ListiniPrezziD.xml") Then
-                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\ListiniPrezziD.xml", XmlReadMode.ReadSchema)
+                        If IO.File.Exists(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\ListiniPrezziD.xml") Then
+                            MyData.ReadXml(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\ListiniPrezziD.xml", XmlReadMode.ReadSchema)
                         End If
                 End Select
                 MyLog.SystemWarnig("FilesManager", "Importazione dei dati da XML per l'elemento: " & Convert.ToString(tipo) & " con tot. tabelle " & MyData.Tables.Count.ToString, Nothing)
@@ -1459,27 +1459,27 @@ Namespace Manager
         ''' </summary>
         Public Sub cancellaFilesImportazione(ByVal Negozio As Manager.NegoziManager.Negozio)
             Try
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\MarchiNegozio.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Articoli.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\BarCode.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\DesVar.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Giacenze.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Negozi.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Operatori.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Stagioni.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\PossessoriNegozi.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Scontrini.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Tirella.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Trasferimenti.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Spezzato.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Options.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\MovInv.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Iva.xml")
-                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\Fatture.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\MarchiNegozio.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Articoli.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\BarCode.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\DesVar.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Giacenze.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Negozi.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Operatori.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Stagioni.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\PossessoriNegozi.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Scontrini.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Tirella.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Trasferimenti.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Spezzato.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Options.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\MovInv.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Iva.xml")
+                File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\Fatture.xml")
                 ' ScontriniPromo.xml has its own Try, so a failure on it is ignored without a log
                 ' entry.
                 Try
-                    File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.ma & "\ScontriniPromo.xml")
+                    File.Delete(mFilesDstPath & "IN_Negozi\" & Negozio.IDNegozio & "\ScontriniPromo.xml")
                 Catch ex As Exception
 
                 End Try

@@ -28,7 +28,7 @@ Namespace Manager
 #Region "Negozio"
 
         Public Class Negozio
-            Private mMa As String
+            Private mIDNegozio As String
             Private mCliente As Integer
             Private mDescrizione As String
             Private mIndirizzo As String
@@ -63,7 +63,7 @@ Namespace Manager
                            Optional ByVal SyncFidelityDradetix As Date = Nothing, Optional ByVal SostituitoDa As String = Nothing, _
                            Optional ByVal SostituitoIl As Nullable(Of Date) = Nothing, Optional ByVal DataStartUP As Nullable(Of Date) = Nothing, _
                            Optional ByVal Iva As String = Nothing, Optional ByVal Lingua As String = Nothing)
-                mMa = IDNegozio
+                mIDNegozio = IDNegozio
                 mCliente = IDCliente
                 mDescrizione = Descrizione
                 mIndirizzo = Indirizzo
@@ -92,9 +92,9 @@ Namespace Manager
             ''' <summary>
             ''' Codice del negozio (IDNegozio).
             ''' </summary>
-            Public ReadOnly Property ma() As String
+            Public ReadOnly Property IDNegozio() As String
                 Get
-                    Return mMa
+                    Return mIDNegozio
                 End Get
             End Property
 
@@ -103,7 +103,7 @@ Namespace Manager
             ''' </summary>
             Public ReadOnly Property Negozio() As String
                 Get
-                    Return mMa
+                    Return mIDNegozio
                 End Get
             End Property
 
@@ -277,7 +277,7 @@ Namespace Manager
             ''' </summary>
             Public ReadOnly Property Listino() As String
                 Get
-                    Return mMa
+                    Return mIDNegozio
                 End Get
             End Property
 
@@ -305,7 +305,7 @@ Namespace Manager
                 Using conn As DbConnection = SQLDatabase.getNewOpenConnection
                     Dim comm As DbCommand = MyCastDB.NuovoCommand("SELECT Stagione, DataInizio, DataFine, Anno FROM Stagione WHERE IDNegozio = @IDNegozio ORDER BY Anno, Stagione", conn)
                     comm.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", tipiDati.Testo, 10))
-                    comm.Parameters("@IDNegozio").Value = mMa
+                    comm.Parameters("@IDNegozio").Value = mIDNegozio
                     Using dr As DbDataReader = comm.ExecuteReader
                         While dr.Read
                             Dim fine As Nullable(Of Date) = Nothing
@@ -319,7 +319,7 @@ Namespace Manager
             End Sub
 
             Public Overrides Function ToString() As String
-                Return mMa & " - " & mDescrizione
+                Return mIDNegozio & " - " & mDescrizione
             End Function
         End Class
 
@@ -410,7 +410,7 @@ Namespace Manager
         End Function
 
         Private Sub aggiungiParametriNegozio(ByVal comm As DbCommand, ByVal neg As Negozio)
-            AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, neg.ma)
+            AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, neg.IDNegozio)
             AggiungiParametro(comm, "@IDCliente", tipiDati.Intero, 50, neg.Cliente)
             AggiungiParametro(comm, "@Descrizione", tipiDati.Testo, 150, TestoDB(neg.Descrizione))
             AggiungiParametro(comm, "@Indirizzo", tipiDati.Testo, 150, TestoDB(neg.Indirizzo))
@@ -458,8 +458,8 @@ Namespace Manager
                     End Using
                     scope.Complete()
                 Catch ex As Exception
-                    MyLog.SystemError(strChiave_log, "Errore nell'inserimento del negozio " & neg.ma, ex)
-                    Throw New Exception("Errore nell'inserimento del negozio " & neg.ma, ex)
+                    MyLog.SystemError(strChiave_log, "Errore nell'inserimento del negozio " & neg.IDNegozio, ex)
+                    Throw New Exception("Errore nell'inserimento del negozio " & neg.IDNegozio, ex)
                 End Try
             End Using
         End Sub
@@ -472,12 +472,12 @@ Namespace Manager
                 Try
                     Using conn As DbConnection = SQLDatabase.getNewOpenConnection
                         If Not aggiornaNegozio(conn, neg) Then
-                            Throw New NegozioNonCodificato_Exception("Negozio " & neg.ma & " non definito")
+                            Throw New NegozioNonCodificato_Exception("Negozio " & neg.IDNegozio & " non definito")
                         End If
                     End Using
                     scope.Complete()
                 Catch ex As Exception
-                    MyLog.SystemError(strChiave_log, "Errore nella modifica del negozio " & neg.ma, ex)
+                    MyLog.SystemError(strChiave_log, "Errore nella modifica del negozio " & neg.IDNegozio, ex)
                     Throw
                 End Try
             End Using
@@ -507,9 +507,9 @@ Namespace Manager
                         "(SELECT COUNT(*) FROM ScontrinoT WHERE IDNegozio = @IDNegozio) + " & _
                         "(SELECT COUNT(*) FROM TrasferimentoT WHERE IDNegozio = @IDNegozio OR IDNegozioDestinazione = @IDNegozio) + " & _
                         "(SELECT COUNT(*) FROM MOMAT WHERE IDNegozio = @IDNegozio)", conn)
-                    AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, neg.ma)
+                    AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, neg.IDNegozio)
                     If CInt(comm.ExecuteScalar()) > 0 Then
-                        Throw New NegozioConMovimenti_Exception("Il negozio " & neg.ma & " ha movimenti associati")
+                        Throw New NegozioConMovimenti_Exception("Il negozio " & neg.IDNegozio & " ha movimenti associati")
                     End If
                     For Each tabella As String In New String() {"Operatore", "MarchioNegozio", "Stagione", "Giacenza", "Negozio"}
                         comm.CommandText = "DELETE FROM " & tabella & " WHERE IDNegozio = @IDNegozio"
@@ -525,17 +525,17 @@ Namespace Manager
                 Try
                     Using conn As DbConnection = SQLDatabase.getNewOpenConnection
                         Dim comm As DbCommand = MyCastDB.NuovoCommand(strSql, conn)
-                        AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, neg.ma)
+                        AggiungiParametro(comm, "@IDNegozio", tipiDati.Testo, 10, neg.IDNegozio)
                         AggiungiParametro(comm, "@User", tipiDati.Testo, 50, CurrentUser.GetInstance().Nome)
                         AggiungiParametro(comm, "@Data", tipiDati.Data, 50, Now)
                         AggiungiParametro(comm, "@DataSync", tipiDati.Data, 50, DataDB(data))
-                        If comm.ExecuteNonQuery() = 0 AndAlso leggiNegozio(neg.ma) Is Nothing Then
-                            Throw New NegozioNonCodificato_Exception("Negozio " & neg.ma & " non definito")
+                        If comm.ExecuteNonQuery() = 0 AndAlso leggiNegozio(neg.IDNegozio) Is Nothing Then
+                            Throw New NegozioNonCodificato_Exception("Negozio " & neg.IDNegozio & " non definito")
                         End If
                     End Using
                     scope.Complete()
                 Catch ex As Exception
-                    MyLog.SystemError(strChiave_log, "Errore nell'aggiornamento del negozio " & neg.ma, ex)
+                    MyLog.SystemError(strChiave_log, "Errore nell'aggiornamento del negozio " & neg.IDNegozio, ex)
                     Throw
                 End Try
             End Using

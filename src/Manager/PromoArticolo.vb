@@ -272,7 +272,7 @@ Namespace Manager
                     Dim comm As DbCommand = MyCastDB.NuovoCommand("INSERT INTO Accesso (Tabella, Chiave, IDNegozio, Accesso) VALUES (@Tabella, @Chiave, @IDNegozio, 1)", conn)
                     AggiungiParametro(comm, "@Tabella", MyCastDB.tipiDati.Testo, 50, TabellaAccesso)
                     AggiungiParametro(comm, "@Chiave", MyCastDB.tipiDati.Intero, 50, IDPromo)
-                    AggiungiParametro(comm, "@IDNegozio", MyCastDB.tipiDati.Testo, 10, neg.ma)
+                    AggiungiParametro(comm, "@IDNegozio", MyCastDB.tipiDati.Testo, 10, neg.IDNegozio)
                     comm.ExecuteNonQuery()
                 Next
             End Using

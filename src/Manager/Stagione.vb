@@ -215,7 +215,7 @@ Namespace Manager
         Public Sub Elimina(ByVal appNegozio As Negozio)
             Me.comElimina.Parameters.Item("@Anno").Value = Anno
             Me.comElimina.Parameters.Item("@Stagione").Value = [Enum].GetName(GetType(TipoStagione), mTipoStagione)
-            Me.comElimina.Parameters.Item("@Negozio").Value = appNegozio.ma
+            Me.comElimina.Parameters.Item("@Negozio").Value = appNegozio.IDNegozio
             'SE è un negozio il codice del negozio è il codice aziende
             Using transazAggiornaNegozio As New Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, _
                                                                               SQLDatabase.objTO)
@@ -246,7 +246,7 @@ Namespace Manager
 
             Me.comCerca.Parameters.Item("@Anno").Value = Anno
             Me.comCerca.Parameters.Item("@Stagione").Value = [Enum].GetName(GetType(TipoStagione), mTipoStagione)
-            Me.comCerca.Parameters.Item("@Negozio").Value = appNegozio.ma
+            Me.comCerca.Parameters.Item("@Negozio").Value = appNegozio.IDNegozio
 
             ' With Required, this joins a transaction the caller already has open, and commits
             ' only with it.
@@ -268,7 +268,7 @@ Namespace Manager
                             End If
                             Me.comAggiorna.Parameters.Item("@DataMod").Value = Now
                             Me.comAggiorna.Parameters.Item("@UserMod").Value = CurrentUser.GetInstance().Nome
-                            Me.comAggiorna.Parameters.Item("@IDNegozio").Value = appNegozio.ma
+                            Me.comAggiorna.Parameters.Item("@IDNegozio").Value = appNegozio.IDNegozio
                             Me.comAggiorna.Parameters.Item("@Anno").Value = Me.Anno
                             Me.comAggiorna.Parameters.Item("@Stagione").Value = [Enum].GetName(GetType(TipoStagione), mTipoStagione)
                             ' The notes are always overwritten with empty text on update, so any
@@ -283,7 +283,7 @@ Namespace Manager
                             ' The new key comes from the counter named "Stagione", taken through
                             ' the default connection rather than conNegozio.
                             Me.comInserisci.Parameters.Item("@IDStagione").Value = Me.getIdStagione()
-                            Me.comInserisci.Parameters.Item("@IDNegozio").Value = appNegozio.ma
+                            Me.comInserisci.Parameters.Item("@IDNegozio").Value = appNegozio.IDNegozio
                             Me.comInserisci.Parameters.Item("@DataInizio").Value = Me.DataInizio
                             If (Me.DataFine Is Nothing) Then
                                 Me.comInserisci.Parameters.Item("@DataFine").Value = System.DBNull.Value
@@ -345,7 +345,7 @@ Namespace Manager
                 Using con As DbConnection = SQLDatabase.getNewOpenConnection
                     comCerca.Connection = con
                     comCerca.Parameters.Item("@Data").Value = Data
-                    comCerca.Parameters.Item("@Negozio").Value = appNegozio.ma
+                    comCerca.Parameters.Item("@Negozio").Value = appNegozio.IDNegozio
                     ' When no row matches, ExecuteScalar yields Nothing, so the caller gets
                     ' Nothing as well.
                     retVal = comCerca.ExecuteScalar

@@ -255,7 +255,7 @@ Partial Public Class SyncManager
         If fileXML Is Nothing Then
             ' This throw happens before the Try block, so it is logged here and not by the catch
             ' below.
-            fendalia.common.MyLog.SystemError("ExportMicro", appNeg.ma & ": File XML non inizializzato", Nothing)
+            fendalia.common.MyLog.SystemError("ExportMicro", appNeg.IDNegozio & ": File XML non inizializzato", Nothing)
             Throw New Exception("Errore. File XML non inizializzato")
         End If
         ' The document element must be either missing or the storeCollection element. A document
@@ -266,7 +266,7 @@ Partial Public Class SyncManager
             xmlRoot = fileXML.CreateElement("storeCollection")
         End If
         If Not xmlRoot.Name = "storeCollection" Then
-            fendalia.common.MyLog.SystemError("ExportMicro", appNeg.ma & ": File XML  non corretto. La root è:" & xmlRoot.Name, Nothing)
+            fendalia.common.MyLog.SystemError("ExportMicro", appNeg.IDNegozio & ": File XML  non corretto. La root è:" & xmlRoot.Name, Nothing)
             Throw New Exception("Errore. File XML non corretto. La root è:" & xmlRoot.Name)
         End If
 
@@ -284,7 +284,7 @@ Partial Public Class SyncManager
 
             ' se il nodo negozio è NULL, non è mai stato creato (al giro precedente non erano presenti movimenti o giacenze). Crea il nodo
             ' cerco il nodo associato a quel negozio
-            Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[@id='" & appNeg.ma & "']")
+            Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[@id='" & appNeg.IDNegozio & "']")
             'non c'è, perciò devo crearla 
             If xmlNegozio Is Nothing Then
                 xmlNegozio = fileXML.CreateElement("store")
@@ -292,10 +292,10 @@ Partial Public Class SyncManager
                 attrib = fileXML.CreateAttribute("", "id", "")
                 ' The store's id and dradetixId both take the shop code, and the currency is always
                 ' EUR.
-                attrib.Value = appNeg.ma
+                attrib.Value = appNeg.IDNegozio
                 xmlNegozio.Attributes.Append(attrib)
                 attrib = fileXML.CreateAttribute("", "dradetixId", "")
-                attrib.Value = appNeg.ma
+                attrib.Value = appNeg.IDNegozio
                 xmlNegozio.Attributes.Append(attrib)
                 attrib = fileXML.CreateAttribute("", "currency", "")
                 attrib.Value = "EUR"
@@ -343,12 +343,12 @@ Partial Public Class SyncManager
             cmStartUPPrelimare_Insert = NuovoCommand("INSERT INTO " & strTabellaTemporanea & " SELECT * FROM Giacenza WHERE IDNegozio=@IDNegozio ", getDefaultOpenConnection())
             cmStartUPPrelimare_Insert.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 50))
             ' A Nothing shop code is sent as an empty string, not as DBNull.
-            cmStartUPPrelimare_Insert.Parameters("@IDNegozio").Value = If(appNeg.ma, String.Empty)
+            cmStartUPPrelimare_Insert.Parameters("@IDNegozio").Value = If(appNeg.IDNegozio, String.Empty)
             cmStartUPPrelimare_Insert.ExecuteNonQuery()
 
             ' The totals are recalculated inside the temporary table, so the Giacenza rows copied
             ' from are not touched.
-            giaMan.RicalcoloTotaleGiacenze(appNeg.ma, allaData, strTabellaTemporanea, False)
+            giaMan.RicalcoloTotaleGiacenze(appNeg.IDNegozio, allaData, strTabellaTemporanea, False)
 
             Dim cmStartUPDeleteZeroRecord As DbCommand
 
@@ -360,7 +360,7 @@ Partial Public Class SyncManager
             ' This check runs only after the temporary table has been truncated and refilled. A
             ' Nothing document therefore fails after that database work is done.
             If fileXML Is Nothing Then
-                fendalia.common.MyLog.SystemError("ExportMicro", appNeg.ma & ": File XML non inizializzato", Nothing)
+                fendalia.common.MyLog.SystemError("ExportMicro", appNeg.IDNegozio & ": File XML non inizializzato", Nothing)
                 Throw New Exception("Errore. File XML non inizializzato")
             End If
             Dim xmlRoot As XmlNode = fileXML.DocumentElement
@@ -368,7 +368,7 @@ Partial Public Class SyncManager
                 xmlRoot = fileXML.CreateElement("storeCollection")
             End If
             If Not xmlRoot.Name = "storeCollection" Then
-                fendalia.common.MyLog.SystemError("ExportMicro", appNeg.ma & ": File XML  non corretto. La root è:" & xmlRoot.Name, Nothing)
+                fendalia.common.MyLog.SystemError("ExportMicro", appNeg.IDNegozio & ": File XML  non corretto. La root è:" & xmlRoot.Name, Nothing)
                 Throw New Exception("Errore. File XML non corretto. La root è:" & xmlRoot.Name)
             End If
 
@@ -383,16 +383,16 @@ Partial Public Class SyncManager
 
                 ' se il nodo negozio è NULL, non è mai stato creato (al giro precedente non erano presenti movimenti o giacenze). Crea il nodo
                 ' cerco il nodo associato a quel negozio
-                Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[@id='" & appNeg.ma & "']")
+                Dim xmlNegozio As XmlNode = fileXML.SelectSingleNode("./storeCollection/store[@id='" & appNeg.IDNegozio & "']")
                 'non c'è, perciò devo crearla 
                 If xmlNegozio Is Nothing Then
                     xmlNegozio = fileXML.CreateElement("store")
                     Dim attrib As XmlAttribute
                     attrib = fileXML.CreateAttribute("", "id", "")
-                    attrib.Value = appNeg.ma
+                    attrib.Value = appNeg.IDNegozio
                     xmlNegozio.Attributes.Append(attrib)
                     attrib = fileXML.CreateAttribute("", "dradetixId", "")
-                    attrib.Value = appNeg.ma
+                    attrib.Value = appNeg.IDNegozio
                     xmlNegozio.Attributes.Append(attrib)
                     attrib = fileXML.CreateAttribute("", "currency", "")
                     attrib.Value = "EUR"
@@ -432,7 +432,7 @@ Partial Public Class SyncManager
 
             ''valorizzo il parametro della query
             cmEliminaCanzellazioni.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 50))
-            cmEliminaCanzellazioni.Parameters("@IDNegozio").Value = appNeg.ma
+            cmEliminaCanzellazioni.Parameters("@IDNegozio").Value = appNeg.IDNegozio
 
             'elimino le cancellazioni del negozio
             cmEliminaCanzellazioni.ExecuteNonQuery()
@@ -450,9 +450,9 @@ Partial Public Class SyncManager
         Dim lo As New exportXMLDataContext
         Try
             lo.CommandTimeout = CFGManager.RptTimeoutComandoSql
-            Dim vendite As IQueryable(Of getSalesSyncDradetixResult) = lo.getSalesSyncDradetix(appNeg.ma, appDaData, appFinoA)
-            Dim movExt As IQueryable(Of getMovExtSyncDradetixResult) = lo.getMovExtSyncDradetix(appNeg.ma, appDaData, appFinoA)
-            Dim movInt As IQueryable(Of getMovIntSyncDradetixResult) = lo.getMovIntSyncDradetix(appNeg.ma, appDaData, appFinoA)
+            Dim vendite As IQueryable(Of getSalesSyncDradetixResult) = lo.getSalesSyncDradetix(appNeg.IDNegozio, appDaData, appFinoA)
+            Dim movExt As IQueryable(Of getMovExtSyncDradetixResult) = lo.getMovExtSyncDradetix(appNeg.IDNegozio, appDaData, appFinoA)
+            Dim movInt As IQueryable(Of getMovIntSyncDradetixResult) = lo.getMovIntSyncDradetix(appNeg.IDNegozio, appDaData, appFinoA)
             Dim giorno As Date = appDaData.Date
             While giorno <= appFinoA.Date
                 Dim strData As String = giorno.Year & "-" & giorno.Month.ToString.PadLeft(2, "0"c) & "-" & giorno.Day.ToString.PadLeft(2, "0"c)
@@ -496,7 +496,7 @@ Partial Public Class SyncManager
             Dim xmlValore As XmlNode
             Dim xmlStock As XmlNode
             'chiamo SQL server attraverso l'oggetto LINQ to SQL (lo)
-            elenco = lo.getStockSyncDradetix(appNeg.ma, appDaData, appFinoA, intSoloQuantitàDiverseDaZero)
+            elenco = lo.getStockSyncDradetix(appNeg.IDNegozio, appDaData, appFinoA, intSoloQuantitàDiverseDaZero)
             ' Count and the For Each below each run the query on the server. When it returns no
             ' rows, no stock node is created or cleared.
             If elenco.Count > 0 Then

@@ -170,7 +170,7 @@ Namespace Manager
                         DC.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
                         DC.Parameters("@DataIni").Value = dataIniziale 'Giorno iniziale
                         DC.Parameters("@DataFine").Value = dataFinale 'Giorno finale
-                        DC.Parameters("@IDNegozio").Value = negozio.ma
+                        DC.Parameters("@IDNegozio").Value = negozio.IDNegozio
                         DC.Connection = cn
                         Me.DA = MyCastDB.NuovoDataAdapter(DC)
                         Me.DA.Fill(DT)
@@ -319,7 +319,7 @@ Namespace Manager
                         DC.Parameters.Add(MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
                         DC.Parameters("@DataIni").Value = dataIniziale 'Giorno iniziale
                         DC.Parameters("@DataFine").Value = dataFinale 'Giorno finale
-                        DC.Parameters("@IDNegozio").Value = negozio.ma
+                        DC.Parameters("@IDNegozio").Value = negozio.IDNegozio
                         DC.Connection = cn
                         Me.DA = MyCastDB.NuovoDataAdapter(DC)
                         Me.DA.Fill(DT)

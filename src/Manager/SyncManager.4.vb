@@ -146,7 +146,7 @@ Partial Public Class SyncManager
     End Sub
 
     ''' <summary>
-    ''' Exports the operators filtered by Negozio.ma to Operatori.xml.
+    ''' Exports the operators filtered by Negozio.IDNegozio to Operatori.xml.
     ''' </summary>
     Private Sub expOperatori(ByVal Negozio As Negozio)
         Using aScope As New System.Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
@@ -158,7 +158,7 @@ Partial Public Class SyncManager
 
                     DT = New DataTable("TabellaImportata")
                     cmdOperatoriPerClient.Connection = Connection
-                    cmdOperatoriPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                    cmdOperatoriPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                     DA = MyCastDB.NuovoDataAdapter(cmdOperatoriPerClient)
                     DA.Fill(DT)
                     DT.WriteXml(tmpDir & tmpFileName, XmlWriteMode.WriteSchema, False)
@@ -176,7 +176,7 @@ Partial Public Class SyncManager
     End Sub
 
     ''' <summary>
-    ''' Exports the seasons filtered by Negozio.ma to Stagioni.xml.
+    ''' Exports the seasons filtered by Negozio.IDNegozio to Stagioni.xml.
     ''' </summary>
     Private Sub expStagioni(ByVal Negozio As Negozio)
         Using aScope As New System.Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
@@ -188,7 +188,7 @@ Partial Public Class SyncManager
 
                     DT = New DataTable("TabellaImportata")
                     cmdStagioniPerClient.Connection = Connection
-                    cmdStagioniPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                    cmdStagioniPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                     DA = MyCastDB.NuovoDataAdapter(cmdStagioniPerClient)
                     DA.Fill(DT)
                     DT.WriteXml(tmpDir & tmpFileName, XmlWriteMode.WriteSchema, False)
@@ -235,7 +235,7 @@ Partial Public Class SyncManager
     End Sub
 
     ''' <summary>
-    ''' Exports the shop's brands filtered by Negozio.ma to MarchiNegozio.xml.
+    ''' Exports the shop's brands filtered by Negozio.IDNegozio to MarchiNegozio.xml.
     ''' </summary>
     Private Sub expMarchioNegozio(ByVal Negozio As Negozio)
         Using aScope As New System.Transactions.TransactionScope(Transactions.TransactionScopeOption.Required, SQLDatabase.objTO)
@@ -247,7 +247,7 @@ Partial Public Class SyncManager
 
                     DT = New DataTable("TabellaImportata")
                     cmdMarchioNegozioPerClient.Connection = Connection
-                    cmdMarchioNegozioPerClient.Parameters("@IDNegozio").Value = Negozio.ma()
+                    cmdMarchioNegozioPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio()
                     DA = MyCastDB.NuovoDataAdapter(cmdMarchioNegozioPerClient)
                     DA.Fill(DT)
                     DT.WriteXml(tmpDir & tmpFileName, XmlWriteMode.WriteSchema, False)
@@ -295,12 +295,12 @@ Partial Public Class SyncManager
                         DA = MyCastDB.NuovoDataAdapter(cmdTuttiArticoliPerClient)
                     ElseIf SoloModificatiNelPeriodo Then
                         cmdUltimiArticoliPerClient.Connection = Connection
-                        cmdUltimiArticoliPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                        cmdUltimiArticoliPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                         cmdUltimiArticoliPerClient.Parameters("@DataRichiesta").Value = dtDataRichiesta
                         DA = MyCastDB.NuovoDataAdapter(cmdUltimiArticoliPerClient)
                     Else
                         cmdArticoliPerClient.Connection = Connection
-                        cmdArticoliPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                        cmdArticoliPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                         DA = MyCastDB.NuovoDataAdapter(cmdArticoliPerClient)
                     End If
                     DA.Fill(DT)
@@ -343,12 +343,12 @@ Partial Public Class SyncManager
                         DA = MyCastDB.NuovoDataAdapter(cmdTuttiBarCodePerClient)
                     ElseIf SoloModificatiNelPeriodo Then
                         cmdUltimiBarcodePerClient.Connection = Connection
-                        cmdUltimiBarcodePerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                        cmdUltimiBarcodePerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                         cmdUltimiBarcodePerClient.Parameters("@DataRichiesta").Value = dtDataRichiesta
                         DA = MyCastDB.NuovoDataAdapter(cmdUltimiBarcodePerClient)
                     Else
                         cmdBarCodePerClient.Connection = Connection
-                        cmdBarCodePerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                        cmdBarCodePerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                         DA = MyCastDB.NuovoDataAdapter(cmdBarCodePerClient)
                     End If
                     DA.Fill(DT)
@@ -389,7 +389,7 @@ Partial Public Class SyncManager
     End Sub
 
     ''' <summary>
-    ''' Writes Spezzato.xml, either for all articles or filtered by Negozio.ma.
+    ''' Writes Spezzato.xml, either for all articles or filtered by Negozio.IDNegozio.
     ''' </summary>
     Private Sub expSpezzato(ByVal Negozio As Negozio, ByVal TuttiGliArticoli As Boolean, Optional ByVal SoloUltimiModificati As Boolean = False, Optional ByVal daData As DateTime = Nothing)
         Dim dtDataRichiesta As Date = DateSerial(Now.Year, Now.Month, Now.Day - CFGManager.GiorniDiSincronizzazione)
@@ -412,7 +412,7 @@ Partial Public Class SyncManager
                         DA = MyCastDB.NuovoDataAdapter(cmdTuttiSpezzatoPerClient)
                     Else
                         cmdSpezzatoPerClient.Connection = Connection
-                        cmdSpezzatoPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                        cmdSpezzatoPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                         DA = MyCastDB.NuovoDataAdapter(cmdSpezzatoPerClient)
                     End If
                     DA.Fill(DT)

@@ -53,7 +53,7 @@ Namespace Manager
                             If daData > Date.MinValue Then DataRichiesta = daData Else If Negozio.dataInvioAServer.HasValue AndAlso Negozio.dataInvioAServer.Value > Date.MinValue Then DataRichiesta = Negozio.dataInvioAServer.Value.Date
 
                             cmdUltimiScontriniPerClient.Connection = nconn
-                            cmdUltimiScontriniPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdUltimiScontriniPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             cmdUltimiScontriniPerClient.Parameters("@DataRichiesta").Value = DataRichiesta
 
                             DA = MyCastDB.NuovoDataAdapter(cmdUltimiScontriniPerClient)
@@ -71,7 +71,7 @@ Namespace Manager
                             DT = New DataTable("Articolo")
 
                             cmdScontriniPerServer.Connection = nconn
-                            cmdScontriniPerServer.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdScontriniPerServer.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdScontriniPerServer)
                         End If
 
@@ -120,12 +120,12 @@ Namespace Manager
                                 If daData > Date.MinValue Then DataRichiesta = daData Else If Negozio.dataInvioAServer.HasValue AndAlso Negozio.dataInvioAServer.Value > Date.MinValue Then DataRichiesta = Negozio.dataInvioAServer.Value.Date
 
                                 cmdUltimiScontriniPromoPerClient.Connection = nconn
-                                cmdUltimiScontriniPromoPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdUltimiScontriniPromoPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                                 cmdUltimiScontriniPromoPerClient.Parameters("@DataRichiesta").Value = DataRichiesta
                                 DA = MyCastDB.NuovoDataAdapter(cmdUltimiScontriniPromoPerClient)
                             Else
                                 cmdScontriniPromoPerClient.Connection = nconn
-                                cmdScontriniPromoPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdScontriniPromoPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
 
                                 DA = MyCastDB.NuovoDataAdapter(cmdScontriniPromoPerClient)
                             End If
@@ -136,7 +136,7 @@ Namespace Manager
                             DT = New DataTable("Promo")
 
                             cmdScontriniPromoPerServer.Connection = nconn
-                            cmdScontriniPromoPerServer.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdScontriniPromoPerServer.Parameters("@IDNegozio").Value = Negozio.IDNegozio
 
                             DA = MyCastDB.NuovoDataAdapter(cmdScontriniPromoPerServer)
                         End If
@@ -173,12 +173,12 @@ Namespace Manager
                                 If daData > Date.MinValue Then DataRichiesta = daData Else If Negozio.dataInvioAServer.HasValue AndAlso Negozio.dataInvioAServer.Value > Date.MinValue Then DataRichiesta = Negozio.dataInvioAServer.Value.Date
 
                                 cmdUltimeFatturePerClient.Connection = nconn
-                                cmdUltimeFatturePerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdUltimeFatturePerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                                 cmdUltimeFatturePerClient.Parameters("@DataRichiesta").Value = DataRichiesta
                                 DA = MyCastDB.NuovoDataAdapter(cmdUltimeFatturePerClient)
                             Else
                                 cmdFatturePerClient.Connection = nconn
-                                cmdFatturePerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdFatturePerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                                 DA = MyCastDB.NuovoDataAdapter(cmdFatturePerClient)
                             End If
                         Else
@@ -191,7 +191,7 @@ Namespace Manager
                             DT = New DataTable("Fatture")
 
                             cmdFatturePerServer.Connection = nconn
-                            cmdFatturePerServer.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdFatturePerServer.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             ' Only the store-side invoice export filters by cancellation state,
                             ' and it passes the non-cancelled value.
                             cmdFatturePerServer.Parameters("@Annullata").Value = FatturaManager.Annullata.NonAnnullata
@@ -230,12 +230,12 @@ Namespace Manager
                                 If daData > Date.MinValue Then DataRichiesta = daData Else If Negozio.dataInvioAServer.HasValue AndAlso Negozio.dataInvioAServer.Value > Date.MinValue Then DataRichiesta = Negozio.dataInvioAServer.Value.Date
 
                                 cmdUltimiTrasferimentiPerClient.Connection = nconn
-                                cmdUltimiTrasferimentiPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdUltimiTrasferimentiPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                                 cmdUltimiTrasferimentiPerClient.Parameters("@DataRichiesta").Value = DataRichiesta
                                 DA = MyCastDB.NuovoDataAdapter(cmdUltimiTrasferimentiPerClient)
                             Else
                                 cmdTrasferimentiPerClient.Connection = nconn
-                                cmdTrasferimentiPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdTrasferimentiPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                                 DA = MyCastDB.NuovoDataAdapter(cmdTrasferimentiPerClient)
                             End If
                         Else
@@ -250,7 +250,7 @@ Namespace Manager
                             DT = New DataTable("TabellaImportata")
 
                             cmdTrasferimentiPerServer.Connection = nconn
-                            cmdTrasferimentiPerServer.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdTrasferimentiPerServer.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdTrasferimentiPerServer)
                         End If
 
@@ -280,9 +280,9 @@ Namespace Manager
                 Dim gm As New GiacenzeManager
                 ' The check and the recalculation both receive the store's ma value. The manager
                 ' is dropped afterwards, and nothing from it is used by the export.
-                If Not gm.VerificaGiacenzaCorretta(Negozio.ma) Then
+                If Not gm.VerificaGiacenzaCorretta(Negozio.IDNegozio) Then
                     'Giacenze non corrette: Ricalcolo
-                    gm.RicalcoloTotaleGiacenze(Negozio.ma)
+                    gm.RicalcoloTotaleGiacenze(Negozio.IDNegozio)
                 End If
                 gm = Nothing
             Catch ex As Exception
@@ -305,12 +305,12 @@ Namespace Manager
                             If daData > Date.MinValue Then DataRichiesta = daData Else If Negozio.dataRicezioneDaServer.HasValue AndAlso Negozio.dataRicezioneDaServer.Value > Date.MinValue Then DataRichiesta = Negozio.dataRicezioneDaServer.Value.Date
 
                             cmdUltimeGiacenzePerClient.Connection = nconn
-                            cmdUltimeGiacenzePerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdUltimeGiacenzePerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             cmdUltimeGiacenzePerClient.Parameters("@DataRichiesta").Value = DataRichiesta
                             DA = MyCastDB.NuovoDataAdapter(cmdUltimeGiacenzePerClient)
                         Else
                             cmdGiacenzePerClient.Connection = nconn
-                            cmdGiacenzePerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdGiacenzePerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdGiacenzePerClient)
                         End If
 
@@ -345,12 +345,12 @@ Namespace Manager
                                 If daData > Date.MinValue Then DataRichiesta = daData Else If Negozio.dataInvioAServer.HasValue AndAlso Negozio.dataInvioAServer.Value > Date.MinValue Then DataRichiesta = Negozio.dataInvioAServer.Value.Date
 
                                 cmdUltimeTirellaPerClient.Connection = nconn
-                                cmdUltimeTirellaPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdUltimeTirellaPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                                 cmdUltimeTirellaPerClient.Parameters("@DataRichiesta").Value = DataRichiesta
                                 DA = MyCastDB.NuovoDataAdapter(cmdUltimeTirellaPerClient)
                             Else
                                 cmdTirellaPerClient.Connection = nconn
-                                cmdTirellaPerClient.Parameters("@IDNegozio").Value = Negozio.ma
+                                cmdTirellaPerClient.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                                 DA = MyCastDB.NuovoDataAdapter(cmdTirellaPerClient)
                             End If
                         Else
@@ -360,7 +360,7 @@ Namespace Manager
                             DT = New DataTable("Articolo")
 
                             cmdTirellaPerServer.Connection = nconn
-                            cmdTirellaPerServer.Parameters("@IDNegozio").Value = Negozio.ma
+                            cmdTirellaPerServer.Parameters("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdTirellaPerServer)
                         End If
 

@@ -48,7 +48,7 @@ Partial Public Class SyncManager
                             End If
                             cmdUltimePromoArticoliTPerClient.Connection = cn
                             cmdUltimePromoArticoliTPerClient.Parameters.Item("@DataRichiesta").Value = dtades
-                            cmdUltimePromoArticoliTPerClient.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                            cmdUltimePromoArticoliTPerClient.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
 
 
                             DA = MyCastDB.NuovoDataAdapter(cmdUltimePromoArticoliTPerClient)
@@ -56,7 +56,7 @@ Partial Public Class SyncManager
                         Else
 
                             cmdPromoArticoliTPerClient.Connection = cn
-                            cmdPromoArticoliTPerClient.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                            cmdPromoArticoliTPerClient.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdPromoArticoliTPerClient)
 
                         End If
@@ -137,7 +137,7 @@ Partial Public Class SyncManager
                         System.IO.Directory.CreateDirectory(tmpDir & tmpDirName)
                         DT = New DataTable("TouchCategoria")
                         cmdTouchCategoria.Connection = cn
-                        cmdTouchCategoria.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                        cmdTouchCategoria.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                         DA = MyCastDB.NuovoDataAdapter(cmdTouchCategoria)
 
                         DA.Fill(DT)
@@ -172,7 +172,7 @@ Partial Public Class SyncManager
                         System.IO.Directory.CreateDirectory(tmpDir & tmpDirName)
                         DT = New DataTable("TouchStile")
                         cmdTouchStile.Connection = cn
-                        cmdTouchStile.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                        cmdTouchStile.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                         DA = MyCastDB.NuovoDataAdapter(cmdTouchStile)
                         DA.Fill(DT)
                         DT.WriteXml(tmpDir & tmpFileName, XmlWriteMode.WriteSchema, False)
@@ -208,7 +208,7 @@ Partial Public Class SyncManager
                         ' expect TouchCPulsante even though the file is TouchPulsante.xml.
                         DT = New DataTable("TouchCPulsante")
                         cmdTouchPulsante.Connection = cn
-                        cmdTouchPulsante.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                        cmdTouchPulsante.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                         DA = MyCastDB.NuovoDataAdapter(cmdTouchPulsante)
                         DA.Fill(DT)
                         DT.WriteXml(tmpDir & tmpFileName, XmlWriteMode.WriteSchema, False)
@@ -253,11 +253,11 @@ Partial Public Class SyncManager
                             End If
                             cmdUltimePromoArticoliDPerClient.Connection = cn
                             cmdUltimePromoArticoliDPerClient.Parameters.Item("@DataRichiesta").Value = dtades
-                            cmdUltimePromoArticoliDPerClient.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                            cmdUltimePromoArticoliDPerClient.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdUltimePromoArticoliDPerClient)
                         Else
                             cmdPromoArticoliDPerClient.Connection = cn
-                            cmdPromoArticoliDPerClient.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                            cmdPromoArticoliDPerClient.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdPromoArticoliDPerClient)
                         End If
 
@@ -447,12 +447,12 @@ Partial Public Class SyncManager
                                 dtades = Negozio.dataRicezioneDaServer.Value.Date
                             End If
                             cmdUltimePromoFidelityPerClient.Connection = cn
-                            cmdUltimePromoFidelityPerClient.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                            cmdUltimePromoFidelityPerClient.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                             cmdUltimePromoFidelityPerClient.Parameters.Item("@DataRichiesta").Value = dtades
                             DA = MyCastDB.NuovoDataAdapter(cmdUltimePromoFidelityPerClient)
                         Else
                             cmdPromoFidelityPerClient.Connection = cn
-                            cmdPromoFidelityPerClient.Parameters.Item("@IDNegozio").Value = Negozio.ma
+                            cmdPromoFidelityPerClient.Parameters.Item("@IDNegozio").Value = Negozio.IDNegozio
                             DA = MyCastDB.NuovoDataAdapter(cmdPromoFidelityPerClient)
                         End If
 

@@ -246,13 +246,13 @@ Namespace Manager
                     negMan.nuovo(n)
                     i += 1
                     ' The same member is used in the delete pass below; the two must stay in step.
-                    idnegozi.Add(n.ma)
+                    idnegozi.Add(n.IDNegozio)
                     RaiseEvent OperazioneInCorso(i, DT.Rows.Count + 1)
                 Next
 
                 negozi = negMan.ListaNegozi(False, False)
                 For Each neg As NegoziManager.Negozio In negozi
-                    If Not idnegozi.Contains(neg.ma) Then
+                    If Not idnegozi.Contains(neg.IDNegozio) Then
                         Try 'Se va in errore probabilmente parte l'eliminazione del cliente
                             negMan.cancella(neg)
                         Catch ex As Exception
