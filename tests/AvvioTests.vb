@@ -5,7 +5,7 @@ Imports DorvoRio.Manager
 Imports Janus.Windows.GridEX
 Imports Xunit
 
-' What the start prepares (JOBS §4 A: services, packing lists waiting, the register's port) and the
+' What the start prepares (services, packing lists waiting, the register's port) and the
 ' general print filters, through the main window and the windows it opens.
 Public Class AvvioTests
 

@@ -806,7 +806,7 @@ Public Class CassaTests
         CFGManager.TouchAbilitato = False
     End Sub
 
-    ' Issue 40 item 2: a receipt is saved with the closure number the register gives it (the Z report under way), and a
+    ' A receipt is saved with the closure number the register gives it (the Z report under way), and a
     ' return typed in as "closure-number" through 'Dati Reso' finds it and is linked to it.
     <Fact>
     Public Sub J49_receipt_saved_with_the_register_s_closure_and_a_return_linked_to_it_through_Dati_Reso()
@@ -832,7 +832,7 @@ Public Class CassaTests
         End Try
     End Sub
 
-    ' RT mode on OPOS (issue 40 item 1): a return of one piece with a sale of two, linked through 'Dati Reso' to the sale
+    ' RT mode on OPOS: a return of one piece with a sale of two, linked through 'Dati Reso' to the sale
     ' it came from and paid in the payment window, which puts the returned goods against the sale as ALTRO; the
     ' register gets the items, the refund and the cash that adds up, the receipt and stock are saved, and the next
     ' receipt prints at once.
@@ -906,7 +906,7 @@ Public Class CassaTests
         Assert.Equal(100D, CDec(TestDb.Sql("SELECT SUM(Totale) FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
     End Sub
 
-    ' Issue 42 item 2: the courtesy copies ticked on the till are printed as many as the payment window's count, the
+    ' The courtesy copies ticked on the till are printed as many as the payment window's count, the
     ' receipt closed after the payment or (ChiudiScontrino) with its print.
     <Fact>
     Public Sub J54_courtesy_copies_printed_as_many_as_the_payment_window_s_count()
@@ -1082,7 +1082,7 @@ Public Class CassaTests
         Assert.Contains("key=""Sconto1"" value=""15""", File.ReadAllText(Path.Combine("ConfigurationFiles", "Generale.xml")))
     End Sub
 
-    ' Text in 'Lunghezza Min. codice' of the vouchers is not saved, and the rest of the preferences are (issue 42 item 1).
+    ' Text in 'Lunghezza Min. codice' of the vouchers is not saved, and the rest of the preferences are.
     <Fact>
     Public Sub J60_voucher_code_length_not_a_number_is_kept_and_the_rest_saved()
         NuovoNegozio()
@@ -1096,7 +1096,7 @@ Public Class CassaTests
         Assert.Equal(12D, CDec(CFGManager.Sconto1))
     End Sub
 
-    ' 'Sconto x buono' and 'Max importo x buono' emptied, F10 pressed in the box: they are not saved, and the rest of the preferences are (issue 45 item 5).
+    ' 'Sconto x buono' and 'Max importo x buono' emptied, F10 pressed in the box: they are not saved, and the rest of the preferences are.
     <Fact>
     Public Sub J60_voucher_discount_emptied_is_kept_and_the_rest_saved()
         NuovoNegozio()

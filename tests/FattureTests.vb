@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DorvoRio.Manager
 Imports Xunit
 
-' Invoices (JOBS.md §4 K): the screens of the Fatture tab as the user drives them, at head office.
+' Invoices: the screens of the Fatture tab as the user drives them, at head office.
 Public Class FattureTests
 
     <Fact>
@@ -71,7 +71,7 @@ Public Class FattureTests
     End Sub
 
     ''' <summary>
-    ''' Issue 39 item 2: an invoice of a note of two lines at cost (10,00 each; their articles' price, which the invoice
+    ''' An invoice of a note of two lines at cost (10,00 each; their articles' price, which the invoice
     ''' prints, 25,00): 'Sconta Riga - F2' gives the first 20% off its article's price, 'Cambia Dati - F7' the second a
     ''' price of 8,00, Delete on the first asks and takes it away; the total follows each.
     ''' </summary>
@@ -136,7 +136,7 @@ Public Class FattureTests
     End Sub
 
     ''' <summary>
-    ''' Issue 40 item 3: a note's line of 2 pieces at cost, 25% off, comes to 15,00, whose taxable amount and VAT, each
+    ''' A note's line of 2 pieces at cost, 25% off, comes to 15,00, whose taxable amount and VAT, each
     ''' rounded, came to 15,01: its invoice, and the invoice's saved lines, total the note's amount.
     ''' </summary>
     <Fact>

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DorvoRio.Manager
 Imports Xunit
 
-' The physical inventory of a shop (JOBS.md J101-J110) through viewInventario, as the user drives it.
+' The physical inventory of a shop through viewInventario, as the user drives it.
 Public Class InventarioTests
     Implements IDisposable
 

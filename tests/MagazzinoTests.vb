@@ -3,7 +3,7 @@ Imports DorvoRio.Manager
 Imports DorvoRio.fendalia.common
 Imports Xunit
 
-' Warehouse, stock and inventory (JOBS.md §4 J): the screens of the Magazzino tab as the user drives them.
+' Warehouse, stock and inventory: the screens of the Magazzino tab as the user drives them.
 Public Class MagazzinoTests
 
     ''' <summary>A new shop, the program set on it as a shop's installation (CLIENT) is.</summary>

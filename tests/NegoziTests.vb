@@ -3,7 +3,7 @@ Imports DorvoRio.fendalia.common
 Imports DorvoRio.Manager
 Imports Xunit
 
-' Stores, their operators and seasons, and the login users (JOBS §4 D), through Anagrafiche > Negozi
+' Stores, their operators and seasons, and the login users, through Anagrafiche > Negozi
 ' and Anagrafiche > Utenti at head office, on the test database.
 Public Class NegoziTests
 

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DorvoRio.Manager
 Imports Xunit
 
-' Supplier orders (JOBS.md §4 I): the screens of the Ordini tab as the user drives them, at head office.
+' Supplier orders: the screens of the Ordini tab as the user drives them, at head office.
 Public Class OrdiniTests
 
     ''' <summary>

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DorvoRio.Manager
 Imports Xunit
 
-' Packing lists (JOBS.md §4 H): the screens of the PackingList tab as the user drives them, at head office.
+' Packing lists: the screens of the PackingList tab as the user drives them, at head office.
 Public Class PackingListTests
 
     ''' <summary>

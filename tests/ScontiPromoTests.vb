@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports DorvoRio.Manager
 Imports Xunit
 
-' Discounts, promotions, fidelity and price lists (JOBS.md §4 L), through their screens as the user drives them.
+' Discounts, promotions, fidelity and price lists, through their screens as the user drives them.
 Public Class ScontiPromoTests
 
     <Fact>
@@ -320,7 +320,7 @@ Public Class ScontiPromoTests
     End Sub
 
     ''' <summary>
-    ''' Issue 39 item 4: the price-list view, which no ribbon command shows (loaded here by name, as CurrentView loads a
+    ''' The price-list view, which no ribbon command shows (loaded here by name, as CurrentView loads a
     ''' view): Nuovo makes a list, an article checked and 'Aggiungi' add its row, 'Aggiorna' puts 10% on the article's
     ''' price on the checked row, 'Inserisci' adds beside it a band from 10 pieces at 20,00, Salva stores them, Esci
     ''' leaves.

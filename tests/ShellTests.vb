@@ -4,7 +4,7 @@ Imports DorvoRio.fendalia.common
 Imports DorvoRio.Manager
 Imports Xunit
 
-' The session, the shell and its settings (JOBS §4 A), through the main window and the windows it
+' The session, the shell and its settings, through the main window and the windows it
 ' opens, on the test database and the settings files of the test run. (The start itself, frmDorvoRio's
 ' Shown, reads the runner's product version "2.9.3+…" as a Version: it is run by hand, see README.)
 Public Class ShellTests

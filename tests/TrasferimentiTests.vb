@@ -3,7 +3,7 @@ Imports DorvoRio.Manager
 Imports DorvoRio.fendalia.common
 Imports Xunit
 
-' Transfers / DDT (JOBS.md §4 G): the screens of the Bolle tab as the user drives them, at head office.
+' Transfers / DDT: the screens of the Bolle tab as the user drives them, at head office.
 Public Class TrasferimentiTests
 
     Private Shared mBarcode As Long = 2000000000000 + (Date.Now.Ticks \ 10000000) Mod 1000000000
