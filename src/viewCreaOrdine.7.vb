@@ -5,74 +5,74 @@ Imports DorvoRio.DocumentiManager
 Partial Public Class viewCreaOrdine
     Inherits viewBase
 
-    Partial Friend Class i
+    Partial Friend Class FiltroCodiceColore
         ''' <summary>
-        ''' Set both fields before passing gp or gq as a predicate; they hold the code and
-        ''' colour to match.
+        ''' Set both fields before passing StessoCodiceEColore or StessoCodice as a predicate; they
+        ''' hold the code and colour to match.
         ''' </summary>
-        Public gk As String
-        Public gl As String
+        Public codice As String
+        Public colore As String
 
         ''' <summary>
-        ''' Matches only when code and colour both agree; gq ignores colour.
+        ''' Matches only when code and colour both agree; StessoCodice ignores colour.
         ''' </summary>
-        Public Function gp(obj As Articolo) As Boolean
-            Return obj.codice = gk AndAlso obj.colore = gl
+        Public Function StessoCodiceEColore(obj As Articolo) As Boolean
+            Return obj.codice = codice AndAlso obj.colore = colore
         End Function
 
-        Public Function gq(obj As Articolo) As Boolean
-            Return obj.codice = gk
+        Public Function StessoCodice(obj As Articolo) As Boolean
+            Return obj.codice = codice
         End Function
     End Class
 
-    Friend Class j
-        Public gr As String
+    Friend Class FiltroArticolo
+        Public codiceArticolo As String
 
         Public Sub New()
         End Sub
 
         ''' <summary>
-        ''' A Nothing source leaves gr unset rather than throwing.
+        ''' A Nothing source leaves codiceArticolo unset rather than throwing.
         ''' </summary>
-        Public Sub New(other As j)
+        Public Sub New(other As FiltroArticolo)
             If other IsNot Nothing Then
-                gr = other.gr
+                codiceArticolo = other.codiceArticolo
             End If
         End Sub
 
         ''' <summary>
         ''' Each row must be bound to a DocumentiD; any other DataRow type makes the cast throw.
         ''' </summary>
-        Public Function gs(obj As GridEXRow) As Boolean
-            Return CType(obj.DataRow, DocumentiD).Articolo = gr
+        Public Function RigaDellArticolo(obj As GridEXRow) As Boolean
+            Return CType(obj.DataRow, DocumentiD).Articolo = codiceArticolo
         End Function
 
-        Public Function gt(obj As Articolo) As Boolean
-            Return obj.codice = gr
+        Public Function StessoCodice(obj As Articolo) As Boolean
+            Return obj.codice = codiceArticolo
         End Function
     End Class
 
-    Friend Class k
-        Public gu As String
+    Friend Class FiltroArticoloBis
+        Public codiceArticolo As String
 
         Public Sub New()
         End Sub
 
-        Public Sub New(other As k)
+        Public Sub New(other As FiltroArticoloBis)
             If other IsNot Nothing Then
-                gu = other.gu
+                codiceArticolo = other.codiceArticolo
             End If
         End Sub
 
         ''' <summary>
-        ''' Same rule as j.gs: the row must carry a DocumentiD.
+        ''' Same rule as FiltroArticolo.RigaDellArticolo: the row must carry a DocumentiD.
         ''' </summary>
-        Public Function gv(obj As GridEXRow) As Boolean
-            Return CType(obj.DataRow, DocumentiD).Articolo = gu
+        Public Function RigaDellArticolo(obj As GridEXRow) As Boolean
+            Return CType(obj.DataRow, DocumentiD).Articolo = codiceArticolo
         End Function
 
-        Public Function gw(obj As Articolo) As Boolean
-            Return obj.codice = gu
+        Public Function StessoCodice(obj As Articolo) As Boolean
+            Return obj.codice = codiceArticolo
         End Function
     End Class
 
