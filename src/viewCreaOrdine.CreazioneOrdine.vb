@@ -120,7 +120,7 @@ Partial Public Class viewCreaOrdine
                     Dim numeroViaggio As String = Me.NumeroViaggioEditBox.Text
                     ' The source ID must be taken before AddNew changes Current; it is used to
                     ' read the lines to copy.
-                    Dim gx As Long = CType(DOCTBindingSource.Current, DocumentiT).ID
+                    Dim idPadre As Long = CType(DOCTBindingSource.Current, DocumentiT).ID
                     DOCTBindingSource.AddNew()
                     ' The store is cleared so the user picks it for the copy.
                     Me.cmbIDNegozio.SelectedIndex = -1
@@ -140,7 +140,7 @@ Partial Public Class viewCreaOrdine
                     ' The lines are read through the context by the source ID, not taken from the
                     ' grid.
                     Dim righe As List(Of DocumentiD) = (From obj As DocumentiD In ctx.DocumentiD _
-                           Where obj.IDT = gx _
+                           Where obj.IDT = idPadre _
                            Select obj).ToList
 
                     Dim Newrighe As New List(Of DocumentiD)
