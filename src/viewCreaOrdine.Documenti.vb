@@ -142,7 +142,7 @@ Partial Public Class viewCreaOrdine
                     newOrdineT.ID = 0
                     newOrdineT.TipoDocumento = OrdiniManager.tipoOrigineOrdine.ORD.ToString()
                     newOrdineT.IDNegozio = cmbIDNegozio.Value.ToString()
-                    newOrdineT.Fornitore = CType(cmbFornitore.Value.ToString(), String)
+                    newOrdineT.Fornitore = cmbFornitore.Value.ToString()
                     newOrdineT.NumeroDocumento = strNumOrdine
                     newOrdineT.DataDocumento = DataDocumentoCalendarCombo.Value
                     newOrdineT.NumeroViaggio = strNumViaggio

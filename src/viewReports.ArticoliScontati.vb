@@ -142,7 +142,7 @@ Partial Public Class viewReports
                 Decimal.TryParse(strDeduzione.Substring(0, strDeduzione.Length - 1), iValoreSconto)
             Else
                 Decimal.TryParse(strDeduzione, iValoreSconto)
-                strDeduzione = CStr(strDeduzione & "€")
+                strDeduzione = strDeduzione & "€"
             End If
 
             ' A value of zero means every line with a price difference is listed, with no minimum.
