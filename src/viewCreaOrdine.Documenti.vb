@@ -341,8 +341,7 @@ Partial Public Class viewCreaOrdine
                             ' The counter is read through its own new connection, outside ctx. The
                             ' same value is used as both order and trip number, and it is written
                             ' both to the edit boxes and to the bound record.
-                            Dim lngNewOrdine As Long = fendalia.common.ContatoreManager.getInstance().getLngContatore(fendalia.common.SQLDatabase.getNewOpenConnection(), "NumeroOrdine")
-                            Me.NumeroDocumentoEditBox.Text = lngNewOrdine.ToString()
+                            Me.NumeroDocumentoEditBox.Text = fendalia.common.ContatoreManager.getInstance().getLngContatore(fendalia.common.SQLDatabase.getNewOpenConnection(), "NumeroOrdine").ToString()
                             Me.NumeroViaggioEditBox.Text = Me.NumeroDocumentoEditBox.Text
                             'IMPOSTO IL PROGRESSIVO SUL DataSource
                             CType(DOCTBindingSource.Current, DocumentiT).NumeroDocumento = Me.NumeroDocumentoEditBox.Text

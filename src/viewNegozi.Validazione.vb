@@ -319,8 +319,7 @@ dataerrata:
                     Try
                         Dim lt As List(Of Thread) = Nothing
                         sincro = New Manager.SyncManager(lt)
-                        Dim ris As Boolean = ExportStartUPStrategy(dtaAppoggio)
-                        If ris = True Then
+                        If ExportStartUPStrategy(dtaAppoggio) = True Then
                             NGMng.ImpostaDataStartUP(mNegozio, dtaAppoggio)
                             mNegozio.DataStartUP = dtaAppoggio
                             resp = False
