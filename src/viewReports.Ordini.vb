@@ -101,7 +101,7 @@ Partial Public Class viewReports
     ''' <summary>
     ''' The optional ByRef parameters pass the values read from strFiltri back to the caller.
     ''' </summary>
-    Private Function RitornaStringaSqlOrdinatoCaricatoVenduto(Optional ByVal strFiltriAggiuntivi As String = "", Optional ByRef ValorizzaPer As String = "disponibilita", Optional ByRef TipoCosto As String = "CMP", Optional ByRef blnStampaImportoConIva As Boolean = False) As String
+    Private Function RitornaStringaSqlOrdinatoCaricatoVenduto(Optional ByVal strFiltriAggiuntivi As String = "", Optional ByRef ValorizzaPer As String = "disponibilita", Optional ByRef TipoCosto As String = CMPORDINATOVENDUTO, Optional ByRef blnStampaImportoConIva As Boolean = False) As String
         Dim where As String = ""
         Dim Filtro As String = ""
         Dim StampaFornitore As String = ""
