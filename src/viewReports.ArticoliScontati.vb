@@ -27,7 +27,7 @@ Partial Public Class viewReports
             Dim bEscludiResiOperatore As Boolean = False
             Dim bEscludiResi As Boolean = False
             Dim bAbilitaDeduzione As Boolean = True
-            Dim iLivelloDeduzione As Boolean = True
+            Dim bLivelloDeduzione As Boolean = True
             Dim bMostraSpezzati As Boolean = False
             Dim strDeduzione As String = "0"
 
@@ -95,7 +95,7 @@ Partial Public Class viewReports
 
                     Boolean.TryParse(lstOpzioni.GetValue(8).ToString, bEscludiResiOperatore)
                     ' When true, the query is limited to receipt lines with FasciaPrezzo above 5.
-                    Boolean.TryParse(lstOpzioni.GetValue(9).ToString, iLivelloDeduzione)
+                    Boolean.TryParse(lstOpzioni.GetValue(9).ToString, bLivelloDeduzione)
                     Boolean.TryParse(lstOpzioni.GetValue(10).ToString, bLayoutOrizzontale)
 
                 Catch ex As Exception
@@ -275,7 +275,7 @@ Partial Public Class viewReports
                         " LEFT JOIN tblIVA on Articolo.IVA=tblIVA.Cod_iva " & _
                         " WHERE " & _
                         IIf(bAbilitaDeduzione, "(ScontrinoD.PrezzoFascia <> " & strCampoPrezzoAttesoScontrino & ") AND ", " ") & _
-                        IIf(iLivelloDeduzione, "(ScontrinoD.FasciaPrezzo > 5 ) AND ", " ") & _
+                        IIf(bLivelloDeduzione, "(ScontrinoD.FasciaPrezzo > 5 ) AND ", " ") & _
                         " " & strFiltroSconto & strSqlF & strExtraSql & _
                         " AND (Movimento.TipoDocumento = N'Scontrino') " & _
                         " GROUP BY Negozio.IDNegozio, Negozio.Descrizione + ' ' + Cliente.RagioneSociale, Negozio.Citta, Articolo.Articolo, Articolo.Descrizione " & strComma & " ,Articolo.AnnoStagione" & _
@@ -346,7 +346,7 @@ Partial Public Class viewReports
                         " LEFT JOIN tblIVA on Articolo.IVA=tblIVA.Cod_iva " & _
                         " WHERE " & _
                         IIf(bAbilitaDeduzione, "(ScontrinoD.PrezzoAn <> " & strCampoPrezzoAttesoScontrino & ") AND ", " ") & _
-                        IIf(iLivelloDeduzione, "(ScontrinoD.FasciaPrezzo > 5 ) AND ", " ") & _
+                        IIf(bLivelloDeduzione, "(ScontrinoD.FasciaPrezzo > 5 ) AND ", " ") & _
                         " " & strFiltroSconto & strSqlF & strExtraSql & _
                         " AND (Movimento.TipoDocumento = N'Scontrino') " & _
                         " GROUP BY Negozio.IDNegozio, Negozio.Descrizione + ' ' + Cliente.RagioneSociale, Negozio.Citta, Articolo.Articolo, Articolo.Descrizione " & strComma & " ,Articolo.AnnoStagione" & _

@@ -183,9 +183,9 @@ Partial Public Class viewReports
 
     End Function
 
-    Public Shared Function RitornaStringaSqlBolla(strIDBolla As Integer, strDettaglio As String, strOrdinamento As String, Optional stampaImporti As Boolean = False) As String
+    Public Shared Function RitornaStringaSqlBolla(IDBolla As Integer, strDettaglio As String, strOrdinamento As String, Optional stampaImporti As Boolean = False) As String
 
-        If (strIDBolla > 0) Then
+        If (IDBolla > 0) Then
 
             Dim strSql As String
             Dim condColonnaLogo As String
@@ -248,7 +248,7 @@ Partial Public Class viewReports
                 & " LEFT JOIN tblColore on Articolo.Colore=tblColore.Codice " _
                 & " LEFT JOIN DesVar as Vettore on TrasferimentoT.Vettore=Vettore.Codice and Vettore.Chiave='VETTORE' " _
                 & " LEFT JOIN DesVar as AppComposizione on Articolo.Composizione = AppComposizione.Codice AND AppComposizione.Chiave= 'COM'" _
-                & " WHERE TrasferimentoT.IDTrasferimentoTServer = " & strIDBolla & " GROUP BY TrasferimentoT.IDTrasferimentoTServer, " _
+                & " WHERE TrasferimentoT.IDTrasferimentoTServer = " & IDBolla & " GROUP BY TrasferimentoT.IDTrasferimentoTServer, " _
                 & "TrasferimentoT.NumeroTrasferimentoNegozio, TrasferimentoT.DataTrasferimentoNegozio, Cliente.IDCliente, TrasferimentoT.IDClienteDestinazione, " _
                 & "Cliente.RagioneSociale, Cliente.Note, Cliente.PIva,Destinatario.PIva, TrasferimentoT.PIvaDestinatario, Cliente.CodiceFiscale, " _
                 & "Destinatario.CodiceFiscale,TrasferimentoT.CFDestinatario, Cliente.CapitaleSociale, Cliente.IscrizioneRegistro, " _
