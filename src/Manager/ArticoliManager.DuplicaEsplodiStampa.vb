@@ -231,7 +231,7 @@ Partial Public Class ArticoliManager
                         Testo = Testo.Concat(Functions.GetTestoStampaMatricole(EtichettaArticolo.IDArticolo, EtichettaArticolo.Qta, False, 0, EtichettaArticolo.Prezzo, myIDNegozio, DateTime.Now)).ToArray()
                         ' This counts the labels of the entry (its Qta), only once its text is
                         ' built. The count is compared with the warning threshold.
-                        NumeroEtichette += CInt(EtichettaArticolo.Qta)
+                        NumeroEtichette += EtichettaArticolo.Qta
 
                     Catch ex As Exception
                         Errori += 1
