@@ -464,7 +464,6 @@ Partial Public Class ArticoliManager
                     Return lista
                 End Using
             Catch ex As Exception
-                Dim tmp As New List(Of Spezzato)
                 Throw New Exception("Errore nel recupero degli articoli figlio", ex)
             Finally
                 If dr IsNot Nothing Then

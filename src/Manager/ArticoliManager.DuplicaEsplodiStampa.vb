@@ -20,7 +20,6 @@ Partial Public Class ArticoliManager
         If NuovoArticolo.Esiste(Articolo.StatoArticolo.Visibile) Then
             MsgBox("Articolo: " & NuovoArticolo.Articolo & " - " & NuovoArticolo.Colore & " - " & NuovoArticolo.Taglia & " gia' registrato in archivio.", MsgBoxStyle.Information)
         Else
-            Dim objBR As New BarcodeManager
             Dim annoStagione As String
             Dim strBarcode As String
 
@@ -214,7 +213,6 @@ Partial Public Class ArticoliManager
         Dim objGiacMng As New Manager.GiacenzeManager
         Dim Errori As Integer
         Dim Testo As Byte() = System.Text.Encoding.UTF8.GetBytes("")
-        Dim Comando As Byte() = System.Text.Encoding.UTF8.GetBytes("")
         Dim NumeroEtichette As Integer
         Dim EtichettaArticolo As EtichettaArticolo
 

@@ -217,8 +217,7 @@ Partial Public Class ArticoliManager
                         ' Prezzo would already equal the new one and no change could be seen. Each
                         ' changed item is queued for a new label.
                         If CFGManager.StampaEtichettePrezziModificati Then
-                            Dim strIdArticolo As String = CStr(line.Item("IDArticolo"))
-                            cmRifArticoloUpdatePrezzo.Parameters("@Articolo").Value = strIdArticolo
+                            cmRifArticoloUpdatePrezzo.Parameters("@Articolo").Value = CStr(line.Item("IDArticolo"))
                             Dim dcPrezzoNew As Decimal = CDec(line.Item("Prezzo"))
                             cmRifArticoloUpdatePrezzo.Parameters("@Prezzo").Value = dcPrezzoNew
                             ' ExecuteScalar takes the first column of the first row; a non-empty

@@ -816,8 +816,7 @@ Partial Public Class CFGManager
         vxdcDoccument.Load(PathCartellaFileXML & "\ConfigurationFiles\Generale.xml")
         ' Takes the first configuration element in document order. If the file has none, the
         ' indexer returns Nothing and Reparti receives Nothing.
-        Dim XNode As System.Xml.XmlNode = vxdcDoccument.GetElementsByTagName("configuration")(0)
-        mReparti = New Scontrino.Reparti(XNode)
+        mReparti = New Scontrino.Reparti(vxdcDoccument.GetElementsByTagName("configuration")(0))
     End Sub
 
 End Class
