@@ -368,7 +368,7 @@ Partial Public Class PromozioniManager
 
         Try
 
-            Dim kFM As Integer
+            Dim fidelityLette As Integer
             Dim miaLista As New List(Of Fidelity)
             Dim CodiceCard As String
             Dim CodiceCircuito As String
@@ -393,7 +393,7 @@ Partial Public Class PromozioniManager
                                                         Functions.DBNull2STR(dRow("Paese")), Functions.DBNull2STR(dRow("Telefono")), Functions.DBNull2STR(dRow("Cellulare")), _
                                                         Functions.DBNull2STR(dRow("EMail")), Functions.DBNull2NullDate(dRow("DataNascita")), Functions.DBNull2STR(dRow("Sesso")), _
                                                         Functions.DBNull2STR(dRow("Note")), Functions.DBNull2NullDate(dRow("FineValidita")), Functions.DBNull2STR(dRow("SyncCS")), True))
-                kFM = kFM + 1
+                fidelityLette = fidelityLette + 1
 
             Next
 
