@@ -17,15 +17,15 @@ Partial Public Class CFGManager
         Set(ByVal value As String)
             ' The path is joined by plain concatenation. For example, a PathCartellaFileXML of
             ' D:\Dati gives D:\Dati\ConfigurationFiles\Generale.xml.
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
             ' The file is written before the field is assigned. If building XMLFileConfig or
             ' calling SetSetting throws, the field keeps its previous value, and memory does not
             ' claim a value the file never received.
-            tEC.SetSetting("SyncDradetixFTPPrefisso", value)
+            fileXml.SetSetting("SyncDradetixFTPPrefisso", value)
             mSyncDradetixFTPPrefisso = value
             ' This only drops the local reference. Every set builds a new XMLFileConfig, and
             ' nothing is kept between calls.
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -38,10 +38,10 @@ Partial Public Class CFGManager
             Return mSyncFCDradetixFTPPrefisso
         End Get
         Set(ByVal value As String)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("SyncFCDradetixFTPPrefisso", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("SyncFCDradetixFTPPrefisso", value)
             mSyncFCDradetixFTPPrefisso = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -50,10 +50,10 @@ Partial Public Class CFGManager
             Return mAutoFTP
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("AutoFTP", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("AutoFTP", value)
             mAutoFTP = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -62,10 +62,10 @@ Partial Public Class CFGManager
             Return mTempiDiEsecuzione
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("TempiDiEsecuzione", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("TempiDiEsecuzione", value)
             mTempiDiEsecuzione = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -77,10 +77,10 @@ Partial Public Class CFGManager
             Return mSogliaPrezzoBloccoClient
         End Get
         Set(ByVal value As Decimal)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("SogliaPrezzoBloccoClient", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("SogliaPrezzoBloccoClient", value)
             mSogliaPrezzoBloccoClient = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -89,10 +89,10 @@ Partial Public Class CFGManager
             Return mChiediPrezzoBloccoClient
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ChiediPrezzoBloccoClient", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ChiediPrezzoBloccoClient", value)
             mChiediPrezzoBloccoClient = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -103,10 +103,10 @@ Partial Public Class CFGManager
             Return mEscludiPromo
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("EscludiPromo", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("EscludiPromo", value)
             mEscludiPromo = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -119,10 +119,10 @@ Partial Public Class CFGManager
             Return mTimeoutConnessioneCassa
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("TimeoutConnessioneCassa", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("TimeoutConnessioneCassa", value)
             mTimeoutConnessioneCassa = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -134,10 +134,10 @@ Partial Public Class CFGManager
             Return mCOMPorta
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("COMPorta", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("COMPorta", value)
             mCOMPorta = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -146,10 +146,10 @@ Partial Public Class CFGManager
             Return mCOMVelocita
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("COMVelocita", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("COMVelocita", value)
             mCOMVelocita = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -184,10 +184,10 @@ Partial Public Class CFGManager
             Return mCOMParita
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("COMParita", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("COMParita", value)
             mCOMParita = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -223,10 +223,10 @@ Partial Public Class CFGManager
             Return mCOMStop
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("COMStop", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("COMStop", value)
             mCOMStop = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -239,10 +239,10 @@ Partial Public Class CFGManager
             Return mCOMDataBits
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("COMDataBits", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("COMDataBits", value)
             mCOMDataBits = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -251,10 +251,10 @@ Partial Public Class CFGManager
             Return mTipoCassa
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("TipoCassa", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("TipoCassa", value)
             mTipoCassa = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -266,10 +266,10 @@ Partial Public Class CFGManager
             Return mMillisecondiAttesaCustom
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("MillisecondiAttesaCustom", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("MillisecondiAttesaCustom", value)
             mMillisecondiAttesaCustom = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -281,10 +281,10 @@ Partial Public Class CFGManager
             Return mByteBufferCustom
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ByteBufferCustom", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ByteBufferCustom", value)
             mByteBufferCustom = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -293,10 +293,10 @@ Partial Public Class CFGManager
             Return mChiudiScontrino
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ChiudiScontrino", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ChiudiScontrino", value)
             mChiudiScontrino = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -305,10 +305,10 @@ Partial Public Class CFGManager
             Return mControllaTotaleCassa
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ControllaTotaleCassa", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ControllaTotaleCassa", value)
             mControllaTotaleCassa = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -317,10 +317,10 @@ Partial Public Class CFGManager
             Return mRptGiacenzaClient
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("RptGiacenzaClient", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("RptGiacenzaClient", value)
             mRptGiacenzaClient = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -329,10 +329,10 @@ Partial Public Class CFGManager
             Return mRptOrdinatoGiacenzaClient
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("RptOrdinatoGiacenzaClient", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("RptOrdinatoGiacenzaClient", value)
             mRptOrdinatoGiacenzaClient = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property RptCostoVenduto() As Boolean
@@ -340,10 +340,10 @@ Partial Public Class CFGManager
             Return mRptCostoVenduto
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("RptCostoVenduto", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("RptCostoVenduto", value)
             mRptCostoVenduto = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -352,10 +352,10 @@ Partial Public Class CFGManager
             Return mRptGiacenzaNegativa
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("RptGiacenzaNegativa", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("RptGiacenzaNegativa", value)
             mRptGiacenzaNegativa = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -368,10 +368,10 @@ Partial Public Class CFGManager
             Return mRptTimeoutComandoSql
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("RptCmdTimeoutMs", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("RptCmdTimeoutMs", value)
             mRptTimeoutComandoSql = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property NuovoArticoloDaScontrino() As Boolean
@@ -379,10 +379,10 @@ Partial Public Class CFGManager
             Return mNuovoArticoloDaScontrino
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("NuovoArticoloDaScontrino", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("NuovoArticoloDaScontrino", value)
             mNuovoArticoloDaScontrino = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     ''' <summary>
@@ -393,10 +393,10 @@ Partial Public Class CFGManager
             Return mGiorniDiSincronizzazione
         End Get
         Set(ByVal value As Integer)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("GiorniDiSincronizzazione", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("GiorniDiSincronizzazione", value)
             mGiorniDiSincronizzazione = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property BeepSuInserimentoArticoliInScontrino() As Boolean
@@ -404,10 +404,10 @@ Partial Public Class CFGManager
             Return mBeepSuInserimentoArticoliInScontrino
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("BeepSuInserimentoArticoliInScontrino", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("BeepSuInserimentoArticoliInScontrino", value)
             mBeepSuInserimentoArticoliInScontrino = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property BeepSuRichiestaPrezzo() As Boolean
@@ -415,10 +415,10 @@ Partial Public Class CFGManager
             Return mBeepSuRichiestaPrezzo
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("BeepSuRichiestaPrezzo", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("BeepSuRichiestaPrezzo", value)
             mBeepSuRichiestaPrezzo = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property BeepSuRichiestaTagliaColore() As Boolean
@@ -426,10 +426,10 @@ Partial Public Class CFGManager
             Return mBeepSuRichiestaTagliaColore
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("BeepSuRichiestaTagliaColore", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("BeepSuRichiestaTagliaColore", value)
             mBeepSuRichiestaTagliaColore = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -479,10 +479,10 @@ Partial Public Class CFGManager
             Return mModuloInventario
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ModuloInventario", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ModuloInventario", value)
             mModuloInventario = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -491,10 +491,10 @@ Partial Public Class CFGManager
             Return mSommaQtaInventariate
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("SommaQtaInventariate", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("SommaQtaInventariate", value)
             mSommaQtaInventariate = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -503,10 +503,10 @@ Partial Public Class CFGManager
             Return mBloccaDescrizione
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("BloccaDescrizione", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("BloccaDescrizione", value)
             mBloccaDescrizione = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -518,10 +518,10 @@ Partial Public Class CFGManager
             Return mCartellaInputCassaFiscale
         End Get
         Set(ByVal value As String)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("CartellaInputCassaFiscale", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("CartellaInputCassaFiscale", value)
             mCartellaInputCassaFiscale = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     ''' <summary>
@@ -532,10 +532,10 @@ Partial Public Class CFGManager
             Return mCartellaOutputCassaFiscale
         End Get
         Set(ByVal value As String)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("CartellaOutputCassaFiscale", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("CartellaOutputCassaFiscale", value)
             mCartellaOutputCassaFiscale = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     ''' <summary>
@@ -546,10 +546,10 @@ Partial Public Class CFGManager
             Return mEseguibileCassa
         End Get
         Set(ByVal value As String)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("EseguibileCassa", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("EseguibileCassa", value)
             mEseguibileCassa = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -558,10 +558,10 @@ Partial Public Class CFGManager
             Return mEscludiUltimaPLInventario
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("EscludiUltimaPLInventario", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("EscludiUltimaPLInventario", value)
             mEscludiUltimaPLInventario = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property RaggruppaInventario() As Boolean
@@ -569,10 +569,10 @@ Partial Public Class CFGManager
             Return mRaggruppaInventario
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("RaggruppaInventario", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("RaggruppaInventario", value)
             mRaggruppaInventario = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property ModalitaLibri() As Boolean
@@ -580,10 +580,10 @@ Partial Public Class CFGManager
             Return mModalitaLibri
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ModalitaLibri", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ModalitaLibri", value)
             mModalitaLibri = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property DisabilitaReparto() As Boolean
@@ -591,10 +591,10 @@ Partial Public Class CFGManager
             Return mDisabilitaReparto
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaReparto", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaReparto", value)
             mDisabilitaReparto = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property DisabilitaModello() As Boolean
@@ -602,10 +602,10 @@ Partial Public Class CFGManager
             Return mDisabilitaModello
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaModello", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaModello", value)
             mDisabilitaModello = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property DisabilitaGruppo() As Boolean
@@ -613,10 +613,10 @@ Partial Public Class CFGManager
             Return mDisabilitaGruppo
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaGruppo", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaGruppo", value)
             mDisabilitaGruppo = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property DisabilitaSesso() As Boolean
@@ -624,10 +624,10 @@ Partial Public Class CFGManager
             Return mDisabilitaSesso
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaSesso", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaSesso", value)
             mDisabilitaSesso = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property DisabilitaFamiglia() As Boolean
@@ -635,10 +635,10 @@ Partial Public Class CFGManager
             Return mDisabilitaFamiglia
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaFamiglia", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaFamiglia", value)
             mDisabilitaFamiglia = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property DisabilitaTipologia() As Boolean
@@ -646,10 +646,10 @@ Partial Public Class CFGManager
             Return mDisabilitaTipologia
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaTipologia", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaTipologia", value)
             mDisabilitaTipologia = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property DisabilitaStagione() As Boolean
@@ -657,10 +657,10 @@ Partial Public Class CFGManager
             Return mDisabilitaStagione
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaStagione", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaStagione", value)
             mDisabilitaStagione = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     ''' <summary>
@@ -672,10 +672,10 @@ Partial Public Class CFGManager
             Return mDisabilitaViaggio
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaViaggio", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaViaggio", value)
             mDisabilitaViaggio = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     ''' <summary>
@@ -687,10 +687,10 @@ Partial Public Class CFGManager
             Return mDisabilitaUscita
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaUscita", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaUscita", value)
             mDisabilitaUscita = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -702,10 +702,10 @@ Partial Public Class CFGManager
             Return mTagliaDefault
         End Get
         Set(ByVal value As String)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("TagliaDefault", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("TagliaDefault", value)
             mTagliaDefault = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -717,10 +717,10 @@ Partial Public Class CFGManager
             Return mColoreDefault
         End Get
         Set(ByVal value As String)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ColoreDefault", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ColoreDefault", value)
             mColoreDefault = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -729,10 +729,10 @@ Partial Public Class CFGManager
             Return mDisabilitaTagliaColore
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("DisabilitaTagliaColore", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("DisabilitaTagliaColore", value)
             mDisabilitaTagliaColore = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -741,10 +741,10 @@ Partial Public Class CFGManager
             Return mAbilitaGruppiTaglie
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("AbilitaGruppiTaglie", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("AbilitaGruppiTaglie", value)
             mAbilitaGruppiTaglie = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property AbilitaBolleToPL() As Boolean
@@ -752,10 +752,10 @@ Partial Public Class CFGManager
             Return mAbilitaBolleToPL
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("AbilitaBolleToPL", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("AbilitaBolleToPL", value)
             mAbilitaBolleToPL = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -764,10 +764,10 @@ Partial Public Class CFGManager
             Return mCreaPLdaBolla
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("CreaPLdaBolla", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("CreaPLdaBolla", value)
             mCreaPLdaBolla = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property ControllaPLDaCaricare() As Boolean
@@ -775,10 +775,10 @@ Partial Public Class CFGManager
             Return mControllaPLDaCaricare
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ControllaPLDaCaricare", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ControllaPLDaCaricare", value)
             mControllaPLDaCaricare = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -787,10 +787,10 @@ Partial Public Class CFGManager
             Return mChiediPathBolleToPL
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ChiediPathBolleToPL", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ChiediPathBolleToPL", value)
             mChiediPathBolleToPL = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -799,10 +799,10 @@ Partial Public Class CFGManager
             Return mStampaBarcodeInScontrino
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("StampaBarcodeInScontrino", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("StampaBarcodeInScontrino", value)
             mStampaBarcodeInScontrino = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
     Public Shared Property MessaggiDebugCassa() As Boolean
@@ -810,10 +810,10 @@ Partial Public Class CFGManager
             Return mMessaggiDebugCassa
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("MessaggiDebugCassa", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("MessaggiDebugCassa", value)
             mMessaggiDebugCassa = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -822,10 +822,10 @@ Partial Public Class CFGManager
             Return mCreaPLeOrdini
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("CreaPLeOrdini", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("CreaPLeOrdini", value)
             mCreaPLeOrdini = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -834,10 +834,10 @@ Partial Public Class CFGManager
             Return mScontaPL
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ScontaPL", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ScontaPL", value)
             mScontaPL = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -846,10 +846,10 @@ Partial Public Class CFGManager
             Return mForzaEsistenzaArticoliInCreaPLeOrdini
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ForzaEsistenzaArticoliInCreaPLeOrdini", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ForzaEsistenzaArticoliInCreaPLeOrdini", value)
             mForzaEsistenzaArticoliInCreaPLeOrdini = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
@@ -858,10 +858,10 @@ Partial Public Class CFGManager
             Return mForzaStagioneArticoliInCreaPLeOrdini
         End Get
         Set(ByVal value As Boolean)
-            Dim tEC As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
-            tEC.SetSetting("ForzaStagioneArticoliInCreaPLeOrdini", value)
+            Dim fileXml As XMLFileConfig = New XMLFileConfig(CFGManager.PathCartellaFileXML + "\ConfigurationFiles\Generale.xml")
+            fileXml.SetSetting("ForzaStagioneArticoliInCreaPLeOrdini", value)
             mForzaStagioneArticoliInCreaPLeOrdini = value
-            tEC = Nothing
+            fileXml = Nothing
         End Set
     End Property
 
