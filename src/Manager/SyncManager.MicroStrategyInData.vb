@@ -116,7 +116,7 @@ Partial Public Class SyncManager
       For Each myVenditeInData In oVenditeInData
 
 
-        If nTicketId <> CInt(myVenditeInData.IDT) Then
+        If nTicketId <> myVenditeInData.IDT Then
           'Cambio scontrino
           nTicketId = myVenditeInData.IDT
           nIDRiga = 1
@@ -210,7 +210,7 @@ Partial Public Class SyncManager
           xmlNode = fileXML.CreateElement("", "taxAmount", "")
           ' Prezzo is taken as VAT-inclusive, so the tax share is Prezzo * r / (1 + r). For
           ' example, at 22% a price of 122.00 gives 122 * 0.22 / 1.22 = 22.00.
-          xmlNode.AppendChild(decToXML(CDec(myVenditeInData.Prezzo) * ((CDec(decAliquotaIva) / 100) / (1 + (CDec(decAliquotaIva) / 100))), 0D, 2000D, 2, True, fileXML))
+          xmlNode.AppendChild(decToXML(CDec(myVenditeInData.Prezzo) * ((decAliquotaIva / 100) / (1 + (decAliquotaIva / 100))), 0D, 2000D, 2, True, fileXML))
           xmlRiga.AppendChild(xmlNode)
 
           'Aggiungo riga
