@@ -211,7 +211,7 @@ CREATE TABLE ModifichePrezzi (
 )
 GO
 
--- Keeps ModifichePrezzi in step with the articles' prices for 'Prezzi Aggiornati' (viewArticoli.2), which
+-- Keeps ModifichePrezzi in step with the articles' prices for 'Prezzi Aggiornati' (viewArticoli.Comandi), which
 -- prints, shop by shop, a label for each article whose price changed since the last print: when an
 -- article's Prezzo changes, each shop's row of it takes the new price (NuovoPrezzo) and the time
 -- (DataMod); a shop with no row yet gets one, with the price before the change as the one last printed
@@ -1738,13 +1738,13 @@ GO
 
 -- The first-run setup asks for the current season among the STAGIONECOMM codes before any screen that
 -- defines them can be opened: the two commercial seasons the code maps season letters to
--- (viewCreaOrdine.5: A/I -> AI, P/E -> PE).
+-- (viewCreaOrdine.RigheArticoli: A/I -> AI, P/E -> PE).
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'PE', N'Primavera/Estate')
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONECOMM', N'AI', N'Autunno/Inverno')
 GO
 
 -- The weather seasons an article takes (Articolo.Stagione), which the commercial ones group: P and E in
--- PE, A and I in AI (frmNuovoArticolo, viewCreaOrdine.5, PL). The new-article window and the inventory
+-- PE, A and I in AI (frmNuovoArticolo, viewCreaOrdine.RigheArticoli, PL). The new-article window and the inventory
 -- require one; no screen defines them.
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'P', N'Primavera')
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'STAGIONEMETEO', N'E', N'Estate')
@@ -1766,7 +1766,7 @@ INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (N'TIPOAZIONE'
 GO
 
 -- 'Prezzi Aggiornati' lists the price changes made since the last check, whose date it keeps here
--- (yyyy-MM-dd HH:mm:ss, viewArticoli.2) and only rewrites: the installation's date at first.
+-- (yyyy-MM-dd HH:mm:ss, viewArticoli.Comandi) and only rewrites: the installation's date at first.
 INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES (N'StampaEtic', N'UltimoControllo', CONVERT(nvarchar(19), GETDATE(), 120))
 GO
 
