@@ -172,7 +172,7 @@ Partial Public Class frmDorvoRio
     Private Sub ImpostaCassa()
 
         'se questa workstation prevede una cassa fiscale, la inizializza
-        If (DorvoRio.Manager.CFGManager.TipoCassa = 22) Then
+        If (DorvoRio.Manager.CFGManager.TipoCassa = DorvoRio.Manager.CassaManager.TipoCassa.SERIALE_XONXOFF) Then
             Try
                 ' crea l'oggetto
                 portaSeriale = New System.IO.Ports.SerialPort(
