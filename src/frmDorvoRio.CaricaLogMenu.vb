@@ -143,12 +143,12 @@ Partial Public Class frmDorvoRio
     Public Function CaricaLog() As DataTable
 
         ' The connection is closed at End Using; the filled DataTable stays usable after return.
-        Using connectionDellaVecchiaConfigurazione As DbConnection = SQLDatabase.getNewOpenConnection
+        Using connessione As DbConnection = SQLDatabase.getNewOpenConnection
 
             Try
                 ' Pruning uses the database server clock and drops user log rows older than one
                 ' month. A failure here is ignored so the messages still load.
-                Dim DeleteOld As DbCommand = MyCastDB.NuovoCommand("DELETE FROM LogUtente WHERE data < DATEADD(month, -1,getdate())", connectionDellaVecchiaConfigurazione)
+                Dim DeleteOld As DbCommand = MyCastDB.NuovoCommand("DELETE FROM LogUtente WHERE data < DATEADD(month, -1,getdate())", connessione)
 
                 DeleteOld.ExecuteNonQuery()
 
@@ -158,7 +158,7 @@ Partial Public Class frmDorvoRio
 
 
             ' Rows with Controllato NULL are excluded too, since NULL <> 1 is not true in SQL.
-            Dim objDBCmd As DbCommand = MyCastDB.NuovoCommand("SELECT ID, Data, Messaggio, Livello FROM LogUtente WHERE Controllato <> 1 ORDER BY Data DESC", connectionDellaVecchiaConfigurazione)
+            Dim objDBCmd As DbCommand = MyCastDB.NuovoCommand("SELECT ID, Data, Messaggio, Livello FROM LogUtente WHERE Controllato <> 1 ORDER BY Data DESC", connessione)
             Dim objDBAdapter As DbDataAdapter = MyCastDB.NuovoDataAdapter(objDBCmd)
             Dim dtbLog As New DataTable("FiltroLog")
             objDBAdapter.Fill(dtbLog)
@@ -185,10 +185,10 @@ Partial Public Class frmDorvoRio
 
     Public Function CaricaLogSistema() As DataTable
 
-        Using connectionDellaVecchiaConfigurazione As DbConnection = SQLDatabase.getNewOpenConnection
+        Using connessione As DbConnection = SQLDatabase.getNewOpenConnection
 
             Try
-                Dim DeleteOld As DbCommand = MyCastDB.NuovoCommand("DELETE FROM LogSistema WHERE data < DATEADD(month, -1,getdate())", connectionDellaVecchiaConfigurazione)
+                Dim DeleteOld As DbCommand = MyCastDB.NuovoCommand("DELETE FROM LogSistema WHERE data < DATEADD(month, -1,getdate())", connessione)
 
                 DeleteOld.ExecuteNonQuery()
 
@@ -197,7 +197,7 @@ Partial Public Class frmDorvoRio
             End Try
 
             ' Unlike the user log, every remaining row is returned, with no Controllato filter.
-            Dim objDBCmd As DbCommand = MyCastDB.NuovoCommand("SELECT Data, Messaggio, Livello, Eccezione FROM LogSistema ORDER BY Data DESC", connectionDellaVecchiaConfigurazione)
+            Dim objDBCmd As DbCommand = MyCastDB.NuovoCommand("SELECT Data, Messaggio, Livello, Eccezione FROM LogSistema ORDER BY Data DESC", connessione)
             Dim objDBAdapter As DbDataAdapter = MyCastDB.NuovoDataAdapter(objDBCmd)
 
             Dim dtbLog As New DataTable("FiltroLog")

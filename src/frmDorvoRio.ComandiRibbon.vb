@@ -314,9 +314,9 @@ Partial Public Class frmDorvoRio
                 End If
 
             Case "RicalcolaGiacenze"
-                Dim divaRG As New frmRicalcoloGiacenze
-                divaRG.ShowDialog(Me)
-                divaRG.Dispose()
+                Dim ricalcoloGiacenze As New frmRicalcoloGiacenze
+                ricalcoloGiacenze.ShowDialog(Me)
+                ricalcoloGiacenze.Dispose()
 
 
             Case "btnVisualizzaMoMa"
