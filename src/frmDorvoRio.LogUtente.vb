@@ -99,9 +99,9 @@ Partial Public Class frmDorvoRio
 		gef = New GridEXFormatCondition(GridEXLog.RootTable.Columns("Livello"), ConditionOperator.Equal, "ERROR")
 		gef.FormatStyle.BackColor = Color.Red
 		GridEXLog.RootTable.FormatConditions.Add(gef)
-		Dim gefc As New GridEXFilterCondition(GridEXLog.RootTable.Columns("Chiamante"), ConditionOperator.BeginsWith, Manager.CFGManager.IDProcesso)
+		Dim gefc As New GridEXFilterCondition(GridEXLog.RootTable.Columns("Chiamante"), CType(10, ConditionOperator), Manager.CFGManager.IDProcesso)
 		GridEXLog.RootTable.FilterCondition = gefc
-		gefc = New GridEXFilterCondition(GridEXSystemLog.RootTable.Columns("Chiamante"), ConditionOperator.BeginsWith, Manager.CFGManager.IDProcesso)
+		gefc = New GridEXFilterCondition(GridEXSystemLog.RootTable.Columns("Chiamante"), CType(10, ConditionOperator), Manager.CFGManager.IDProcesso)
 		GridEXSystemLog.RootTable.FilterCondition = gefc
 	End Sub
 
