@@ -45,7 +45,7 @@ Partial Public Class viewReports
 
 #Region " Avvio "
     ''' <summary>
-    ''' Starts report tipo with the dialog's choices (see frmDorvoRio.5 for the argument slots).
+    ''' Starts report tipo with the dialog's choices (see frmDorvoRio.ComandiRibbon for the argument slots).
     ''' RaggruppaPer holds the groupings joined by "-", e.g. "Marchio-Reparto".
     ''' </summary>
     Public Sub avvia(ByVal tipo As String, ByVal Negozi As List(Of String), ByVal Anno As String, ByVal Stagione As String,

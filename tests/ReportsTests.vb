@@ -5,7 +5,7 @@ Imports DorvoRio.fendalia.common
 Imports System.Windows.Forms
 Imports Xunit
 
-' The reports of the Stampe tab, each started as frmDorvoRio.5 starts it: its dialog shown modal and
+' The reports of the Stampe tab, each started as frmDorvoRio.ComandiRibbon starts it: its dialog shown modal and
 ' confirmed with OK, then viewReports.avvia with the dialog's choices. Each test books a few rows of its
 ' own for one shop and one article; the report the view hands to its viewer holds them.
 Public Class ReportsTests

@@ -201,7 +201,7 @@ Public Class ShellTests
         premi("BarraDiStato", True)
     End Sub
 
-    ' A shop's start brings the receipts' ribbon tab to the front (frmDorvoRio.7): the views' panel still lies
+    ' A shop's start brings the receipts' ribbon tab to the front (frmDorvoRio.Avvio): the views' panel still lies
     ' under the ribbon, not beneath it, so each view's command bar is in sight.
     <Fact>
     Public Sub J44_views_open_below_the_ribbon_the_shop_start_brings_forward()
