@@ -148,7 +148,7 @@ Partial Public Class viewScontrini
 
                 mioSC.Data = mioSC.Data.ToShortDateString
 
-                uiPanelProva.Text = "Modifica Dati Scontrino - " & CDate(mioSC.Data).ToLongDateString
+                uiPanelProva.Text = "Modifica Dati Scontrino - " & mioSC.Data.ToLongDateString
 
                 lblDataSC.Text = mioSC.Data.ToLongDateString
 

@@ -315,7 +315,7 @@ Partial Public Class viewScontrini
                     Integer.TryParse(r.Cells("FasciaPrezzo").Value, intFasciaPrezzo)
 
                     'Se è una riga di reso riporto sull'aprossimazione la deduzione della riga
-                    If CDec(mSconto) = 0 Then
+                    If mSconto = 0 Then
                         mAprox = mAprox + CDec(r.Cells("Deduzione").Value)
                     End If
                     ' Quantity and amount are stored as absolute values, so the sign is lost here.
@@ -656,7 +656,7 @@ Partial Public Class viewScontrini
         If Avanzamento < 0 Then Avanzamento = 0
         If Totale > 0 Then perc = CInt(((Avanzamento * 100) / Totale))
         frmDorvoRio.PBAvanzamento.Maximum = 100
-        frmDorvoRio.PBAvanzamento.Value = Math.Min(CInt(perc), frmDorvoRio.PBAvanzamento.Maximum)
+        frmDorvoRio.PBAvanzamento.Value = Math.Min(perc, frmDorvoRio.PBAvanzamento.Maximum)
         ' This lets the bar repaint while the save is still running.
         My.Application.DoEvents()
     End Sub
