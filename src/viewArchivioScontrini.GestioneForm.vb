@@ -134,8 +134,7 @@ Partial Public Class viewArchivioScontrini
                     End If
                 Next
                 If Not esiste Then
-                    Dim gex As Janus.Windows.GridEX.GridEXGroup = New Janus.Windows.GridEX.GridEXGroup(gridArchivio.RootTable.Columns("Negozio"))
-                    gridArchivio.RootTable.Groups.Add(gex)
+                    gridArchivio.RootTable.Groups.Add(New Janus.Windows.GridEX.GridEXGroup(gridArchivio.RootTable.Columns("Negozio")))
                 End If
             Else
                 ' Other sites show a single shop, so any existing shop grouping is removed.

@@ -491,7 +491,7 @@ Partial Public Class viewScontrini
 
                 My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Hand)
                 ' Default button is No. The user's answer decides whether the row is kept.
-                Dim messaggio As Boolean = frmMsgBox.MostraMessaggio( _
+                Return frmMsgBox.MostraMessaggio( _
                         "L'articolo selezionato ha stagione '" + articolo.Stagione + _
                         articolo.Anno + "'" + vbCrLf + _
                         " differente dalla stagione '" + CFGManager.StagioneCorrente + _
@@ -499,7 +499,6 @@ Partial Public Class viewScontrini
                         "Inserirlo ugualmente?", _
                         frmMsgBox.tipoFinestra.SiNo, _
                         frmMsgBox.defaultposition.No, Nothing, Nothing)
-                Return messaggio
             End If
 
             Return True

@@ -379,10 +379,9 @@ Partial Public Class viewScontrini
                     gridArticoli.Row = rigaScelta
 
                     Dim opz As String = gridArticoli.GetValue("TipoAzione").ToString
-                    Dim Promo As Boolean = CType(gridArticoli.GetValue("promoApplicata"), Boolean)
                     ' The promotion is reversed before the line's values are read, so the dialog
                     ' works on the figures without the promotion.
-                    If Promo = True Then
+                    If CType(gridArticoli.GetValue("promoApplicata"), Boolean) = True Then
                         stornoPromoArticolo(gridArticoli.GetRow, True)
                     End If
                     Dim oldPrezzoArt As Decimal = CType(gridArticoli.GetValue("PrezzoArticolo"), Decimal)

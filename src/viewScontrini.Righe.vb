@@ -397,8 +397,7 @@ Partial Public Class viewScontrini
             For Each riga As GridEXRow In righeSelezionate
                 gridArticoli.Row = riga.Position
                 If gridArticoli.GetRow.RowType = RowType.Record Then
-                    Dim promoApplicata As Boolean = CBool(gridArticoli.GetValue("promoApplicata"))
-                    If promoApplicata Then stornoPromoArticolo(gridArticoli.GetRow(), True, True)
+                    If CBool(gridArticoli.GetValue("promoApplicata")) Then stornoPromoArticolo(gridArticoli.GetRow(), True, True)
                 End If
             Next
 

@@ -291,8 +291,7 @@ Partial Public Class viewScontrini
 
             If Manager.CFGManager.ChiediNoteArticoli.Contains(Articolo.lx) Then
                 'CHIEDE INFO SUPPLEMENTARI SE SI TRATTA DI SCONTRINO PARLANTE
-                Dim messaggio As String = "Inserisci la descrizione o il codice dell'articolo:"
-                Dim frmNote As New dlgNote(messaggio)
+                Dim frmNote As New dlgNote("Inserisci la descrizione o il codice dell'articolo:")
                 If frmNote.ShowDialog = Windows.Forms.DialogResult.OK Then
                     gridArticoli.SetValue("Note", frmNote.edNote.Text)
                 End If
@@ -434,9 +433,7 @@ Partial Public Class viewScontrini
     End Sub
 
     Private Sub InserisciNuovoArticolo(ByVal Articolo As Manager.ArticoliManager.Articolo, ByVal ArtReso As Manager.ScontrinoManager.ArticoloReso, decQta As Decimal)
-        Dim qta As Decimal
-        qta = decQta
-        VisualizzaArticoloScelto(Articolo, "VEN", Nothing, qta, Nothing, Nothing, ArtReso)
+        VisualizzaArticoloScelto(Articolo, "VEN", Nothing, decQta, Nothing, Nothing, ArtReso)
 
     End Sub
 
@@ -463,9 +460,7 @@ Partial Public Class viewScontrini
                 Dim artCompleto As Manager.ArticoliManager.Articolo = New Manager.ArticoliManager.Articolo(lstSpezzati(0).IdArticolo)
 
                 For Each spezzato As Manager.ArticoliManager.Spezzato In lstSpezzati
-                    Dim categoria As Long = spezzato.Categoria
-                    Dim peso As Decimal = spezzato.Quantita
-                    VisualizzaArticoloScelto(artCompleto, "VEN", Nothing, 1, Nothing, Nothing, Nothing, categoria, peso)
+                    VisualizzaArticoloScelto(artCompleto, "VEN", Nothing, 1, Nothing, Nothing, Nothing, spezzato.Categoria, spezzato.Quantita)
                     ' Moves past the last data row so the next piece goes on a new record.
                     gridArticoli.Row = gridArticoli.GetDataRows.Length + 1
                 Next
