@@ -398,11 +398,11 @@ Partial Public Class viewScontrini
                                     If articoloTrovato IsNot Nothing AndAlso articoloTrovato.IdArticolo <> "" AndAlso articoloTrovato.Tipo = Articolo.TipoArticolo.Completo Then
 
                                         'Codice per gestire KIT con Spezzato
-                                        Dim della As List(Of Spezzato) = SelezioneSpezzato(articoloTrovato)
+                                        Dim spezzatiScelti As List(Of Spezzato) = SelezioneSpezzato(articoloTrovato)
                                         ' Nothing means the component choice was cancelled. A
                                         ' non-empty list inserts the components as sales. An empty
                                         ' list inserts the article itself.
-                                        If della Is Nothing Then
+                                        If spezzatiScelti Is Nothing Then
                                             e.Value = e.InitialValue
                                             gridArticoli.CancelCurrentEdit()
 
@@ -410,8 +410,8 @@ Partial Public Class viewScontrini
 
                                             ArticoloNonRiconosciuto = 0
                                             CodiceArticoloNonRiconosciuto = ""
-                                        ElseIf della.Count > 0 Then
-                                            InserisciListaArticoli(della, "VEN")
+                                        ElseIf spezzatiScelti.Count > 0 Then
+                                            InserisciListaArticoli(spezzatiScelti, "VEN")
                                         Else
                                             InserisciNuovoArticolo(articoloTrovato, reso)
                                             If e.Value.ToString.Length < CFGManager.LunghezzaMinBarcode Then

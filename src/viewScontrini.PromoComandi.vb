@@ -32,7 +32,7 @@ Partial Public Class viewScontrini
         Dim qtaVenPromo As Integer = 0
         Dim qtaIn As Integer = 0
         Dim qtaInCounter As Integer = 0
-        Dim idx2 As Integer = 0
+        Dim qtaIn2 As Integer = 0
         Dim tipoAzioneRiga As String = ""
         Dim rows2apply As New List(Of GridEXRow)
         '
@@ -78,9 +78,9 @@ Partial Public Class viewScontrini
                                 '--
                                 If Not (String.IsNullOrEmpty(row2.Cells("IDPromo").Value) OrElse Not Long.TryParse(row2.Cells("IDPromo").Value, idPromoCounter) OrElse CBool(row2.Cells("promoApplicata").Value) OrElse CBool(row2.Cells("escludiPromo").Value) OrElse (tipoAzioneRiga <> CStr(row2.Cells("TipoAzione").Value))) Then
                                     idPromoCounter = CLng(row2.Cells("IDPromo").Value)
-                                    idx2 = Math.Abs(CInt(row2.Cells("Quantita").Value))
-                                    If idPromoCounter = idPromo AndAlso idx2 > 0 Then
-                                        qtaInCounter += idx2
+                                    qtaIn2 = Math.Abs(CInt(row2.Cells("Quantita").Value))
+                                    If idPromoCounter = idPromo AndAlso qtaIn2 > 0 Then
+                                        qtaInCounter += qtaIn2
                                         rows2apply.Add(row2)
                                         '--
                                         If qtaInCounter Mod qtaVenPromo = 0 Then

@@ -188,7 +188,7 @@ Partial Public Class viewScontrini
     Private Sub CambiaTipoVendita()
         Try
             Dim idRiga As Integer
-            Dim Matricola As Integer
+            Dim Categoria As Integer
             Dim Prezzo2 As Decimal
             Dim FasciaPrezzo As Integer, Peso As Integer
             Dim PrezzoNew As System.Nullable(Of Decimal)
@@ -216,7 +216,7 @@ Partial Public Class viewScontrini
                 FasciaPrezzo = CInt(gridArticoli.GetValue("FasciaPrezzo"))
                 TipoAzioneNuova = ScontrinoManager.TipoVendita2String(ScontrinoManager.TipoVendita.VEN)
                 Prezzo2 = PrezzoOriginale - PrezzoNew 'campo non usato
-                Matricola = CInt(gridArticoli.GetValue("Categoria"))
+                Categoria = CInt(gridArticoli.GetValue("Categoria"))
                 Peso = CInt(gridArticoli.GetValue("Peso"))
                 oArticolo = New ArticoliManager.Articolo(CStr(gridArticoli.GetValue("IDArticolo")))
 
@@ -268,7 +268,7 @@ Partial Public Class viewScontrini
                 ' CInt rounds a fractional quantity to the nearest even integer, so 2.5 becomes 2
                 ' and 3.5 becomes 4. Stock is updated after this call and reads the identifiers
                 ' from the current row.
-                VisualizzaArticoloScelto(oArticolo, TipoAzioneNuova, PrezzoNew, CInt(Quantita), ScontoNew, 0, Nothing, Matricola, Peso, False, 0)
+                VisualizzaArticoloScelto(oArticolo, TipoAzioneNuova, PrezzoNew, CInt(Quantita), ScontoNew, 0, Nothing, Categoria, Peso, False, 0)
 
                 'Se ho cambiato tipo azione devo aggiornare la giacenza 
                 If TipoAzioneAttuale <> TipoAzioneNuova Then aggiornaGiacenzaArticolo(CStr(gridArticoli.GetValue("IdArticolo")), CStr(gridArticoli.GetValue("Articolo")), CStr(gridArticoli.GetValue("Taglia")), CStr(gridArticoli.GetValue("Colore")), CStr(gridArticoli.GetValue("Stagione")))
@@ -292,7 +292,7 @@ Partial Public Class viewScontrini
     Private Sub CambiaOmaggioVendita()
         Try
             Dim idRiga As Integer
-            Dim Matricola As Integer
+            Dim Categoria As Integer
             Dim Prezzo2 As Decimal
             Dim FasciaPrezzo As Integer, Peso As Integer
             Dim PrezzoNew As System.Nullable(Of Decimal)
@@ -320,7 +320,7 @@ Partial Public Class viewScontrini
                 FasciaPrezzo = CInt(gridArticoli.GetValue("FasciaPrezzo"))
                 TipoAzioneNuova = ScontrinoManager.TipoVendita2String(ScontrinoManager.TipoVendita.VEN)
                 Prezzo2 = PrezzoOriginale - PrezzoNew   'campo non usato
-                Matricola = CInt(gridArticoli.GetValue("Categoria"))
+                Categoria = CInt(gridArticoli.GetValue("Categoria"))
                 Peso = CInt(gridArticoli.GetValue("Peso"))
                 oArticolo = New ArticoliManager.Articolo(CStr(gridArticoli.GetValue("IDArticolo")))
 
@@ -346,7 +346,7 @@ Partial Public Class viewScontrini
                         ScontoNew = Nothing
                 End Select
 
-                VisualizzaArticoloScelto(oArticolo, TipoAzioneNuova, PrezzoNew, CInt(Quantita), ScontoNew, 0, Nothing, Matricola, Peso, False, 0)
+                VisualizzaArticoloScelto(oArticolo, TipoAzioneNuova, PrezzoNew, CInt(Quantita), ScontoNew, 0, Nothing, Categoria, Peso, False, 0)
 
                 'Se ho cambiato tipo azione devo aggiornare la giacenza 
                 If TipoAzioneAttuale <> TipoAzioneNuova Then aggiornaGiacenzaArticolo(CStr(gridArticoli.GetValue("IdArticolo")), CStr(gridArticoli.GetValue("Articolo")), CStr(gridArticoli.GetValue("Taglia")), CStr(gridArticoli.GetValue("Colore")), CStr(gridArticoli.GetValue("Stagione")))

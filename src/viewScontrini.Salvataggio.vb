@@ -201,7 +201,7 @@ Partial Public Class viewScontrini
 
             'Riordino la lista delle righe.
 
-            Dim deduzioneItemCorrente As Decimal = 0
+            Dim importoRigaCorrente As Decimal = 0
             'lista temporanea di righe ordinate corretamente
             Dim listaRigheOrdinata As New List(Of GridEXRow)
 
@@ -227,13 +227,13 @@ Partial Public Class viewScontrini
                 ' and rows -20, -10, +50 become +50, -10, -20. Rows that already keep a positive
                 ' running sum, such as +50, -20, +30, stay in their original order.
                 For Each riga As GridEXRow In lstRighe
-                    deduzioneItemCorrente = riga.Cells("Importo").Value
-                    If deduzioneItemCorrente < 0 Then
-                        totFasciaExtra = totFasciaExtra + deduzioneItemCorrente
+                    importoRigaCorrente = riga.Cells("Importo").Value
+                    If importoRigaCorrente < 0 Then
+                        totFasciaExtra = totFasciaExtra + importoRigaCorrente
                     End If
                     ' sommaimporto is the running sum before the current row is added. At the end
                     ' it is the total of every row taken, including rows without an article code.
-                    If sommaimporto > 0 Or (sommaimporto = 0 And deduzioneItemCorrente < 0) Then
+                    If sommaimporto > 0 Or (sommaimporto = 0 And importoRigaCorrente < 0) Then
                         'Inserisco in fondo alla lista la riga attuale
                         listaRigheOrdinata.Add(riga)
                         If sommaimporto > 0 Then
@@ -243,7 +243,7 @@ Partial Public Class viewScontrini
                         'Inserisco in cima...se già esiste un negativo inserisco in posizione successiva ad esso
                         listaRigheOrdinata.Insert(IIf(indexUltimoElementoNeg - 1 > 0, indexUltimoElementoNeg - 1, 0), riga)
                     End If
-                    sommaimporto = sommaimporto + deduzioneItemCorrente
+                    sommaimporto = sommaimporto + importoRigaCorrente
                 Next
             Catch ex As Exception
                 MyLog.SystemError("viewSc", "Errore in ordinamento righe scontrino", ex)

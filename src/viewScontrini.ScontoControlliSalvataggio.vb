@@ -233,9 +233,9 @@ Partial Public Class viewScontrini
 
     Private Function salvaArticoliNonDelNegozio() As Boolean
         ' controllo se ci sono articoli non associati al negozio
-        Dim conditionInStagione As New GridEXFilterCondition(gridArticoli.RootTable.Columns("InMarchi"), ConditionOperator.Equal, "False")
+        Dim conditionInMarchi As New GridEXFilterCondition(gridArticoli.RootTable.Columns("InMarchi"), ConditionOperator.Equal, "False")
         ' No quantity filter here: returned items of unassociated brands are counted too.
-        Dim nonInMarchi As Integer = CInt(gridArticoli.GetTotal(gridArticoli.RootTable.Columns("InMarchi"), AggregateFunction.Count, conditionInStagione))
+        Dim nonInMarchi As Integer = CInt(gridArticoli.GetTotal(gridArticoli.RootTable.Columns("InMarchi"), AggregateFunction.Count, conditionInMarchi))
         If nonInMarchi > 0 AndAlso frmMsgBox.MostraMessaggio("Lo scontrino contiene " & nonInMarchi & " articoli di MARCHI NON ASSOCIATI al Negozio." & vbCrLf & "Vuoi salvare lo scontrino?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No) = False Then
             Return False
         End If
