@@ -194,7 +194,7 @@ Partial Public Class viewScontrini
 
                     cmbIDOperatore.Enabled = False
 
-                    'scheda 10452: vinc.mod.dati scontrino
+                    'vinc.mod.dati scontrino
                     gridArticoli.AllowAddNew = Janus.Windows.GridEX.InheritableBoolean.False
                     gridArticoli.AllowDelete = Janus.Windows.GridEX.InheritableBoolean.False
 
