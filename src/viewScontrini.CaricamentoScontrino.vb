@@ -148,7 +148,7 @@ Partial Public Class viewScontrini
 
                 mioSC.Data = mioSC.Data.ToShortDateString
 
-                uiPanelProva.Text = "Modifica Dati Scontrino - " & CDate(mioSC.Data).ToLongDateString
+                uiPanelProva.Text = "Modifica Dati Scontrino - " & mioSC.Data.ToLongDateString
 
                 lblDataSC.Text = mioSC.Data.ToLongDateString
 
@@ -194,7 +194,7 @@ Partial Public Class viewScontrini
 
                     cmbIDOperatore.Enabled = False
 
-                    'scheda 10452: vinc.mod.dati scontrino
+                    'vinc.mod.dati scontrino
                     gridArticoli.AllowAddNew = Janus.Windows.GridEX.InheritableBoolean.False
                     gridArticoli.AllowDelete = Janus.Windows.GridEX.InheritableBoolean.False
 
