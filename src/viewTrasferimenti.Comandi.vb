@@ -216,17 +216,17 @@ Partial Public Class viewTrasferimenti
         Try
             Dim TInizioIMPORT As DateTime = Now
             Dim fileInventariale As New Griglia2File(strFileTXT)
-            Dim lstClientiOrdine As New List(Of String)
+            Dim lstBarcodeNonTrovati As New List(Of String)
             Dim LstArticoli As List(Of SelectTaglieColori.ArticoloSelezionato)
-            LstArticoli = fileInventariale.AvviaProceduraImport(False, lstClientiOrdine)
+            LstArticoli = fileInventariale.AvviaProceduraImport(False, lstBarcodeNonTrovati)
             ' An empty import adds nothing but still recomputes the total. A Nothing list throws
             ' and is reported by the Catch below.
             If LstArticoli.Count > 0 Then
                 ' prende la lista di articoli e ciclo
                 Dim ListaArticoliMancanti As List(Of String) = Me.AggiungiRigheArticoli(LstArticoli)
-                ' Codes returned by the import in lstClientiOrdine are counted and logged together
+                ' Codes returned by the import in lstBarcodeNonTrovati are counted and logged together
                 ' with the articles that could not be added.
-                ListaArticoliMancanti.AddRange(lstClientiOrdine)
+                ListaArticoliMancanti.AddRange(lstBarcodeNonTrovati)
                 aggiornaGiacenza()
                 If (ListaArticoliMancanti IsNot Nothing AndAlso ListaArticoliMancanti.Count > 0) Then
                     MyLog.UserError("viewTR", "Carico bolle da file " & strFileTXT & ": articoli non trovati:" & String.Join(";", ListaArticoliMancanti.ToArray), Nothing)
@@ -304,7 +304,7 @@ Partial Public Class viewTrasferimenti
         ' The splash is created before the Try so the Finally block can always close and dispose
         ' it.
         Dim splash As New frmSplashWait
-        Dim listaClientiAccoppiamenti As New List(Of String)
+        Dim mancanti As New List(Of String)
         Try
             Dim numMaxRiga As Integer
 
@@ -339,8 +339,8 @@ Partial Public Class viewTrasferimenti
                         gridArticoli.Row = numMaxRiga
                     Else
                         ' riga articolo non inserita!
-                        If Not listaClientiAccoppiamenti.Contains(articolo.IdArticolo) Then
-                            listaClientiAccoppiamenti.Add(articolo.IdArticolo)
+                        If Not mancanti.Contains(articolo.IdArticolo) Then
+                            mancanti.Add(articolo.IdArticolo)
                         End If
                     End If
 
@@ -369,7 +369,7 @@ Partial Public Class viewTrasferimenti
             AttivaRiga(True)
             gridArticoli.EditMode = Janus.Windows.GridEX.EditMode.EditOn
         End Try
-        Return listaClientiAccoppiamenti
+        Return mancanti
     End Function
 
     Private Sub CancellaRiga()
