@@ -17,7 +17,7 @@ Partial Public Class viewTrasferimenti
 
     Private mGrigliaArticoliAllungata As Boolean = False
 
-#Region "METODI DA PARTIAL 2"
+#Region "Caricamento dati e campi"
     Private Sub CaricaNegozi()
 
         Dim I As Integer
@@ -416,7 +416,7 @@ Partial Public Class viewTrasferimenti
 #End Region
 
 
-#Region "METODI DA partial 1"
+#Region "Apertura e nuovo trasferimento"
 
     Private Sub viewTR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         frmDorvoRio.VisualStyleManager1.AddControl(Me, True)
