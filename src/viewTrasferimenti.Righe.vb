@@ -71,7 +71,7 @@ Partial Class viewTrasferimenti
                         NuovaQta = frmM.Quantita
                         Prezzo = frmM.Prezzo
                         ' A line with no cost takes the edited price as its cost.
-                        If CDec(Costo) = 0 Then Costo = Prezzo
+                        If Costo = 0 Then Costo = Prezzo
                         Sconto = frmM.Sconto
                         ' Any deduction is cleared once the line has been edited by hand.
                         Deduzione = 0
@@ -410,7 +410,7 @@ Partial Class viewTrasferimenti
         If Totale > 0 Then perc = CInt(((Avanzamento * 100) / Totale))
         frmDorvoRio.PBAvanzamento.Maximum = 100
         ' The value is capped at 100 in case progress exceeds the total.
-        frmDorvoRio.PBAvanzamento.Value = Math.Min(CInt(perc), frmDorvoRio.PBAvanzamento.Maximum)
+        frmDorvoRio.PBAvanzamento.Value = Math.Min(perc, frmDorvoRio.PBAvanzamento.Maximum)
         ' This lets the bar repaint while the save is still running.
         My.Application.DoEvents()
     End Sub
