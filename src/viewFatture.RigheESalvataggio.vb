@@ -424,13 +424,12 @@ Partial Public Class viewFatture
                         Dim riga As Common.DbCommand = MyCastDB.NuovoCommand("INSERT INTO FatturaD (IDFatturaTServer, IDArticolo, Descrizione, Sequenza, PrezzoAnagrafica, Prezzo, Sconto, Deduzione, IVA, Qta, Importo, Imponibile, ValoreIva, " &
                             "IDNegozioOrigine, DocOrigineIDTServer, DocOrigineIDTClient, DocOrigineTipo, Note, SyncCS, UserIns, DataIns) VALUES (@IDFatturaTServer, @IDArticolo, @Descrizione, @Sequenza, @PrezzoAnagrafica, @Prezzo, " &
                             "@Sconto, @Deduzione, @IVA, @Qta, @Importo, @Imponibile, @ValoreIva, @IDNegozioOrigine, @DocOrigineIDTServer, @DocOrigineIDTClient, @DocOrigineTipo, @Note, @SyncCS, @Utente, @Ora)", conn)
-                        Dim imponibile As Decimal = Numero(rw.Cells("Imponibile").Value)
                         AggiungiParametri(riga, New Dictionary(Of String, Object) From {
                             {"@IDFatturaTServer", idNuovo}, {"@IDArticolo", Testo(rw.Cells("IdArticolo").Value)}, {"@Descrizione", Testo(rw.Cells("Descrizione").Value)},
                             {"@Sequenza", CInt(Numero(rw.Cells("Sequenza").Value))}, {"@PrezzoAnagrafica", Numero(rw.Cells("PrezzoArticolo").Value)},
                             {"@Prezzo", Numero(rw.Cells("Prezzo").Value)}, {"@Sconto", Numero(rw.Cells("Sconto").Value)}, {"@Deduzione", Numero(rw.Cells("Deduzione").Value)},
                             {"@IVA", Testo(rw.Cells("IVA").Value)}, {"@Qta", Numero(rw.Cells("Quantita").Value)}, {"@Importo", Numero(rw.Cells("Importo").Value)},
-                            {"@Imponibile", imponibile},
+                            {"@Imponibile", Numero(rw.Cells("Imponibile").Value)},
                             {"@ValoreIva", ValoreIva(rw)},
                             {"@IDNegozioOrigine", If(origNegozio, CObj(DBNull.Value))}, {"@DocOrigineIDTServer", origIDTServer}, {"@DocOrigineIDTClient", origIDTClient},
                             {"@DocOrigineTipo", If(origTipo, CObj(DBNull.Value))}, {"@Note", Testo(rw.Cells("Note").Value)}, {"@SyncCS", SyncCS},

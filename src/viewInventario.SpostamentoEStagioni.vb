@@ -38,8 +38,7 @@ Partial Public Class viewInventario
 
         ' Parsing follows the current culture. If it fails nothing is moved and the view is not
         ' refreshed.
-        Dim result As Boolean = Date.TryParse(dataInventarioSlash, oldGiacenzaInData)
-        If result Then
+        If Date.TryParse(dataInventarioSlash, oldGiacenzaInData) Then
             Dim resultMsgBox As Boolean = frmMsgBox.MostraMessaggio("Verrà spostato il conteggio degli articoli in data " & NuovaData.ToString("dd/MM/yyyy") & "." & vbCrLf & "Verrà prima ricalcolata la giacenza alla data richiesta e poi aggiornati cli articoli contati" & vbCrLf & "Si vuole procedere con l'operazione?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.No, "Ricalcolo Giacenze", Nothing)
             If resultMsgBox Then
 
@@ -260,9 +259,7 @@ Partial Public Class viewInventario
     ''' </summary>
     Private Sub DuplicaTaBellaInventario(ByVal optSuDB As Boolean, ByVal optSuFile As Boolean)
         'Creo una copia della tabella inventario per sicurezza
-        Dim msgbox As Boolean
-        msgbox = frmMsgBox.MostraMessaggio("Si vuole creare una copia di backup dell'inventario prima di procedere con l'operazione?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing)
-        If Not msgbox Then
+        If Not frmMsgBox.MostraMessaggio("Si vuole creare una copia di backup dell'inventario prima di procedere con l'operazione?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si, Nothing, Nothing) Then
             'uscita
             Exit Sub
         End If

@@ -51,7 +51,6 @@ Partial Public Class viewTrasferimenti
                 'OP: Importo una lista di taglie e
                 If CFGManager.ImportFileInventarioAutomaticoUsaNelleBolle Then
                     dlgApriFileBarcode.InitialDirectory = CFGManager.ImportFileInventarioAutomaticoPath
-                    Dim strErr As String = ""
                 End If
                 If dlgApriFileBarcode.ShowDialog() = DialogResult.OK Then
                     ' The import runs only when the chosen file exists at the moment of loading.
@@ -214,7 +213,6 @@ Partial Public Class viewTrasferimenti
 
     Private Sub CaricaArticoliDaFile(strFileTXT As String)
         Try
-            Dim TInizioIMPORT As DateTime = Now
             Dim fileInventariale As New Griglia2File(strFileTXT)
             Dim lstBarcodeNonTrovati As New List(Of String)
             Dim LstArticoli As List(Of SelectTaglieColori.ArticoloSelezionato)
