@@ -123,7 +123,7 @@ Partial Public Class viewInventario
     "SELECT [#tmp_1].* INTO [#tmp_3] FROM [#tmp_1] LEFT JOIN [#tmp_2] ON [#tmp_1].IDArticolo=[#tmp_2].IDArticolo WHERE [#tmp_2].Codice IS NULL " & _
     vbCrLf & " GO " & vbCrLf & _
     "print '5 - Aggiungo le righe tra i movimenti inventario' " & _
-    "INSERT INTO MovimentiInventario SELECT '" & IDNegozioSQL & "' AS IDNegozio, " & NumeroInventario & " AS IDInventario, '" & DataInventarioSQL & Chr(9) & NoteSQL & "' AS DescInv, IDArticolo, BarCode, Codice, Taglia, Colore, Descrizione, Prezzo, Quantita, 0 AS GiacenzaInData, 'RIC' AS SyncCS, NULL AS StagioneAcq, 0 AS chkQtaOK, Anno, Stagione FROM [#tmp_3] " & _
+    "INSERT INTO MovimentiInventario SELECT '" & IDNegozioSQL & "' AS IDNegozio, " & NumeroInventario & " AS IDInventario, '" & DataInventarioSQL & vbTab & NoteSQL & "' AS DescInv, IDArticolo, BarCode, Codice, Taglia, Colore, Descrizione, Prezzo, Quantita, 0 AS GiacenzaInData, 'RIC' AS SyncCS, NULL AS StagioneAcq, 0 AS chkQtaOK, Anno, Stagione FROM [#tmp_3] " & _
      vbCrLf & " GO " & vbCrLf & _
     "print '5a - Annullo i valori di giacenza in MovimentiInventario' UPDATE MovimentiInventario SET GiacenzaInData = NULL, StagioneAcq=NULL WHERE (MovimentiInventario.IDNegozio = '" & IDNegozioSQL & "') " & vbCrLf & _
     " GO " & vbCrLf & _
@@ -393,7 +393,7 @@ Partial Public Class viewInventario
         Dim obj As New DBMovimentiInventario
         obj.IDNegozio = IDNegozio
         obj.IDInventario = NumeroInventario
-        obj.DescInv = DataInventario & Chr(9) & Note
+        obj.DescInv = DataInventario & vbTab & Note
         obj.SyncCS = "NEW"
         obj.Quantita = 0
         obj.GiacenzaInData = 0
