@@ -51,7 +51,6 @@ Partial Public Class viewTrasferimenti
                 'OP: Importo una lista di taglie e
                 If CFGManager.ImportFileInventarioAutomaticoUsaNelleBolle Then
                     dlgApriFileBarcode.InitialDirectory = CFGManager.ImportFileInventarioAutomaticoPath
-                    Dim strErr As String = ""
                 End If
                 If dlgApriFileBarcode.ShowDialog() = DialogResult.OK Then
                     ' The import runs only when the chosen file exists at the moment of loading.
@@ -214,19 +213,18 @@ Partial Public Class viewTrasferimenti
 
     Private Sub CaricaArticoliDaFile(strFileTXT As String)
         Try
-            Dim TInizioIMPORT As DateTime = Now
             Dim fileInventariale As New Griglia2File(strFileTXT)
-            Dim lstClientiOrdine As New List(Of String)
+            Dim lstBarcodeNonTrovati As New List(Of String)
             Dim LstArticoli As List(Of SelectTaglieColori.ArticoloSelezionato)
-            LstArticoli = fileInventariale.AvviaProceduraImport(False, lstClientiOrdine)
+            LstArticoli = fileInventariale.AvviaProceduraImport(False, lstBarcodeNonTrovati)
             ' An empty import adds nothing but still recomputes the total. A Nothing list throws
             ' and is reported by the Catch below.
             If LstArticoli.Count > 0 Then
                 ' prende la lista di articoli e ciclo
                 Dim ListaArticoliMancanti As List(Of String) = Me.AggiungiRigheArticoli(LstArticoli)
-                ' Codes returned by the import in lstClientiOrdine are counted and logged together
+                ' Codes returned by the import in lstBarcodeNonTrovati are counted and logged together
                 ' with the articles that could not be added.
-                ListaArticoliMancanti.AddRange(lstClientiOrdine)
+                ListaArticoliMancanti.AddRange(lstBarcodeNonTrovati)
                 aggiornaGiacenza()
                 If (ListaArticoliMancanti IsNot Nothing AndAlso ListaArticoliMancanti.Count > 0) Then
                     MyLog.UserError("viewTR", "Carico bolle da file " & strFileTXT & ": articoli non trovati:" & String.Join(";", ListaArticoliMancanti.ToArray), Nothing)
@@ -304,7 +302,7 @@ Partial Public Class viewTrasferimenti
         ' The splash is created before the Try so the Finally block can always close and dispose
         ' it.
         Dim splash As New frmSplashWait
-        Dim listaClientiAccoppiamenti As New List(Of String)
+        Dim mancanti As New List(Of String)
         Try
             Dim numMaxRiga As Integer
 
@@ -339,8 +337,8 @@ Partial Public Class viewTrasferimenti
                         gridArticoli.Row = numMaxRiga
                     Else
                         ' riga articolo non inserita!
-                        If Not listaClientiAccoppiamenti.Contains(articolo.IdArticolo) Then
-                            listaClientiAccoppiamenti.Add(articolo.IdArticolo)
+                        If Not mancanti.Contains(articolo.IdArticolo) Then
+                            mancanti.Add(articolo.IdArticolo)
                         End If
                     End If
 
@@ -369,7 +367,7 @@ Partial Public Class viewTrasferimenti
             AttivaRiga(True)
             gridArticoli.EditMode = Janus.Windows.GridEX.EditMode.EditOn
         End Try
-        Return listaClientiAccoppiamenti
+        Return mancanti
     End Function
 
     Private Sub CancellaRiga()
