@@ -946,8 +946,7 @@ Module Functions
                 Dim fileData As Object = cmdApp.ExecuteScalar
                 Dim bytes As Byte() = DirectCast(fileData, Byte())
                 Dim memStream As System.IO.MemoryStream = New System.IO.MemoryStream(bytes)
-                Dim img As Image = Image.FromStream(memStream)
-                Return img
+                Return Image.FromStream(memStream)
             End Using
 
         Catch ex As Exception

@@ -162,8 +162,7 @@ Namespace Manager
         ''' Returns the PC clock; the register is not queried.
         ''' </summary>
         Public Function DataCassaFiscale() As Date Implements ICassa.DataCassaFiscale
-            Dim Output As Date = Now
-            Return Output
+            Return Now
         End Function
 
         Public Sub ErroreStampa(ByVal ex As System.Exception) Implements ICassa.ErroreStampa

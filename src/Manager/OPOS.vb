@@ -35,8 +35,7 @@ Namespace Manager
                 strTestoNuovo = New String(" "c, var) & strTesto & New String(" "c, intCaratteri)
                 strTestoNuovo = strTestoNuovo.Substring(0, intCaratteri)
             End If
-            Dim strOutput As String = strPrefisso & strTestoNuovo
-            Return strOutput
+            Return strPrefisso & strTestoNuovo
         End Function
 
         ''' <summary>
@@ -54,8 +53,7 @@ Namespace Manager
                 strTestoNuovo = strTestoSx & New String(" "c, var) & strTestoDx
                 strTestoNuovo = strTestoNuovo.Substring(0, intCaratteri)
             End If
-            Dim strOutput As String = strPrefisso & strTestoNuovo
-            Return strOutput
+            Return strPrefisso & strTestoNuovo
         End Function
         ''' <summary>
         ''' Right-aligns strTesto in intCaratteri columns. Longer text keeps its left part. For
@@ -70,8 +68,7 @@ Namespace Manager
                 Dim var As Integer = intCaratteri - strTesto.Length
                 strTestoNuovo = New String(" "c, var) & strTesto
             End If
-            Dim strOutput As String = strPrefisso & strTestoNuovo
-            Return strOutput
+            Return strPrefisso & strTestoNuovo
         End Function
 
         ''' <summary>

@@ -40,8 +40,7 @@ Public Class ScontrinoResoTemporaneo
 
 
     Public Function getScontrino(ByRef sc As Scontrino) As Scontrino
-        Dim Sctmp As New Scontrino(sc, righe)
-        Return Sctmp
+        Return New Scontrino(sc, righe)
     End Function
 
 End Class

@@ -412,8 +412,7 @@ Partial Public Class ArticoliManager
                     End If
                     Return 0
                 Else
-                    Dim prz As Decimal = ListinoPrezziManager.getPrezzo(CFGManager.IDNegozio, mIdArticolo, Now.Date, 1, False, 0)
-                    Return prz
+                    Return ListinoPrezziManager.getPrezzo(CFGManager.IDNegozio, mIdArticolo, Now.Date, 1, False, 0)
                 End If
             End Get
         End Property
@@ -443,8 +442,7 @@ Partial Public Class ArticoliManager
                         If Not Date.TryParse(CStr(Data), dataToUse) Then dataToUse = Now
                     End If
 
-                    Dim prz As Decimal = ListinoPrezziManager.getPrezzo(IDNegozio, mIdArticolo, dataToUse.Date, 1, False, 0)
-                    Return prz
+                    Return ListinoPrezziManager.getPrezzo(IDNegozio, mIdArticolo, dataToUse.Date, 1, False, 0)
                 End If
             End Get
         End Property
@@ -847,8 +845,7 @@ Partial Public Class ArticoliManager
                 ' an error.
                 Using connDefault As DbConnection = fendalia.common.SQLDatabase.getNewOpenConnection
                     comCountArticolo.Connection = connDefault
-                    Dim count As Integer = CInt(comCountArticolo.ExecuteScalar)
-                    Return count
+                    Return CInt(comCountArticolo.ExecuteScalar)
                 End Using
             Catch ex As Exception
                 Throw New Exception("Errore nel count dell'Articolo", ex)
@@ -887,8 +884,7 @@ Partial Public Class ArticoliManager
                 End If
                 Using connDefault As DbConnection = fendalia.common.SQLDatabase.getNewOpenConnection
                     comCountArticoliSimili.Connection = connDefault
-                    Dim count As Integer = CInt(comCountArticoliSimili.ExecuteScalar)
-                    Return count
+                    Return CInt(comCountArticoliSimili.ExecuteScalar)
                 End Using
             Catch ex As Exception
                 Throw New Exception("Errore nel count degli articoli simili all'Articolo dato", ex)
