@@ -312,6 +312,31 @@ Public Class TrasferimentiTests
     End Sub
 
     <Fact>
+    Public Sub J74_note_saved_when_its_mail_cannot_be_sent()
+        Dim negozi() As String = Prepara()
+        TestDb.Sql("UPDATE Negozio SET Mail = @p1 + '@example.com' WHERE IDNegozio IN (@p0, @p1)", negozi(0), negozi(1))
+        Dim barcode As String = Carica(negozi(0), 1D)
+        Dim porta As Integer = CFGManager.SmtpPort
+        CFGManager.InviaMailBollaNegozioDestinatario = True
+        ' the mail server does not answer
+        CFGManager.SmtpPort = 1
+        Try
+            Dim v As viewTrasferimenti = NuovaBolla(negozi(0))
+            Ctl(v, "cmbNegozioDestinazione").Value = negozi(1)
+            Dim g As Janus.Windows.GridEX.GridEX = Ctl(v, "gridArticoli")
+            g.MoveToNewRecord()
+            Digita(g, "Barcode", barcode)
+            Assert.Empty(Risponde(Sub() Ctl(v, "btnConfermaConMail").PerformClick()))
+            ' the note is saved, not mailed, and the view is left as after any save
+            Assert.Equal(DBNull.Value, TestDb.Sql("SELECT DataMailDestinatario FROM TrasferimentoT WHERE IDNegozio = @p0", negozi(0)))
+            Assert.Null(Principale.objCurrentView.myView)
+        Finally
+            CFGManager.SmtpPort = porta
+            CFGManager.InviaMailBollaNegozioDestinatario = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J75_archive_filtered_by_shop_and_exported()
         Dim negozi() As String = Prepara()
         Dim barcode As String = Carica(negozi(0), 4D)

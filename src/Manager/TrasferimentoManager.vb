@@ -136,11 +136,14 @@ Namespace Manager
 
                     End Using
 
-                    ' Runs after the commit; an exception here still reaches the outer Catch and
-                    ' is reported as a failed insert while the transfer stays saved, and the web
-                    ' upload is not started.
+                    ' Runs after the commit; a failure to send the mail goes to the user log, so the
+                    ' saved transfer still counts as saved and the web upload still starts.
                     If sendMail Then
-                        InviaMail(Me)
+                        Try
+                            InviaMail(Me)
+                        Catch ex As Exception
+                            MyLog.UserError("TrasferimentoManager", "Trasferimento " & progressivo & " salvato, mail non inviata.", ex)
+                        End Try
                     End If
                     ' A failure to start the upload thread is only logged, so the local save still
                     ' counts as successful.
