@@ -324,6 +324,7 @@ Partial Public Class ScontrinoManager
                     currScCountOK += 1
                     'Inserimento nel server
                     ImportaScontrinoNelServer(currSC)
+                    lstID.Add(currSC.IDScontrinoTServer)
                     RaiseEvent ImportazioneInCorso(currScCountOK, scontrini.Count)
 
                 Next
