@@ -151,28 +151,28 @@ Partial Public Class ScontrinoManager
                 Dim lstOfScontrino As List(Of Integer) = Nothing
                 Dim result As List(Of Integer) = Nothing
                 ' Earlier saved copies of this client receipt are looked up with the current
-                ' IDScontrinoTClient and deleted before the new copy is inserted, so a re-save
-                ' replaces them. The lookup and the deletions run before the scope below is
-                ' opened.
+                ' IDScontrinoTClient before the scope below is opened, and deleted inside it before
+                ' the new copy is inserted, so a re-save replaces them.
                 lstOfScontrino = SCMng.LoadIDTServerNegozio(IDNegozio, IDScontrinoTClient, strOrigine)
                 result = lstOfScontrino
-                If Not lstOfScontrino Is Nothing Then
-                    For Each locIDTScontrino As Integer In lstOfScontrino
-                        SCMng.CancellaScontrino(locIDTScontrino, False, blnAccreditaPromozioni)
-                        ' DoEvents lets the form repaint between steps. It also processes pending
-                        ' input, so UI event handlers can run in the middle of the save.
-                        My.Application.DoEvents()
-                    Next
-                End If
-                lstOfScontrino = Nothing
 
                 'Inserisco Prima la riga di Testata
                 Count += 1                   ' Count = 1
                 If chkDrawDebug Then MyLog.SystemInfo("ScontriniSalvaDEBUG", Count)
-                ' Header, promotions and lines commit together only when scope.Complete runs. An
-                ' exception before it leaves the scope incomplete, and its disposal rolls all of
-                ' them back.
+                ' The deletion of the earlier copies, header, promotions and lines commit together
+                ' only when scope.Complete runs. An exception before it leaves the scope
+                ' incomplete, and its disposal rolls all of them back.
                 Using scope As New TransactionScope(TransactionScopeOption.Required, SQLDatabase.objTO)
+                    If Not lstOfScontrino Is Nothing Then
+                        For Each locIDTScontrino As Integer In lstOfScontrino
+                            SCMng.CancellaScontrino(locIDTScontrino, False, blnAccreditaPromozioni)
+                            ' DoEvents lets the form repaint between steps. It also processes pending
+                            ' input, so UI event handlers can run in the middle of the save.
+                            My.Application.DoEvents()
+                        Next
+                    End If
+                    lstOfScontrino = Nothing
+
                     Dim TotaliTurni As Integer = 0
                     Dim Corrente As Integer = 0
                     Dim CorrenteNotificato As Integer = 0
