@@ -162,6 +162,9 @@ Public Class frmConfermaSC
   End Sub
 
   Private Sub PagamentoEffettuato(ByVal TipoPagamento As Scontrino.TipoPagamento)
+    ' A payment made from the deduction field (Enter or a function key) comes before its LostFocus,
+    ' so the deduction typed is applied first.
+    If edDeduzione.Focused Then edDeduzione_LostFocus(edDeduzione, EventArgs.Empty)
     ' Non-cash payments count as exact payment. Setting the amount to the total makes the cash
     ' checks pass and the change come out as 0.
     If (TipoPagamento <> Scontrino.TipoPagamento.CONT) Then edVersato.Text = mTotaleScontrino.ToString
@@ -228,8 +231,8 @@ Public Class frmConfermaSC
   Private Sub edDeduzione_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles edDeduzione.ValueChanged
     Dim tmp As Decimal = 0
     If (Decimal.TryParse(edDeduzione.Value.ToString, tmp)) Then
-      ' This only updates the display. mTotaleScontrino changes when the field loses focus and
-      ' CaricaDeduzioneSuRiga runs.
+      ' This only updates the display. mTotaleScontrino changes when CaricaDeduzioneSuRiga runs, as
+      ' the field loses focus or a payment is made from it.
       edTotaleScontato.Text = (CDec(edTotale.Text) - tmp).ToString
       CalcolaResto()
     End If

@@ -620,6 +620,39 @@ Public Class CassaTests
         Assert.Matches("\|SUBTOTAL 50,00\|SUBTOTAL AmountDiscount 'Deduzione' 10[,0]*\|TOTAL 40[,0]* PAYMENT 40[,0]* 'CONTANTE'\|RECEIPT CLOSED #\d+\|RECEIPT END$", Registrato(inizio, "- NESSUNA -"))
     End Sub
 
+    ''' <summary>A fiscal receipt (register number 7) of one line of 50.00, to be paid in frmConfermaSC.</summary>
+    Private Shared Function FiscaleDaPagare() As ScontrinoManager.Scontrino
+        Dim negozio As String = NuovoNegozio()
+        FiscaleDaPagare = New ScontrinoManager.Scontrino(negozio, 0D, New List(Of Threading.Thread), 50D, NScontrinoFiscale:=7)
+        FiscaleDaPagare.AggiungiRiga(negozio & "A", 50D, 1D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.VEN)
+    End Function
+
+    ''' <summary>The amount typed over the field's own, the field entered as the cashier does.</summary>
+    Private Shared Sub Digita(campo As TextBox, testo As String)
+        campo.Focus()
+        campo.SelectAll()
+        Schermi.Scrivi(campo, testo)
+    End Sub
+
+    ' The payment confirmation window (frmConfermaSC): 40 paid, a deduction of 10 typed and Enter pressed in its field
+    ' pays the discounted 40 in cash exactly, and the receipt keeps the deduction.
+    <Fact>
+    Public Sub J53_deduction_typed_and_Enter_in_its_field_pays_the_discounted_total()
+        Dim sc As ScontrinoManager.Scontrino = FiscaleDaPagare()
+        Dim f As New frmConfermaSC(sc), esito As DialogResult
+        Schermi.Esegui(Sub() esito = f.ShowDialog(),
+                       Sub(x)
+                           Digita(CType(Membro(x, "edVersato"), TextBox), "40")
+                           Digita(CType(Membro(x, "edDeduzione"), TextBox), "10")
+                           Schermi.Tasto(x, Keys.Enter)
+                           Schermi.Premi(x, "btnAnnulla")
+                       End Sub)
+        Assert.Empty(Schermi.Messaggi)
+        Assert.Equal(DialogResult.OK, esito)
+        Assert.Equal(10D, sc.Deduzione)
+        Assert.Equal(40D, f.TotaleScontrino)
+    End Sub
+
     ' The payment window's CARTE / BUONI: two shop vouchers given from the NEGOZIO menu, the first deleted from its grid
     ' (confirmed); the receipt is saved with the one kept, whose use is registered, and the deleted one is not.
     <Fact>
