@@ -191,6 +191,9 @@ Public Class frmConfermaSC
       If (Not fatta) Then
         frmMsgBox.MostraMessaggio("Nessuna riga inserita con importo superiore o uguale alla deduzione richiesta." & vbNewLine & _
                         "Impossibile applicare la deduzione richiesta.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        ' A deduction taken before is dropped too, as the field reset to 0 shows.
+        miosc.Deduzione = 0
+        mTotaleScontrino = miosc.Totale
         edDeduzione.Text = "0"
       End If
     Else

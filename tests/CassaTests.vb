@@ -653,6 +653,28 @@ Public Class CassaTests
         Assert.Equal(40D, f.TotaleScontrino)
     End Sub
 
+    ' A deduction of 10 taken, then one of 60 that no line covers: refused, its field back to 0; 50 paid in cash leaves
+    ' the receipt with no deduction and its total of 50, as the window shows.
+    <Fact>
+    Public Sub J53_deduction_refused_after_one_taken_leaves_the_receipt_undiscounted()
+        Dim sc As ScontrinoManager.Scontrino = FiscaleDaPagare()
+        Dim f As New frmConfermaSC(sc), esito As DialogResult
+        Schermi.Esegui(Sub() esito = f.ShowDialog(),
+                       Sub(x)
+                           Dim deduzione As TextBox = CType(Membro(x, "edDeduzione"), TextBox), versato As TextBox = CType(Membro(x, "edVersato"), TextBox)
+                           Digita(deduzione, "10")
+                           Digita(versato, "0")
+                           Digita(deduzione, "60")
+                           Digita(versato, "50")
+                           Schermi.Tasto(x, Keys.F1)
+                           Schermi.Premi(x, "btnAnnulla")
+                       End Sub)
+        Assert.Equal({"Nessuna riga inserita con importo superiore o uguale alla deduzione richiesta." & vbNewLine & "Impossibile applicare la deduzione richiesta."}, Schermi.Messaggi)
+        Assert.Equal(DialogResult.OK, esito)
+        Assert.Equal(0D, sc.Deduzione)
+        Assert.Equal(50D, f.TotaleScontrino)
+    End Sub
+
     ' The payment window's CARTE / BUONI: two shop vouchers given from the NEGOZIO menu, the first deleted from its grid
     ' (confirmed); the receipt is saved with the one kept, whose use is registered, and the deleted one is not.
     <Fact>
