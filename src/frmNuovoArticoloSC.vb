@@ -207,6 +207,7 @@ Public Class frmNuovoArticoloSC
             frmMsgBox.MostraMessaggio("DESCRIZIONE Articolo NON IMPOSTATA.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
             edDescrizione.BackColor = Color.Yellow
             edDescrizione.Focus()
+            Exit Sub
         End If
 
         Try

@@ -214,6 +214,28 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' A new article from the till (frmNuovoArticoloSC) with no similar article has no description: with its size and
+    ' colour chosen, OK warns, the window stays open, and nothing is saved.
+    <Fact>
+    Public Sub J45_new_article_from_the_till_without_a_description_is_not_saved()
+        NuovoNegozio()
+        For Each d As String() In {New String() {"TAGLIA", "48"}, New String() {"COLORE", "NE"}}
+            TestDb.Sql("IF NOT EXISTS (SELECT * FROM Desvar WHERE Chiave = @p0 AND Codice = @p1) INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (@p0, @p1, @p1, 0)", d(0), d(1))
+        Next
+        Dim articolo As String = "N" & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
+        Dim f As New frmNuovoArticoloSC("80" & (BitConverter.ToUInt64(Guid.NewGuid.ToByteArray, 0) Mod 100000000000UL).ToString("00000000000"), articolo)
+        Schermi.Esegui(Sub() f.ShowDialog(),
+                       Sub(x)
+                           Schermi.Campo(x, "cmbTaglia").SelectedValue = "48"
+                           Schermi.Campo(x, "cmbColore").SelectedValue = "NE"
+                           Schermi.Premi(x, "btnOK")
+                           Schermi.Premi(x, "btnAnnulla")
+                       End Sub)
+        Assert.Equal({"DESCRIZIONE Articolo NON IMPOSTATA."}, Schermi.Messaggi)
+        Assert.Null(f.NuovoArticolo)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Articolo WHERE Articolo = @p0", articolo)))
+    End Sub
+
     ' A partial receipt (PARZIALE): two of three lines chosen in the grid, a line added after choosing them; the receipt
     ' saved holds the two lines chosen.
     <Fact>
