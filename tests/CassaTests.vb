@@ -214,6 +214,28 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' A new article from the till (frmNuovoArticoloSC) with no similar article has no description: with its size and
+    ' colour chosen, OK warns, the window stays open, and nothing is saved.
+    <Fact>
+    Public Sub J45_new_article_from_the_till_without_a_description_is_not_saved()
+        NuovoNegozio()
+        For Each d As String() In {New String() {"TAGLIA", "48"}, New String() {"COLORE", "NE"}}
+            TestDb.Sql("IF NOT EXISTS (SELECT * FROM Desvar WHERE Chiave = @p0 AND Codice = @p1) INSERT INTO Desvar (Chiave, Codice, Descrizione, Sequenza) VALUES (@p0, @p1, @p1, 0)", d(0), d(1))
+        Next
+        Dim articolo As String = "N" & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
+        Dim f As New frmNuovoArticoloSC("80" & (BitConverter.ToUInt64(Guid.NewGuid.ToByteArray, 0) Mod 100000000000UL).ToString("00000000000"), articolo)
+        Schermi.Esegui(Sub() f.ShowDialog(),
+                       Sub(x)
+                           Schermi.Campo(x, "cmbTaglia").SelectedValue = "48"
+                           Schermi.Campo(x, "cmbColore").SelectedValue = "NE"
+                           Schermi.Premi(x, "btnOK")
+                           Schermi.Premi(x, "btnAnnulla")
+                       End Sub)
+        Assert.Equal({"DESCRIZIONE Articolo NON IMPOSTATA."}, Schermi.Messaggi)
+        Assert.Null(f.NuovoArticolo)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM Articolo WHERE Articolo = @p0", articolo)))
+    End Sub
+
     ' A partial receipt (PARZIALE): two of three lines chosen in the grid, a line added after choosing them; the receipt
     ' saved holds the two lines chosen.
     <Fact>
@@ -618,6 +640,61 @@ Public Class CassaTests
         ' the register's receipt adds up: 50 less the deduction of 10 is the total of 40, paid with no change
         Assert.Equal(40D, CDec(TestDb.Sql("SELECT Totale FROM ScontrinoT WHERE IDNegozio = @p0", negozio)))
         Assert.Matches("\|SUBTOTAL 50,00\|SUBTOTAL AmountDiscount 'Deduzione' 10[,0]*\|TOTAL 40[,0]* PAYMENT 40[,0]* 'CONTANTE'\|RECEIPT CLOSED #\d+\|RECEIPT END$", Registrato(inizio, "- NESSUNA -"))
+    End Sub
+
+    ''' <summary>A fiscal receipt (register number 7) of one line of 50.00, to be paid in frmConfermaSC.</summary>
+    Private Shared Function FiscaleDaPagare() As ScontrinoManager.Scontrino
+        Dim negozio As String = NuovoNegozio()
+        FiscaleDaPagare = New ScontrinoManager.Scontrino(negozio, 0D, New List(Of Threading.Thread), 50D, NScontrinoFiscale:=7)
+        FiscaleDaPagare.AggiungiRiga(negozio & "A", 50D, 1D, 0D, 0D, 50D, ScontrinoManager.TipoVendita.VEN)
+    End Function
+
+    ''' <summary>The amount typed over the field's own, the field entered as the cashier does.</summary>
+    Private Shared Sub Digita(campo As TextBox, testo As String)
+        campo.Focus()
+        campo.SelectAll()
+        Schermi.Scrivi(campo, testo)
+    End Sub
+
+    ' The payment confirmation window (frmConfermaSC): 40 paid, a deduction of 10 typed and Enter pressed in its field
+    ' pays the discounted 40 in cash exactly, and the receipt keeps the deduction.
+    <Fact>
+    Public Sub J53_deduction_typed_and_Enter_in_its_field_pays_the_discounted_total()
+        Dim sc As ScontrinoManager.Scontrino = FiscaleDaPagare()
+        Dim f As New frmConfermaSC(sc), esito As DialogResult
+        Schermi.Esegui(Sub() esito = f.ShowDialog(),
+                       Sub(x)
+                           Digita(CType(Membro(x, "edVersato"), TextBox), "40")
+                           Digita(CType(Membro(x, "edDeduzione"), TextBox), "10")
+                           Schermi.Tasto(x, Keys.Enter)
+                           Schermi.Premi(x, "btnAnnulla")
+                       End Sub)
+        Assert.Empty(Schermi.Messaggi)
+        Assert.Equal(DialogResult.OK, esito)
+        Assert.Equal(10D, sc.Deduzione)
+        Assert.Equal(40D, f.TotaleScontrino)
+    End Sub
+
+    ' A deduction of 10 taken, then one of 60 that no line covers: refused, its field back to 0; 50 paid in cash leaves
+    ' the receipt with no deduction and its total of 50, as the window shows.
+    <Fact>
+    Public Sub J53_deduction_refused_after_one_taken_leaves_the_receipt_undiscounted()
+        Dim sc As ScontrinoManager.Scontrino = FiscaleDaPagare()
+        Dim f As New frmConfermaSC(sc), esito As DialogResult
+        Schermi.Esegui(Sub() esito = f.ShowDialog(),
+                       Sub(x)
+                           Dim deduzione As TextBox = CType(Membro(x, "edDeduzione"), TextBox), versato As TextBox = CType(Membro(x, "edVersato"), TextBox)
+                           Digita(deduzione, "10")
+                           Digita(versato, "0")
+                           Digita(deduzione, "60")
+                           Digita(versato, "50")
+                           Schermi.Tasto(x, Keys.F1)
+                           Schermi.Premi(x, "btnAnnulla")
+                       End Sub)
+        Assert.Equal({"Nessuna riga inserita con importo superiore o uguale alla deduzione richiesta." & vbNewLine & "Impossibile applicare la deduzione richiesta."}, Schermi.Messaggi)
+        Assert.Equal(DialogResult.OK, esito)
+        Assert.Equal(0D, sc.Deduzione)
+        Assert.Equal(50D, f.TotaleScontrino)
     End Sub
 
     ' The payment window's CARTE / BUONI: two shop vouchers given from the NEGOZIO menu, the first deleted from its grid
