@@ -41,11 +41,11 @@ Public Class frmNuovoOperatore
 
         'verifico se l'operatore esiste gia in Lista
         For Each OP In lstOP
-            'sono in modifica e il nome inserito appartiene a un altro operatore
-            If OP.Nome.ToUpper = strNomeOperatore.ToUpper AndAlso mOperatore IsNot Nothing AndAlso mOperatore.ID <> OP.ID Then
-                ' The duplicate check only applies when editing, because a new operator has
-                ' mOperatore Nothing. The name comparison ignores case, and the operator being
-                ' edited does not count as a duplicate of itself.
+            'il nome inserito appartiene a un altro operatore
+            If OP.Nome.ToUpper = strNomeOperatore.ToUpper AndAlso (mOperatore Is Nothing OrElse mOperatore.ID <> OP.ID) Then
+                ' The duplicate check applies to a new operator (mOperatore Nothing) and when
+                ' editing. The name comparison ignores case, and the operator being edited does
+                ' not count as a duplicate of itself.
                 blnOperatoreEsiste = True
                 Exit For
             End If
