@@ -185,11 +185,9 @@ Partial Public Class viewNegozi
                     lstMarchi.Add(New Marchio(CInt(row.Cells("ID").Value), CStr(row.Cells("Codice").Value), CStr(row.Cells("Descrizione").Value)))
                 End If
             Next
-            ' With no brand checked, associaMarchi is not called, so unchecking every brand does
-            ' not change what is saved.
-            If lstMarchi.Count > 0 Then
-                NGMng.associaMarchi(IDNegozio, lstMarchi)
-            End If
+            ' associaMarchi deletes the shop's brands and inserts the checked ones, so with no
+            ' brand checked the shop keeps none.
+            NGMng.associaMarchi(IDNegozio, lstMarchi)
 
         Catch ex As Exception
             MyLog.SystemError("viewNegozi", "Errore in AssociaMarchiANegozio", ex)
