@@ -30,11 +30,16 @@ Public Class NegoziTests
         Return v
     End Function
 
-    ' Conferma: the store's data changed on screen are written after the confirmation.
+    ' Conferma: the store's data changed on screen are written after the confirmation, with the brands
+    ' checked; every brand unchecked leaves the store none.
     <Fact>
     Public Sub J34_store_master_data_saved()
+        Dim marchio As String = Nuovo("M").Substring(0, 5)
+        TestDb.Sql("INSERT INTO Desvar (Chiave, Codice, Descrizione) VALUES ('MAR', @p0, 'Marchio del negozio')", marchio)
         Dim negozio As NegoziManager.Negozio = NuovoNegozio()
         Dim v As viewNegozi = Negozi(negozio)
+        Dim marchi As Janus.Windows.GridEX.GridEX = Ctl(v, "grdMarchi")
+        marchi.GetRows.First(Function(r) CStr(r.Cells("Codice").Value) = marchio).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
         Assert.Equal("Via Roma 1", CType(Ctl(v, "edIndirizzo"), Control).Text)
         CType(Ctl(v, "edIndirizzo"), Control).Text = "Corso Italia 5"
         CType(Ctl(v, "edTelefono"), Control).Text = "0212345"
@@ -43,6 +48,10 @@ Public Class NegoziTests
         Dim letto As NegoziManager.Negozio = New NegoziManager().leggiNegozio(negozio.IDNegozio)
         Assert.Equal("Corso Italia 5", letto.Indirizzo)
         Assert.Equal("0212345", letto.Telefono)
+        Assert.Equal(1, TestDb.Sql("SELECT COUNT(*) FROM MarchioNegozio WHERE IDNegozio = @p0", negozio.IDNegozio))
+        marchi.UnCheckAllRecords()
+        Rispondendo(Sub() CType(Ctl(v, "btnSalva"), Button).PerformClick(), Clic("btnSi"))
+        Assert.Equal(0, TestDb.Sql("SELECT COUNT(*) FROM MarchioNegozio WHERE IDNegozio = @p0", negozio.IDNegozio))
     End Sub
 
     ' Nuovo: an empty form; a store needs its code and its owner, then it is created after the
@@ -130,6 +139,15 @@ Public Class NegoziTests
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Mario"))
         Rispondendo(Sub() Comando(v, "ModificaOperatore"), Operatore("Maria", "M2"))
         Assert.Equal("M2", TestDb.Sql("SELECT Codice FROM Operatore WHERE IDNegozio = @p0 AND Commesso = 'Maria'", negozio.IDNegozio))
+        Assert.Equal(1, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.IDNegozio))
+
+        ' a new operator with the name of a stored one (in other case): asked first; No saves nothing
+        msg = Rispondendo(Sub() Comando(v, "NuovoOperatore"),
+                          Sub(f)
+                              Operatore("MARIA", "M3")(f)
+                              If f.Visible Then Clic("btnAnnulla")(f)
+                          End Sub, Clic("btnNo"))
+        Assert.Equal({"Nome operatore già presente." & vbCr & vbCr & "Inserire un altro operatore con lo stesso nome?"}, msg.ToArray)
         Assert.Equal(1, TestDb.Sql("SELECT COUNT(*) FROM Operatore WHERE IDNegozio = @p0", negozio.IDNegozio))
 
         griglia.MoveTo(griglia.GetRows.First(Function(r) CStr(r.Cells("Nome").Value) = "Maria"))
