@@ -288,7 +288,7 @@ Public Class dlgStampaEtichette
                 Try
                     If myRow.CheckState = Janus.Windows.GridEX.RowCheckState.Checked Then
                         ' And evaluates both sides. A QtaDaStampare that fails CInt throws even
-                        ' when not printing, and the Catch then skips this row's price record too.
+                        ' when not printing, and the Catch then stops at this row.
                         If CInt(myRow.Cells("QtaDaStampare").Value) > 0 And blnStampaEtichette Then
                             ' Sconto is always 0 here, so SalvaElenco writes NULL to Sconto for
                             ' every label collected by this dialog.
@@ -296,11 +296,13 @@ Public Class dlgStampaEtichette
                         End If
                     End If
                     ' The price is recorded for every data row, checked or not. An exception
-                    ' affects only the current row, and the loop goes on.
+                    ' stops at that row: the error is shown and the dialog stays open.
                     myPr.AggiungiModificaPrezzo(myRow.Cells("IDArticolo").Value, CDec(myRow.Cells("PrezzoOriginale_Nuovo").Value), TipoDocumento2String(myTipologia), myRow.Cells("IDT").Value, myRow.Cells("IDRiga").Value)
 
                 Catch ex As Exception
-
+                    frmMsgBox.MostraMessaggio("Errore nella riga dell'articolo " & CStr(myRow.Cells("Articolo").Value) & ": " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
+                    Me.DialogResult = Windows.Forms.DialogResult.None
+                    Exit Sub
                 End Try
             Next
             Me.Close()
