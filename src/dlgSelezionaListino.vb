@@ -187,8 +187,9 @@ Public Class dlgSelezionaListino
             If ls IsNot Nothing Then
                 edNote.Text = ls.Note
                 chkNegozi.SelectedValue = ls.IDNegozio
-                ccDaDataT.Value = ls.DaData.Value
-                ccADataT.Value = ls.AData.Value
+                ' A list without a start or end date shows that date empty.
+                If ls.DaData.HasValue Then ccDaDataT.Value = ls.DaData.Value Else ccDaDataT.IsNullDate = True
+                If ls.AData.HasValue Then ccADataT.Value = ls.AData.Value Else ccADataT.IsNullDate = True
             End If
 
         Catch ex As Exception

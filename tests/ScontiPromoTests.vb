@@ -322,8 +322,8 @@ Public Class ScontiPromoTests
     ''' <summary>
     ''' The price-list view, which no ribbon command shows (loaded here by name, as CurrentView loads a
     ''' view): Nuovo makes a list, an article checked and 'Aggiungi' add its row, 'Aggiorna' puts 10% on the article's
-    ''' price on the checked row, 'Inserisci' adds beside it a band from 10 pieces at 20,00, Salva stores them, Esci
-    ''' leaves.
+    ''' price on the checked row, 'Inserisci' adds beside it a band from 10 pieces at 20,00, Salva stores them; Seleziona
+    ''' shows a list's dates, empty where the list has none; Esci leaves.
     ''' </summary>
     <Fact>
     Public Sub J128_price_list_made_with_its_rows_and_saved()
@@ -352,6 +352,17 @@ Public Class ScontiPromoTests
         Assert.Equal("Saldi", TestDb.Sql("SELECT Nome FROM ListinoT WHERE IDListT = @p0", codice))
         Assert.Equal({27.5D, 20D}, {CDec(TestDb.Sql("SELECT Prezzo FROM ListinoD WHERE IDListT = @p0 AND IDArticolo = @p1 AND DaQta = 1", codice, id)),
                                     CDec(TestDb.Sql("SELECT Prezzo FROM ListinoD WHERE IDListT = @p0 AND IDArticolo = @p1 AND DaQta = 10", codice, id))})
+        ' a list received from head office without dates, chosen after this one: its dates show empty
+        ListinoPrezziManager.salvaListinoPrezziT(codice + 1, CFGManager.IDNegozio, "Senza date", Nothing, Nothing, True, False, Nothing, "")
+        Dim vuote As New List(Of Boolean)
+        Risponde(Sub() Comando(v, "cmdSeleziona"), Sub(f)
+                                                       For Each scelto As Long In {codice, codice + 1}
+                                                           Ctl(f, "cmbListino").Value = scelto
+                                                           vuote.AddRange({CBool(Ctl(f, "ccDaDataT").IsNullDate), CBool(Ctl(f, "ccADataT").IsNullDate)})
+                                                       Next
+                                                       Clic("Cancel_Button")(f)
+                                                   End Sub)
+        Assert.Equal({False, False, True, True}, vuote.ToArray)
         Comando(v, "cmdEsci")
         Assert.Null(Principale.objCurrentView.myView)
     End Sub
