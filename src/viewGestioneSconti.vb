@@ -371,9 +371,11 @@ Public Class viewGestioneSconti
     Private Sub grdArticoli_FormattingRow(ByVal sender As System.Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs) Handles grdArticoli.FormattingRow
         Dim ct As Integer
         For ct = grdArticoli.RootTable.Columns("PrezzoFascia1").Index To grdArticoli.RootTable.Columns("PrezzoFascia1").Index + 4
-            ' The five band columns PrezzoFascia1-5, taken by position. A value of zero or below is shown as its
-            ' absolute value followed by "%", so a stored -0.25 is shown as "0.25%". Masked
-            ' columns are skipped, so nothing is rewritten while the update runs.
+            ' The five band columns PrezzoFascia1-5, taken by position. Fill gives a discount band
+            ' already as a percentage (a stored -0.25 as -25), shown as its absolute value followed
+            ' by "%", "25.00%"; a zero band is no band price, which the till reads as a 0% discount,
+            ' so it shows "0.00%". Masked columns are skipped, so nothing is rewritten while the
+            ' update runs.
             If grdArticoli.RootTable.Columns(ct).PasswordChar = Nothing AndAlso CDec(e.Row.Cells(ct).Value) <= 0 Then
                 e.Row.Cells(ct).Text = Format$(Math.Abs(CDec(e.Row.Cells(ct).Value)), "0.00") & "%"
             End If
