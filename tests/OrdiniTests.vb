@@ -90,6 +90,17 @@ Public Class OrdiniTests
         ' J95: the order's labels, as many as its pieces
         CFGManager.FileEtichettaBarcode = IO.Path.GetTempFileName
         IO.File.WriteAllText(CFGManager.FileEtichettaBarcode, "^XA^FDTXTCODICEARTICOLO^FS^XZ")
+        ' a row whose price can't be read is shown, and the dialog stays open until it is mended or cancelled
+        Dim aperta As Boolean
+        Assert.StartsWith("Errore nella riga dell'articolo", Risponde(Sub() Comando(a, "StampaBarcode"), Clic("btnSi"), Sub(f)
+                                                                                                                      Dim e As Janus.Windows.GridEX.GridEX = Ctl(f, "grdEtichette")
+                                                                                                                      e.CheckAllRecords()
+                                                                                                                      e.GetDataRows.First.Cells("PrezzoOriginale_Nuovo").Value = DBNull.Value
+                                                                                                                      Clic("OK_Button")(f)
+                                                                                                                      aperta = f.Visible
+                                                                                                                      Clic("Cancel_Button")(f)
+                                                                                                                  End Sub).Last)
+        Assert.True(aperta)
         Risponde(Sub() Comando(a, "StampaBarcode"), Clic("btnSi"), Sub(f)
                                                                        CType(Ctl(f, "grdEtichette"), Janus.Windows.GridEX.GridEX).CheckAllRecords()
                                                                        Clic("OK_Button")(f)

@@ -323,7 +323,7 @@ Public Class ScontiPromoTests
     ''' The price-list view, which no ribbon command shows (loaded here by name, as CurrentView loads a
     ''' view): Nuovo makes a list, an article checked and 'Aggiungi' add its row, 'Aggiorna' puts 10% on the article's
     ''' price on the checked row, 'Inserisci' adds beside it a band from 10 pieces at 20,00, Salva stores them; Seleziona
-    ''' shows a list's dates, empty where the list has none; Esci leaves.
+    ''' shows a list's dates, empty where the list has none, and loads the list chosen; Esci leaves.
     ''' </summary>
     <Fact>
     Public Sub J128_price_list_made_with_its_rows_and_saved()
@@ -360,9 +360,12 @@ Public Class ScontiPromoTests
                                                            Ctl(f, "cmbListino").Value = scelto
                                                            vuote.AddRange({CBool(Ctl(f, "ccDaDataT").IsNullDate), CBool(Ctl(f, "ccADataT").IsNullDate)})
                                                        Next
-                                                       Clic("Cancel_Button")(f)
+                                                       Clic("OK_Button")(f)
                                                    End Sub)
         Assert.Equal({False, False, True, True}, vuote.ToArray)
+        ' and, chosen, it is loaded with its dates empty
+        Assert.Equal("Senza date", Ctl(v, "edListino").Text)
+        Assert.True(CBool(Ctl(v, "ccDaDataT").IsNullDate))
         Comando(v, "cmdEsci")
         Assert.Null(Principale.objCurrentView.myView)
     End Sub

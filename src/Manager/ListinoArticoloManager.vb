@@ -842,7 +842,7 @@ Namespace Manager
                 ' The name is the source name only when duplicating onto the same code; otherwise
                 ' it is descrizione. DaData and AData always come from the source header.
                 Return New listino(listino, nome:=If(listino = listinoOrigine, ListinoTesta.Nome, descrizione), _
-                                   DaData:=ListinoTesta.DaData.Value, AData:=ListinoTesta.AData.Value, IDNegozio:=ListinoTesta.IDNegozio, _
+                                   DaData:=ListinoTesta.DaData.GetValueOrDefault, AData:=ListinoTesta.AData.GetValueOrDefault, IDNegozio:=ListinoTesta.IDNegozio, _
                                    righe:=righeVenditeJoint)
             End If
 
@@ -932,7 +932,7 @@ Namespace Manager
                               Select rigaLst).ToList
                 Return New listino(ListinoTesta.IDListT, _
                                    nome:=ListinoTesta.Nome, _
-                                   DaData:=ListinoTesta.DaData.Value, AData:=ListinoTesta.AData.Value, _
+                                   DaData:=ListinoTesta.DaData.GetValueOrDefault, AData:=ListinoTesta.AData.GetValueOrDefault, _
                                    IDNegozio:=ListinoTesta.IDNegozio, _
                                    righe:=righeOrdinate)
             End If
