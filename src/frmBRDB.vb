@@ -172,7 +172,7 @@ Public Class frmBRDB
             ' c:\DataBase.bak.zip.
             com.creaZipFile(txtFileName.Text & ".zip", filestozip, 9)
             FTPC = Nothing
-            FTPC = New fendalia.common.FTPclient(Manager.CFGManager.FTPPath, "backup", "<FTP_PASSWORD>")
+            FTPC = New fendalia.common.FTPclient(Manager.CFGManager.FTPPath, Manager.CFGManager.BackupFTPUser, Manager.CFGManager.BackupFTPPsw)
             FTPC.Upload(txtFileName.Text & ".zip", "", True, True)
             Threading.Thread.Sleep(1500)
             ' The zip is deleted only after a successful upload. If any step fails, it stays next

@@ -462,4 +462,27 @@ Public Class ShellTests
         End Try
     End Sub
 
+    ' The backup sent to the file-transfer server logs in with the account of the settings.
+    <Fact>
+    Public Sub J161_backup_sent_with_the_account_of_the_settings()
+        TestDb.Connetti("SERVER")
+        Dim impostazioni As New XMLFileConfig(Application.StartupPath & "\ConfigurationFiles\Generale.xml")
+        impostazioni.SetSetting("BackupFTPUser", "backup")
+        impostazioni.SetSetting("BackupFTPPsw", "dorvorio")
+        CFGManager.caricaImpostazioni()
+        CFGManager.FTPPath = Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP")
+        Dim copia As String = Path.Combine(Path.GetTempPath, Nuovo("CopiaDB") & ".bak")
+        File.WriteAllText(copia, "copia")
+        Dim f As New frmBRDB
+        Try
+            CType(Ctl(f, "txtFileName"), TextBox).Text = copia
+            Dim msg As List(Of String) = Rispondendo(Sub() Chiama(f, "btnInviaFTP_Click_1", Nothing, EventArgs.Empty))
+            Assert.Equal({"Invio del file  " & copia & ".zip sul server " & CFGManager.FTPPath & "terminato con successo!"}, msg.ToArray)
+            Assert.True(File.Exists(Path.Combine(Environment.GetEnvironmentVariable("DORVORIO_TEST_FTP_DIR"), "backup", Path.GetFileName(copia) & ".zip")))
+        Finally
+            f.Dispose()
+            File.Delete(copia)
+        End Try
+    End Sub
+
 End Class

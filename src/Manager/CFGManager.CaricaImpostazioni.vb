@@ -30,6 +30,8 @@ Partial Public Class CFGManager
         mFilesDestPath = xfcGenerale.GetSettingDefault("FilesDestPath", "c:\DorvoRio_OUT\")
         mFTPPath = xfcGenerale.GetSettingDefault("FTPPath", "ftp://ftp.fendalia.example/")
         mFTPPassword = xfcGenerale.GetSettingDefault("FTPPassword", "<password>")
+        mBackupFTPUser = xfcGenerale.GetSettingDefault("BackupFTPUser", "backup")
+        mBackupFTPPsw = xfcGenerale.GetSettingDefault("BackupFTPPsw", "<FTP_PASSWORD>")
 
         ' The minimum is read from the key LunghezzaCodiceArticolo, without "Min" in its name.
         ' Minimum and maximum both default to 9.

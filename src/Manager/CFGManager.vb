@@ -644,6 +644,25 @@ Partial Public Class CFGManager
     End Property
 #End Region
 
+#Region "BackupFTPUser"
+    ' The account that frmBRDB sends the backups to the FTP server with.
+    Private Shared mBackupFTPUser As String
+    Public Shared ReadOnly Property BackupFTPUser() As String
+        Get
+            Return mBackupFTPUser
+        End Get
+    End Property
+#End Region
+
+#Region "BackupFTPPsw"
+    Private Shared mBackupFTPPsw As String
+    Public Shared ReadOnly Property BackupFTPPsw() As String
+        Get
+            Return mBackupFTPPsw
+        End Get
+    End Property
+#End Region
+
 #Region "LunghezzaMinBarcode"
     Private Shared mLunghezzaMinBarcode As Integer
     Public Shared Property LunghezzaMinBarcode() As Integer
