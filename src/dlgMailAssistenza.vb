@@ -42,8 +42,8 @@ Public Class dlgMailAssistenza
     End Sub
 
     Private Sub salvaDatiInseriti()
-        Dim strTelefono As String = ""
-        Dim strMail As String = ""
+        Dim strTelefono As String = Manager.CFGManager.RecapitoTelefono
+        Dim strMail As String = Manager.CFGManager.RecapitoMail
         Dim strSorgente As String = Me.WebBrowser1.DocumentText
         ' This text must match the page markup exactly, including attribute order and quotes. The
         ' value runs up to the next double quote.
@@ -55,8 +55,7 @@ Public Class dlgMailAssistenza
 
 
         intPos = strSorgente.IndexOf(strCercaTelefono)
-        ' When the field is not found (index -1 or 0), the empty string is still saved and
-        ' replaces the stored contact.
+        ' When the field is not found (index -1 or 0), the stored contact is kept.
         If intPos > 0 Then
             intPos = intPos + strCercaTelefono.Length
             intPosChiuditag = strSorgente.IndexOf("""", intPos)

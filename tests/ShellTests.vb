@@ -485,4 +485,15 @@ Public Class ShellTests
         End Try
     End Sub
 
+    ' Richiesta di Assistenza closed before the page shows its fields: the contacts of the settings stay.
+    <Fact>
+    Public Sub J11_support_request_closed_keeps_the_stored_contacts()
+        TestDb.Connetti("SERVER")
+        CFGManager.RecapitoTelefono = "0123 456789"
+        CFGManager.RecapitoMail = "negozio@example.com"
+        Rispondendo(Sub() Chiama(Schermi.Principale(), "btnRichAssistenza_Click", Nothing, Nothing), Clic("btnClose"))
+        Assert.Equal("0123 456789", CFGManager.RecapitoTelefono)
+        Assert.Equal("negozio@example.com", CFGManager.RecapitoMail)
+    End Sub
+
 End Class
