@@ -103,7 +103,7 @@ End Class
 
 Module MSDTC
 
-    ' Route methods to hide or turn on MSDTC security 
+    ' Turns on network DTC access and starts MSDTC
     Friend Sub ConfigMSDTCSettings()
 
         Dim MSDTCNetworkWriteKey As Microsoft.Win32.RegistryKey = Nothing
@@ -115,23 +115,9 @@ Module MSDTC
             MSDTCNetworkReadKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\\Microsoft\\MSDTC", True)
 
             Dim MSDTCSecurityChanged As Boolean = False
-            ' security FW problem
-            Dim registryValue As Integer = CInt(MSDTCNetworkWriteKey.GetValue("AllowOnlySecureRpcCalls", 0))
-            If registryValue = 1 Then
-                MSDTCNetworkReadKey.SetValue("AllowOnlySecureRpcCalls", 0)
-                MSDTCSecurityChanged = True
-            End If
-
-            registryValue = CInt(MSDTCNetworkWriteKey.GetValue("FallbackToUnsecureRPCIfNecessary", 0))
-            If registryValue = 1 Then
-                MSDTCNetworkReadKey.SetValue("FallbackToUnsecureRPCIfNecessary", 0)
-                MSDTCSecurityChanged = True
-            End If
-            registryValue = CInt(MSDTCNetworkWriteKey.GetValue("TurnOffRpcSecurity", 0))
-            If registryValue = 0 Then
-                MSDTCNetworkReadKey.SetValue("TurnOffRpcSecurity", 1)
-                MSDTCSecurityChanged = True
-            End If
+            ' The RPC authentication of MSDTC (AllowOnlySecureRpcCalls, FallbackToUnsecureRPCIfNecessary,
+            ' TurnOffRpcSecurity) is left as the machine has it: only network DTC access is turned on.
+            Dim registryValue As Integer
             MSDTCNetworkWriteKey.Close()
             MSDTCNetworkReadKey.Close()
             ' MSDTC\\Security regKey
