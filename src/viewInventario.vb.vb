@@ -6,7 +6,7 @@ Partial Public Class viewInventario
 
     ''' <summary>
     ''' Books the stock count for the current shop as one MoMaT document with its MoMaD rows and
-    ''' matching Movimento rows. It then refreshes stock totals and clears the count rows.
+    ''' matching Movimento rows. It then clears the count rows and refreshes stock totals.
     ''' </summary>
     Private Sub completaInventario()
 
@@ -80,6 +80,9 @@ Partial Public Class viewInventario
                     ' ServerConnection.ExecuteNonQuery from SMO splits the script on the GO lines
                     ' and runs each part as its own batch. The DECLAREd variables live only in the
                     ' first batch, so the counter updates after the first GO must not use them.
+                    ' The batches up to the deletion of the count rows run in one transaction on
+                    ' this connection, so a failure books nothing and keeps the count.
+                    servo.ExecuteNonQuery("BEGIN TRANSACTION")
                     sql_str = _
                         "DECLARE @contMomaT int, @contMov as int, @contMomaD as int " _
                     & "SET @contMomaT = " & ContMomaT & "  SET @contMomaD = " & ContMomaD & "   SET @contMov = " & ContMov & vbCrLf _
@@ -168,18 +171,20 @@ Partial Public Class viewInventario
                     ' column list, so it depends on the exact column order of Giacenza.
                     servo.ExecuteNonQuery(sql_str)
 
-                    ' 7. Aggiornamento delle giacenze tramite il metodo
-                    Dim giacenzeManager As New GiacenzeManager()
-                    ' This must follow the Movimento inserts, because the totals are recalculated
-                    ' from the movements just booked.
-                    giacenzeManager.RicalcoloTotaleGiacenze(Me.IDNegozio)
-                    giacenzeManager = Nothing
-
                     'Conclusione ed eliminazione delle righe di MovimentiInventario
                     sql_str = "DELETE FROM MovimentiInventario WHERE ( GiacenzaInData is not NULL AND IDNegozio = '" & idNegozioSql & "')"
                     ' Rows with a NULL GiacenzaInData were excluded from every booking and are
                     ' also kept here.
                     servo.ExecuteNonQuery(sql_str)
+                    servo.ExecuteNonQuery("COMMIT TRANSACTION")
+
+                    ' 7. Aggiornamento delle giacenze tramite il metodo
+                    Dim giacenzeManager As New GiacenzeManager()
+                    ' This must follow the Movimento inserts, because the totals are recalculated
+                    ' from the movements just booked. It runs on a connection of its own, so it
+                    ' follows the commit.
+                    giacenzeManager.RicalcoloTotaleGiacenze(Me.IDNegozio)
+                    giacenzeManager = Nothing
 
                     ' Caricamento dati della Ricerca
 
@@ -192,6 +197,7 @@ Partial Public Class viewInventario
                 Catch ex As Exception
                     ' The error goes only to the user log and is not rethrown. In that case the
                     ' count is not reloaded and CaricamentoCompletato is not raised.
+                    MyCastDB.NuovoCommand("IF @@TRANCOUNT > 0 ROLLBACK TRANSACTION", fendalia.common.SQLDatabase.getDefaultOpenConnection()).ExecuteNonQuery()
                     frmDorvoRio.VisualizzaLogUtente(Now, "Errore : " & ex.Message, Nothing)
                     Return
 

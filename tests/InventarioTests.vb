@@ -122,6 +122,30 @@ Public Class InventarioTests
         Assert.Equal(CLng(riga), CLng(TestDb.Sql("SELECT RigaDocumento FROM Movimento WHERE IDNegozio = @p0 AND IDArticolo = @p1 AND Causale = 'MoMaC'", neg, id)))
     End Sub
 
+    ' The movement counter behind the movements already stored: the load's movement takes a number in
+    ' use and fails after the document and its lines are written; nothing stays booked, the count stays,
+    ' and once the counter is right again the close books one document.
+    <Fact>
+    Public Sub J104_a_close_that_fails_books_nothing_and_can_be_run_again()
+        Dim neg As String = Nothing, id As String = Nothing
+        Dim v As viewInventario = Contato(neg, id)
+        For i As Integer = 1 To 4
+            Ctl(v, "txtBarCode").Text = "80" & id
+            Tasto(Ctl(v, "txtBarCode"), Keys.Return)
+        Next
+        Risponde(Sub() Comando(v, "cmdConfrontaGiacenza"), Conferma, Conferma, Conferma, Conferma)
+        TestDb.Sql("UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) - 2 WHERE IDContatore = 'Movimento'")
+        Risponde(Sub() Comando(v, "cmdCompletaInventario"), Conferma, Conferma, Conferma, Conferma, Conferma)
+        Assert.Equal(0, CInt(TestDb.Sql("SELECT COUNT(*) FROM MomaT WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM MovimentiInventario WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(5D, MagazzinoTests.Giacenza(id, neg))
+
+        TestDb.Sql("UPDATE Contatore SET Valore = (SELECT MAX(IDMovimento) FROM Movimento) WHERE IDContatore = 'Movimento'")
+        Risponde(Sub() Comando(v, "cmdCompletaInventario"), Conferma, Conferma, Conferma, Conferma, Conferma)
+        Assert.Equal(1, CInt(TestDb.Sql("SELECT COUNT(*) FROM MomaT WHERE IDNegozio = @p0", neg)))
+        Assert.Equal(6D, MagazzinoTests.Giacenza(id, neg))
+    End Sub
+
     <Fact>
     Public Sub J105_inventory_cancelled_only_when_confirmed()
         Dim neg As String = Nothing, id As String = Nothing
