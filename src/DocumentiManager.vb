@@ -45,8 +45,7 @@ Public Class DocumentiManager
 
     ''' <summary>
     ''' Lists catalogue articles plus document lines whose article is not in the catalogue. If
-    ''' reading fails, the error is logged and the rows read so far are returned, so a short list
-    ''' can mean a partial read.
+    ''' reading fails, the error is logged and passed to the caller.
     ''' </summary>
     Public Shared Function getArticoli() As List(Of DocumentiManager.Articolo)
         Dim ris As New List(Of DocumentiManager.Articolo)
@@ -171,6 +170,7 @@ Public Class DocumentiManager
             End While
         Catch ex As Exception
             MyLog.SystemError("DocumentiManager", "ERRORE nel recupero della lista articoli", ex)
+            Throw
         Finally
             dbDr.Close()
             cmd.Dispose()

@@ -75,6 +75,21 @@ Public Class DocumentiTests
         End Using
     End Sub
 
+    ' The articles of the packing-list and order pick-lists: a document line without a cost is not read,
+    ' and the caller learns it instead of getting the list read up to that line.
+    <Fact>
+    Public Sub J90_J96_articoli_non_letti_arrivano_come_errore()
+        Using conn As DbConnection = Connetti()
+            Dim art As String = Codice()
+            Esegui(conn, "INSERT INTO DocumentiD (Articolo, Taglia, Colore, Descrizione, Anno, Stagione, Prezzo) VALUES (@p0, 'M', 'BL', 'Senza costo', '24', 'A', 10)", art)
+            Try
+                Assert.ThrowsAny(Of Exception)(Function() DocumentiManager.getArticoli())
+            Finally
+                Esegui(conn, "DELETE FROM DocumentiD WHERE Articolo = @p0", art)
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Packing_list_salvata_carica_il_magazzino_e_si_cancella()
         Using conn As DbConnection = Connetti()
