@@ -380,8 +380,9 @@ Partial Public Class viewScontrini
 
                     Dim opz As String = gridArticoli.GetValue("TipoAzione").ToString
                     ' The promotion is reversed before the line's values are read, so the dialog
-                    ' works on the figures without the promotion.
-                    If CType(gridArticoli.GetValue("promoApplicata"), Boolean) = True Then
+                    ' works on the figures without the promotion; on cancel it is applied again.
+                    Dim promoStornata As Boolean = CType(gridArticoli.GetValue("promoApplicata"), Boolean)
+                    If promoStornata = True Then
                         stornoPromoArticolo(gridArticoli.GetRow, True)
                     End If
                     Dim oldPrezzoArt As Decimal = CType(gridArticoli.GetValue("PrezzoArticolo"), Decimal)
@@ -451,6 +452,9 @@ Partial Public Class viewScontrini
                         CalcolaTotale()
                         scontrinoModificato(True)
 
+                    ElseIf promoStornata Then
+                        applicaPromoArticoli()
+                        CalcolaTotale()
                     End If
                     frmR = Nothing
                 End If

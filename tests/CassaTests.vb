@@ -441,6 +441,25 @@ Public Class CassaTests
         End Using
     End Sub
 
+    ' The promoted line's data opened (Importo) and the window cancelled: the line keeps its promotion.
+    <Fact>
+    Public Sub J52_promoted_line_s_data_opened_and_cancelled_keeps_the_promotion()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaPromoArticolo = True
+        Dim promo As Integer = New Random().Next(100000, 999999)
+        TestDb.Sql("INSERT INTO ArticoliPromoT (ID, Codice, QtaVendita, QtaPromo, PrzPromo, Stato) VALUES (@p0, 'P3', 3, 1, 20, 0)", promo)
+        TestDb.Sql("INSERT INTO ArticoliPromoD (ID, IDT, Articolo, Stato) VALUES (@p0, @p0, @p1, 0)", promo, negozio & "A")
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;3")
+            r.Bottoni("frmModificaRigaArticolo") = "btnAnnulla"
+            CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).MoveFirst()
+            Comando(v, "Importo")
+            Assert.True(r.Testi.ContainsKey("frmModificaRigaArticolo"))
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal(120D, CDec(TestDb.Sql("SELECT SUM(D.Importo) FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
+    End Sub
+
     ' A promotion of three for the price of two over two lines of the same article, one piece and then two, applied:
     ' one piece only is sold at the promotion's price, the line of two at the price averaged over its pieces.
     <Fact>
