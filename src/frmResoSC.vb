@@ -173,21 +173,21 @@ Public Class frmResoSC
     End Sub
 
     ''' <summary>
-    ''' Reads fiscal data for one receipt line. The inner join with Movimento means a line with no
-    ''' movement row finds nothing. The function then returns False and blanks the strings, while
-    ''' Deduzione keeps the caller's value. Deduzione is the line's PrezzoAn minus the movement
-    ''' price, e.g. 50 - 40 gives 10.
+    ''' Reads fiscal data for one receipt line. When no line matches, the function returns False
+    ''' and blanks the strings, while Deduzione keeps the caller's value. Deduzione is the line's
+    ''' PrezzoAn minus the movement price, e.g. 50 - 40 gives 10, and 0 for a line with no
+    ''' movement row.
     ''' </summary>
     Private Function InformazioniFiscali(ByVal idScontrinoTServer As Integer, ByVal idScontrinoDServer As Integer, ByVal IDNegozio As String, ByRef cassa As String, ByRef Chiusura As String, ByRef data As String, ByRef Matricola As String, ByRef Scontrino As String, ByRef Deduzione As Decimal) As Boolean
         Using cnSito As Common.DbConnection = DorvoRio.fendalia.common.SQLDatabase.getNewOpenConnection()
             Dim cmd As Common.DbCommand
             Dim rs As Common.DbDataReader
             InformazioniFiscali = False
-            cmd = DorvoRio.MyCastDB.NuovoCommand("SELECT T.[IDNegozio],[NumeroScontrinoCassa],[NumeroCassa],T.Chiusura, T.[Data],T.[Note],  D.PrezzoAn - M.Prezzo as Deduzione " & _
+            cmd = DorvoRio.MyCastDB.NuovoCommand("SELECT T.[IDNegozio],[NumeroScontrinoCassa],[NumeroCassa],T.Chiusura, T.[Data],T.[Note],  coalesce(D.PrezzoAn - M.Prezzo, 0) as Deduzione " & _
             " " & _
                 "FROM [ScontrinoT] as T  " & _
             " inner join [ScontrinoD] as D on T.IDScontrinoTServer=D.IDScontrinoTServer " & _
-            " inner join Movimento as M on M.CodiceDocumento=D.IDScontrinoTServer AND  M.RigaDocumento=D.IDScontrinoDServer " & _
+            " left join Movimento as M on M.CodiceDocumento=D.IDScontrinoTServer AND  M.RigaDocumento=D.IDScontrinoDServer " & _
              " Where T.IDScontrinoTServer = " & idScontrinoTServer.ToString & " AND D.IDScontrinoDServer = " & idScontrinoDServer.ToString & " AND T.IDNegozio=@IDNegozio ", cnSito)
             cmd.Parameters.Add(DorvoRio.MyCastDB.NuovoParametro("@IDNegozio", MyCastDB.tipiDati.Testo, 10))
             cmd.Parameters("@IDNegozio").Value = IDNegozio

@@ -384,6 +384,21 @@ Public Class CassaTests
             "JOIN ScontrinoD D ON D.IDScontrinoDServer = R.IDScontrinoDServer JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0 AND T.Totale = -50", negozio)))
     End Sub
 
+    ' The sale looked up in 'Cerca' (frmResoSC, as Dati Reso opens it) for a line with no stock movement: the line
+    ' chosen still carries its receipt's number, closure and date.
+    <Fact>
+    Public Sub J49_sale_found_for_a_return_without_its_stock_movement_carries_its_fiscal_receipt()
+        Dim negozio As String = NuovoNegozio()
+        Dim id As Integer = Salvato(negozio).IDScontrinoTServer
+        TestDb.Sql("UPDATE ScontrinoT SET NumeroScontrinoCassa = 7, Chiusura = 3 WHERE IDScontrinoTServer = @p0", id)
+        TestDb.Sql("DELETE FROM Movimento WHERE CodiceDocumento = @p0", id)
+        Using r As New Risposte, x As New DorvoRio.frmResoSC(negozio & "A", "48", "NE", negozio, False)
+            Assert.Equal(DialogResult.OK, x.ShowDialog)
+            Assert.Equal("7 3 " & Today.ToShortDateString, x.Articolo.NumScReso & " " & x.Articolo.ChiusuraScReso & " " & CDate(x.Articolo.DataScReso).ToShortDateString)
+            Assert.Equal(0D, x.Articolo.Deduzione)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J51_sales_operator_changed_on_every_line()
         Dim negozio As String = NuovoNegozio()
