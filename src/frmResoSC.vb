@@ -113,8 +113,7 @@ Public Class frmResoSC
     End Sub
 
     ''' <summary>
-    ''' Errors from the fill are swallowed here, so a failed search leaves the previous grid
-    ''' contents and shows no message. The catch in RicercaResiPerBarcode never sees them. The
+    ''' Errors from the fill are shown here, and the grid keeps its previous contents. The
     ''' command gets its connection only for this fill, and the grid keeps the filled DataTable
     ''' after the connection closes.
     ''' </summary>
@@ -136,6 +135,7 @@ Public Class frmResoSC
             mDataAdapter = Nothing
             mTable = Nothing
         Catch ex As Exception
+            DorvoRio.frmMsgBox.MostraMessaggio("Errore in ricerca resi: " & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si, Nothing, Nothing)
         End Try
     End Sub
 #End Region
