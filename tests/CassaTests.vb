@@ -406,6 +406,21 @@ Public Class CassaTests
             "JOIN ScontrinoD D ON D.IDScontrinoDServer = R.IDScontrinoDServer JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0 AND T.Totale = -50", negozio)))
     End Sub
 
+    ' The sale looked up in 'Cerca' (frmResoSC, as Dati Reso opens it) for a line with no stock movement: the line
+    ' chosen still carries its receipt's number, closure and date.
+    <Fact>
+    Public Sub J49_sale_found_for_a_return_without_its_stock_movement_carries_its_fiscal_receipt()
+        Dim negozio As String = NuovoNegozio()
+        Dim id As Integer = Salvato(negozio).IDScontrinoTServer
+        TestDb.Sql("UPDATE ScontrinoT SET NumeroScontrinoCassa = 7, Chiusura = 3 WHERE IDScontrinoTServer = @p0", id)
+        TestDb.Sql("DELETE FROM Movimento WHERE CodiceDocumento = @p0", id)
+        Using r As New Risposte, x As New DorvoRio.frmResoSC(negozio & "A", "48", "NE", negozio, False)
+            Assert.Equal(DialogResult.OK, x.ShowDialog)
+            Assert.Equal("7 3 " & Today.ToShortDateString, x.Articolo.NumScReso & " " & x.Articolo.ChiusuraScReso & " " & CDate(x.Articolo.DataScReso).ToShortDateString)
+            Assert.Equal(0D, x.Articolo.Deduzione)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J51_sales_operator_changed_on_every_line()
         Dim negozio As String = NuovoNegozio()
@@ -461,6 +476,25 @@ Public Class CassaTests
             Comando(v, "cmdApplicaPromo")
             Assert.Equal(120D, Valore(v, "edTotale"))
         End Using
+    End Sub
+
+    ' The promoted line's data opened (Importo) and the window cancelled: the line keeps its promotion.
+    <Fact>
+    Public Sub J52_promoted_line_s_data_opened_and_cancelled_keeps_the_promotion()
+        Dim negozio As String = NuovoNegozio()
+        CFGManager.AbilitaPromoArticolo = True
+        Dim promo As Integer = New Random().Next(100000, 999999)
+        TestDb.Sql("INSERT INTO ArticoliPromoT (ID, Codice, QtaVendita, QtaPromo, PrzPromo, Stato) VALUES (@p0, 'P3', 3, 1, 20, 0)", promo)
+        TestDb.Sql("INSERT INTO ArticoliPromoD (ID, IDT, Articolo, Stato) VALUES (@p0, @p0, @p1, 0)", promo, negozio & "A")
+        Using r As New Risposte, v As Control = Apri(New DorvoRio.viewScontrini)
+            Righe(v, negozio & "A;3")
+            r.Bottoni("frmModificaRigaArticolo") = "btnAnnulla"
+            CType(Membro(v, "gridArticoli"), Janus.Windows.GridEX.GridEX).MoveFirst()
+            Comando(v, "Importo")
+            Assert.True(r.Testi.ContainsKey("frmModificaRigaArticolo"))
+            Comando(v, "Salva")
+        End Using
+        Assert.Equal(120D, CDec(TestDb.Sql("SELECT SUM(D.Importo) FROM ScontrinoD D JOIN ScontrinoT T ON T.IDScontrinoTServer = D.IDScontrinoTServer WHERE T.IDNegozio = @p0", negozio)))
     End Sub
 
     ' A promotion of three for the price of two over two lines of the same article, one piece and then two, applied:
